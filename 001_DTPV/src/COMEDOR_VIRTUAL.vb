@@ -1,0 +1,6 @@
+''' <summary>
+''' Controls and layout are defined in the designer partial of this form.
+''' </summary>
+Public Class COMEDOR_VIRTUAL
+
+End Class

@@ -1,0 +1,188 @@
+Imports MySql.Data.MySqlClient
+Partial Public Class etiquetas
+    Inherits System.Windows.Forms.Form
+
+#Region "montar etiquetas"
+
+#End Region
+
+    ''' <summary>
+    ''' Print handler for 60x40 labels: each call prints the label for valor(id_valor), then moves
+    ''' to the next entry and says whether another page follows.
+    ''' </summary>
+    Private Sub prt_PrintPage60x40(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs)
+        Dim y As Integer
+        Dim x As Integer
+        Dim tipo_codigo As BarCode128.eTipoDeCódigo128
+        Dim topMargin As Single = e.MarginBounds.Top
+        Dim leftMargin As Single = e.MarginBounds.Left
+        Dim sufont As New Font("Arial", 6, FontStyle.Regular)
+        Dim tinyfont As New Font("Arial", 9, FontStyle.Bold)
+        Dim smallfont As New Font("Arial", 10, FontStyle.Bold)
+        Dim quote As New Font("Arial", 16, FontStyle.Bold)
+        Dim codebar As New Font("ean-13", 24, FontStyle.Regular)
+        Dim derecha As Integer
+        Dim superior As Integer
+
+
+        ' Int drops any decimals, so a margin of "5,7" draws at 5.
+        derecha = CInt(Int(m_izq.Text))
+        superior = CInt(Int(M_sup.Text))
+
+        Dim hay_etiqueta As Boolean
+        ' An index past the end of valor, or no array at all, throws here and means no label is
+        ' printed.
+        Try
+            hay_etiqueta = valor(id_valor) <> Nothing
+        Catch ex As Exception
+            hay_etiqueta = False
+        End Try
+
+        If hay_etiqueta Then
+            If form1.dbCon IsNot Nothing Then
+                form1.dbCon.Close()
+            End If
+            form1.dbCon.Open()
+            Dim tabla As String
+            Dim del_com As String
+            Dim reader As IDataReader
+            Dim command As New MySqlCommand
+            Dim comand As New MySqlCommand
+            tabla = "Articulos"
+            Try
+                del_com = "SELECT * FROM " & tabla & " where id = @id;"
+                command.Connection = form1.dbCon
+                command.CommandText = del_com
+                command.Parameters.AddWithValue("@id", valor(id_valor))
+                command.CommandType = CommandType.Text
+            Catch myerror As MySqlException
+                MsgBox(myerror.Message.ToString)
+                form1.gestion_de_error(myerror.Message.ToString)
+            End Try
+            reader = command.ExecuteReader
+            While reader.Read
+                e.Graphics.DrawString(Mid(reader.Item("descripcion"), 1, 30), smallfont, Brushes.Black, derecha, superior)
+                ' Codes longer than 13 characters draw no bars, and the price below moves down by
+                ' the label spacing.
+                If Len(reader.Item("codigo_de_barras")) > 13 Then
+                    superior = superior + Int(Me.seo_entr_eti.Text)
+                ElseIf Len(reader.Item("codigo_de_barras")) <> 13 Then
+                    Dim generador As New BarCode128
+
+                    generador.GenerarBarrasImpresora(reader.Item("codigo_de_barras"), tipo_codigo, -1, 2, 10, 250, False, "System", 4)
+                    Dim altura_barcode As Integer = 32
+                    Dim other As Object = 1
+                    Dim inicio_y As Integer = superior + 35
+                    Dim posicion_x As Single = derecha + 30
+                    Dim pluma_blanca As New Pen(Color.White, 1)
+                    Dim pluma_negra As New Pen(Color.Black, 1)
+                    'dibujamos el código de barras debajo del nombre del producto
+                    For bucle As Int16 = 1 To Len(tomate)
+                        For barra As Int16 = 1 To Val(Mid(tomate, bucle, 1))
+                            'impar -> si
+                            If bucle Mod 2 = 0 Then
+                                e.Graphics.DrawLine(pluma_blanca, posicion_x, inicio_y, posicion_x, inicio_y + altura_barcode)
+                            Else
+                                e.Graphics.DrawLine(pluma_negra, posicion_x, inicio_y, posicion_x, inicio_y + altura_barcode)
+                            End If
+                            posicion_x = posicion_x + other
+                        Next
+                    Next
+
+                    e.Graphics.DrawString(reader.Item("codigo_de_barras"), sufont, Brushes.Black, derecha + 35, superior + 70)
+                Else
+
+
+                    ' Codes of exactly 13 characters are drawn as EAN-13.
+                    Me.CreateEan13(reader.Item("codigo_de_barras"))
+                    Me.ean13.Scale = Convert.ToSingle(Convert.ToDecimal("1"))
+                    ean13.DrawEan13Barcode(e.Graphics, New Point(derecha + 45, superior + 20))
+                End If
+                Dim tomate_precio As String
+                ' A price in valor_P_o at the same index overrides pc1. If that entry is missing,
+                ' out of range or not numeric, pc1 is used instead.
+                Try
+                    If valor_P_o(id_valor) <> Nothing Then
+                        tomate_precio = Math.Round(CDbl(valor_P_o(id_valor)), 2)
+                    Else
+                        tomate_precio = Math.Round(CDbl(reader.Item("pc1")), 2)
+                    End If
+                Catch
+                    tomate_precio = Math.Round(CDbl(reader.Item("pc1")), 2)
+                End Try
+                Dim posicion As Integer = 0
+                Dim caracter As String = ""
+                Dim longitud As Integer = 0
+                Dim contador As Integer = 0
+                Dim coma As Boolean = False
+                Dim result As String = ""
+
+                ' contador counts the comma plus the digits after it. "3,5" gives 2 and becomes
+                ' "3,50". "3" gives 0 and becomes "3,00".
+                longitud = Len(tomate_precio)
+                For posicion = 1 To longitud
+                    caracter = Mid(tomate_precio, posicion, 1)
+
+                    If caracter = "," Or coma = True Then
+                        If caracter <> "" And caracter <> " " Then
+                            contador = contador + 1
+                            coma = True
+                            result = result & caracter
+                        Else
+                        End If
+                    Else
+                    End If
+                Next
+
+                If contador = 2 Then
+                    tomate_precio = tomate_precio & "0"
+                End If
+
+                If contador = 1 Then
+                    tomate_precio = tomate_precio & "00"
+                End If
+
+                If contador = 0 Then
+                    tomate_precio = tomate_precio & ",00"
+                End If
+
+                ' Longer prices start 2 units further left. x does not include the left margin,
+                ' and any other length keeps the previous x, which is 0 on the first label.
+                Select Case Len(tomate_precio)
+                    Case 4
+                        x = 78
+                    Case 5
+                        x = 76
+                    Case 6
+                        x = 74
+                    Case 7
+                        x = 72
+                    Case 8
+                        x = 70
+                End Select
+
+                e.Graphics.DrawString(tomate_precio & " " & form1.simbolo_moneda.Text, quote, Brushes.Black, x, superior + 90)
+                superior = superior + Int(Me.seo_entr_eti.Text)
+                superior = superior + 15
+            End While
+
+            'cerramos las conecciones
+            reader.Close()
+            form1.dbCon.Close()
+            id_valor = id_valor + 1
+        End If
+
+
+        ' An index past the end also ends the job.
+        Try
+            If valor(id_valor) = Nothing Then
+                e.HasMorePages = False
+            Else
+                e.HasMorePages = True
+            End If
+        Catch ex As Exception
+            e.HasMorePages = False
+        End Try
+
+    End Sub
+End Class

@@ -1,0 +1,53 @@
+Partial Class listart
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents cpc8 As System.Windows.Forms.TextBox
+    Friend WithEvents cps8 As System.Windows.Forms.TextBox
+    Friend WithEvents cpc7 As System.Windows.Forms.TextBox
+    Friend WithEvents cps7 As System.Windows.Forms.TextBox
+    Friend WithEvents cpc6 As System.Windows.Forms.TextBox
+    Friend WithEvents TabPage4 As System.Windows.Forms.TabPage
+    Friend WithEvents cps6 As System.Windows.Forms.TextBox
+    Friend WithEvents cpc5 As System.Windows.Forms.TextBox
+    Friend WithEvents cps5 As System.Windows.Forms.TextBox
+    Friend WithEvents cpc4 As System.Windows.Forms.TextBox
+    Friend WithEvents cps4 As System.Windows.Forms.TextBox
+    Friend WithEvents cpc3 As System.Windows.Forms.TextBox
+    Friend WithEvents cps3 As System.Windows.Forms.TextBox
+    Friend WithEvents cpc2 As System.Windows.Forms.TextBox
+    Friend WithEvents cps2 As System.Windows.Forms.TextBox
+    Friend WithEvents cpc1 As System.Windows.Forms.TextBox
+    Friend WithEvents cps1 As System.Windows.Forms.TextBox
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents Label25 As System.Windows.Forms.Label
+    Friend WithEvents Label26 As System.Windows.Forms.Label
+    Friend WithEvents tpc5 As System.Windows.Forms.TextBox
+    Friend WithEvents tps5 As System.Windows.Forms.TextBox
+    Friend WithEvents tpc4 As System.Windows.Forms.TextBox
+    Friend WithEvents tps4 As System.Windows.Forms.TextBox
+    Friend WithEvents tpc3 As System.Windows.Forms.TextBox
+    Friend WithEvents tps3 As System.Windows.Forms.TextBox
+    Friend WithEvents tpc2 As System.Windows.Forms.TextBox
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents Label23 As System.Windows.Forms.Label
+    Friend WithEvents tps1 As System.Windows.Forms.TextBox
+    Friend WithEvents tpc1 As System.Windows.Forms.TextBox
+    Friend WithEvents tps2 As System.Windows.Forms.TextBox
+    Friend WithEvents TabPage3 As System.Windows.Forms.TabPage
+    Friend WithEvents combi2 As System.Windows.Forms.ComboBox
+    Friend WithEvents Precio As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage2 As System.Windows.Forms.TabPage
+    Friend WithEvents Label38 As System.Windows.Forms.Label
+    Friend WithEvents c6 As System.Windows.Forms.TextBox
+    Friend WithEvents combi6 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label37 As System.Windows.Forms.Label
+    Friend WithEvents c5 As System.Windows.Forms.TextBox
+    Friend WithEvents combi5 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label36 As System.Windows.Forms.Label
+    Friend WithEvents c4 As System.Windows.Forms.TextBox
+    Friend WithEvents combi4 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label35 As System.Windows.Forms.Label
+    Friend WithEvents c3 As System.Windows.Forms.TextBox
+    Friend WithEvents combi3 As System.Windows.Forms.ComboBox
+End Class

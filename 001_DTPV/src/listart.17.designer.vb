@@ -1,0 +1,66 @@
+Partial Class listart
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label295 As System.Windows.Forms.Label
+    Friend WithEvents cant_ingre_9 As System.Windows.Forms.TextBox
+    Friend WithEvents ingre_9 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label296 As System.Windows.Forms.Label
+    Friend WithEvents cant_ingre_8 As System.Windows.Forms.TextBox
+    Friend WithEvents ingre_8 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label297 As System.Windows.Forms.Label
+    Friend WithEvents cant_ingre_7 As System.Windows.Forms.TextBox
+    Friend WithEvents ingre_7 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label298 As System.Windows.Forms.Label
+    Friend WithEvents cant_ingre_6 As System.Windows.Forms.TextBox
+    Friend WithEvents ingre_6 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label299 As System.Windows.Forms.Label
+    Friend WithEvents cant_ingre_5 As System.Windows.Forms.TextBox
+    Friend WithEvents ingre_5 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label300 As System.Windows.Forms.Label
+    Friend WithEvents cant_ingre_4 As System.Windows.Forms.TextBox
+    Friend WithEvents ingre_4 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label301 As System.Windows.Forms.Label
+    Friend WithEvents cant_ingre_3 As System.Windows.Forms.TextBox
+    Friend WithEvents ingre_3 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label302 As System.Windows.Forms.Label
+    Friend WithEvents cant_ingre_2 As System.Windows.Forms.TextBox
+    Friend WithEvents ingre_2 As System.Windows.Forms.ComboBox
+    Friend WithEvents aviso_3 As System.Windows.Forms.Label
+    Friend WithEvents CheckBox16 As System.Windows.Forms.CheckBox
+    Friend WithEvents iva As System.Windows.Forms.ComboBox
+    Friend WithEvents Button27 As System.Windows.Forms.Button
+    Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
+    Friend WithEvents min_gratu As System.Windows.Forms.TextBox
+    Friend WithEvents min_min As System.Windows.Forms.TextBox
+    Friend WithEvents Label304 As System.Windows.Forms.Label
+    Friend WithEvents Label305 As System.Windows.Forms.Label
+    Friend WithEvents tari_minutos As System.Windows.Forms.CheckBox
+    Friend WithEvents n_max_tarifas As System.Windows.Forms.Label
+    Friend WithEvents Label294 As System.Windows.Forms.Label
+    Friend WithEvents aviso_version As System.Windows.Forms.Label
+    Friend WithEvents beneficio As System.Windows.Forms.TextBox
+    Friend WithEvents Label290 As System.Windows.Forms.Label
+    Friend WithEvents CheckBox4 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox3 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox2 As System.Windows.Forms.CheckBox
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents pc9 As System.Windows.Forms.TextBox
+    Friend WithEvents ps9 As System.Windows.Forms.TextBox
+    Friend WithEvents pc8 As System.Windows.Forms.TextBox
+    Friend WithEvents ps8 As System.Windows.Forms.TextBox
+    Friend WithEvents pc7 As System.Windows.Forms.TextBox
+    Friend WithEvents ps7 As System.Windows.Forms.TextBox
+    Friend WithEvents pc6 As System.Windows.Forms.TextBox
+    Friend WithEvents ps6 As System.Windows.Forms.TextBox
+    Friend WithEvents pc5 As System.Windows.Forms.TextBox
+    Friend WithEvents ps5 As System.Windows.Forms.TextBox
+
+End Class

@@ -1,0 +1,54 @@
+Partial Class listart
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents pc4 As System.Windows.Forms.TextBox
+    Friend WithEvents ps4 As System.Windows.Forms.TextBox
+    Friend WithEvents pc3 As System.Windows.Forms.TextBox
+    Friend WithEvents ps3 As System.Windows.Forms.TextBox
+    Friend WithEvents pc2 As System.Windows.Forms.TextBox
+    Friend WithEvents ps2 As System.Windows.Forms.TextBox
+    Friend WithEvents pc1 As System.Windows.Forms.TextBox
+    Friend WithEvents ps1 As System.Windows.Forms.TextBox
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents TabPage28 As System.Windows.Forms.TabPage
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents RadioButton10 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton11 As System.Windows.Forms.RadioButton
+    Friend WithEvents Label306 As System.Windows.Forms.Label
+    Friend WithEvents id_tag_m As System.Windows.Forms.Label
+    Friend WithEvents Label307 As System.Windows.Forms.Label
+    Friend WithEvents CheckBox17 As System.Windows.Forms.CheckBox
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents RadioButton12 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton13 As System.Windows.Forms.RadioButton
+    Friend WithEvents Button28 As System.Windows.Forms.Button
+    Friend WithEvents Button29 As System.Windows.Forms.Button
+    Friend WithEvents Button30 As System.Windows.Forms.Button
+    Friend WithEvents tag_n_m As System.Windows.Forms.TextBox
+    Friend WithEvents Label308 As System.Windows.Forms.Label
+    Friend WithEvents DataGridView1 As System.Windows.Forms.DataGridView
+    Friend WithEvents Button31 As System.Windows.Forms.Button
+    Friend WithEvents Label309 As System.Windows.Forms.Label
+    Friend WithEvents tag_n As System.Windows.Forms.TextBox
+    Friend WithEvents TabPage29 As System.Windows.Forms.TabPage
+    Friend WithEvents CheckBox18 As System.Windows.Forms.CheckBox
+    Friend WithEvents Label310 As System.Windows.Forms.Label
+    Friend WithEvents pb_grupo As System.Windows.Forms.ComboBox
+    Friend WithEvents pbt1cr As System.Windows.Forms.TextBox
+    Friend WithEvents pbt9cr As System.Windows.Forms.TextBox
+    Friend WithEvents pbt8cr As System.Windows.Forms.TextBox
+    Friend WithEvents pbt7cr As System.Windows.Forms.TextBox
+    Friend WithEvents pbt6cr As System.Windows.Forms.TextBox
+    Friend WithEvents pbt5cr As System.Windows.Forms.TextBox
+    Friend WithEvents pbt4cr As System.Windows.Forms.TextBox
+    Friend WithEvents pbt3cr As System.Windows.Forms.TextBox
+    Friend WithEvents pbt2cr As System.Windows.Forms.TextBox
+    Friend WithEvents pbt1imp_vari As System.Windows.Forms.TextBox
+    Friend WithEvents pbt9imp_vari As System.Windows.Forms.TextBox
+    Friend WithEvents pbt8imp_vari As System.Windows.Forms.TextBox
+    Friend WithEvents pbt7imp_vari As System.Windows.Forms.TextBox
+    Friend WithEvents pbt6imp_vari As System.Windows.Forms.TextBox
+    Friend WithEvents pbt5imp_vari As System.Windows.Forms.TextBox
+End Class

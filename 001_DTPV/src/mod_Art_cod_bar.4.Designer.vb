@@ -1,0 +1,56 @@
+Partial Class mod_Art_cod_bar
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Button5 As System.Windows.Forms.Button
+    Friend WithEvents c1 As System.Windows.Forms.TextBox
+    Friend WithEvents Label29 As System.Windows.Forms.Label
+    Friend WithEvents Label30 As System.Windows.Forms.Label
+    Friend WithEvents ComboBox3 As System.Windows.Forms.ComboBox
+    Friend WithEvents TabPage3 As System.Windows.Forms.TabPage
+    Friend WithEvents Label42 As System.Windows.Forms.Label
+    Friend WithEvents Label54 As System.Windows.Forms.Label
+    Friend WithEvents Label55 As System.Windows.Forms.Label
+    Friend WithEvents Label56 As System.Windows.Forms.Label
+    Friend WithEvents Label57 As System.Windows.Forms.Label
+    Friend WithEvents Label58 As System.Windows.Forms.Label
+    Friend WithEvents Label59 As System.Windows.Forms.Label
+    Friend WithEvents Label60 As System.Windows.Forms.Label
+    Friend WithEvents Label61 As System.Windows.Forms.Label
+    Friend WithEvents tpc9 As System.Windows.Forms.TextBox
+    Friend WithEvents tps9 As System.Windows.Forms.TextBox
+    Friend WithEvents tpc8 As System.Windows.Forms.TextBox
+    Friend WithEvents tps8 As System.Windows.Forms.TextBox
+    Friend WithEvents tpc7 As System.Windows.Forms.TextBox
+    Friend WithEvents tps7 As System.Windows.Forms.TextBox
+    Friend WithEvents tpc6 As System.Windows.Forms.TextBox
+    Friend WithEvents tps6 As System.Windows.Forms.TextBox
+    Friend WithEvents tpc5 As System.Windows.Forms.TextBox
+    Friend WithEvents tps5 As System.Windows.Forms.TextBox
+    Friend WithEvents tpc4 As System.Windows.Forms.TextBox
+    Friend WithEvents tps4 As System.Windows.Forms.TextBox
+    Friend WithEvents tpc3 As System.Windows.Forms.TextBox
+    Friend WithEvents tps3 As System.Windows.Forms.TextBox
+    Friend WithEvents tpc2 As System.Windows.Forms.TextBox
+    Friend WithEvents tps2 As System.Windows.Forms.TextBox
+    Friend WithEvents tpc1 As System.Windows.Forms.TextBox
+    Friend WithEvents tps1 As System.Windows.Forms.TextBox
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Friend WithEvents Label23 As System.Windows.Forms.Label
+    Friend WithEvents TabPage4 As System.Windows.Forms.TabPage
+    Friend WithEvents Label62 As System.Windows.Forms.Label
+    Friend WithEvents Label63 As System.Windows.Forms.Label
+    Friend WithEvents Label64 As System.Windows.Forms.Label
+    Friend WithEvents Label65 As System.Windows.Forms.Label
+    Friend WithEvents Label66 As System.Windows.Forms.Label
+    Friend WithEvents Label67 As System.Windows.Forms.Label
+    Friend WithEvents Label68 As System.Windows.Forms.Label
+    Friend WithEvents Label69 As System.Windows.Forms.Label
+    Friend WithEvents Label70 As System.Windows.Forms.Label
+    Friend WithEvents cpc9 As System.Windows.Forms.TextBox
+    Friend WithEvents cps9 As System.Windows.Forms.TextBox
+    Friend WithEvents cpc8 As System.Windows.Forms.TextBox
+    Friend WithEvents cps8 As System.Windows.Forms.TextBox
+    Friend WithEvents cpc7 As System.Windows.Forms.TextBox
+    Friend WithEvents cps7 As System.Windows.Forms.TextBox
+End Class

@@ -1,0 +1,230 @@
+Imports MySql.Data.MySqlClient
+Imports System.Data
+
+Partial Public Class pantalla_bolsa
+    Inherits System.Windows.Forms.Form
+
+    Public Sub calculo_Ventas(ByVal id As String, ByVal precio_act As String, ByVal pr_min As String, ByVal pr_max As String, ByVal min_ven As String, ByVal max_ven As String, ByVal cant_var As String, ByVal tiempo As String)
+        ' An empty id returns before any database work.
+        If id = "" Then Exit Sub
+        If Form1.dbCon2 IsNot Nothing Then
+            Form1.dbCon2.Close()
+        End If
+        Form1.dbCon2.Open()
+        '_________________________________________________________________________________
+        'Checker de Tickets en tiempos
+        Dim dbcmd8 As New MySqlCommand
+        dbcmd8.Connection = Form1.dbCon2
+
+
+        Dim dia2 As Date = Now.Date
+        dia2 = dia2.AddDays(-1)
+        Dim texto1 As String = Format(dia2, "yyyy-MM-dd")
+        Dim texto2 As String = Format(Now.Date, "yyyy-MM-dd")
+        ' Yesterday and today are both fetched, so a sales window that crosses midnight still sees
+        ' the earlier tickets. The window itself is applied per row below.
+        dbcmd8.CommandText = "SELECT * FROM `l_tickets` WHERE (cod_art = @cod_art) and (local = @local)  and (fecha between @desde And @hasta) "
+        dbcmd8.Parameters.AddWithValue("@cod_art", id)
+        dbcmd8.Parameters.AddWithValue("@local", tpv.Nlocal.Text)
+        dbcmd8.Parameters.AddWithValue("@desde", texto1)
+        dbcmd8.Parameters.AddWithValue("@hasta", texto2)
+        dbcmd8.CommandType = CommandType.Text
+        Dim totvendias As Integer
+        Dim dr8 As IDataReader
+
+        Dim fecha_ult As Date
+        Dim tiempo_as As String
+
+        Dim ahora As Date
+        Try
+            dr8 = dbcmd8.ExecuteReader()
+            Do While dr8.Read()
+                fecha_ult = dr8.Item("fecha") & " " & dr8.Item("hora")
+                ahora = Date.Now.Date & " " & Now.TimeOfDay.ToString
+                '--------------------------------------------------------------------------
+                tiempo_as = Form1.sTiempo_minutos(fecha_ult, ahora)
+                ' A ticket counts only when its age from sTiempo_minutos is no more than tiempo.
+                If Int(tiempo_as) <= Int(tiempo) Then
+                    Try
+                        ' A row whose num_art cannot be converted is skipped, and the rest are
+                        ' still summed.
+                        totvendias = totvendias + Int(dr8.Item("num_art"))
+                    Catch ex As Exception
+
+                    End Try
+                End If
+            Loop
+            Form1.dbCon2.Close()
+
+            ' Few sales lower the price by cant_var and many sales raise it, clamped to pr_min and
+            ' pr_max. For example, 2.50 minus 0.10 with pr_min 2.45 is stored as 2.45.
+            If totvendias <= Int(min_ven) Then
+                ' precio_act is a String, so this arithmetic relies on Visual Basic's implicit
+                ' numeric conversion.
+                precio_act = precio_act - cant_var
+                If CDbl(precio_act) < CDbl(pr_min) Then
+                    precio_act = pr_min
+                End If
+            End If
+
+            If totvendias >= Int(max_ven) Then
+                precio_act = precio_act + cant_var
+                If CDbl(precio_act) > CDbl(pr_max) Then
+                    precio_act = pr_max
+                End If
+            End If
+            '------------------------------------------------------------------------
+            If Form1.dbCon2 IsNot Nothing Then
+                Form1.dbCon2.Close()
+            End If
+            ' The read connection was closed above, so it is opened again for the update.
+            Form1.dbCon2.Open()
+            '=========================================================================================================
+            If id = "1" Then
+            End If
+            Dim sSQl As String = "update articulos set pb_imp_vari = @precio Where ID = @id"
+
+            Dim dbCmd As New MySqlCommand
+            dbCmd.CommandText = sSQl
+            dbCmd.Parameters.AddWithValue("@precio", precio_act)
+            dbCmd.Parameters.AddWithValue("@id", id)
+            dbCmd.CommandType = CommandType.Text
+            dbCmd.Connection = Form1.dbCon2
+            ' Any failure while reading or updating is swallowed, and the stored price stays as it
+            ' was.
+            dbCmd.ExecuteNonQuery()
+
+            Form1.dbCon2.Close()
+
+        Catch ex As Exception
+        End Try
+
+    End Sub
+
+    Private Sub Timer3_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Try
+
+            Select Case numero_imagen
+                Case 0
+                    Me.cabecero_bolsa.Image = configuracion_bolsa.pc1.Image
+                    numero_imagen = numero_imagen + 1
+                Case 1
+                    Me.cabecero_bolsa.Image = configuracion_bolsa.pc2.Image
+                    numero_imagen = numero_imagen + 1
+                Case 2
+                    Me.cabecero_bolsa.Image = configuracion_bolsa.pc3.Image
+                    numero_imagen = numero_imagen + 1
+                Case 3
+                    Me.cabecero_bolsa.Image = configuracion_bolsa.pc4.Image
+                    numero_imagen = 0
+
+                ' An out-of-range index only resets to 0, so the image changes on the next tick.
+                Case Else
+                    numero_imagen = 0
+            End Select
+        Catch
+
+        End Try
+
+    End Sub
+
+    Private Sub Timer4_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        'VERIFICADOR DE TIEMPO EN CRACK
+
+        Try
+
+
+            Dim doff_set As Integer
+            doff_set = DateDiff(DateInterval.Second, hora1, Now)
+            ' A zero or positive difference means hora1 has been reached. Normal mode is restored:
+            ' the crack flag is cleared and saved, the normal images cycle again, and the
+            ' countdown is hidden.
+            If doff_set >= 0 Then
+                My.Settings.en_Crack = "0"
+                Form1.UPDATE_CONFIGURACION("0", 31)
+                Me.Timer4.Enabled = False
+                Me.Timer3.Enabled = True
+                Me.Timer5.Enabled = False
+                Me.StatusStrip1.BackColor = Color.White
+                Me.ToolStripStatusLabel2.ForeColor = Color.Black
+                Me.FECHA_HORA.ForeColor = Color.Black
+                Me.Panel10.Visible = False
+                CUENTA = 10
+
+                la_revisando = False
+                seg_crack = 0
+            Else
+                Try
+                    Me.Panel10.Visible = True
+
+                    hora2 = Now
+                    Dim off_set As String = DateDiff(DateInterval.Minute, hora1, hora2)
+                    off_set = Replace(off_set, "-", "")
+
+
+
+#Region "hacia atras la mostracion"
+                    ' The countdown is rebuilt from hora1. For example, with hora1 10:05:30 and
+                    ' now 10:02:10, off_set is "3", guar_hora is 10:02:30 and off_set2 is "20", so
+                    ' the label shows "03:20".
+                    Dim guar_hora As Date = hora1.AddMinutes(-off_set)
+                    Dim off_set2 As String = DateDiff(DateInterval.Second, guar_hora, hora2)
+                    off_set2 = Replace(off_set2, "-", "")
+
+
+                    While Len(off_set) < 2
+                        off_set = "0" & off_set
+                    End While
+                    While Len(off_set2) < 2
+                        off_set2 = "0" & off_set2
+                    End While
+                    ' The countdown turns dark red with one minute left and red in the last
+                    ' minute.
+                    If off_set = "01" Then
+                        Me.HORA_CRACK.ForeColor = Color.DarkRed
+                    ElseIf off_set = "00" Then
+                        Me.HORA_CRACK.ForeColor = Color.Red
+                    Else
+                        Me.HORA_CRACK.ForeColor = Color.Black
+                    End If
+
+
+                    Me.HORA_CRACK.Text = off_set & ":" & off_set2
+
+#End Region
+
+                Catch ex As Exception
+                    Form1.insertar_notificacion("ERROR EN TIMER 4 CRACK " & ex.ToString & " Seg. " & seg_crack)
+                End Try
+                ' seg_crack counts countdown ticks, and its value is added to error notifications.
+                seg_crack = seg_crack + 1
+            End If
+
+        Catch ex As Exception
+            Form1.insertar_notificacion("Error en Timer 4 fuera - crack & " & ex.ToString & " Seg. " & seg_crack)
+
+
+        End Try
+    End Sub
+
+    Private Sub Timer5_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+
+        Select Case numero_imagen_crack
+            Case 0
+                Me.cabecero_bolsa.Image = configuracion_bolsa.pcr1.Image
+                numero_imagen_crack = numero_imagen_crack + 1
+            Case 1
+                Me.cabecero_bolsa.Image = configuracion_bolsa.pcr2.Image
+                numero_imagen_crack = numero_imagen_crack + 1
+            Case 2
+                Me.cabecero_bolsa.Image = configuracion_bolsa.pcr3.Image
+                numero_imagen_crack = numero_imagen_crack + 1
+            Case 3
+                Me.cabecero_bolsa.Image = configuracion_bolsa.pcr4.Image
+                numero_imagen_crack = 0
+
+        End Select
+
+    End Sub
+
+End Class

@@ -1,0 +1,4 @@
+Partial Class prueba_tpv
+    Inherits System.Windows.Forms.Form
+
+End Class
