@@ -982,7 +982,7 @@ namespace NBioBSPCOMLib {
     [System.Runtime.InteropServices.GuidAttribute("F66B9251-67CA-4D78-90A3-28C2BFAE89BF")]
     [System.Runtime.InteropServices.ComSourceInterfacesAttribute("NBioBSPCOMLib._INBioBSPEvents\0\0")]
     [System.Runtime.InteropServices.TypeLibTypeAttribute(System.Runtime.InteropServices.TypeLibTypeFlags.FCanCreate)]
-    public class NBioBSPClass : INBioBSP, NBioBSP, _INBioBSPEvents_Event {
+    public partial class NBioBSPClass : INBioBSP, NBioBSP, _INBioBSPEvents_Event {
         
         /// <param name="bszSkinPath" Type="string">
         /// <para>[in]</para>

@@ -1,0 +1,264 @@
+Imports MySql.Data.MySqlClient
+Imports System.IO
+
+''' <summary>
+''' The main window. It holds the connection settings in its hidden boxes, the connections every
+''' screen uses, and the menu that opens each screen no other screen opens. Each part of the
+''' program adds its members and menu items in a partial file of its own (Form1.*.vb).
+''' </summary>
+Public Class Form1
+    Public dbCon, dbCon2, dbCon3, dbCon4, dbCon6, dbCon6_2, dbCon7 As MySqlConnection
+    Public N_usuario As String = ""
+    Public ID_Usuario As String = ""
+    Public es_gestion As String = "1"
+
+    ' Each part adds its menu items in its own partial file.
+    Partial Private Sub menu_parte1()
+    End Sub
+    Partial Private Sub menu_parte2()
+    End Sub
+    Partial Private Sub menu_parte3()
+    End Sub
+    Partial Private Sub menu_parte4()
+    End Sub
+    Partial Private Sub menu_parte5()
+    End Sub
+    Partial Private Sub menu_parte6()
+    End Sub
+    Partial Private Sub menu_parte7()
+    End Sub
+    Partial Private Sub menu_parte8()
+    End Sub
+    Partial Private Sub menu_comunes()
+    End Sub
+
+    Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        menu_comunes()
+        menu_parte1()
+        menu_parte2()
+        menu_parte3()
+        menu_parte4()
+        menu_parte5()
+        menu_parte6()
+        menu_parte7()
+        menu_parte8()
+    End Sub
+
+    Private Sub Form1_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+        Application.Exit()
+    End Sub
+
+    ''' <summary>
+    ''' Called by ini at the start: loads the saved settings, connects (main server first, the
+    ''' local one when the main can't be reached) and shows the main window. Without a working
+    ''' connection it opens the connection settings.
+    ''' </summary>
+    Sub iniciar_todo()
+        server.Text = My.Settings.ip_servidor_principal
+        server2.Text = My.Settings.ip_servidor_local
+        password.Text = My.Settings.pass_servidor_principal
+        password2.Text = My.Settings.pass_Servidor_local
+        usu_prin.Text = My.Settings.usuario_principal
+        usu_loc.Text = My.Settings.usuario_local
+        rut_serv.Text = My.Settings.ruta_comp_servidor_principal
+        rut_serv2.Text = My.Settings.ruta_comp_servidor_local
+        nbd.Text = My.Settings.n_bd
+        Nlocal.Text = My.Settings.n_local
+        ntpv.Text = My.Settings.n_tpv
+        simbolo_moneda.Text = If(My.Settings.Simbolo_moneda = "", "€", My.Settings.Simbolo_moneda)
+        ver.Text = Application.ProductVersion
+        Me.Show()
+        For Each c As String In {"1", "2"}
+            conn.Text = c
+            Conexion()
+            Try
+                dbCon.Open()
+                dbCon.Close()
+                estado.Text = "Conectado a " & nbd.Text & " (" & If(c = "1", server.Text, server2.Text) & ")"
+                Exit Sub
+            Catch ex As Exception
+                estado.Text = "Sin conexión: " & ex.Message
+            End Try
+        Next
+        datcon.Show()
+    End Sub
+
+    ''' <summary>
+    ''' Builds every connection from the boxes: conn "1" uses the main server, "2" the local one.
+    ''' </summary>
+    Sub Conexion()
+        Dim cadena As String
+        If conn.Text = "1" Then
+            cadena = cadena_conexion(server.Text, usu_prin.Text, password.Text, nbd.Text)
+        Else
+            cadena = cadena_conexion(server2.Text, usu_loc.Text, password2.Text, nbd.Text)
+        End If
+        dbCon = New MySqlConnection(cadena)
+        dbCon2 = New MySqlConnection(cadena)
+        dbCon3 = New MySqlConnection(cadena)
+        dbCon4 = New MySqlConnection(cadena)
+        dbCon6 = New MySqlConnection(cadena)
+        dbCon6_2 = New MySqlConnection(cadena)
+        dbCon7 = New MySqlConnection(cadena)
+    End Sub
+
+    Function cadena_conexion(servidor As String, usuario As String, clave As String, bd As String) As String
+        Dim b As New MySqlConnectionStringBuilder()
+        b.Server = servidor
+        b.UserID = usuario
+        b.Password = clave
+        If bd <> "" Then b.Database = bd
+        b.SslMode = MySqlSslMode.None
+        b.AllowUserVariables = True
+        b.PersistSecurityInfo = True
+        b.CharacterSet = "utf8"
+        Return b.ConnectionString
+    End Function
+
+    ''' <summary>
+    ''' Stores a setting in the configuracion table (id, valor); reemplazar overwrites an existing one.
+    ''' </summary>
+    Sub insertar_Configuracion(ByVal id As String, ByVal valor As String, ByVal reemplazar As Boolean)
+        Try
+            Using con As New MySqlConnection(dbCon.ConnectionString), cmd As New MySqlCommand()
+                con.Open()
+                cmd.Connection = con
+                cmd.CommandText = If(reemplazar, "REPLACE", "INSERT IGNORE") & " INTO configuracion (id, valor) VALUES (@id, @valor)"
+                cmd.Parameters.AddWithValue("@id", id)
+                cmd.Parameters.AddWithValue("@valor", valor)
+                cmd.ExecuteNonQuery()
+            End Using
+        Catch ex As Exception
+            gestion_de_error(ex.Message)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Records an error: shown in the status line and kept as a notification.
+    ''' </summary>
+    Sub gestion_de_error(ByVal mensaje As String)
+        estado.Text = mensaje
+        insertar_notificacion(mensaje)
+    End Sub
+
+    ''' <summary>
+    ''' Keeps an internal notification (date and text) in the notificaciones table.
+    ''' </summary>
+    Sub insertar_notificacion(ByVal texto As String)
+        Try
+            Using con As New MySqlConnection(dbCon.ConnectionString), cmd As New MySqlCommand()
+                con.Open()
+                cmd.Connection = con
+                cmd.CommandText = "INSERT INTO notificaciones (fecha, texto) VALUES (@fecha, @texto)"
+                cmd.Parameters.AddWithValue("@fecha", Now)
+                cmd.Parameters.AddWithValue("@texto", texto)
+                cmd.ExecuteNonQuery()
+            End Using
+        Catch
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Fills the notificaciones window's grid with the notifications between its two dates.
+    ''' </summary>
+    Sub show_notificaciones()
+        Dim desde As Date = If(IsDate(notificaciones.fechalistados1.Text), CDate(notificaciones.fechalistados1.Text), Date.MinValue)
+        Dim hasta As Date = If(IsDate(notificaciones.fechalistados2.Text), CDate(notificaciones.fechalistados2.Text), Date.MaxValue.Date)
+        Dim tabla As New DataTable
+        Try
+            Using con As New MySqlConnection(dbCon.ConnectionString), cmd As New MySqlCommand()
+                cmd.Connection = con
+                cmd.CommandText = "SELECT id, fecha, texto FROM notificaciones WHERE fecha >= @desde AND fecha < @hasta ORDER BY fecha DESC"
+                cmd.Parameters.AddWithValue("@desde", desde.Date)
+                cmd.Parameters.AddWithValue("@hasta", hasta.Date.AddDays(1))
+                Call New MySqlDataAdapter(cmd).Fill(tabla)
+            End Using
+        Catch ex As Exception
+            estado.Text = ex.Message
+        End Try
+        notificaciones.DataGrid4.DataSource = tabla
+    End Sub
+
+    ''' <summary>
+    ''' Writes a grid to a CSV file the user chooses.
+    ''' </summary>
+    Sub Exportar(ByVal grid As DataGridView)
+        Dim dlg As New SaveFileDialog With {.Filter = "CSV (*.csv)|*.csv", .FileName = "exportacion.csv"}
+        If dlg.ShowDialog() <> DialogResult.OK Then Exit Sub
+        Using w As New StreamWriter(dlg.FileName, False, System.Text.Encoding.UTF8)
+            w.WriteLine(String.Join(";", grid.Columns.Cast(Of DataGridViewColumn).Select(Function(c) c.HeaderText)))
+            For Each fila As DataGridViewRow In grid.Rows
+                If Not fila.IsNewRow Then
+                    w.WriteLine(String.Join(";", fila.Cells.Cast(Of DataGridViewCell).Select(Function(c) Convert.ToString(c.Value))))
+                End If
+            Next
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Gives an amount two decimals: "5" -> "5.00", "5,5" -> "5.50". Text that is not a number
+    ''' comes back as it was.
+    ''' </summary>
+    Function poner_ceros_importes(ByVal importe As String) As String
+        Dim valor As Double
+        If importe Is Nothing OrElse Not Double.TryParse(importe.Trim().Replace(",", "."), Globalization.NumberStyles.Any, Globalization.CultureInfo.InvariantCulture, valor) Then
+            Return importe
+        End If
+        Return valor.ToString("0.00", Globalization.CultureInfo.InvariantCulture)
+    End Function
+
+    ''' <summary>
+    ''' Shows an image kept in the database (its bytes) in a picture box.
+    ''' </summary>
+    Sub Bytes_imagen(ByVal bytes As Byte(), ByVal nombre As String, ByVal destino As PictureBox)
+        Using ms As New MemoryStream(bytes)
+            destino.Image = New Bitmap(Image.FromStream(ms))
+        End Using
+    End Sub
+
+    Function resizeImage(ByVal ruta As String) As Image
+        Return redimensionar(ruta, 150, 150)
+    End Function
+
+    Function resizeImage_100(ByVal ruta As String) As Image
+        Return redimensionar(ruta, 100, 100)
+    End Function
+
+    Function resizeImage_200_x_100(ByVal ruta As String) As Image
+        Return redimensionar(ruta, 200, 100)
+    End Function
+
+    Function resizeImage_200_x_200(ByVal ruta As String) As Image
+        Return redimensionar(ruta, 200, 200)
+    End Function
+
+    Private Function redimensionar(ByVal ruta As String, ByVal ancho As Integer, ByVal alto As Integer) As Image
+        Using original As Image = Image.FromFile(ruta)
+            Return New Bitmap(original, ancho, alto)
+        End Using
+    End Function
+
+    Private Sub ConexionToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ConexionToolStripMenuItem.Click
+        datcon.Show()
+    End Sub
+
+    Private Sub CrearBDToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CrearBDToolStripMenuItem.Click
+        CrearBD.Show()
+    End Sub
+
+    Private Sub ConsolaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ConsolaToolStripMenuItem.Click
+        consola.Show()
+    End Sub
+
+    Private Sub NotificacionesToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles NotificacionesToolStripMenuItem.Click
+        notificaciones.Show()
+    End Sub
+
+    Private Sub AyudaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AyudaToolStripMenuItem.Click
+        Ayuda.Show()
+    End Sub
+
+    Private Sub SalirToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SalirToolStripMenuItem.Click
+        Me.Close()
+    End Sub
+End Class

@@ -1,0 +1,9 @@
+#!/usr/bin/env bash
+# Builds the program and its tests, starts the services they need, and runs the tests.
+set -e
+here=$(cd "$(dirname "$0")/.." && pwd)
+bash "$here/scripts/services.sh"
+export DISPLAY=:99 MONO_IOMAP=all
+dotnet build "$here/tests/DTPV.Tests/DTPV.Tests.vbproj" -v q -clp:NoSummary
+runner=$(ls ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe)
+mono "$runner" "$here/tests/DTPV.Tests/bin/Debug/net48/DTPV.Tests.dll" -parallel none

@@ -1,0 +1,55 @@
+Imports D_TPV
+
+''' <summary>
+''' What every test shares: the program's settings pointed at this machine's MariaDB (user dtpv,
+''' started by scripts/services.sh), a fresh database made from the schema, and the main window's
+''' connections built from those settings as the start builds them.
+''' </summary>
+Friend Module Entorno
+    Public Const Servidor As String = "localhost"
+    Public Const Usuario As String = "dtpv"
+    Public Const Clave As String = "dtpv"
+
+    Public ReadOnly Property Forms As D_TPV.My.MyProject.MyForms
+        Get
+            Return D_TPV.My.MyProject.Forms
+        End Get
+    End Property
+
+    Public Function Cadena(Optional bd As String = "") As String
+        Return Forms.Form1.cadena_conexion(Servidor, Usuario, Clave, bd)
+    End Function
+
+    ''' <summary>
+    ''' A new database from the schema (through CrearBD), set as both servers' database in the
+    ''' settings, with the main window connected to it by iniciar_todo.
+    ''' </summary>
+    Public Function NuevaBD(prefijo As String) As String
+        Dim nombre = prefijo & "_" & Guid.NewGuid().ToString("N").Substring(0, 8)
+        Dim c = Forms.CrearBD
+        c.serv.Text = Servidor : c.usuario.Text = Usuario : c.pass.Text = Clave : c.nbd.Text = nombre
+        c.CheckBox3.Checked = False
+        c.crear(True)
+        With D_TPV.My.Settings
+            .ip_servidor_principal = Servidor : .ip_servidor_local = Servidor
+            .usuario_principal = Usuario : .usuario_local = Usuario
+            .pass_servidor_principal = Clave : .pass_Servidor_local = Clave
+            .n_bd = nombre
+        End With
+        Forms.Form1.iniciar_todo()
+        Return nombre
+    End Function
+
+    Public Function Consulta(bd As String, sql As String) As DataTable
+        Dim t As New DataTable
+        Using con As New MySqlConnection(Cadena(bd))
+            Call New MySqlDataAdapter(sql, con).Fill(t)
+        End Using
+        Return t
+    End Function
+
+    Public Function Valor(bd As String, sql As String) As Object
+        Dim t = Consulta(bd, sql)
+        Return If(t.Rows.Count = 0, Nothing, t.Rows(0)(0))
+    End Function
+End Module
