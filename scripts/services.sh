@@ -1,7 +1,9 @@
 #!/usr/bin/env bash
 # Starts what the program and its tests need on this machine: a display (Xvfb :99) and MariaDB
 # with the user dtpv/dtpv (all privileges, on localhost) and the database D_TPV made from the
-# program's schema (001_DTPV/src/sql/dtpv.sql). Safe to run again.
+# program's schema (001_DTPV/src/sql/dtpv.sql); CUPS with the PDF printer "PDF" as the default
+# (printed pages land as PDF files in ~/PDF); a local SMTP sink on 127.0.0.1:2525 (Debian's
+# aiosmtpd, mail kept in /tmp/dtpv-correo); then each stand-in's stubs/*/start.sh. Safe to run again.
 set -e
 here=$(cd "$(dirname "$0")/.." && pwd)
 if ! pgrep -x Xvfb >/dev/null; then (Xvfb :99 -screen 0 1280x1024x24 >/dev/null 2>&1 &); sleep 1; fi
@@ -16,3 +18,13 @@ GRANT ALL PRIVILEGES ON *.* TO 'dtpv'@'localhost' WITH GRANT OPTION;
 GRANT ALL PRIVILEGES ON *.* TO 'dtpv'@'127.0.0.1' WITH GRANT OPTION;
 CREATE DATABASE IF NOT EXISTS D_TPV DEFAULT CHARACTER SET utf8;"
 mariadb D_TPV < "$here/001_DTPV/src/sql/dtpv.sql"
+if ! pgrep -x cupsd >/dev/null; then cupsd; sleep 1; fi
+if ! lpstat -p PDF >/dev/null 2>&1; then
+  lpadmin -p PDF -v cups-pdf:/ -E -m lsb/usr/cups-pdf/CUPS-PDF_opt.ppd && lpadmin -d PDF
+fi
+if ! pgrep -f "aiosmtpd.*2525" >/dev/null; then
+  mkdir -p /tmp/dtpv-correo
+  (/usr/bin/python3 -m aiosmtpd -n -l 127.0.0.1:2525 -c aiosmtpd.handlers.Mailbox /tmp/dtpv-correo >/dev/null 2>&1 &)
+fi
+for s in "$here"/stubs/*/start.sh; do [ -f "$s" ] && bash "$s"; done
+exit 0
