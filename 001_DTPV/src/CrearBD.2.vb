@@ -108,13 +108,15 @@ Partial Public Class CrearBD
                 Dim s As String = lista(i)
                 Dim nombre = System.Text.RegularExpressions.Regex.Match(s, "(?:TABLE(?: IF NOT EXISTS)?|INTO)\s+`?(\w+)", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
                 Tabla.Text = If(nombre.Success, nombre.Groups(1).Value, "--")
-                Campo.Text = s.Split(CChar(vbLf)).Length.ToString
-                PBc.Value = 0
-                Application.DoEvents()
+                Dim campos = s.Split(CChar(vbLf)).Skip(1).Select(Function(l) l.Trim()).Where(Function(l) System.Text.RegularExpressions.Regex.IsMatch(l, "^`?\w+`?\s") AndAlso Not System.Text.RegularExpressions.Regex.IsMatch(l, "^(PRIMARY|KEY|UNIQUE|INDEX)\b", System.Text.RegularExpressions.RegexOptions.IgnoreCase)).ToList()
+                For j As Integer = 0 To campos.Count - 1
+                    Campo.Text = campos(j).Split(" "c)(0).Trim("`"c)
+                    porccampo.Text = CStr(CInt((j + 1) * 100 / campos.Count))
+                    PBc.Value = CInt(porccampo.Text)
+                    Application.DoEvents()
+                Next
                 Dim cmd As New MySqlCommand(s, con)
                 cmd.ExecuteNonQuery()
-                PBc.Value = 100
-                porccampo.Text = "100"
                 porctabla.Text = CStr(CInt((i + 1) * 100 / lista.Count))
                 pbt.Value = CInt(porctabla.Text)
                 Application.DoEvents()
