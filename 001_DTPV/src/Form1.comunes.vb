@@ -1,0 +1,139 @@
+Imports MySql.Data.MySqlClient
+
+''' <summary>
+''' Form1's part for the shared dialogs: the fillers of the pickers' lists and the menu items that
+''' open the lists of countries, provinces, payment methods, shops and suppliers and the options.
+''' </summary>
+Partial Class Form1
+
+    Private Sub menu_comunes()
+        Dim opcion As New ToolStripMenuItem("Opciones")
+        AddHandler opcion.Click, Sub() opciones.Show()
+        ConfiguracionMenu.DropDownItems.Add(opcion)
+        Dim lista As New ToolStripMenuItem("Paises")
+        AddHandler lista.Click, Sub()
+                                    paises.reclamado_por = paises
+                                    llenar_paises_paises()
+                                    paises.ShowDialog()
+                                End Sub
+        ConfiguracionMenu.DropDownItems.Add(lista)
+        lista = New ToolStripMenuItem("Provincias")
+        AddHandler lista.Click, Sub()
+                                    Provincias.reclamado_por = Provincias
+                                    Provincias.ShowDialog()
+                                End Sub
+        ConfiguracionMenu.DropDownItems.Add(lista)
+        lista = New ToolStripMenuItem("Formas de Pago")
+        AddHandler lista.Click, Sub()
+                                    FORMAS_DE_PAGO.reclamado_por = FORMAS_DE_PAGO
+                                    llenar_formas_depago_formas_de_pago()
+                                    FORMAS_DE_PAGO.ShowDialog()
+                                End Sub
+        ConfiguracionMenu.DropDownItems.Add(lista)
+        lista = New ToolStripMenuItem("Locales")
+        AddHandler lista.Click, Sub()
+                                    Locales.reclamado_por = Locales
+                                    showgrid2()
+                                    Locales.ShowDialog()
+                                End Sub
+        ConfiguracionMenu.DropDownItems.Add(lista)
+        lista = New ToolStripMenuItem("Proveedores")
+        AddHandler lista.Click, Sub()
+                                    proveedores.reclamado_por = proveedores
+                                    llenar_PROVEEDORES()
+                                    proveedores.ShowDialog()
+                                End Sub
+        ProveedoresMenu.DropDownItems.Add(lista)
+    End Sub
+
+    ''' <summary>
+    ''' Fills a picker's grid with the rows of a query (parameters as name/value pairs).
+    ''' </summary>
+    Private Sub llenar_rejilla(ByVal rejilla As DataGridView, ByVal sql As String, ByVal ParamArray parametros() As Object)
+        Dim tabla As New DataTable
+        Try
+            Using con As New MySqlConnection(dbCon.ConnectionString), cmd As New MySqlCommand(sql, con)
+                For i As Integer = 0 To parametros.Length - 2 Step 2
+                    cmd.Parameters.AddWithValue(parametros(i), parametros(i + 1))
+                Next
+                Call New MySqlDataAdapter(cmd).Fill(tabla)
+            End Using
+        Catch ex As Exception
+            gestion_de_error(ex.Message)
+        End Try
+        rejilla.DataSource = tabla
+    End Sub
+
+    ''' <summary>
+    ''' The Articulos picker's list: id, referencia, descripcion, ps1 (sale price without VAT), psp
+    ''' (purchase price without VAT) and iva (VAT type index), in that order.
+    ''' </summary>
+    Sub llenararticulos_nuevo()
+        llenar_rejilla(Articulos.DataGrid4, "SELECT id, referencia, descripcion, ps1, psp, iva FROM articulos ORDER BY descripcion")
+    End Sub
+
+    Sub llenar_paises_paises()
+        llenar_rejilla(paises.DataGrid4, "SELECT id, descripcion FROM paises ORDER BY descripcion")
+    End Sub
+
+    ''' <summary>
+    ''' The provinces of the country in Provincias.cod_pais ("0034" or "34"), all of them when it
+    ''' holds no country.
+    ''' </summary>
+    Sub llenar_provincias_provincias()
+        Dim pais As Integer = Val(Provincias.cod_pais.Text)
+        llenar_rejilla(Provincias.DataGrid4, "SELECT id, descripcion, cod_pais FROM provincias WHERE @pais = 0 OR cod_pais = @pais ORDER BY descripcion", "@pais", pais)
+    End Sub
+
+    Sub llenar_formas_depago_formas_de_pago()
+        llenar_rejilla(FORMAS_DE_PAGO.DataGrid4, "SELECT id, descripcion, tipo_de_aplazamiento, recibos_por_defecto, dias_aplazados, plazos, importe_Aplazado, pagado_al_vencimiento, pago_metalico FROM formas_de_pago ORDER BY id")
+    End Sub
+
+    Sub llenar_PROVEEDORES()
+        llenar_rejilla(proveedores.DataGrid4, "SELECT id, nombre, cif, poblacion, telefono FROM proveedores ORDER BY nombre")
+    End Sub
+
+    ''' <summary>
+    ''' The shop lists of the new-till and ticket-filter screens: position 0 is "none chosen",
+    ''' then each shop in code order, so a shop's position is its code.
+    ''' </summary>
+    Sub llenarlocales()
+        Dim nombres As New List(Of String)
+        Try
+            Using con As New MySqlConnection(dbCon.ConnectionString), cmd As New MySqlCommand("SELECT descripcion FROM locales ORDER BY id", con)
+                con.Open()
+                Using r As MySqlDataReader = cmd.ExecuteReader()
+                    While r.Read()
+                        nombres.Add(Convert.ToString(r("descripcion")))
+                    End While
+                End Using
+            End Using
+        Catch ex As Exception
+            gestion_de_error(ex.Message)
+        End Try
+        alta_tpvs.depsec.Items.Clear()
+        alta_tpvs.depsec.Items.Add("Seleccione Local")
+        alta_tpvs.depsec.Items.AddRange(nombres.ToArray())
+        alta_tpvs.depsec.SelectedIndex = 0
+        Filtro_busqueda_ALBARANES_TICKETS_de_clientes.ComboBox1.Items.Clear()
+        Filtro_busqueda_ALBARANES_TICKETS_de_clientes.ComboBox1.Items.Add("Todos")
+        Filtro_busqueda_ALBARANES_TICKETS_de_clientes.ComboBox1.Items.AddRange(nombres.ToArray())
+        Filtro_busqueda_ALBARANES_TICKETS_de_clientes.ComboBox1.SelectedIndex = 0
+    End Sub
+
+    ''' <summary>
+    ''' The code a new row of tabla gets (its highest id plus one), left-padded to digitos.
+    ''' </summary>
+    Function siguiente_codigo(ByVal tabla As String, ByVal digitos As Integer) As String
+        Dim n As Object = 0
+        Try
+            Using con As New MySqlConnection(dbCon.ConnectionString), cmd As New MySqlCommand("SELECT IFNULL(MAX(id), 0) + 1 FROM " & tabla, con)
+                con.Open()
+                n = cmd.ExecuteScalar()
+            End Using
+        Catch ex As Exception
+            gestion_de_error(ex.Message)
+        End Try
+        Return Convert.ToString(n).PadLeft(digitos, "0"c)
+    End Function
+End Class
