@@ -7,6 +7,12 @@
 set -e
 here=$(cd "$(dirname "$0")/.." && pwd)
 if ! pgrep -x Xvfb >/dev/null; then (Xvfb :99 -screen 0 1280x1024x24 >/dev/null 2>&1 &); sleep 1; fi
+# The program names one table in several letter cases (as on Windows): names are case-insensitive.
+cnf=/etc/mysql/mariadb.conf.d/99-dtpv.cnf
+if [ ! -f "$cnf" ]; then
+  printf '[mysqld]\nlower_case_table_names=1\n' > "$cnf"
+  if mariadb -e "select 1" >/dev/null 2>&1; then mariadb-admin shutdown; sleep 2; fi
+fi
 if ! mariadb -e "select 1" >/dev/null 2>&1; then
   mkdir -p /run/mysqld && chown mysql:mysql /run/mysqld 2>/dev/null || true
   (mariadbd-safe >/dev/null 2>&1 &)
