@@ -24,9 +24,9 @@ Public Class COPIA_SEGURIDAD
         Dim cmd As MySqlCommand
         Dim cmdins As MySqlCommand
 
-        constr = "server=" & Form1.server.Text & ";uid=root;password=" & Form1.password.Text & ";database=" & Form1.nbd.Text
-        constr2 = "server=" & Form1.server2.Text & ";uid=root;password=" & Form1.password2.Text & ";database=" & Form1.nbd.Text
-        constr3 = "server=" & Form1.server2.Text & ";uid=root;password=" & Form1.password2.Text & ";database=" & Form1.nbd.Text
+        constr = "server=" & Form1.server.Text & ";uid=" & Form1.usu_prin.Text & ";password=" & Form1.password.Text & ";database=" & Form1.nbd.Text
+        constr2 = "server=" & Form1.server2.Text & ";uid=" & Form1.usu_loc.Text & ";password=" & Form1.password2.Text & ";database=" & Form1.nbd.Text
+        constr3 = "server=" & Form1.server2.Text & ";uid=" & Form1.usu_loc.Text & ";password=" & Form1.password2.Text & ";database=" & Form1.nbd.Text
 
         Panel2.Visible = False
 
