@@ -6,7 +6,7 @@
 # aiosmtpd, mail kept in /tmp/dtpv-correo); then each stand-in's stubs/*/start.sh. Safe to run again.
 set -e
 here=$(cd "$(dirname "$0")/.." && pwd)
-if ! pgrep -x Xvfb >/dev/null; then (Xvfb :99 -screen 0 1280x1024x24 >/dev/null 2>&1 &); sleep 1; fi
+if ! pgrep -f "Xvfb :99" >/dev/null; then (setsid Xvfb :99 -screen 0 1280x1024x24 >/dev/null 2>&1 < /dev/null &); sleep 1; fi
 # The program names one table in several letter cases (as on Windows): names are case-insensitive.
 cnf=/etc/mysql/mariadb.conf.d/99-dtpv.cnf
 if [ ! -f "$cnf" ]; then
@@ -15,7 +15,7 @@ if [ ! -f "$cnf" ]; then
 fi
 if ! mariadb -e "select 1" >/dev/null 2>&1; then
   mkdir -p /run/mysqld && chown mysql:mysql /run/mysqld 2>/dev/null || true
-  (mariadbd-safe >/dev/null 2>&1 &)
+  (setsid mariadbd-safe >/dev/null 2>&1 < /dev/null &)
   for i in $(seq 1 60); do mariadb -e "select 1" >/dev/null 2>&1 && break; sleep 0.5; done
 fi
 mariadb -e "CREATE USER IF NOT EXISTS 'dtpv'@'localhost' IDENTIFIED BY 'dtpv';
@@ -30,7 +30,7 @@ if ! lpstat -p PDF >/dev/null 2>&1; then
 fi
 if ! pgrep -f "aiosmtpd.*2525" >/dev/null; then
   mkdir -p /tmp/dtpv-correo
-  (/usr/bin/python3 -m aiosmtpd -n -l 127.0.0.1:2525 -c aiosmtpd.handlers.Mailbox /tmp/dtpv-correo >/dev/null 2>&1 &)
+  (setsid /usr/bin/python3 -m aiosmtpd -n -l 127.0.0.1:2525 -c aiosmtpd.handlers.Mailbox /tmp/dtpv-correo >/dev/null 2>&1 &)
 fi
 for s in "$here"/stubs/*/start.sh; do [ -f "$s" ] && bash "$s"; done
 exit 0

@@ -94,31 +94,29 @@ Partial Class Form1
     End Sub
 
     ''' <summary>
-    ''' The shop lists of the new-till and ticket-filter screens: position 0 is "none chosen",
-    ''' then each shop in code order, so a shop's position is its code.
+    ''' The shop lists of the till screens ("code description") and of the ticket filter: position
+    ''' 0 is "none chosen", then each shop in code order.
     ''' </summary>
     Sub llenarlocales()
         Dim nombres As New List(Of String)
         Try
-            Using con As New MySqlConnection(dbCon.ConnectionString), cmd As New MySqlCommand("SELECT descripcion FROM locales ORDER BY id", con)
+            Using con As New MySqlConnection(dbCon.ConnectionString), cmd As New MySqlCommand("SELECT id, descripcion FROM locales ORDER BY id", con)
                 con.Open()
                 Using r As MySqlDataReader = cmd.ExecuteReader()
                     While r.Read()
-                        nombres.Add(Convert.ToString(r("descripcion")))
+                        nombres.Add(Convert.ToString(r("id")) & " " & Convert.ToString(r("descripcion")))
                     End While
                 End Using
             End Using
         Catch ex As Exception
             gestion_de_error(ex.Message)
         End Try
-        alta_tpvs.depsec.Items.Clear()
-        alta_tpvs.depsec.Items.Add("Seleccione Local")
-        alta_tpvs.depsec.Items.AddRange(nombres.ToArray())
-        alta_tpvs.depsec.SelectedIndex = 0
-        Filtro_busqueda_ALBARANES_TICKETS_de_clientes.ComboBox1.Items.Clear()
-        Filtro_busqueda_ALBARANES_TICKETS_de_clientes.ComboBox1.Items.Add("Todos")
-        Filtro_busqueda_ALBARANES_TICKETS_de_clientes.ComboBox1.Items.AddRange(nombres.ToArray())
-        Filtro_busqueda_ALBARANES_TICKETS_de_clientes.ComboBox1.SelectedIndex = 0
+        For Each c As ComboBox In {tpvs.depsec, alta_tpvs.depsec, Filtro_busqueda_ALBARANES_TICKETS_de_clientes.ComboBox1}
+            c.Items.Clear()
+            c.Items.Add(If(c Is Filtro_busqueda_ALBARANES_TICKETS_de_clientes.ComboBox1, "Todos", "Seleccione Local"))
+            c.Items.AddRange(nombres.ToArray())
+            c.SelectedIndex = 0
+        Next
     End Sub
 
     ''' <summary>

@@ -121,18 +121,18 @@ Public Class ConfiguracionTests
     Public Sub Alta_y_modificacion_de_paises()
         Dim bd = NuevaBD("paises")
         Dim a = Forms.alta_pais
-        a.cod_pais.Text = "0003" : a.pais.Text = ""
+        a.cod_pais.Text = "0004" : a.pais.Text = ""
         Assert.Contains("descripci", Modal(Sub() Pulsar(a.Button5))(0))
         a.pais.Text = "Italia"
         Assert.Contains("Datos Guardados", Modal(Sub() Pulsar(a.Button5))(0))
-        Assert.Equal(3L, CLng(Valor(bd, "SELECT id FROM paises WHERE descripcion = 'Italia'")))
+        Assert.Equal(4L, CLng(Valor(bd, "SELECT id FROM paises WHERE descripcion = 'Italia'")))
 
         Dim m = Forms.modificar_pais
         m.cod_pais.Text = "0000" : m.pais.Text = "Italia"
         Assert.Contains("codigo de pais valido", Modal(Sub() Pulsar(m.Button5))(0))
-        m.cod_pais.Text = "0003" : m.pais.Text = "Italia del Norte"
+        m.cod_pais.Text = "0004" : m.pais.Text = "Italia del Norte"
         Assert.Contains("Cambios Guardados", Modal(Sub() Pulsar(m.Button5))(0))
-        Assert.Equal("Italia del Norte", Valor(bd, "SELECT descripcion FROM paises WHERE id = 3"))
+        Assert.Equal("Italia del Norte", Valor(bd, "SELECT descripcion FROM paises WHERE id = 4"))
     End Sub
 
     <Fact>

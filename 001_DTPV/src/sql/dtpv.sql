@@ -316,46 +316,6 @@ CREATE TABLE IF NOT EXISTS reservas (
   PRIMARY KEY (id)
 ) DEFAULT CHARSET=utf8;
 
--- prestada de dialogos comunes: locales
-CREATE TABLE IF NOT EXISTS locales (
-  id INT NOT NULL AUTO_INCREMENT,
-  descripcion VARCHAR(200) DEFAULT '',
-  PRIMARY KEY (id)
-) DEFAULT CHARSET=utf8;
--- fin prestada
-
--- prestada de dialogos comunes: paises
-CREATE TABLE IF NOT EXISTS paises (
-  id INT NOT NULL AUTO_INCREMENT,
-  descripcion VARCHAR(150) DEFAULT '',
-  PRIMARY KEY (id)
-) DEFAULT CHARSET=utf8;
--- fin prestada
-
--- prestada de dialogos comunes: provincias
-CREATE TABLE IF NOT EXISTS provincias (
-  id INT NOT NULL AUTO_INCREMENT,
-  descripcion VARCHAR(150) DEFAULT '',
-  cod_pais VARCHAR(10) DEFAULT '',
-  PRIMARY KEY (id)
-) DEFAULT CHARSET=utf8;
--- fin prestada
-
--- prestada de dialogos comunes: formas_de_pago
-CREATE TABLE IF NOT EXISTS formas_de_pago (
-  id INT NOT NULL AUTO_INCREMENT,
-  descripcion VARCHAR(150) DEFAULT '',
-  tipo_de_aplazamiento VARCHAR(10) DEFAULT '',
-  recibos_por_defecto VARCHAR(10) DEFAULT '',
-  dias_aplazados VARCHAR(10) DEFAULT '0',
-  plazos VARCHAR(10) DEFAULT '0',
-  importe_Aplazado VARCHAR(20) DEFAULT '0',
-  pagado_al_vencimiento VARCHAR(10) DEFAULT '0',
-  pago_metalico VARCHAR(10) DEFAULT '0',
-  PRIMARY KEY (id)
-) DEFAULT CHARSET=utf8;
--- fin prestada
-
 -- prestada de parte 2: familias
 CREATE TABLE IF NOT EXISTS familias (
   id INT NOT NULL AUTO_INCREMENT,
