@@ -1,0 +1,331 @@
+Imports MySql.Data.MySqlClient
+Partial Class Form1
+    ' Miembros de Form1 de la parte de clientes y fidelizacion.
+    Public ofertas_vip As New DataTable
+
+    Private Sub menu_parte3()
+        Dim items() As String = {"Clientes", "Canjeo de Puntos", "Recargas Gratuitas", "Asistencias", "Diseño de Tarjeta de Cliente", "Correo a Clientes", "Buscar Cliente MelroTro"}
+        For Each t As String In items
+            Dim it As New ToolStripMenuItem(t)
+            AddHandler it.Click, AddressOf menu_parte3_Click
+            ClientesMenu.DropDownItems.Add(it)
+        Next
+        Try
+            NSDK.NSDK_Ini()
+        Catch ex As Exception
+            insertar_notificacion("Lector de huellas: " & ex.Message)
+        End Try
+    End Sub
+
+    Private Sub menu_parte3_Click(sender As Object, e As EventArgs)
+        Select Case CType(sender, ToolStripMenuItem).Text
+            Case "Clientes"
+                llenarclientes_nuevo()
+                Clientes.Show()
+            Case "Canjeo de Puntos"
+                abrir_parte3("canjeO_puntos")
+            Case "Recargas Gratuitas"
+                recargas_gratuitas.Show()
+            Case "Asistencias"
+                abrir_parte3("Asistencias")
+            Case "Diseño de Tarjeta de Cliente"
+                dise_tarj2.Show()
+            Case "Correo a Clientes"
+                correo.Show()
+            Case "Buscar Cliente MelroTro"
+                abrir_parte3("Buscar_Cliente_MelroTro")
+        End Select
+    End Sub
+
+    ' Abre por nombre las pantallas de la parte que aun no compilan con el resto.
+    Private Sub abrir_parte3(ByVal nombre As String)
+        Dim t As Type = Type.GetType("D_TPV." & nombre)
+        If t Is Nothing Then
+            MsgBox("Pantalla no disponible: " & nombre)
+            Exit Sub
+        End If
+        CType(Activator.CreateInstance(t), Form).Show()
+    End Sub
+
+    Function tabla_clientes(ByVal sql As String, ByVal ParamArray pars() As Object) As DataTable
+        Dim dt As New DataTable
+        Dim cmd As New MySqlCommand(sql, dbCon)
+        For i As Integer = 0 To pars.Length - 1 Step 2
+            cmd.Parameters.AddWithValue(pars(i), pars(i + 1))
+        Next
+        If dbCon.State <> ConnectionState.Closed Then dbCon.Close()
+        dbCon.Open()
+        Dim da As New MySqlDataAdapter(cmd)
+        da.Fill(dt)
+        dbCon.Close()
+        Return dt
+    End Function
+
+    Function valor_clientes(ByVal sql As String, ByVal ParamArray pars() As Object) As Object
+        Dim dt As DataTable = tabla_clientes(sql, pars)
+        If dt.Rows.Count = 0 Then Return Nothing
+        Return dt.Rows(0)(0)
+    End Function
+
+    Sub orden_clientes(ByVal sql As String, ByVal ParamArray pars() As Object)
+        Dim cmd As New MySqlCommand(sql, dbCon)
+        For i As Integer = 0 To pars.Length - 1 Step 2
+            cmd.Parameters.AddWithValue(pars(i), pars(i + 1))
+        Next
+        If dbCon.State <> ConnectionState.Closed Then dbCon.Close()
+        dbCon.Open()
+        cmd.ExecuteNonQuery()
+        dbCon.Close()
+    End Sub
+
+    Private Const SQL_LISTA_CLIENTES As String = "SELECT id AS ID, CONCAT(nombre,' ',apellidos) AS Nombre, telefono AS Telefono, email AS Email, N_Tarjeta AS Tarjeta, saldo AS Saldo, saldo_regalo AS Saldo_Regalo, puntos AS Puntos FROM clientes"
+
+    Sub llenarclientes_nuevo()
+        Clientes.DataGrid4.DataSource = tabla_clientes(SQL_LISTA_CLIENTES & " WHERE activo='1' ORDER BY id")
+    End Sub
+
+    Sub showgridbus_list_clie(ByVal que As String, ByVal inac As String)
+        Dim sql As String = SQL_LISTA_CLIENTES & " WHERE (nombre LIKE @q OR apellidos LIKE @q OR telefono LIKE @q OR email LIKE @q OR N_Tarjeta LIKE @q OR dni LIKE @q OR CAST(id AS CHAR) = @id)"
+        If inac <> "1" Then sql = sql & " AND activo='1'"
+        Clientes.DataGrid4.DataSource = tabla_clientes(sql & " ORDER BY id", "@q", "%" & que & "%", "@id", que)
+    End Sub
+
+    Sub llenarclientes_correo()
+        correo.DataGrid1.DataSource = tabla_clientes("SELECT CONCAT(nombre,' ',apellidos) AS Nombre, email AS Email FROM clientes WHERE email <> '' AND activo='1' ORDER BY id")
+    End Sub
+
+    Sub showgridbus_cli_f_iden(ByVal que As String)
+        busqu_cli.DataGrid1.DataSource = tabla_clientes("SELECT id AS ID, nombre AS Nombre, apellidos AS Apellidos, telefono AS Telefono FROM clientes WHERE CONCAT(nombre,' ',apellidos) LIKE @q ORDER BY id", "@q", "%" & que & "%")
+    End Sub
+
+    Sub showgridbusid_f_iden(ByVal que As String)
+        busqu_cli.DataGrid1.DataSource = tabla_clientes("SELECT id AS ID, nombre AS Nombre, apellidos AS Apellidos, telefono AS Telefono FROM clientes WHERE id = @id", "@id", Val(que))
+    End Sub
+
+    Function ultcli() As String
+        Return CStr(CInt(valor_clientes("SELECT IFNULL(MAX(id),0) FROM clientes")) + 1)
+    End Function
+
+    Function ulttipcli() As String
+        Return CStr(CInt(valor_clientes("SELECT IFNULL(MAX(id),-1) FROM tipo_cliente")) + 1)
+    End Function
+
+    Function ex_TAR_cli(ByVal tarjeta As String) As Integer
+        Return CInt(valor_clientes("SELECT COUNT(*) FROM clientes WHERE N_Tarjeta = @t", "@t", tarjeta))
+    End Function
+
+    Function ex_dni_cli(ByVal dni As String) As Integer
+        Return CInt(valor_clientes("SELECT COUNT(*) FROM clientes WHERE dni = @d", "@d", dni))
+    End Function
+
+    ' Tipos de cliente: el indice del desplegable es el id del tipo.
+    Sub llenartipo_cliente()
+        Dim dt As DataTable = tabla_clientes("SELECT id, descripcion FROM tipo_cliente ORDER BY id")
+        For Each combo As ComboBox In {altacliente.Tcli, listclie.Tcli}
+            combo.Items.Clear()
+            For Each r As DataRow In dt.Rows
+                combo.Items.Add(r("descripcion"))
+            Next
+            If combo.Items.Count > 0 Then combo.SelectedIndex = 0
+        Next
+    End Sub
+
+    Sub llenartipo_cliente_importacion()
+        Dim dt As DataTable = tabla_clientes("SELECT id, descripcion FROM tipo_cliente ORDER BY id")
+        Importar_desde_Excel.Tcli.Items.Clear()
+        For Each r As DataRow In dt.Rows
+            Importar_desde_Excel.Tcli.Items.Add(r("descripcion"))
+        Next
+        If Importar_desde_Excel.Tcli.Items.Count > 0 Then Importar_desde_Excel.Tcli.SelectedIndex = 0
+    End Sub
+
+    Sub llenartipocli()
+        tipcli.DataGrid1.DataSource = tabla_clientes("SELECT id AS ID, descripcion AS Descripcion FROM tipo_cliente ORDER BY id")
+    End Sub
+
+    Sub llenarformas_de_pago()
+        Dim dt As DataTable = tabla_clientes("SELECT * FROM formas_de_pago")
+        For Each combo As ComboBox In {altacliente.f_pago, listclie.f_pago}
+            combo.Items.Clear()
+            For Each r As DataRow In dt.Rows
+                combo.Items.Add(r(1))
+            Next
+        Next
+    End Sub
+
+    Private Sub llenar_paises_en(ByVal combo As ComboBox)
+        combo.Items.Clear()
+        For Each r As DataRow In tabla_clientes("SELECT * FROM paises").Rows
+            combo.Items.Add(r(1))
+        Next
+    End Sub
+
+    Sub llenar_paises_alta_cliente()
+        llenar_paises_en(altacliente.pais)
+    End Sub
+
+    Sub llenar_paises_list_cliente()
+        llenar_paises_en(listclie.pais)
+    End Sub
+
+    ' Busquedas de codigo a nombre (pais, provincia, forma de pago) del alta de cliente.
+    Sub busqu_pais_alta_Clie(ByVal cod As String)
+        altacliente.pais.Text = CStr(If(valor_clientes("SELECT nombre FROM paises WHERE codigo = @c", "@c", cod), ""))
+    End Sub
+
+    Sub busqu_pais_clie_nombre(ByVal nombre As String)
+        altacliente.cod_pais.Text = CStr(If(valor_clientes("SELECT codigo FROM paises WHERE nombre = @n", "@n", nombre), "0000"))
+    End Sub
+
+    Sub busqu_prov_alta_Clie(ByVal cod As String)
+        altacliente.prov.Text = CStr(If(valor_clientes("SELECT nombre FROM provincias WHERE codigo = @c", "@c", cod), ""))
+    End Sub
+
+    Sub busqu_prov_clie_nombre(ByVal nombre As String)
+        altacliente.cod_prov.Text = CStr(If(valor_clientes("SELECT codigo FROM provincias WHERE nombre = @n", "@n", nombre), "0000"))
+    End Sub
+
+    Sub busqu_forma_pago_alta_Clie(ByVal cod As String)
+        altacliente.f_pago.Text = CStr(If(valor_clientes("SELECT descripcion FROM formas_de_pago WHERE codigo = @c", "@c", cod), ""))
+    End Sub
+
+    Sub busqu_forma_pago_clie_nombre(ByVal nombre As String)
+        altacliente.cod_fp.Text = CStr(If(valor_clientes("SELECT codigo FROM formas_de_pago WHERE descripcion = @n", "@n", nombre), "0000"))
+    End Sub
+
+    Sub Guardar_cliente(ByVal id As String, ByVal foto As String)
+        With altacliente
+            Dim imagen As Byte() = Nothing
+            If IO.File.Exists(foto) Then imagen = IO.File.ReadAllBytes(foto)
+            orden_clientes("INSERT INTO clientes (id,nombre,apellidos,telefono,email,direccion,pais,provincia,forma_de_pago,fechaalta,tipo_cliente,dni,N_Tarjeta,password,UserFIR,imagen,filename,FECHA_NACIMIENTO,activo,saldo,saldo_regalo,puntos,datos_adicionales,N_CUENTA,tarifa_defecto) " &
+                "VALUES (@id,@nombre,@apellidos,@telefono,@email,@direccion,@pais,@provincia,@fp,@fechaalta,@tipo,@dni,@tarjeta,@password,@fir,@imagen,@filename,@fnac,@activo,0,@regalo,0,@datos,@cuenta,@tarifa)",
+                "@id", Val(id), "@nombre", .nombrealta.Text, "@apellidos", .apellidosalta.Text, "@telefono", .telefonoalta.Text,
+                "@email", .emailalta.Text, "@direccion", .direccion.Text, "@pais", .cod_pais.Text, "@provincia", .cod_prov.Text,
+                "@fp", .cod_fp.Text, "@fechaalta", .faltaalta.Text, "@tipo", Math.Max(.Tcli.SelectedIndex, 0), "@dni", .DNI.Text,
+                "@tarjeta", .ntarjeta.Text, "@password", .pw1.Text, "@fir", If(.HUELLA_FIR, ""), "@imagen", imagen, "@filename", foto,
+                "@fnac", fecha_nacimiento_guardar(.F_NACIMIENTO.Text), "@activo", If(.CheckBox1.Checked, "1", "0"),
+                "@regalo", Val(Replace(.saldo_regalo.Text, ",", ".")), "@datos", System.Text.Encoding.UTF8.GetBytes(.dat_adi.Text),
+                "@cuenta", .NCUENTA.Text, "@tarifa", Math.Max(.tarifa.SelectedIndex, 0))
+        End With
+    End Sub
+
+    ' La fecha se escribe yyyy/MM/dd en el formulario y se guarda dd/MM/yyyy, como la lee cargar_datos.
+    Function fecha_nacimiento_guardar(ByVal f As String) As String
+        If Len(f) < 10 Then Return "01/01/1900"
+        Return Mid(f, 9, 2) & "/" & Mid(f, 6, 2) & "/" & Mid(f, 1, 4)
+    End Function
+
+    ' Base de datos de huellas del lector: se guarda en un archivo junto al programa.
+    Private Function archivo_huellas() As String
+        Return IO.Path.Combine(Application.StartupPath, "huellas_" & nbd.Text & ".fdb")
+    End Function
+
+    Sub cmdLoadDB_Click()
+        If IO.File.Exists(archivo_huellas) Then
+            NSDK.NSDK_LoadDB(archivo_huellas)
+        End If
+    End Sub
+
+    Sub cmdSaveDB_Click()
+        NSDK.NSDK_SaveDB(archivo_huellas)
+    End Sub
+
+    Sub ActInfoDB()
+        insertar_notificacion("Huellas registradas: " & NSDK.NSDK_GetNumDB())
+    End Sub
+
+    Sub realizar_recarga(ByVal codigo As String, ByVal cliente As String, ByVal id_usuario As String, ByVal usuario As String, ByVal importe As String, ByVal tpv As String, ByVal local As String)
+        Dim imp As Double = Val(Replace(importe, ",", "."))
+        Dim regalo As Double = 0
+        Dim ahora As DateTime = Now
+        Dim conf As DataTable = tabla_clientes("SELECT * FROM CONF_rec_Grat WHERE ID = @id", "@id", CInt(ahora.DayOfWeek) + 1)
+        If conf.Rows.Count > 0 Then
+            Dim r As DataRow = conf.Rows(0)
+            Dim hora As String = Format(ahora, "HH:mm")
+            If r("en_uso") = "1" And hora >= r("h_desde") And hora <= r("h_hasta") And r("cada_x_euros") > 0 Then
+                regalo = Int(imp / r("cada_x_euros")) * r("imp_rec_grat")
+            End If
+        End If
+        orden_clientes("UPDATE clientes SET saldo = saldo + @imp, saldo_regalo = saldo_regalo + @regalo WHERE id = @id", "@imp", imp, "@regalo", regalo, "@id", Val(codigo))
+        orden_clientes("INSERT INTO recargas (id_cliente,cliente,id_usuario,usuario,importe,regalo,tpv,local,fecha) VALUES (@id,@cliente,@idu,@usu,@imp,@regalo,@tpv,@local,@fecha)",
+            "@id", Val(codigo), "@cliente", cliente, "@idu", id_usuario, "@usu", usuario, "@imp", imp, "@regalo", regalo, "@tpv", tpv, "@local", local, "@fecha", ahora)
+    End Sub
+
+    Sub showgridart_Canjeo()
+        canjeO_puntos.DataGrid3.DataSource = tabla_clientes("SELECT ID, DESCRIPCION AS Descripcion, REFERENCIA AS Referencia, COSTE_PUNTOS AS Puntos FROM ARTICULOS_PUNTOS ORDER BY ID")
+    End Sub
+
+    ' Descuenta los puntos del canje (pr = puntos que le quedan) y lo anota.
+    Sub anotar_Canjeo(ByVal id_cliente As Integer)
+        With canjeO_puntos
+            orden_clientes("UPDATE clientes SET puntos = @pr WHERE id = @id", "@pr", Val(.pr.Text), "@id", id_cliente)
+            orden_clientes("INSERT INTO canjeos (id_cliente,id_articulo,descripcion,cantidad,puntos,fecha) VALUES (@id,@art,@desc,@cant,@puntos,@fecha)",
+                "@id", id_cliente, "@art", Val(.cart.Text), "@desc", .dart.Text, "@cant", Val(.nart.Text), "@puntos", Val(.tcp.Text), "@fecha", Now)
+        End With
+    End Sub
+
+    Sub llenardiseños2()
+        dise_tarj2.disenos.Items.Clear()
+        For Each r As DataRow In tabla_clientes("SELECT id, nombre FROM disenos_tarjeta ORDER BY id").Rows
+            dise_tarj2.disenos.Items.Add(r("id") & " - " & r("nombre"))
+        Next
+    End Sub
+
+    ' Un diseño guarda la posicion, visibilidad y fuente de cada campo de la tarjeta.
+    Function datos_diseno2() As String
+        Dim s As New System.Text.StringBuilder
+        For Each c As Control In {dise_tarj2.Nombre, dise_tarj2.Apellidos, dise_tarj2.id_cliente, dise_tarj2.n_socio, dise_tarj2.f_alta, dise_tarj2.email, dise_tarj2.telefono, dise_tarj2.t_cliente, dise_tarj2.empresa, dise_tarj2.establecimiento, dise_tarj2.Codigo_barras_n_socio}
+            s.Append(c.Name & ";" & c.Left & ";" & c.Top & ";" & If(c.Visible, "1", "0") & ";" & c.Font.Name & ";" & c.Font.Size.ToString(Globalization.CultureInfo.InvariantCulture) & vbLf)
+        Next
+        Return s.ToString
+    End Function
+
+    Sub nuevODISENO2()
+        orden_clientes("INSERT INTO disenos_tarjeta (nombre, datos) VALUES (@n, @d)", "@n", dise_tarj2.N_N_DISE.Text, "@d", datos_diseno2())
+        dise_tarj2.id_d_t.Text = CStr(valor_clientes("SELECT MAX(id) FROM disenos_tarjeta"))
+        dise_tarj2.n_d_t.Text = dise_tarj2.N_N_DISE.Text
+    End Sub
+
+    Sub guardardiseno2(ByVal id As String)
+        orden_clientes("UPDATE disenos_tarjeta SET datos = @d WHERE id = @id", "@d", datos_diseno2(), "@id", Val(id))
+    End Sub
+
+    ReadOnly Property identificador_vip As String
+        Get
+            Return My.Settings.identificador_melrotro
+        End Get
+    End Property
+
+    ReadOnly Property contraseña_vip As String
+        Get
+            Return My.Settings.contrasena_melrotro
+        End Get
+    End Property
+
+    ' Envia el XML al servicio de fidelizacion y deja las ofertas recibidas en ofertas_vip.
+    Function PostData_list_ofertas(ByVal xml As String, ByVal url As String) As Boolean
+        Try
+            Dim wc As New Net.WebClient
+            wc.Headers(Net.HttpRequestHeader.ContentType) = "text/xml; charset=utf-8"
+            wc.Encoding = System.Text.Encoding.UTF8
+            Dim resp As String = wc.UploadString(url, xml)
+            Dim doc As XDocument = XDocument.Parse(resp)
+            If doc.Root.Element("resultado") Is Nothing OrElse doc.Root.Element("resultado").Value <> "OK" Then Return False
+            ofertas_vip = New DataTable
+            For Each campo As String In {"id", "titulo", "descripcion", "condiciones", "precio_normal", "precio_oferta", "descuento", "simbolo", "vipis", "cardis", "f_inicio", "f_fin"}
+                ofertas_vip.Columns.Add(campo)
+            Next
+            For Each o As XElement In doc.Root.Descendants("oferta")
+                Dim r As DataRow = ofertas_vip.NewRow
+                For Each col As DataColumn In ofertas_vip.Columns
+                    If o.Element(col.ColumnName) IsNot Nothing Then r(col.ColumnName) = o.Element(col.ColumnName).Value
+                Next
+                ofertas_vip.Rows.Add(r)
+            Next
+            Return True
+        Catch ex As Exception
+            insertar_notificacion("MelroTro: " & ex.Message)
+            Return False
+        End Try
+    End Function
+End Class
