@@ -1,4 +1,4 @@
-Imports MySql.Data.MySqlClient
+﻿Imports MySql.Data.MySqlClient
 Imports System.Drawing.Printing
 
 
@@ -6,7 +6,7 @@ Partial Public Class Tickets_ventas_de_clientes
     Inherits System.Windows.Forms.Form
 
     'Ventana para imprimir datagrid
-    Private Sub prt_PrintPage2(ByVal sender As Object, ByVal e As PrintPageEventArgs)
+    Private Sub prt_PrintPage(ByVal sender As Object, ByVal e As PrintPageEventArgs)
 
         'esta es la función que imprimirá una página
         Dim fuente, fuente2, fuente3 As Font
@@ -354,22 +354,22 @@ Partial Public Class Tickets_ventas_de_clientes
     ''' <summary>
     ''' Applies the filter again on every keystroke.
     ''' </summary>
-    Private Sub que_TextChanged(sender As Object, e As EventArgs)
+    Private Sub que_TextChanged(sender As Object, e As EventArgs) Handles que.TextChanged
         Form1.showgridbus_list_tick_alba_cliente(que.Text)
     End Sub
 
-    Private Sub Button22_Click(sender As Object, e As EventArgs)
+    Private Sub Button22_Click(sender As Object, e As EventArgs) Handles Button22.Click
         Form1.showgridbus_list_tick_alba_cliente(que.Text)
     End Sub
 
-    Private Sub Button4_Click(sender As Object, e As EventArgs)
+    Private Sub Button4_Click(sender As Object, e As EventArgs) Handles Button4.Click
         Me.Hide()
     End Sub
 
     ''' <summary>
     ''' The three export entry points all send the same grid to Form1.Exportar.
     ''' </summary>
-    Private Sub Button6_Click(sender As Object, e As EventArgs)
+    Private Sub Button6_Click(sender As Object, e As EventArgs) Handles Button6.Click
         Try
             Form1.Exportar(DataGrid4)
         Catch ex As Exception
@@ -377,7 +377,7 @@ Partial Public Class Tickets_ventas_de_clientes
         End Try
     End Sub
 
-    Private Sub ExportarAExcelToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub ExportarAExcelToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ExportarAExcelToolStripMenuItem.Click
         Try
             Form1.Exportar(DataGrid4)
         Catch ex As Exception
@@ -385,7 +385,7 @@ Partial Public Class Tickets_ventas_de_clientes
         End Try
     End Sub
 
-    Private Sub ExportarAExcelToolStripMenuItem1_Click(sender As Object, e As EventArgs)
+    Private Sub ExportarAExcelToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles ExportarAExcelToolStripMenuItem1.Click
         Try
             Form1.Exportar(DataGrid4)
         Catch ex As Exception
@@ -393,7 +393,7 @@ Partial Public Class Tickets_ventas_de_clientes
         End Try
     End Sub
 
-    Private Sub Button7_Click(sender As Object, e As EventArgs)
+    Private Sub Button7_Click(sender As Object, e As EventArgs) Handles Button7.Click
 
         Select Case My.Settings.idioma
             Case "1"

@@ -1,7 +1,7 @@
-Partial Public Class Tickets_ventas_de_clientes
+﻿Partial Public Class Tickets_ventas_de_clientes
     Inherits System.Windows.Forms.Form
 
-    Private Sub ImprimirEnImpresoraDeFacturasToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ImprimirEnImpresoraDeFacturasToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ImprimirEnImpresoraDeFacturasToolStripMenuItem.Click
 
         Select Case My.Settings.idioma
             Case "1"
@@ -56,7 +56,7 @@ Partial Public Class Tickets_ventas_de_clientes
 
     End Sub
 
-    Private Sub ImprimirEnImpresoraDeFacturasToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ImprimirEnImpresoraDeFacturasToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ImprimirEnImpresoraDeFacturasToolStripMenuItem1.Click
 
         Select Case My.Settings.idioma
             Case "1"
@@ -103,7 +103,7 @@ Partial Public Class Tickets_ventas_de_clientes
         f = 0
     End Sub
 
-    Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
         ' Locations and customers are refreshed before the filter opens modally, so it offers
         ' current choices.
         Form1.llenarlocales()
@@ -111,13 +111,13 @@ Partial Public Class Tickets_ventas_de_clientes
         Filtro_busqueda_ALBARANES_TICKETS_de_clientes.ShowDialog()
     End Sub
 
-    Private Sub FiltroToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub FiltroToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FiltroToolStripMenuItem.Click, FiltroDeBusquedaToolStripMenuItem.Click
         Form1.llenarlocales()
         Form1.llenartodos_clientes()
         Filtro_busqueda_ALBARANES_TICKETS_de_clientes.ShowDialog()
     End Sub
 
-    Private Sub DataGrid4_CellClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DataGrid4_CellClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGrid4.CellClick
 
         If e.RowIndex < 0 Then
         Else
@@ -203,7 +203,7 @@ Partial Public Class Tickets_ventas_de_clientes
         End If
     End Sub
 
-    Private Sub DataGrid4_CellDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DataGrid4_CellDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGrid4.CellDoubleClick
 
         If e.RowIndex < 0 Then
         Else
@@ -280,7 +280,7 @@ Partial Public Class Tickets_ventas_de_clientes
     ''' The tax summary sets no printer name, so it goes to the system default printer. Nothing
     ''' happens when the grid is empty.
     ''' </summary>
-    Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button8.Click
         If DataGrid4.RowCount > 0 Then
             Dim prt As New System.Drawing.Printing.PrintDocument
             AddHandler prt.PrintPage, AddressOf Me.prt_PrintPage_ivas

@@ -1,4 +1,4 @@
-Imports System
+﻿Imports System
 
 Imports System.Drawing.Font
 Imports System.Drawing.Printing
@@ -16,7 +16,7 @@ Imports System.Drawing.Drawing2D
 Partial Public Class Tickets_ventas_de_clientes
     Inherits System.Windows.Forms.Form
 
-    Private Sub ImprimirPorTiposDeIVAImprTicketsToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub ImprimirPorTiposDeIVAImprTicketsToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ImprimirPorTiposDeIVAImprTicketsToolStripMenuItem.Click
         ' An empty grid sends no job to the printer.
         If DataGrid4.RowCount > 0 Then
             ''mandamos imprimir el grid acutal y con todas las columnas del impresor de la impresora Pos.
@@ -31,11 +31,11 @@ Partial Public Class Tickets_ventas_de_clientes
         End If
     End Sub
 
-    Private Sub DataGrid4_CellContentClick(sender As Object, e As DataGridViewCellEventArgs)
+    Private Sub DataGrid4_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles DataGrid4.CellContentClick
 
     End Sub
 
-    Private Sub Button9_Click(sender As Object, e As EventArgs)
+    Private Sub Button9_Click(sender As Object, e As EventArgs) Handles Button9.Click
         ''vamos a crear un input de texto para buscar por sesion
         Dim buscar_sesion As String = InputBox("Por favor introduzca el número de sesion a buscar.", "     Filtro de búsqueda.", "")
 
@@ -52,6 +52,12 @@ Partial Public Class Tickets_ventas_de_clientes
         End If
     End Sub
 
-    Private Sub Button2_Click(sender As Object, e As EventArgs)
+    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
+    End Sub
+
+    ' On opening, the grid lists every ticket and the totals are worked out.
+    Private Sub Tickets_ventas_de_clientes_Load(sender As Object, e As EventArgs) Handles Me.Load
+        Form1.showgridbus_list_tick_alba_cliente("")
+        sacar_totales()
     End Sub
 End Class

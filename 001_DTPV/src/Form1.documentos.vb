@@ -1,0 +1,274 @@
+Imports MySql.Data.MySqlClient
+
+''' <summary>
+''' Members of the main window for client orders, delivery notes, invoices, tickets and the
+''' invoice layout design, and the menu items that open those screens.
+''' </summary>
+Partial Class Form1
+    Public modo_rellenar_dat_fact As Boolean = False
+
+    Private Sub menu_parte4()
+        Dim items As New List(Of KeyValuePair(Of String, Form)) From {
+            New KeyValuePair(Of String, Form)("Pedidos de Clientes", Pedidos_De_clientes),
+            New KeyValuePair(Of String, Form)("Albaranes de Clientes", albaranes_De_clientes),
+            New KeyValuePair(Of String, Form)("Tickets / Ventas de Clientes", Tickets_ventas_de_clientes),
+            New KeyValuePair(Of String, Form)("Listado de Facturas", list_fact),
+            New KeyValuePair(Of String, Form)("Diseño de Factura", dise_tarj)}
+        For Each it In items
+            Dim f As Form = it.Value
+            Dim mi As New ToolStripMenuItem(it.Key)
+            AddHandler mi.Click, Sub() f.Show()
+            DocumentosMenu.DropDownItems.Add(mi)
+        Next
+    End Sub
+
+    ' ---------- helpers ----------
+    Private Function consulta_doc(ByVal sql As String, ParamArray pars() As Object) As DataTable
+        Dim t As New DataTable
+        Using c As New MySqlConnection(dbCon.ConnectionString)
+            c.Open()
+            Dim cmd As New MySqlCommand(sql, c)
+            For i As Integer = 0 To pars.Length - 1 Step 2
+                cmd.Parameters.AddWithValue(CStr(pars(i)), pars(i + 1))
+            Next
+            t.Load(cmd.ExecuteReader())
+        End Using
+        Return t
+    End Function
+
+    Private Sub llenar_combo_doc(ByVal combo As ComboBox, ByVal primero As String, ByVal sql As String, ByVal columnas() As String)
+        combo.Items.Clear()
+        combo.Items.Add(primero)
+        Try
+            For Each r As DataRow In consulta_doc(sql).Rows
+                Dim partes As New List(Of String)
+                For Each col In columnas
+                    partes.Add(If(IsNumeric(col), r(CInt(col)).ToString, r(col).ToString))
+                Next
+                combo.Items.Add(String.Join(" ", partes))
+            Next
+        Catch ex As Exception
+            insertar_notificacion(" Error " & ex.Message)
+        End Try
+        combo.SelectedIndex = 0
+    End Sub
+
+    Private Function siguiente_numero(ByVal tabla As String, ByVal columna As String) As String
+        Dim t = consulta_doc("SELECT IFNULL(MAX(CAST(" & columna & " AS UNSIGNED)),0)+1 FROM " & tabla)
+        Return t.Rows(0)(0).ToString
+    End Function
+
+    ' Fills a document's line grid and its totals (base, and with VAT from the line's VAT type).
+    Private Sub llenar_lineas_doc(ByVal destino As Form, ByVal tabla As String, ByVal col_cod As String, ByVal col_serie As String, ByVal cod As String, ByVal serie As Integer)
+        Dim t = consulta_doc("SELECT ID, referencia, descripcion_articulo, cantidad, precio_compra_unidad, descuento_linea, tipo_iva, total_linea, comentarios_Articulo FROM " & tabla &
+                             " WHERE " & col_cod & " = @cod AND " & col_serie & " = @serie ORDER BY ID", "@cod", cod, "@serie", CStr(serie))
+        Dim grid As DataGridView = CType(destino.Controls.Find("DataGrid4", True)(0), DataGridView)
+        grid.DataSource = t
+        Dim sin_iva, con_iva As Double
+        For Each r As DataRow In t.Rows
+            Dim importe As Double = Val(Replace(r("total_linea").ToString, ",", "."))
+            sin_iva += importe
+            con_iva += importe * (1 + iva_de_tipo(r("tipo_iva").ToString) / 100)
+        Next
+        destino.Controls.Find("total_sin", True)(0).Text = poner_ceros_importes(Math.Round(sin_iva, 2))
+        destino.Controls.Find("total_con", True)(0).Text = poner_ceros_importes(Math.Round(con_iva, 2))
+    End Sub
+
+    ' VAT percentage of a line's tipo_iva: the position in the line editors' VAT list.
+    Function iva_de_tipo(ByVal tipo As String) As Double
+        Dim lista() As String = {"21", "10", "4", "21", "22", "0", "5"}
+        Dim i As Integer = CInt(Val(tipo))
+        If i < 0 Or i >= lista.Length Then Return 0
+        Return CDbl(lista(i))
+    End Function
+
+    ' ---------- client orders ----------
+    Sub llenar_pedidos_de_clientes()
+        Pedidos_De_clientes.DataGrid4.DataSource = consulta_doc("SELECT serie_pedido AS Serie, numero_pedido AS Pedido, Fecha, cliente AS Cliente, Importe, Enviado, Albaran, Factura FROM pedidos_de_clientes ORDER BY ID")
+    End Sub
+
+    Function ultpedido_cliente() As String
+        Return siguiente_numero("pedidos_de_clientes", "numero_pedido")
+    End Function
+
+    Sub llenar_clientes_alta_pedido_de_cliente()
+        llenar_combo_doc(alta_pedido_De_clientes.cli, "Seleccione Cliente", "SELECT * FROM clientes ORDER BY ID", {"ID", "nombre", "apellidos"})
+    End Sub
+    Sub llenar_clientes_mod_pedido_de_clientes()
+        llenar_combo_doc(modificar_pedido_De_clientes.cli, "Seleccione Cliente", "SELECT * FROM clientes ORDER BY ID", {"ID", "nombre", "apellidos"})
+    End Sub
+    Sub llenar_clientes_alta_albaran_de_cliente()
+        llenar_combo_doc(alta_albaran_de_clientes.cli, "Seleccione Cliente", "SELECT * FROM clientes ORDER BY ID", {"ID", "nombre", "apellidos"})
+    End Sub
+    Sub llenar_formas_de_pago_Alta_pedido_cliente()
+        llenar_combo_doc(alta_pedido_De_clientes.F_PAGO, "Seleccione Forma de Pago", "SELECT * FROM formas_de_pago ORDER BY 1", {"0", "1"})
+    End Sub
+    Sub llenar_formas_de_pago_mod_pedido_cliente()
+        llenar_combo_doc(modificar_pedido_De_clientes.F_PAGO, "Seleccione Forma de Pago", "SELECT * FROM formas_de_pago ORDER BY 1", {"0", "1"})
+    End Sub
+    Sub llenar_formas_de_pago_Alta_albaran_cliente()
+        llenar_combo_doc(alta_albaran_de_clientes.F_PAGO, "Seleccione Forma de Pago", "SELECT * FROM formas_de_pago ORDER BY 1", {"0", "1"})
+    End Sub
+    Sub llenar_locales_Alta_pedido_cliente()
+        llenar_combo_doc(alta_pedido_De_clientes.loc, "Seleccione Local", "SELECT * FROM locales ORDER BY 1", {"0", "1"})
+    End Sub
+    Sub llenar_locales_mod_pedido_cliente()
+        llenar_combo_doc(modificar_pedido_De_clientes.loc, "Seleccione Local", "SELECT * FROM locales ORDER BY 1", {"0", "1"})
+    End Sub
+    Sub llenar_locales_Alta_albaran_cliente()
+        llenar_combo_doc(alta_albaran_de_clientes.loc, "Seleccione Local", "SELECT * FROM locales ORDER BY 1", {"0", "1"})
+    End Sub
+    Sub llenar_divisAS_alta_pedido_cliente()
+        llenar_combo_doc(alta_pedido_De_clientes.div, "Seleccione Divisa", "SELECT * FROM divisas ORDER BY 1", {"0", "1"})
+    End Sub
+    Sub llenar_divisAS_mod_pedido_cliente()
+        llenar_combo_doc(modificar_pedido_De_clientes.div, "Seleccione Divisa", "SELECT * FROM divisas ORDER BY 1", {"0", "1"})
+    End Sub
+    Sub llenar_divisAS_alta_albaran_cliente()
+        llenar_combo_doc(alta_albaran_de_clientes.div, "Seleccione Divisa", "SELECT * FROM divisas ORDER BY 1", {"0", "1"})
+    End Sub
+
+    Sub llenar_lineas_pedido_de_clientes(ByVal cod As String, ByVal serie As Integer)
+        llenar_lineas_doc(alta_pedido_De_clientes, "lineas_pedidos_de_clientes", "codigo_pedido", "serie_pedido", cod, serie)
+    End Sub
+    Sub llenar_lineas_mod_pedido_de_Clientes(ByVal cod As String, ByVal serie As Integer)
+        llenar_lineas_doc(modificar_pedido_De_clientes, "lineas_pedidos_de_clientes", "codigo_pedido", "serie_pedido", cod, serie)
+    End Sub
+
+    ' ---------- delivery notes ----------
+    Sub llenar_albaranes_de_clientes()
+        albaranes_De_clientes.DataGrid4.DataSource = consulta_doc("SELECT serie_albaran AS Serie, numero_albaran AS Albaran, pedido AS Pedido, Fecha, cliente AS Cliente, Importe, Enviado, Factura FROM albaranes_de_clientes ORDER BY ID")
+    End Sub
+
+    Function ult_albaran_cliente() As String
+        Return siguiente_numero("albaranes_de_clientes", "numero_albaran")
+    End Function
+
+    Sub llenar_lineas_albaran_de_clientes(ByVal cod As String, ByVal serie As Integer)
+        llenar_lineas_doc(alta_albaran_de_clientes, "lineas_albaranes_de_clientes", "codigo_albaran", "serie_albaran", cod, serie)
+    End Sub
+    Sub llenar_lineas_mod_albaran_de_Clientes(ByVal cod As String, ByVal serie As Integer)
+        llenar_lineas_doc(modificar_albaran_de_clientes, "lineas_albaranes_de_clientes", "codigo_albaran", "serie_albaran", cod, serie)
+    End Sub
+
+    ' ---------- invoices ----------
+    Function ult_factura_cliente() As String
+        Return siguiente_numero("facturas_de_clientes", "numero_factura")
+    End Function
+
+    Sub cerrar_Factura(ByVal n_factura As String)
+        consulta_doc("UPDATE facturas SET estado = 'Cerrada' WHERE n_factura = @n AND estado = 'Abierta'", "@n", n_factura)
+    End Sub
+
+    Sub Modificar_Factura(ByVal n_factura As String)
+        consulta_doc("UPDATE facturas SET n_cliente = @c, cliente = @nombre WHERE n_factura = @n AND estado = 'Abierta'",
+                     "@c", alta_facturas_A_clientes_tpv.ID_CLI.Text, "@nombre", Trim(alta_facturas_A_clientes_tpv.N_CLI.Text & " " & alta_facturas_A_clientes_tpv.APE_CLI.Text), "@n", n_factura)
+    End Sub
+
+    Sub Modificar_Factura_nuevo(ByVal n_factura As String)
+        Modificar_Factura(n_factura)
+    End Sub
+
+    Sub llenartpv_listfact(ByVal local As Integer)
+        llenar_combo_doc(list_fact.usuarioslistados, "Todas las TPV", "SELECT * FROM tpv WHERE local = " & local & " ORDER BY 1", {"0"})
+    End Sub
+
+    Sub showgridfact(ByVal local As Integer, ByVal tpv As Integer, ByVal cliente As String, ByVal anuladas As CheckState)
+        Dim sql As String = "SELECT ID, n_factura AS Factura, serie AS Serie, fecha AS Fecha, hora AS Hora, cliente AS Cliente, base_imponible AS Base, importe_iva AS IVA, importe AS Importe, estado AS Estado, ticket AS Ticket FROM facturas WHERE fecha BETWEEN @f1 AND @f2"
+        If local <> 0 Then sql &= " AND local = '" & local & "'"
+        If tpv <> 0 Then sql &= " AND tpv = '" & tpv & "'"
+        If list_fact.vendedor.SelectedIndex > 0 Then sql &= " AND cliente = @cli"
+        If anuladas = CheckState.Unchecked Then sql &= " AND estado <> 'Anulada'"
+        list_fact.DataGrid4.DataSource = consulta_doc(sql & " ORDER BY ID", "@f1", Format(CDate(list_fact.fechalistados1.Text), "yyyy/MM/dd"), "@f2", Format(CDate(list_fact.fechalistados2.Text), "yyyy/MM/dd"), "@cli", cliente)
+    End Sub
+
+    ' ---------- tickets ----------
+    Private Const sql_tickets As String = "SELECT ID, N_ticket AS Ticket, fecha AS Fecha, hora AS Hora, local AS Local, tpv AS TPV, sesion AS Sesion, nombre_cliente AS Cliente, f_pago AS Forma_Pago, importe_total AS Importe, tipo AS Tipo FROM tickets"
+
+    Sub showgrid4(ByVal local As Integer, ByVal tpv As Integer, ByVal vendedor As Integer, ByVal cliente As String, ByVal anulados As Boolean)
+        Dim f = Filtro_busqueda_ALBARANES_TICKETS_de_clientes
+        Dim sql As String = sql_tickets & " WHERE fecha BETWEEN @f1 AND @f2"
+        If local <> 0 Then sql &= " AND local = @local"
+        If tpv <> 0 Then sql &= " AND tpv = @tpv"
+        If vendedor <> 0 Then sql &= " AND vendedor = @vendedor"
+        If cliente <> "0" Then sql &= " AND cliente = @cliente"
+        If Not anulados Then sql &= " AND anulado <> '1'"
+        Tickets_ventas_de_clientes.DataGrid4.DataSource = consulta_doc(sql & " ORDER BY ID", "@f1", f.fechalistados1.Text, "@f2", f.fechalistados2.Text,
+            "@local", CStr(local), "@tpv", CStr(tpv), "@vendedor", CStr(vendedor), "@cliente", cliente)
+    End Sub
+
+    Sub showgridbus_list_tick_alba_cliente(ByVal texto As String)
+        Tickets_ventas_de_clientes.DataGrid4.DataSource = consulta_doc(sql_tickets & " WHERE nombre_cliente LIKE @t ORDER BY ID", "@t", "%" & texto & "%")
+    End Sub
+
+    Sub showgrid4_tick_sesi(ByVal sesion As String)
+        Tickets_ventas_de_clientes.DataGrid4.DataSource = consulta_doc(sql_tickets & " WHERE sesion = @s ORDER BY ID", "@s", sesion)
+    End Sub
+
+    Sub llenartodos_clientes()
+        llenar_combo_doc(Filtro_busqueda_ALBARANES_TICKETS_de_clientes.cliente, "Todos los Clientes", "SELECT * FROM clientes ORDER BY ID", {"ID", "nombre", "apellidos"})
+    End Sub
+
+    Sub llenartpv_list(ByVal local As Integer)
+        llenar_combo_doc(Filtro_busqueda_ALBARANES_TICKETS_de_clientes.usuarioslistados, "Todas las TPV", "SELECT * FROM tpv WHERE local = " & local & " ORDER BY 1", {"0"})
+    End Sub
+
+    Sub llenartpv_mod()
+        llenar_combo_doc(Modtick.tpv, "0", "SELECT * FROM tpv ORDER BY 1", {"0"})
+    End Sub
+
+    ' ---------- invoice layout design ----------
+    Private ReadOnly campos_diseno() As String = {"empre", "cif_empre", "tele_empre", "direcc_empre", "nom_cli", "cif_cli", "TELE_cli", "direcc_CLI", "fecha", "n_fact", "loc", "mesa", "n_comen"}
+    Private ReadOnly ajustes_diseno() As String = {"empre", "cif_empre", "telefono_empre", "direcc_empre", "nom_cli", "cif_clie", "telefono_cli", "direcc_cli", "fecha_hora", "n_fact", "loc", "mesa", "n_comen"}
+
+    Sub llenardiseños()
+        dise_tarj.disenos.Items.Clear()
+        dise_tarj.disenos.Items.Add("Ninguno")
+        For Each r As DataRow In consulta_doc("SELECT ID, NOMBRE FROM d_tar ORDER BY ID").Rows
+            dise_tarj.disenos.Items.Add(r("NOMBRE").ToString)
+        Next
+    End Sub
+
+    ' The layout's values come from My.Settings (where dise_tarj keeps them while designing).
+    Private Function valores_diseno() As List(Of Object)
+        Dim v As New List(Of Object)
+        For i As Integer = 0 To campos_diseno.Length - 1
+            Dim a = ajustes_diseno(i)
+            Dim px As String = If(a = "nom_cli", "nombre_cli", a)
+            v.Add(My.Settings("visi_" & a).ToString)
+            v.Add(My.Settings("t_fuen_" & a).ToString)
+            v.Add(My.Settings("tama_fuen_" & a).ToString)
+            v.Add(My.Settings(px & "_x"))
+            v.Add(My.Settings(If(a = "nom_cli", "Nombre_cli", a) & "_y"))
+        Next
+        Return v
+    End Function
+
+    Private Function columnas_diseno() As List(Of String)
+        Dim c As New List(Of String)
+        For Each e In campos_diseno
+            c.AddRange({"VISI_" & e, "T_FUEN_" & e, "TAMA_FUEN_" & e, e & "_X", e & "_Y"})
+        Next
+        Return c
+    End Function
+
+    Sub nuevODISENO()
+        Dim cols = columnas_diseno()
+        Dim vals = valores_diseno()
+        Dim pars As New List(Of Object) From {"@NOMBRE", dise_tarj.N_N_DISE.Text}
+        For i As Integer = 0 To cols.Count - 1
+            pars.Add("@p" & i) : pars.Add(vals(i))
+        Next
+        consulta_doc("INSERT INTO d_tar (NOMBRE," & String.Join(",", cols) & ") VALUES (@NOMBRE," & String.Join(",", Enumerable.Range(0, cols.Count).Select(Function(i) "@p" & i)) & ")", pars.ToArray)
+    End Sub
+
+    Sub guardardiseno(ByVal id As String)
+        Dim cols = columnas_diseno()
+        Dim vals = valores_diseno()
+        Dim pars As New List(Of Object) From {"@id", id}
+        For i As Integer = 0 To cols.Count - 1
+            pars.Add("@p" & i) : pars.Add(vals(i))
+        Next
+        consulta_doc("UPDATE d_tar SET " & String.Join(",", Enumerable.Range(0, cols.Count).Select(Function(i) cols(i) & "=@p" & i)) & " WHERE ID = @id", pars.ToArray)
+    End Sub
+End Class

@@ -1,0 +1,96 @@
+﻿Imports MySql.Data.MySqlClient
+''' <summary>
+''' Header of a client document (pedidos_de_clientes) with its lines (lineas_pedidos_de_clientes). The list screen fills the
+''' combos, the number and the dates before ShowDialog.
+''' </summary>
+Public Class alta_pedido_De_clientes
+
+    ' The code of a combo entry is the text before its first space ("3 Ana Ruiz" gives "3").
+    Private Function codigo_de(ByVal texto As String) As String
+        Dim p As Integer = InStr(texto, " ")
+        If p = 0 Then Return texto
+        Return Mid(texto, 1, p - 1)
+    End Function
+
+    Private Sub fechalistados_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles fechalistados1.KeyPress, fechalistados2.KeyPress, total_sin.KeyPress, total_con.KeyPress
+        e.KeyChar = ChrW(0)
+    End Sub
+
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        'nueva linea
+        linea_de_pedido_de_clientes.n_pedido.Text = cod_pedido.Text
+        linea_de_pedido_de_clientes.ShowDialog()
+        Form1.llenar_lineas_pedido_de_clientes(cod_pedido.Text, serie.SelectedIndex)
+    End Sub
+
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+        'modificar la linea seleccionada
+        If DataGrid4.CurrentRow Is Nothing Then
+            MsgBox("Seleccione la Linea a Modificar")
+            Exit Sub
+        End If
+        modificar_linea_de_pedido_de_Cliente.id_linea.Text = DataGrid4.CurrentRow.Cells(0).Value.ToString
+        modificar_linea_de_pedido_de_Cliente.n_pedido.Text = cod_pedido.Text
+        modificar_linea_de_pedido_de_Cliente.Timer1.Enabled = True
+        modificar_linea_de_pedido_de_Cliente.ShowDialog()
+        Form1.llenar_lineas_pedido_de_clientes(cod_pedido.Text, serie.SelectedIndex)
+    End Sub
+
+    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
+        'eliminar la linea seleccionada
+        If DataGrid4.CurrentRow Is Nothing Then
+            MsgBox("Seleccione la Linea a Eliminar")
+            Exit Sub
+        End If
+        If Not Form1.dbCon Is Nothing Then Form1.dbCon.Close()
+        Form1.dbCon.Open()
+        Dim cmd As New MySqlCommand("DELETE FROM lineas_pedidos_de_clientes WHERE ID = @id", Form1.dbCon)
+        cmd.Parameters.AddWithValue("@id", DataGrid4.CurrentRow.Cells(0).Value)
+        cmd.ExecuteNonQuery()
+        Form1.dbCon.Close()
+        Form1.llenar_lineas_pedido_de_clientes(cod_pedido.Text, serie.SelectedIndex)
+    End Sub
+
+    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
+        'guardar la cabecera
+        If cli.SelectedIndex <= 0 Then
+            MsgBox("Por favor seleccione un Cliente.")
+            Exit Sub
+        End If
+        If DataGrid4.RowCount = 0 Then
+            MsgBox("Por favor introduzca al menos una Linea.")
+            Exit Sub
+        End If
+        Dim nombre As String = Mid(cli.Text, Len(codigo_de(cli.Text)) + 2)
+        If Not Form1.dbCon Is Nothing Then Form1.dbCon.Close()
+        Form1.dbCon.Open()
+        Dim cmd As New MySqlCommand("INSERT INTO pedidos_de_clientes (numero_pedido,serie_pedido,codigo_cliente,cliente,codigo_divisa,codigo_forma_de_pago,codigo_local,referencia_pedido,expedicion,observaciones,Ccondiciones,detalles_envio,portes,albara_valorado,Fecha,fecha_Envio,Importe) values(@numero_pedido,@serie_pedido,@codigo_cliente,@cliente,@codigo_divisa,@codigo_forma_de_pago,@codigo_local,@referencia_pedido,@expedicion,@observaciones,@ccondiciones,@detalles_envio,@portes,@albara_valorado,@fecha,@fecha_envio,@importe)", Form1.dbCon)
+        With cmd.Parameters
+            .AddWithValue("@numero_pedido", cod_pedido.Text)
+            .AddWithValue("@serie_pedido", CStr(serie.SelectedIndex))
+            .AddWithValue("@codigo_cliente", codigo_de(cli.Text))
+            .AddWithValue("@cliente", nombre)
+            .AddWithValue("@codigo_divisa", If(div.SelectedIndex > 0, codigo_de(div.Text), ""))
+            .AddWithValue("@codigo_forma_de_pago", If(F_PAGO.SelectedIndex > 0, codigo_de(F_PAGO.Text), ""))
+            .AddWithValue("@codigo_local", If(loc.SelectedIndex > 0, codigo_de(loc.Text), ""))
+            .AddWithValue("@referencia_pedido", referencia_del_pedido.Text)
+            .AddWithValue("@expedicion", expedicion.Text)
+            .AddWithValue("@observaciones", observaciones.Text)
+            .AddWithValue("@ccondiciones", condiciones.Text)
+            .AddWithValue("@detalles_envio", detalles_envio.Text)
+            .AddWithValue("@portes", portes.Text)
+            .AddWithValue("@albara_valorado", albaran_valorado.Text)
+            .AddWithValue("@fecha", fechalistados1.Text)
+            .AddWithValue("@fecha_envio", fechalistados2.Text)
+            .AddWithValue("@importe", total_con.Text)
+        End With
+        cmd.ExecuteNonQuery()
+        Form1.dbCon.Close()
+        Form1.llenar_pedidos_de_clientes()
+        Me.Hide()
+    End Sub
+
+    Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
+        Me.Hide()
+    End Sub
+End Class
