@@ -1,0 +1,137 @@
+Imports D_TPV
+
+''' <summary>
+''' Part 4: client orders, delivery notes, invoices (list and layout design) and tickets.
+''' </summary>
+Public Class DocumentosTests
+
+    Private Sub Ejecutar(bd As String, sql As String)
+        Using con As New MySql.Data.MySqlClient.MySqlConnection(Cadena(bd))
+            con.Open()
+            Call New MySql.Data.MySqlClient.MySqlCommand(sql, con).ExecuteNonQuery()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Alta_de_pedido_guarda_cabecera_con_total_con_iva_y_descuento()
+        Dim bd = NuevaBD("pedido")
+        Ejecutar(bd, "INSERT INTO clientes (nombre, apellidos) VALUES ('Ana', 'Ruiz'), ('Luis', 'Gil')")
+        ' Two lines of order 1 series 0: 2 x 10,00 with 10% discount at VAT type 1 (10%),
+        ' and 1 x 5,00 at VAT type 0 (21%).
+        Ejecutar(bd, "INSERT INTO lineas_pedidos_de_clientes (codigo_pedido, serie_pedido, referencia, descripcion_articulo, tipo_iva, cantidad, precio_compra_unidad, descuento_linea, total_linea) VALUES " &
+                     "('1','0','R1','Tornillo','1','2,00','10,00','10,00','18,00'), ('1','0','R2','Tuerca','0','1,00','5,00','0,00','5,00')")
+        Dim f1 = Forms.Form1
+        Dim a = Forms.alta_pedido_De_clientes
+        f1.llenar_clientes_alta_pedido_de_cliente()
+        a.fechalistados1.Text = "2024-05-02" : a.fechalistados2.Text = "2024-05-03"
+        a.cod_pedido.Text = f1.ultpedido_cliente()
+        Assert.Equal("1", a.cod_pedido.Text)
+        f1.llenar_lineas_pedido_de_clientes(a.cod_pedido.Text, a.serie.SelectedIndex)
+        Assert.Equal(2, a.DataGrid4.RowCount)
+        Assert.Equal(23.0, CDbl(Replace(a.total_sin.Text, ",", ".")), 2)
+        Assert.Equal(25.85, CDbl(Replace(a.total_con.Text, ",", ".")), 2)
+        a.cli.SelectedIndex = 2
+        a.referencia_del_pedido.Text = "REF-7"
+        a.Show()
+        a.Button4.PerformClick()
+        Dim t = Consulta(bd, "SELECT numero_pedido, serie_pedido, codigo_cliente, cliente, referencia_pedido, Importe, Enviado FROM pedidos_de_clientes")
+        Assert.Equal(1, t.Rows.Count)
+        Assert.Equal("2", t.Rows(0)("codigo_cliente"))
+        Assert.Equal("Luis Gil", t.Rows(0)("cliente"))
+        Assert.Equal("REF-7", t.Rows(0)("referencia_pedido"))
+        Assert.Equal(a.total_con.Text, t.Rows(0)("Importe"))
+        Assert.Equal("2", f1.ultpedido_cliente())
+        ' The order list shows it, series first and number second, as Pedidos_De_clientes reads.
+        Assert.Equal(1, Forms.Pedidos_De_clientes.DataGrid4.RowCount)
+        Assert.Equal("1", Forms.Pedidos_De_clientes.DataGrid4.Rows(0).Cells(1).Value.ToString)
+    End Sub
+
+    <Fact>
+    Public Sub Modificar_pedido_carga_la_cabecera_y_guarda_los_cambios()
+        Dim bd = NuevaBD("modped")
+        Ejecutar(bd, "INSERT INTO clientes (nombre, apellidos) VALUES ('Ana', 'Ruiz'), ('Luis', 'Gil')")
+        Ejecutar(bd, "INSERT INTO pedidos_de_clientes (numero_pedido, serie_pedido, codigo_cliente, cliente, referencia_pedido, Fecha, fecha_Envio) VALUES ('4','1','1','Ana Ruiz','X','2024-01-10','2024-01-12')")
+        Ejecutar(bd, "INSERT INTO lineas_pedidos_de_clientes (codigo_pedido, serie_pedido, tipo_iva, total_linea) VALUES ('4','1','0','100,00')")
+        Dim m = Forms.modificar_pedido_De_clientes
+        m.cod_pedido.Text = "4" : m.serie.SelectedIndex = 1
+        Forms.Form1.llenar_clientes_mod_pedido_de_clientes()
+        Forms.Form1.llenar_lineas_mod_pedido_de_Clientes("4", 1)
+        m.Show()
+        m.Timer1.Enabled = True
+        Dim fin = Now.AddSeconds(5)
+        While m.Timer1.Enabled AndAlso Now < fin
+            Application.DoEvents()
+        End While
+        Assert.Equal("2024-01-10", m.fechalistados1.Text)
+        Assert.Equal(1, m.cli.SelectedIndex)
+        m.cli.SelectedIndex = 2
+        m.Button4.PerformClick()
+        Dim t = Consulta(bd, "SELECT cliente, Importe FROM pedidos_de_clientes WHERE numero_pedido='4' AND serie_pedido='1'")
+        Assert.Equal("Luis Gil", t.Rows(0)("cliente"))
+        Assert.Equal("121,00", t.Rows(0)("Importe").ToString.Replace(".", ","))
+    End Sub
+
+    <Fact>
+    Public Sub Tickets_de_clientes_se_listan_filtran_y_se_editan()
+        Dim bd = NuevaBD("tickets")
+        Ejecutar(bd, "INSERT INTO clientes (nombre, apellidos) VALUES ('Ana', 'Ruiz'), ('Luis', 'Gil')")
+        Ejecutar(bd, "INSERT INTO tickets (nombre_cliente, N_ticket, local, tpv, sesion, vendedor, cliente, f_pago, fecha, hora, importe_total, tipo) VALUES " &
+                     "('Ana Ruiz','101','0','0','7','0','1','Metalico','2024-03-01','10:00:00','12,50','N'), ('Luis Gil','102','0','0','8','0','2','Tarjeta','2024-03-01','11:00:00','30,00','N')")
+        Ejecutar(bd, "INSERT INTO l_tickets (n_ticket, cod_art, desc_art, num_art, Precio_CIVA, total_importe) VALUES ('102','5','Pan','2','15,00','30,00')")
+        Dim t = Forms.Tickets_ventas_de_clientes
+        t.Show()
+        Assert.Equal(2, t.DataGrid4.RowCount)
+        Forms.Form1.showgridbus_list_tick_alba_cliente("Gil")
+        Assert.Equal(1, t.DataGrid4.RowCount)
+        Forms.Form1.showgrid4_tick_sesi("7")
+        Assert.Equal("101", t.DataGrid4.Rows(0).Cells(1).Value.ToString)
+        ' Edit ticket 102 through Modtick as the grid does.
+        Dim m = Forms.Modtick
+        m.llenarlocales() : m.llenar_cliente() : m.llenar_vendedores()
+        Forms.Form1.llenartpv_mod()
+        m.nticket.Text = "102" : m.fecha.Text = "2024-03-01" : m.hora.Text = "11:00:00"
+        m.cliente.SelectedIndex = 1 : m.imp_tot.Text = "28,00" : m.fpago.Text = "Metalico"
+        m.llenar_ltickect()
+        Assert.Equal(1, m.DataGrid1.RowCount)
+        m.Show()
+        m.Button1.PerformClick()
+        Dim r = Consulta(bd, "SELECT cliente, nombre_cliente, importe_total, f_pago FROM tickets WHERE N_ticket='102'")
+        Assert.Equal("1", r.Rows(0)("cliente"))
+        Assert.Equal("Ana Ruiz", r.Rows(0)("nombre_cliente"))
+        Assert.Equal("28,00", r.Rows(0)("importe_total"))
+    End Sub
+
+    <Fact>
+    Public Sub Diseno_de_factura_se_crea_lista_y_guarda()
+        Dim bd = NuevaBD("diseno")
+        Dim d = Forms.dise_tarj
+        D_TPV.My.Settings.n_fact_x = "120"
+        d.N_N_DISE.Text = "Factura A4"
+        Forms.Form1.nuevODISENO()
+        Forms.Form1.llenardiseños()
+        Assert.Equal(2, d.disenos.Items.Count)
+        Assert.Equal("Factura A4", d.disenos.Items(1))
+        Assert.Equal(120, CInt(Valor(bd, "SELECT n_fact_X FROM d_tar WHERE NOMBRE='Factura A4'")))
+        D_TPV.My.Settings.n_fact_x = "300"
+        Forms.Form1.guardardiseno(CStr(Valor(bd, "SELECT ID FROM d_tar")))
+        Assert.Equal(300, CInt(Valor(bd, "SELECT n_fact_X FROM d_tar")))
+    End Sub
+
+    <Fact>
+    Public Sub Listado_de_facturas_filtra_por_fecha_y_anuladas()
+        Dim bd = NuevaBD("listfact")
+        Ejecutar(bd, "INSERT INTO facturas (estado, ticket, local, tpv, cliente, fecha, base_imponible, importe_iva, importe, serie, n_factura) VALUES " &
+                     "('Cerrada','1','1','1','Ana Ruiz','2024/02/01',10,2.1,12.1,'A','1'), ('Anulada','2','1','1','Ana Ruiz','2024/02/02',20,4.2,24.2,'A','2'), ('Abierta','3','1','1','Luis Gil','2024/04/01',5,1.05,6.05,'A','3')")
+        Dim l = Forms.list_fact
+        l.Show()
+        l.fechalistados1.Text = "2024-02-01" : l.fechalistados2.Text = "2024-02-28"
+        l.ComboBox1.Items.Clear() : l.ComboBox1.Items.Add("Todos") : l.ComboBox1.SelectedIndex = 0
+        l.CheckBox1.Checked = False
+        l.Button1.PerformClick()
+        Assert.Equal(1, l.DataGrid4.RowCount)
+        l.CheckBox1.Checked = True
+        l.Button1.PerformClick()
+        Assert.Equal(2, l.DataGrid4.RowCount)
+        Assert.Equal("2", l.totfac.Text)
+    End Sub
+End Class
