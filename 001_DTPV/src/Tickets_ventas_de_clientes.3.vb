@@ -1,4 +1,4 @@
-﻿Partial Public Class Tickets_ventas_de_clientes
+Partial Public Class Tickets_ventas_de_clientes
     Inherits System.Windows.Forms.Form
 
     Private Sub ImprimirEnImpresoraDeFacturasToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ImprimirEnImpresoraDeFacturasToolStripMenuItem.Click

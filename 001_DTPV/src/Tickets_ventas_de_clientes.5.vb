@@ -1,4 +1,4 @@
-﻿Imports System
+Imports System
 
 Imports System.Drawing.Font
 Imports System.Drawing.Printing
