@@ -308,7 +308,7 @@ Partial Public Class tpv
                             ' The subtotal adds each line amount after rounding it to two
                             ' decimals. The text is converted to a number under the current
                             ' culture.
-                            sum = sum + Math.Round(imp, 2)
+                            sum = sum + Math.Round(CDbl(imp), 2)
                             Dim est As Integer
 
                             Dim val As String
@@ -469,7 +469,7 @@ Partial Public Class tpv
                             pivote_i = 445
                             Dim imp As String
                             imp = lector_linea("total_importe")
-                            sum = sum + Math.Round(imp, 2)
+                            sum = sum + Math.Round(CDbl(imp), 2)
                             Dim con As Integer
 
                             Dim val As String

@@ -538,7 +538,7 @@ Partial Public Class tpv
                         ' and printed.
                         prec_t = reader4("importe")
                         'comprobamos si preci_t tine coma
-                        total_t_impot += Math.Round(prec_t, 2)
+                        total_t_impot += Math.Round(CDbl(prec_t), 2)
 
                         '////////////////////////////////////////////////////////////////////////////////////////////
                         Dim IntPos As Integer = 0
@@ -694,7 +694,7 @@ Partial Public Class tpv
                         Dim prec_t2 As String
                         prec_t2 = reader4("total_importe")
                         'comprobamos si preci_t tine coma
-                        total_t_impot += Math.Round(prec_t2, 2)
+                        total_t_impot += Math.Round(CDbl(prec_t2), 2)
 
                         '////////////////////////////////////////////////////////////////////////////////////////////
                         Dim IntPos As Integer = 0

@@ -402,7 +402,7 @@ Partial Public Class tpv
                             toti = rs_lin("importe")
                             ' Each line amount is rounded to two decimals before it is added. The
                             ' group subtotal is therefore the sum of the rounded amounts.
-                            subtot = subtot + Math.Round(toti, 2)
+                            subtot = subtot + Math.Round(CDbl(toti), 2)
 
                             Dim i As Integer = 0
                             Dim unidad As String = ""
@@ -538,7 +538,7 @@ Partial Public Class tpv
                             Dim posx_impu As Integer = 660
                             Dim totiu As String
                             totiu = rs_lin("total_importe")
-                            subtot = subtot + Math.Round(totiu, 2)
+                            subtot = subtot + Math.Round(CDbl(totiu), 2)
 
                             Dim iu As Integer = 0
                             Dim unidadt As String = ""

@@ -346,7 +346,7 @@ Partial Public Class tpv
             Form1.dbCon2.Open()
             ' The new amount is rounded to 2 decimals and stored as text.
             imp_act = Math.Round(CDbl(imp_temp) + CDbl(imp_art), 2)
-            Dim cant_comas As Integer
+            Dim cant_comas, x As Integer
             Dim pos, elem As String
             cantidad_ = Len(imp_act)
             Dim ultim_coma As Boolean

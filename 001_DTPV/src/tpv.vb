@@ -128,6 +128,11 @@ Partial Public Class tpv
     ''' so a result is usable only after checking it against -1.
     ''' </summary>
     Private SA As SECURITY_ATTRIBUTES
+    Structure SECURITY_ATTRIBUTES
+        Dim nLength As Integer
+        Dim lpSecurityDescriptor As Integer
+        Dim bInheritHandle As Integer
+    End Structure
     ''' <summary>
     ''' Win32 access right for writing, given as dwDesiredAccess to CreateFile.
     ''' </summary>

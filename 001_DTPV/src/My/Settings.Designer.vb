@@ -3248,6 +3248,30 @@ Namespace My
         
         <Global.System.Configuration.UserScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("127.0.0.1")>  _
+        Public Property ip_cash_cube() As String
+            Get
+                Return CType(Me("ip_cash_cube"),String)
+            End Get
+            Set
+                Me("ip_cash_cube") = value
+            End Set
+        End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("5800")>  _
+        Public Property puerto_cash_cube() As String
+            Get
+                Return CType(Me("puerto_cash_cube"),String)
+            End Get
+            Set
+                Me("puerto_cash_cube") = value
+            End Set
+        End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.Configuration.DefaultSettingValueAttribute("")>  _
         Public Property visi_c_b_ns() As String
             Get

@@ -1,0 +1,25 @@
+Imports MySql.Data.MySqlClient
+''' <summary>
+''' Busqueda de articulos por descripcion o referencia; el elegido se vende en la pantalla de venta.
+''' </summary>
+Public Class BUSC_ART
+
+    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+        Dim t As New DataTable
+        Using con As New MySqlConnection(Form1.dbCon.ConnectionString), cmd As New MySqlCommand("SELECT id, referencia, descripcion FROM articulos WHERE descripcion LIKE @b OR referencia LIKE @b ORDER BY descripcion", con)
+            cmd.Parameters.AddWithValue("@b", "%" & TextBox1.Text & "%")
+            Call New MySqlDataAdapter(cmd).Fill(t)
+        End Using
+        DataGrid1.DataSource = t
+    End Sub
+
+    Private Sub DataGrid1_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles DataGrid1.CellDoubleClick
+        If e.RowIndex < 0 Then Exit Sub
+        Hide()
+        tpv.cargar_Datos_art(DataGrid1.Rows(e.RowIndex).Cells(0).Value.ToString, "tpv")
+    End Sub
+
+    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
+        Hide()
+    End Sub
+End Class

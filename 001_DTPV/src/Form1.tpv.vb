@@ -1,0 +1,268 @@
+Imports MySql.Data.MySqlClient
+Imports System.IO.Ports
+
+' Miembros de Form1 que usa la pantalla de venta (parte 7): sesiones, numeros de ticket, vale y
+' factura, visor de cliente, anotaciones y aperturas de cajon, tags y el menu de la parte.
+Partial Class Form1
+    Public CERRANDO_TICKET As Boolean
+    Public MODO_TPV As Boolean
+    Public n_d_sesion As String = "0"
+    Public reim_a_mano As Boolean
+    Public totventas_a_mano As String = "0"
+    Public fecha_de_arqueo_reimprimido As String = ""
+    Private _dise_per As New TextBox
+
+    Public ReadOnly Property dise_per As TextBox
+        Get
+            _dise_per.Text = My.Settings.dise_per
+            Return _dise_per
+        End Get
+    End Property
+
+    Friend ReadOnly Property LECT_COD_BARRAS As LECT_COD_BARRAS
+        Get
+            Return My.Forms.LECT_COD_BARRAS
+        End Get
+    End Property
+
+    Private Sub menu_parte7()
+        Dim items As New List(Of ToolStripMenuItem) From {
+            New ToolStripMenuItem("Pantalla de venta", Nothing, Sub() tpv.Show()),
+            New ToolStripMenuItem("Prueba de TPV", Nothing, Sub() prueba_tpv.Show()),
+            New ToolStripMenuItem("Anotaciones de caja", Nothing, Sub() list_anot_caja.Show()),
+            New ToolStripMenuItem("Aperturas de cajón", Nothing, Sub() aperturas_cajon.Show()),
+            New ToolStripMenuItem("Reimprimir arqueo", Nothing, Sub() seleccion_impresion_Arqueos.Show())}
+        TPVMenu.DropDownItems.AddRange(items.ToArray())
+    End Sub
+
+    Private Function valor_sql(ByVal sql As String, ParamArray pars() As Object) As Object
+        Using con As New MySqlConnection(dbCon.ConnectionString), cmd As New MySqlCommand(sql, con)
+            For i As Integer = 0 To pars.Length - 1 Step 2
+                cmd.Parameters.AddWithValue(pars(i), pars(i + 1))
+            Next
+            con.Open()
+            Dim r = cmd.ExecuteScalar()
+            Return If(r Is DBNull.Value, Nothing, r)
+        End Using
+    End Function
+
+    Private Function tabla_sql(ByVal sql As String, ParamArray pars() As Object) As DataTable
+        Dim t As New DataTable
+        Using con As New MySqlConnection(dbCon.ConnectionString), cmd As New MySqlCommand(sql, con)
+            For i As Integer = 0 To pars.Length - 1 Step 2
+                cmd.Parameters.AddWithValue(pars(i), pars(i + 1))
+            Next
+            Call New MySqlDataAdapter(cmd).Fill(t)
+        End Using
+        Return t
+    End Function
+
+#Region "sesiones"
+    ''' <summary>
+    ''' True when this tpv of this local has an open session; its number is left in n_d_sesion.
+    ''' </summary>
+    Function tiene_sesion_Abierta(ByVal tpv As String) As Boolean
+        Dim r = valor_sql("SELECT id FROM sesiones WHERE local = @l AND tpv = @t AND abierta = '1' ORDER BY id DESC LIMIT 1", "@l", Nlocal.Text, "@t", tpv)
+        If r Is Nothing Then Return False
+        n_d_sesion = r.ToString
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' Opens a new session for the tpv and asks for its opening note (the cash in the drawer).
+    ''' </summary>
+    Sub abrir_sesion(ByVal tpv As String)
+        valor_sql("INSERT INTO sesiones (local, tpv, fecha_apertura, hora_apertura, vendedor, abierta) VALUES (@l, @t, @f, @h, @v, '1')",
+                  "@l", Nlocal.Text, "@t", tpv, "@f", Format(Now, "yyyy/MM/dd"), "@h", Format(Now, "HH:mm:ss"), "@v", ID_Usuario)
+        tiene_sesion_Abierta(tpv)
+        anot_ini.TextBox1.Text = "0"
+        If My.Settings.no_mos_anot_ini <> "1" Then anot_ini.ShowDialog()
+    End Sub
+
+    ''' <summary>
+    ''' Closes a session (after its cash count).
+    ''' </summary>
+    Sub cerrar_sesion(ByVal sesion As String)
+        valor_sql("UPDATE sesiones SET abierta = '0', fecha_cierre = @f, hora_cierre = @h WHERE id = @id",
+                  "@f", Format(Now, "yyyy/MM/dd"), "@h", Format(Now, "HH:mm:ss"), "@id", sesion)
+    End Sub
+#End Region
+
+#Region "numeros"
+    Function ultticket() As String
+        Dim a = valor_sql("SELECT GREATEST(IFNULL((SELECT MAX(N_ticket + 0) FROM tickets), 0), IFNULL((SELECT MAX(ticket + 0) FROM tickets_apar), 0))")
+        Return CStr(CLng(If(a, 0)) + 1)
+    End Function
+
+    Function ultvale() As String
+        Return CStr(CLng(If(valor_sql("SELECT MAX(n_vale + 0) FROM vales"), 0)) + 1)
+    End Function
+
+    Function ultfact() As String
+        Return CStr(CLng(If(valor_sql("SELECT MAX(n_factura + 0) FROM Facturas"), 0)) + 1)
+    End Function
+
+    ''' <summary>
+    ''' -1 (True) when the ticket already has an invoice, 0 when not.
+    ''' </summary>
+    Function ex_Fact(ByVal ticket As String) As Integer
+        Return If(CLng(valor_sql("SELECT COUNT(*) FROM Facturas WHERE ticket = @t", "@t", ticket)) > 0, -1, 0)
+    End Function
+
+    Function ex_Fact_cerrada(ByVal ticket As String) As Integer
+        Return If(CLng(valor_sql("SELECT COUNT(*) FROM Facturas WHERE ticket = @t AND estado = 'Cerrada'", "@t", ticket)) > 0, -1, 0)
+    End Function
+
+    Function sacar_numero_Factura(ByVal ticket As String) As String
+        Return CStr(If(valor_sql("SELECT n_factura FROM Facturas WHERE ticket = @t ORDER BY id DESC LIMIT 1", "@t", ticket), ""))
+    End Function
+
+    Sub recuperar_numero_Factura_nuevo(ByVal ticket As String)
+        alta_facturas_A_clientes_tpv.n_fact.Text = sacar_numero_Factura(ticket)
+    End Sub
+
+    Sub anular_Factura(ByVal n_fact As String)
+        valor_sql("UPDATE Facturas SET estado = 'Anulada' WHERE n_factura = @n", "@n", n_fact)
+    End Sub
+
+    Sub Modificar_F_pago_Factura(ByVal n_fact As String, ByVal f_pago As String)
+        valor_sql("UPDATE Facturas SET f_pago = @f WHERE n_factura = @n", "@f", f_pago, "@n", n_fact)
+    End Sub
+
+    Function ex_excep(ByVal fecha As String, ByVal tpv As String) As Integer
+        Return CInt(valor_sql("SELECT COUNT(*) FROM excepciones WHERE fecha = @f AND tpv = @t", "@f", fecha, "@t", tpv))
+    End Function
+#End Region
+
+#Region "ventas"
+    Sub SACAR_vENTAS_MES()
+        estado.Text = "Ventas del mes: " & poner_ceros_importes(CStr(If(valor_sql("SELECT SUM(importe_total) FROM tickets WHERE anulado <> '1' AND fecha LIKE @m", "@m", Format(Now, "yyyy/MM") & "%"), 0)))
+    End Sub
+
+    Sub SACAR_vENTAS_dia()
+        estado.Text &= " - Ventas del día: " & poner_ceros_importes(CStr(If(valor_sql("SELECT SUM(importe_total) FROM tickets WHERE anulado <> '1' AND fecha = @d", "@d", Format(Now, "yyyy/MM/dd")), 0)))
+    End Sub
+
+    ''' <summary>
+    ''' Adds the points of a sale to the client: one point per euros_para_punto of the total.
+    ''' </summary>
+    Sub introducir_puntos(ByVal cliente As String, ByVal total As String)
+        Dim e As Double = Val(Replace(tpv.euros_para_punto.Text, ",", "."))
+        If e <= 0 Then Exit Sub
+        valor_sql("UPDATE clientes SET puntos = puntos + @p WHERE id = @id", "@p", Int(CDbl(total) / e), "@id", cliente)
+    End Sub
+
+    Function UserIdentify(ByVal huella As String) As String
+        Return CStr(If(valor_sql("SELECT id FROM camareros WHERE huella = @h LIMIT 1", "@h", huella), ""))
+    End Function
+
+    Function PostData_CompraRegistrar(ByVal datos As String, ByVal url As String) As Boolean
+        Try
+            Using w As New System.Net.WebClient()
+                w.Headers.Add("Content-Type", "text/xml")
+                w.UploadString(url, datos)
+            End Using
+            Return True
+        Catch ex As Exception
+            gestion_de_error(ex.Message)
+            Return False
+        End Try
+    End Function
+
+    Sub llenaringtpvdatart()
+        Dim t = tabla_sql("SELECT nombre FROM ingredientes ORDER BY id")
+        For i As Integer = 1 To 9
+            Dim c = CType(datosarttemp.Controls.Find("ingre_" & i, True)(0), ComboBox)
+            c.Items.Clear()
+            For Each f As DataRow In t.Rows
+                c.Items.Add(f(0).ToString)
+            Next
+        Next
+    End Sub
+#End Region
+
+#Region "visor de cliente"
+    ''' <summary>
+    ''' The customer display: two lines of 20 characters sent to the serial port Puerto_visor.
+    ''' </summary>
+    Private Sub visor(ByVal linea1 As String, ByVal linea2 As String)
+        Try
+            Using p As New SerialPort(If(My.Settings.Puerto_visor = "", "COM1", My.Settings.Puerto_visor), 9600, Parity.None, 8, StopBits.One)
+                p.Open()
+                p.Write(Chr(12) & Microsoft.VisualBasic.Left(linea1.PadRight(20), 20) & Microsoft.VisualBasic.Left(linea2.PadRight(20), 20))
+            End Using
+        Catch ex As Exception
+            gestion_de_error("Visor: " & ex.Message)
+        End Try
+    End Sub
+
+    Sub escribir_lineas(ByVal articulo As String, ByVal cantidad As String, ByVal importe As String, ByVal total As String)
+        visor(Microsoft.VisualBasic.Left(cantidad & " " & articulo, 12).PadRight(12) & importe.PadLeft(8), "TOTAL" & total.PadLeft(15))
+    End Sub
+
+    Sub escribir_lineas_texto(ByVal linea1 As String, ByVal linea2 As String)
+        visor(linea1, linea2)
+    End Sub
+
+    Sub escribir_lineas_total(ByVal linea1 As String, ByVal total As String)
+        visor(linea1, total.PadLeft(20))
+    End Sub
+#End Region
+
+#Region "caja"
+    Private Function saldo_caja_actual() As String
+        Return CStr(If(valor_sql("SELECT saldo_caja FROM anotaciones_de_caja WHERE local = @l AND tpv = @t ORDER BY id DESC LIMIT 1", "@l", Nlocal.Text, "@t", tpv.Ntpv.Text), "0"))
+    End Function
+
+    Sub show_anotacion_act_caja()
+        anot_ini.TextBox1.Text = saldo_caja_actual()
+    End Sub
+
+    Sub show_anotacion_añadir_caja()
+        añadir_saldo_caja.saldo.Text = saldo_caja_actual()
+    End Sub
+
+    Sub show_anotacion_descontar_caja()
+        descontar_saldo_caja.saldo.Text = saldo_caja_actual()
+    End Sub
+
+    Sub showgrid_anotaciones_caja()
+        list_anot_caja.DataGrid4.DataSource = tabla_sql("SELECT id, tipo_movimiento, descripcion, importe, fecha, hora, local, tpv, sesion, saldo_caja FROM anotaciones_de_caja WHERE fecha BETWEEN @d AND @h ORDER BY id",
+            "@d", Replace(list_anot_caja.fechalistados1.Text, "-", "/"), "@h", Replace(If(list_anot_caja.fechalistados2.Text = "", "9999/12/31", list_anot_caja.fechalistados2.Text), "-", "/"))
+    End Sub
+
+    Sub llenartpv_list_apert(ByVal local As Integer)
+        aperturas_cajon.usuarioslistados.Items.Clear()
+        aperturas_cajon.usuarioslistados.Items.Add("Todas las TPV")
+        For Each f As DataRow In tabla_sql("SELECT DISTINCT tpv FROM apertura_de_cajon WHERE local = @l ORDER BY tpv", "@l", aperturas_cajon.ComboBox1.Text).Rows
+            aperturas_cajon.usuarioslistados.Items.Add(f(0).ToString)
+        Next
+        aperturas_cajon.usuarioslistados.SelectedIndex = 0
+    End Sub
+
+    ''' <summary>
+    ''' Drawer openings between the two dates; index 0 of each list means all.
+    ''' </summary>
+    Sub showgrid_aper(ByVal local As Integer, ByVal tpv As Integer, ByVal vendedor As Integer)
+        Dim a = aperturas_cajon
+        a.DataGrid4.DataSource = tabla_sql("SELECT id, local, tpv, id_vendedor, vendedor, fecha, hora FROM apertura_de_cajon WHERE fecha BETWEEN @d AND @h" &
+            " AND (@l = 0 OR local = @lt) AND (@t = 0 OR tpv = @tt) AND (@v = 0 OR vendedor = @vt) ORDER BY id",
+            "@d", Replace(a.fechalistados1.Text, "-", "/"), "@h", Replace(If(a.fechalistados2.Text = "", "9999/12/31", a.fechalistados2.Text), "-", "/"),
+            "@l", local, "@lt", a.ComboBox1.Text, "@t", tpv, "@tt", a.usuarioslistados.Text, "@v", vendedor, "@vt", a.vendedor.Text)
+    End Sub
+#End Region
+
+#Region "tags"
+    Function ex_tag_en_art(ByVal cod As String) As Integer
+        Return CInt(valor_sql("SELECT COUNT(*) FROM TAGS_Numeros WHERE id_art = @a AND vendido <> '1'", "@a", cod))
+    End Function
+
+    Sub showgridbus_tpv_tag()
+        TAG_numero_de_serie.DataGrid1.DataSource = tabla_sql("SELECT id, id_art, tag_numero FROM TAGS_Numeros WHERE id_art = @a AND vendido <> '1' ORDER BY id", "@a", datosarttemp.cod.Text)
+    End Sub
+
+    Sub guardartag_numero(ByVal id As String, ByVal tag As String, ByVal vendido As String)
+        valor_sql("UPDATE TAGS_Numeros SET tag_numero = @tag, vendido = @v WHERE id = @id", "@tag", tag, "@v", vendido, "@id", id)
+    End Sub
+#End Region
+End Class

@@ -1,0 +1,32 @@
+Imports MySql.Data.MySqlClient
+Imports System.Drawing.Printing
+''' <summary>
+''' Vale que regala la promocion por importe (promo_importe): se guarda en vales y se imprime.
+''' </summary>
+Public Class Vale_x_importe
+
+    Sub generar_Vale_x_importe()
+        Using con As New MySqlConnection(Form1.dbCon.ConnectionString), cmd As New MySqlCommand("INSERT INTO vales (n_vale,local,tpv,sesion,vendedor,cliente,fecha,importe_total,usado,anulado) VALUES (@n,@l,@t,@s,@v,@c,@f,@i,'0','0')", con)
+            cmd.Parameters.AddWithValue("@n", n_vale.Text)
+            cmd.Parameters.AddWithValue("@l", tpv.Nlocal.Text)
+            cmd.Parameters.AddWithValue("@t", tpv.Ntpv.Text)
+            cmd.Parameters.AddWithValue("@s", tpv.Nsesion.Text)
+            cmd.Parameters.AddWithValue("@v", tpv.codcam.Text)
+            cmd.Parameters.AddWithValue("@c", tpv.codcli.Text)
+            cmd.Parameters.AddWithValue("@f", fechalistados2.Text)
+            cmd.Parameters.AddWithValue("@i", importe_vale.Text)
+            con.Open()
+            cmd.ExecuteNonQuery()
+        End Using
+        Dim pd As New PrintDocument()
+        AddHandler pd.PrintPage, AddressOf prt_PrintPage
+        pd.Print()
+    End Sub
+
+    Private Sub prt_PrintPage(ByVal sender As Object, ByVal e As PrintPageEventArgs)
+        Dim f As New Font("Arial", 10, FontStyle.Bold)
+        e.Graphics.DrawString("VALE Nº " & n_vale.Text, f, Brushes.Black, 10, 20)
+        e.Graphics.DrawString("Importe: " & Form1.poner_ceros_importes(importe_vale.Text) & " " & Form1.simbolo_moneda.Text, f, Brushes.Black, 10, 45)
+        e.Graphics.DrawString("Válido hasta: " & fechalistados2.Text, f, Brushes.Black, 10, 70)
+    End Sub
+End Class

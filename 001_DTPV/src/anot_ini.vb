@@ -1,0 +1,15 @@
+''' <summary>
+''' Nota de apertura de la sesion: el dinero que hay en el cajon, que queda como saldo de caja.
+''' </summary>
+Public Class anot_ini
+
+    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+        If Not IsNumeric(TextBox1.Text) Then
+            MsgBox("Introduzca un importe", MsgBoxStyle.Exclamation)
+            Exit Sub
+        End If
+        Hide()
+        tpv.Nsesion.Text = Form1.n_d_sesion
+        tpv.ESTABLECER_saldo_a_caja(TextBox1.Text, "Saldo inicial", TextBox1.Text)
+    End Sub
+End Class

@@ -1,0 +1,29 @@
+Imports MySql.Data.MySqlClient
+''' <summary>
+''' Lista de formas de pago; la elegida queda en tpv.formapago.
+''' </summary>
+Public Class esc_f_pago
+
+    Private Sub esc_f_pago_Load(sender As Object, e As EventArgs) Handles Me.Load, Me.VisibleChanged
+        If Not Visible Then Exit Sub
+        ListBox1.Items.Clear()
+        Using con As New MySqlConnection(Form1.dbCon.ConnectionString), cmd As New MySqlCommand("SELECT descripcion FROM formas_de_pago ORDER BY id", con)
+            con.Open()
+            Dim r = cmd.ExecuteReader()
+            While r.Read()
+                ListBox1.Items.Add(r(0).ToString)
+            End While
+        End Using
+        If ListBox1.Items.Count > 0 Then ListBox1.SelectedIndex = 0
+    End Sub
+
+    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click, ListBox1.DoubleClick
+        If ListBox1.SelectedIndex < 0 Then Exit Sub
+        tpv.formapago.Text = ListBox1.Text
+        Hide()
+    End Sub
+
+    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
+        Hide()
+    End Sub
+End Class

@@ -1,0 +1,13 @@
+''' <summary>
+''' Importe contado en el cajon al arquear; el arqueo lo compara con lo que deberia haber.
+''' </summary>
+Public Class intro_imp_caja
+
+    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+        If Not IsNumeric(TextBox1.Text) Then
+            MsgBox("Introduzca un importe", MsgBoxStyle.Exclamation)
+            Exit Sub
+        End If
+        Hide()
+    End Sub
+End Class

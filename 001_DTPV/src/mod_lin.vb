@@ -1,0 +1,28 @@
+Imports MySql.Data.MySqlClient
+''' <summary>
+''' Cambia descripcion, cantidad e importe de la linea seleccionada del ticket en curso.
+''' </summary>
+Public Class mod_lin
+
+    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+        If Not IsNumeric(cant.Text) Or Not IsNumeric(importe.Text) Then
+            MsgBox("Cantidad e importe deben ser números", MsgBoxStyle.Exclamation)
+            Exit Sub
+        End If
+        Dim tabla As String = "temp_linea_" & tpv.Ntpv.Text & "_" & tpv.Nsesion.Text & "_" & tpv.Nticket.Text
+        Using con As New MySqlConnection(Form1.dbCon.ConnectionString), cmd As New MySqlCommand("UPDATE " & tabla & " SET articulo = @a, cant = @c, importe = @i WHERE id = @id", con)
+            cmd.Parameters.AddWithValue("@a", Desc.Text)
+            cmd.Parameters.AddWithValue("@c", cant.Text)
+            cmd.Parameters.AddWithValue("@i", importe.Text)
+            cmd.Parameters.AddWithValue("@id", tpv.DataGridView1.CurrentRow.Cells(0).Value)
+            con.Open()
+            cmd.ExecuteNonQuery()
+        End Using
+        Hide()
+        tpv.actualizar_ticket()
+    End Sub
+
+    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
+        Hide()
+    End Sub
+End Class

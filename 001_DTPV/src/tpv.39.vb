@@ -1,0 +1,352 @@
+Imports MySql.Data.MySqlClient
+Imports System.Net.Sockets
+Imports System.Drawing.Printing
+
+' Lo que la pantalla de venta llama y no estaba: cierre y cobro, Cash Cube, cajon, tickets
+' aparcados, reintento de las tablas temporales, totales de la sesion y los manejadores de sus
+' botones.
+Partial Public Class tpv
+
+#Region "cierre y cobro"
+    Private Function hay_lineas() As Boolean
+        If DataGridView1.RowCount = 0 Then
+            MsgBox("No hay lineas en el ticket", MsgBoxStyle.Exclamation)
+            Return False
+        End If
+        Return True
+    End Function
+
+    Private Sub cerrar_Ticket_Click(sender As Object, e As EventArgs) Handles cerrar_Ticket.Click
+        If Not hay_lineas() Then Exit Sub
+        fpago.ShowDialog()
+    End Sub
+
+    ''' <summary>
+    ''' Cierra el ticket cobrado en metalico: cantidad trae lo entregado; el cambio queda en vueltas.
+    ''' </summary>
+    Public Sub btn_cerrar_Ticket()
+        formapago.Text = If(formapago.Text = "", "Contado", formapago.Text)
+        metalico.impt.Text = Form1.poner_ceros_importes(total.Text)
+        metalico.impe.Text = cantidad.Text
+        metalico.impp.Text = CStr(Math.Round(CDbl(total.Text) - CDbl(cantidad.Text), 2))
+        metalico.impfp1.Text = total.Text
+        cantidad.Text = "1"
+        pasar_lineas_temporales_Afinales(True)
+        cerrar_ticket_me()
+    End Sub
+
+    Private Sub Button65_Click(sender As Object, e As EventArgs) Handles Button65.Click
+        If Not hay_lineas() Then Exit Sub
+        formapago.Text = "Contado"
+        cantidad.Text = total.Text
+        btn_cerrar_Ticket()
+    End Sub
+
+    Private Sub boton_apar_ticket_Click(sender As Object, e As EventArgs) Handles boton_apar_ticket.Click
+        If Not hay_lineas() Then Exit Sub
+        cerrar_ticket_apar()
+    End Sub
+
+    Private Sub Button29_Click(sender As Object, e As EventArgs) Handles Button29.Click
+        no_imprimir_Este_ticket.Text = If(no_imprimir_Este_ticket.Text = "1", "0", "1")
+        Button29.BackColor = If(no_imprimir_Este_ticket.Text = "1", Color.Red, SystemColors.Control)
+    End Sub
+
+    Private Sub Button4_Click(sender As Object, e As EventArgs) Handles Button4.Click
+        imprimir_ult_tick()
+    End Sub
+
+    Private Sub Button20_Click(sender As Object, e As EventArgs) Handles Button20.Click
+        Dim d As New PrintDialog
+        d.PrinterSettings = New PrinterSettings
+        If d.ShowDialog() <> DialogResult.OK Then Exit Sub
+        Dim pd As New PrintDocument()
+        pd.PrinterSettings.PrinterName = d.PrinterSettings.PrinterName
+        AddHandler pd.PrintPage, AddressOf prt_PrintPage_ult_tick
+        pd.Print()
+    End Sub
+
+    Private Sub Button68_Click(sender As Object, e As EventArgs) Handles Button68.Click
+        If Not hay_lineas() Then Exit Sub
+        Dim r As String = Enviar_comando_con_respuesta_cas_cube("STARTPAY;" & CStr(CLng(Math.Round(CDbl(total.Text) * 100))))
+        If Mid(r, 2, 10) <> "STARTPAY;1" Then
+            MsgBox("Error de cobro")
+            Exit Sub
+        End If
+        formapago.Text = "Contado"
+        Control_pago_Cash_Cube.imp_total.Text = Form1.poner_ceros_importes(total.Text)
+        Control_pago_Cash_Cube.RESET_DATOS()
+        Control_pago_Cash_Cube.Timer1.Enabled = True
+        Control_pago_Cash_Cube.Show()
+    End Sub
+
+    ''' <summary>
+    ''' Una orden a la maquina Cash Cube (TCP, direccion y puerto de los ajustes) y su respuesta,
+    ''' enmarcada entre STX y ETX.
+    ''' </summary>
+    Public Function Enviar_comando_con_respuesta_cas_cube(ByVal comando As String) As String
+        Try
+            Using c As New TcpClient(My.Settings.ip_cash_cube, CInt(My.Settings.puerto_cash_cube))
+                c.ReceiveTimeout = 5000
+                Dim s = c.GetStream()
+                Dim b = System.Text.Encoding.ASCII.GetBytes(Chr(2) & comando & Chr(3))
+                s.Write(b, 0, b.Length)
+                Dim r As New System.Text.StringBuilder
+                Do
+                    Dim n = s.ReadByte()
+                    If n < 0 Then Exit Do
+                    r.Append(Chr(n))
+                    If n = 3 Then Exit Do
+                Loop
+                Return r.ToString
+            End Using
+        Catch ex As Exception
+            Form1.gestion_de_error("Cash Cube: " & ex.Message)
+            Return ""
+        End Try
+    End Function
+#End Region
+
+#Region "cajon"
+    ''' <summary>
+    ''' Abre el cajon portamonedas (puerto Puerto_cajon) y guarda la apertura.
+    ''' </summary>
+    Sub abrir_cajon()
+        Try
+            Using p As New IO.Ports.SerialPort(If(My.Settings.Puerto_cajon = "", "COM1", My.Settings.Puerto_cajon))
+                p.Open()
+                p.Write(Chr(27) & "p" & Chr(0) & Chr(25) & Chr(250))
+            End Using
+        Catch ex As Exception
+            Form1.gestion_de_error("Cajon: " & ex.Message)
+        End Try
+        If My.Settings.guardar_Aperturas_cajon = "1" Then guardar_apertura_de_cajon()
+    End Sub
+
+    Private Sub Button13_Click(sender As Object, e As EventArgs) Handles Button13.Click
+        abrir_cajon()
+    End Sub
+#End Region
+
+#Region "tickets aparcados y ultimos"
+    Private Sub Button16_Click(sender As Object, e As EventArgs) Handles Button16.Click
+        ultitick.Show()
+    End Sub
+
+    Private Sub Button17_Click(sender As Object, e As EventArgs) Handles Button17.Click
+        listtickapar.Show()
+    End Sub
+
+    ''' <summary>
+    ''' Recupera un ticket aparcado: sus lineas pasan a la tabla temporal del ticket en curso.
+    ''' </summary>
+    Public Sub pasar_lineas_aparcadas_A_temporales(ByVal ticket As String)
+        reintento()
+        Dim tabla As String = "temp_linea_" & Ntpv.Text & "_" & Nsesion.Text & "_" & Nticket.Text
+        Using con As New MySqlConnection(Form1.dbCon.ConnectionString)
+            con.Open()
+            Dim cmd As New MySqlCommand("INSERT INTO " & tabla & " (Cod_Articulo,Articulo,cant,importe,grupo,iva) SELECT cod_art,desc_art,num_art,total_importe,grupo,iva_art FROM l_tickets_apar WHERE n_ticket = @t", con)
+            cmd.Parameters.AddWithValue("@t", ticket)
+            cmd.ExecuteNonQuery()
+            cmd = New MySqlCommand("UPDATE tickets_apar SET anulado = '1' WHERE ticket = @t", con)
+            cmd.Parameters.AddWithValue("@t", ticket)
+            cmd.ExecuteNonQuery()
+        End Using
+    End Sub
+
+    Public Sub showgrid2()
+        actualizar_ticket()
+    End Sub
+#End Region
+
+#Region "tablas temporales"
+    ''' <summary>
+    ''' Crea la tabla de lineas del ticket en curso si falta (la lectura que fallo se repite).
+    ''' </summary>
+    Public Sub reintento()
+        If Nticket.Text = "---" Or Nsesion.Text = "---" Or Ntpv.Text = "---" Then Exit Sub
+        Dim tabla As String = "temp_linea_" & Ntpv.Text & "_" & Nsesion.Text & "_" & Nticket.Text
+        Using con As New MySqlConnection(Form1.dbCon.ConnectionString)
+            con.Open()
+            Call New MySqlCommand("CREATE TABLE IF NOT EXISTS `" & tabla & "` (`id` int(11) NOT NULL AUTO_INCREMENT, `Cod_Articulo` varchar(20) DEFAULT '0', `Articulo` varchar(120) DEFAULT '', `Cant` varchar(10) DEFAULT '0', `Importe` varchar(12) DEFAULT '0', `grupo` varchar(5) DEFAULT '0', `iva` varchar(5) DEFAULT '0', `impr_coci` varchar(2) DEFAULT '0', `dto_linea` varchar(10) DEFAULT '0', `imp_sin_dto` varchar(12) DEFAULT '0', `ID_TAG_serie` varchar(20) DEFAULT '0', `Tag_Serie` varchar(60) DEFAULT '0', `mr` varchar(12) DEFAULT '0', `dr` varchar(12) DEFAULT '0', PRIMARY KEY (`id`)) ENGINE=InnoDB", con).ExecuteNonQuery()
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Con la promocion 3x2, cada tercera unidad del mismo articulo va a coste cero.
+    ''' </summary>
+    Sub revisar_promo3x2_cod_art_en_lineas(ByVal cod As String, ByVal articulo As String, ByVal cantidad As String, ByVal importe As String, ByVal grupo As String, ByVal iva As String, ByVal impri_coci As String, ByVal dto_linea As String, ByVal imp_sin_dto As String, ByVal id_tag_serie As String, ByVal tag_serie As String, ByVal MR As String, ByVal DR As String)
+        Dim tabla As String = "temp_linea_" & Ntpv.Text & "_" & Nsesion.Text & "_" & Nticket.Text
+        Dim hay As Double
+        Using con As New MySqlConnection(Form1.dbCon.ConnectionString), cmd As New MySqlCommand("SELECT IFNULL(SUM(cant), 0) FROM " & tabla & " WHERE Cod_Articulo = @c", con)
+            cmd.Parameters.AddWithValue("@c", cod)
+            con.Open()
+            hay = CDbl(cmd.ExecuteScalar())
+        End Using
+        If Int((hay + CDbl(cantidad)) / 3) > Int(hay / 3) Then
+            añadir_linea_tras_promo3x2(cod, "(3x2) " & articulo, "1", "0", grupo, iva, impri_coci, dto_linea, "0", id_tag_serie, tag_serie, MR, DR)
+        End If
+    End Sub
+
+    Sub comprobar_tipo_cliente()
+        If codcli.Text = "" Or codcli.Text = "0" Then Exit Sub
+        Using con As New MySqlConnection(Form1.dbCon.ConnectionString), cmd As New MySqlCommand("SELECT saldo, saldo_regalo, dto FROM clientes WHERE id = @id", con)
+            cmd.Parameters.AddWithValue("@id", codcli.Text)
+            con.Open()
+            Dim r = cmd.ExecuteReader()
+            If r.Read() Then
+                scli.Text = r("saldo").ToString
+                scli_reg.Text = r("saldo_regalo").ToString
+                dto.Text = r("dto").ToString
+            End If
+        End Using
+    End Sub
+
+    Private Sub prt_PrintArqueo_ver(ByVal sender As Object, ByVal e As PrintPageEventArgs)
+        prt_PrintArqueo(sender, e)
+    End Sub
+#End Region
+
+#Region "lineas"
+    Private Sub DataGridView1_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView1.CellClick
+        If e.RowIndex < 0 Then Exit Sub
+        seleccion = DataGridView1.Rows(e.RowIndex).Cells(0).Value.ToString
+        control_borrar_VOC = Microsoft.VisualBasic.Left(DataGridView1.Rows(e.RowIndex).Cells(1).Value.ToString, 4)
+    End Sub
+
+    Private Sub DataGridView1_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView1.CellDoubleClick
+        DataGridView1_CellClick(sender, e)
+        Button24.PerformClick()
+    End Sub
+
+    Private Sub Button2_Click_borrar(sender As Object, e As EventArgs) Handles Button2.Click
+        If seleccion = "" Then
+            MsgBox("Por favor seleccione una linea de la lista")
+            Exit Sub
+        End If
+        Using con As New MySqlConnection(Form1.dbCon.ConnectionString), cmd As New MySqlCommand("DELETE FROM temp_linea_" & Ntpv.Text & "_" & Nsesion.Text & "_" & Nticket.Text & " WHERE id = @id", con)
+            cmd.Parameters.AddWithValue("@id", seleccion)
+            con.Open()
+            cmd.ExecuteNonQuery()
+        End Using
+        seleccion = ""
+        actualizar_ticket()
+    End Sub
+
+    Private Sub Button64_Click(sender As Object, e As EventArgs) Handles Button64.Click
+        Using con As New MySqlConnection(Form1.dbCon.ConnectionString), cmd As New MySqlCommand("DELETE FROM temp_linea_" & Ntpv.Text & "_" & Nsesion.Text & "_" & Nticket.Text, con)
+            con.Open()
+            cmd.ExecuteNonQuery()
+        End Using
+        actualizar_ticket()
+    End Sub
+
+    Private Sub Button12_Click(sender As Object, e As EventArgs) Handles Button12.Click
+        entrdat.Label1.Text = "Descuento (%) de la siguiente linea"
+        entrdat.entdatos(d_temp, Me, 0)
+    End Sub
+
+    Private Sub Button31_Click(sender As Object, e As EventArgs) Handles Button31.Click
+        entrdat.Label1.Text = "Descuento (%) del ticket"
+        entrdat.entdatos(ndto, Me, 0)
+    End Sub
+
+    Private Sub ndto_TextChanged_(sender As Object, e As EventArgs) Handles ndto.TextChanged
+        ndto_TextChanged(sender, e)
+    End Sub
+
+    Private Sub teclado_Click(sender As Object, e As EventArgs) Handles Button38.Click, Button39.Click, Button42.Click, Button43.Click, Button44.Click, Button45.Click, Button47.Click, Button48.Click, Button49.Click, Button53.Click, Button52.Click, Button50.Click
+        If cantidad.Text = "1" Then cantidad.Text = ""
+        cantidad.Text &= CType(sender, Button).Text
+    End Sub
+
+    Private Sub Button51_Click(sender As Object, e As EventArgs) Handles Button51.Click, Button46.Click
+        cantidad.Text = "1"
+    End Sub
+
+    Private Sub Button9_Click(sender As Object, e As EventArgs) Handles Button9.Click
+        cont_rec()
+    End Sub
+
+    Private Sub Button30_Click(sender As Object, e As EventArgs) Handles Button30.Click
+        vales.Show()
+    End Sub
+#End Region
+
+#Region "vendedor"
+    ''' <summary>
+    ''' El numero (o tarjeta) de vendedor tecleado en nt identifica al que vende.
+    ''' </summary>
+    Private Sub nt_TextChanged(sender As Object, e As EventArgs) Handles nt.TextChanged
+        If nt.Text = "" Then Exit Sub
+        Using con As New MySqlConnection(Form1.dbCon.ConnectionString), cmd As New MySqlCommand("SELECT id, nombre FROM camareros WHERE id = @n OR tarjeta = @n LIMIT 1", con)
+            cmd.Parameters.AddWithValue("@n", nt.Text)
+            con.Open()
+            Dim r = cmd.ExecuteReader()
+            If r.Read() Then
+                codcam.Text = r("id").ToString
+                Nvend.Text = r("nombre").ToString
+                N_usuario = Nvend.Text
+            Else
+                MsgBox("Vendedor no encontrado", MsgBoxStyle.Exclamation)
+            End If
+        End Using
+        nt.Text = ""
+    End Sub
+
+    Private Sub Button7_Click(sender As Object, e As EventArgs) Handles Button7.Click
+        entrdat.Label1.Text = "IDENTIFICACION DE VENDEDOR - Pase la Tarjeta o teclee su numero"
+        entrdat.entdatos(nt, Me, 1)
+    End Sub
+#End Region
+
+#Region "sesion"
+    ''' <summary>
+    ''' Totales de la sesion sesion_arqueo (no anulados): tickets, contado, tarjeta (otras formas),
+    ''' fidelizacion, facturas y anotaciones de caja.
+    ''' </summary>
+    Public Sub sacar_ventas_sesion()
+        Dim t As New DataTable
+        Using con As New MySqlConnection(Form1.dbCon.ConnectionString), cmd As New MySqlCommand("SELECT COUNT(*) n, IFNULL(SUM(importe_total),0) tot, IFNULL(SUM(IF(f_pago = 'Contado', importe_total, 0)),0) c, IFNULL(SUM(IF(f_pago = 'Fidelizacion', importe_total, 0)),0) h FROM tickets WHERE sesion = @s AND anulado <> '1'", con)
+            cmd.Parameters.AddWithValue("@s", sesion_arqueo.Text)
+            Call New MySqlDataAdapter(cmd).Fill(t)
+        End Using
+        Dim f = t.Rows(0)
+        totti.Text = f("n").ToString
+        totvc.Text = Form1.poner_ceros_importes(f("c").ToString)
+        totvh.Text = Form1.poner_ceros_importes(f("h").ToString)
+        totvt.Text = Form1.poner_ceros_importes(CStr(CDbl(f("tot")) - CDbl(f("c")) - CDbl(f("h"))))
+        Dim r As New DataTable
+        Using con As New MySqlConnection(Form1.dbCon.ConnectionString), cmd As New MySqlCommand("SELECT IFNULL(SUM(IF(tipo_movimiento = 'Salida', -importe, importe)),0) FROM anotaciones_de_caja WHERE sesion = @s AND tipo_movimiento IN ('Entrada','Salida')", con)
+            cmd.Parameters.AddWithValue("@s", sesion_arqueo.Text)
+            Call New MySqlDataAdapter(cmd).Fill(r)
+        End Using
+        totr.Text = Form1.poner_ceros_importes(r.Rows(0)(0).ToString)
+        totfact.Text = "0"
+    End Sub
+
+    Private Sub Button66_Click(sender As Object, e As EventArgs) Handles Button66.Click
+        sesion_arqueo.Text = Nsesion.Text
+        sacar_ventas_sesion()
+    End Sub
+
+    ''' <summary>
+    ''' Arqueo: totales de la sesion, dinero contado (si intro_imp_caja), impresion del arqueo,
+    ''' cierre de la sesion y apertura de la siguiente.
+    ''' </summary>
+    Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
+        If DataGridView1.RowCount > 0 Then
+            MsgBox("Cierre antes el ticket en curso", MsgBoxStyle.Exclamation)
+            Exit Sub
+        End If
+        sesion_arqueo.Text = Nsesion.Text
+        sacar_ventas_sesion()
+        If My.Settings.intro_imp_caja = "1" Then intro_imp_caja.ShowDialog()
+        Imprimir_arqueo()
+        Form1.cerrar_sesion(Nsesion.Text)
+        Form1.abrir_sesion(Ntpv.Text)
+        If Form1.tiene_sesion_Abierta(Ntpv.Text) Then Nsesion.Text = Form1.n_d_sesion
+        Nticket.Text = Form1.ultticket()
+    End Sub
+#End Region
+End Class
