@@ -6,7 +6,7 @@ bash "$here/scripts/services.sh"
 export DISPLAY=:99 MONO_IOMAP=all
 dotnet build "$here/tests/DTPV.Tests/DTPV.Tests.vbproj" -v q -clp:NoSummary
 runner=$(ls ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe)
-res=/tmp/dtpv-tests.xml
+res=$(mktemp --suffix=.xml)
 set +e
 mono "$runner" "$here/tests/DTPV.Tests/bin/Debug/net48/DTPV.Tests.dll" -parallel none -xml "$res"
 rc=$?

@@ -25,37 +25,9 @@ Partial Class Form1
     End Function
 End Class
 
-' == prestado de parte 3: identificador_vip, contraseña_vip ==
-Partial Class Form1
-    Public ReadOnly Property identificador_vip As String
-        Get
-            Return My.Settings.identificador_melrotro
-        End Get
-    End Property
-    Public ReadOnly Property contraseña_vip As String
-        Get
-            Return My.Settings.contrasena_melrotro
-        End Get
-    End Property
-End Class
-
-' == prestado de parte 4: cerrar_Factura, modo_rellenar_dat_fact ==
-Partial Class Form1
-    Public modo_rellenar_dat_fact As Boolean
-    Sub cerrar_Factura(ByVal n_fact As String)
-        Using con As New MySqlConnection(dbCon.ConnectionString), cmd As New MySqlCommand("UPDATE facturas_de_clientes SET estado = 'Cerrada' WHERE n_factura = @n", con)
-            con.Open()
-            cmd.Parameters.AddWithValue("@n", n_fact)
-            cmd.ExecuteNonQuery()
-        End Using
-    End Sub
-End Class
-
 ' == prestado de parte 8: modo_Carta, CodeSearch ==
 Partial Class Form1
     Public modo_Carta As Boolean
-    Sub CodeSearch(ByVal id As String, ByVal nombre As String, ByVal cod As String)
-    End Sub
 End Class
 
 ' == prestado de parte 1: actualizar_articulos (botones de articulos de la pantalla de venta) ==
@@ -99,49 +71,6 @@ End Class
 Public Class etiquetas
     Inherits Form
     Public tomate As String
-End Class
-
-' == prestado de dialogos comunes: entrdat, opciones ==
-Public Class entrdat
-    Inherits Form
-    Public Label1 As New Label With {.Dock = DockStyle.Top, .Height = 40}
-    Public TextBox1 As New TextBox With {.Dock = DockStyle.Top}
-    Public WithEvents Button1 As New Button With {.Text = "OK", .Dock = DockStyle.Top}
-    Public modo_numeros As Boolean
-    Private destino As Control
-    Private quien As Form
-    Public Sub New()
-        Controls.AddRange({Button1, TextBox1, Label1})
-        AcceptButton = Button1
-    End Sub
-    Sub entdatos(ByVal caja As Control, ByVal formulario As Form, ByVal modo As Integer)
-        destino = caja : quien = formulario
-        TextBox1.Text = ""
-        Opacity = 1
-        ShowDialog()
-    End Sub
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
-        Hide()
-        If destino IsNot Nothing Then destino.Text = TextBox1.Text
-    End Sub
-End Class
-
-Public Class opciones
-    Inherits Form
-    Public n_copias As New TextBox With {.Text = "1"}
-    Public txt_ticket As New TextBox With {.Text = ""}
-End Class
-
-' == prestado de parte 3: realizar_recarga ==
-Partial Class Form1
-    Sub realizar_recarga(ByVal cod As String, ByVal nombre As String, ByVal id_usu As String, ByVal n_usu As String, ByVal importe As String, ByVal ntpv As String, ByVal nlocal As String)
-        Using con As New MySqlConnection(dbCon.ConnectionString), cmd As New MySqlCommand("UPDATE clientes SET saldo = saldo + @i WHERE id = @id", con)
-            cmd.Parameters.AddWithValue("@i", CDbl(importe))
-            cmd.Parameters.AddWithValue("@id", cod)
-            con.Open()
-            cmd.ExecuteNonQuery()
-        End Using
-    End Sub
 End Class
 
 ' == prestado de parte 1: ventcomb.actualizar_ventcomb (esta en ventcomb.3.vb, aun fuera) ==

@@ -51,7 +51,7 @@ Public Class InicioTests
         Dim bd = NuevaBD("crear")
         Dim tablas = Consulta(bd, "SHOW TABLES").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))).ToList()
         Dim esquema = CrearBD.sentencias(IO.File.ReadAllText(CrearBD.ruta_esquema()), True)
-        Dim esperadas = esquema.Where(Function(s) s.StartsWith("CREATE TABLE")).Count()
+        Dim esperadas = esquema.Select(Function(s) System.Text.RegularExpressions.Regex.Match(s, "^CREATE TABLE IF NOT EXISTS `?(\w+)").Groups(1).Value.ToLower()).Where(Function(n) n <> "").Distinct().Count()
         Assert.Contains("configuracion", tablas)
         Assert.Equal(esperadas, tablas.Count)
     End Sub
