@@ -1,0 +1,38 @@
+Imports MySql.Data.MySqlClient
+''' <summary>
+''' Looks up articles by description and adds the chosen one, with a quantity, to the lot of the
+''' article open in listart (lotes.id_lote = listart.cod).
+''' </summary>
+Public Class Busc_list_Art_lote
+
+    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+        Using con As New MySqlConnection(Form1.dbCon.ConnectionString), cmd As New MySqlCommand("SELECT id AS ID, descripcion AS Descripcion FROM articulos WHERE descripcion LIKE @q ORDER BY id", con)
+            cmd.Parameters.AddWithValue("@q", "%" & que.Text & "%")
+            Dim tabla As New DataTable
+            Dim da As New MySqlDataAdapter(cmd)
+            da.Fill(tabla)
+            DataGrid1.DataSource = tabla
+        End Using
+    End Sub
+
+    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
+        If DataGrid1.CurrentRow Is Nothing Then
+            MsgBox("Seleccione el Articulo")
+            Exit Sub
+        End If
+        If cantidad.Text = "" Then cantidad.Text = "1"
+        Using con As New MySqlConnection(Form1.dbCon.ConnectionString), cmd As New MySqlCommand("INSERT INTO lotes (id_lote, id_articulo, descripcion, cant_articulo_lote) VALUES (@lote, @art, @desc, @cant)", con)
+            con.Open()
+            cmd.Parameters.AddWithValue("@lote", listart.cod.Text)
+            cmd.Parameters.AddWithValue("@art", CStr(DataGrid1.CurrentRow.Cells(0).Value))
+            cmd.Parameters.AddWithValue("@desc", CStr(DataGrid1.CurrentRow.Cells(1).Value))
+            cmd.Parameters.AddWithValue("@cant", cantidad.Text)
+            cmd.ExecuteNonQuery()
+        End Using
+        Form1.showgrid_lote_list_art(listart.cod.Text)
+    End Sub
+
+    Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
+        Me.Close()
+    End Sub
+End Class

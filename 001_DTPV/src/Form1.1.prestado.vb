@@ -1,0 +1,53 @@
+Imports MySql.Data.MySqlClient
+
+''' <summary>
+''' Form1 members owned by other parts that the articles screens call (minimal versions; the lead
+''' reconciles them with the owners').
+''' </summary>
+Partial Class Form1
+
+    ' parte 6
+    Friend ReadOnly Property empresa As empresa
+        Get
+            Return My.Forms.empresa
+        End Get
+    End Property
+
+    ' comunes: refills the article lists after an article is saved
+    Sub llenararticulos_nuevo()
+    End Sub
+
+    ' comunes: supplier list of the proveedores dialog
+    Sub llenar_PROVEEDORES()
+    End Sub
+
+    ' parte 2
+    Function ulting() As Integer
+        Using con As New MySqlConnection(dbCon.ConnectionString), cmd As New MySqlCommand("SELECT IFNULL(MAX(id), 0) + 1 FROM ingredientes", con)
+            con.Open()
+            Return CInt(cmd.ExecuteScalar())
+        End Using
+    End Function
+
+    ' parte 2
+    Sub Guardar_ingrediente(ByVal cod As String, ByVal archivo As String)
+        Using con As New MySqlConnection(dbCon.ConnectionString), cmd As New MySqlCommand("INSERT INTO ingredientes (id, descripcion) VALUES (@id, @d)", con)
+            con.Open()
+            cmd.Parameters.AddWithValue("@id", cod)
+            cmd.Parameters.AddWithValue("@d", altaingredientes.desc.Text)
+            cmd.ExecuteNonQuery()
+        End Using
+    End Sub
+
+    ' parte 7
+    Sub guardartag_numero(ByVal id As String, ByVal tag As String, ByVal vendido As String)
+        Using con As New MySqlConnection(dbCon.ConnectionString), cmd As New MySqlCommand("UPDATE tags_numeros SET N_TAG_Serie = @t, Vendido = @v WHERE ID = @id", con)
+            con.Open()
+            cmd.Parameters.AddWithValue("@t", tag)
+            cmd.Parameters.AddWithValue("@v", vendido)
+            cmd.Parameters.AddWithValue("@id", id)
+            cmd.ExecuteNonQuery()
+        End Using
+    End Sub
+
+End Class

@@ -1,0 +1,694 @@
+Imports MySql.Data.MySqlClient
+Imports System.IO
+
+''' <summary>
+''' Form1 members of the articles and stock screens: saving, modifying and filling articles, lots,
+''' tags, stock checks, points catalogue and sold-articles report.
+''' </summary>
+Partial Class Form1
+
+    Private Sub menu_parte1()
+        ArticulosMenu.DropDownItems.Add("Alta de Articulos", Nothing, Sub() abrir_alta_articulo())
+        ArticulosMenu.DropDownItems.Add("Listado / Modificar Articulos", Nothing, Sub() listart.Show())
+        ArticulosMenu.DropDownItems.Add("Modificar por Codigo de Barras", Nothing, Sub() mod_Art_cod_bar.Show())
+        ArticulosMenu.DropDownItems.Add("Añadir Stock por Codigo de Barras", Nothing, Sub() abrir_stock_cb())
+        ArticulosMenu.DropDownItems.Add("Consulta de Stock", Nothing, Sub() cons_stock.Show())
+        ArticulosMenu.DropDownItems.Add("Consulta de Stock M.R.", Nothing, Sub() Con_stock_mr.Show())
+        ArticulosMenu.DropDownItems.Add("Incrementos de Stock", Nothing, Sub() Incrementos_de_stock.Show())
+        ArticulosMenu.DropDownItems.Add("Incremento de Precio", Nothing, Sub() Incremento_de_precio.Show())
+        ArticulosMenu.DropDownItems.Add("Catalogo de Puntos", Nothing, Sub() abrir_art_catalogo())
+        ArticulosMenu.DropDownItems.Add("Articulos Vendidos", Nothing, Sub() art_vend.Show())
+    End Sub
+
+    Private Sub abrir_alta_articulo()
+        alta_articulo.cod.Text = ultart()
+        alta_articulo.Show()
+    End Sub
+
+    Private Sub abrir_stock_cb()
+        Añadir_Stock_cb.nlocal.Text = Nlocal.Text
+        Añadir_Stock_cb.Show()
+    End Sub
+
+    Private Sub abrir_art_catalogo()
+        art_catalogo.Show()
+        ultidART_CATALOGO()
+        showgridART_PUNTOS()
+    End Sub
+
+    Private Function con_p1() As MySqlConnection
+        Dim con As New MySqlConnection(dbCon.ConnectionString)
+        con.Open()
+        Return con
+    End Function
+
+    Private Function valor_p1(ByVal sql As String, ByVal ParamArray pares() As Object) As Object
+        Using con = con_p1(), cmd As New MySqlCommand(sql, con)
+            For i = 0 To pares.Length - 1 Step 2
+                cmd.Parameters.AddWithValue(pares(i), pares(i + 1))
+            Next
+            Return cmd.ExecuteScalar()
+        End Using
+    End Function
+
+    Private Sub rejilla_p1(ByVal grid As DataGridView, ByVal sql As String, ByVal ParamArray pares() As Object)
+        Using con = con_p1(), cmd As New MySqlCommand(sql, con)
+            For i = 0 To pares.Length - 1 Step 2
+                cmd.Parameters.AddWithValue(pares(i), pares(i + 1))
+            Next
+            Dim tabla As New DataTable
+            Dim da As New MySqlDataAdapter(cmd)
+            da.Fill(tabla)
+            grid.DataSource = tabla
+        End Using
+    End Sub
+
+    Private Sub guardar_imagen_p1(ByVal tabla As String, ByVal id As Integer, ByVal archivo As String)
+        If archivo = "" OrElse Not File.Exists(archivo) Then Exit Sub
+        Using con = con_p1(), cmd As New MySqlCommand("UPDATE " & tabla & " SET imagen = @img, filename = @fn WHERE id = @id", con)
+            cmd.Parameters.AddWithValue("@img", File.ReadAllBytes(archivo))
+            cmd.Parameters.AddWithValue("@fn", Path.GetFileName(archivo))
+            cmd.Parameters.AddWithValue("@id", id)
+            cmd.ExecuteNonQuery()
+        End Using
+    End Sub
+
+    ''' <summary>The stock column of a shop: shop 1 is stock, shops 2 to 9 are stock2 to stock9.</summary>
+    Private Function columna_stock_p1(ByVal local As String) As String
+        Select Case local
+            Case "2", "3", "4", "5", "6", "7", "8", "9"
+                Return "stock" & local
+            Case Else
+                Return "stock"
+        End Select
+    End Function
+
+    '----------------------------------------------------------------- articulos
+
+    Function ultart() As Integer
+        Return CInt(valor_p1("SELECT IFNULL(MAX(id), 0) + 1 FROM articulos"))
+    End Function
+
+    Function ex_codigo_barras(ByVal cb As String) As Integer
+        Return CInt(valor_p1("SELECT COUNT(*) FROM articulos WHERE codigo_de_barras = @cb", "@cb", cb))
+    End Function
+
+    Function ex_referencia(ByVal referencia As String) As Integer
+        Return CInt(valor_p1("SELECT COUNT(*) FROM articulos WHERE referencia = @r", "@r", referencia))
+    End Function
+
+    Sub Guardar_articulo(ByVal cod As String, ByVal archivo As String)
+        Try
+            Using con = con_p1(), cmd As New MySqlCommand()
+                cmd.Connection = con
+                cmd.CommandText = "INSERT INTO articulos (id, activo, filename, descripcion, descripcion_alta, codigo_de_barras, " & _
+                    "codigo, referencia, fabricante, unidades_o_medida, iva, pcp, psp, beneficio, proveedor, ref_prove, " & _
+                    "min_min, min_gratu, familia, pagina, posicion, familia2, pagina2, posicion2, familia3, pagina3, " & _
+                    "posicion3, familia4, pagina4, posicion4, familia5, pagina5, posicion5, familia6, pagina6, " & _
+                    "posicion6, familia7, pagina7, posicion7, familia8, pagina8, posicion8, familia9, pagina9, " & _
+                    "posicion9, familia10, pagina10, posicion10, ps1, ps2, ps3, ps4, ps5, ps6, ps7, ps8, ps9, pc1, pc2, " & _
+                    "pc3, pc4, pc5, pc6, pc7, pc8, pc9, tps1, tps2, tps3, tps4, tps5, tps6, tps7, tps8, tps9, tpc1, " & _
+                    "tpc2, tpc3, tpc4, tpc5, tpc6, tpc7, tpc8, tpc9, cps1, cps2, cps3, cps4, cps5, cps6, cps7, cps8, " & _
+                    "cps9, cpc1, cpc2, cpc3, cpc4, cpc5, cpc6, cpc7, cpc8, cpc9, ingrediente, cant_ingrediente, " & _
+                    "ingrediente_2, cant_ingrediente_2, ingrediente_3, cant_ingrediente_3, ingrediente_4, " & _
+                    "cant_ingrediente_4, ingrediente_5, cant_ingrediente_5, ingrediente_6, cant_ingrediente_6, " & _
+                    "ingrediente_7, cant_ingrediente_7, ingrediente_8, cant_ingrediente_8, ingrediente_9, " & _
+                    "cant_ingrediente_9, imprimir_cocina, mostrar_carta, tarificacion_minutos) VALUES (@id, '1', " & _
+                    "@filename, @descripcion, @descripcion_alta, @codigo_de_barras, @codigo, @referencia, @fabricante, " & _
+                    "@unidades_o_medida, @iva, @pcp, @psp, @beneficio, @proveedor, @ref_prove, @min_min, @min_gratu, " & _
+                    "@familia, @pagina, @posicion, @familia2, @pagina2, @posicion2, @familia3, @pagina3, @posicion3, " & _
+                    "@familia4, @pagina4, @posicion4, @familia5, @pagina5, @posicion5, @familia6, @pagina6, @posicion6, " & _
+                    "@familia7, @pagina7, @posicion7, @familia8, @pagina8, @posicion8, @familia9, @pagina9, @posicion9, " & _
+                    "@familia10, @pagina10, @posicion10, @ps1, @ps2, @ps3, @ps4, @ps5, @ps6, @ps7, @ps8, @ps9, @pc1, " & _
+                    "@pc2, @pc3, @pc4, @pc5, @pc6, @pc7, @pc8, @pc9, @tps1, @tps2, @tps3, @tps4, @tps5, @tps6, @tps7, " & _
+                    "@tps8, @tps9, @tpc1, @tpc2, @tpc3, @tpc4, @tpc5, @tpc6, @tpc7, @tpc8, @tpc9, @cps1, @cps2, @cps3, " & _
+                    "@cps4, @cps5, @cps6, @cps7, @cps8, @cps9, @cpc1, @cpc2, @cpc3, @cpc4, @cpc5, @cpc6, @cpc7, @cpc8, " & _
+                    "@cpc9, @ingrediente, @cant_ingrediente, @ingrediente_2, @cant_ingrediente_2, @ingrediente_3, " & _
+                    "@cant_ingrediente_3, @ingrediente_4, @cant_ingrediente_4, @ingrediente_5, @cant_ingrediente_5, " & _
+                    "@ingrediente_6, @cant_ingrediente_6, @ingrediente_7, @cant_ingrediente_7, @ingrediente_8, " & _
+                    "@cant_ingrediente_8, @ingrediente_9, @cant_ingrediente_9, @imprimir_cocina, @mostrar_carta, " & _
+                    "@tarificacion_minutos)"
+                cmd.Parameters.AddWithValue("@id", cod)
+                cmd.Parameters.AddWithValue("@filename", If(archivo = "", "---", Path.GetFileName(archivo)))
+                cmd.Parameters.AddWithValue("@descripcion", CStr(alta_articulo.desc.Text))
+                cmd.Parameters.AddWithValue("@descripcion_alta", CStr(alta_articulo.descripcion_alta.Text))
+                cmd.Parameters.AddWithValue("@codigo_de_barras", CStr(alta_articulo.codigo_de_barras.Text))
+                cmd.Parameters.AddWithValue("@codigo", CStr(alta_articulo.referencia.Text))
+                cmd.Parameters.AddWithValue("@referencia", CStr(alta_articulo.referencia.Text))
+                cmd.Parameters.AddWithValue("@fabricante", CStr(alta_articulo.Fabricante.Text))
+                cmd.Parameters.AddWithValue("@unidades_o_medida", CStr(alta_articulo.medida.Text))
+                cmd.Parameters.AddWithValue("@iva", CStr(alta_articulo.iva.SelectedIndex))
+                cmd.Parameters.AddWithValue("@pcp", CStr(alta_articulo.pcp.Text))
+                cmd.Parameters.AddWithValue("@psp", CStr(alta_articulo.psp.Text))
+                cmd.Parameters.AddWithValue("@beneficio", CStr(alta_articulo.Beneficio.Text))
+                cmd.Parameters.AddWithValue("@proveedor", CStr(alta_articulo.cod_prove.Text))
+                cmd.Parameters.AddWithValue("@ref_prove", CStr(alta_articulo.ref_prove.Text))
+                cmd.Parameters.AddWithValue("@min_min", CStr(alta_articulo.min_min.Text))
+                cmd.Parameters.AddWithValue("@min_gratu", CStr(alta_articulo.min_gratu.Text))
+                cmd.Parameters.AddWithValue("@familia", Trim(alta_articulo.fam1.Text))
+                cmd.Parameters.AddWithValue("@pagina", CStr(alta_articulo.pag.Text))
+                cmd.Parameters.AddWithValue("@posicion", CStr(alta_articulo.pos.Text))
+                cmd.Parameters.AddWithValue("@familia2", Trim(alta_articulo.fam2.Text))
+                cmd.Parameters.AddWithValue("@pagina2", CStr(alta_articulo.pag2.Text))
+                cmd.Parameters.AddWithValue("@posicion2", CStr(alta_articulo.pos2.Text))
+                cmd.Parameters.AddWithValue("@familia3", Trim(alta_articulo.fam3.Text))
+                cmd.Parameters.AddWithValue("@pagina3", CStr(alta_articulo.pag3.Text))
+                cmd.Parameters.AddWithValue("@posicion3", CStr(alta_articulo.pos3.Text))
+                cmd.Parameters.AddWithValue("@familia4", Trim(alta_articulo.fam4.Text))
+                cmd.Parameters.AddWithValue("@pagina4", CStr(alta_articulo.pag4.Text))
+                cmd.Parameters.AddWithValue("@posicion4", CStr(alta_articulo.pos4.Text))
+                cmd.Parameters.AddWithValue("@familia5", Trim(alta_articulo.fam5.Text))
+                cmd.Parameters.AddWithValue("@pagina5", CStr(alta_articulo.pag5.Text))
+                cmd.Parameters.AddWithValue("@posicion5", CStr(alta_articulo.pos5.Text))
+                cmd.Parameters.AddWithValue("@familia6", Trim(alta_articulo.fam6.Text))
+                cmd.Parameters.AddWithValue("@pagina6", CStr(alta_articulo.pag6.Text))
+                cmd.Parameters.AddWithValue("@posicion6", CStr(alta_articulo.pos6.Text))
+                cmd.Parameters.AddWithValue("@familia7", Trim(alta_articulo.fam7.Text))
+                cmd.Parameters.AddWithValue("@pagina7", CStr(alta_articulo.pag7.Text))
+                cmd.Parameters.AddWithValue("@posicion7", CStr(alta_articulo.pos7.Text))
+                cmd.Parameters.AddWithValue("@familia8", Trim(alta_articulo.fam8.Text))
+                cmd.Parameters.AddWithValue("@pagina8", CStr(alta_articulo.pag8.Text))
+                cmd.Parameters.AddWithValue("@posicion8", CStr(alta_articulo.pos8.Text))
+                cmd.Parameters.AddWithValue("@familia9", Trim(alta_articulo.fam9.Text))
+                cmd.Parameters.AddWithValue("@pagina9", CStr(alta_articulo.pag9.Text))
+                cmd.Parameters.AddWithValue("@posicion9", CStr(alta_articulo.pos9.Text))
+                cmd.Parameters.AddWithValue("@familia10", Trim(alta_articulo.fam10.Text))
+                cmd.Parameters.AddWithValue("@pagina10", CStr(alta_articulo.pag10.Text))
+                cmd.Parameters.AddWithValue("@posicion10", CStr(alta_articulo.pos10.Text))
+                cmd.Parameters.AddWithValue("@ps1", CStr(alta_articulo.ps1.Text))
+                cmd.Parameters.AddWithValue("@ps2", CStr(alta_articulo.ps2.Text))
+                cmd.Parameters.AddWithValue("@ps3", CStr(alta_articulo.ps3.Text))
+                cmd.Parameters.AddWithValue("@ps4", CStr(alta_articulo.ps4.Text))
+                cmd.Parameters.AddWithValue("@ps5", CStr(alta_articulo.ps5.Text))
+                cmd.Parameters.AddWithValue("@ps6", CStr(alta_articulo.ps6.Text))
+                cmd.Parameters.AddWithValue("@ps7", CStr(alta_articulo.ps7.Text))
+                cmd.Parameters.AddWithValue("@ps8", CStr(alta_articulo.ps8.Text))
+                cmd.Parameters.AddWithValue("@ps9", CStr(alta_articulo.ps9.Text))
+                cmd.Parameters.AddWithValue("@pc1", CStr(alta_articulo.pc1.Text))
+                cmd.Parameters.AddWithValue("@pc2", CStr(alta_articulo.pc2.Text))
+                cmd.Parameters.AddWithValue("@pc3", CStr(alta_articulo.pc3.Text))
+                cmd.Parameters.AddWithValue("@pc4", CStr(alta_articulo.pc4.Text))
+                cmd.Parameters.AddWithValue("@pc5", CStr(alta_articulo.pc5.Text))
+                cmd.Parameters.AddWithValue("@pc6", CStr(alta_articulo.pc6.Text))
+                cmd.Parameters.AddWithValue("@pc7", CStr(alta_articulo.pc7.Text))
+                cmd.Parameters.AddWithValue("@pc8", CStr(alta_articulo.pc8.Text))
+                cmd.Parameters.AddWithValue("@pc9", CStr(alta_articulo.pc9.Text))
+                cmd.Parameters.AddWithValue("@tps1", CStr(alta_articulo.tps1.Text))
+                cmd.Parameters.AddWithValue("@tps2", CStr(alta_articulo.tps2.Text))
+                cmd.Parameters.AddWithValue("@tps3", CStr(alta_articulo.tps3.Text))
+                cmd.Parameters.AddWithValue("@tps4", CStr(alta_articulo.tps4.Text))
+                cmd.Parameters.AddWithValue("@tps5", CStr(alta_articulo.tps5.Text))
+                cmd.Parameters.AddWithValue("@tps6", CStr(alta_articulo.tps6.Text))
+                cmd.Parameters.AddWithValue("@tps7", CStr(alta_articulo.tps7.Text))
+                cmd.Parameters.AddWithValue("@tps8", CStr(alta_articulo.tps8.Text))
+                cmd.Parameters.AddWithValue("@tps9", CStr(alta_articulo.tps9.Text))
+                cmd.Parameters.AddWithValue("@tpc1", CStr(alta_articulo.tpc1.Text))
+                cmd.Parameters.AddWithValue("@tpc2", CStr(alta_articulo.tpc2.Text))
+                cmd.Parameters.AddWithValue("@tpc3", CStr(alta_articulo.tpc3.Text))
+                cmd.Parameters.AddWithValue("@tpc4", CStr(alta_articulo.tpc4.Text))
+                cmd.Parameters.AddWithValue("@tpc5", CStr(alta_articulo.tpc5.Text))
+                cmd.Parameters.AddWithValue("@tpc6", CStr(alta_articulo.tpc6.Text))
+                cmd.Parameters.AddWithValue("@tpc7", CStr(alta_articulo.tpc7.Text))
+                cmd.Parameters.AddWithValue("@tpc8", CStr(alta_articulo.tpc8.Text))
+                cmd.Parameters.AddWithValue("@tpc9", CStr(alta_articulo.tpc9.Text))
+                cmd.Parameters.AddWithValue("@cps1", CStr(alta_articulo.cps1.Text))
+                cmd.Parameters.AddWithValue("@cps2", CStr(alta_articulo.cps2.Text))
+                cmd.Parameters.AddWithValue("@cps3", CStr(alta_articulo.cps3.Text))
+                cmd.Parameters.AddWithValue("@cps4", CStr(alta_articulo.cps4.Text))
+                cmd.Parameters.AddWithValue("@cps5", CStr(alta_articulo.cps5.Text))
+                cmd.Parameters.AddWithValue("@cps6", CStr(alta_articulo.cps6.Text))
+                cmd.Parameters.AddWithValue("@cps7", CStr(alta_articulo.cps7.Text))
+                cmd.Parameters.AddWithValue("@cps8", CStr(alta_articulo.cps8.Text))
+                cmd.Parameters.AddWithValue("@cps9", CStr(alta_articulo.cps9.Text))
+                cmd.Parameters.AddWithValue("@cpc1", CStr(alta_articulo.cpc1.Text))
+                cmd.Parameters.AddWithValue("@cpc2", CStr(alta_articulo.cpc2.Text))
+                cmd.Parameters.AddWithValue("@cpc3", CStr(alta_articulo.cpc3.Text))
+                cmd.Parameters.AddWithValue("@cpc4", CStr(alta_articulo.cpc4.Text))
+                cmd.Parameters.AddWithValue("@cpc5", CStr(alta_articulo.cpc5.Text))
+                cmd.Parameters.AddWithValue("@cpc6", CStr(alta_articulo.cpc6.Text))
+                cmd.Parameters.AddWithValue("@cpc7", CStr(alta_articulo.cpc7.Text))
+                cmd.Parameters.AddWithValue("@cpc8", CStr(alta_articulo.cpc8.Text))
+                cmd.Parameters.AddWithValue("@cpc9", CStr(alta_articulo.cpc9.Text))
+                cmd.Parameters.AddWithValue("@ingrediente", CStr(alta_articulo.ingre_1.SelectedIndex))
+                cmd.Parameters.AddWithValue("@cant_ingrediente", CStr(alta_articulo.cant_ingre.Text))
+                cmd.Parameters.AddWithValue("@ingrediente_2", CStr(alta_articulo.ingre_2.SelectedIndex))
+                cmd.Parameters.AddWithValue("@cant_ingrediente_2", CStr(alta_articulo.cant_ingre_2.Text))
+                cmd.Parameters.AddWithValue("@ingrediente_3", CStr(alta_articulo.ingre_3.SelectedIndex))
+                cmd.Parameters.AddWithValue("@cant_ingrediente_3", CStr(alta_articulo.cant_ingre_3.Text))
+                cmd.Parameters.AddWithValue("@ingrediente_4", CStr(alta_articulo.ingre_4.SelectedIndex))
+                cmd.Parameters.AddWithValue("@cant_ingrediente_4", CStr(alta_articulo.cant_ingre_4.Text))
+                cmd.Parameters.AddWithValue("@ingrediente_5", CStr(alta_articulo.ingre_5.SelectedIndex))
+                cmd.Parameters.AddWithValue("@cant_ingrediente_5", CStr(alta_articulo.cant_ingre_5.Text))
+                cmd.Parameters.AddWithValue("@ingrediente_6", CStr(alta_articulo.ingre_6.SelectedIndex))
+                cmd.Parameters.AddWithValue("@cant_ingrediente_6", CStr(alta_articulo.cant_ingre_6.Text))
+                cmd.Parameters.AddWithValue("@ingrediente_7", CStr(alta_articulo.ingre_7.SelectedIndex))
+                cmd.Parameters.AddWithValue("@cant_ingrediente_7", CStr(alta_articulo.cant_ingre_7.Text))
+                cmd.Parameters.AddWithValue("@ingrediente_8", CStr(alta_articulo.ingre_8.SelectedIndex))
+                cmd.Parameters.AddWithValue("@cant_ingrediente_8", CStr(alta_articulo.cant_ingre_8.Text))
+                cmd.Parameters.AddWithValue("@ingrediente_9", CStr(alta_articulo.ingre_9.SelectedIndex))
+                cmd.Parameters.AddWithValue("@cant_ingrediente_9", CStr(alta_articulo.cant_ingre_9.Text))
+                cmd.Parameters.AddWithValue("@imprimir_cocina", If(alta_articulo.CheckBox5.Checked, "1", "0"))
+                cmd.Parameters.AddWithValue("@mostrar_carta", If(alta_articulo.mostrar_carta.Checked, "1", "0"))
+                cmd.Parameters.AddWithValue("@tarificacion_minutos", If(alta_articulo.tari_minutos.Checked, "1", "0"))
+                cmd.ExecuteNonQuery()
+            End Using
+            guardar_imagen_p1("articulos", CInt(cod), archivo)
+        Catch ex As Exception
+            gestion_de_error(ex.ToString)
+            MsgBox(ex.Message)
+        End Try
+    End Sub
+
+    Sub Modificar_articulo(ByVal cod As Integer, ByVal archivo As String, ByVal imagen_nueva As String)
+        Try
+            Using con = con_p1(), cmd As New MySqlCommand()
+                cmd.Connection = con
+                cmd.CommandText = "UPDATE articulos SET descripcion = @descripcion, descripcion_alta = @descripcion_alta, " & _
+                    "codigo_de_barras = @codigo_de_barras, codigo = @codigo, referencia = @referencia, " & _
+                    "fabricante = @fabricante, unidades_o_medida = @unidades_o_medida, iva = @iva, pcp = @pcp, " & _
+                    "psp = @psp, proveedor = @proveedor, ref_prove = @ref_prove, min_min = @min_min, " & _
+                    "min_gratu = @min_gratu, familia = @familia, familia2 = @familia2, pagina2 = @pagina2, " & _
+                    "posicion2 = @posicion2, familia3 = @familia3, pagina3 = @pagina3, posicion3 = @posicion3, " & _
+                    "familia4 = @familia4, pagina4 = @pagina4, posicion4 = @posicion4, familia5 = @familia5, " & _
+                    "pagina5 = @pagina5, posicion5 = @posicion5, familia6 = @familia6, pagina6 = @pagina6, " & _
+                    "posicion6 = @posicion6, familia7 = @familia7, pagina7 = @pagina7, posicion7 = @posicion7, " & _
+                    "familia8 = @familia8, pagina8 = @pagina8, posicion8 = @posicion8, familia9 = @familia9, " & _
+                    "pagina9 = @pagina9, posicion9 = @posicion9, familia10 = @familia10, pagina10 = @pagina10, " & _
+                    "posicion10 = @posicion10, ps1 = @ps1, ps2 = @ps2, ps3 = @ps3, ps4 = @ps4, ps5 = @ps5, ps6 = @ps6, " & _
+                    "ps7 = @ps7, ps8 = @ps8, ps9 = @ps9, pc1 = @pc1, pc2 = @pc2, pc3 = @pc3, pc4 = @pc4, pc5 = @pc5, " & _
+                    "pc6 = @pc6, pc7 = @pc7, pc8 = @pc8, pc9 = @pc9, tps1 = @tps1, tps2 = @tps2, tps3 = @tps3, " & _
+                    "tps4 = @tps4, tps5 = @tps5, tps6 = @tps6, tps7 = @tps7, tps8 = @tps8, tps9 = @tps9, tpc1 = @tpc1, " & _
+                    "tpc2 = @tpc2, tpc3 = @tpc3, tpc4 = @tpc4, tpc5 = @tpc5, tpc6 = @tpc6, tpc7 = @tpc7, tpc8 = @tpc8, " & _
+                    "tpc9 = @tpc9, cps1 = @cps1, cps2 = @cps2, cps3 = @cps3, cps4 = @cps4, cps5 = @cps5, cps6 = @cps6, " & _
+                    "cps7 = @cps7, cps8 = @cps8, cps9 = @cps9, cpc1 = @cpc1, cpc2 = @cpc2, cpc3 = @cpc3, cpc4 = @cpc4, " & _
+                    "cpc5 = @cpc5, cpc6 = @cpc6, cpc7 = @cpc7, cpc8 = @cpc8, cpc9 = @cpc9, ingrediente = @ingrediente, " & _
+                    "cant_ingrediente = @cant_ingrediente, ingrediente_2 = @ingrediente_2, " & _
+                    "cant_ingrediente_2 = @cant_ingrediente_2, ingrediente_3 = @ingrediente_3, " & _
+                    "cant_ingrediente_3 = @cant_ingrediente_3, ingrediente_4 = @ingrediente_4, " & _
+                    "cant_ingrediente_4 = @cant_ingrediente_4, ingrediente_5 = @ingrediente_5, " & _
+                    "cant_ingrediente_5 = @cant_ingrediente_5, ingrediente_6 = @ingrediente_6, " & _
+                    "cant_ingrediente_6 = @cant_ingrediente_6, ingrediente_7 = @ingrediente_7, " & _
+                    "cant_ingrediente_7 = @cant_ingrediente_7, ingrediente_8 = @ingrediente_8, " & _
+                    "cant_ingrediente_8 = @cant_ingrediente_8, ingrediente_9 = @ingrediente_9, " & _
+                    "cant_ingrediente_9 = @cant_ingrediente_9, imprimir_cocina = @imprimir_cocina, " & _
+                    "mostrar_carta = @mostrar_carta, tarificacion_minutos = @tarificacion_minutos, pagina = @pagina, " & _
+                    "posicion = @posicion WHERE id = @id"
+                cmd.Parameters.AddWithValue("@id", cod)
+                cmd.Parameters.AddWithValue("@descripcion", CStr(listart.desc.Text))
+                cmd.Parameters.AddWithValue("@descripcion_alta", CStr(listart.descripcion_alta.Text))
+                cmd.Parameters.AddWithValue("@codigo_de_barras", CStr(listart.codigo_de_barras.Text))
+                cmd.Parameters.AddWithValue("@codigo", CStr(listart.referencia.Text))
+                cmd.Parameters.AddWithValue("@referencia", CStr(listart.referencia.Text))
+                cmd.Parameters.AddWithValue("@fabricante", CStr(listart.Fabricante.Text))
+                cmd.Parameters.AddWithValue("@unidades_o_medida", CStr(listart.medida.Text))
+                cmd.Parameters.AddWithValue("@iva", CStr(listart.iva.SelectedIndex))
+                cmd.Parameters.AddWithValue("@pcp", CStr(listart.pcp.Text))
+                cmd.Parameters.AddWithValue("@psp", CStr(listart.psp.Text))
+                cmd.Parameters.AddWithValue("@proveedor", CStr(listart.cod_prove.Text))
+                cmd.Parameters.AddWithValue("@ref_prove", CStr(listart.ref_prove.Text))
+                cmd.Parameters.AddWithValue("@min_min", CStr(listart.min_min.Text))
+                cmd.Parameters.AddWithValue("@min_gratu", CStr(listart.min_gratu.Text))
+                cmd.Parameters.AddWithValue("@familia", Trim(listart.fam1.Text))
+                cmd.Parameters.AddWithValue("@familia2", Trim(listart.fam2.Text))
+                cmd.Parameters.AddWithValue("@pagina2", CStr(listart.pag2.Text))
+                cmd.Parameters.AddWithValue("@posicion2", CStr(listart.pos2.Text))
+                cmd.Parameters.AddWithValue("@familia3", Trim(listart.fam3.Text))
+                cmd.Parameters.AddWithValue("@pagina3", CStr(listart.pag3.Text))
+                cmd.Parameters.AddWithValue("@posicion3", CStr(listart.pos3.Text))
+                cmd.Parameters.AddWithValue("@familia4", Trim(listart.fam4.Text))
+                cmd.Parameters.AddWithValue("@pagina4", CStr(listart.pag4.Text))
+                cmd.Parameters.AddWithValue("@posicion4", CStr(listart.pos4.Text))
+                cmd.Parameters.AddWithValue("@familia5", Trim(listart.fam5.Text))
+                cmd.Parameters.AddWithValue("@pagina5", CStr(listart.pag5.Text))
+                cmd.Parameters.AddWithValue("@posicion5", CStr(listart.pos5.Text))
+                cmd.Parameters.AddWithValue("@familia6", Trim(listart.fam6.Text))
+                cmd.Parameters.AddWithValue("@pagina6", CStr(listart.pag6.Text))
+                cmd.Parameters.AddWithValue("@posicion6", CStr(listart.pos6.Text))
+                cmd.Parameters.AddWithValue("@familia7", Trim(listart.fam7.Text))
+                cmd.Parameters.AddWithValue("@pagina7", CStr(listart.pag7.Text))
+                cmd.Parameters.AddWithValue("@posicion7", CStr(listart.pos7.Text))
+                cmd.Parameters.AddWithValue("@familia8", Trim(listart.fam8.Text))
+                cmd.Parameters.AddWithValue("@pagina8", CStr(listart.pag8.Text))
+                cmd.Parameters.AddWithValue("@posicion8", CStr(listart.pos8.Text))
+                cmd.Parameters.AddWithValue("@familia9", Trim(listart.fam9.Text))
+                cmd.Parameters.AddWithValue("@pagina9", CStr(listart.pag9.Text))
+                cmd.Parameters.AddWithValue("@posicion9", CStr(listart.pos9.Text))
+                cmd.Parameters.AddWithValue("@familia10", Trim(listart.fam10.Text))
+                cmd.Parameters.AddWithValue("@pagina10", CStr(listart.pag10.Text))
+                cmd.Parameters.AddWithValue("@posicion10", CStr(listart.pos10.Text))
+                cmd.Parameters.AddWithValue("@ps1", CStr(listart.ps1.Text))
+                cmd.Parameters.AddWithValue("@ps2", CStr(listart.ps2.Text))
+                cmd.Parameters.AddWithValue("@ps3", CStr(listart.ps3.Text))
+                cmd.Parameters.AddWithValue("@ps4", CStr(listart.ps4.Text))
+                cmd.Parameters.AddWithValue("@ps5", CStr(listart.ps5.Text))
+                cmd.Parameters.AddWithValue("@ps6", CStr(listart.ps6.Text))
+                cmd.Parameters.AddWithValue("@ps7", CStr(listart.ps7.Text))
+                cmd.Parameters.AddWithValue("@ps8", CStr(listart.ps8.Text))
+                cmd.Parameters.AddWithValue("@ps9", CStr(listart.ps9.Text))
+                cmd.Parameters.AddWithValue("@pc1", CStr(listart.pc1.Text))
+                cmd.Parameters.AddWithValue("@pc2", CStr(listart.pc2.Text))
+                cmd.Parameters.AddWithValue("@pc3", CStr(listart.pc3.Text))
+                cmd.Parameters.AddWithValue("@pc4", CStr(listart.pc4.Text))
+                cmd.Parameters.AddWithValue("@pc5", CStr(listart.pc5.Text))
+                cmd.Parameters.AddWithValue("@pc6", CStr(listart.pc6.Text))
+                cmd.Parameters.AddWithValue("@pc7", CStr(listart.pc7.Text))
+                cmd.Parameters.AddWithValue("@pc8", CStr(listart.pc8.Text))
+                cmd.Parameters.AddWithValue("@pc9", CStr(listart.pc9.Text))
+                cmd.Parameters.AddWithValue("@tps1", CStr(listart.tps1.Text))
+                cmd.Parameters.AddWithValue("@tps2", CStr(listart.tps2.Text))
+                cmd.Parameters.AddWithValue("@tps3", CStr(listart.tps3.Text))
+                cmd.Parameters.AddWithValue("@tps4", CStr(listart.tps4.Text))
+                cmd.Parameters.AddWithValue("@tps5", CStr(listart.tps5.Text))
+                cmd.Parameters.AddWithValue("@tps6", CStr(listart.tps6.Text))
+                cmd.Parameters.AddWithValue("@tps7", CStr(listart.tps7.Text))
+                cmd.Parameters.AddWithValue("@tps8", CStr(listart.tps8.Text))
+                cmd.Parameters.AddWithValue("@tps9", CStr(listart.tps9.Text))
+                cmd.Parameters.AddWithValue("@tpc1", CStr(listart.tpc1.Text))
+                cmd.Parameters.AddWithValue("@tpc2", CStr(listart.tpc2.Text))
+                cmd.Parameters.AddWithValue("@tpc3", CStr(listart.tpc3.Text))
+                cmd.Parameters.AddWithValue("@tpc4", CStr(listart.tpc4.Text))
+                cmd.Parameters.AddWithValue("@tpc5", CStr(listart.tpc5.Text))
+                cmd.Parameters.AddWithValue("@tpc6", CStr(listart.tpc6.Text))
+                cmd.Parameters.AddWithValue("@tpc7", CStr(listart.tpc7.Text))
+                cmd.Parameters.AddWithValue("@tpc8", CStr(listart.tpc8.Text))
+                cmd.Parameters.AddWithValue("@tpc9", CStr(listart.tpc9.Text))
+                cmd.Parameters.AddWithValue("@cps1", CStr(listart.cps1.Text))
+                cmd.Parameters.AddWithValue("@cps2", CStr(listart.cps2.Text))
+                cmd.Parameters.AddWithValue("@cps3", CStr(listart.cps3.Text))
+                cmd.Parameters.AddWithValue("@cps4", CStr(listart.cps4.Text))
+                cmd.Parameters.AddWithValue("@cps5", CStr(listart.cps5.Text))
+                cmd.Parameters.AddWithValue("@cps6", CStr(listart.cps6.Text))
+                cmd.Parameters.AddWithValue("@cps7", CStr(listart.cps7.Text))
+                cmd.Parameters.AddWithValue("@cps8", CStr(listart.cps8.Text))
+                cmd.Parameters.AddWithValue("@cps9", CStr(listart.cps9.Text))
+                cmd.Parameters.AddWithValue("@cpc1", CStr(listart.cpc1.Text))
+                cmd.Parameters.AddWithValue("@cpc2", CStr(listart.cpc2.Text))
+                cmd.Parameters.AddWithValue("@cpc3", CStr(listart.cpc3.Text))
+                cmd.Parameters.AddWithValue("@cpc4", CStr(listart.cpc4.Text))
+                cmd.Parameters.AddWithValue("@cpc5", CStr(listart.cpc5.Text))
+                cmd.Parameters.AddWithValue("@cpc6", CStr(listart.cpc6.Text))
+                cmd.Parameters.AddWithValue("@cpc7", CStr(listart.cpc7.Text))
+                cmd.Parameters.AddWithValue("@cpc8", CStr(listart.cpc8.Text))
+                cmd.Parameters.AddWithValue("@cpc9", CStr(listart.cpc9.Text))
+                cmd.Parameters.AddWithValue("@ingrediente", CStr(listart.ingre_1.SelectedIndex))
+                cmd.Parameters.AddWithValue("@cant_ingrediente", CStr(listart.cant_ingre.Text))
+                cmd.Parameters.AddWithValue("@ingrediente_2", CStr(listart.ingre_2.SelectedIndex))
+                cmd.Parameters.AddWithValue("@cant_ingrediente_2", CStr(listart.cant_ingre_2.Text))
+                cmd.Parameters.AddWithValue("@ingrediente_3", CStr(listart.ingre_3.SelectedIndex))
+                cmd.Parameters.AddWithValue("@cant_ingrediente_3", CStr(listart.cant_ingre_3.Text))
+                cmd.Parameters.AddWithValue("@ingrediente_4", CStr(listart.ingre_4.SelectedIndex))
+                cmd.Parameters.AddWithValue("@cant_ingrediente_4", CStr(listart.cant_ingre_4.Text))
+                cmd.Parameters.AddWithValue("@ingrediente_5", CStr(listart.ingre_5.SelectedIndex))
+                cmd.Parameters.AddWithValue("@cant_ingrediente_5", CStr(listart.cant_ingre_5.Text))
+                cmd.Parameters.AddWithValue("@ingrediente_6", CStr(listart.ingre_6.SelectedIndex))
+                cmd.Parameters.AddWithValue("@cant_ingrediente_6", CStr(listart.cant_ingre_6.Text))
+                cmd.Parameters.AddWithValue("@ingrediente_7", CStr(listart.ingre_7.SelectedIndex))
+                cmd.Parameters.AddWithValue("@cant_ingrediente_7", CStr(listart.cant_ingre_7.Text))
+                cmd.Parameters.AddWithValue("@ingrediente_8", CStr(listart.ingre_8.SelectedIndex))
+                cmd.Parameters.AddWithValue("@cant_ingrediente_8", CStr(listart.cant_ingre_8.Text))
+                cmd.Parameters.AddWithValue("@ingrediente_9", CStr(listart.ingre_9.SelectedIndex))
+                cmd.Parameters.AddWithValue("@cant_ingrediente_9", CStr(listart.cant_ingre_9.Text))
+                cmd.Parameters.AddWithValue("@imprimir_cocina", If(listart.CheckBox5.Checked, "1", "0"))
+                cmd.Parameters.AddWithValue("@mostrar_carta", If(listart.mostrar_carta.Checked, "1", "0"))
+                cmd.Parameters.AddWithValue("@tarificacion_minutos", If(listart.tari_minutos.Checked, "1", "0"))
+                cmd.Parameters.AddWithValue("@pagina", CStr(listart.PAG.Text))
+                cmd.Parameters.AddWithValue("@posicion", CStr(listart.POS.Text))
+                cmd.ExecuteNonQuery()
+            End Using
+            If imagen_nueva = "Si" Then guardar_imagen_p1("articulos", cod, archivo)
+        Catch ex As Exception
+            gestion_de_error(ex.ToString)
+            MsgBox(ex.Message)
+        End Try
+    End Sub
+
+    Sub Modificar_articulo_cb(ByVal cod As Integer, ByVal archivo As String, ByVal imagen_nueva As String)
+        Try
+            Using con = con_p1(), cmd As New MySqlCommand()
+                cmd.Connection = con
+                cmd.CommandText = "UPDATE articulos SET descripcion = @descripcion, codigo_de_barras = @codigo_de_barras, " & _
+                    "fabricante = @fabricante, unidades_o_medida = @unidades_o_medida, familia = @familia, " & _
+                    "familia2 = @familia2, pagina2 = @pagina2, posicion2 = @posicion2, familia3 = @familia3, " & _
+                    "pagina3 = @pagina3, posicion3 = @posicion3, familia4 = @familia4, pagina4 = @pagina4, " & _
+                    "posicion4 = @posicion4, familia5 = @familia5, pagina5 = @pagina5, posicion5 = @posicion5, " & _
+                    "familia6 = @familia6, pagina6 = @pagina6, posicion6 = @posicion6, familia7 = @familia7, " & _
+                    "pagina7 = @pagina7, posicion7 = @posicion7, familia8 = @familia8, pagina8 = @pagina8, " & _
+                    "posicion8 = @posicion8, familia9 = @familia9, pagina9 = @pagina9, posicion9 = @posicion9, " & _
+                    "familia10 = @familia10, pagina10 = @pagina10, posicion10 = @posicion10, ps1 = @ps1, ps2 = @ps2, " & _
+                    "ps3 = @ps3, ps4 = @ps4, ps5 = @ps5, ps6 = @ps6, ps7 = @ps7, ps8 = @ps8, ps9 = @ps9, pc1 = @pc1, " & _
+                    "pc2 = @pc2, pc3 = @pc3, pc4 = @pc4, pc5 = @pc5, pc6 = @pc6, pc7 = @pc7, pc8 = @pc8, pc9 = @pc9, " & _
+                    "tps1 = @tps1, tps2 = @tps2, tps3 = @tps3, tps4 = @tps4, tps5 = @tps5, tps6 = @tps6, tps7 = @tps7, " & _
+                    "tps8 = @tps8, tps9 = @tps9, tpc1 = @tpc1, tpc2 = @tpc2, tpc3 = @tpc3, tpc4 = @tpc4, tpc5 = @tpc5, " & _
+                    "tpc6 = @tpc6, tpc7 = @tpc7, tpc8 = @tpc8, tpc9 = @tpc9, cps1 = @cps1, cps2 = @cps2, cps3 = @cps3, " & _
+                    "cps4 = @cps4, cps5 = @cps5, cps6 = @cps6, cps7 = @cps7, cps8 = @cps8, cps9 = @cps9, cpc1 = @cpc1, " & _
+                    "cpc2 = @cpc2, cpc3 = @cpc3, cpc4 = @cpc4, cpc5 = @cpc5, cpc6 = @cpc6, cpc7 = @cpc7, cpc8 = @cpc8, " & _
+                    "cpc9 = @cpc9, cant_ingrediente = @cant_ingrediente, pagina = @pagina, " & _
+                    "posicion = @posicion WHERE id = @id"
+                cmd.Parameters.AddWithValue("@id", cod)
+                cmd.Parameters.AddWithValue("@descripcion", CStr(mod_Art_cod_bar.desc.Text))
+                cmd.Parameters.AddWithValue("@codigo_de_barras", CStr(mod_Art_cod_bar.codigo_de_barras.Text))
+                cmd.Parameters.AddWithValue("@fabricante", CStr(mod_Art_cod_bar.Fabricante.Text))
+                cmd.Parameters.AddWithValue("@unidades_o_medida", CStr(mod_Art_cod_bar.medida.Text))
+                cmd.Parameters.AddWithValue("@familia", Trim(mod_Art_cod_bar.fam1.Text))
+                cmd.Parameters.AddWithValue("@familia2", Trim(mod_Art_cod_bar.fam2.Text))
+                cmd.Parameters.AddWithValue("@pagina2", CStr(mod_Art_cod_bar.pag2.Text))
+                cmd.Parameters.AddWithValue("@posicion2", CStr(mod_Art_cod_bar.pos2.Text))
+                cmd.Parameters.AddWithValue("@familia3", Trim(mod_Art_cod_bar.fam3.Text))
+                cmd.Parameters.AddWithValue("@pagina3", CStr(mod_Art_cod_bar.pag3.Text))
+                cmd.Parameters.AddWithValue("@posicion3", CStr(mod_Art_cod_bar.pos3.Text))
+                cmd.Parameters.AddWithValue("@familia4", Trim(mod_Art_cod_bar.fam4.Text))
+                cmd.Parameters.AddWithValue("@pagina4", CStr(mod_Art_cod_bar.pag4.Text))
+                cmd.Parameters.AddWithValue("@posicion4", CStr(mod_Art_cod_bar.pos4.Text))
+                cmd.Parameters.AddWithValue("@familia5", Trim(mod_Art_cod_bar.fam5.Text))
+                cmd.Parameters.AddWithValue("@pagina5", CStr(mod_Art_cod_bar.pag5.Text))
+                cmd.Parameters.AddWithValue("@posicion5", CStr(mod_Art_cod_bar.pos5.Text))
+                cmd.Parameters.AddWithValue("@familia6", Trim(mod_Art_cod_bar.fam6.Text))
+                cmd.Parameters.AddWithValue("@pagina6", CStr(mod_Art_cod_bar.pag6.Text))
+                cmd.Parameters.AddWithValue("@posicion6", CStr(mod_Art_cod_bar.pos6.Text))
+                cmd.Parameters.AddWithValue("@familia7", Trim(mod_Art_cod_bar.fam7.Text))
+                cmd.Parameters.AddWithValue("@pagina7", CStr(mod_Art_cod_bar.pag7.Text))
+                cmd.Parameters.AddWithValue("@posicion7", CStr(mod_Art_cod_bar.pos7.Text))
+                cmd.Parameters.AddWithValue("@familia8", Trim(mod_Art_cod_bar.fam8.Text))
+                cmd.Parameters.AddWithValue("@pagina8", CStr(mod_Art_cod_bar.pag8.Text))
+                cmd.Parameters.AddWithValue("@posicion8", CStr(mod_Art_cod_bar.pos8.Text))
+                cmd.Parameters.AddWithValue("@familia9", Trim(mod_Art_cod_bar.fam9.Text))
+                cmd.Parameters.AddWithValue("@pagina9", CStr(mod_Art_cod_bar.pag9.Text))
+                cmd.Parameters.AddWithValue("@posicion9", CStr(mod_Art_cod_bar.pos9.Text))
+                cmd.Parameters.AddWithValue("@familia10", Trim(mod_Art_cod_bar.fam10.Text))
+                cmd.Parameters.AddWithValue("@pagina10", CStr(mod_Art_cod_bar.pag10.Text))
+                cmd.Parameters.AddWithValue("@posicion10", CStr(mod_Art_cod_bar.pos10.Text))
+                cmd.Parameters.AddWithValue("@ps1", CStr(mod_Art_cod_bar.ps1.Text))
+                cmd.Parameters.AddWithValue("@ps2", CStr(mod_Art_cod_bar.ps2.Text))
+                cmd.Parameters.AddWithValue("@ps3", CStr(mod_Art_cod_bar.ps3.Text))
+                cmd.Parameters.AddWithValue("@ps4", CStr(mod_Art_cod_bar.ps4.Text))
+                cmd.Parameters.AddWithValue("@ps5", CStr(mod_Art_cod_bar.ps5.Text))
+                cmd.Parameters.AddWithValue("@ps6", CStr(mod_Art_cod_bar.ps6.Text))
+                cmd.Parameters.AddWithValue("@ps7", CStr(mod_Art_cod_bar.ps7.Text))
+                cmd.Parameters.AddWithValue("@ps8", CStr(mod_Art_cod_bar.ps8.Text))
+                cmd.Parameters.AddWithValue("@ps9", CStr(mod_Art_cod_bar.ps9.Text))
+                cmd.Parameters.AddWithValue("@pc1", CStr(mod_Art_cod_bar.pc1.Text))
+                cmd.Parameters.AddWithValue("@pc2", CStr(mod_Art_cod_bar.pc2.Text))
+                cmd.Parameters.AddWithValue("@pc3", CStr(mod_Art_cod_bar.pc3.Text))
+                cmd.Parameters.AddWithValue("@pc4", CStr(mod_Art_cod_bar.pc4.Text))
+                cmd.Parameters.AddWithValue("@pc5", CStr(mod_Art_cod_bar.pc5.Text))
+                cmd.Parameters.AddWithValue("@pc6", CStr(mod_Art_cod_bar.pc6.Text))
+                cmd.Parameters.AddWithValue("@pc7", CStr(mod_Art_cod_bar.pc7.Text))
+                cmd.Parameters.AddWithValue("@pc8", CStr(mod_Art_cod_bar.pc8.Text))
+                cmd.Parameters.AddWithValue("@pc9", CStr(mod_Art_cod_bar.pc9.Text))
+                cmd.Parameters.AddWithValue("@tps1", CStr(mod_Art_cod_bar.tps1.Text))
+                cmd.Parameters.AddWithValue("@tps2", CStr(mod_Art_cod_bar.tps2.Text))
+                cmd.Parameters.AddWithValue("@tps3", CStr(mod_Art_cod_bar.tps3.Text))
+                cmd.Parameters.AddWithValue("@tps4", CStr(mod_Art_cod_bar.tps4.Text))
+                cmd.Parameters.AddWithValue("@tps5", CStr(mod_Art_cod_bar.tps5.Text))
+                cmd.Parameters.AddWithValue("@tps6", CStr(mod_Art_cod_bar.tps6.Text))
+                cmd.Parameters.AddWithValue("@tps7", CStr(mod_Art_cod_bar.tps7.Text))
+                cmd.Parameters.AddWithValue("@tps8", CStr(mod_Art_cod_bar.tps8.Text))
+                cmd.Parameters.AddWithValue("@tps9", CStr(mod_Art_cod_bar.tps9.Text))
+                cmd.Parameters.AddWithValue("@tpc1", CStr(mod_Art_cod_bar.tpc1.Text))
+                cmd.Parameters.AddWithValue("@tpc2", CStr(mod_Art_cod_bar.tpc2.Text))
+                cmd.Parameters.AddWithValue("@tpc3", CStr(mod_Art_cod_bar.tpc3.Text))
+                cmd.Parameters.AddWithValue("@tpc4", CStr(mod_Art_cod_bar.tpc4.Text))
+                cmd.Parameters.AddWithValue("@tpc5", CStr(mod_Art_cod_bar.tpc5.Text))
+                cmd.Parameters.AddWithValue("@tpc6", CStr(mod_Art_cod_bar.tpc6.Text))
+                cmd.Parameters.AddWithValue("@tpc7", CStr(mod_Art_cod_bar.tpc7.Text))
+                cmd.Parameters.AddWithValue("@tpc8", CStr(mod_Art_cod_bar.tpc8.Text))
+                cmd.Parameters.AddWithValue("@tpc9", CStr(mod_Art_cod_bar.tpc9.Text))
+                cmd.Parameters.AddWithValue("@cps1", CStr(mod_Art_cod_bar.cps1.Text))
+                cmd.Parameters.AddWithValue("@cps2", CStr(mod_Art_cod_bar.cps2.Text))
+                cmd.Parameters.AddWithValue("@cps3", CStr(mod_Art_cod_bar.cps3.Text))
+                cmd.Parameters.AddWithValue("@cps4", CStr(mod_Art_cod_bar.cps4.Text))
+                cmd.Parameters.AddWithValue("@cps5", CStr(mod_Art_cod_bar.cps5.Text))
+                cmd.Parameters.AddWithValue("@cps6", CStr(mod_Art_cod_bar.cps6.Text))
+                cmd.Parameters.AddWithValue("@cps7", CStr(mod_Art_cod_bar.cps7.Text))
+                cmd.Parameters.AddWithValue("@cps8", CStr(mod_Art_cod_bar.cps8.Text))
+                cmd.Parameters.AddWithValue("@cps9", CStr(mod_Art_cod_bar.cps9.Text))
+                cmd.Parameters.AddWithValue("@cpc1", CStr(mod_Art_cod_bar.cpc1.Text))
+                cmd.Parameters.AddWithValue("@cpc2", CStr(mod_Art_cod_bar.cpc2.Text))
+                cmd.Parameters.AddWithValue("@cpc3", CStr(mod_Art_cod_bar.cpc3.Text))
+                cmd.Parameters.AddWithValue("@cpc4", CStr(mod_Art_cod_bar.cpc4.Text))
+                cmd.Parameters.AddWithValue("@cpc5", CStr(mod_Art_cod_bar.cpc5.Text))
+                cmd.Parameters.AddWithValue("@cpc6", CStr(mod_Art_cod_bar.cpc6.Text))
+                cmd.Parameters.AddWithValue("@cpc7", CStr(mod_Art_cod_bar.cpc7.Text))
+                cmd.Parameters.AddWithValue("@cpc8", CStr(mod_Art_cod_bar.cpc8.Text))
+                cmd.Parameters.AddWithValue("@cpc9", CStr(mod_Art_cod_bar.cpc9.Text))
+                cmd.Parameters.AddWithValue("@cant_ingrediente", CStr(mod_Art_cod_bar.cant_ingre.Text))
+                cmd.Parameters.AddWithValue("@pagina", CStr(mod_Art_cod_bar.PAG.Text))
+                cmd.Parameters.AddWithValue("@posicion", CStr(mod_Art_cod_bar.POS.Text))
+                cmd.ExecuteNonQuery()
+            End Using
+            If imagen_nueva = "Si" Then guardar_imagen_p1("articulos", cod, archivo)
+        Catch ex As Exception
+            gestion_de_error(ex.ToString)
+            MsgBox(ex.Message)
+        End Try
+    End Sub
+
+    ''' <summary>Stores the dynamic-price settings (pbtN fields, one row per price N) of an article.</summary>
+    Private Sub guardar_bolsa_p1(ByVal f As Form, ByVal cod As String)
+        Using con = con_p1(), cmd As New MySqlCommand()
+            cmd.Connection = con
+            cmd.CommandText = "DELETE FROM articulos_bolsa WHERE id_articulo = @id"
+            cmd.Parameters.AddWithValue("@id", cod)
+            cmd.ExecuteNonQuery()
+            cmd.CommandText = "INSERT INTO articulos_bolsa (id_articulo, tarifa, minimo, maximo, umin, umax, t, imp_vari, cr) VALUES (@id, @n, @min, @max, @umin, @umax, @t, @iv, @cr)"
+            For n = 1 To 9
+                Dim campo = Function(sufijo As String) f.Controls.Find("pbt" & n & sufijo, True)(0).Text
+                cmd.Parameters.Clear()
+                cmd.Parameters.AddWithValue("@id", cod)
+                cmd.Parameters.AddWithValue("@n", n)
+                cmd.Parameters.AddWithValue("@min", campo("min"))
+                cmd.Parameters.AddWithValue("@max", campo("max"))
+                cmd.Parameters.AddWithValue("@umin", campo("Umin"))
+                cmd.Parameters.AddWithValue("@umax", campo("Umax"))
+                cmd.Parameters.AddWithValue("@t", campo("T"))
+                cmd.Parameters.AddWithValue("@iv", campo("imp_vari"))
+                cmd.Parameters.AddWithValue("@cr", campo("cr"))
+                cmd.ExecuteNonQuery()
+            Next
+        End Using
+    End Sub
+
+    Sub Modificar_articulo_bolsa_Alta(ByVal cod As String)
+        guardar_bolsa_p1(alta_articulo, cod)
+    End Sub
+
+    Sub Modificar_articulo_bolsa_mod(ByVal cod As Integer)
+        guardar_bolsa_p1(listart, cod)
+    End Sub
+
+    Sub Modificar_ingrediente_MD_DR(ByVal id_ingrediente As Integer, ByVal mr As String, ByVal dr As String)
+        Using con = con_p1(), cmd As New MySqlCommand("UPDATE ingredientes SET mr = @mr, dr = @dr WHERE id = @id", con)
+            cmd.Parameters.AddWithValue("@mr", mr)
+            cmd.Parameters.AddWithValue("@dr", dr)
+            cmd.Parameters.AddWithValue("@id", id_ingrediente)
+            cmd.ExecuteNonQuery()
+        End Using
+    End Sub
+
+    '----------------------------------------------------------------- lotes y tags
+
+    Private Const sql_lote_p1 As String = "SELECT id AS ID, id_articulo AS Articulo, descripcion AS Descripcion, cant_articulo_lote AS Cantidad FROM lotes WHERE id_lote = @lote"
+
+    Sub showgrid_lote_alta_art(ByVal cod As String)
+        rejilla_p1(alta_articulo.DataGrid4, sql_lote_p1, "@lote", cod)
+    End Sub
+
+    Sub showgrid_lote_list_art(ByVal cod As String)
+        rejilla_p1(listart.DataGrid4, sql_lote_p1, "@lote", cod)
+    End Sub
+
+    Sub showgrid_lote_temp_art(ByVal cod As String)
+        rejilla_p1(datosarttemp.DataGrid4, sql_lote_p1, "@lote", cod)
+    End Sub
+
+    Function ex_tag_nun(ByVal tag As String) As Integer
+        Return CInt(valor_p1("SELECT COUNT(*) FROM tags_numeros WHERE N_TAG_Serie = @t", "@t", tag))
+    End Function
+
+    Sub nuevo_tag_numero(ByVal cod As String, ByVal tag As String, ByVal vendido As String)
+        valor_p1("INSERT INTO tags_numeros (ID_articulo, N_TAG_Serie, Vendido) VALUES (@a, @t, @v)", "@a", cod, "@t", tag, "@v", vendido)
+    End Sub
+
+    Private Const sql_tag_p1 As String = "SELECT ID, N_TAG_Serie AS TAG_Numero_Serie, Vendido FROM tags_numeros WHERE ID_articulo = @a AND Vendido = @v"
+
+    Sub showgridbus_list_tag(ByVal vendido As String)
+        rejilla_p1(listart.DataGridView1, sql_tag_p1, "@a", listart.cod.Text, "@v", vendido)
+    End Sub
+
+    Sub showgridbus_alta_tag(ByVal vendido As String)
+        rejilla_p1(alta_articulo.DataGrid1, sql_tag_p1, "@a", alta_articulo.cod.Text, "@v", vendido)
+    End Sub
+
+    '----------------------------------------------------------------- stock
+
+    Sub showgridbus_compro_stock(ByVal que As String)
+        rejilla_p1(cons_stock.DataGrid5, "SELECT id AS ID, descripcion AS Descripcion, " & columna_stock_p1(Nlocal.Text) & " AS Stock, stock_minimo AS Minimo FROM ingredientes WHERE descripcion LIKE @q ORDER BY id", "@q", "%" & que & "%")
+    End Sub
+
+    Sub showgridbus_compro_stock_cb(ByVal cb As String)
+        rejilla_p1(cons_stock.DataGrid5, "SELECT i.id AS ID, i.descripcion AS Descripcion, i." & columna_stock_p1(Nlocal.Text) & " AS Stock, i.stock_minimo AS Minimo FROM ingredientes i JOIN articulos a ON a.ingrediente = i.id WHERE a.codigo_de_barras = @cb", "@cb", cb)
+    End Sub
+
+    Sub show_incrementos()
+        rejilla_p1(Incrementos_de_stock.DataGrid4, "SELECT id_ingrediente AS ID, nombre_ingrediente AS Descripcion, cantidad_incrementada_ingrediente AS Cantidad, local AS Local, DATE_FORMAT(fecha, '%Y-%m-%d') AS Fecha FROM incrementos_de_stock WHERE fecha BETWEEN @f1 AND @f2 ORDER BY fecha, id", "@f1", Incrementos_de_stock.fechalistados1.Text, "@f2", Incrementos_de_stock.fechalistados2.Text)
+        Incrementos_de_stock.Button2.Enabled = True
+    End Sub
+
+    Sub llenar_ivas_ivas()
+        rejilla_p1(IVAs.DataGrid4, "SELECT * FROM tipos_de_iva ORDER BY id")
+    End Sub
+
+    '----------------------------------------------------------------- articulos vendidos
+
+    Sub llenartpv_art_vend(ByVal local As Integer)
+        art_vend.usuarioslistados.Items.Clear()
+        art_vend.usuarioslistados.Items.Add("Todas las TPV")
+        Using con = con_p1(), cmd As New MySqlCommand("SELECT id FROM tpvs WHERE local = @l ORDER BY id", con)
+            cmd.Parameters.AddWithValue("@l", local)
+            Using r = cmd.ExecuteReader()
+                While r.Read()
+                    art_vend.usuarioslistados.Items.Add(CStr(r("id")))
+                End While
+            End Using
+        End Using
+        art_vend.usuarioslistados.SelectedIndex = 0
+    End Sub
+
+    ''' <summary>Sold articles between the two dates, for one shop (0 = all) and one till (0 = all).</summary>
+    Sub showgridart_vend(ByVal local As Integer, ByVal tpv As Integer)
+        Dim sql = "SELECT l.cod_art AS Cod, l.desc_art AS Articulo, SUM(l.num_art) AS Cantidad, SUM(l.total_importe) AS Importe FROM l_tickets l JOIN tickets t ON t.id = l.n_ticket WHERE DATE(t.fecha) BETWEEN @f1 AND @f2"
+        If local <> 0 Then sql &= " AND t.local = @l"
+        If tpv <> 0 Then sql &= " AND t.tpv = @t"
+        sql &= " GROUP BY l.cod_art, l.desc_art ORDER BY l.cod_art"
+        rejilla_p1(art_vend.DataGrid4, sql, "@f1", art_vend.fechalistados1.Text, "@f2", art_vend.fechalistados2.Text, "@l", local, "@t", art_vend.usuarioslistados.Text)
+    End Sub
+
+    '----------------------------------------------------------------- catalogo de puntos
+
+    Sub ultidART_CATALOGO()
+        art_catalogo.codseccion.Text = CStr(valor_p1("SELECT IFNULL(MAX(ID), 0) + 1 FROM articulos_puntos"))
+    End Sub
+
+    Sub showgridART_PUNTOS()
+        If art_catalogo.nempresa.SelectedIndex > 0 Then
+            rejilla_p1(art_catalogo.DataGrid3, "SELECT ID, REFERENCIA, DESCRIPCION, COSTE_PUNTOS FROM articulos_puntos WHERE CATEGORIA = @c ORDER BY ID", "@c", art_catalogo.nempresa.SelectedIndex)
+        Else
+            rejilla_p1(art_catalogo.DataGrid3, "SELECT ID, REFERENCIA, DESCRIPCION, COSTE_PUNTOS FROM articulos_puntos ORDER BY ID")
+        End If
+    End Sub
+
+    Sub nuevoART(ByVal id As Integer, ByVal archivo As String)
+        valor_p1("INSERT INTO articulos_puntos (ID, REFERENCIA, DESCRIPCION, DESCRIPCION_EXTENDIDA, CATEGORIA, COSTE_PUNTOS, filename) VALUES (@id, @r, @d, @de, @c, @p, @f)",
+                 "@id", id, "@r", art_catalogo.REF_aRT.Text, "@d", art_catalogo.nestablecimiento.Text, "@de", art_catalogo.desc_Ext.Text,
+                 "@c", art_catalogo.nempresa.SelectedIndex, "@p", art_catalogo.eur_punt.Text, "@f", If(archivo = "", "---", Path.GetFileName(archivo)))
+        guardar_imagen_p1("articulos_puntos", id, archivo)
+    End Sub
+
+    Sub guardarARTICULOS(ByVal id As Integer, ByVal archivo As String, ByVal imagen_nueva As String)
+        valor_p1("UPDATE articulos_puntos SET REFERENCIA = @r, DESCRIPCION = @d, DESCRIPCION_EXTENDIDA = @de, CATEGORIA = @c, COSTE_PUNTOS = @p WHERE ID = @id",
+                 "@id", id, "@r", art_catalogo.REF_aRTN.Text, "@d", art_catalogo.nestablecimienton.Text, "@de", art_catalogo.desc_Extn.Text,
+                 "@c", art_catalogo.nempresan.SelectedIndex, "@p", art_catalogo.euro_punton.Text)
+        If imagen_nueva = "Si" Then guardar_imagen_p1("articulos_puntos", id, archivo)
+    End Sub
+
+End Class
