@@ -6,21 +6,6 @@ Imports MySql.Data.MySqlClient
 ''' </summary>
 Partial Class Form1
 
-    ' parte 6
-    Friend ReadOnly Property empresa As empresa
-        Get
-            Return My.Forms.empresa
-        End Get
-    End Property
-
-    ' comunes: refills the article lists after an article is saved
-    Sub llenararticulos_nuevo()
-    End Sub
-
-    ' comunes: supplier list of the proveedores dialog
-    Sub llenar_PROVEEDORES()
-    End Sub
-
     ' parte 2
     Function ulting() As Integer
         Using con As New MySqlConnection(dbCon.ConnectionString), cmd As New MySqlCommand("SELECT IFNULL(MAX(id), 0) + 1 FROM ingredientes", con)

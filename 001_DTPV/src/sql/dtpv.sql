@@ -19,180 +19,242 @@ CREATE TABLE IF NOT EXISTS notificaciones (
 -- == Fin parte 0 ==
 
 -- == Dialogos comunes ==
+-- articulos: the article file. Read by name everywhere (SELECT * ... reader("col")); the
+-- columns from descripcion_Alta to filename are the ones COPIA_SEGURIDAD copies, then the
+-- image and what the article screens keep (reference, supplier and purchase prices psp/pcp,
+-- dishes' minute pricing, lots, promotions, stock). iva is the VAT type's index in the lists.
+CREATE TABLE IF NOT EXISTS articulos (
+  id INT NOT NULL AUTO_INCREMENT,
+  descripcion_Alta VARCHAR(255) NOT NULL DEFAULT '',
+  Fabricante VARCHAR(255) NOT NULL DEFAULT '',
+  unidad_medida VARCHAR(255) NOT NULL DEFAULT '',
+  unidades_o_medida VARCHAR(255) NOT NULL DEFAULT '',
+  codigo_de_barras VARCHAR(50) NOT NULL DEFAULT '',
+  codigo VARCHAR(50) NOT NULL DEFAULT '',
+  descripcion VARCHAR(255) NOT NULL DEFAULT '',
+  pagina INT NOT NULL DEFAULT 0,
+  posicion INT NOT NULL DEFAULT 0,
+  familia INT NOT NULL DEFAULT 0,
+  pagina2 INT NOT NULL DEFAULT 0,
+  posicion2 INT NOT NULL DEFAULT 0,
+  familia2 INT NOT NULL DEFAULT 0,
+  pagina3 INT NOT NULL DEFAULT 0,
+  posicion3 INT NOT NULL DEFAULT 0,
+  familia3 INT NOT NULL DEFAULT 0,
+  pagina4 INT NOT NULL DEFAULT 0,
+  posicion4 INT NOT NULL DEFAULT 0,
+  familia4 INT NOT NULL DEFAULT 0,
+  pagina5 INT NOT NULL DEFAULT 0,
+  posicion5 INT NOT NULL DEFAULT 0,
+  familia5 INT NOT NULL DEFAULT 0,
+  pagina6 INT NOT NULL DEFAULT 0,
+  posicion6 INT NOT NULL DEFAULT 0,
+  familia6 INT NOT NULL DEFAULT 0,
+  pagina7 INT NOT NULL DEFAULT 0,
+  posicion7 INT NOT NULL DEFAULT 0,
+  familia7 INT NOT NULL DEFAULT 0,
+  pagina8 INT NOT NULL DEFAULT 0,
+  posicion8 INT NOT NULL DEFAULT 0,
+  familia8 INT NOT NULL DEFAULT 0,
+  pagina9 INT NOT NULL DEFAULT 0,
+  posicion9 INT NOT NULL DEFAULT 0,
+  familia9 INT NOT NULL DEFAULT 0,
+  pagina10 INT NOT NULL DEFAULT 0,
+  posicion10 INT NOT NULL DEFAULT 0,
+  familia10 INT NOT NULL DEFAULT 0,
+  ps1 DOUBLE NOT NULL DEFAULT 0,
+  ps2 DOUBLE NOT NULL DEFAULT 0,
+  ps3 DOUBLE NOT NULL DEFAULT 0,
+  ps4 DOUBLE NOT NULL DEFAULT 0,
+  ps5 DOUBLE NOT NULL DEFAULT 0,
+  ps6 DOUBLE NOT NULL DEFAULT 0,
+  ps7 DOUBLE NOT NULL DEFAULT 0,
+  ps8 DOUBLE NOT NULL DEFAULT 0,
+  ps9 DOUBLE NOT NULL DEFAULT 0,
+  pc1 DOUBLE NOT NULL DEFAULT 0,
+  pc2 DOUBLE NOT NULL DEFAULT 0,
+  pc3 DOUBLE NOT NULL DEFAULT 0,
+  pc4 DOUBLE NOT NULL DEFAULT 0,
+  pc5 DOUBLE NOT NULL DEFAULT 0,
+  pc6 DOUBLE NOT NULL DEFAULT 0,
+  pc7 DOUBLE NOT NULL DEFAULT 0,
+  pc8 DOUBLE NOT NULL DEFAULT 0,
+  pc9 DOUBLE NOT NULL DEFAULT 0,
+  ingpos1 INT NOT NULL DEFAULT 0,
+  ingpos2 INT NOT NULL DEFAULT 0,
+  ingpos3 INT NOT NULL DEFAULT 0,
+  ingpos4 INT NOT NULL DEFAULT 0,
+  ingpos5 INT NOT NULL DEFAULT 0,
+  ingpos6 INT NOT NULL DEFAULT 0,
+  ingpos7 INT NOT NULL DEFAULT 0,
+  ingpos8 INT NOT NULL DEFAULT 0,
+  ingpos9 INT NOT NULL DEFAULT 0,
+  ingpos10 INT NOT NULL DEFAULT 0,
+  ingpos11 INT NOT NULL DEFAULT 0,
+  ingpos12 INT NOT NULL DEFAULT 0,
+  ingpos13 INT NOT NULL DEFAULT 0,
+  ingpos14 INT NOT NULL DEFAULT 0,
+  ingpos15 INT NOT NULL DEFAULT 0,
+  ingpos16 INT NOT NULL DEFAULT 0,
+  ingpos17 INT NOT NULL DEFAULT 0,
+  ingcant1 DOUBLE NOT NULL DEFAULT 0,
+  ingcant2 DOUBLE NOT NULL DEFAULT 0,
+  ingcant3 DOUBLE NOT NULL DEFAULT 0,
+  ingcant4 DOUBLE NOT NULL DEFAULT 0,
+  ingcant5 DOUBLE NOT NULL DEFAULT 0,
+  ingcant6 DOUBLE NOT NULL DEFAULT 0,
+  ingcant7 DOUBLE NOT NULL DEFAULT 0,
+  ingcant8 DOUBLE NOT NULL DEFAULT 0,
+  ingcant9 DOUBLE NOT NULL DEFAULT 0,
+  ingcant10 DOUBLE NOT NULL DEFAULT 0,
+  ingcant11 DOUBLE NOT NULL DEFAULT 0,
+  ingcant12 DOUBLE NOT NULL DEFAULT 0,
+  ingcant13 DOUBLE NOT NULL DEFAULT 0,
+  ingcant14 DOUBLE NOT NULL DEFAULT 0,
+  ingcant15 DOUBLE NOT NULL DEFAULT 0,
+  ingcant16 DOUBLE NOT NULL DEFAULT 0,
+  ingcant17 DOUBLE NOT NULL DEFAULT 0,
+  combinable VARCHAR(5) NOT NULL DEFAULT '0',
+  tps1 DOUBLE NOT NULL DEFAULT 0,
+  tps2 DOUBLE NOT NULL DEFAULT 0,
+  tps3 DOUBLE NOT NULL DEFAULT 0,
+  tps4 DOUBLE NOT NULL DEFAULT 0,
+  tps5 DOUBLE NOT NULL DEFAULT 0,
+  tps6 DOUBLE NOT NULL DEFAULT 0,
+  tps7 DOUBLE NOT NULL DEFAULT 0,
+  tps8 DOUBLE NOT NULL DEFAULT 0,
+  tps9 DOUBLE NOT NULL DEFAULT 0,
+  tpc1 DOUBLE NOT NULL DEFAULT 0,
+  tpc2 DOUBLE NOT NULL DEFAULT 0,
+  tpc3 DOUBLE NOT NULL DEFAULT 0,
+  tpc4 DOUBLE NOT NULL DEFAULT 0,
+  tpc5 DOUBLE NOT NULL DEFAULT 0,
+  tpc6 DOUBLE NOT NULL DEFAULT 0,
+  tpc7 DOUBLE NOT NULL DEFAULT 0,
+  tpc8 DOUBLE NOT NULL DEFAULT 0,
+  tpc9 DOUBLE NOT NULL DEFAULT 0,
+  chupito VARCHAR(5) NOT NULL DEFAULT '0',
+  cps1 DOUBLE NOT NULL DEFAULT 0,
+  cps2 DOUBLE NOT NULL DEFAULT 0,
+  cps3 DOUBLE NOT NULL DEFAULT 0,
+  cps4 DOUBLE NOT NULL DEFAULT 0,
+  cps5 DOUBLE NOT NULL DEFAULT 0,
+  cps6 DOUBLE NOT NULL DEFAULT 0,
+  cps7 DOUBLE NOT NULL DEFAULT 0,
+  cps8 DOUBLE NOT NULL DEFAULT 0,
+  cps9 DOUBLE NOT NULL DEFAULT 0,
+  cpc1 DOUBLE NOT NULL DEFAULT 0,
+  cpc2 DOUBLE NOT NULL DEFAULT 0,
+  cpc3 DOUBLE NOT NULL DEFAULT 0,
+  cpc4 DOUBLE NOT NULL DEFAULT 0,
+  cpc5 DOUBLE NOT NULL DEFAULT 0,
+  cpc6 DOUBLE NOT NULL DEFAULT 0,
+  cpc7 DOUBLE NOT NULL DEFAULT 0,
+  cpc8 DOUBLE NOT NULL DEFAULT 0,
+  cpc9 DOUBLE NOT NULL DEFAULT 0,
+  copa VARCHAR(5) NOT NULL DEFAULT '0',
+  ingrediente INT NOT NULL DEFAULT 0,
+  cant_ingrediente DOUBLE NOT NULL DEFAULT 0,
+  iva INT NOT NULL DEFAULT 0,
+  activo VARCHAR(5) NOT NULL DEFAULT '1',
+  filename VARCHAR(255) NOT NULL DEFAULT '',
+  imagen LONGBLOB NULL,
+  referencia VARCHAR(100) NOT NULL DEFAULT '',
+  proveedor INT NOT NULL DEFAULT 0,
+  ref_proveedor VARCHAR(100) NOT NULL DEFAULT '',
+  psp DOUBLE NOT NULL DEFAULT 0,
+  pcp DOUBLE NOT NULL DEFAULT 0,
+  beneficio DOUBLE NOT NULL DEFAULT 0,
+  mostrar_carta VARCHAR(5) NOT NULL DEFAULT '0',
+  grupo INT NOT NULL DEFAULT 0,
+  mr DOUBLE NOT NULL DEFAULT 0,
+  dr INT NOT NULL DEFAULT 0,
+  lote VARCHAR(5) NOT NULL DEFAULT '0',
+  pirotecnia VARCHAR(5) NOT NULL DEFAULT '0',
+  promo3x2 VARCHAR(5) NOT NULL DEFAULT '0',
+  cant_promo3x2 INT NOT NULL DEFAULT 0,
+  minutos_gratis INT NOT NULL DEFAULT 0,
+  minutos_minimos INT NOT NULL DEFAULT 0,
+  tarificacion_minutos VARCHAR(5) NOT NULL DEFAULT '0',
+  pb_imp_vari DOUBLE NOT NULL DEFAULT 0,
+  stock DOUBLE NOT NULL DEFAULT 0,
+  PRIMARY KEY (id),
+  KEY codigo_de_barras (codigo_de_barras)
+) DEFAULT CHARSET=utf8;
+
+CREATE TABLE IF NOT EXISTS proveedores (
+  id INT NOT NULL AUTO_INCREMENT,
+  nombre VARCHAR(255) NOT NULL DEFAULT '',
+  cif VARCHAR(50) NOT NULL DEFAULT '',
+  direccion VARCHAR(255) NOT NULL DEFAULT '',
+  poblacion VARCHAR(100) NOT NULL DEFAULT '',
+  cod_postal VARCHAR(20) NOT NULL DEFAULT '',
+  cod_provincia INT NOT NULL DEFAULT 0,
+  cod_pais INT NOT NULL DEFAULT 0,
+  telefono VARCHAR(50) NOT NULL DEFAULT '',
+  email VARCHAR(100) NOT NULL DEFAULT '',
+  PRIMARY KEY (id)
+) DEFAULT CHARSET=utf8;
+
+CREATE TABLE IF NOT EXISTS formas_de_pago (
+  id INT NOT NULL AUTO_INCREMENT,
+  descripcion VARCHAR(255) NOT NULL DEFAULT '',
+  tipo_de_aplazamiento VARCHAR(5) NOT NULL DEFAULT '1',
+  recibos_por_defecto VARCHAR(5) NOT NULL DEFAULT '1',
+  dias_aplazados VARCHAR(20) NOT NULL DEFAULT '',
+  plazos VARCHAR(20) NOT NULL DEFAULT '',
+  importe_Aplazado VARCHAR(20) NOT NULL DEFAULT '',
+  pagado_al_vencimiento VARCHAR(5) NOT NULL DEFAULT '0',
+  pago_metalico VARCHAR(5) NOT NULL DEFAULT '0',
+  PRIMARY KEY (id)
+) DEFAULT CHARSET=utf8;
+
+CREATE TABLE IF NOT EXISTS locales (
+  id INT NOT NULL AUTO_INCREMENT,
+  descripcion VARCHAR(255) NOT NULL DEFAULT '',
+  PRIMARY KEY (id)
+) DEFAULT CHARSET=utf8;
+
+CREATE TABLE IF NOT EXISTS paises (
+  id INT NOT NULL AUTO_INCREMENT,
+  descripcion VARCHAR(255) NOT NULL DEFAULT '',
+  PRIMARY KEY (id)
+) DEFAULT CHARSET=utf8;
+
+CREATE TABLE IF NOT EXISTS provincias (
+  id INT NOT NULL AUTO_INCREMENT,
+  descripcion VARCHAR(255) NOT NULL DEFAULT '',
+  cod_pais INT NOT NULL DEFAULT 0,
+  PRIMARY KEY (id)
+) DEFAULT CHARSET=utf8;
+
+-- DATOS DE MUESTRA
+INSERT IGNORE INTO paises (id, descripcion) VALUES (1, 'España'), (2, 'Francia'), (3, 'Portugal');
+INSERT IGNORE INTO provincias (id, descripcion, cod_pais) VALUES (1, 'Madrid', 1), (2, 'Barcelona', 1), (3, 'Valencia', 1), (4, 'Gironde', 2), (5, 'Lisboa', 3);
+INSERT IGNORE INTO formas_de_pago (id, descripcion, pago_metalico) VALUES (1, 'Contado', '1'), (2, 'Tarjeta', '0'), (3, 'Transferencia 30 dias', '0');
+INSERT IGNORE INTO locales (id, descripcion) VALUES (1, 'Tienda Centro');
+INSERT IGNORE INTO proveedores (id, nombre, cif, poblacion, telefono) VALUES (1, 'Distribuciones Norte SL', 'B11111111', 'Bilbao', '944000000'), (2, 'Bebidas del Sur SA', 'A22222222', 'Sevilla', '954000000');
+INSERT IGNORE INTO articulos (id, codigo, descripcion, codigo_de_barras, referencia, ps1, pc1, psp, pcp, iva) VALUES (1, '1', 'Cafe solo', '8400000000017', 'CAF-01', 1.00, 1.10, 0.30, 0.33, 1), (2, '2', 'Agua 50cl', '8400000000024', 'AGU-50', 0.91, 1.00, 0.20, 0.22, 1);
 -- == Fin dialogos comunes ==
 
 -- == Parte 1: articulos y stock ==
--- prestada de parte comunes: articulos
-CREATE TABLE IF NOT EXISTS articulos (
-  id INT NOT NULL,
-  descripcion_alta VARCHAR(255) DEFAULT '',
-  fabricante VARCHAR(100) DEFAULT '',
-  unidad_medida VARCHAR(20) DEFAULT '',
-  unidades_o_medida VARCHAR(20) DEFAULT '',
-  codigo_de_barras VARCHAR(50) DEFAULT '',
-  codigo VARCHAR(50) DEFAULT '',
-  descripcion VARCHAR(255) DEFAULT '',
-  pagina VARCHAR(10) DEFAULT '',
-  posicion VARCHAR(10) DEFAULT '',
-  familia VARCHAR(100) DEFAULT '',
-  pagina2 VARCHAR(10) DEFAULT '',
-  posicion2 VARCHAR(10) DEFAULT '',
-  familia2 VARCHAR(100) DEFAULT '',
-  pagina3 VARCHAR(10) DEFAULT '',
-  posicion3 VARCHAR(10) DEFAULT '',
-  familia3 VARCHAR(100) DEFAULT '',
-  pagina4 VARCHAR(10) DEFAULT '',
-  posicion4 VARCHAR(10) DEFAULT '',
-  familia4 VARCHAR(100) DEFAULT '',
-  pagina5 VARCHAR(10) DEFAULT '',
-  posicion5 VARCHAR(10) DEFAULT '',
-  familia5 VARCHAR(100) DEFAULT '',
-  pagina6 VARCHAR(10) DEFAULT '',
-  posicion6 VARCHAR(10) DEFAULT '',
-  familia6 VARCHAR(100) DEFAULT '',
-  pagina7 VARCHAR(10) DEFAULT '',
-  posicion7 VARCHAR(10) DEFAULT '',
-  familia7 VARCHAR(100) DEFAULT '',
-  pagina8 VARCHAR(10) DEFAULT '',
-  posicion8 VARCHAR(10) DEFAULT '',
-  familia8 VARCHAR(100) DEFAULT '',
-  pagina9 VARCHAR(10) DEFAULT '',
-  posicion9 VARCHAR(10) DEFAULT '',
-  familia9 VARCHAR(100) DEFAULT '',
-  pagina10 VARCHAR(10) DEFAULT '',
-  posicion10 VARCHAR(10) DEFAULT '',
-  familia10 VARCHAR(100) DEFAULT '',
-  ps1 VARCHAR(20) DEFAULT '0',
-  ps2 VARCHAR(20) DEFAULT '0',
-  ps3 VARCHAR(20) DEFAULT '0',
-  ps4 VARCHAR(20) DEFAULT '0',
-  ps5 VARCHAR(20) DEFAULT '0',
-  ps6 VARCHAR(20) DEFAULT '0',
-  ps7 VARCHAR(20) DEFAULT '0',
-  ps8 VARCHAR(20) DEFAULT '0',
-  ps9 VARCHAR(20) DEFAULT '0',
-  pc1 VARCHAR(20) DEFAULT '0',
-  pc2 VARCHAR(20) DEFAULT '0',
-  pc3 VARCHAR(20) DEFAULT '0',
-  pc4 VARCHAR(20) DEFAULT '0',
-  pc5 VARCHAR(20) DEFAULT '0',
-  pc6 VARCHAR(20) DEFAULT '0',
-  pc7 VARCHAR(20) DEFAULT '0',
-  pc8 VARCHAR(20) DEFAULT '0',
-  pc9 VARCHAR(20) DEFAULT '0',
-  ingpos1 VARCHAR(10) DEFAULT '0',
-  ingpos2 VARCHAR(10) DEFAULT '0',
-  ingpos3 VARCHAR(10) DEFAULT '0',
-  ingpos4 VARCHAR(10) DEFAULT '0',
-  ingpos5 VARCHAR(10) DEFAULT '0',
-  ingpos6 VARCHAR(10) DEFAULT '0',
-  ingpos7 VARCHAR(10) DEFAULT '0',
-  ingpos8 VARCHAR(10) DEFAULT '0',
-  ingpos9 VARCHAR(10) DEFAULT '0',
-  ingpos10 VARCHAR(10) DEFAULT '0',
-  ingpos11 VARCHAR(10) DEFAULT '0',
-  ingpos12 VARCHAR(10) DEFAULT '0',
-  ingpos13 VARCHAR(10) DEFAULT '0',
-  ingpos14 VARCHAR(10) DEFAULT '0',
-  ingpos15 VARCHAR(10) DEFAULT '0',
-  ingpos16 VARCHAR(10) DEFAULT '0',
-  ingpos17 VARCHAR(10) DEFAULT '0',
-  ingcant1 VARCHAR(20) DEFAULT '0',
-  ingcant2 VARCHAR(20) DEFAULT '0',
-  ingcant3 VARCHAR(20) DEFAULT '0',
-  ingcant4 VARCHAR(20) DEFAULT '0',
-  ingcant5 VARCHAR(20) DEFAULT '0',
-  ingcant6 VARCHAR(20) DEFAULT '0',
-  ingcant7 VARCHAR(20) DEFAULT '0',
-  ingcant8 VARCHAR(20) DEFAULT '0',
-  ingcant9 VARCHAR(20) DEFAULT '0',
-  ingcant10 VARCHAR(20) DEFAULT '0',
-  ingcant11 VARCHAR(20) DEFAULT '0',
-  ingcant12 VARCHAR(20) DEFAULT '0',
-  ingcant13 VARCHAR(20) DEFAULT '0',
-  ingcant14 VARCHAR(20) DEFAULT '0',
-  ingcant15 VARCHAR(20) DEFAULT '0',
-  ingcant16 VARCHAR(20) DEFAULT '0',
-  ingcant17 VARCHAR(20) DEFAULT '0',
-  combinable VARCHAR(5) DEFAULT '0',
-  tps1 VARCHAR(20) DEFAULT '0',
-  tps2 VARCHAR(20) DEFAULT '0',
-  tps3 VARCHAR(20) DEFAULT '0',
-  tps4 VARCHAR(20) DEFAULT '0',
-  tps5 VARCHAR(20) DEFAULT '0',
-  tps6 VARCHAR(20) DEFAULT '0',
-  tps7 VARCHAR(20) DEFAULT '0',
-  tps8 VARCHAR(20) DEFAULT '0',
-  tps9 VARCHAR(20) DEFAULT '0',
-  tpc1 VARCHAR(20) DEFAULT '0',
-  tpc2 VARCHAR(20) DEFAULT '0',
-  tpc3 VARCHAR(20) DEFAULT '0',
-  tpc4 VARCHAR(20) DEFAULT '0',
-  tpc5 VARCHAR(20) DEFAULT '0',
-  tpc6 VARCHAR(20) DEFAULT '0',
-  tpc7 VARCHAR(20) DEFAULT '0',
-  tpc8 VARCHAR(20) DEFAULT '0',
-  tpc9 VARCHAR(20) DEFAULT '0',
-  chupito VARCHAR(5) DEFAULT '0',
-  cps1 VARCHAR(20) DEFAULT '0',
-  cps2 VARCHAR(20) DEFAULT '0',
-  cps3 VARCHAR(20) DEFAULT '0',
-  cps4 VARCHAR(20) DEFAULT '0',
-  cps5 VARCHAR(20) DEFAULT '0',
-  cps6 VARCHAR(20) DEFAULT '0',
-  cps7 VARCHAR(20) DEFAULT '0',
-  cps8 VARCHAR(20) DEFAULT '0',
-  cps9 VARCHAR(20) DEFAULT '0',
-  cpc1 VARCHAR(20) DEFAULT '0',
-  cpc2 VARCHAR(20) DEFAULT '0',
-  cpc3 VARCHAR(20) DEFAULT '0',
-  cpc4 VARCHAR(20) DEFAULT '0',
-  cpc5 VARCHAR(20) DEFAULT '0',
-  cpc6 VARCHAR(20) DEFAULT '0',
-  cpc7 VARCHAR(20) DEFAULT '0',
-  cpc8 VARCHAR(20) DEFAULT '0',
-  cpc9 VARCHAR(20) DEFAULT '0',
-  copa VARCHAR(5) DEFAULT '0',
-  ingrediente VARCHAR(20) DEFAULT '0',
-  cant_ingrediente VARCHAR(20) DEFAULT '0',
-  iva VARCHAR(10) DEFAULT '0',
-  activo VARCHAR(5) DEFAULT '1',
-  filename VARCHAR(255) DEFAULT '',
-  imagen LONGBLOB,
-  referencia VARCHAR(50) DEFAULT '',
-  pcp VARCHAR(20) DEFAULT '0',
-  psp VARCHAR(20) DEFAULT '0',
-  beneficio VARCHAR(20) DEFAULT '0',
-  proveedor VARCHAR(20) DEFAULT '',
-  ref_prove VARCHAR(50) DEFAULT '',
-  imprimir_cocina VARCHAR(5) DEFAULT '0',
-  mostrar_carta VARCHAR(5) DEFAULT '0',
-  tarificacion_minutos VARCHAR(5) DEFAULT '0',
-  min_min VARCHAR(10) DEFAULT '0',
-  min_gratu VARCHAR(10) DEFAULT '0',
-  pirotecnia VARCHAR(5) DEFAULT '0',
-  mr VARCHAR(20) DEFAULT '0',
-  dr VARCHAR(10) DEFAULT '0',
-  lote VARCHAR(5) DEFAULT '0',
-  ingrediente_2 VARCHAR(20) DEFAULT '0',
-  cant_ingrediente_2 VARCHAR(20) DEFAULT '0',
-  ingrediente_3 VARCHAR(20) DEFAULT '0',
-  cant_ingrediente_3 VARCHAR(20) DEFAULT '0',
-  ingrediente_4 VARCHAR(20) DEFAULT '0',
-  cant_ingrediente_4 VARCHAR(20) DEFAULT '0',
-  ingrediente_5 VARCHAR(20) DEFAULT '0',
-  cant_ingrediente_5 VARCHAR(20) DEFAULT '0',
-  ingrediente_6 VARCHAR(20) DEFAULT '0',
-  cant_ingrediente_6 VARCHAR(20) DEFAULT '0',
-  ingrediente_7 VARCHAR(20) DEFAULT '0',
-  cant_ingrediente_7 VARCHAR(20) DEFAULT '0',
-  ingrediente_8 VARCHAR(20) DEFAULT '0',
-  cant_ingrediente_8 VARCHAR(20) DEFAULT '0',
-  ingrediente_9 VARCHAR(20) DEFAULT '0',
-  cant_ingrediente_9 VARCHAR(20) DEFAULT '0',
-  PRIMARY KEY (id)
-) DEFAULT CHARSET=utf8;
--- fin prestada
+ALTER TABLE articulos ADD COLUMN IF NOT EXISTS imprimir_cocina VARCHAR(5) DEFAULT '0';
+ALTER TABLE articulos ADD COLUMN IF NOT EXISTS ingrediente_2 VARCHAR(20) DEFAULT '0';
+ALTER TABLE articulos ADD COLUMN IF NOT EXISTS cant_ingrediente_2 VARCHAR(20) DEFAULT '0';
+ALTER TABLE articulos ADD COLUMN IF NOT EXISTS ingrediente_3 VARCHAR(20) DEFAULT '0';
+ALTER TABLE articulos ADD COLUMN IF NOT EXISTS cant_ingrediente_3 VARCHAR(20) DEFAULT '0';
+ALTER TABLE articulos ADD COLUMN IF NOT EXISTS ingrediente_4 VARCHAR(20) DEFAULT '0';
+ALTER TABLE articulos ADD COLUMN IF NOT EXISTS cant_ingrediente_4 VARCHAR(20) DEFAULT '0';
+ALTER TABLE articulos ADD COLUMN IF NOT EXISTS ingrediente_5 VARCHAR(20) DEFAULT '0';
+ALTER TABLE articulos ADD COLUMN IF NOT EXISTS cant_ingrediente_5 VARCHAR(20) DEFAULT '0';
+ALTER TABLE articulos ADD COLUMN IF NOT EXISTS ingrediente_6 VARCHAR(20) DEFAULT '0';
+ALTER TABLE articulos ADD COLUMN IF NOT EXISTS cant_ingrediente_6 VARCHAR(20) DEFAULT '0';
+ALTER TABLE articulos ADD COLUMN IF NOT EXISTS ingrediente_7 VARCHAR(20) DEFAULT '0';
+ALTER TABLE articulos ADD COLUMN IF NOT EXISTS cant_ingrediente_7 VARCHAR(20) DEFAULT '0';
+ALTER TABLE articulos ADD COLUMN IF NOT EXISTS ingrediente_8 VARCHAR(20) DEFAULT '0';
+ALTER TABLE articulos ADD COLUMN IF NOT EXISTS cant_ingrediente_8 VARCHAR(20) DEFAULT '0';
+ALTER TABLE articulos ADD COLUMN IF NOT EXISTS ingrediente_9 VARCHAR(20) DEFAULT '0';
+ALTER TABLE articulos ADD COLUMN IF NOT EXISTS cant_ingrediente_9 VARCHAR(20) DEFAULT '0';
 
 CREATE TABLE IF NOT EXISTS ingredientes (
   id INT NOT NULL,
@@ -300,6 +362,131 @@ CREATE TABLE IF NOT EXISTS articulos_bolsa (
 -- == Fin parte 5 ==
 
 -- == Parte 6: configuracion y administracion ==
+CREATE TABLE IF NOT EXISTS empresa (
+  id INT NOT NULL,
+  empresa VARCHAR(200) DEFAULT '',
+  nif VARCHAR(50) DEFAULT '',
+  direccion VARCHAR(250) DEFAULT '',
+  telefono VARCHAR(50) DEFAULT '',
+  file_name VARCHAR(250) DEFAULT '',
+  file LONGBLOB,
+  email VARCHAR(150) DEFAULT '',
+  ciudad VARCHAR(150) DEFAULT '',
+  n_cuenta VARCHAR(100) DEFAULT '',
+  PRIMARY KEY (id)
+) DEFAULT CHARSET=utf8;
+
+INSERT IGNORE INTO empresa (id) VALUES (1);
+
+CREATE TABLE IF NOT EXISTS tpv (
+  id INT NOT NULL,
+  n_local VARCHAR(10) DEFAULT '',
+  descripcion VARCHAR(200) DEFAULT '',
+  tarifa VARCHAR(10) DEFAULT '1',
+  familia VARCHAR(10) DEFAULT '',
+  dto_vip VARCHAR(10) DEFAULT '0',
+  eur_punto VARCHAR(10) DEFAULT '0',
+  serv_bolsa VARCHAR(1) DEFAULT '0',
+  usa_bolsa VARCHAR(1) DEFAULT '0',
+  PRIMARY KEY (id)
+) DEFAULT CHARSET=utf8;
+
+CREATE TABLE IF NOT EXISTS divisas (
+  id INT NOT NULL AUTO_INCREMENT,
+  descripcion VARCHAR(100) DEFAULT '',
+  simbolo VARCHAR(10) DEFAULT '',
+  PRIMARY KEY (id)
+) DEFAULT CHARSET=utf8;
+
+CREATE TABLE IF NOT EXISTS excepciones (
+  id INT NOT NULL AUTO_INCREMENT,
+  fecha DATE,
+  tpv VARCHAR(10) DEFAULT '',
+  Tramo_Horario VARCHAR(20) DEFAULT '0',
+  Tarifa VARCHAR(10) DEFAULT '0',
+  familia VARCHAR(10) DEFAULT '0',
+  dto VARCHAR(10) DEFAULT '0',
+  PRIMARY KEY (id)
+) DEFAULT CHARSET=utf8;
+
+CREATE TABLE IF NOT EXISTS reservas (
+  id INT NOT NULL AUTO_INCREMENT,
+  local VARCHAR(10) DEFAULT '',
+  cod_cliente VARCHAR(20) DEFAULT '',
+  nombre_cliente VARCHAR(150) DEFAULT '',
+  apellidos_cliente VARCHAR(150) DEFAULT '',
+  telefono_cliente VARCHAR(50) DEFAULT '',
+  comedor VARCHAR(10) DEFAULT '',
+  mesa VARCHAR(10) DEFAULT '',
+  comensales VARCHAR(10) DEFAULT '',
+  fecha DATE,
+  hora VARCHAR(10) DEFAULT '',
+  comentarios TEXT,
+  PRIMARY KEY (id)
+) DEFAULT CHARSET=utf8;
+
+-- prestada de dialogos comunes: locales
+CREATE TABLE IF NOT EXISTS locales (
+  id INT NOT NULL AUTO_INCREMENT,
+  descripcion VARCHAR(200) DEFAULT '',
+  PRIMARY KEY (id)
+) DEFAULT CHARSET=utf8;
+-- fin prestada
+
+-- prestada de dialogos comunes: paises
+CREATE TABLE IF NOT EXISTS paises (
+  id INT NOT NULL AUTO_INCREMENT,
+  descripcion VARCHAR(150) DEFAULT '',
+  PRIMARY KEY (id)
+) DEFAULT CHARSET=utf8;
+-- fin prestada
+
+-- prestada de dialogos comunes: provincias
+CREATE TABLE IF NOT EXISTS provincias (
+  id INT NOT NULL AUTO_INCREMENT,
+  descripcion VARCHAR(150) DEFAULT '',
+  cod_pais VARCHAR(10) DEFAULT '',
+  PRIMARY KEY (id)
+) DEFAULT CHARSET=utf8;
+-- fin prestada
+
+-- prestada de dialogos comunes: formas_de_pago
+CREATE TABLE IF NOT EXISTS formas_de_pago (
+  id INT NOT NULL AUTO_INCREMENT,
+  descripcion VARCHAR(150) DEFAULT '',
+  tipo_de_aplazamiento VARCHAR(10) DEFAULT '',
+  recibos_por_defecto VARCHAR(10) DEFAULT '',
+  dias_aplazados VARCHAR(10) DEFAULT '0',
+  plazos VARCHAR(10) DEFAULT '0',
+  importe_Aplazado VARCHAR(20) DEFAULT '0',
+  pagado_al_vencimiento VARCHAR(10) DEFAULT '0',
+  pago_metalico VARCHAR(10) DEFAULT '0',
+  PRIMARY KEY (id)
+) DEFAULT CHARSET=utf8;
+-- fin prestada
+
+-- prestada de parte 2: familias
+CREATE TABLE IF NOT EXISTS familias (
+  id INT NOT NULL AUTO_INCREMENT,
+  Cod_Barr_especial VARCHAR(50) DEFAULT '',
+  grupo VARCHAR(10) DEFAULT '',
+  cobro_unico VARCHAR(10) DEFAULT '0',
+  precio_c_IVA VARCHAR(20) DEFAULT '0',
+  precio_s_IVA VARCHAR(20) DEFAULT '0',
+  codigo VARCHAR(20) DEFAULT '',
+  descripcion VARCHAR(200) DEFAULT '',
+  pagina VARCHAR(10) DEFAULT '',
+  posicion VARCHAR(10) DEFAULT '',
+  filename VARCHAR(250) DEFAULT '',
+  imagen LONGBLOB,
+  PRIMARY KEY (id)
+) DEFAULT CHARSET=utf8;
+-- fin prestada
+
+-- DATOS DE MUESTRA
+INSERT IGNORE INTO divisas (id, descripcion, simbolo) VALUES (1, 'Euro', '€'), (2, 'Dolar', '$');
+INSERT IGNORE INTO paises (id, descripcion) VALUES (1, 'España'), (2, 'Francia');
+INSERT IGNORE INTO locales (id, descripcion) VALUES (1, 'Tienda Centro');
 -- == Fin parte 6 ==
 
 -- == Parte 7: pantalla de venta ==
