@@ -238,6 +238,115 @@ INSERT IGNORE INTO articulos (id, codigo, descripcion, codigo_de_barras, referen
 -- == Fin dialogos comunes ==
 
 -- == Parte 1: articulos y stock ==
+ALTER TABLE articulos ADD COLUMN IF NOT EXISTS imprimir_cocina VARCHAR(5) DEFAULT '0';
+ALTER TABLE articulos ADD COLUMN IF NOT EXISTS ingrediente_2 VARCHAR(20) DEFAULT '0';
+ALTER TABLE articulos ADD COLUMN IF NOT EXISTS cant_ingrediente_2 VARCHAR(20) DEFAULT '0';
+ALTER TABLE articulos ADD COLUMN IF NOT EXISTS ingrediente_3 VARCHAR(20) DEFAULT '0';
+ALTER TABLE articulos ADD COLUMN IF NOT EXISTS cant_ingrediente_3 VARCHAR(20) DEFAULT '0';
+ALTER TABLE articulos ADD COLUMN IF NOT EXISTS ingrediente_4 VARCHAR(20) DEFAULT '0';
+ALTER TABLE articulos ADD COLUMN IF NOT EXISTS cant_ingrediente_4 VARCHAR(20) DEFAULT '0';
+ALTER TABLE articulos ADD COLUMN IF NOT EXISTS ingrediente_5 VARCHAR(20) DEFAULT '0';
+ALTER TABLE articulos ADD COLUMN IF NOT EXISTS cant_ingrediente_5 VARCHAR(20) DEFAULT '0';
+ALTER TABLE articulos ADD COLUMN IF NOT EXISTS ingrediente_6 VARCHAR(20) DEFAULT '0';
+ALTER TABLE articulos ADD COLUMN IF NOT EXISTS cant_ingrediente_6 VARCHAR(20) DEFAULT '0';
+ALTER TABLE articulos ADD COLUMN IF NOT EXISTS ingrediente_7 VARCHAR(20) DEFAULT '0';
+ALTER TABLE articulos ADD COLUMN IF NOT EXISTS cant_ingrediente_7 VARCHAR(20) DEFAULT '0';
+ALTER TABLE articulos ADD COLUMN IF NOT EXISTS ingrediente_8 VARCHAR(20) DEFAULT '0';
+ALTER TABLE articulos ADD COLUMN IF NOT EXISTS cant_ingrediente_8 VARCHAR(20) DEFAULT '0';
+ALTER TABLE articulos ADD COLUMN IF NOT EXISTS ingrediente_9 VARCHAR(20) DEFAULT '0';
+ALTER TABLE articulos ADD COLUMN IF NOT EXISTS cant_ingrediente_9 VARCHAR(20) DEFAULT '0';
+
+CREATE TABLE IF NOT EXISTS ingredientes (
+  id INT NOT NULL,
+  stock_minimo VARCHAR(20) DEFAULT '0',
+  avisar VARCHAR(5) DEFAULT '0',
+  codigo VARCHAR(50) DEFAULT '',
+  descripcion VARCHAR(255) DEFAULT '',
+  ps1 VARCHAR(20) DEFAULT '0',
+  ps2 VARCHAR(20) DEFAULT '0',
+  ps3 VARCHAR(20) DEFAULT '0',
+  ps4 VARCHAR(20) DEFAULT '0',
+  ps5 VARCHAR(20) DEFAULT '0',
+  ps6 VARCHAR(20) DEFAULT '0',
+  ps7 VARCHAR(20) DEFAULT '0',
+  ps8 VARCHAR(20) DEFAULT '0',
+  ps9 VARCHAR(20) DEFAULT '0',
+  pc1 VARCHAR(20) DEFAULT '0',
+  pc2 VARCHAR(20) DEFAULT '0',
+  pc3 VARCHAR(20) DEFAULT '0',
+  pc4 VARCHAR(20) DEFAULT '0',
+  pc5 VARCHAR(20) DEFAULT '0',
+  pc6 VARCHAR(20) DEFAULT '0',
+  pc7 VARCHAR(20) DEFAULT '0',
+  pc8 VARCHAR(20) DEFAULT '0',
+  pc9 VARCHAR(20) DEFAULT '0',
+  stock VARCHAR(20) DEFAULT '0',
+  filename VARCHAR(255) DEFAULT '',
+  imagen LONGBLOB,
+  stock2 VARCHAR(20) DEFAULT '0',
+  stock3 VARCHAR(20) DEFAULT '0',
+  stock4 VARCHAR(20) DEFAULT '0',
+  stock5 VARCHAR(20) DEFAULT '0',
+  stock6 VARCHAR(20) DEFAULT '0',
+  stock7 VARCHAR(20) DEFAULT '0',
+  stock8 VARCHAR(20) DEFAULT '0',
+  stock9 VARCHAR(20) DEFAULT '0',
+  mr VARCHAR(20) DEFAULT '0',
+  dr VARCHAR(10) DEFAULT '0',
+  PRIMARY KEY (id)
+) DEFAULT CHARSET=utf8;
+
+CREATE TABLE IF NOT EXISTS incrementos_de_stock (
+  id INT NOT NULL AUTO_INCREMENT,
+  id_ingrediente VARCHAR(20),
+  nombre_ingrediente VARCHAR(255),
+  cantidad_incrementada_ingrediente VARCHAR(20),
+  local VARCHAR(10),
+  fecha DATE,
+  PRIMARY KEY (id)
+) DEFAULT CHARSET=utf8;
+
+CREATE TABLE IF NOT EXISTS lotes (
+  id INT NOT NULL AUTO_INCREMENT,
+  id_lote VARCHAR(20),
+  id_articulo VARCHAR(20),
+  descripcion VARCHAR(255),
+  cant_articulo_lote VARCHAR(20) DEFAULT '1',
+  PRIMARY KEY (id)
+) DEFAULT CHARSET=utf8;
+
+CREATE TABLE IF NOT EXISTS tags_numeros (
+  ID INT NOT NULL AUTO_INCREMENT,
+  ID_articulo VARCHAR(20),
+  N_TAG_Serie VARCHAR(100),
+  Vendido VARCHAR(5) DEFAULT '0',
+  PRIMARY KEY (ID)
+) DEFAULT CHARSET=utf8;
+
+CREATE TABLE IF NOT EXISTS articulos_puntos (
+  ID INT NOT NULL,
+  REFERENCIA VARCHAR(50) DEFAULT '',
+  DESCRIPCION VARCHAR(255) DEFAULT '',
+  DESCRIPCION_EXTENDIDA TEXT,
+  CATEGORIA VARCHAR(100) DEFAULT '',
+  COSTE_PUNTOS VARCHAR(20) DEFAULT '0',
+  filename VARCHAR(255) DEFAULT '',
+  imagen LONGBLOB,
+  PRIMARY KEY (ID)
+) DEFAULT CHARSET=utf8;
+CREATE TABLE IF NOT EXISTS articulos_bolsa (
+  id INT NOT NULL AUTO_INCREMENT,
+  id_articulo VARCHAR(20),
+  tarifa INT,
+  minimo VARCHAR(20),
+  maximo VARCHAR(20),
+  umin VARCHAR(20),
+  umax VARCHAR(20),
+  t VARCHAR(20),
+  imp_vari VARCHAR(20),
+  cr VARCHAR(20),
+  PRIMARY KEY (id)
+) DEFAULT CHARSET=utf8;
 -- == Fin parte 1 ==
 
 -- == Parte 2: familias, IVA, ofertas, etiquetas, cocina ==
