@@ -8,7 +8,7 @@ dotnet build "$here/tests/DTPV.Tests/DTPV.Tests.vbproj" -v q -clp:NoSummary
 runner=$(ls ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe)
 res=$(mktemp --suffix=.xml)
 set +e
-mono "$runner" "$here/tests/DTPV.Tests/bin/Debug/net48/DTPV.Tests.dll" -parallel none -xml "$res"
+mono "$runner" "$here/tests/DTPV.Tests/bin/Debug/net48/DTPV.Tests.dll" -parallel none -noappdomain -xml "$res"
 rc=$?
 set -e
 python3 - "$res" <<'PY'

@@ -7,7 +7,7 @@ Partial Public Class CrearBD
     ''' The schema shipped beside the program (sql/dtpv.sql).
     ''' </summary>
     Public Shared Function ruta_esquema() As String
-        Return Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "sql", "dtpv.sql")
+        Return Path.Combine(Path.GetDirectoryName(GetType(CrearBD).Assembly.Location), "sql", "dtpv.sql")
     End Function
 
     ''' <summary>

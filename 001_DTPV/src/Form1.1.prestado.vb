@@ -24,15 +24,4 @@ Partial Class Form1
         End Using
     End Sub
 
-    ' parte 7
-    Sub guardartag_numero(ByVal id As String, ByVal tag As String, ByVal vendido As String)
-        Using con As New MySqlConnection(dbCon.ConnectionString), cmd As New MySqlCommand("UPDATE tags_numeros SET N_TAG_Serie = @t, Vendido = @v WHERE ID = @id", con)
-            con.Open()
-            cmd.Parameters.AddWithValue("@t", tag)
-            cmd.Parameters.AddWithValue("@v", vendido)
-            cmd.Parameters.AddWithValue("@id", id)
-            cmd.ExecuteNonQuery()
-        End Using
-    End Sub
-
 End Class
