@@ -25,3 +25,17 @@ Partial Class Form1
     End Sub
 
 End Class
+
+' == prestado de parte 2: IVAs.reclamado_por / respuesta (IVAs.vb aun fuera de la compilacion) ==
+' The caller (listart's VAT button) gets the picked rate's code minus one, as IVAs.vb answers it.
+Partial Public Class IVAs
+    Public reclamado_por As System.Windows.Forms.Form = Me
+    Public respuesta As String
+
+    Private Sub DataGrid4_CellDoubleClick_p1(sender As Object, e As DataGridViewCellEventArgs) Handles DataGrid4.CellDoubleClick
+        If e.RowIndex < 0 OrElse reclamado_por Is Me Then Exit Sub
+        respuesta = CStr(CInt(DataGrid4.Rows(e.RowIndex).Cells(0).Value) - 1)
+        reclamado_por = Me
+        Me.Hide()
+    End Sub
+End Class
