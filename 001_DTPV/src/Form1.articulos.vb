@@ -9,8 +9,8 @@ Partial Class Form1
 
     Private Sub menu_parte1()
         ArticulosMenu.DropDownItems.Add("Alta de Articulos", Nothing, Sub() abrir_alta_articulo())
-        ArticulosMenu.DropDownItems.Add("Listado / Modificar Articulos", Nothing, Sub() listart.Show())
-        ArticulosMenu.DropDownItems.Add("Modificar por Codigo de Barras", Nothing, Sub() mod_Art_cod_bar.Show())
+        ArticulosMenu.DropDownItems.Add("Listado / Modificar Articulos", Nothing, Sub() abrir_listart())
+        ArticulosMenu.DropDownItems.Add("Modificar por Codigo de Barras", Nothing, Sub() abrir_mod_Art_cod_bar(InputBox("Codigo de Barras", "Modificar Articulo")))
         ArticulosMenu.DropDownItems.Add("Añadir Stock por Codigo de Barras", Nothing, Sub() abrir_stock_cb())
         ArticulosMenu.DropDownItems.Add("Consulta de Stock", Nothing, Sub() cons_stock.Show())
         ArticulosMenu.DropDownItems.Add("Consulta de Stock M.R.", Nothing, Sub() Con_stock_mr.Show())
@@ -21,8 +21,58 @@ Partial Class Form1
     End Sub
 
     Private Sub abrir_alta_articulo()
+        llenar_listas_art(alta_articulo)
         alta_articulo.cod.Text = ultart()
         alta_articulo.Show()
+    End Sub
+
+    Private Sub abrir_listart()
+        llenar_listas_art(listart)
+        listart.Show()
+    End Sub
+
+    Sub abrir_mod_Art_cod_bar(ByVal cb As String)
+        If cb = "" Then Exit Sub
+        llenar_listas_art(mod_Art_cod_bar)
+        mod_Art_cod_bar.cargar_datos_art(cb)
+        mod_Art_cod_bar.Show()
+    End Sub
+
+    ''' <summary>
+    ''' The lists of an article screen. Families (fam1..fam10): "Seleccione Familia", then "id - name",
+    ''' the family saved being Val of the text. Ingredients (ingre_N, combiN, ComboBoxN but the VAT
+    ''' one): position = ingredient id, 0 none. Suppliers (prove): "id - name".
+    ''' </summary>
+    Sub llenar_listas_art(ByVal f As Form)
+        Dim familias As New List(Of String) From {"Seleccione Familia"}
+        Dim ingredientes As New List(Of String) From {"0 - Ninguno"}
+        Dim proveedores As New List(Of String) From {"Seleccione Proveedor"}
+        Using con = con_p1()
+            For Each par In {Tuple.Create("SELECT id, descripcion FROM familias ORDER BY id", familias),
+                             Tuple.Create("SELECT id, descripcion FROM ingredientes ORDER BY id", ingredientes),
+                             Tuple.Create("SELECT id, nombre FROM proveedores ORDER BY id", proveedores)}
+                Using cmd As New MySqlCommand(par.Item1, con), r = cmd.ExecuteReader()
+                    While r.Read()
+                        par.Item2.Add(r(0).ToString & " - " & r(1).ToString)
+                    End While
+                End Using
+            Next
+        End Using
+        Dim nombres As New List(Of Tuple(Of String, List(Of String)))
+        For n = 1 To 20
+            nombres.Add(Tuple.Create("fam" & n, familias))
+            nombres.Add(Tuple.Create("ingre_" & n, ingredientes))
+            nombres.Add(Tuple.Create("combi" & n, ingredientes))
+            If (f Is mod_Art_cod_bar And n > 1) Or f Is alta_articulo Then nombres.Add(Tuple.Create("ComboBox" & n, ingredientes))
+        Next
+        nombres.Add(Tuple.Create("prove", proveedores))
+        For Each par In nombres
+            For Each c As ComboBox In f.Controls.Find(par.Item1, True).OfType(Of ComboBox)()
+                c.Items.Clear()
+                c.Items.AddRange(par.Item2.ToArray())
+                c.SelectedIndex = 0
+            Next
+        Next
     End Sub
 
     Private Sub abrir_stock_cb()
@@ -608,14 +658,14 @@ Partial Class Form1
     End Sub
 
     Function ex_tag_nun(ByVal tag As String) As Integer
-        Return CInt(valor_p1("SELECT COUNT(*) FROM tags_numeros WHERE N_TAG_Serie = @t", "@t", tag))
+        Return CInt(valor_p1("SELECT COUNT(*) FROM TAGS_Numeros WHERE N_TAG_Serie = @t", "@t", tag))
     End Function
 
     Sub nuevo_tag_numero(ByVal cod As String, ByVal tag As String, ByVal vendido As String)
-        valor_p1("INSERT INTO tags_numeros (ID_articulo, N_TAG_Serie, Vendido) VALUES (@a, @t, @v)", "@a", cod, "@t", tag, "@v", vendido)
+        valor_p1("INSERT INTO TAGS_Numeros (id_art, N_TAG_Serie, Vendido) VALUES (@a, @t, @v)", "@a", cod, "@t", tag, "@v", vendido)
     End Sub
 
-    Private Const sql_tag_p1 As String = "SELECT ID, N_TAG_Serie AS TAG_Numero_Serie, Vendido FROM tags_numeros WHERE ID_articulo = @a AND Vendido = @v"
+    Private Const sql_tag_p1 As String = "SELECT ID, N_TAG_Serie AS TAG_Numero_Serie, Vendido FROM TAGS_Numeros WHERE id_art = @a AND Vendido = @v"
 
     Sub showgridbus_list_tag(ByVal vendido As String)
         rejilla_p1(listart.DataGridView1, sql_tag_p1, "@a", listart.cod.Text, "@v", vendido)

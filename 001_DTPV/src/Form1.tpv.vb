@@ -258,11 +258,11 @@ Partial Class Form1
     End Function
 
     Sub showgridbus_tpv_tag()
-        TAG_numero_de_serie.DataGrid1.DataSource = tabla_sql("SELECT id, id_art, tag_numero FROM TAGS_Numeros WHERE id_art = @a AND vendido <> '1' ORDER BY id", "@a", datosarttemp.cod.Text)
+        TAG_numero_de_serie.DataGrid1.DataSource = tabla_sql("SELECT id, id_art, N_TAG_Serie FROM TAGS_Numeros WHERE id_art = @a AND vendido <> '1' ORDER BY id", "@a", datosarttemp.cod.Text)
     End Sub
 
     Sub guardartag_numero(ByVal id As String, ByVal tag As String, ByVal vendido As String)
-        valor_sql("UPDATE TAGS_Numeros SET tag_numero = @tag, vendido = @v WHERE id = @id", "@tag", tag, "@v", vendido, "@id", id)
+        valor_sql("UPDATE TAGS_Numeros SET N_TAG_Serie = @tag, vendido = @v WHERE id = @id", "@tag", tag, "@v", vendido, "@id", id)
     End Sub
 #End Region
 End Class

@@ -967,7 +967,7 @@ Public Class posarticulomod
             Case "5"
 
                 listart.pag5.Text = pag.Text
-                listart.POS.Text = pos.Text
+                listart.pos5.Text = pos.Text
 
             Case "6"
 
