@@ -7,7 +7,7 @@ Partial Public Class alta_articulo
     ''' Fills the edit fields from the double-clicked batch row. Column order matters: 0 is the
     ''' batch id, 1 the article id, 2 the description and 3 the quantity.
     ''' </summary>
-    Private Sub DataGrid4_CellContentDoubleClick(sender As System.Object, e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DataGrid4_CellContentDoubleClick(sender As System.Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGrid4.CellContentDoubleClick
         If e.RowIndex < 0 Then
             '-1 se pulsa en el nombre de la columna en vez de una celda
             Exit Sub
@@ -28,7 +28,7 @@ Partial Public Class alta_articulo
 
     '==========
     'SELECCION DE LINEAS
-    Private Sub DataGrid4_CellDoubleClick(sender As System.Object, e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DataGrid4_CellDoubleClick(sender As System.Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGrid4.CellDoubleClick
         ' Same as the content double-click, so a double-click anywhere in the cell selects the
         ' line.
         If e.RowIndex < 0 Then
@@ -47,7 +47,7 @@ Partial Public Class alta_articulo
         End If
 
     End Sub
-    Private Sub Button26_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub Button26_Click(sender As System.Object, e As System.EventArgs) Handles Button26.Click
         ' "-" means no line is selected. It is set again after every update.
         If id_lote.Text = "-" Then
             ' idioma 1 is Spanish, 2 French, 3 English, and any other value falls back to Spanish.
@@ -105,7 +105,7 @@ Partial Public Class alta_articulo
     ''' <summary>
     ''' SoloNumeros returns 0 for keys that are not accepted. Setting Handled drops that keystroke.
     ''' </summary>
-    Private Sub MR_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub MR_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles MR.KeyPress
         Dim NumKeyAscii As Short
         NumKeyAscii = Asc(e.KeyChar)
         NumKeyAscii = Modsolonumeros.SoloNumeros(NumKeyAscii)
