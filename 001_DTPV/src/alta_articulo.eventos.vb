@@ -134,6 +134,14 @@ Partial Public Class alta_articulo
         Label1.Text = OpenFileDialog1.FileName
     End Sub
 
+    ''' <summary>The picture for quality screens (TabPage6): imagen_calidad_red shows it, rut_img_calidad its path.</summary>
+    Private Sub Button16_Click(sender As Object, e As EventArgs) Handles Button16.Click
+        OpenFileDialog1.Filter = "Archivos Jpg|*.jpg|Archivos Bmp|*.bmp|Archivos Gif|*.gif|Archivos de íconos|*.ico|Archivos de PNG|*.png"
+        If OpenFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
+        imagen_calidad_red.Load(OpenFileDialog1.FileName)
+        rut_img_calidad.Text = OpenFileDialog1.FileName
+    End Sub
+
     ''' <summary>A new ingredient is added at the end of the ingredient lists once it is saved.</summary>
     Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
         Dim nuevo As Integer = Form1.ulting

@@ -1,0 +1,170 @@
+Imports MySql.Data.MySqlClient
+
+''' <summary>
+''' listart: typing an article's code (cod) loads it into the screen for editing, so changing the
+''' code pages from one article to another; position pickers per family row, picture, checks.
+''' </summary>
+Partial Public Class listart
+    Inherits System.Windows.Forms.Form
+
+    ''' <summary>
+    ''' Loads the article with this id into the fields Form1.Modificar_articulo saves back. A code
+    ''' with no article leaves the screen as it was.
+    ''' </summary>
+    Private Sub cod_TextChanged(sender As Object, e As EventArgs) Handles cod.TextChanged
+        If Val(cod.Text) = 0 Then Exit Sub
+        Using con As New MySqlConnection(Form1.dbCon.ConnectionString), cmd As New MySqlCommand("SELECT * FROM articulos WHERE id = @id", con)
+            cmd.Parameters.AddWithValue("@id", Val(cod.Text))
+            con.Open()
+            Using reader = cmd.ExecuteReader()
+                If Not reader.Read() Then Exit Sub
+                desc.Text = reader("descripcion").ToString
+                descripcion_alta.Text = reader("descripcion_alta").ToString
+                codigo_de_barras.Text = reader("codigo_de_barras").ToString
+                referencia.Text = reader("referencia").ToString
+                Fabricante.Text = reader("fabricante").ToString
+                medida.Text = reader("unidades_o_medida").ToString
+                iva.SelectedIndex = Val(reader("iva").ToString)
+                psp.Text = Form1.poner_ceros_importes(reader("psp").ToString)
+                pcp.Text = Form1.poner_ceros_importes(reader("pcp").ToString)
+                beneficio.Text = Form1.poner_ceros_importes(reader("beneficio").ToString)
+                cod_prove.Text = Format(Val(reader("proveedor").ToString), "000000")
+                ref_prove.Text = reader("ref_proveedor").ToString
+                min_min.Text = reader("minutos_minimos").ToString
+                min_gratu.Text = reader("minutos_gratis").ToString
+                fam1.Text = reader("familia") & " "
+                PAG.Text = reader("pagina").ToString
+                POS.Text = reader("posicion").ToString
+                For n = 2 To 10
+                    Controls.Find("fam" & n, True)(0).Text = reader("familia" & n) & " "
+                    Controls.Find("pag" & n, True)(0).Text = reader("pagina" & n).ToString
+                    Controls.Find("pos" & n, True)(0).Text = reader("posicion" & n).ToString
+                Next
+                For n = 1 To 9
+                    For Each campo In {"ps", "pc", "tps", "tpc", "cps", "cpc"}
+                        Controls.Find(campo & n, True)(0).Text = Form1.poner_ceros_importes(reader(campo & n).ToString)
+                    Next
+                    Dim sufijo As String = If(n = 1, "", "_" & n)
+                    Dim ingre As ComboBox = Controls.Find("ingre_" & n, True)(0)
+                    If Val(reader("ingrediente" & sufijo).ToString) < ingre.Items.Count Then ingre.SelectedIndex = Val(reader("ingrediente" & sufijo).ToString)
+                    Controls.Find("cant_ingre" & sufijo, True)(0).Text = reader("cant_ingrediente" & sufijo).ToString
+                Next
+                CheckBox5.Checked = reader("imprimir_cocina").ToString = "1"
+                mostrar_carta.Checked = reader("mostrar_carta").ToString = "1"
+                tari_minutos.Checked = reader("tarificacion_minutos").ToString = "1"
+                Label1.Text = reader("filename").ToString
+                OpenFileDialog1.FileName = ""
+                PictureBox1.Image = Nothing
+                If Not IsDBNull(reader("imagen")) Then Form1.Bytes_imagen(CType(reader("imagen"), Byte()), Label1.Text, PictureBox1)
+            End Using
+        End Using
+        Form1.showgrid_lote_list_art(cod.Text)
+    End Sub
+
+    ''' <summary>Leaving the barcode box on another article's barcode opens that article.</summary>
+    Private Sub codigo_de_barras_Validated(sender As Object, e As EventArgs) Handles codigo_de_barras.Validated
+        If codigo_de_barras.Text <> "" Then buscar_id_cd(codigo_de_barras.Text)
+    End Sub
+
+    ''' <summary>A reference another article already has is told on leaving the box.</summary>
+    Private Sub referencia_Validated(sender As Object, e As EventArgs) Handles referencia.Validated
+        If referencia.Text = "" Then Exit Sub
+        Using con As New MySqlConnection(Form1.dbCon.ConnectionString), cmd As New MySqlCommand("SELECT COUNT(*) FROM articulos WHERE referencia = @r AND id <> @id", con)
+            cmd.Parameters.AddWithValue("@r", referencia.Text)
+            cmd.Parameters.AddWithValue("@id", Val(cod.Text))
+            con.Open()
+            If CInt(cmd.ExecuteScalar()) > 0 Then
+                Select Case My.Settings.idioma
+                    Case "2"
+                        MsgBox("Il existe déjà un produit avec cette référence")
+                    Case "3"
+                        MsgBox("There is already an article with that reference")
+                    Case Else
+                        MsgBox("Ya existe un Articulo con esa Referencia")
+                End Select
+            End If
+        End Using
+    End Sub
+
+    Private Sub pcp_KeyPress(sender As Object, e As KeyPressEventArgs) Handles pcp.KeyPress
+        Dim Tecla As Short = Asc(e.KeyChar)
+        Tecla = SoloNumeros(Tecla)
+        If Tecla = 0 Then e.Handled = True
+    End Sub
+
+    Private Sub pcp_TextChanged(sender As Object, e As EventArgs) Handles pcp.TextChanged
+
+    End Sub
+
+    ''' <summary>The first family's Seleccionar turns black once its page and position are set.</summary>
+    Private Sub PAG_POS_TextChanged(sender As Object, e As EventArgs) Handles PAG.TextChanged, POS.TextChanged
+        If PAG.Text <> "" And POS.Text <> "" Then
+            Button16.ForeColor = Color.Black
+        Else
+            Button16.ForeColor = Color.Red
+        End If
+    End Sub
+
+    ''' <summary>A new picture for the article; Guardar saves it when OpenFileDialog1 holds a file.</summary>
+    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+        OpenFileDialog1.Filter = "Archivos Jpg|*.jpg|Archivos Bmp|*.bmp|Archivos Gif|*.gif|Archivos de íconos|*.ico|Archivos de PNG|*.png"
+        If OpenFileDialog1.ShowDialog() <> DialogResult.OK Then
+            OpenFileDialog1.FileName = ""
+            Exit Sub
+        End If
+        PictureBox1.Load(OpenFileDialog1.FileName)
+        imagenred.Image = Form1.resizeImage(OpenFileDialog1.FileName)
+        Label1.Text = OpenFileDialog1.FileName
+    End Sub
+
+    ''' <summary>
+    ''' The Seleccionar buttons, one per family row: posarticulomod shows that family's grid and
+    ''' hands the chosen page and position back to the row named in n_familia.
+    ''' </summary>
+    Private Sub elegir_posicion(ByVal n As String, ByVal fam As ComboBox)
+        n_familia = n
+        nfam.Text = Val(fam.Text)
+        posarticulomod.INCIAR_TODO()
+        posarticulomod.ShowDialog()
+    End Sub
+
+    Private Sub Button16_Click(sender As Object, e As EventArgs) Handles Button16.Click
+        elegir_posicion("1", fam1)
+    End Sub
+
+    Private Sub Button7_Click(sender As Object, e As EventArgs) Handles Button7.Click
+        elegir_posicion("2", fam2)
+    End Sub
+
+    Private Sub Button8_Click(sender As Object, e As EventArgs) Handles Button8.Click
+        elegir_posicion("3", fam3)
+    End Sub
+
+    Private Sub Button11_Click(sender As Object, e As EventArgs) Handles Button11.Click
+        elegir_posicion("4", fam4)
+    End Sub
+
+    Private Sub Button10_Click(sender As Object, e As EventArgs) Handles Button10.Click
+        elegir_posicion("5", fam5)
+    End Sub
+
+    Private Sub Button9_Click(sender As Object, e As EventArgs) Handles Button9.Click
+        elegir_posicion("6", fam6)
+    End Sub
+
+    Private Sub Button14_Click(sender As Object, e As EventArgs) Handles Button14.Click
+        elegir_posicion("7", fam7)
+    End Sub
+
+    Private Sub Button13_Click(sender As Object, e As EventArgs) Handles Button13.Click
+        elegir_posicion("8", fam8)
+    End Sub
+
+    Private Sub Button12_Click(sender As Object, e As EventArgs) Handles Button12.Click
+        elegir_posicion("9", fam9)
+    End Sub
+
+    Private Sub Button15_Click(sender As Object, e As EventArgs) Handles Button15.Click
+        elegir_posicion("10", fam10)
+    End Sub
+End Class
