@@ -63,7 +63,7 @@ Partial Class Form1
             nombres.Add(Tuple.Create("fam" & n, familias))
             nombres.Add(Tuple.Create("ingre_" & n, ingredientes))
             nombres.Add(Tuple.Create("combi" & n, ingredientes))
-            If (f Is mod_Art_cod_bar And n > 1) Or f Is alta_articulo Then nombres.Add(Tuple.Create("ComboBox" & n, ingredientes))
+            If (f Is mod_Art_cod_bar And n > 1) Or f Is alta_articulo Or (f Is datosarttemp And n > 2 And n <> 12) Then nombres.Add(Tuple.Create("ComboBox" & n, ingredientes))
         Next
         nombres.Add(Tuple.Create("prove", proveedores))
         For Each par In nombres
@@ -308,11 +308,38 @@ Partial Class Form1
                 cmd.Parameters.AddWithValue("@tarificacion_minutos", If(alta_articulo.tari_minutos.Checked, "1", "0"))
                 cmd.ExecuteNonQuery()
             End Using
+            guardar_combinacion_p1(alta_articulo, CInt(cod))
             guardar_imagen_p1("articulos", CInt(cod), archivo)
         Catch ex As Exception
             gestion_de_error(ex.ToString)
             MsgBox(ex.Message)
         End Try
+    End Sub
+
+    ''' <summary>
+    ''' What "Combina con ..." holds: combinable, chupito and copa (CheckBox2/3/4), the combined
+    ''' ingredients ingpos1..17 (alta/mod: ComboBox3..11 then ComboBox20 down to 13; listart:
+    ''' combi1..17, as posventcomb/posventcommod read them) and their quantities ingcant1..17 (c1..c17).
+    ''' </summary>
+    Private Sub guardar_combinacion_p1(ByVal f As Form, ByVal cod As Integer)
+        Dim combos As String() = {"ComboBox3", "ComboBox4", "ComboBox5", "ComboBox6", "ComboBox7", "ComboBox8", "ComboBox9", "ComboBox10", "ComboBox11",
+                                  "ComboBox20", "ComboBox19", "ComboBox18", "ComboBox17", "ComboBox16", "ComboBox15", "ComboBox14", "ComboBox13"}
+        Dim control = Function(nombre As String) f.Controls.Find(nombre, True)(0)
+        Using con = con_p1(), cmd As New MySqlCommand("", con)
+            Dim sql As String = "UPDATE articulos SET combinable = @combinable, chupito = @chupito, copa = @copa"
+            cmd.Parameters.AddWithValue("@combinable", If(CType(control("CheckBox2"), CheckBox).Checked, "1", "0"))
+            cmd.Parameters.AddWithValue("@chupito", If(CType(control("CheckBox3"), CheckBox).Checked, "1", "0"))
+            cmd.Parameters.AddWithValue("@copa", If(CType(control("CheckBox4"), CheckBox).Checked, "1", "0"))
+            For n = 1 To 17
+                sql &= ", ingpos" & n & " = @ingpos" & n & ", ingcant" & n & " = @ingcant" & n
+                Dim combo As ComboBox = control(If(f Is listart, "combi" & n, combos(n - 1)))
+                cmd.Parameters.AddWithValue("@ingpos" & n, Math.Max(combo.SelectedIndex, 0))
+                cmd.Parameters.AddWithValue("@ingcant" & n, Val(control("c" & n).Text))
+            Next
+            cmd.CommandText = sql & " WHERE id = @id"
+            cmd.Parameters.AddWithValue("@id", cod)
+            cmd.ExecuteNonQuery()
+        End Using
     End Sub
 
     Sub Modificar_articulo(ByVal cod As Integer, ByVal archivo As String, ByVal imagen_nueva As String)
@@ -471,6 +498,7 @@ Partial Class Form1
                 cmd.Parameters.AddWithValue("@posicion", CInt(Val(listart.POS.Text)))
                 cmd.ExecuteNonQuery()
             End Using
+            guardar_combinacion_p1(listart, cod)
             If imagen_nueva = "Si" Then guardar_imagen_p1("articulos", cod, archivo)
         Catch ex As Exception
             gestion_de_error(ex.ToString)
@@ -592,6 +620,7 @@ Partial Class Form1
                 cmd.Parameters.AddWithValue("@posicion", CInt(Val(mod_Art_cod_bar.POS.Text)))
                 cmd.ExecuteNonQuery()
             End Using
+            guardar_combinacion_p1(mod_Art_cod_bar, cod)
             If imagen_nueva = "Si" Then guardar_imagen_p1("articulos", cod, archivo)
         Catch ex As Exception
             gestion_de_error(ex.ToString)

@@ -86,5 +86,8 @@ Partial Public Class datosarttemp
     <System.Diagnostics.DebuggerNonUserCode()> _
     Public Sub New()
         InitializeComponent()
+        ' The sales screen selects the article's families, ingredients and combined ingredients
+        ' by position in these lists (tpv.cargar_Datos_art), so they are filled once here.
+        Form1.llenar_listas_art(Me)
     End Sub
 End Class
