@@ -17,7 +17,7 @@ Partial Class Form1
         ArticulosMenu.DropDownItems.Add("Incrementos de Stock", Nothing, Sub() Incrementos_de_stock.Show())
         ArticulosMenu.DropDownItems.Add("Incremento de Precio", Nothing, Sub() Incremento_de_precio.Show())
         ArticulosMenu.DropDownItems.Add("Catalogo de Puntos", Nothing, Sub() abrir_art_catalogo())
-        ArticulosMenu.DropDownItems.Add("Articulos Vendidos", Nothing, Sub() art_vend.Show())
+        ArticulosMenu.DropDownItems.Add("Articulos Vendidos", Nothing, Sub() abrir_art_vend())
     End Sub
 
     Private Sub abrir_alta_articulo()
@@ -67,11 +67,11 @@ Partial Class Form1
         Next
         nombres.Add(Tuple.Create("prove", proveedores))
         For Each par In nombres
-            For Each c As ComboBox In f.Controls.Find(par.Item1, True).OfType(Of ComboBox)()
-                c.Items.Clear()
-                c.Items.AddRange(par.Item2.ToArray())
-                c.SelectedIndex = 0
-            Next
+            Dim c = TryCast(control_p1(f, par.Item1), ComboBox)
+            If c Is Nothing Then Continue For
+            c.Items.Clear()
+            c.Items.AddRange(par.Item2.ToArray())
+            c.SelectedIndex = 0
         Next
     End Sub
 
@@ -80,11 +80,44 @@ Partial Class Form1
         Añadir_Stock_cb.Show()
     End Sub
 
+    ''' <summary>The report's shop list: position 0 all shops, then each shop by its code (position = code).</summary>
+    Private Sub abrir_art_vend()
+        art_vend.ComboBox1.Items.Clear()
+        art_vend.ComboBox1.Items.Add("Todos los Locales")
+        Using con = con_p1(), cmd As New MySqlCommand("SELECT id, descripcion FROM locales ORDER BY id", con), r = cmd.ExecuteReader()
+            While r.Read()
+                art_vend.ComboBox1.Items.Add(r("id") & " " & r("descripcion"))
+            End While
+        End Using
+        art_vend.ComboBox1.SelectedIndex = 0
+        art_vend.Show()
+    End Sub
+
     Private Sub abrir_art_catalogo()
+        ' The category is kept as its position in these lists (articulos_puntos.CATEGORIA).
+        For Each c In {art_catalogo.nempresa, art_catalogo.nempresan}
+            If c.Items.Count = 0 Then
+                c.Items.Add("Seleccione Categoria")
+                For n = 1 To 9
+                    c.Items.Add("Categoria " & n)
+                Next
+                c.SelectedIndex = 0
+            End If
+        Next
         art_catalogo.Show()
         ultidART_CATALOGO()
         showgridART_PUNTOS()
     End Sub
+
+    ''' <summary>
+    ''' A screen's control by its name, also when it sits on a tab page taken off its tab strip
+    ''' (Parent = Nothing), where Controls.Find does not reach. Nothing when the screen has none.
+    ''' </summary>
+    Friend Function control_p1(ByVal f As Form, ByVal nombre As String) As Control
+        Dim p = f.GetType().GetProperty(nombre, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.IgnoreCase)
+        If p Is Nothing Then Return Nothing
+        Return TryCast(p.GetValue(f), Control)
+    End Function
 
     Private Function con_p1() As MySqlConnection
         Dim con As New MySqlConnection(dbCon.ConnectionString)
@@ -324,7 +357,7 @@ Partial Class Form1
     Private Sub guardar_combinacion_p1(ByVal f As Form, ByVal cod As Integer)
         Dim combos As String() = {"ComboBox3", "ComboBox4", "ComboBox5", "ComboBox6", "ComboBox7", "ComboBox8", "ComboBox9", "ComboBox10", "ComboBox11",
                                   "ComboBox20", "ComboBox19", "ComboBox18", "ComboBox17", "ComboBox16", "ComboBox15", "ComboBox14", "ComboBox13"}
-        Dim control = Function(nombre As String) f.Controls.Find(nombre, True)(0)
+        Dim control = Function(nombre As String) control_p1(f, nombre)
         Using con = con_p1(), cmd As New MySqlCommand("", con)
             Dim sql As String = "UPDATE articulos SET combinable = @combinable, chupito = @chupito, copa = @copa"
             cmd.Parameters.AddWithValue("@combinable", If(CType(control("CheckBox2"), CheckBox).Checked, "1", "0"))
@@ -637,7 +670,7 @@ Partial Class Form1
             cmd.ExecuteNonQuery()
             cmd.CommandText = "INSERT INTO articulos_bolsa (id_articulo, tarifa, minimo, maximo, umin, umax, t, imp_vari, cr) VALUES (@id, @n, @min, @max, @umin, @umax, @t, @iv, @cr)"
             For n = 1 To 9
-                Dim campo = Function(sufijo As String) f.Controls.Find("pbt" & n & sufijo, True)(0).Text
+                Dim campo = Function(sufijo As String) control_p1(f, "pbt" & n & sufijo).Text
                 cmd.Parameters.Clear()
                 cmd.Parameters.AddWithValue("@id", cod)
                 cmd.Parameters.AddWithValue("@n", n)

@@ -52,7 +52,7 @@ Partial Public Class alta_articulo
     Private Sub pc_Validated(sender As Object, e As EventArgs) Handles pc2.Validated, pc3.Validated, pc4.Validated, pc5.Validated, pc6.Validated, pc7.Validated, _
             pc8.Validated, pc9.Validated
         Dim pc As TextBox = sender
-        sin_iva(pc, Controls.Find("ps" & Mid(pc.Name, 3), True)(0))
+        sin_iva(pc, Form1.control_p1(Me, "ps" & Mid(pc.Name, 3)))
     End Sub
 
     ''' <summary>
@@ -79,10 +79,12 @@ Partial Public Class alta_articulo
 
     ''' <summary>A new VAT rate keeps the prices without VAT and recomputes those with it.</summary>
     Private Sub iva_SelectedIndexChanged(sender As Object, e As EventArgs) Handles iva.SelectedIndexChanged
+        ' The designer sets the rate while it is still building the form.
+        If Not Created Then Exit Sub
         con_iva(psp, pcp)
         For n = 1 To 9
             For Each par In {({"ps", "pc"}), ({"tps", "tpc"}), ({"cps", "cpc"})}
-                con_iva(Controls.Find(par(0) & n, True)(0), Controls.Find(par(1) & n, True)(0))
+                con_iva(Form1.control_p1(Me, par(0) & n), Form1.control_p1(Me, par(1) & n))
             Next
         Next
     End Sub

@@ -36,18 +36,18 @@ Partial Public Class listart
                 PAG.Text = reader("pagina").ToString
                 POS.Text = reader("posicion").ToString
                 For n = 2 To 10
-                    Controls.Find("fam" & n, True)(0).Text = reader("familia" & n) & " "
-                    Controls.Find("pag" & n, True)(0).Text = reader("pagina" & n).ToString
-                    Controls.Find("pos" & n, True)(0).Text = reader("posicion" & n).ToString
+                    Form1.control_p1(Me, "fam" & n).Text = reader("familia" & n) & " "
+                    Form1.control_p1(Me, "pag" & n).Text = reader("pagina" & n).ToString
+                    Form1.control_p1(Me, "pos" & n).Text = reader("posicion" & n).ToString
                 Next
                 For n = 1 To 9
                     For Each campo In {"ps", "pc", "tps", "tpc", "cps", "cpc"}
-                        Controls.Find(campo & n, True)(0).Text = Form1.poner_ceros_importes(reader(campo & n).ToString)
+                        Form1.control_p1(Me, campo & n).Text = Form1.poner_ceros_importes(reader(campo & n).ToString)
                     Next
                     Dim sufijo As String = If(n = 1, "", "_" & n)
-                    Dim ingre As ComboBox = Controls.Find("ingre_" & n, True)(0)
+                    Dim ingre As ComboBox = Form1.control_p1(Me, "ingre_" & n)
                     If Val(reader("ingrediente" & sufijo).ToString) < ingre.Items.Count Then ingre.SelectedIndex = Val(reader("ingrediente" & sufijo).ToString)
-                    Controls.Find("cant_ingre" & sufijo, True)(0).Text = reader("cant_ingrediente" & sufijo).ToString
+                    Form1.control_p1(Me, "cant_ingre" & sufijo).Text = reader("cant_ingrediente" & sufijo).ToString
                 Next
                 CheckBox5.Checked = reader("imprimir_cocina").ToString = "1"
                 mostrar_carta.Checked = reader("mostrar_carta").ToString = "1"

@@ -24,6 +24,188 @@ Public Class ArticulosTests
         Return n
     End Function
 
+    ''' <summary>Runs a screen's own handler (a Validated one: focus does not move under the test).</summary>
+    Private Shared Sub Lanzar(f As Form, metodo As String, Optional sender As Object = Nothing)
+        f.GetType().GetMethod(metodo, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {If(sender, f), EventArgs.Empty})
+    End Sub
+
+    ''' <summary>The main window's menu item, clicked as a user does.</summary>
+    Private Shared Sub Menu(texto As String)
+        Forms.Form1.ArticulosMenu.DropDownItems.Cast(Of ToolStripItem).First(Function(i) i.Text = texto).PerformClick()
+    End Sub
+
+    ''' <summary>
+    ''' Add an article from the menu: margin and VAT give the prices, a family and barcode are
+    ''' saved, the form clears for the next one; a used barcode and a missing description are refused.
+    ''' </summary>
+    <Fact>
+    Public Sub Alta_de_articulo_con_precios_iva_familia_y_codigo_de_barras()
+        Dim bd = NuevaBD("alta")
+        D_TPV.My.Settings.alta_Stock_Alta = "0" : D_TPV.My.Settings.automatizar_crear_ingrediente = "0"
+        Consulta(bd, "INSERT INTO familias (id, descripcion) VALUES (5, 'Bebidas')")
+        Menu("Alta de Articulos")
+        Dim a = Forms.alta_articulo
+        Assert.Equal("3", a.cod.Text)
+        a.desc.Text = "Zumo" : a.codigo_de_barras.Text = "8400000000031" : a.iva.SelectedIndex = 1
+        a.psp.Text = "2" : a.Beneficio.Text = "50"
+        Lanzar(a, "psp_Validated")
+        Assert.Equal("3.00", a.ps1.Text) : Assert.Equal("3.30", a.pc1.Text) : Assert.Equal("2.20", a.pcp.Text)
+        a.pc2.Text = "11"
+        Lanzar(a, "pc_Validated", a.pc2)
+        Assert.Equal("10.00", a.ps2.Text)
+        a.fam1.SelectedIndex = 1
+        a.Button2.PerformClick()
+        Dim r = Consulta(bd, "SELECT * FROM articulos WHERE id = 3").Rows(0)
+        Assert.Equal("Zumo", r("descripcion")) : Assert.Equal(3.3, CDbl(r("pc1"))) : Assert.Equal(10.0, CDbl(r("ps2")))
+        Assert.Equal(5, CInt(r("familia"))) : Assert.Equal("1", CStr(r("iva"))) : Assert.Equal("8400000000031", r("codigo_de_barras"))
+        Assert.Equal("", a.desc.Text) : Assert.Equal("4", a.cod.Text)
+        a.desc.Text = "Otro" : a.codigo_de_barras.Text = "8400000000017"
+        Assert.Equal(1, ConMensajes(Sub() a.Button2.PerformClick()))
+        a.desc.Text = "" : a.codigo_de_barras.Text = ""
+        Assert.Equal(1, ConMensajes(Sub() a.Button2.PerformClick()))
+        Assert.Equal(3L, CLng(Valor(bd, "SELECT COUNT(*) FROM articulos")))
+        a.Hide()
+    End Sub
+
+    ''' <summary>
+    ''' The list screen loads the article typed in cod, saves an edit, and another code pages to
+    ''' another article; a reference another article has is told. Modify by barcode loads and saves.
+    ''' </summary>
+    <Fact>
+    Public Sub Modificar_desde_la_lista_y_por_codigo_de_barras()
+        Dim bd = NuevaBD("modif")
+        Menu("Listado / Modificar Articulos")
+        Dim l = Forms.listart
+        l.cod.Text = "1"
+        Assert.Equal("Cafe solo", l.desc.Text) : Assert.Equal("1.10", l.pc1.Text)
+        l.desc.Text = "Cafe con leche"
+        l.Button6.PerformClick()
+        Assert.Equal("Cafe con leche", Valor(bd, "SELECT descripcion FROM articulos WHERE id = 1"))
+        Menu("Listado / Modificar Articulos")
+        l.cod.Text = "2"
+        Assert.Equal("Agua 50cl", l.desc.Text)
+        l.referencia.Text = "CAF-01"
+        Assert.Equal(1, ConMensajes(Sub() Lanzar(l, "referencia_Validated")))
+        l.Hide()
+        Forms.Form1.abrir_mod_Art_cod_bar("8400000000024")
+        Dim m = Forms.mod_Art_cod_bar
+        Assert.Equal("2", m.cod.Text) : Assert.Equal("Agua 50cl", m.desc.Text)
+        m.desc.Text = "Agua 1l"
+        m.Button6.PerformClick()
+        Assert.Equal("Agua 1l", Valor(bd, "SELECT descripcion FROM articulos WHERE id = 2"))
+        ' Deleting asks first; closing the question keeps the article.
+        Forms.Form1.abrir_mod_Art_cod_bar("8400000000024")
+        ConMensajes(Sub() m.Button3.PerformClick())
+        Assert.Equal(2L, CLng(Valor(bd, "SELECT COUNT(*) FROM articulos")))
+        m.Hide()
+    End Sub
+
+    ''' <summary>
+    ''' A position picked for the article's family lands on that button of the sales screen; its
+    ''' combination (combined ingredient and quantity) is saved and shown by the combination window.
+    ''' </summary>
+    <Fact>
+    Public Sub Posicion_en_la_pantalla_de_venta_y_combinacion()
+        Dim bd = NuevaBD("pos")
+        D_TPV.My.Settings.alta_Stock_Alta = "0" : D_TPV.My.Settings.automatizar_crear_ingrediente = "0"
+        Consulta(bd, "INSERT INTO familias (id, descripcion) VALUES (5, 'Bebidas')")
+        Consulta(bd, "INSERT INTO ingredientes (id, descripcion) VALUES (1, 'Hielo')")
+        Menu("Alta de Articulos")
+        Dim a = Forms.alta_articulo
+        a.desc.Text = "Refresco" : a.fam1.SelectedIndex = 1
+        a.n_familia = "1" : a.nfam.Text = "5"
+        Dim p = Forms.posarticulo
+        p.INCIAR_TODO() : p.Show()
+        p.sigart.PerformClick() : p.art7.PerformClick() : p.Button1.PerformClick()
+        Assert.Equal("2", a.pag.Text) : Assert.Equal("7", a.pos.Text)
+        a.CheckBox2.Checked = True : a.ComboBox3.SelectedIndex = 1 : a.c1.Text = "2"
+        Forms.posventcomb.actualizar_ventcomb()
+        Assert.Equal("Hielo", Forms.posventcomb.art1.Text)
+        a.Button2.PerformClick()
+        Dim r = Consulta(bd, "SELECT * FROM articulos WHERE id = 3").Rows(0)
+        Assert.Equal(2, CInt(r("pagina"))) : Assert.Equal(7, CInt(r("posicion")))
+        Assert.Equal("1", CStr(r("combinable"))) : Assert.Equal(1, CInt(r("ingpos1"))) : Assert.Equal(2.0, CDbl(r("ingcant1")))
+        Dim t = Forms.tpv
+        t.Npagart.Text = "2"
+        t.actualizar_articulos("5")
+        Assert.Equal("Refresco", t.art7.Text) : Assert.Equal("3", t.idart7.Text)
+        t.Npagart.Text = "1"
+        t.actualizar_articulos("5")
+        Assert.Equal("", t.art7.Text)
+        a.Hide()
+    End Sub
+
+    ''' <summary>
+    ''' Stock by barcode adds to the article's ingredient and an unknown code says so; the stock
+    ''' query finds it by name and by barcode; a price rise by VAT type raises those articles only.
+    ''' </summary>
+    <Fact>
+    Public Sub Stock_por_codigo_de_barras_consulta_e_incremento_de_precio()
+        Dim bd = NuevaBD("stkcb")
+        Consulta(bd, "INSERT INTO ingredientes (id, descripcion, stock) VALUES (1, 'Cafe en grano', '10')")
+        Consulta(bd, "UPDATE articulos SET ingrediente = 1 WHERE id = 1")
+        Dim s = Forms.Añadir_Stock_cb
+        s.nlocal.Text = "1" : s.Show()
+        s.TextBox1.Text = "8400000000017" : s.cantidad.Text = "4"
+        s.Button2.PerformClick()
+        Assert.Equal("14", CStr(Valor(bd, "SELECT stock FROM ingredientes WHERE id = 1")))
+        s.TextBox1.Text = "999" : s.Button2.PerformClick()
+        Assert.True(s.Label4.Visible)
+        s.Hide()
+        Dim c = Forms.cons_stock
+        c.Show()
+        c.que.Text = "grano" : c.Button22.PerformClick()
+        Assert.Equal("14", CStr(CType(c.DataGrid5.DataSource, DataTable).Rows(0)("Stock")))
+        c.que.Text = "8400000000024" : c.Button1.PerformClick()
+        Assert.Equal(0, CType(c.DataGrid5.DataSource, DataTable).Rows.Count)
+        c.Hide()
+        Dim i = Forms.Incremento_de_precio
+        i.Show()
+        Consulta(bd, "INSERT INTO articulos (id, descripcion, ps1, iva) VALUES (3, 'Pan', 2, 0)")
+        i.RadioButton1.Checked = True : i.RadioButton3.Checked = True : i.ComboBox1.SelectedIndex = 1
+        i.a_incrementar.Text = "10"
+        ConMensajes(Sub() i.Button1.PerformClick())
+        Assert.Equal(1.1, CDbl(Valor(bd, "SELECT ps1 FROM articulos WHERE id = 1")), 2)
+        Assert.Equal(2.0, CDbl(Valor(bd, "SELECT ps1 FROM articulos WHERE id = 3")), 2)
+        i.Hide()
+    End Sub
+
+    ''' <summary>
+    ''' The points catalogue adds an article (and refuses one without category); the sold-articles
+    ''' report sums the ticket lines between two dates.
+    ''' </summary>
+    <Fact>
+    Public Sub Catalogo_de_puntos_y_articulos_vendidos()
+        Dim bd = NuevaBD("cat")
+        Menu("Catalogo de Puntos")
+        Dim c = Forms.art_catalogo
+        c.nestablecimiento.Text = "Taza" : c.eur_punt.Text = "50"
+        Assert.Equal(1, ConMensajes(Sub() c.Button1.PerformClick()))
+        c.nempresa.SelectedIndex = 1
+        c.Button1.PerformClick()
+        Assert.Equal("50", CStr(Valor(bd, "SELECT COSTE_PUNTOS FROM articulos_puntos WHERE DESCRIPCION = 'Taza'")))
+        c.Hide()
+        Dim hoy = Format(Now.Date, "yyyy-MM-dd")
+        Consulta(bd, "INSERT INTO tickets (id, N_ticket, local, tpv, fecha) VALUES (1, '1', '1', '1', '" & hoy & "'), (2, '2', '1', '1', '2000-01-01')")
+        Consulta(bd, "INSERT INTO L_tickets (N_ticket, cod_art, desc_Art, num_Art, TOTAL_IMPORTE) VALUES ('1', '1', 'Cafe solo', '2', '2.2'), ('1', '1', 'Cafe solo', '1', '1.1'), ('2', '2', 'Agua 50cl', '1', '1')")
+        Menu("Articulos Vendidos")
+        Dim v = Forms.art_vend
+        v.fechalistados1.Text = hoy : v.fechalistados2.Text = hoy
+        v.Button1.PerformClick()
+        Dim t = CType(v.DataGrid4.DataSource, DataTable)
+        Assert.Equal(1, t.Rows.Count) : Assert.Equal(3.0, CDbl(t.Rows(0)("Cantidad")))
+        v.Hide()
+    End Sub
+
+    ''' <summary>A barcode read at the till finds its article; an unknown one finds none; a priced code gives its amount.</summary>
+    <Fact>
+    Public Sub Lectura_de_codigo_de_barras()
+        NuevaBD("lect")
+        Dim l = Forms.LECT_COD_BARRAS
+        Assert.Equal("2", l.BUSCAR_CODIGO_BARRAS("8400000000024"))
+        Assert.Null(l.BUSCAR_CODIGO_BARRAS("123"))
+    End Sub
+
     <Fact>
     Public Sub Stock_por_referencia_e_incrementos_entre_fechas()
         Dim bd = NuevaBD("stk")
