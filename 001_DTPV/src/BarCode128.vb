@@ -12,6 +12,8 @@ Class BarCode128
         cC128_A = 1
         cC128_B = 2
         cC128_C = 3
+        Auto = 4
+        CodABC = 5
     End Enum
 
     ''' <summary>

@@ -415,11 +415,11 @@ Partial Public Class etiquetas
         End If
     End Sub
 
-    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
         Me.Hide()
     End Sub
 
-    Private Sub TrackBar1_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TrackBar1_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar1.Scroll
         M_sup.Text = TrackBar1.Value
     End Sub
 
@@ -427,31 +427,31 @@ Partial Public Class etiquetas
     ''' Scrolling only updates the label the print routine reads. The value is written to the
     ''' settings file only when the slider loses focus after validation.
     ''' </summary>
-    Private Sub TrackBar1_Validated(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub TrackBar1_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles TrackBar1.Validated
         M_sup.Text = TrackBar1.Value
         My.Settings.m_sup = TrackBar1.Value
         My.Settings.Save()
     End Sub
 
-    Private Sub TrackBar1_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TrackBar1_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar1.ValueChanged
         M_sup.Text = TrackBar1.Value
     End Sub
 
-    Private Sub TrackBar2_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TrackBar2_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar2.Scroll
         m_izq.Text = TrackBar2.Value
     End Sub
 
-    Private Sub TrackBar2_Validated(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub TrackBar2_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles TrackBar2.Validated
         m_izq.Text = TrackBar2.Value
         My.Settings.m_izq = TrackBar2.Value
         My.Settings.Save()
     End Sub
 
-    Private Sub TrackBar2_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TrackBar2_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar2.ValueChanged
         m_izq.Text = TrackBar2.Value
     End Sub
 
-    Private Sub DataGrid5_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DataGrid5_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGrid5.CellContentClick
 
     End Sub
 
@@ -459,17 +459,17 @@ Partial Public Class etiquetas
     ''' Same pattern as the other sliders: the label follows the value and the setting is saved on
     ''' validation.
     ''' </summary>
-    Private Sub TrackBar3_Validated(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub TrackBar3_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles TrackBar3.Validated
         seo_entr_eti.Text = TrackBar3.Value
         My.Settings.seo_entr_eti = TrackBar3.Value
         My.Settings.Save()
     End Sub
 
-    Private Sub TrackBar3_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TrackBar3_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar3.ValueChanged
         seo_entr_eti.Text = TrackBar3.Value
     End Sub
 
-    Private Sub TrackBar3_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TrackBar3_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar3.Scroll
 
     End Sub
 
@@ -477,7 +477,7 @@ Partial Public Class etiquetas
     ''' RadioButton2 and RadioButton3 both drive Panel1, so the handler that runs last decides
     ''' whether it is visible.
     ''' </summary>
-    Private Sub RadioButton2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RadioButton2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton2.CheckedChanged
         If RadioButton2.Checked = True Then
             Panel1.Visible = True
         Else
@@ -485,7 +485,7 @@ Partial Public Class etiquetas
         End If
     End Sub
 
-    Private Sub RadioButton3_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RadioButton3_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton3.CheckedChanged
         If RadioButton3.Checked = True Then
             Panel1.Visible = True
         Else
@@ -497,7 +497,7 @@ Partial Public Class etiquetas
 
     End Sub
 
-    Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
         ' The article is queued once per requested copy. Zero or a negative count adds nothing,
         ' and non-numeric text makes Int throw.
         If Int(n_veces_Añadir.Text) > 0 Then
@@ -511,7 +511,7 @@ Partial Public Class etiquetas
 
     End Sub
 
-    Private Sub TabPage1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TabPage1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TabPage1.Click
 
     End Sub
 End Class

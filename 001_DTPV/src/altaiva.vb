@@ -1,0 +1,26 @@
+Imports MySql.Data.MySqlClient
+''' <summary>
+''' New tax type: code (next free, from tipos_de_iva) and its rate.
+''' </summary>
+Public Class altaiva
+
+    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+        If Not IsNumeric(tipo_iva.Text) Then
+            MsgBox("Introduzca el Tipo de IVA, por favor")
+            Exit Sub
+        End If
+        Using con As New MySqlConnection(Form1.dbCon.ConnectionString), cmd As New MySqlCommand("INSERT INTO tipos_de_iva (ID, tipo) VALUES (@id, @t)", con)
+            cmd.Parameters.AddWithValue("@id", cod.Text)
+            cmd.Parameters.AddWithValue("@t", tipo_iva.Text)
+            con.Open()
+            cmd.ExecuteNonQuery()
+        End Using
+        Form1.llenar_ivas_ivas()
+        tipo_iva.Text = ""
+        cod.Text = Form1.ultiva()
+    End Sub
+
+    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
+        Me.Hide()
+    End Sub
+End Class
