@@ -1,0 +1,263 @@
+Imports D_TPV
+
+''' <summary>
+''' Part 2: families, groups, tax types, offers, labels (EAN-13 and Code 128), ingredients and dishes,
+''' driven through their screens as the main window opens them.
+''' </summary>
+Public Class FamiliasTests
+
+    ''' <summary>Runs accion closing every message box it shows; gives back how many there were.</summary>
+    Private Shared Function Avisos(accion As Action) As Integer
+        Dim n = 0
+        Dim t As New Timer With {.Interval = 50}
+        AddHandler t.Tick, Sub()
+                               For Each f In Application.OpenForms.Cast(Of Form).ToList()
+                                   If f.GetType().Name.Contains("MessageBox") Then n += 1 : f.Close()
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            accion()
+        Finally
+            t.Stop()
+        End Try
+        Return n
+    End Function
+
+    ''' <summary>Runs accion once the modal dialog f is on screen.</summary>
+    Private Shared Sub AlMostrarse(f As Form, accion As Action)
+        Dim t As New Timer With {.Interval = 50}
+        AddHandler t.Tick, Sub()
+                               If Not f.Visible Then Exit Sub
+                               t.Stop()
+                               accion()
+                           End Sub
+        t.Start()
+    End Sub
+
+    Private Shared Sub Menu(texto As String)
+        Forms.Form1.FamiliasMenu.DropDownItems.Cast(Of ToolStripItem).First(Function(i) i.Text = texto).PerformClick()
+    End Sub
+
+    Private Shared Sub Fila(grid As DataGridView, id As Object)
+        Dim f = grid.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = CStr(id))
+        grid.CurrentCell = f.Cells(0)
+    End Sub
+
+    <Fact>
+    Public Sub Familias_alta_modificacion_y_lista()
+        Dim bd = NuevaBD("fam")
+        Menu("Familias")
+        Dim f = Forms.familias
+        Assert.Equal(2, f.DataGrid4.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
+        Dim a = Forms.altafamilia
+        ' Sin descripcion no se guarda
+        AlMostrarse(a, Sub()
+                           Assert.Equal("3", a.cod.Text)
+                           Assert.Equal(1, Avisos(Sub() a.Button1.PerformClick()))
+                           a.desc.Text = "Vinos" : a.grupo.SelectedIndex = 0 : a.iva.SelectedIndex = 1
+                           a.Button1.PerformClick()
+                           a.desc.Text = "Licores" : a.grupo.SelectedIndex = 1
+                           a.Button1.PerformClick()
+                           a.Button2.PerformClick()
+                       End Sub)
+        f.Button1.PerformClick()
+        Assert.Equal("Vinos|1|1", Valor(bd, "SELECT CONCAT(descripcion,'|',grupo,'|',iva) FROM familias WHERE id = 3"))
+        Assert.Equal("Licores|2", Valor(bd, "SELECT CONCAT(descripcion,'|',grupo) FROM familias WHERE id = 4"))
+        Assert.Equal(4, f.DataGrid4.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
+        ' Modificar: sin fila elegida avisa; con la familia 3 la carga y guarda el cambio
+        f.Enabled = True ' Mono leaves the window disabled after a dialog ended by Hide
+        f.a_modificar = ""
+        Assert.Equal(1, Avisos(Sub() f.Button2.PerformClick()))
+        f.a_modificar = "3"
+        Dim l = Forms.listfam
+        AlMostrarse(l, Sub()
+                           Application.DoEvents()
+                           l.cargar()
+                           Assert.Equal("Vinos", l.desc.Text)
+                           Assert.Equal(1, l.iva.SelectedIndex)
+                           l.desc.Text = "Vinos tintos" : l.iva.SelectedIndex = 2
+                           l.Button1.PerformClick()
+                       End Sub)
+        f.Button2.PerformClick()
+        Assert.Equal("Vinos tintos|2", Valor(bd, "SELECT CONCAT(descripcion,'|',iva) FROM familias WHERE id = 3"))
+        f.Hide()
+    End Sub
+
+    <Fact>
+    Public Sub Importar_familias_desde_una_hoja_de_calculo()
+        Dim bd = NuevaBD("famxls")
+        Dim ruta = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "datos", "familias.xlsx")
+        Dim i = Forms.Importar_Familias_desde_Excel
+        i.ruta.Text = IO.Path.GetFullPath(ruta)
+        i.Show()
+        i.Button1.PerformClick()
+        Assert.Equal("2 familias importadas", i.resultado.Text)
+        Assert.Equal("Cervezas|1|1,Postres|2|2", Valor(bd, "SELECT GROUP_CONCAT(CONCAT(descripcion,'|',grupo,'|',iva) ORDER BY id) FROM familias WHERE id > 2"))
+        ' Sin archivo avisa y no importa
+        i.ruta.Text = "/no/existe.xlsx"
+        Assert.Equal(1, Avisos(Sub() i.Button1.PerformClick()))
+        i.Hide()
+    End Sub
+
+    <Fact>
+    Public Sub Grupos_alta_y_modificacion()
+        Dim bd = NuevaBD("grp")
+        Menu("Grupos")
+        Dim g = Forms.grupos
+        Assert.Equal(1, Avisos(Sub() g.Button1.PerformClick()))
+        g.descdepartamento.Text = "Postres" : g.Button1.PerformClick()
+        g.descdepartamento.Text = "Cafes" : g.Button1.PerformClick()
+        Assert.Equal(4, CInt(Valor(bd, "SELECT COUNT(*) FROM grupo")))
+        g.coddepartamenton.Text = "3" : g.descdepartamenton.Text = "Postres caseros"
+        g.guardep.PerformClick()
+        Assert.Equal("Postres caseros", Valor(bd, "SELECT descripcion FROM grupo WHERE ID = 3"))
+        Assert.Equal(4, g.DataGrid2.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
+        g.Hide()
+    End Sub
+
+    <Fact>
+    Public Sub Tipos_de_IVA_alta_modificacion_y_eleccion()
+        Dim bd = NuevaBD("iva")
+        Menu("Tipos de IVA")
+        Dim v = Forms.IVAs
+        Dim a = Forms.altaiva
+        AlMostrarse(a, Sub()
+                           Assert.Equal("5", a.cod.Text)
+                           a.tipo_iva.Text = "x"
+                           Assert.Equal(1, Avisos(Sub() a.Button1.PerformClick()))
+                           a.tipo_iva.Text = "5" : a.Button1.PerformClick()
+                           a.tipo_iva.Text = "7" : a.Button1.PerformClick()
+                           a.Button2.PerformClick()
+                       End Sub)
+        v.Button1.PerformClick()
+        Assert.Equal("5,7", Valor(bd, "SELECT GROUP_CONCAT(tipo ORDER BY ID) FROM tipos_de_iva WHERE ID > 4"))
+        v.Enabled = True ' Mono leaves the window disabled after a dialog ended by Hide
+        v.a_modificar = "2"
+        Dim m = Forms.Modificar_IVA
+        AlMostrarse(m, Sub()
+                           Assert.Equal("10", m.tipo_iva.Text)
+                           m.tipo_iva.Text = "12" : m.Button1.PerformClick()
+                       End Sub)
+        v.Button2.PerformClick()
+        Assert.Equal("12", Valor(bd, "SELECT tipo FROM tipos_de_iva WHERE ID = 2"))
+        ' La lista muestra el ID n en la posicion n - 1
+        Assert.Equal("12", Forms.Form1.tipo_iva_indice(2))
+        D_TPV.My.Settings.iva_defecto = "0"
+        Assert.Equal("21", Forms.Form1.IVA_s.Text)
+        ' Al elegir desde otra ventana devuelve la posicion en la lista
+        v.reclamado_por = Forms.Form1
+        Dim ev = New DataGridViewCellEventArgs(0, v.DataGrid4.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = "3").Index)
+        v.GetType().GetMethod("DataGrid4_CellDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(v, {v.DataGrid4, ev})
+        Assert.Equal("2", v.respuesta)
+        v.Hide()
+    End Sub
+
+    <Fact>
+    Public Sub Ofertas_alta_por_familia_y_por_codigo_de_barras_y_modificacion()
+        Dim bd = NuevaBD("ofe")
+        Consulta(bd, "UPDATE articulos SET familia = 1")
+        Menu("Ofertas")
+        Dim o = Forms.alta_Oferta
+        o.familia.SelectedIndex = 0
+        Assert.Equal(2, o.articulo.Items.Count)
+        ' Sin fechas no se guarda
+        o.fechalistados1.Text = "" : o.fechalistados2.Text = ""
+        o.articulo.SelectedIndex = 0
+        Assert.Equal("Cafe solo", o.nom_art.Text)
+        Assert.Equal(1, Avisos(Sub() o.Button1.PerformClick()))
+        o.fechalistados1.Text = "2030-01-01" : o.fechalistados2.Text = "2030-01-31"
+        o.pso1.Text = "0,8" : o.pco1.Text = "0,88"
+        o.Button1.PerformClick()
+        ' Por codigo de barras
+        Dim l = Forms.lect_cod_bar_ofertas
+        AlMostrarse(l, Sub()
+                           l.TextBox1.Text = "0000"
+                           Assert.Equal(1, Avisos(Sub() l.Button1.PerformClick()))
+                           l.TextBox1.Text = "8400000000024" : l.Button1.PerformClick()
+                       End Sub)
+        o.Button4.PerformClick()
+        o.Enabled = True ' Mono leaves the window disabled after a dialog ended by Hide
+        Assert.Equal("Agua 50cl", o.nom_art.Text)
+        o.fechalistados1.Text = "2030-02-01" : o.fechalistados2.Text = "2030-02-28"
+        o.pso1.Text = "0,5" : o.pco1.Text = "0,55"
+        o.Button1.PerformClick()
+        Assert.Equal("Cafe solo|1|2030-01-01|0,88,Agua 50cl|2|2030-02-01|0,55", Valor(bd, "SELECT GROUP_CONCAT(CONCAT(art,'|',ID_art,'|',fecha_desde,'|',precio_oferta_C) ORDER BY ID) FROM ofertas"))
+        ' La busqueda entre fechas solo muestra las que estan en vigor
+        o.fechalistados1.Text = "2030-02-10" : o.fechalistados2.Text = "2030-03-10"
+        o.Button3.PerformClick()
+        Assert.Equal({"2"}, o.DataGrid4.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) CStr(r.Cells(0).Value)).ToArray())
+        ' Modificar la oferta 2
+        Dim m = Forms.mod_oferta
+        AlMostrarse(m, Sub()
+                           Assert.Equal("2030-02-01", m.fechalistados1.Text)
+                           m.fechalistados2.Text = "2030-03-31" : m.pco1.Text = "0,50"
+                           m.Button1.PerformClick()
+                       End Sub)
+        o.GetType().GetMethod("DataGrid4_CellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(o, {o.DataGrid4, New DataGridViewCellEventArgs(0, 0)})
+        Assert.Equal("2030-03-31|0,50", Valor(bd, "SELECT CONCAT(fecha_hasta,'|',precio_oferta_C) FROM ofertas WHERE ID = 2"))
+        o.Hide()
+    End Sub
+
+    <Fact>
+    Public Sub EAN13_digito_de_control_y_barras()
+        Dim e As New ean13 With {.CountryCode = "840000000001"}
+        Assert.Equal("7", e.CalculateChecksumDigit())
+        e.CountryCode = "400638133393"
+        Assert.Equal("1", e.CalculateChecksumDigit())
+        Dim m = e.Modulos()
+        Assert.Equal(95, m.Length)
+        Assert.StartsWith("101", m) : Assert.EndsWith("101", m)
+        Assert.Equal("01010", m.Substring(45, 5))
+        ' Primer digito 4: paridades L G L L G G; el 0 en L es 0001101, el 0 en G 0100111
+        Assert.Equal("0001101", m.Substring(3, 7))
+        Assert.Equal("0100111", m.Substring(10, 7))
+        e.CountryCode = "12345"
+        Assert.Throws(Of ArgumentException)(Sub() e.CalculateChecksumDigit())
+    End Sub
+
+    <Fact>
+    Public Sub Code128_patron_de_inicio_datos_control_y_parada()
+        Dim b As New BarCode128
+        ' Juego A: inicio 211412, "A" 111323, control (103 + 33) mod 103 = 33 -> "A" otra vez, parada 2331112
+        Assert.Equal("211412" & "111323" & "111323" & "2331112", b.Barras("A", BarCode128.eTipoDeCódigo128.Auto))
+        b.GenerarBarrasImpresora("AB")
+        Assert.Equal(6 * 4 + 7, Forms.etiquetas.tomate.Length)
+    End Sub
+
+    <Fact>
+    Public Sub Etiquetas_cola_e_impresion_en_PDF()
+        Dim bd = NuevaBD("eti")
+        Consulta(bd, "UPDATE articulos SET familia = 1, unidades_o_medida = '1'")
+        Menu("Etiquetas")
+        Dim e = Forms.etiquetas
+        Application.DoEvents()
+        e.Button8.PerformClick()
+        e.id_Art_para_Añadir.Text = "1" : e.n_veces_Añadir.Text = "2" : e.Button6.PerformClick()
+        e.id_Art_para_Añadir.Text = "2" : e.n_veces_Añadir.Text = "1" : e.Button6.PerformClick()
+        Assert.Equal("3", e.n_Eti.Text)
+        Dim pdf = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
+        IO.Directory.CreateDirectory(pdf)
+        Dim antes = IO.Directory.GetFiles(pdf).Length
+        e.RadioButton6.Checked = True
+        e.Button7.PerformClick()
+        Dim texto = ""
+        For i = 1 To 100
+            Threading.Thread.Sleep(200)
+            Dim nuevos = IO.Directory.GetFiles(pdf, "*.pdf").OrderBy(Function(f) IO.File.GetLastWriteTime(f)).ToList()
+            If nuevos.Count > antes Then
+                Threading.Thread.Sleep(500)
+                Dim p = Process.Start(New ProcessStartInfo("pdftotext", """" & nuevos.Last() & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+                texto = p.StandardOutput.ReadToEnd() : p.WaitForExit()
+                Exit For
+            End If
+        Next
+        Assert.Contains("Cafe solo", texto)
+        Assert.Contains("Agua 50cl", texto)
+        ' Vaciar la cola; imprimir sin nada elegido avisa
+        e.Button8.PerformClick()
+        Assert.Equal("0", e.n_Eti.Text)
+        Assert.Equal(1, Avisos(Sub() e.Button7.PerformClick()))
+        e.Hide()
+    End Sub
+End Class
