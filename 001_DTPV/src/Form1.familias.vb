@@ -40,6 +40,18 @@ Partial Class Form1
                                                     alta_Oferta.Show()
                                                 End Sub)
         m.DropDownItems.Add("Etiquetas", Nothing, Sub() etiquetas.Show())
+        m.DropDownItems.Add("Ingredientes", Nothing, Sub()
+                                                         llenar_ivas_ventanas()
+                                                         altaingredientes.cod.Text = ulting()
+                                                         altaingredientes.Show()
+                                                     End Sub)
+        m.DropDownItems.Add("Platos", Nothing, Sub()
+                                                   altaPlatos.ComboBox1.Items.Clear()
+                                                   For Each r As DataRow In tabla_parte2("SELECT id, descripcion FROM ingredientes ORDER BY id").Rows
+                                                       altaPlatos.ComboBox1.Items.Add(r("id") & " - " & r("descripcion"))
+                                                   Next
+                                                   altaPlatos.Show()
+                                               End Sub)
     End Sub
 
     ''' <summary>Runs a query on its own connection and gives back its rows.</summary>
@@ -140,7 +152,7 @@ Partial Class Form1
     ''' <summary>Fills the tax lists of this part's windows (rates in ID order).</summary>
     Sub llenar_ivas_ventanas()
         Dim t = tabla_parte2("SELECT tipo FROM tipos_de_iva ORDER BY ID")
-        For Each combo As ComboBox In {altafamilia.iva, listfam.iva, alta_Oferta.iva, mod_oferta.iva}
+        For Each combo As ComboBox In {altafamilia.iva, listfam.iva, alta_Oferta.iva, mod_oferta.iva, altaingredientes.iva}
             Dim sel = combo.SelectedIndex
             combo.Items.Clear()
             For Each r As DataRow In t.Rows

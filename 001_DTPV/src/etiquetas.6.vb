@@ -20,9 +20,9 @@ Partial Public Class etiquetas
     End Function
 
     Private Sub etiquetas_Shown(sender As Object, e As EventArgs) Handles Me.Shown
-        M_sup.Text = Val(My.Settings.m_sup)
-        m_izq.Text = Val(My.Settings.m_izq)
-        seo_entr_eti.Text = If(Val(My.Settings.seo_entr_eti) < 10, 35, Val(My.Settings.seo_entr_eti))
+        M_sup.Text = Val(My.Settings.m_sup & "")
+        m_izq.Text = Val(My.Settings.m_izq & "")
+        seo_entr_eti.Text = If(Val(My.Settings.seo_entr_eti & "") < 10, 35, Val(My.Settings.seo_entr_eti & ""))
         TrackBar1.Value = Math.Max(TrackBar1.Minimum, Math.Min(TrackBar1.Maximum, CInt(M_sup.Text)))
         TrackBar2.Value = Math.Max(TrackBar2.Minimum, Math.Min(TrackBar2.Maximum, CInt(m_izq.Text)))
         TrackBar3.Value = Math.Max(TrackBar3.Minimum, Math.Min(TrackBar3.Maximum, CInt(seo_entr_eti.Text)))

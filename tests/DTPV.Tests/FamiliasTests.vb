@@ -261,3 +261,41 @@ Public Class FamiliasTests
         e.Hide()
     End Sub
 End Class
+
+Public Class PlatosTests
+    <Fact>
+    Public Sub Ingredientes_y_platos_hechos_de_ellos()
+        Dim bd = NuevaBD("ing")
+        Dim f1 = Forms.Form1
+        f1.FamiliasMenu.DropDownItems.Cast(Of ToolStripItem).First(Function(i) i.Text = "Ingredientes").PerformClick()
+        Dim a = Forms.altaingredientes
+        Assert.Equal("1", a.cod.Text)
+        a.desc.Text = "Pan" : a.ps1.Text = "0,5" : a.stock.Text = "10" : a.Button2.PerformClick()
+        Assert.Equal("2", a.cod.Text)
+        a.desc.Text = "Queso" : a.ps1.Text = "1" : a.Button2.PerformClick()
+        Assert.Equal("Pan|10,Queso|0", Valor(bd, "SELECT GROUP_CONCAT(CONCAT(descripcion,'|',stock) ORDER BY id) FROM ingredientes"))
+        a.Hide()
+        f1.FamiliasMenu.DropDownItems.Cast(Of ToolStripItem).First(Function(i) i.Text = "Platos").PerformClick()
+        Dim p = Forms.altaPlatos
+        p.cod.Text = "7"
+        p.ComboBox1.SelectedIndex = 0 : p.cant.Text = "2" : p.Button2.PerformClick()
+        p.ComboBox1.SelectedIndex = 1 : p.cant.Text = "1" : p.Button2.PerformClick()
+        Assert.Equal("1|2,2|1", Valor(bd, "SELECT GROUP_CONCAT(CONCAT(id_ingrediente,'|',cantidad) ORDER BY id) FROM ingredientes_platos WHERE id_plato = '7'"))
+        Assert.Equal(2, p.DataGrid4.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
+        ' Eliminar sin elegir avisa; elegido, lo quita
+        p.seleccionado.Text = "-"
+        Dim n = 0
+        Dim t As New Timer With {.Interval = 50}
+        AddHandler t.Tick, Sub()
+                               For Each f In Application.OpenForms.Cast(Of Form).ToList()
+                                   If f.GetType().Name.Contains("MessageBox") Then n += 1 : f.Close()
+                               Next
+                           End Sub
+        t.Start() : p.Button6.PerformClick() : t.Stop()
+        Assert.Equal(1, n)
+        p.seleccionado.Text = CStr(Valor(bd, "SELECT MIN(id) FROM ingredientes_platos"))
+        p.Button6.PerformClick()
+        Assert.Equal(1, CInt(Valor(bd, "SELECT COUNT(*) FROM ingredientes_platos")))
+        p.Hide()
+    End Sub
+End Class

@@ -323,8 +323,8 @@ CREATE TABLE IF NOT EXISTS lista_impresion (
 
 INSERT IGNORE INTO tipos_de_iva (ID, tipo) VALUES (1, '21'), (2, '10'), (3, '4'), (4, '0');
 -- DATOS DE MUESTRA
-INSERT IGNORE INTO grupo (ID, descripcion, description) VALUES (1, 'Bebidas', 'Drinks'), (2, 'Comidas', 'Food');
-INSERT IGNORE INTO familias (id, descripcion, description, grupo, iva) VALUES (1, 'Refrescos', 'Soft drinks', '1', '1'), (2, 'Bocadillos', 'Sandwiches', '2', '1');
+INSERT IGNORE INTO grupo (ID, descripcion) VALUES (1, 'Bebidas'), (2, 'Comidas');
+INSERT IGNORE INTO familias (id, descripcion, grupo) VALUES (1, 'Refrescos', '1'), (2, 'Bocadillos', '2');
 -- == Fin parte 2 ==
 
 -- == Parte 3: clientes y fidelizacion ==
