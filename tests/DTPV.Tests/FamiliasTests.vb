@@ -35,6 +35,13 @@ Public Class FamiliasTests
         t.Start()
     End Sub
 
+    ''' <summary>Dialogs drop their owner: under Mono a hidden dialog finalized with one fails at the end of the run.</summary>
+    Private Shared Sub Soltar(ParamArray fs() As Form)
+        For Each f In fs
+            f.Owner = Nothing
+        Next
+    End Sub
+
     Private Shared Sub Menu(texto As String)
         Forms.Form1.FamiliasMenu.DropDownItems.Cast(Of ToolStripItem).First(Function(i) i.Text = texto).PerformClick()
     End Sub
@@ -81,6 +88,7 @@ Public Class FamiliasTests
                        End Sub)
         f.Button2.PerformClick()
         Assert.Equal("Vinos tintos|2", Valor(bd, "SELECT CONCAT(descripcion,'|',iva) FROM familias WHERE id = 3"))
+        Soltar(a, l)
         f.Hide()
     End Sub
 
@@ -150,6 +158,7 @@ Public Class FamiliasTests
         Dim ev = New DataGridViewCellEventArgs(0, v.DataGrid4.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = "3").Index)
         v.GetType().GetMethod("DataGrid4_CellDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(v, {v.DataGrid4, ev})
         Assert.Equal("2", v.respuesta)
+        Soltar(a, m)
         v.Hide()
     End Sub
 
@@ -196,6 +205,7 @@ Public Class FamiliasTests
                        End Sub)
         o.GetType().GetMethod("DataGrid4_CellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(o, {o.DataGrid4, New DataGridViewCellEventArgs(0, 0)})
         Assert.Equal("2030-03-31|0,50", Valor(bd, "SELECT CONCAT(fecha_hasta,'|',precio_oferta_C) FROM ofertas WHERE ID = 2"))
+        Soltar(l, m)
         o.Hide()
     End Sub
 
