@@ -95,7 +95,7 @@ Public Class FamiliasTests
     <Fact>
     Public Sub Importar_familias_desde_una_hoja_de_calculo()
         Dim bd = NuevaBD("famxls")
-        Dim ruta = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "datos", "familias.xlsx")
+        Dim ruta = IO.Path.Combine(IO.Path.GetDirectoryName(GetType(FamiliasTests).Assembly.Location), "..", "..", "..", "datos", "familias.xlsx")
         Dim i = Forms.Importar_Familias_desde_Excel
         i.ruta.Text = IO.Path.GetFullPath(ruta)
         i.Show()

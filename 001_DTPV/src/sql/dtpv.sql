@@ -256,46 +256,6 @@ ALTER TABLE articulos ADD COLUMN IF NOT EXISTS cant_ingrediente_8 VARCHAR(20) DE
 ALTER TABLE articulos ADD COLUMN IF NOT EXISTS ingrediente_9 VARCHAR(20) DEFAULT '0';
 ALTER TABLE articulos ADD COLUMN IF NOT EXISTS cant_ingrediente_9 VARCHAR(20) DEFAULT '0';
 
-CREATE TABLE IF NOT EXISTS ingredientes (
-  id INT NOT NULL,
-  stock_minimo VARCHAR(20) DEFAULT '0',
-  avisar VARCHAR(5) DEFAULT '0',
-  codigo VARCHAR(50) DEFAULT '',
-  descripcion VARCHAR(255) DEFAULT '',
-  ps1 VARCHAR(20) DEFAULT '0',
-  ps2 VARCHAR(20) DEFAULT '0',
-  ps3 VARCHAR(20) DEFAULT '0',
-  ps4 VARCHAR(20) DEFAULT '0',
-  ps5 VARCHAR(20) DEFAULT '0',
-  ps6 VARCHAR(20) DEFAULT '0',
-  ps7 VARCHAR(20) DEFAULT '0',
-  ps8 VARCHAR(20) DEFAULT '0',
-  ps9 VARCHAR(20) DEFAULT '0',
-  pc1 VARCHAR(20) DEFAULT '0',
-  pc2 VARCHAR(20) DEFAULT '0',
-  pc3 VARCHAR(20) DEFAULT '0',
-  pc4 VARCHAR(20) DEFAULT '0',
-  pc5 VARCHAR(20) DEFAULT '0',
-  pc6 VARCHAR(20) DEFAULT '0',
-  pc7 VARCHAR(20) DEFAULT '0',
-  pc8 VARCHAR(20) DEFAULT '0',
-  pc9 VARCHAR(20) DEFAULT '0',
-  stock VARCHAR(20) DEFAULT '0',
-  filename VARCHAR(255) DEFAULT '',
-  imagen LONGBLOB,
-  stock2 VARCHAR(20) DEFAULT '0',
-  stock3 VARCHAR(20) DEFAULT '0',
-  stock4 VARCHAR(20) DEFAULT '0',
-  stock5 VARCHAR(20) DEFAULT '0',
-  stock6 VARCHAR(20) DEFAULT '0',
-  stock7 VARCHAR(20) DEFAULT '0',
-  stock8 VARCHAR(20) DEFAULT '0',
-  stock9 VARCHAR(20) DEFAULT '0',
-  mr VARCHAR(20) DEFAULT '0',
-  dr VARCHAR(10) DEFAULT '0',
-  PRIMARY KEY (id)
-) DEFAULT CHARSET=utf8;
-
 CREATE TABLE IF NOT EXISTS incrementos_de_stock (
   id INT NOT NULL AUTO_INCREMENT,
   id_ingrediente VARCHAR(20),
@@ -412,6 +372,8 @@ CREATE TABLE IF NOT EXISTS ingredientes (
   avisar VARCHAR(1) DEFAULT '0',
   filename VARCHAR(255),
   imagen LONGBLOB,
+  mr VARCHAR(20) DEFAULT '0',
+  dr VARCHAR(10) DEFAULT '0',
   PRIMARY KEY (id)
 ) DEFAULT CHARSET=utf8;
 
@@ -522,16 +484,6 @@ CREATE TABLE IF NOT EXISTS disenos_tarjeta (
   datos TEXT,
   PRIMARY KEY (id)
 ) DEFAULT CHARSET=utf8;
-
--- prestada de parte 1: ARTICULOS_PUNTOS
-CREATE TABLE IF NOT EXISTS ARTICULOS_PUNTOS (
-  ID INT NOT NULL,
-  DESCRIPCION VARCHAR(150) NOT NULL DEFAULT '',
-  REFERENCIA VARCHAR(50) NOT NULL DEFAULT '',
-  COSTE_PUNTOS INT NOT NULL DEFAULT 0,
-  PRIMARY KEY (ID)
-) DEFAULT CHARSET=utf8;
--- fin prestada
 
 -- DATOS DE MUESTRA
 INSERT IGNORE INTO tipo_cliente (id, descripcion) VALUES (0, 'General'), (1, 'Socio');
@@ -888,24 +840,6 @@ CREATE TABLE IF NOT EXISTS reservas (
   comentarios TEXT,
   PRIMARY KEY (id)
 ) DEFAULT CHARSET=utf8;
-
--- prestada de parte 2: familias
-CREATE TABLE IF NOT EXISTS familias (
-  id INT NOT NULL AUTO_INCREMENT,
-  Cod_Barr_especial VARCHAR(50) DEFAULT '',
-  grupo VARCHAR(10) DEFAULT '',
-  cobro_unico VARCHAR(10) DEFAULT '0',
-  precio_c_IVA VARCHAR(20) DEFAULT '0',
-  precio_s_IVA VARCHAR(20) DEFAULT '0',
-  codigo VARCHAR(20) DEFAULT '',
-  descripcion VARCHAR(200) DEFAULT '',
-  pagina VARCHAR(10) DEFAULT '',
-  posicion VARCHAR(10) DEFAULT '',
-  filename VARCHAR(250) DEFAULT '',
-  imagen LONGBLOB,
-  PRIMARY KEY (id)
-) DEFAULT CHARSET=utf8;
--- fin prestada
 
 -- DATOS DE MUESTRA
 INSERT IGNORE INTO divisas (id, descripcion, simbolo) VALUES (1, 'Euro', '€'), (2, 'Dolar', '$');
