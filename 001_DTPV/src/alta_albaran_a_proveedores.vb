@@ -277,7 +277,7 @@ Public Class alta_albaran_a_proveedores
             If loc.Text <> "Seleccione Local" Then
                 Form1.busqu_loc_albaran_prove_nombre(loc.Text)
             Else
-                COD_DIV.Text = "0000"
+                cod_loc.Text = "0000"
 
             End If
         Catch

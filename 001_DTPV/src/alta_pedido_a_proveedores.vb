@@ -603,6 +603,7 @@ Public Class alta_pedido_a_proveedores
         Else
             modificar_linea_de_pedido_a_proveedores.n_pedido.Text = cod_pedido.Text
             modificar_linea_de_pedido_a_proveedores.id_linea.Text = a_modificar
+            modificar_linea_de_pedido_a_proveedores.proviene_de = "Alta"
             modificar_linea_de_pedido_a_proveedores.Timer1.Enabled = True
             modificar_linea_de_pedido_a_proveedores.ShowDialog()
         End If
