@@ -196,44 +196,38 @@ Partial Class Form1
     ''' The delivery-note screens call these with the code typed or with the name chosen
     ''' (busqu_div_albaran_prove takes both), and the screen shown decides which one is filled.
     ''' </summary>
-    Private Function albaran_prove_activo() As Object
-        If Modificar_Albaran_a_Proveedores.Visible Then Return Modificar_Albaran_a_Proveedores
-        Return alta_albaran_a_proveedores
+    Private Function albaran_prove(nombre As String) As Control
+        Dim f As Form = alta_albaran_a_proveedores
+        If Modificar_Albaran_a_Proveedores.Visible Then f = Modificar_Albaran_a_Proveedores
+        Return f.Controls.Find(nombre, True)(0)
     End Function
 
     Sub busqu_provee_alta_albaran_prove(ByVal codigo As String)
-        Dim f = albaran_prove_activo()
-        buscar_prove("proveedores", "nombre", codigo, f.cod_prove, 6, f.prove, Nothing)
+        buscar_prove("proveedores", "nombre", codigo, albaran_prove("cod_prove"), 6, albaran_prove("prove"), Nothing)
     End Sub
 
     Sub busqu_albaran_prove_provee_nombre(ByVal nombre As String)
-        Dim f = albaran_prove_activo()
-        buscar_prove("proveedores", "nombre", nombre, f.cod_prove, 6, f.prove, Nothing)
+        buscar_prove("proveedores", "nombre", nombre, albaran_prove("cod_prove"), 6, albaran_prove("prove"), Nothing)
     End Sub
 
     Sub busqu_div_albaran_prove(ByVal codigo_o_nombre As String)
-        Dim f = albaran_prove_activo()
-        buscar_prove("divisas", "descripcion", codigo_o_nombre, f.COD_DIV, 4, f.div, f.simbolo_divisa)
+        buscar_prove("divisas", "descripcion", codigo_o_nombre, albaran_prove("COD_DIV"), 4, albaran_prove("div"), albaran_prove("simbolo_divisa"))
     End Sub
 
     Sub busqu_f_p_albaran_provee(ByVal codigo As String)
-        Dim f = albaran_prove_activo()
-        buscar_prove("formas_de_pago", "descripcion", codigo, f.COD_F_PAGO, 4, f.F_PAGO, Nothing)
+        buscar_prove("formas_de_pago", "descripcion", codigo, albaran_prove("COD_F_PAGO"), 4, albaran_prove("F_PAGO"), Nothing)
     End Sub
 
     Sub busqu_f_p_albaran_provee_nombre(ByVal nombre As String)
-        Dim f = albaran_prove_activo()
-        buscar_prove("formas_de_pago", "descripcion", nombre, f.COD_F_PAGO, 4, f.F_PAGO, Nothing)
+        buscar_prove("formas_de_pago", "descripcion", nombre, albaran_prove("COD_F_PAGO"), 4, albaran_prove("F_PAGO"), Nothing)
     End Sub
 
     Sub busqu_local_albaran_prove(ByVal codigo As String)
-        Dim f = albaran_prove_activo()
-        buscar_prove("locales", "descripcion", codigo, f.cod_loc, 4, f.loc, Nothing)
+        buscar_prove("locales", "descripcion", codigo, albaran_prove("cod_loc"), 4, albaran_prove("loc"), Nothing)
     End Sub
 
     Sub busqu_loc_albaran_prove_nombre(ByVal nombre As String)
-        Dim f = albaran_prove_activo()
-        buscar_prove("locales", "descripcion", nombre, f.cod_loc, 4, f.loc, Nothing)
+        buscar_prove("locales", "descripcion", nombre, albaran_prove("cod_loc"), 4, albaran_prove("loc"), Nothing)
     End Sub
 
     ' ---- articles of a line: by reference (button) or by description (list) ----
