@@ -571,6 +571,13 @@ Partial Class Form1
                 cmd.Parameters.AddWithValue("@cr", campo("cr"))
                 cmd.ExecuteNonQuery()
             Next
+            ' The exchange screen's groups (pantalla_bolsa): "Grupo Bolsa" and "Grupo Bolsa adicional".
+            cmd.CommandText = "UPDATE articulos SET pb_grupo = @g, pb_grupo2 = @g2 WHERE id = @id"
+            cmd.Parameters.Clear()
+            cmd.Parameters.AddWithValue("@id", cod)
+            cmd.Parameters.AddWithValue("@g", CType(f.Controls.Find("pb_grupo", True)(0), ComboBox).SelectedIndex)
+            cmd.Parameters.AddWithValue("@g2", CType(f.Controls.Find("pb_grupo2", True)(0), ComboBox).SelectedIndex)
+            cmd.ExecuteNonQuery()
         End Using
     End Sub
 

@@ -15,10 +15,6 @@ Partial Class Form1
                           showgrid3()
                           tpvs.Show()
                       End Sub),
-            ("Alta de Local", Sub() alta_locales.Show()),
-            ("Modificar Local", Sub() modificar_local.Show()),
-            ("Alta de Pais", Sub() alta_pais.Show()),
-            ("Modificar Pais", Sub() modificar_pais.Show()),
             ("Divisas", Sub()
                             llenar_divisas_divisa_Cuadro()
                             divisas.Show()

@@ -59,8 +59,8 @@ Partial Public Class pantalla_bolsa
             ' Few sales lower the price by cant_var and many sales raise it, clamped to pr_min and
             ' pr_max. For example, 2.50 minus 0.10 with pr_min 2.45 is stored as 2.45.
             If totvendias <= Int(min_ven) Then
-                ' precio_act is a String, so this arithmetic relies on Visual Basic's implicit
-                ' numeric conversion.
+                ' precio_act is a String: "-" converts both sides to numbers, while "+" on two
+                ' Strings would join them ("0.5" + "0.1" gives "0.50.1"), so the rise converts first.
                 precio_act = precio_act - cant_var
                 If CDbl(precio_act) < CDbl(pr_min) Then
                     precio_act = pr_min
@@ -68,7 +68,7 @@ Partial Public Class pantalla_bolsa
             End If
 
             If totvendias >= Int(max_ven) Then
-                precio_act = precio_act + cant_var
+                precio_act = CDbl(precio_act) + CDbl(cant_var)
                 If CDbl(precio_act) > CDbl(pr_max) Then
                     precio_act = pr_max
                 End If
@@ -101,7 +101,7 @@ Partial Public Class pantalla_bolsa
 
     End Sub
 
-    Private Sub Timer3_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Timer3_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer3.Tick
         Try
 
             Select Case numero_imagen
@@ -128,7 +128,7 @@ Partial Public Class pantalla_bolsa
 
     End Sub
 
-    Private Sub Timer4_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Timer4_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer4.Tick
         'VERIFICADOR DE TIEMPO EN CRACK
 
         Try
@@ -207,7 +207,7 @@ Partial Public Class pantalla_bolsa
         End Try
     End Sub
 
-    Private Sub Timer5_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Timer5_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer5.Tick
 
         Select Case numero_imagen_crack
             Case 0
@@ -225,6 +225,104 @@ Partial Public Class pantalla_bolsa
 
         End Select
 
+    End Sub
+
+    Private Sub pantalla_bolsa_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        FECHA_HORA.Text = Format(Now, "dd/MM/yyyy HH:mm:ss")
+        mostrar_grupos()
+        Timer1.Enabled = True
+        Timer2.Enabled = True
+        Timer3.Enabled = True
+    End Sub
+
+    ''' <summary>
+    ''' Fills the eight groups: group N lists (up to ten) the articles whose "Grupo Bolsa" or
+    ''' "Grupo Bolsa adicional" is N, each with its price (pc1) plus its exchange variation.
+    ''' </summary>
+    Public Sub mostrar_grupos()
+        If Form1.dbCon2 IsNot Nothing Then
+            Form1.dbCon2.Close()
+        End If
+        Form1.dbCon2.Open()
+        For g As Integer = 1 To 8
+            Me.Controls.Find("gr" & g & "_desc", True)(0).Text = "Grupo " & g
+            Dim cmd As New MySqlCommand("SELECT id, descripcion, pc1 + pb_imp_vari AS precio FROM articulos WHERE pb_grupo = @g OR pb_grupo2 = @g ORDER BY id LIMIT 10", Form1.dbCon2)
+            cmd.Parameters.AddWithValue("@g", g)
+            Dim arts As New DataTable
+            arts.Load(cmd.ExecuteReader())
+            For k As Integer = 1 To 10
+                Dim art As Control = Me.Controls.Find("gr" & g & "_art" & k, True)(0)
+                Dim id As Control = Me.Controls.Find("gr" & g & "_id_" & k, True)(0)
+                Dim precio As Control = Me.Controls.Find("gr" & g & "_precio_" & k, True)(0)
+                If k <= arts.Rows.Count Then
+                    art.Text = arts.Rows(k - 1)("descripcion")
+                    id.Text = arts.Rows(k - 1)("id")
+                    precio.Text = Form1.poner_ceros_importes(arts.Rows(k - 1)("precio").ToString)
+                Else
+                    art.Text = ""
+                    id.Text = ""
+                    precio.Text = ""
+                End If
+                art.Visible = k <= arts.Rows.Count
+                precio.Visible = k <= arts.Rows.Count
+            Next
+        Next
+        Form1.dbCon2.Close()
+    End Sub
+
+    Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
+        ' The clock every second; the prices again every ten seconds.
+        FECHA_HORA.Text = Format(Now, "dd/MM/yyyy HH:mm:ss")
+        CUENTA = CUENTA + 1
+        If CUENTA >= 10 Then
+            CUENTA = 0
+            Try
+                mostrar_grupos()
+            Catch ex As Exception
+                Form1.insertar_notificacion("Error en Timer 1 bolsa " & ex.Message)
+            End Try
+        End If
+    End Sub
+
+    Private Sub Timer2_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer2.Tick
+        ' Each article on the screen is revised with its first rate's settings; an article shown in
+        ' two groups is revised twice.
+        If revisando Then Exit Sub
+        revisando = True
+        Try
+            If Form1.dbCon2 IsNot Nothing Then
+                Form1.dbCon2.Close()
+            End If
+            Form1.dbCon2.Open()
+            Dim datos As New List(Of String())
+            For g As Integer = 1 To 8
+                For k As Integer = 1 To 10
+                    Dim id As String = Me.Controls.Find("gr" & g & "_id_" & k, True)(0).Text
+                    If id = "" Then Continue For
+                    Dim cmd As New MySqlCommand("SELECT minimo, maximo, umin, umax, imp_vari, t FROM articulos_bolsa WHERE id_articulo = @id AND tarifa = 1", Form1.dbCon2)
+                    cmd.Parameters.AddWithValue("@id", id)
+                    Dim rdr As MySqlDataReader = cmd.ExecuteReader()
+                    If rdr.Read() Then
+                        datos.Add(New String() {id, rdr("minimo").ToString, rdr("maximo").ToString, rdr("umin").ToString, rdr("umax").ToString, rdr("imp_vari").ToString, rdr("t").ToString})
+                    End If
+                    rdr.Close()
+                Next
+            Next
+            For Each d In datos
+                ' The current variation is read again for each revision.
+                Dim actual As New MySqlCommand("SELECT pb_imp_vari FROM articulos WHERE id = @id", Form1.dbCon2)
+                actual.Parameters.AddWithValue("@id", d(0))
+                If Form1.dbCon2.State <> ConnectionState.Open Then Form1.dbCon2.Open()
+                id_Art = d(0) : precio_Actual = actual.ExecuteScalar().ToString : precio_min = d(1) : precio_max = d(2)
+                min_vend = d(3) : max_vend = d(4) : cantidad_variacion = d(5) : tiempo = d(6)
+                Form1.dbCon2.Close()
+                calculo_Ventas(id_Art, precio_Actual, precio_min, precio_max, min_vend, max_vend, cantidad_variacion, tiempo)
+            Next
+            CUENTA = 10
+        Catch ex As Exception
+            Form1.insertar_notificacion("Error en Timer 2 bolsa " & ex.Message)
+        End Try
+        revisando = False
     End Sub
 
 End Class

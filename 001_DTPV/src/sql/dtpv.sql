@@ -733,6 +733,7 @@ CREATE TABLE IF NOT EXISTS l_tickets (
   grupo VARCHAR(20) DEFAULT '',
   local VARCHAR(20),
   fecha DATE,
+  hora VARCHAR(8) DEFAULT '',
   PRIMARY KEY (ID)
 ) DEFAULT CHARSET=utf8;
 -- fin prestada
@@ -805,6 +806,41 @@ CREATE TABLE IF NOT EXISTS reservas (
   PRIMARY KEY (id)
 ) DEFAULT CHARSET=utf8;
 
+-- The exchange screen's groups of an article (alta_articulo/listart "Grupo Bolsa", "Grupo Bolsa adicional").
+ALTER TABLE articulos ADD COLUMN IF NOT EXISTS pb_grupo INT NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS pb_grupo2 INT NOT NULL DEFAULT 0;
+
+-- prestada de parte 8: comedores
+CREATE TABLE IF NOT EXISTS comedores (
+  id INT NOT NULL AUTO_INCREMENT,
+  descripcion VARCHAR(200) DEFAULT '',
+  PRIMARY KEY (id)
+) DEFAULT CHARSET=utf8;
+-- fin prestada
+
+-- prestada de parte 8: mesas
+CREATE TABLE IF NOT EXISTS mesas (
+  id INT NOT NULL AUTO_INCREMENT,
+  n_comedor VARCHAR(10) DEFAULT '',
+  n_mesa VARCHAR(10) DEFAULT '',
+  descripcion VARCHAR(200) DEFAULT '',
+  n_comensales VARCHAR(10) DEFAULT '',
+  PRIMARY KEY (id)
+) DEFAULT CHARSET=utf8;
+-- fin prestada
+
+-- prestada de parte 2: ofertas
+CREATE TABLE IF NOT EXISTS ofertas (
+  ID INT NOT NULL AUTO_INCREMENT,
+  art VARCHAR(200) DEFAULT '',
+  ID_art VARCHAR(20) DEFAULT '',
+  fecha_desde DATE,
+  fecha_hasta DATE,
+  precio_oferta VARCHAR(20) DEFAULT '0',
+  precio_oferta_C VARCHAR(20) DEFAULT '0',
+  PRIMARY KEY (ID)
+) DEFAULT CHARSET=utf8;
+-- fin prestada
+
 -- prestada de parte 2: familias
 CREATE TABLE IF NOT EXISTS familias (
   id INT NOT NULL AUTO_INCREMENT,
@@ -843,8 +879,7 @@ CREATE TABLE IF NOT EXISTS apertura_de_cajon (id INT NOT NULL AUTO_INCREMENT PRI
 CREATE TABLE IF NOT EXISTS vales (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, n_vale VARCHAR(20), local VARCHAR(10), tpv VARCHAR(10), sesion VARCHAR(20), vendedor VARCHAR(20), cliente VARCHAR(20), fecha VARCHAR(10), importe_total VARCHAR(20), usado VARCHAR(1) DEFAULT '0', anulado VARCHAR(1) DEFAULT '0');
 CREATE TABLE IF NOT EXISTS promo_importe (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, importe_desde VARCHAR(20), importe_hasta VARCHAR(20), importe_Vale VARCHAR(20), dias_valido VARCHAR(5));
 CREATE TABLE IF NOT EXISTS TAGS_Numeros (ID INT NOT NULL AUTO_INCREMENT PRIMARY KEY, id_art VARCHAR(20), tag_numero VARCHAR(60), vendido VARCHAR(1) NOT NULL DEFAULT '0');
-CREATE TABLE IF NOT EXISTS camareros (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, nombre VARCHAR(60), tarjeta VARCHAR(60), huella TEXT, password VARCHAR(60), encargado VARCHAR(1) DEFAULT '0', activo VARCHAR(1) DEFAULT '1');
-CREATE TABLE IF NOT EXISTS excepciones (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, fecha VARCHAR(10), tpv VARCHAR(10), tramo_horario VARCHAR(5), tarifa VARCHAR(5));
+CREATE TABLE IF NOT EXISTS camareros (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, nombre VARCHAR(60), tarjeta VARCHAR(60), huella TEXT, password VARCHAR(60), encargado VARCHAR(1) DEFAULT '0', activo VARCHAR(1) DEFAULT '1', apellidos VARCHAR(120) DEFAULT '', telefono VARCHAR(50) DEFAULT '', email VARCHAR(120) DEFAULT '', fechaalta DATE DEFAULT (CURRENT_DATE), usuario VARCHAR(60) DEFAULT '', n_tarjeta VARCHAR(60) DEFAULT '', filename VARCHAR(250) DEFAULT '', gestion VARCHAR(1) DEFAULT '0', imagen LONGBLOB);
 -- prestada de parte 4: Facturas
 CREATE TABLE IF NOT EXISTS Facturas (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, estado VARCHAR(20), comedor VARCHAR(10), mesa VARCHAR(10), ticket VARCHAR(20), local VARCHAR(10), tpv VARCHAR(10), sesion VARCHAR(20), vendedor VARCHAR(20), cliente VARCHAR(20), fecha VARCHAR(10), hora VARCHAR(8), base_imponible VARCHAR(20), importe_iva VARCHAR(20), importe VARCHAR(20), serie VARCHAR(10), n_factura VARCHAR(20), n_cliente VARCHAR(120), n_vendedor VARCHAR(60), f_pago VARCHAR(60));
 -- fin prestada
