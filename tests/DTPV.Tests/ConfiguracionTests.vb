@@ -65,7 +65,7 @@ Public Class ConfiguracionTests
         Assert.Equal("1", a.codseccion.Text)
         a.descseccion.Text = "Barra"
         a.ComboBox1.SelectedIndex = 2
-        a.ComboBox2.SelectedIndex = 1
+        a.ComboBox2.SelectedIndex = a.ComboBox2.FindStringExact("3 Bebidas")
         a.TextBox1.Text = "5"
         ' No shop chosen: refused.
         a.depsec.SelectedIndex = 0
