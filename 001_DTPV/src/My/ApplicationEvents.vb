@@ -1,0 +1,23 @@
+Namespace My
+    Partial Friend Class MyApplication
+        Private modales As New List(Of Form)
+
+        ''' <summary>
+        ''' Under Mono a dialog shown with ShowDialog that ends by hiding itself (as the program's
+        ''' dialogs do) leaves the windows under it disabled. As on Windows, the topmost modal window
+        ''' showing is kept enabled, and every window once no modal one is showing.
+        ''' </summary>
+        Private Sub MyApplication_Startup(sender As Object, e As ApplicationServices.StartupEventArgs) Handles Me.Startup
+            AddHandler System.Windows.Forms.Application.Idle, AddressOf reactivar_ventanas
+        End Sub
+
+        Private Sub reactivar_ventanas(sender As Object, e As EventArgs)
+            Dim ventanas = System.Windows.Forms.Application.OpenForms.Cast(Of Form)().ToList()
+            modales.RemoveAll(Function(f) Not (ventanas.Contains(f) AndAlso f.Visible AndAlso f.Modal))
+            modales.AddRange(ventanas.Where(Function(f) f.Visible AndAlso f.Modal AndAlso Not modales.Contains(f)))
+            For Each f In If(modales.Count > 0, {modales.Last()}.ToList(), ventanas)
+                If Not f.Enabled Then f.Enabled = True
+            Next
+        End Sub
+    End Class
+End Namespace
