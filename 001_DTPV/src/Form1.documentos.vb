@@ -193,7 +193,7 @@ Partial Class Form1
         If vendedor <> 0 Then sql &= " AND vendedor = @vendedor"
         If cliente <> "0" Then sql &= " AND cliente = @cliente"
         If Not anulados Then sql &= " AND anulado <> '1'"
-        Tickets_ventas_de_clientes.DataGrid4.DataSource = consulta_doc(sql & " ORDER BY ID", "@f1", f.fechalistados1.Text, "@f2", f.fechalistados2.Text,
+        Tickets_ventas_de_clientes.DataGrid4.DataSource = consulta_doc(sql & " ORDER BY ID", "@f1", Format(CDate(f.fechalistados1.Text), "yyyy/MM/dd"), "@f2", Format(CDate(f.fechalistados2.Text), "yyyy/MM/dd"),
             "@local", CStr(local), "@tpv", CStr(tpv), "@vendedor", CStr(vendedor), "@cliente", cliente)
     End Sub
 

@@ -28,7 +28,7 @@ Public Class Modtick
     End Sub
 
     Sub llenarlocales()
-        llenar_por_id(local, "SELECT * FROM locales ORDER BY ID", "nombre")
+        llenar_por_id(local, "SELECT * FROM locales ORDER BY ID", "descripcion")
     End Sub
 
     Sub llenar_cliente()
@@ -66,7 +66,7 @@ Public Class Modtick
             .AddWithValue("@cliente", CStr(cliente.SelectedIndex))
             .AddWithValue("@nombre", If(cliente.SelectedIndex > 0, cliente.Text, ""))
             .AddWithValue("@f_pago", fpago.Text)
-            .AddWithValue("@fecha", Format(CDate(fecha.Text), "yyyy-MM-dd"))
+            .AddWithValue("@fecha", Format(CDate(fecha.Text), "yyyy/MM/dd"))
             .AddWithValue("@hora", hora.Text)
             .AddWithValue("@entregado", imp_entre.Text)
             .AddWithValue("@devuelto", imp_dev.Text)

@@ -15,7 +15,6 @@ Public Class DocumentosTests
     <Fact>
     Public Sub Alta_de_pedido_guarda_cabecera_con_total_con_iva_y_descuento()
         Dim bd = NuevaBD("pedido")
-        Ejecutar(bd, "INSERT INTO clientes (nombre, apellidos) VALUES ('Ana', 'Ruiz'), ('Luis', 'Gil')")
         ' Two lines of order 1 series 0: 2 x 10,00 with 10% discount at VAT type 1 (10%),
         ' and 1 x 5,00 at VAT type 0 (21%).
         Ejecutar(bd, "INSERT INTO lineas_pedidos_de_clientes (codigo_pedido, serie_pedido, referencia, descripcion_articulo, tipo_iva, cantidad, precio_compra_unidad, descuento_linea, total_linea) VALUES " &
@@ -49,7 +48,6 @@ Public Class DocumentosTests
     <Fact>
     Public Sub Modificar_pedido_carga_la_cabecera_y_guarda_los_cambios()
         Dim bd = NuevaBD("modped")
-        Ejecutar(bd, "INSERT INTO clientes (nombre, apellidos) VALUES ('Ana', 'Ruiz'), ('Luis', 'Gil')")
         Ejecutar(bd, "INSERT INTO pedidos_de_clientes (numero_pedido, serie_pedido, codigo_cliente, cliente, referencia_pedido, Fecha, fecha_Envio) VALUES ('4','1','1','Ana Ruiz','X','2024-01-10','2024-01-12')")
         Ejecutar(bd, "INSERT INTO lineas_pedidos_de_clientes (codigo_pedido, serie_pedido, tipo_iva, total_linea) VALUES ('4','1','0','100,00')")
         Dim m = Forms.modificar_pedido_De_clientes
@@ -74,9 +72,8 @@ Public Class DocumentosTests
     <Fact>
     Public Sub Tickets_de_clientes_se_listan_filtran_y_se_editan()
         Dim bd = NuevaBD("tickets")
-        Ejecutar(bd, "INSERT INTO clientes (nombre, apellidos) VALUES ('Ana', 'Ruiz'), ('Luis', 'Gil')")
         Ejecutar(bd, "INSERT INTO tickets (nombre_cliente, N_ticket, local, tpv, sesion, vendedor, cliente, f_pago, fecha, hora, importe_total, tipo) VALUES " &
-                     "('Ana Ruiz','101','0','0','7','0','1','Metalico','2024-03-01','10:00:00','12,50','N'), ('Luis Gil','102','0','0','8','0','2','Tarjeta','2024-03-01','11:00:00','30,00','N')")
+                     "('Ana Ruiz','101','0','0','7','0','1','Metalico','2024/03/01','10:00:00','12,50','N'), ('Luis Gil','102','0','0','8','0','2','Tarjeta','2024/03/01','11:00:00','30,00','N')")
         Ejecutar(bd, "INSERT INTO l_tickets (n_ticket, cod_art, desc_art, num_art, Precio_CIVA, total_importe) VALUES ('102','5','Pan','2','15,00','30,00')")
         Dim t = Forms.Tickets_ventas_de_clientes
         t.Show()
