@@ -8,16 +8,20 @@ Partial Class Form1
     Public modo_rellenar_dat_fact As Boolean = False
 
     Private Sub menu_parte4()
-        Dim items As New List(Of KeyValuePair(Of String, Form)) From {
-            New KeyValuePair(Of String, Form)("Pedidos de Clientes", Pedidos_De_clientes),
-            New KeyValuePair(Of String, Form)("Albaranes de Clientes", albaranes_De_clientes),
-            New KeyValuePair(Of String, Form)("Tickets / Ventas de Clientes", Tickets_ventas_de_clientes),
-            New KeyValuePair(Of String, Form)("Listado de Facturas", list_fact),
-            New KeyValuePair(Of String, Form)("Diseño de Factura", dise_tarj)}
+        ' The default instance is looked up on each click, so a window closed with its X opens again.
+        Dim items As New List(Of KeyValuePair(Of String, Func(Of Form))) From {
+            New KeyValuePair(Of String, Func(Of Form))("Pedidos de Clientes", Function() Pedidos_De_clientes),
+            New KeyValuePair(Of String, Func(Of Form))("Albaranes de Clientes", Function() albaranes_De_clientes),
+            New KeyValuePair(Of String, Func(Of Form))("Facturas de Clientes", Function() Facturas_de_Clientes),
+            New KeyValuePair(Of String, Func(Of Form))("Alta Factura Cliente Gestion", Function() alta_Factura_cliente_gestion),
+            New KeyValuePair(Of String, Func(Of Form))("Crear Factura", Function() crear_factura),
+            New KeyValuePair(Of String, Func(Of Form))("Tickets / Ventas de Clientes", Function() Tickets_ventas_de_clientes),
+            New KeyValuePair(Of String, Func(Of Form))("Listado de Facturas", Function() list_fact),
+            New KeyValuePair(Of String, Func(Of Form))("Diseño de Factura", Function() dise_tarj)}
         For Each it In items
-            Dim f As Form = it.Value
+            Dim f As Func(Of Form) = it.Value
             Dim mi As New ToolStripMenuItem(it.Key)
-            AddHandler mi.Click, Sub() f.Show()
+            AddHandler mi.Click, Sub() f().Show()
             DocumentosMenu.DropDownItems.Add(mi)
         Next
     End Sub
@@ -133,6 +137,46 @@ Partial Class Form1
     End Sub
     Sub llenar_lineas_mod_pedido_de_Clientes(ByVal cod As String, ByVal serie As Integer)
         llenar_lineas_doc(modificar_pedido_De_clientes, "lineas_pedidos_de_clientes", "codigo_pedido", "serie_pedido", cod, serie)
+    End Sub
+
+    ' ---------- article of a line editor, by reference (busqu_articulo_*) or description (busqu_art_*_nombre) ----------
+    ' Fills description, reference, sale price without VAT, VAT type (the index in the editor's
+    ' VAT list) and article code, as the Articulos picker gives them. Nothing changes when no
+    ' article matches.
+    Private Sub busqu_art_linea(ByVal editor As Form, ByVal columna As String, ByVal valor As String)
+        Dim t = consulta_doc("SELECT id, referencia, descripcion, ps1, iva FROM articulos WHERE " & columna & " = @v ORDER BY id LIMIT 1", "@v", valor)
+        If t.Rows.Count = 0 Then Exit Sub
+        Dim r As DataRow = t.Rows(0)
+        editor.Controls.Find("articulo", True)(0).Text = r("descripcion").ToString
+        editor.Controls.Find("referencia_articulo", True)(0).Text = r("referencia").ToString
+        editor.Controls.Find("precio_unidad", True)(0).Text = poner_ceros_importes(r("ps1").ToString)
+        CType(editor.Controls.Find("iva", True)(0), ComboBox).SelectedIndex = CInt(r("iva"))
+        editor.Controls.Find("id", True)(0).Text = r("id").ToString
+    End Sub
+
+    Sub busqu_articulo_linea_alta_pedido_cliente(ByVal referencia As String)
+        busqu_art_linea(linea_de_pedido_de_clientes, "referencia", referencia)
+    End Sub
+    Sub busqu_art_linea_albaran_cliente_nombre(ByVal nombre As String)
+        busqu_art_linea(linea_de_pedido_de_clientes, "descripcion", nombre)
+    End Sub
+    Sub busqu_articulo_mod_linea_pedido_cliente(ByVal referencia As String)
+        busqu_art_linea(modificar_linea_de_pedido_de_Cliente, "referencia", referencia)
+    End Sub
+    Sub busqu_art_mod_linea_pedido_cliente_nombre(ByVal nombre As String)
+        busqu_art_linea(modificar_linea_de_pedido_de_Cliente, "descripcion", nombre)
+    End Sub
+    Sub busqu_articulo_mod_linea_alta_albaran_cliente(ByVal referencia As String)
+        busqu_art_linea(modificar_linea_de_albaran_de_cliente, "referencia", referencia)
+    End Sub
+    Sub busqu_art_mod_linea_alta_albaran_cliente_nombre(ByVal nombre As String)
+        busqu_art_linea(modificar_linea_de_albaran_de_cliente, "descripcion", nombre)
+    End Sub
+    Sub busqu_articulo_linea_factura_Cliente(ByVal referencia As String)
+        busqu_art_linea(Linea_factura_a_cliente, "referencia", referencia)
+    End Sub
+    Sub busqu_art_linea_pedido_cliente_nombre(ByVal nombre As String)
+        busqu_art_linea(Linea_factura_a_cliente, "descripcion", nombre)
     End Sub
 
     ' ---------- delivery notes ----------

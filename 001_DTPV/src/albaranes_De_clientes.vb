@@ -317,7 +317,7 @@ Public Class albaranes_De_clientes
                 End Try
 
                 Dim tSQL As String
-                tSQL = "DELETE FROM lineas_albaranes_de_clientes WHERE codigo_albaran= @numero and serie = @serie;"
+                tSQL = "DELETE FROM lineas_albaranes_de_clientes WHERE codigo_albaran= @numero and serie_albaran = @serie;"
                 Dim cmd As New MySqlCommand()
                 cmd.CommandText = tSQL
                 cmd.Parameters.AddWithValue("@numero", num_ped_a_modificar)
@@ -326,7 +326,7 @@ Public Class albaranes_De_clientes
                 cmd.Connection = Form1.dbCon
                 cmd.ExecuteNonQuery()
 
-                tSQL = "DELETE FROM albaranes_de_Clientes WHERE numero_albaran = @numero and serie=@serie;"
+                tSQL = "DELETE FROM albaranes_de_Clientes WHERE numero_albaran = @numero and serie_albaran=@serie;"
                 cmd = New MySqlCommand()
                 cmd.CommandText = tSQL
                 cmd.Parameters.AddWithValue("@numero", num_ped_a_modificar)

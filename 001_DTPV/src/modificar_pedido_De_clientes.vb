@@ -55,6 +55,7 @@ Public Class modificar_pedido_De_clientes
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         'nueva linea
         linea_de_pedido_de_clientes.n_pedido.Text = cod_pedido.Text
+        linea_de_pedido_de_clientes.proviene_de = "Modificar"
         linea_de_pedido_de_clientes.ShowDialog()
         Form1.llenar_lineas_mod_pedido_de_Clientes(cod_pedido.Text, serie.SelectedIndex)
     End Sub
@@ -67,6 +68,7 @@ Public Class modificar_pedido_De_clientes
         End If
         modificar_linea_de_pedido_de_Cliente.id_linea.Text = DataGrid4.CurrentRow.Cells(0).Value.ToString
         modificar_linea_de_pedido_de_Cliente.n_pedido.Text = cod_pedido.Text
+        modificar_linea_de_pedido_de_Cliente.proviene_de = "Modificar"
         modificar_linea_de_pedido_de_Cliente.Timer1.Enabled = True
         modificar_linea_de_pedido_de_Cliente.ShowDialog()
         Form1.llenar_lineas_mod_pedido_de_Clientes(cod_pedido.Text, serie.SelectedIndex)
