@@ -12,6 +12,46 @@ Public Class DocumentosTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' Runs accion while a UI timer answers the modal windows it opens: a message box is answered
+    ''' Yes when it has that button and si is set, else closed (its text is kept in the returned
+    ''' list); any other modal form is handed once to enDialogo (which posts its clicks with
+    ''' BeginInvoke, so the timer keeps answering the boxes they raise).
+    ''' </summary>
+    Private Shared Function Modal(accion As Action, Optional enDialogo As Action(Of Form) = Nothing, Optional si As Boolean = False) As List(Of String)
+        Dim textos As New List(Of String)
+        Dim vistos As New HashSet(Of Form)
+        Dim t As New Timer With {.Interval = 150}
+        AddHandler t.Tick, Sub()
+                               For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                   If f.GetType().Name = "MessageBoxForm" Then
+                                       textos.Add(String.Join(" ", f.GetType().GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance) _
+                                           .Where(Function(c) c.FieldType Is GetType(String)).Select(Function(c) Convert.ToString(c.GetValue(f)))))
+                                       Dim boton = f.Controls.OfType(Of Button).FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Yes")
+                                       If si AndAlso boton IsNot Nothing Then boton.PerformClick() Else f.Close()
+                                   ElseIf f.Modal AndAlso f.Visible AndAlso enDialogo IsNot Nothing AndAlso vistos.Add(f) Then
+                                       enDialogo(f)
+                                   End If
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            accion()
+        Finally
+            t.Stop()
+            t.Dispose()
+        End Try
+        Return textos
+    End Function
+
+    ' Mono leaves a window disabled after a modal dialog it opened has been hidden; a user's click
+    ' reaches it again, so the test re-enables it before clicking.
+    Private Shared Sub Pulsar(b As Button)
+        b.FindForm().Show()
+        b.FindForm().Enabled = True
+        b.PerformClick()
+    End Sub
+
     <Fact>
     Public Sub Alta_de_pedido_guarda_cabecera_con_total_con_iva_y_descuento()
         Dim bd = NuevaBD("pedido")
@@ -130,5 +170,70 @@ Public Class DocumentosTests
         l.Button1.PerformClick()
         Assert.Equal(2, l.DataGrid4.RowCount)
         Assert.Equal("2", l.totfac.Text)
+    End Sub
+    ' As Pedidos_De_clientes' Añadir prepares the new order (the dialog is then shown modeless).
+    Private Function Nuevo_pedido() As alta_pedido_De_clientes
+        Dim a = Forms.alta_pedido_De_clientes
+        Modal(Sub() Pulsar(Forms.Pedidos_De_clientes.Button1), Sub(f) f.BeginInvoke(Sub() f.Hide()))
+        a.Show()
+        Return a
+    End Function
+
+    ' One line through linea_de_pedido_de_clientes: the article by its reference, quantity, discount
+    ' (Cancelar when the line is refused).
+    Private Function Nueva_linea(boton As Button, referencia As String, cantidad As String, descuento As String) As List(Of String)
+        Return Modal(Sub() Pulsar(boton),
+                     Sub(f) f.BeginInvoke(Sub()
+                                              Dim l = Forms.linea_de_pedido_de_clientes
+                                              l.referencia_articulo.Text = referencia
+                                              l.Button2.PerformClick()
+                                              l.cantidad.Text = cantidad : l.descuento_linea.Text = descuento
+                                              l.Button9.PerformClick()
+                                              If l.Visible Then l.Button8.PerformClick()
+                                          End Sub))
+    End Function
+
+    <Fact>
+    Public Sub Lineas_de_pedido_se_anaden_modifican_y_borran()
+        Dim bd = NuevaBD("lineasped")
+        Dim a = Nuevo_pedido()
+        Assert.Equal("1", a.cod_pedido.Text)
+        ' An empty reference and a zero quantity are refused; nothing is saved.
+        Dim avisos = Nueva_linea(a.Button1, "", "0", "0")
+        Assert.Contains(avisos, Function(x) x.Contains("referencia de Articulo"))
+        Assert.Contains(avisos, Function(x) x.Contains("escoja un Articulo"))
+        ' 3 x 1.00 (Cafe solo, VAT type 1 = 10%) less 10% = 2.70, and 2 x 0.91 = 1.82.
+        Assert.Contains(Nueva_linea(a.Button1, "CAF-01", "3", "10"), Function(x) x.Contains("Datos Guardados"))
+        Nueva_linea(a.Button1, "AGU-50", "2", "0")
+        Dim t = Consulta(bd, "SELECT codigo_pedido, serie_pedido, referencia, descripcion_articulo, tipo_iva, cantidad, total_linea FROM lineas_pedidos_de_clientes ORDER BY ID")
+        Assert.Equal(2, t.Rows.Count)
+        Assert.Equal("1", t.Rows(0)("codigo_pedido"))
+        Assert.Equal("Cafe solo", t.Rows(0)("descripcion_articulo"))
+        Assert.Equal("1", t.Rows(0)("tipo_iva"))
+        Assert.Equal("2.70", t.Rows(0)("total_linea"))
+        Assert.Equal("1.82", t.Rows(1)("total_linea"))
+        Assert.Equal(2, a.DataGrid4.RowCount)
+        Assert.Equal("4.52", a.total_sin.Text)
+        Assert.Equal("4.97", a.total_con.Text)
+        ' Modify the first line: 5 units.
+        a.DataGrid4.CurrentCell = a.DataGrid4.Rows(0).Cells(1)
+        Modal(Sub() Pulsar(a.Button2),
+              Sub(f) f.BeginInvoke(Sub()
+                                       Dim m = Forms.modificar_linea_de_pedido_de_Cliente
+                                       Dim fin = Now.AddSeconds(5)
+                                       While m.Timer1.Enabled AndAlso Now < fin
+                                           Application.DoEvents()
+                                       End While
+                                       m.cantidad.Text = "5"
+                                       m.Button9.PerformClick()
+                                   End Sub))
+        Assert.Equal("4.50", CStr(Valor(bd, "SELECT total_linea FROM lineas_pedidos_de_clientes ORDER BY ID LIMIT 1")))
+        ' Delete the second line, then save the order.
+        a.DataGrid4.CurrentCell = a.DataGrid4.Rows(1).Cells(1)
+        Pulsar(a.Button3)
+        Assert.Equal(1, a.DataGrid4.RowCount)
+        a.cli.SelectedIndex = 1
+        Pulsar(a.Button4)
+        Assert.Equal("4.95", CStr(Valor(bd, "SELECT Importe FROM pedidos_de_clientes WHERE numero_pedido='1'")))
     End Sub
 End Class
