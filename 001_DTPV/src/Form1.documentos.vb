@@ -87,8 +87,10 @@ Partial Class Form1
     End Function
 
     ' ---------- client orders ----------
+    ' The list screens read series (0), number (1), the sent/delivery note/invoice flags and look
+    ' at nine columns when they pass the selected rows on.
     Sub llenar_pedidos_de_clientes()
-        Pedidos_De_clientes.DataGrid4.DataSource = consulta_doc("SELECT serie_pedido AS Serie, numero_pedido AS Pedido, Fecha, cliente AS Cliente, Importe, Enviado, Albaran, Factura FROM pedidos_de_clientes ORDER BY ID")
+        Pedidos_De_clientes.DataGrid4.DataSource = consulta_doc("SELECT serie_pedido AS Serie, numero_pedido AS Pedido, Fecha, cliente AS Cliente, Importe, Enviado, Albaran, Factura, referencia_pedido AS Referencia FROM pedidos_de_clientes ORDER BY ID")
     End Sub
 
     Function ultpedido_cliente() As String
@@ -181,7 +183,7 @@ Partial Class Form1
 
     ' ---------- delivery notes ----------
     Sub llenar_albaranes_de_clientes()
-        albaranes_De_clientes.DataGrid4.DataSource = consulta_doc("SELECT serie_albaran AS Serie, numero_albaran AS Albaran, pedido AS Pedido, Fecha, cliente AS Cliente, Importe, Enviado, Factura FROM albaranes_de_clientes ORDER BY ID")
+        albaranes_De_clientes.DataGrid4.DataSource = consulta_doc("SELECT serie_albaran AS Serie, numero_albaran AS Albaran, pedido AS Pedido, Fecha, cliente AS Cliente, Importe, Enviado, Factura, referencia_pedido AS Referencia FROM albaranes_de_clientes ORDER BY ID")
     End Sub
 
     Function ult_albaran_cliente() As String

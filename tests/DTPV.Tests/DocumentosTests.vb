@@ -236,4 +236,63 @@ Public Class DocumentosTests
         Pulsar(a.Button4)
         Assert.Equal("4.95", CStr(Valor(bd, "SELECT Importe FROM pedidos_de_clientes WHERE numero_pedido='1'")))
     End Sub
+
+    ' The rows whose cells are selected are the ones the list screens pass on.
+    Private Shared Sub Elegir_fila(g As DataGridView, fila As Integer)
+        g.ClearSelection()
+        g.Rows(fila).Cells(0).Selected = True
+    End Sub
+
+    <Fact>
+    Public Sub Pedido_pasa_a_albaran_y_el_albaran_a_factura()
+        Dim bd = NuevaBD("albfac")
+        Ejecutar(bd, "INSERT INTO pedidos_de_clientes (numero_pedido, serie_pedido, codigo_cliente, cliente, Fecha, fecha_Envio, Importe) VALUES ('1','0','2','Luis Gil','2024-05-02','2024-05-03','4.97')")
+        Ejecutar(bd, "INSERT INTO lineas_pedidos_de_clientes (codigo_pedido, serie_pedido, referencia, descripcion_articulo, tipo_iva, cantidad, precio_compra_unidad, descuento_linea, total_linea) VALUES " &
+                     "('1','0','CAF-01','Cafe solo','1','3.00','1.00','10.00','2.70'), ('1','0','AGU-50','Agua 50cl','1','2.00','0.91','0.00','1.82')")
+        Dim p = Forms.Pedidos_De_clientes
+        p.Show()
+        Forms.Form1.llenar_pedidos_de_clientes()
+        Elegir_fila(p.DataGrid4, 0)
+        Assert.Contains(Modal(Sub() Pulsar(p.Button10), si:=True), Function(x) x.Contains("Pedidos Actualizados"))
+        Assert.Equal("Si", p.DataGrid4.Item(6, 0).Value)
+        Dim t = Consulta(bd, "SELECT pedido, numero_albaran, serie_albaran, cliente, Importe FROM albaranes_de_clientes")
+        Assert.Equal(1, t.Rows.Count)
+        Assert.Equal("1", t.Rows(0)("pedido")) : Assert.Equal("1", t.Rows(0)("numero_albaran")) : Assert.Equal("Luis Gil", t.Rows(0)("cliente"))
+        Assert.Equal(2L, CLng(Valor(bd, "SELECT COUNT(*) FROM lineas_albaranes_de_clientes WHERE codigo_albaran='1' AND serie_albaran='0'")))
+        ' An order that has its delivery note is refused the second time.
+        Elegir_fila(p.DataGrid4, 0)
+        Assert.Contains(Modal(Sub() Pulsar(p.Button10), si:=True), Function(x) x.Contains("ya tiene un albaran creado"))
+        Assert.Equal(1L, CLng(Valor(bd, "SELECT COUNT(*) FROM albaranes_de_clientes")))
+
+        ' A delivery note line modified through its editor: 4 coffees.
+        Dim a = Forms.alta_albaran_de_clientes
+        a.cod_pedido.Text = "1" : a.serie.SelectedIndex = 0
+        Forms.Form1.llenar_lineas_albaran_de_clientes("1", 0)
+        a.DataGrid4.CurrentCell = a.DataGrid4.Rows(0).Cells(1)
+        Modal(Sub() Pulsar(a.Button2),
+              Sub(f) f.BeginInvoke(Sub()
+                                       Dim m = Forms.modificar_linea_de_albaran_de_cliente
+                                       Dim fin = Now.AddSeconds(5)
+                                       While m.Timer1.Enabled AndAlso Now < fin
+                                           Application.DoEvents()
+                                       End While
+                                       m.cantidad.Text = "4"
+                                       m.Button9.PerformClick()
+                                   End Sub))
+        Assert.Equal("3.60", CStr(Valor(bd, "SELECT total_linea FROM lineas_albaranes_de_clientes WHERE referencia='CAF-01'")))
+
+        ' The delivery note becomes an invoice with its lines; the second time it is refused.
+        Dim l = Forms.albaranes_De_clientes
+        l.Show()
+        Forms.Form1.llenar_albaranes_de_clientes()
+        Elegir_fila(l.DataGrid4, 0)
+        Assert.Contains(Modal(Sub() Pulsar(l.Button11), si:=True), Function(x) x.Contains("Albaranes Actualizados"))
+        t = Consulta(bd, "SELECT albaran, numero_factura, serie_factura, cliente FROM facturas_de_clientes")
+        Assert.Equal(1, t.Rows.Count)
+        Assert.Equal("1", t.Rows(0)("albaran")) : Assert.Equal("1", t.Rows(0)("numero_factura")) : Assert.Equal("Luis Gil", t.Rows(0)("cliente"))
+        Assert.Equal("3.60", CStr(Valor(bd, "SELECT total_linea FROM lineas_facturas_de_clientes WHERE referencia='CAF-01' AND codigo_factura='1'")))
+        Elegir_fila(l.DataGrid4, 0)
+        Assert.Contains(Modal(Sub() Pulsar(l.Button11), si:=True), Function(x) x.Contains("ya tiene"))
+        Assert.Equal(1L, CLng(Valor(bd, "SELECT COUNT(*) FROM facturas_de_clientes")))
+    End Sub
 End Class
