@@ -271,7 +271,7 @@ inicio:
             GoTo inicio
         End Try
         alta_facturas_A_clientes_tpv.DataGridView1.DataSource = ds.Tables(0).DefaultView
-        alta_facturas_A_clientes_tpv.DataGridView1.Columns(0).Width = 1
+        alta_facturas_A_clientes_tpv.DataGridView1.Columns(0).Width = 5
         alta_facturas_A_clientes_tpv.DataGridView1.Columns(1).Width = 355
         alta_facturas_A_clientes_tpv.DataGridView1.Columns(2).Width = 132
         alta_facturas_A_clientes_tpv.DataGridView1.Columns(3).Width = 145

@@ -295,4 +295,66 @@ Public Class DocumentosTests
         Assert.Contains(Modal(Sub() Pulsar(l.Button11), si:=True), Function(x) x.Contains("ya tiene"))
         Assert.Equal(1L, CLng(Valor(bd, "SELECT COUNT(*) FROM facturas_de_clientes")))
     End Sub
+
+    <Fact>
+    Public Sub Factura_de_un_ticket_se_guarda_imprime_cierra_y_anula()
+        Dim bd = NuevaBD("facttick")
+        Ejecutar(bd, "INSERT INTO tickets (nombre_cliente, N_ticket, local, tpv, sesion, vendedor, cliente, f_pago, fecha, hora, importe_total, tipo) VALUES ('Luis Gil','102','1','1','8','1','2','Metalico','2024/03/01','11:00:00','30.00','Venta')")
+        Ejecutar(bd, "INSERT INTO grupo (ID, descripcion) VALUES (1, 'Bebidas')")
+        Ejecutar(bd, "INSERT INTO l_tickets (n_ticket, cod_art, desc_art, num_art, Precio_CIVA, total_importe, grupo) VALUES ('102','1','Cafe solo','2','1.10','2.20','1'), ('102','2','Agua 50cl','1','1.00','1.00','1')")
+        ' The till as it stands when its last tickets are listed: shop, till, session, invoice printer
+        ' (the PDF printer, A4 with the designed layout), invoice series.
+        Dim v = Forms.tpv
+        v.Nlocal.Text = "1" : v.Ntpv.Text = "1" : v.Nsesion.Text = "8" : v.Nvend.Text = "Encargado" : v.codcam.Text = "1" : v.ncli.Text = "Luis"
+        v.impresora_facturas.Text = "PDF" : v.tipo_impresora_facturas.Text = "3"
+        D_TPV.My.Settings.dise_per = "1" : D_TPV.My.Settings.Serie_facturas = "A"
+        ' The layout designed and saved before (d_tar), loaded in the layout screen.
+        Ejecutar(bd, "INSERT INTO d_tar (NOMBRE, n_fact_X, n_fact_Y, nom_cli_X, nom_cli_Y) VALUES ('A4', '250', '60', '60', '160')")
+        Dim dt = Forms.dise_tarj
+        dt.Show()
+        Forms.Form1.llenardiseños()
+        dt.disenos.SelectedIndex = 1
+        dt.CargarToolStripMenuItem.PerformClick()
+        Assert.Equal("250", D_TPV.My.Settings.n_fact_x)
+        Dim u = Forms.ultitick
+        u.id_t.Text = "102"
+        u.Button3.Enabled = True
+        Dim desde = Now.AddSeconds(-1)
+        Dim f = Forms.alta_facturas_A_clientes_tpv
+        Modal(Sub() Pulsar(u.Button3),
+              Sub(d) d.BeginInvoke(Sub()
+                                       Assert.Equal(2, f.DataGridView1.RowCount)
+                                       f.ID_CLI.Text = "2" : f.N_CLI.Text = "Luis" : f.APE_CLI.Text = "Gil" : f.DNI_CLI.Text = "12345678Z"
+                                       f.Button9.PerformClick()
+                                       f.Button10.PerformClick()
+                                       f.Button8.PerformClick()
+                                   End Sub))
+        ' Saved from the ticket, numbered in series A, closed when the dialog returns.
+        Dim t = Consulta(bd, "SELECT n_factura, serie, ticket, cliente, n_cliente, estado FROM facturas")
+        Assert.Equal(1, t.Rows.Count)
+        Assert.Equal("1", t.Rows(0)("n_factura")) : Assert.Equal("A", t.Rows(0)("serie")) : Assert.Equal("102", t.Rows(0)("ticket"))
+        Assert.Equal("Luis Gil", t.Rows(0)("cliente")) : Assert.Equal("Cerrada", t.Rows(0)("estado"))
+        ' The printed invoice (PDF printer) carries its number and the client.
+        Dim pdf As IO.FileInfo = Nothing
+        Dim fin = Now.AddSeconds(20)
+        While pdf Is Nothing AndAlso Now < fin
+            Threading.Thread.Sleep(300)
+            pdf = New IO.DirectoryInfo(IO.Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")).GetFiles("*.pdf").Where(Function(x) x.LastWriteTime > desde).OrderBy(Function(x) x.LastWriteTime).LastOrDefault()
+        End While
+        Assert.NotNull(pdf)
+        Threading.Thread.Sleep(500)
+        Dim texto = Process.Start(New ProcessStartInfo("pdftotext", """" & pdf.FullName & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True}).StandardOutput.ReadToEnd()
+        Assert.Contains("Factura Nº:A/1", texto)
+        Assert.Contains("Luis", texto)
+        ' A closed invoice can only be reprinted: no second invoice for the ticket, not modified.
+        u.Button3.Enabled = True
+        Dim avisos = Modal(Sub() Pulsar(u.Button3), Sub(d) d.BeginInvoke(Sub() f.Button8.PerformClick()))
+        Assert.Contains(avisos, Function(x) x.Contains("solo se puede reimprimir"))
+        Forms.Form1.Modificar_Factura("1")
+        Assert.Equal("Luis Gil", CStr(Valor(bd, "SELECT cliente FROM facturas")))
+        Assert.Equal(1L, CLng(Valor(bd, "SELECT COUNT(*) FROM facturas")))
+        ' Cancelled with its ticket (listtickapar): the invoice list leaves it out unless asked.
+        Forms.Form1.anular_Factura(Forms.Form1.sacar_numero_Factura("102"))
+        Assert.Equal("Anulada", CStr(Valor(bd, "SELECT estado FROM facturas")))
+    End Sub
 End Class

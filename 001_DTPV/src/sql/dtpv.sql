@@ -681,6 +681,14 @@ CREATE TABLE IF NOT EXISTS d_tar (
   PRIMARY KEY (ID)
 ) DEFAULT CHARSET=utf8;
 
+-- prestada de parte 2: grupo
+CREATE TABLE IF NOT EXISTS grupo (
+  ID INT NOT NULL AUTO_INCREMENT,
+  descripcion VARCHAR(100) DEFAULT '',
+  description VARCHAR(100) DEFAULT '',
+  PRIMARY KEY (ID)
+) DEFAULT CHARSET=utf8;
+-- fin prestada
 -- == Fin parte 4 ==
 
 -- == Parte 5: proveedores ==
