@@ -4,6 +4,19 @@ Imports D_TPV
 ''' Part 4: client orders, delivery notes, invoices (list and layout design) and tickets.
 ''' </summary>
 Public Class DocumentosTests
+    Implements IDisposable
+
+    ' The dialogs these tests open modally are disposed after each test: left to the finalizer at
+    ' the end of the run, Mono lays them out again after GDI+ is gone and the run aborts.
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If f IsNot Forms.Form1 Then f.Dispose()
+        Next
+        For Each f As Form In {Forms.linea_de_pedido_de_clientes, Forms.modificar_linea_de_pedido_de_Cliente, Forms.modificar_linea_de_albaran_de_cliente,
+                                Forms.alta_facturas_A_clientes_tpv, Forms.Modtick, Forms.Filtro_busqueda_ALBARANES_TICKETS_de_clientes, Forms.ultitick}
+            f.Dispose()
+        Next
+    End Sub
 
     Private Sub Ejecutar(bd As String, sql As String)
         Using con As New MySql.Data.MySqlClient.MySqlConnection(Cadena(bd))
@@ -113,29 +126,45 @@ Public Class DocumentosTests
     Public Sub Tickets_de_clientes_se_listan_filtran_y_se_editan()
         Dim bd = NuevaBD("tickets")
         Ejecutar(bd, "INSERT INTO tickets (nombre_cliente, N_ticket, local, tpv, sesion, vendedor, cliente, f_pago, fecha, hora, importe_total, tipo) VALUES " &
-                     "('Ana Ruiz','101','0','0','7','0','1','Metalico','2024/03/01','10:00:00','12,50','N'), ('Luis Gil','102','0','0','8','0','2','Tarjeta','2024/03/01','11:00:00','30,00','N')")
-        Ejecutar(bd, "INSERT INTO l_tickets (n_ticket, cod_art, desc_art, num_art, Precio_CIVA, total_importe) VALUES ('102','5','Pan','2','15,00','30,00')")
+                     "('Ana Ruiz','101','0','0','7','0','1','Metalico','2024/03/01','10:00:00','12.50','Venta'), ('Luis Gil','102','0','0','8','0','2','Tarjeta','2024/03/01','11:00:00','30.00','Venta'), ('Luis Gil','103','0','0','8','0','2','Metalico','2024/04/01','12:00:00','5.00','Venta')")
+        Ejecutar(bd, "INSERT INTO l_tickets (n_ticket, cod_art, desc_art, num_art, Precio_CIVA, total_importe) VALUES ('102','5','Pan','2','15.00','30.00')")
         Dim t = Forms.Tickets_ventas_de_clientes
         t.Show()
-        Assert.Equal(2, t.DataGrid4.RowCount)
-        Forms.Form1.showgridbus_list_tick_alba_cliente("Gil")
+        Assert.Equal(3, t.DataGrid4.RowCount)
+        ' The search box filters by client name.
+        t.que.Text = "Ana"
         Assert.Equal(1, t.DataGrid4.RowCount)
-        Forms.Form1.showgrid4_tick_sesi("7")
-        Assert.Equal("101", t.DataGrid4.Rows(0).Cells(1).Value.ToString)
-        ' Edit ticket 102 through Modtick as the grid does.
+        ' The search filter: March 2024, client 2 (Luis Gil).
+        Dim fb = Forms.Filtro_busqueda_ALBARANES_TICKETS_de_clientes
+        Modal(Sub() Pulsar(t.Button5),
+              Sub(f) f.BeginInvoke(Sub()
+                                       fb.fechalistados1.Text = "2024-03-01" : fb.fechalistados2.Text = "2024-03-31"
+                                       fb.cliente.SelectedIndex = 2
+                                       fb.Button1.PerformClick()
+                                   End Sub))
+        Assert.Equal(1, t.DataGrid4.RowCount)
+        Assert.Equal("102", t.DataGrid4.Rows(0).Cells(1).Value.ToString)
+        ' Clicking the ticket opens Modtick with it; an amount that is not a number is refused,
+        ' then the client and the amount are changed.
         Dim m = Forms.Modtick
-        m.llenarlocales() : m.llenar_cliente() : m.llenar_vendedores()
-        Forms.Form1.llenartpv_mod()
-        m.nticket.Text = "102" : m.fecha.Text = "2024-03-01" : m.hora.Text = "11:00:00"
-        m.cliente.SelectedIndex = 1 : m.imp_tot.Text = "28,00" : m.fpago.Text = "Metalico"
-        m.llenar_ltickect()
-        Assert.Equal(1, m.DataGrid1.RowCount)
-        m.Show()
-        m.Button1.PerformClick()
-        Dim r = Consulta(bd, "SELECT cliente, nombre_cliente, importe_total, f_pago FROM tickets WHERE N_ticket='102'")
+        Dim avisos = Modal(Sub()
+                               t.Enabled = True
+                               GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(t.DataGrid4, {New DataGridViewCellEventArgs(1, 0)})
+                           End Sub,
+                           Sub(f) f.BeginInvoke(Sub()
+                                                    Assert.Equal("102", m.nticket.Text)
+                                                    Assert.Equal(1, m.DataGrid1.RowCount)
+                                                    m.imp_tot.Text = "veinte"
+                                                    m.Button1.PerformClick()
+                                                    m.cliente.SelectedIndex = 1 : m.imp_tot.Text = "28.00"
+                                                    m.Button1.PerformClick()
+                                                End Sub))
+        Assert.Contains(avisos, Function(x) x.Contains("importe valido"))
+        Dim r = Consulta(bd, "SELECT cliente, nombre_cliente, importe_total, f_pago, fecha FROM tickets WHERE N_ticket='102'")
         Assert.Equal("1", r.Rows(0)("cliente"))
         Assert.Equal("Ana Ruiz", r.Rows(0)("nombre_cliente"))
-        Assert.Equal("28,00", r.Rows(0)("importe_total"))
+        Assert.Equal("28.00", r.Rows(0)("importe_total"))
+        Assert.Equal("2024/03/01", r.Rows(0)("fecha"))
     End Sub
 
     <Fact>
