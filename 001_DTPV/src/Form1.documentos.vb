@@ -8,20 +8,25 @@ Partial Class Form1
     Public modo_rellenar_dat_fact As Boolean = False
 
     Private Sub menu_parte4()
-        ' The default instance is looked up on each click, so a window closed with its X opens again.
-        Dim items As New List(Of KeyValuePair(Of String, Func(Of Form))) From {
-            New KeyValuePair(Of String, Func(Of Form))("Pedidos de Clientes", Function() Pedidos_De_clientes),
-            New KeyValuePair(Of String, Func(Of Form))("Albaranes de Clientes", Function() albaranes_De_clientes),
-            New KeyValuePair(Of String, Func(Of Form))("Facturas de Clientes", Function() Facturas_de_Clientes),
-            New KeyValuePair(Of String, Func(Of Form))("Alta Factura Cliente Gestion", Function() alta_Factura_cliente_gestion),
-            New KeyValuePair(Of String, Func(Of Form))("Crear Factura", Function() crear_factura),
-            New KeyValuePair(Of String, Func(Of Form))("Tickets / Ventas de Clientes", Function() Tickets_ventas_de_clientes),
-            New KeyValuePair(Of String, Func(Of Form))("Listado de Facturas", Function() list_fact),
-            New KeyValuePair(Of String, Func(Of Form))("Diseño de Factura", Function() dise_tarj)}
+        ' The default instance is looked up on each click, so a window closed with its X opens
+        ' again; the order and delivery note lists are filled by their opener.
+        Dim items As New List(Of Tuple(Of String, Func(Of Form), Action)) From {
+            Tuple.Create(Of String, Func(Of Form), Action)("Pedidos de Clientes", Function() Pedidos_De_clientes, AddressOf llenar_pedidos_de_clientes),
+            Tuple.Create(Of String, Func(Of Form), Action)("Albaranes de Clientes", Function() albaranes_De_clientes, AddressOf llenar_albaranes_de_clientes),
+            Tuple.Create(Of String, Func(Of Form), Action)("Facturas de Clientes", Function() Facturas_de_Clientes, Nothing),
+            Tuple.Create(Of String, Func(Of Form), Action)("Alta Factura Cliente Gestion", Function() alta_Factura_cliente_gestion, Nothing),
+            Tuple.Create(Of String, Func(Of Form), Action)("Crear Factura", Function() crear_factura, Nothing),
+            Tuple.Create(Of String, Func(Of Form), Action)("Tickets / Ventas de Clientes", Function() Tickets_ventas_de_clientes, Nothing),
+            Tuple.Create(Of String, Func(Of Form), Action)("Listado de Facturas", Function() list_fact, Nothing),
+            Tuple.Create(Of String, Func(Of Form), Action)("Diseño de Factura", Function() dise_tarj, Nothing)}
         For Each it In items
-            Dim f As Func(Of Form) = it.Value
-            Dim mi As New ToolStripMenuItem(it.Key)
-            AddHandler mi.Click, Sub() f().Show()
+            Dim f As Func(Of Form) = it.Item2
+            Dim antes As Action = it.Item3
+            Dim mi As New ToolStripMenuItem(it.Item1)
+            AddHandler mi.Click, Sub()
+                                     If antes IsNot Nothing Then antes()
+                                     f().Show()
+                                 End Sub
             DocumentosMenu.DropDownItems.Add(mi)
         Next
     End Sub

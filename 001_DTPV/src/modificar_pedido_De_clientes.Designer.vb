@@ -126,9 +126,9 @@ Partial Class modificar_pedido_De_clientes
         Me.Controls.Add(Me.albaran_valorado)
         Me.serie.Items.AddRange(New Object() {"0", "1", "2", "3", "4", "5", "6", "7", "8", "9"})
         Me.serie.SelectedIndex = 0
-        Me.DataGrid4.Location = New System.Drawing.Point(10, 170)
+        Me.DataGrid4.Location = New System.Drawing.Point(10, 210)
         Me.DataGrid4.Name = "DataGrid4"
-        Me.DataGrid4.Size = New System.Drawing.Size(980, 300)
+        Me.DataGrid4.Size = New System.Drawing.Size(980, 260)
         Me.DataGrid4.ReadOnly = True
         Me.DataGrid4.AllowUserToAddRows = False
         Me.DataGrid4.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
