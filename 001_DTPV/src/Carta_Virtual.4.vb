@@ -136,4 +136,32 @@ Partial Public Class Carta_Virtual
         art38.Visible = False
         art39.Visible = False
     End Sub
+
+    ''' <summary>
+    ''' Fills the product buttons with the articles of family fam on page Npagart: each goes to the
+    ''' button of its posicion (1 to 39), with its id in the idart label of the same number.
+    ''' </summary>
+    Private Sub actualizar_articulos(ByVal fam As String)
+        id_fam = fam
+        reset_articulos()
+        Using con As New MySql.Data.MySqlClient.MySqlConnection(Form1.dbCon.ConnectionString),
+              cmd As New MySql.Data.MySqlClient.MySqlCommand("SELECT * FROM `articulos` WHERE pagina = @pagina AND familia = @familia;", con)
+            cmd.Parameters.AddWithValue("@pagina", Npagart.Text)
+            cmd.Parameters.AddWithValue("@familia", fam)
+            con.Open()
+            Dim r = cmd.ExecuteReader()
+            While r.Read()
+                Dim b = Me.Controls.Find("art" & r("posicion").ToString, True)
+                If b.Length = 0 Then Continue While
+                b(0).Text = r("descripcion").ToString
+                Me.Controls.Find("idart" & r("posicion").ToString, True)(0).Text = r("id").ToString
+                Try
+                    Form1.Bytes_imagen(r("imagen"), r("filename").ToString, PictureBox1)
+                    CType(b(0), Button).Image = PictureBox1.Image
+                Catch
+                End Try
+                b(0).Visible = True
+            End While
+        End Using
+    End Sub
 End Class

@@ -25,11 +25,6 @@ Partial Class Form1
     End Function
 End Class
 
-' == prestado de parte 8: modo_Carta, CodeSearch ==
-Partial Class Form1
-    Public modo_Carta As Boolean
-End Class
-
 ' == prestado de parte 1: actualizar_articulos (botones de articulos de la pantalla de venta) ==
 Partial Public Class tpv
     Sub actualizar_articulos(ByVal fam As String)

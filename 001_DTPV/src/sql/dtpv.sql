@@ -852,4 +852,31 @@ INSERT IGNORE INTO camareros (id, nombre, tarjeta) VALUES (1, 'Encargado', '1');
 -- == Fin parte 7 ==
 
 -- == Parte 8: restaurante ==
+-- comedores: the dining rooms (configmesas); tpv_mesas_2 shows ids 1 to 9. COPIA_SEGURIDAD copies
+-- id, descripcion.
+CREATE TABLE IF NOT EXISTS comedores (
+  id INT NOT NULL AUTO_INCREMENT,
+  descripcion VARCHAR(100) NOT NULL DEFAULT '',
+  PRIMARY KEY (id)
+) DEFAULT CHARSET=utf8;
+
+-- mesas: the tables of each dining room (n_comedor), shown by tpv_mesas_2 on its buttons
+-- (descripcion); n_comensales is the table's usual diners, n_comensales_temp the diners now
+-- seated (guardarcomensales_temp, read back by tpv for the invoice). COPIA_SEGURIDAD copies the
+-- first five columns.
+CREATE TABLE IF NOT EXISTS mesas (
+  id INT NOT NULL AUTO_INCREMENT,
+  n_comedor INT NOT NULL DEFAULT 0,
+  n_mesa INT NOT NULL DEFAULT 0,
+  descripcion VARCHAR(100) NOT NULL DEFAULT '',
+  n_comensales VARCHAR(10) NOT NULL DEFAULT '0',
+  n_comensales_temp VARCHAR(10) NOT NULL DEFAULT '0',
+  PRIMARY KEY (id)
+) DEFAULT CHARSET=utf8;
+
+-- DATOS DE MUESTRA
+INSERT IGNORE INTO comedores (id, descripcion) VALUES (1, 'Salon'), (2, 'Terraza');
+INSERT IGNORE INTO mesas (id, n_comedor, n_mesa, descripcion, n_comensales) VALUES
+  (1, 1, 1, 'Mesa 1', '4'), (2, 1, 2, 'Mesa 2', '2'), (3, 1, 3, 'Mesa 3', '6'),
+  (4, 2, 4, 'Terraza 4', '4'), (5, 2, 5, 'Terraza 5', '2');
 -- == Fin parte 8 ==
