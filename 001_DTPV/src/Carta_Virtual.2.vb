@@ -315,9 +315,9 @@ a:
         DataGridView1.DataSource = ds.Tables(0).DefaultView
 
 
-        ' With a width of 1 the ID column is practically hidden, but it still exists for the sort
-        ' by ID below.
-        DataGridView1.Columns(0).Width = 1
+        ' At its minimum width (Windows turns 1 into it, Mono refuses less) the ID column is
+        ' practically hidden, but it still exists for the sort by ID below.
+        DataGridView1.Columns(0).Width = DataGridView1.Columns(0).MinimumWidth
         DataGridView1.Columns(1).Width = 145
         DataGridView1.Columns(2).Width = 32
         DataGridView1.Columns(3).Width = 45

@@ -169,11 +169,17 @@ Partial Class Form1
         End Try
     End Function
 
+    ''' <summary>
+    ''' The ingredient lists of datosarttemp (ingre_1 to 9 and the combination positions ComboBox3 to
+    ''' 20 but 12): index 0 is "no ingredient", then the ingredients by id, as the articles store them.
+    ''' </summary>
     Sub llenaringtpvdatart()
-        Dim t = tabla_sql("SELECT nombre FROM ingredientes ORDER BY id")
-        For i As Integer = 1 To 9
-            Dim c = CType(datosarttemp.Controls.Find("ingre_" & i, True)(0), ComboBox)
+        Dim t = tabla_sql("SELECT descripcion FROM ingredientes ORDER BY id")
+        Dim listas = Enumerable.Range(1, 9).Select(Function(i) "ingre_" & i).Concat(Enumerable.Range(3, 18).Where(Function(i) i <> 12).Select(Function(i) "ComboBox" & i))
+        For Each n In listas
+            Dim c = CType(datosarttemp.Controls.Find(n, True)(0), ComboBox)
             c.Items.Clear()
+            c.Items.Add("-")
             For Each f As DataRow In t.Rows
                 c.Items.Add(f(0).ToString)
             Next

@@ -161,8 +161,9 @@ inicio:
             GoTo inicio
         End Try
         DataGridView1.DataSource = ds.Tables(0).DefaultView
-        ' A width of 1 hides the technical columns while they stay readable by index below.
-        DataGridView1.Columns(0).Width = 1
+        ' A width of 1 hides the technical columns while they stay readable by index below (Windows
+        ' turns it into the minimum width, Mono refuses less, so the ID column gets its minimum).
+        DataGridView1.Columns(0).Width = DataGridView1.Columns(0).MinimumWidth
         DataGridView1.Columns(1).Width = 145
         DataGridView1.Columns(2).Width = 32
         DataGridView1.Columns(3).Width = 45
