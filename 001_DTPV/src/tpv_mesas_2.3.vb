@@ -25,7 +25,9 @@ Partial Public Class tpv_mesas_2
         N_comensales.Text = "0"
         com_def.Text = "0"
         ' Hide keeps this instance for reuse, and the "-" and "0" values give it an empty state
-        ' for the next opening.
+        ' for the next opening. The dialog result ends ShowDialog first: under Mono a dialog only
+        ' hidden leaves the screens behind it disabled.
+        Me.DialogResult = DialogResult.OK
         Me.Hide()
     End Sub
 
@@ -35,6 +37,7 @@ Partial Public Class tpv_mesas_2
         mesa.Text = "-"
         N_comensales.Text = "0"
         com_def.Text = "0"
+        Me.DialogResult = DialogResult.Cancel
         Me.Hide()
 
     End Sub

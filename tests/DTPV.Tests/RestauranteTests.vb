@@ -23,11 +23,17 @@ Public Class RestauranteTests
                                        vistos.Add(f)
                                        textos.Add(String.Join(" ", f.GetType().GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance) _
                                            .Where(Function(c) c.FieldType Is GetType(String)).Select(Function(c) Convert.ToString(c.GetValue(f)))))
-                                       Dim si = f.Controls.OfType(Of Button)().FirstOrDefault(Function(b) b.DialogResult = DialogResult.Yes)
+                                       Dim si = f.Controls.OfType(Of Button)().FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Yes")
                                        If si IsNot Nothing Then f.BeginInvoke(Sub() si.PerformClick()) Else f.Close()
                                    ElseIf f.Modal AndAlso f.Visible AndAlso enDialogo IsNot Nothing AndAlso Not vistos.Contains(f) Then
                                        vistos.Add(f)
-                                       f.BeginInvoke(Sub() enDialogo(f))
+                                       f.BeginInvoke(Sub()
+                                                         Try
+                                                             enDialogo(f)
+                                                         Catch ex As Exception
+                                                             Console.WriteLine("enDialogo: " & ex.ToString)
+                                                         End Try
+                                                     End Sub)
                                    End If
                                Next
                            End Sub
@@ -88,6 +94,32 @@ Public Class RestauranteTests
                       c.art4.PerformClick()
                       c.art1.PerformClick()
                       Console.WriteLine("total: " & c.total.Text & " rows " & c.DataGridView1.RowCount)
+                      D_TPV.My.Settings.pass_cv = "1234"
+                      Console.WriteLine("mal: " & String.Join("|", Modal(Sub() c.Button3.PerformClick(), Teclado("99"))) & " " & c.Button14.Enabled)
+                      Console.WriteLine("bien: " & String.Join("|", Modal(Sub() c.Button3.PerformClick(), Teclado("1234"))) & " " & c.Button14.Enabled & " formen " & c.Enabled)
+                      Modal(Sub() c.Button14.PerformClick(), Sub(f)
+                                                                  Dim m2 = CType(f, tpv_mesas_2)
+                                                                  m2.fam1.PerformClick()
+                                                                  Console.WriteLine("mesas: " & m2.art1.Text & "," & m2.art2.Text & "," & m2.art3.Text & " " & m2.art4.Visible)
+                                                                  m2.art2.PerformClick()
+                                                                  Console.WriteLine("mesa: " & m2.comedor.Text & "/" & m2.mesa.Text & " com " & m2.N_comensales.Text)
+                                                                  m2.Button38.PerformClick()
+                                                                  m2.Button1.PerformClick()
+                                                              End Sub)
+                      Console.WriteLine("carta mesa: " & c.comedor.Text & "/" & c.nmesa.Text & " temp " & CStr(Valor(bd, "SELECT n_comensales_temp FROM mesas WHERE id = 2")))
+                      Dim tk = c.Nticket.Text
+                      Console.WriteLine("rows " & c.DataGridView1.RowCount & " formen " & c.Enabled & " en " & c.aparcar_boton.Enabled & " vis " & c.Visible & " " & c.aparcar_boton.Visible)
+                      Dim ms = Modal(Sub() c.aparcar_boton.PerformClick())
+                      Console.WriteLine("apar msgs: " & String.Join("|", ms) & " new ticket " & c.Nticket.Text)
+                      For Each r As DataRow In Consulta(bd, "SELECT * FROM l_tickets_apar").Rows
+                          Console.WriteLine(String.Join(";", r.ItemArray))
+                      Next
+                      For Each r As DataRow In Consulta(bd, "SELECT * FROM tickets_apar").Rows
+                          Console.WriteLine(String.Join(";", r.ItemArray))
+                      Next
+                      For Each r As DataRow In Consulta(bd, "SELECT * FROM tickets").Rows
+                          Console.WriteLine(String.Join(";", r.ItemArray))
+                      Next
                   End Sub)
     End Sub
 End Class

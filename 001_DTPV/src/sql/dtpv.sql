@@ -720,22 +720,6 @@ CREATE TABLE IF NOT EXISTS tickets (
 ) DEFAULT CHARSET=utf8;
 -- fin prestada
 
--- prestada de parte 7: l_tickets
-CREATE TABLE IF NOT EXISTS l_tickets (
-  ID INT NOT NULL AUTO_INCREMENT,
-  n_ticket VARCHAR(20),
-  cod_art VARCHAR(20),
-  desc_art VARCHAR(100),
-  num_art VARCHAR(20),
-  Precio_CIVA VARCHAR(20) DEFAULT '0',
-  iva_art VARCHAR(10) DEFAULT '1',
-  total_importe VARCHAR(20) DEFAULT '0',
-  grupo VARCHAR(20) DEFAULT '',
-  local VARCHAR(20),
-  fecha DATE,
-  PRIMARY KEY (ID)
-) DEFAULT CHARSET=utf8;
--- fin prestada
 -- == Fin parte 4 ==
 
 -- == Parte 5: proveedores ==
@@ -873,6 +857,10 @@ CREATE TABLE IF NOT EXISTS mesas (
   n_comensales_temp VARCHAR(10) NOT NULL DEFAULT '0',
   PRIMARY KEY (id)
 ) DEFAULT CHARSET=utf8;
+
+-- The virtual menu parks a table's order with its dining room and table (Carta_Virtual).
+ALTER TABLE l_tickets_apar ADD COLUMN IF NOT EXISTS comedor VARCHAR(10) DEFAULT '0';
+ALTER TABLE l_tickets_apar ADD COLUMN IF NOT EXISTS mesa VARCHAR(10) DEFAULT '0';
 
 -- DATOS DE MUESTRA
 INSERT IGNORE INTO comedores (id, descripcion) VALUES (1, 'Salon'), (2, 'Terraza');
