@@ -861,6 +861,8 @@ CREATE TABLE IF NOT EXISTS mesas (
 -- The virtual menu parks a table's order with its dining room and table (Carta_Virtual).
 ALTER TABLE l_tickets_apar ADD COLUMN IF NOT EXISTS comedor VARCHAR(10) DEFAULT '0';
 ALTER TABLE l_tickets_apar ADD COLUMN IF NOT EXISTS mesa VARCHAR(10) DEFAULT '0';
+-- The till (tpv) reads each family's VAT type when it shows the families.
+ALTER TABLE familias ADD COLUMN IF NOT EXISTS iva VARCHAR(10) DEFAULT '0';
 
 -- DATOS DE MUESTRA
 INSERT IGNORE INTO comedores (id, descripcion) VALUES (1, 'Salon'), (2, 'Terraza');
