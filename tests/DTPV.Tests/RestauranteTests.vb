@@ -3,12 +3,11 @@ Imports D_TPV
 ''' <summary>
 ''' Part 8: the restaurant — dining rooms (configmesas), tables and diners (tpv_mesas_2), the
 ''' virtual menu (Carta_Virtual) whose orders the till (tpv) charges, the virtual dining room.
-''' The program's amounts are comma decimals (its Spanish setting): each test runs under es-ES.
 ''' </summary>
 Public Class RestauranteTests
 
     ''' <summary>
-    ''' Runs accion under es-ES while a UI timer answers the modal windows it opens: a message box
+    ''' Runs accion while a UI timer answers the modal windows it opens: a message box
     ''' gets "Yes" when it offers it (else it is closed) and its text is kept in the returned list;
     ''' any other modal form goes to enDialogo once.
     ''' </summary>
@@ -47,7 +46,7 @@ Public Class RestauranteTests
         Return textos
     End Function
 
-    Private Shared Sub EnEspañol(accion As Action)
+    Private Shared Sub ConLogo(accion As Action)
         ' The logo that the sales screens load from the drive root (C:\logomini.jpg, "\logomini.jpg"), as
         ' installed; here the first is a file of the working directory, the second (MONO_IOMAP) /logomini.jpg.
         For Each n In {"c:\logomini.jpg", "\logomini.jpg"}
@@ -58,13 +57,7 @@ Public Class RestauranteTests
                 End Using
             End If
         Next
-        Dim antes = Threading.Thread.CurrentThread.CurrentCulture
-        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-ES")
-        Try
-            accion()
-        Finally
-            Threading.Thread.CurrentThread.CurrentCulture = antes
-        End Try
+        accion()
     End Sub
 
     ''' <summary>The keypad (entrdat) answered with texto.</summary>
@@ -79,7 +72,7 @@ Public Class RestauranteTests
 
     <Fact>
     Public Sub Configurar_comedores()
-        EnEspañol(Sub()
+        ConLogo(Sub()
                       Dim bd = NuevaBD("comedores")
                       Forms.Form1.RestauranteMenu.DropDownItems(0).PerformClick()
                       Dim c = Forms.configmesas
@@ -104,7 +97,7 @@ Public Class RestauranteTests
     ''' </summary>
     <Fact>
     Public Sub Pedido_de_mesa_por_la_carta_virtual_hasta_la_caja()
-        EnEspañol(Sub()
+        ConLogo(Sub()
                       Dim bd = NuevaBD("carta")
                       D_TPV.My.Settings.no_mos_anot_ini = "1" : D_TPV.My.Settings.pass_cv = "1234"
                       Consulta(bd, "INSERT INTO familias (id, descripcion, pagina, posicion, grupo) VALUES (5, 'Platos', '1', '1', '2')")
@@ -131,6 +124,9 @@ Public Class RestauranteTests
                                                                   m.Button38.PerformClick()
                                                                   m.Button1.PerformClick()
                                                               End Sub)
+                      ' The program enables again the windows under a dialog that hid itself (My/ApplicationEvents.vb, on Idle; not
+                      ' started under the test runner).
+                      c.Enabled = True
                       Assert.Equal("Mesa 1,Mesa 2,Mesa 3", mesas) : Assert.Equal("2", comensales)
                       Assert.Equal("1/2", c.comedor.Text & "/" & c.nmesa.Text)
                       Assert.Equal("6", CStr(Valor(bd, "SELECT n_comensales_temp FROM mesas WHERE id = 2")))
