@@ -2,11 +2,6 @@ Imports MySql.Data.MySqlClient
 ' Piezas prestadas que la pantalla de venta (parte 7) usa y que escriben otras partes. Cada bloque
 ' dice de quien es; el que llega de su dueño sustituye al de aqui.
 
-' == prestado de parte 8: modo_Carta, CodeSearch ==
-Partial Class Form1
-    Public modo_Carta As Boolean
-End Class
-
 ' == prestado de parte 1: actualizar_articulos (botones de articulos de la pantalla de venta) ==
 Partial Public Class tpv
     Sub actualizar_articulos(ByVal fam As String)

@@ -872,25 +872,6 @@ CREATE TABLE IF NOT EXISTS reservas (
 -- The exchange screen's groups of an article (alta_articulo/listart "Grupo Bolsa", "Grupo Bolsa adicional").
 ALTER TABLE articulos ADD COLUMN IF NOT EXISTS pb_grupo INT NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS pb_grupo2 INT NOT NULL DEFAULT 0;
 
--- prestada de parte 8: comedores
-CREATE TABLE IF NOT EXISTS comedores (
-  id INT NOT NULL AUTO_INCREMENT,
-  descripcion VARCHAR(200) DEFAULT '',
-  PRIMARY KEY (id)
-) DEFAULT CHARSET=utf8;
--- fin prestada
-
--- prestada de parte 8: mesas
-CREATE TABLE IF NOT EXISTS mesas (
-  id INT NOT NULL AUTO_INCREMENT,
-  n_comedor VARCHAR(10) DEFAULT '',
-  n_mesa VARCHAR(10) DEFAULT '',
-  descripcion VARCHAR(200) DEFAULT '',
-  n_comensales VARCHAR(10) DEFAULT '',
-  PRIMARY KEY (id)
-) DEFAULT CHARSET=utf8;
--- fin prestada
-
 -- DATOS DE MUESTRA
 INSERT IGNORE INTO divisas (id, descripcion, simbolo) VALUES (1, 'Euro', '€'), (2, 'Dolar', '$');
 INSERT IGNORE INTO paises (id, descripcion) VALUES (1, 'España'), (2, 'Francia');
@@ -917,4 +898,35 @@ INSERT IGNORE INTO camareros (id, nombre, tarjeta) VALUES (1, 'Encargado', '1');
 -- == Fin parte 7 ==
 
 -- == Parte 8: restaurante ==
+-- comedores: the dining rooms (configmesas); tpv_mesas_2 shows ids 1 to 9. COPIA_SEGURIDAD copies
+-- id, descripcion.
+CREATE TABLE IF NOT EXISTS comedores (
+  id INT NOT NULL AUTO_INCREMENT,
+  descripcion VARCHAR(200) NOT NULL DEFAULT '',
+  PRIMARY KEY (id)
+) DEFAULT CHARSET=utf8;
+
+-- mesas: the tables of each dining room (n_comedor), shown by tpv_mesas_2 on its buttons
+-- (descripcion); n_comensales is the table's usual diners, n_comensales_temp the diners now
+-- seated (guardarcomensales_temp, read back by tpv for the invoice). COPIA_SEGURIDAD copies the
+-- first five columns.
+CREATE TABLE IF NOT EXISTS mesas (
+  id INT NOT NULL AUTO_INCREMENT,
+  n_comedor INT NOT NULL DEFAULT 0,
+  n_mesa INT NOT NULL DEFAULT 0,
+  descripcion VARCHAR(200) NOT NULL DEFAULT '',
+  n_comensales VARCHAR(10) NOT NULL DEFAULT '0',
+  n_comensales_temp VARCHAR(10) NOT NULL DEFAULT '0',
+  PRIMARY KEY (id)
+) DEFAULT CHARSET=utf8;
+
+-- The virtual menu parks a table's order with its dining room and table (Carta_Virtual).
+ALTER TABLE l_tickets_apar ADD COLUMN IF NOT EXISTS comedor VARCHAR(10) DEFAULT '0';
+ALTER TABLE l_tickets_apar ADD COLUMN IF NOT EXISTS mesa VARCHAR(10) DEFAULT '0';
+
+-- DATOS DE MUESTRA
+INSERT IGNORE INTO comedores (id, descripcion) VALUES (1, 'Salon'), (2, 'Terraza');
+INSERT IGNORE INTO mesas (id, n_comedor, n_mesa, descripcion, n_comensales) VALUES
+  (1, 1, 1, 'Mesa 1', '4'), (2, 1, 2, 'Mesa 2', '2'), (3, 1, 3, 'Mesa 3', '6'),
+  (4, 2, 4, 'Terraza 4', '4'), (5, 2, 5, 'Terraza 5', '2');
 -- == Fin parte 8 ==
