@@ -8,7 +8,7 @@ dotnet build "$here/tests/DTPV.Tests/DTPV.Tests.vbproj" -v q -clp:NoSummary
 runner=$(ls ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe)
 res=$(mktemp --suffix=.xml)
 set +e
-timeout 1500 mono "$runner" "$here/tests/DTPV.Tests/bin/Debug/net48/DTPV.Tests.dll" -parallel none -noappdomain -xml "$res"
+timeout 1500 mono "$runner" "$here/tests/DTPV.Tests/bin/Debug/net48/DTPV.Tests.dll" -parallel none -noappdomain -verbose -xml "$res"
 rc=$?
 set -e
 # The verdict is the runner's own result file: under Mono, finalizing leftover forms after the run
