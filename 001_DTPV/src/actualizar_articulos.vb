@@ -49,11 +49,3 @@ Partial Public Class tpv
         cargar_articulos_en(Me, fam, Npagart.Text)
     End Sub
 End Class
-
-Partial Public Class Carta_Virtual
-    Sub actualizar_articulos(ByVal fam As String)
-        id_fam = fam
-        reset_articulos()
-        cargar_articulos_en(Me, fam, Npagart.Text)
-    End Sub
-End Class

@@ -49,11 +49,11 @@ Public Class ArticulosTests
         a.desc.Text = "Zumo" : a.codigo_de_barras.Text = "8400000000031" : a.iva.SelectedIndex = 1
         a.psp.Text = "2" : a.Beneficio.Text = "50"
         Lanzar(a, "psp_Validated")
-        Assert.Equal("3.00", a.ps1.Text) : Assert.Equal("3.30", a.pc1.Text) : Assert.Equal("2.20", a.pcp.Text)
+        Assert.Equal("3,00", a.ps1.Text) : Assert.Equal("3,30", a.pc1.Text) : Assert.Equal("2,20", a.pcp.Text)
         a.pc2.Text = "11"
         Lanzar(a, "pc_Validated", a.pc2)
-        Assert.Equal("10.00", a.ps2.Text)
-        a.fam1.SelectedIndex = 1
+        Assert.Equal("10,00", a.ps2.Text)
+        a.fam1.SelectedIndex = a.fam1.FindString("5 - ")
         a.Button2.PerformClick()
         Dim r = Consulta(bd, "SELECT * FROM articulos WHERE id = 3").Rows(0)
         Assert.Equal("Zumo", r("descripcion")) : Assert.Equal(3.3, CDbl(r("pc1"))) : Assert.Equal(10.0, CDbl(r("ps2")))
@@ -77,7 +77,7 @@ Public Class ArticulosTests
         Menu("Listado / Modificar Articulos")
         Dim l = Forms.listart
         l.cod.Text = "1"
-        Assert.Equal("Cafe solo", l.desc.Text) : Assert.Equal("1.10", l.pc1.Text)
+        Assert.Equal("Cafe solo", l.desc.Text) : Assert.Equal("1,10", l.pc1.Text)
         l.desc.Text = "Cafe con leche"
         l.Button6.PerformClick()
         Assert.Equal("Cafe con leche", Valor(bd, "SELECT descripcion FROM articulos WHERE id = 1"))
@@ -112,7 +112,7 @@ Public Class ArticulosTests
         Consulta(bd, "INSERT INTO ingredientes (id, descripcion) VALUES (1, 'Hielo')")
         Menu("Alta de Articulos")
         Dim a = Forms.alta_articulo
-        a.desc.Text = "Refresco" : a.fam1.SelectedIndex = 1
+        a.desc.Text = "Refresco" : a.fam1.SelectedIndex = a.fam1.FindString("5 - ")
         a.n_familia = "1" : a.nfam.Text = "5"
         Dim p = Forms.posarticulo
         p.INCIAR_TODO() : p.Show()
