@@ -3,7 +3,7 @@
 set -e
 here=$(cd "$(dirname "$0")/.." && pwd)
 bash "$here/scripts/services.sh"
-export DISPLAY=:99 MONO_IOMAP=all
+export DISPLAY=:99 MONO_IOMAP=all LANG=es_ES.UTF-8
 dotnet build "$here/tests/DTPV.Tests/DTPV.Tests.vbproj" -v q -clp:NoSummary
 runner=$(ls ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe)
 res=$(mktemp --suffix=.xml)

@@ -27,12 +27,64 @@ Partial Class Form1
 
     Private Sub menu_parte7()
         Dim items As New List(Of ToolStripMenuItem) From {
-            New ToolStripMenuItem("Pantalla de venta", Nothing, Sub() tpv.Show()),
+            New ToolStripMenuItem("Pantalla de venta", Nothing, Sub() abrir_tpv()),
             New ToolStripMenuItem("Prueba de TPV", Nothing, Sub() prueba_tpv.Show()),
             New ToolStripMenuItem("Anotaciones de caja", Nothing, Sub() list_anot_caja.Show()),
             New ToolStripMenuItem("Aperturas de cajón", Nothing, Sub() aperturas_cajon.Show()),
             New ToolStripMenuItem("Reimprimir arqueo", Nothing, Sub() seleccion_impresion_Arqueos.Show())}
         TPVMenu.DropDownItems.AddRange(items.ToArray())
+    End Sub
+
+    ''' <summary>
+    ''' Abre la pantalla de venta en este local y tpv (1 si no estan configurados): su sesion abierta
+    ''' (si no hay, la abre con su nota de apertura), el siguiente numero de ticket, los datos de la
+    ''' empresa para el ticket y los ajustes de la caja que la pantalla lee de sus campos ocultos.
+    ''' </summary>
+    Sub abrir_tpv()
+        If Nlocal.Text = "" Then Nlocal.Text = "1"
+        If ntpv.Text = "" Then ntpv.Text = "1"
+        Dim t = tpv
+        t.Nlocal.Text = Nlocal.Text
+        t.Ntpv.Text = ntpv.Text
+        ' El logo de los botones de familia (AppPath & "\logomini.jpg"), en blanco si falta. Aqui el
+        ' "\" es parte del nombre (y con MONO_IOMAP se busca tambien logomini.jpg en AppPath).
+        t.AppPath = IO.Path.GetDirectoryName(GetType(tpv).Assembly.Location)
+        For Each logo As String In {t.AppPath & "\logomini.jpg", IO.Path.Combine(t.AppPath, "logomini.jpg")}
+            If Not IO.Directory.GetFiles(IO.Path.GetDirectoryName(logo)).Contains(logo) Then
+                Using b As New Bitmap(100, 100)
+                    b.Save(logo, Imaging.ImageFormat.Jpeg)
+                End Using
+            End If
+        Next
+        If Not tiene_sesion_Abierta(ntpv.Text) Then abrir_sesion(ntpv.Text)
+        t.Nsesion.Text = n_d_sesion
+        t.Nticket.Text = ultticket()
+        For Each f As DataRow In tabla_sql("SELECT empresa, nif, direccion, telefono FROM empresa WHERE id = 1").Rows
+            t.nempresa.Text = f(0).ToString : t.nif.Text = f(1).ToString : t.direccion.Text = f(2).ToString : t.telefono.Text = f(3).ToString
+        Next
+        For Each f As DataRow In tabla_sql("SELECT tarifa, eur_punto FROM tpv WHERE id = @t", "@t", Val(ntpv.Text)).Rows
+            t.ntarifa.Text = f(0).ToString : t.euros_para_punto.Text = f(1).ToString
+        Next
+        With My.Settings
+            t.tiene_Cajon.Text = .cajon_conectado
+            t.puerto_cajon.Text = .Puerto_cajon
+            t.imprimir_Ticket_Aut.Text = .impr_ticket_auto
+            t.impr_arqueo_auto.Text = .impr_arqueo_auto
+            t.tiene_impre_coci.Text = .tiene_impre_cocina
+            t.impri_Auto_tick_coci.Text = .impr_cocina_Auto
+            t.n_impre_coci.Text = .impresora_cocina
+            t.ide_cama.Text = .no_ident_cama_tpv
+            t.modo_domi.Text = .modo_domiciliacion
+            t.impresora_facturas.Text = .impresora_facturas
+            t.tipo_impresora_facturas.Text = .tipo_impr_fact
+            t.obli_factura.Text = .obligatoria_factura
+            t.cod_bar_s.Text = .cod_barr_def
+            t.impri_image.Text = .impr_imagen
+            t.impri_image_200.Text = .impr_imagen_200
+        End With
+        t.no_imprimir_Este_ticket.Text = "0"
+        t.tipooperacion.Text = "Venta"
+        t.Show()
     End Sub
 
     Private Function valor_sql(ByVal sql As String, ParamArray pars() As Object) As Object
@@ -136,11 +188,11 @@ Partial Class Form1
 
 #Region "ventas"
     Sub SACAR_vENTAS_MES()
-        estado.Text = "Ventas del mes: " & poner_ceros_importes(CStr(If(valor_sql("SELECT SUM(importe_total) FROM tickets WHERE anulado <> '1' AND fecha LIKE @m", "@m", Format(Now, "yyyy/MM") & "%"), 0)))
+        estado.Text = "Ventas del mes: " & poner_ceros_importes(CStr(If(valor_sql("SELECT SUM(importe_total) FROM tickets WHERE anulado <> '1' AND fecha BETWEEN @d AND LAST_DAY(@d)", "@d", Format(Now, "yyyy-MM-01")), 0)))
     End Sub
 
     Sub SACAR_vENTAS_dia()
-        estado.Text &= " - Ventas del día: " & poner_ceros_importes(CStr(If(valor_sql("SELECT SUM(importe_total) FROM tickets WHERE anulado <> '1' AND fecha = @d", "@d", Format(Now, "yyyy/MM/dd")), 0)))
+        estado.Text &= " - Ventas del día: " & poner_ceros_importes(CStr(If(valor_sql("SELECT SUM(importe_total) FROM tickets WHERE anulado <> '1' AND fecha = @d", "@d", Format(Now, "yyyy-MM-dd")), 0)))
     End Sub
 
     ''' <summary>
@@ -153,7 +205,7 @@ Partial Class Form1
     End Sub
 
     Function UserIdentify(ByVal huella As String) As String
-        Return CStr(If(valor_sql("SELECT id FROM camareros WHERE huella = @h LIMIT 1", "@h", huella), ""))
+        Return NSDK.NDSK_IdentifyUser(huella, 5)
     End Function
 
     Function PostData_CompraRegistrar(ByVal datos As String, ByVal url As String) As Boolean
@@ -170,7 +222,7 @@ Partial Class Form1
     End Function
 
     Sub llenaringtpvdatart()
-        Dim t = tabla_sql("SELECT nombre FROM ingredientes ORDER BY id")
+        Dim t = tabla_sql("SELECT descripcion FROM ingredientes ORDER BY id")
         For i As Integer = 1 To 9
             Dim c = CType(datosarttemp.Controls.Find("ingre_" & i, True)(0), ComboBox)
             c.Items.Clear()
@@ -254,15 +306,15 @@ Partial Class Form1
 
 #Region "tags"
     Function ex_tag_en_art(ByVal cod As String) As Integer
-        Return CInt(valor_sql("SELECT COUNT(*) FROM TAGS_Numeros WHERE id_art = @a AND vendido <> '1'", "@a", cod))
+        Return CInt(valor_sql("SELECT COUNT(*) FROM tags_numeros WHERE ID_articulo = @a AND Vendido <> '1'", "@a", cod))
     End Function
 
     Sub showgridbus_tpv_tag()
-        TAG_numero_de_serie.DataGrid1.DataSource = tabla_sql("SELECT id, id_art, tag_numero FROM TAGS_Numeros WHERE id_art = @a AND vendido <> '1' ORDER BY id", "@a", datosarttemp.cod.Text)
+        TAG_numero_de_serie.DataGrid1.DataSource = tabla_sql("SELECT ID, ID_articulo, N_TAG_Serie FROM tags_numeros WHERE ID_articulo = @a AND Vendido <> '1' ORDER BY ID", "@a", datosarttemp.cod.Text)
     End Sub
 
     Sub guardartag_numero(ByVal id As String, ByVal tag As String, ByVal vendido As String)
-        valor_sql("UPDATE TAGS_Numeros SET tag_numero = @tag, vendido = @v WHERE id = @id", "@tag", tag, "@v", vendido, "@id", id)
+        valor_sql("UPDATE tags_numeros SET N_TAG_Serie = @tag, Vendido = @v WHERE ID = @id", "@tag", tag, "@v", vendido, "@id", id)
     End Sub
 #End Region
 End Class

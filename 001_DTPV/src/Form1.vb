@@ -196,7 +196,7 @@ Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' Gives an amount two decimals: "5" -> "5.00", "5,5" -> "5.50". Text that is not a number
+    ''' Gives an amount two decimals in the regional format (es-ES: "5" -> "5,00", "5.5" -> "5,50"). Text that is not a number
     ''' comes back as it was.
     ''' </summary>
     Function poner_ceros_importes(ByVal importe As String) As String
@@ -204,7 +204,7 @@ Public Class Form1
         If importe Is Nothing OrElse Not Double.TryParse(importe.Trim().Replace(",", "."), Globalization.NumberStyles.Any, Globalization.CultureInfo.InvariantCulture, valor) Then
             Return importe
         End If
-        Return valor.ToString("0.00", Globalization.CultureInfo.InvariantCulture)
+        Return valor.ToString("0.00")
     End Function
 
     ''' <summary>

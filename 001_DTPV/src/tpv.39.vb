@@ -107,6 +107,38 @@ Partial Public Class tpv
     End Function
 #End Region
 
+#Region "articulos"
+    ''' <summary>
+    ''' Botones de articulos de la familia fam en la pagina Npagart: cada articulo va al boton de su
+    ''' posicion (art1..art39) por cualquiera de sus seis familia/pagina/posicion.
+    ''' </summary>
+    Sub actualizar_articulos(ByVal fam As String)
+        reset_articulos()
+        For i As Integer = 1 To 39
+            Controls.Find("idart" & i, True)(0).Text = ""
+        Next
+        Dim sql As String = ""
+        For Each k As String In {"", "2", "3", "4", "5", "6"}
+            sql &= If(sql = "", "", " UNION ALL ") & "SELECT id, descripcion, imagen, filename, posicion" & k & " AS pos FROM articulos WHERE familia" & k & " = @f AND pagina" & k & " = @p"
+        Next
+        For Each f As DataRow In tabla_tpv(sql, "@f", Val(fam), "@p", Val(Npagart.Text)).Rows
+            Dim pos As Integer = CInt(f("pos"))
+            If pos < 1 Or pos > 39 Then Continue For
+            Dim b = Controls.Find("art" & pos, True)(0)
+            b.Text = f("descripcion").ToString : b.Visible = True
+            Controls.Find("idart" & pos, True)(0).Text = f("id").ToString
+            If Not IsDBNull(f("imagen")) Then
+                Try
+                    PictureBox1.Image = Nothing
+                    Form1.Bytes_imagen(CType(f("imagen"), Byte()), f("filename").ToString, PictureBox1)
+                    CType(b, Button).Image = PictureBox1.Image
+                Catch
+                End Try
+            End If
+        Next
+    End Sub
+#End Region
+
 #Region "cajon"
     ''' <summary>
     ''' Abre el cajon portamonedas (puerto Puerto_cajon) y guarda la apertura.
@@ -279,7 +311,7 @@ Partial Public Class tpv
     ''' </summary>
     Private Sub nt_TextChanged(sender As Object, e As EventArgs) Handles nt.TextChanged
         If nt.Text = "" Then Exit Sub
-        Using con As New MySqlConnection(Form1.dbCon.ConnectionString), cmd As New MySqlCommand("SELECT id, nombre FROM camareros WHERE id = @n OR tarjeta = @n LIMIT 1", con)
+        Using con As New MySqlConnection(Form1.dbCon.ConnectionString), cmd As New MySqlCommand("SELECT id, nombre FROM camareros WHERE id = @n OR n_tarjeta = @n LIMIT 1", con)
             cmd.Parameters.AddWithValue("@n", nt.Text)
             con.Open()
             Dim r = cmd.ExecuteReader()
@@ -302,28 +334,81 @@ Partial Public Class tpv
 
 #Region "sesion"
     ''' <summary>
-    ''' Totales de la sesion sesion_arqueo (no anulados): tickets, contado, tarjeta (otras formas),
-    ''' fidelizacion, facturas y anotaciones de caja.
+    ''' Totales de la sesion sesion_arqueo (tickets no anulados), como los suma el listado de tickets:
+    ''' f_pago Contado (o forma de pago en metalico) va a contado salvo las recargas; Tarjeta y
+    ''' Huella (fidelizacion) llevan en fp1 lo pagado con saldo y en fp2 lo pagado en metalico; el
+    ''' resto de formas de pago va a tarjeta de credito. Invitaciones por tipo; recargas (y las
+    ''' gratuitas) de esta tpv desde la apertura de la sesion; facturas de la sesion por forma de pago.
     ''' </summary>
     Public Sub sacar_ventas_sesion()
+        Dim s As String = sesion_arqueo.Text
+        Dim metalico_fp As New List(Of String) From {"Contado"}
+        For Each f As DataRow In tabla_tpv("SELECT descripcion FROM formas_de_pago WHERE pago_metalico = '1'").Rows
+            metalico_fp.Add(f(0).ToString)
+        Next
+        Dim n As Integer, cont, tarj, hue, tc, inv, sreg As Double
+        For Each f As DataRow In tabla_tpv("SELECT f_pago, tipo, importe_entregado_fp1, importe_entregado_fp2, importe_total, saldo_regalo FROM tickets WHERE sesion = @s AND anulado <> '1'", "@s", s).Rows
+            n += 1
+            Dim fp1 As Double = Val(Replace(f("importe_entregado_fp1").ToString, ",", "."))
+            Dim fp2 As Double = Val(Replace(f("importe_entregado_fp2").ToString, ",", "."))
+            Select Case f("f_pago").ToString
+                Case "Tarjeta"
+                    tarj += fp1 : cont += fp2
+                Case "Huella"
+                    hue += fp1 : cont += fp2
+                Case Else
+                    If metalico_fp.Contains(f("f_pago").ToString) Then
+                        If f("tipo").ToString <> "Recarga" Then cont += fp1
+                    Else
+                        tc += fp1
+                    End If
+            End Select
+            If f("tipo").ToString = "Invitacion" Then inv += Val(Replace(f("importe_total").ToString, ",", "."))
+            sreg += Val(Replace(f("saldo_regalo").ToString, ",", "."))
+        Next
+        totti.Text = n
+        totvc.Text = Math.Round(cont, 2)
+        totvt.Text = Math.Round(tarj, 2)
+        totvh.Text = Math.Round(hue, 2)
+        totc.Text = Math.Round(tc, 2)
+        toti.Text = Math.Round(inv, 2)
+        tot_sal_reg.Text = Math.Round(sreg, 2)
+        Dim r = tabla_tpv("SELECT IFNULL(SUM(r.importe), 0), IFNULL(SUM(r.regalo), 0) FROM recargas r JOIN sesiones x ON x.id = @s" &
+            " WHERE r.tpv = x.tpv AND r.local = x.local AND r.fecha >= CONCAT(REPLACE(x.fecha_apertura, '/', '-'), ' ', x.hora_apertura)" &
+            " AND (x.fecha_cierre IS NULL OR r.fecha <= CONCAT(REPLACE(x.fecha_cierre, '/', '-'), ' ', x.hora_cierre))", "@s", s).Rows(0)
+        totr.Text = Math.Round(CDbl(r(0)), 2)
+        totrg.Text = Math.Round(CDbl(r(1)), 2)
+        sum_cont_rec.Text = Math.Round(cont + CDbl(r(0)), 2)
+        Dim fc, ft, ff As Integer, ic, it, iff As Double
+        For Each f As DataRow In tabla_tpv("SELECT IFNULL(t.f_pago, ''), f.importe FROM facturas f LEFT JOIN tickets t ON t.N_ticket = f.ticket WHERE f.sesion = @s AND f.estado <> 'Anulada'", "@s", s).Rows
+            Dim imp As Double = Val(Replace(f(1).ToString, ",", "."))
+            Select Case f(0).ToString
+                Case "Tarjeta", "Huella"
+                    ff += 1 : iff += imp
+                Case Else
+                    If metalico_fp.Contains(f(0).ToString) Then
+                        fc += 1 : ic += imp
+                    Else
+                        ft += 1 : it += imp
+                    End If
+            End Select
+        Next
+        totfact.Text = fc + ft + ff
+        n_fact_c.Text = fc : imp_fact_cont.Text = Math.Round(ic, 2)
+        n_fact_TC.Text = ft : imp_fact_TC.Text = Math.Round(it, 2)
+        n_fact_f.Text = ff : imp_fact_fide.Text = Math.Round(iff, 2)
+    End Sub
+
+    Private Function tabla_tpv(ByVal sql As String, ParamArray pars() As Object) As DataTable
         Dim t As New DataTable
-        Using con As New MySqlConnection(Form1.dbCon.ConnectionString), cmd As New MySqlCommand("SELECT COUNT(*) n, IFNULL(SUM(importe_total),0) tot, IFNULL(SUM(IF(f_pago = 'Contado', importe_total, 0)),0) c, IFNULL(SUM(IF(f_pago = 'Fidelizacion', importe_total, 0)),0) h FROM tickets WHERE sesion = @s AND anulado <> '1'", con)
-            cmd.Parameters.AddWithValue("@s", sesion_arqueo.Text)
+        Using con As New MySqlConnection(Form1.dbCon.ConnectionString), cmd As New MySqlCommand(sql, con)
+            For i As Integer = 0 To pars.Length - 1 Step 2
+                cmd.Parameters.AddWithValue(pars(i), pars(i + 1))
+            Next
             Call New MySqlDataAdapter(cmd).Fill(t)
         End Using
-        Dim f = t.Rows(0)
-        totti.Text = f("n").ToString
-        totvc.Text = Form1.poner_ceros_importes(f("c").ToString)
-        totvh.Text = Form1.poner_ceros_importes(f("h").ToString)
-        totvt.Text = Form1.poner_ceros_importes(CStr(CDbl(f("tot")) - CDbl(f("c")) - CDbl(f("h"))))
-        Dim r As New DataTable
-        Using con As New MySqlConnection(Form1.dbCon.ConnectionString), cmd As New MySqlCommand("SELECT IFNULL(SUM(IF(tipo_movimiento = 'Salida', -importe, importe)),0) FROM anotaciones_de_caja WHERE sesion = @s AND tipo_movimiento IN ('Entrada','Salida')", con)
-            cmd.Parameters.AddWithValue("@s", sesion_arqueo.Text)
-            Call New MySqlDataAdapter(cmd).Fill(r)
-        End Using
-        totr.Text = Form1.poner_ceros_importes(r.Rows(0)(0).ToString)
-        totfact.Text = "0"
-    End Sub
+        Return t
+    End Function
 
     Private Sub Button66_Click(sender As Object, e As EventArgs) Handles Button66.Click
         sesion_arqueo.Text = Nsesion.Text

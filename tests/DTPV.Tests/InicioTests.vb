@@ -77,8 +77,8 @@ Public Class InicioTests
     <Fact>
     Public Sub Los_importes_llevan_dos_decimales()
         Dim f = Forms.Form1
-        Assert.Equal("5.00", f.poner_ceros_importes("5"))
-        Assert.Equal("5.50", f.poner_ceros_importes("5,5"))
+        Assert.Equal("5,00", f.poner_ceros_importes("5"))
+        Assert.Equal("5,50", f.poner_ceros_importes("5,5"))
         Assert.Equal("abc", f.poner_ceros_importes("abc"))
     End Sub
 End Class

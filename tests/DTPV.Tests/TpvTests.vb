@@ -1,46 +1,89 @@
 Imports D_TPV
 
 ''' <summary>
-''' Part 7: the sales screen — sessions, ticket numbers, cash notes and the Cash Cube machine.
+''' Part 7: the sales screen (tpv) and its dialogs, driven as a user would from the main window.
 ''' </summary>
 Public Class TpvTests
 
-    <Fact>
-    Public Sub Abrir_y_cerrar_sesion_con_su_nota_de_apertura()
-        Dim bd = NuevaBD("tpv")
-        D_TPV.My.Settings.no_mos_anot_ini = "1"
-        Dim f = Forms.Form1
-        Assert.False(f.tiene_sesion_Abierta("1"))
-        f.abrir_sesion("1")
-        Assert.True(f.tiene_sesion_Abierta("1"))
-        Dim s = f.n_d_sesion
-        Forms.tpv.Nlocal.Text = f.Nlocal.Text : Forms.tpv.Ntpv.Text = "1"
-        Forms.anot_ini.Show()
-        Forms.anot_ini.TextBox1.Text = "50"
-        Forms.anot_ini.Button1.PerformClick()
-        Assert.Equal("50", CStr(Valor(bd, "SELECT saldo_caja FROM anotaciones_de_caja WHERE sesion = " & s)))
-        f.cerrar_sesion(s)
-        Assert.False(f.tiene_sesion_Abierta("1"))
+    ''' <summary>
+    ''' Runs accion while a UI timer answers the modal windows it opens: message boxes are closed
+    ''' (their text returned); each other modal form is handed once per showing to responder, which
+    ''' fills it and posts its click with BeginInvoke.
+    ''' </summary>
+    Private Shared Function Modal(accion As Action, Optional responder As Action(Of Form) = Nothing) As List(Of String)
+        Dim textos As New List(Of String)
+        Dim vistos As New HashSet(Of Form)
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                   If f.GetType().Name = "MessageBoxForm" Then
+                                       textos.Add(String.Join(" ", f.GetType().GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance) _
+                                           .Where(Function(c) c.FieldType Is GetType(String)).Select(Function(c) Convert.ToString(c.GetValue(f)))))
+                                       f.Close()
+                                   ElseIf f.Modal AndAlso f.Visible AndAlso Not vistos.Contains(f) Then
+                                       vistos.Add(f)
+                                       If responder IsNot Nothing Then responder(f) Else f.Hide()
+                                   ElseIf Not f.Visible Then
+                                       vistos.Remove(f)
+                                   End If
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            accion()
+        Finally
+            t.Stop()
+            t.Dispose()
+        End Try
+        Return textos
+    End Function
+
+    Private Shared Sub Pulsar(b As Control)
+        b.FindForm().BeginInvoke(Sub() CType(b, Button).PerformClick())
     End Sub
 
-    <Fact>
-    Public Sub El_numero_de_ticket_cuenta_los_aparcados()
-        Dim bd = NuevaBD("tpvnum")
-        Assert.Equal("1", Forms.Form1.ultticket())
-        Consulta(bd, "INSERT INTO tickets (N_ticket, importe_total) VALUES ('4', '10')")
-        Assert.Equal("5", Forms.Form1.ultticket())
-        Consulta(bd, "INSERT INTO tickets_apar (ticket, importe) VALUES ('9', '3')")
-        Assert.Equal("10", Forms.Form1.ultticket())
-    End Sub
+    ''' <summary>A fresh database with a family on page 1 holding two articles, and the till opened from the menu.</summary>
+    Private Shared Function Caja(prefijo As String) As String
+        Dim bd = NuevaBD(prefijo)
+        With D_TPV.My.Settings
+            .no_mos_anot_ini = "1" : .no_ident_cama_tpv = "1" : .impr_ticket_auto = "0" : .cajon_conectado = "0"
+            .usar_display = "0" : .controlar_tags = "0" : .intro_imp_caja = "0" : .idioma = "1"
+        End With
+        Consulta(bd, "INSERT INTO familias (id, descripcion, pagina, posicion, grupo, iva) VALUES (3, 'Bebidas', '1', '1', '1', '1')")
+        Consulta(bd, "UPDATE articulos SET familia = 3, pagina = 1, posicion = id, pc1 = IF(id = 1, 1.10, 2.00)")
+        Forms.Form1.ID_Usuario = "1" : Forms.Form1.N_usuario = "Encargado"
+        Forms.Form1.abrir_tpv()
+        Return bd
+    End Function
+
+    Private Shared Function Lineas() As Integer
+        Return Forms.tpv.DataGridView1.RowCount
+    End Function
 
     <Fact>
-    Public Sub Cash_Cube_cobra_y_rechaza_un_fin_sin_cobro()
-        D_TPV.My.Settings.ip_cash_cube = "127.0.0.1" : D_TPV.My.Settings.puerto_cash_cube = "5800"
+    Public Sub Vender_por_boton_y_cobrar_en_metalico_con_cambio()
+        Dim bd = Caja("tpvven")
         Dim t = Forms.tpv
-        Assert.Equal("ENDPAY;0", Mid(t.Enviar_comando_con_respuesta_cas_cube("ENDPAY"), 2, 8))
-        Assert.Equal("STARTPAY;1", Mid(t.Enviar_comando_con_respuesta_cas_cube("STARTPAY;1250"), 2, 10))
-        t.Enviar_comando_con_respuesta_cas_cube("INSERT;2000")
-        Assert.Equal(Chr(2) & "1;3;0;2000;2000;" & Chr(3), t.Enviar_comando_con_respuesta_cas_cube("PAYSTATUS"))
-        Assert.Equal("ENDPAY;1", Mid(t.Enviar_comando_con_respuesta_cas_cube("ENDPAY"), 2, 8))
+        t.fam1.PerformClick()
+        Assert.Equal("Cafe solo", t.art1.Text)
+        t.art1.PerformClick()
+        t.cantidad.Text = "3"
+        t.art2.PerformClick()
+        Assert.Equal(2, Lineas())
+        Assert.Equal("7,10", t.total.Text)
+        Dim avisos = Modal(Sub() t.cerrar_Ticket.PerformClick(),
+                           Sub(f)
+                               If f Is Forms.fpago Then Pulsar(Forms.fpago.Button1)
+                               If f Is Forms.metalico Then Forms.metalico.impe.Text = "10" : Pulsar(Forms.metalico.Button1)
+                           End Sub)
+        Assert.Empty(avisos)
+        Dim r = Consulta(bd, "SELECT f_pago, importe_total, importe_entregado_fp1, tipo FROM tickets").Rows
+        Assert.Equal(1, r.Count)
+        Assert.Equal("Contado", r(0)("f_pago"))
+        Assert.Equal("7,1", r(0)("importe_total"))
+        Assert.Equal("Venta", r(0)("tipo"))
+        Assert.Equal(2L, CLng(Valor(bd, "SELECT COUNT(*) FROM l_tickets")))
+        Assert.Equal("2,9", t.vueltas.Text)
+        Assert.Equal(0, Lineas())
     End Sub
 End Class

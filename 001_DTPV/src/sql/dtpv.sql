@@ -315,14 +315,6 @@ CREATE TABLE IF NOT EXISTS lotes (
   PRIMARY KEY (id)
 ) DEFAULT CHARSET=utf8;
 
-CREATE TABLE IF NOT EXISTS tags_numeros (
-  ID INT NOT NULL AUTO_INCREMENT,
-  ID_articulo VARCHAR(20),
-  N_TAG_Serie VARCHAR(100),
-  Vendido VARCHAR(5) DEFAULT '0',
-  PRIMARY KEY (ID)
-) DEFAULT CHARSET=utf8;
-
 CREATE TABLE IF NOT EXISTS articulos_puntos (
   ID INT NOT NULL,
   REFERENCIA VARCHAR(50) DEFAULT '',
@@ -605,6 +597,7 @@ CREATE TABLE IF NOT EXISTS facturas (
   n_factura VARCHAR(20),
   n_cliente VARCHAR(20),
   n_vendedor VARCHAR(20),
+  f_pago VARCHAR(60) DEFAULT '',
   PRIMARY KEY (ID)
 ) DEFAULT CHARSET=utf8;
 
@@ -692,50 +685,7 @@ CREATE TABLE IF NOT EXISTS clientes (
 ) DEFAULT CHARSET=utf8;
 -- fin prestada
 
--- prestada de parte 7: tickets
-CREATE TABLE IF NOT EXISTS tickets (
-  ID INT NOT NULL AUTO_INCREMENT,
-  nombre_cliente VARCHAR(100) DEFAULT '',
-  comedor VARCHAR(20) DEFAULT '',
-  mesa VARCHAR(20) DEFAULT '',
-  N_ticket VARCHAR(20),
-  local VARCHAR(20),
-  tpv VARCHAR(20),
-  sesion VARCHAR(20),
-  vendedor VARCHAR(20),
-  cliente VARCHAR(20),
-  f_pago VARCHAR(50),
-  f_pago_2 VARCHAR(50) DEFAULT '',
-  fecha DATE,
-  hora VARCHAR(20),
-  importe_entregado_fp1 VARCHAR(20) DEFAULT '0',
-  importe_entregado_fp2 VARCHAR(20) DEFAULT '0',
-  importe_devuelto VARCHAR(20) DEFAULT '0',
-  importe_total VARCHAR(20) DEFAULT '0',
-  tipo VARCHAR(10) DEFAULT '',
-  saldo_regalo VARCHAR(20) DEFAULT '0',
-  mr VARCHAR(20) DEFAULT '0',
-  anulado VARCHAR(5) DEFAULT '0',
-  PRIMARY KEY (ID)
-) DEFAULT CHARSET=utf8;
--- fin prestada
 
--- prestada de parte 7: l_tickets
-CREATE TABLE IF NOT EXISTS l_tickets (
-  ID INT NOT NULL AUTO_INCREMENT,
-  n_ticket VARCHAR(20),
-  cod_art VARCHAR(20),
-  desc_art VARCHAR(100),
-  num_art VARCHAR(20),
-  Precio_CIVA VARCHAR(20) DEFAULT '0',
-  iva_art VARCHAR(10) DEFAULT '1',
-  total_importe VARCHAR(20) DEFAULT '0',
-  grupo VARCHAR(20) DEFAULT '',
-  local VARCHAR(20),
-  fecha DATE,
-  PRIMARY KEY (ID)
-) DEFAULT CHARSET=utf8;
--- fin prestada
 -- == Fin parte 4 ==
 
 -- == Parte 5: proveedores ==
@@ -831,9 +781,9 @@ INSERT IGNORE INTO locales (id, descripcion) VALUES (1, 'Tienda Centro');
 
 -- == Parte 7: pantalla de venta ==
 CREATE TABLE IF NOT EXISTS sesiones (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, local VARCHAR(10), tpv VARCHAR(10), fecha_apertura VARCHAR(10), hora_apertura VARCHAR(8), fecha_cierre VARCHAR(10), hora_cierre VARCHAR(8), vendedor VARCHAR(20), abierta VARCHAR(1) NOT NULL DEFAULT '1');
-CREATE TABLE IF NOT EXISTS tickets (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, nombre_cliente VARCHAR(120), comedor VARCHAR(10) DEFAULT '0', mesa VARCHAR(10) DEFAULT '0', N_ticket VARCHAR(20), local VARCHAR(10), tpv VARCHAR(10), sesion VARCHAR(20), vendedor VARCHAR(20), cliente VARCHAR(20), f_pago VARCHAR(60), f_pago_2 VARCHAR(60), fecha VARCHAR(10), hora VARCHAR(8), importe_entregado_fp1 VARCHAR(20) DEFAULT '0', importe_entregado_fp2 VARCHAR(20) DEFAULT '0', importe_devuelto VARCHAR(20) DEFAULT '0', importe_total VARCHAR(20) DEFAULT '0', tipo VARCHAR(20), saldo_regalo VARCHAR(20) DEFAULT '0', mr VARCHAR(20), anulado VARCHAR(1) NOT NULL DEFAULT '0');
+CREATE TABLE IF NOT EXISTS tickets (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, nombre_cliente VARCHAR(120), comedor VARCHAR(10) DEFAULT '0', mesa VARCHAR(10) DEFAULT '0', N_ticket VARCHAR(20), local VARCHAR(10), tpv VARCHAR(10), sesion VARCHAR(20), vendedor VARCHAR(20), cliente VARCHAR(20), f_pago VARCHAR(60), f_pago_2 VARCHAR(60), fecha DATE, hora VARCHAR(8), importe_entregado_fp1 VARCHAR(20) DEFAULT '0', importe_entregado_fp2 VARCHAR(20) DEFAULT '0', importe_devuelto VARCHAR(20) DEFAULT '0', importe_total VARCHAR(20) DEFAULT '0', tipo VARCHAR(20), saldo_regalo VARCHAR(20) DEFAULT '0', mr VARCHAR(20), anulado VARCHAR(1) NOT NULL DEFAULT '0');
 CREATE TABLE IF NOT EXISTS tickets_temp LIKE tickets;
-CREATE TABLE IF NOT EXISTS L_tickets (ID INT NOT NULL AUTO_INCREMENT PRIMARY KEY, N_ticket VARCHAR(20), cod_art VARCHAR(20), desc_Art VARCHAR(120), num_Art VARCHAR(12), Cod_cliente VARCHAR(20), Nombre_cliente VARCHAR(120), fecha VARCHAR(10), hora VARCHAR(8), Cod_Camarero VARCHAR(20), Nombre_camarero VARCHAR(60), tarifa VARCHAR(10), precio_SIVA VARCHAR(20), precio_CIVA VARCHAR(20), dto VARCHAR(10), TOTAL_IMPORTE_SDTO VARCHAR(20), TOTAL_IMPORTE VARCHAR(20), grupo VARCHAR(10), iva_art VARCHAR(10), id_tag_serie VARCHAR(20) DEFAULT '0', tag_serie VARCHAR(60) DEFAULT '0', local VARCHAR(10), mr VARCHAR(20), dr VARCHAR(20), tpv VARCHAR(10));
+CREATE TABLE IF NOT EXISTS L_tickets (ID INT NOT NULL AUTO_INCREMENT PRIMARY KEY, N_ticket VARCHAR(20), cod_art VARCHAR(20), desc_Art VARCHAR(120), num_Art VARCHAR(12), Cod_cliente VARCHAR(20), Nombre_cliente VARCHAR(120), fecha DATE, hora VARCHAR(8), Cod_Camarero VARCHAR(20), Nombre_camarero VARCHAR(60), tarifa VARCHAR(10), precio_SIVA VARCHAR(20), precio_CIVA VARCHAR(20), dto VARCHAR(10), TOTAL_IMPORTE_SDTO VARCHAR(20), TOTAL_IMPORTE VARCHAR(20), grupo VARCHAR(10), iva_art VARCHAR(10), id_tag_serie VARCHAR(20) DEFAULT '0', tag_serie VARCHAR(60) DEFAULT '0', local VARCHAR(10), mr VARCHAR(20), dr VARCHAR(20), tpv VARCHAR(10));
 CREATE TABLE IF NOT EXISTS L_tickets_temp LIKE L_tickets;
 CREATE TABLE IF NOT EXISTS Tickets_apar (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, cliente VARCHAR(20), n_cliente VARCHAR(120), comedor VARCHAR(10), mesa VARCHAR(10), ticket VARCHAR(20), tpv VARCHAR(10), sesion VARCHAR(20), vendedor VARCHAR(20), hora VARCHAR(8), importe VARCHAR(20), anulado VARCHAR(1) NOT NULL DEFAULT '0');
 CREATE TABLE IF NOT EXISTS l_tickets_apar LIKE L_tickets;
@@ -842,13 +792,10 @@ CREATE TABLE IF NOT EXISTS anotaciones_de_caja (id INT NOT NULL AUTO_INCREMENT P
 CREATE TABLE IF NOT EXISTS apertura_de_cajon (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, local VARCHAR(10), tpv VARCHAR(10), id_vendedor VARCHAR(20), vendedor VARCHAR(60), fecha VARCHAR(10), hora VARCHAR(8));
 CREATE TABLE IF NOT EXISTS vales (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, n_vale VARCHAR(20), local VARCHAR(10), tpv VARCHAR(10), sesion VARCHAR(20), vendedor VARCHAR(20), cliente VARCHAR(20), fecha VARCHAR(10), importe_total VARCHAR(20), usado VARCHAR(1) DEFAULT '0', anulado VARCHAR(1) DEFAULT '0');
 CREATE TABLE IF NOT EXISTS promo_importe (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, importe_desde VARCHAR(20), importe_hasta VARCHAR(20), importe_Vale VARCHAR(20), dias_valido VARCHAR(5));
-CREATE TABLE IF NOT EXISTS TAGS_Numeros (ID INT NOT NULL AUTO_INCREMENT PRIMARY KEY, id_art VARCHAR(20), tag_numero VARCHAR(60), vendido VARCHAR(1) NOT NULL DEFAULT '0');
-CREATE TABLE IF NOT EXISTS camareros (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, nombre VARCHAR(60), tarjeta VARCHAR(60), huella TEXT, password VARCHAR(60), encargado VARCHAR(1) DEFAULT '0', activo VARCHAR(1) DEFAULT '1');
-CREATE TABLE IF NOT EXISTS excepciones (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, fecha VARCHAR(10), tpv VARCHAR(10), tramo_horario VARCHAR(5), tarifa VARCHAR(5));
--- prestada de parte 4: Facturas
-CREATE TABLE IF NOT EXISTS Facturas (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, estado VARCHAR(20), comedor VARCHAR(10), mesa VARCHAR(10), ticket VARCHAR(20), local VARCHAR(10), tpv VARCHAR(10), sesion VARCHAR(20), vendedor VARCHAR(20), cliente VARCHAR(20), fecha VARCHAR(10), hora VARCHAR(8), base_imponible VARCHAR(20), importe_iva VARCHAR(20), importe VARCHAR(20), serie VARCHAR(10), n_factura VARCHAR(20), n_cliente VARCHAR(120), n_vendedor VARCHAR(60), f_pago VARCHAR(60));
--- fin prestada
-INSERT IGNORE INTO camareros (id, nombre, tarjeta) VALUES (1, 'Encargado', '1');
+CREATE TABLE IF NOT EXISTS tags_numeros (ID INT NOT NULL AUTO_INCREMENT PRIMARY KEY, ID_articulo VARCHAR(20), N_TAG_Serie VARCHAR(100), Vendido VARCHAR(5) NOT NULL DEFAULT '0');
+CREATE TABLE IF NOT EXISTS camareros (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, nombre VARCHAR(60) DEFAULT '', apellidos VARCHAR(100) DEFAULT '', telefono VARCHAR(30) DEFAULT '', EMAIL VARCHAR(100) DEFAULT '', fechaalta DATE, usuario VARCHAR(60) DEFAULT '', password VARCHAR(60) DEFAULT '', n_tarjeta VARCHAR(60) DEFAULT '', filename VARCHAR(250) DEFAULT '---', activo VARCHAR(1) DEFAULT '1', encargado VARCHAR(1) DEFAULT '0', gestion VARCHAR(1) DEFAULT '0', imagen LONGBLOB);
+ALTER TABLE familias ADD COLUMN IF NOT EXISTS iva VARCHAR(5) DEFAULT '1';
+INSERT IGNORE INTO camareros (id, nombre, n_tarjeta, fechaalta, encargado) VALUES (1, 'Encargado', '1', '2024-01-01', '1');
 -- == Fin parte 7 ==
 
 -- == Parte 8: restaurante ==
