@@ -15,11 +15,11 @@ Public Class BUSC_ART
 
     Private Sub DataGrid1_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles DataGrid1.CellDoubleClick
         If e.RowIndex < 0 Then Exit Sub
-        Hide()
+        Hide() : DialogResult = DialogResult.OK
         tpv.cargar_Datos_art(DataGrid1.Rows(e.RowIndex).Cells(0).Value.ToString, "tpv")
     End Sub
 
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
-        Hide()
+        Hide() : DialogResult = DialogResult.OK
     End Sub
 End Class

@@ -62,8 +62,9 @@ Partial Class Form1
         For Each f As DataRow In tabla_sql("SELECT empresa, nif, direccion, telefono FROM empresa WHERE id = 1").Rows
             t.nempresa.Text = f(0).ToString : t.nif.Text = f(1).ToString : t.direccion.Text = f(2).ToString : t.telefono.Text = f(3).ToString
         Next
-        For Each f As DataRow In tabla_sql("SELECT tarifa, eur_punto FROM tpv WHERE id = @t", "@t", Val(ntpv.Text)).Rows
-            t.ntarifa.Text = f(0).ToString : t.euros_para_punto.Text = f(1).ToString
+        t.dto.Text = "0"
+        For Each f As DataRow In tabla_sql("SELECT tarifa, eur_punto, dto_vip FROM tpv WHERE id = @t", "@t", Val(ntpv.Text)).Rows
+            t.ntarifa.Text = f(0).ToString : t.euros_para_punto.Text = f(1).ToString : t.dto.Text = f(2).ToString
         Next
         With My.Settings
             t.tiene_Cajon.Text = .cajon_conectado
@@ -82,9 +83,12 @@ Partial Class Form1
             t.impri_image.Text = .impr_imagen
             t.impri_image_200.Text = .impr_imagen_200
         End With
+        t.Button34.Enabled = My.Settings.usa_puntos = "1" : t.Button61.Enabled = t.Button34.Enabled
+        t.Button37.Enabled = conn.Text = "2"
         t.no_imprimir_Este_ticket.Text = "0"
         t.tipooperacion.Text = "Venta"
         t.Show()
+        t.actualizar_ticket()
     End Sub
 
     Private Function valor_sql(ByVal sql As String, ParamArray pars() As Object) As Object

@@ -11,11 +11,11 @@ Public Class TAG_numero_de_serie
         End If
         id_tag.Text = DataGrid1.CurrentRow.Cells(0).Value.ToString
         id_tag_m.Text = DataGrid1.CurrentRow.Cells(2).Value.ToString
-        Hide()
+        Hide() : DialogResult = DialogResult.OK
     End Sub
 
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
         id_tag.Text = "0" : id_tag_m.Text = "0"
-        Hide()
+        Hide() : DialogResult = DialogResult.OK
     End Sub
 End Class

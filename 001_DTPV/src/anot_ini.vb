@@ -8,7 +8,7 @@ Public Class anot_ini
             MsgBox("Introduzca un importe", MsgBoxStyle.Exclamation)
             Exit Sub
         End If
-        Hide()
+        Hide() : DialogResult = DialogResult.OK
         tpv.Nsesion.Text = Form1.n_d_sesion
         tpv.ESTABLECER_saldo_a_caja(TextBox1.Text, "Saldo inicial", TextBox1.Text)
     End Sub

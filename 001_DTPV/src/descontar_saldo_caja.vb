@@ -8,12 +8,12 @@ Public Class descontar_saldo_caja
             MsgBox("Introduzca un importe mayor que cero", MsgBoxStyle.Exclamation)
             Exit Sub
         End If
-        Hide()
+        Hide() : DialogResult = DialogResult.OK
         tpv.descontar_saldo_a_caja(TextBox1.Text, TextBox2.Text, CStr(Math.Round(CDbl(saldo.Text) - CDbl(TextBox1.Text), 2)))
         TextBox1.Text = "" : TextBox2.Text = ""
     End Sub
 
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
-        Hide()
+        Hide() : DialogResult = DialogResult.OK
     End Sub
 End Class

@@ -20,10 +20,10 @@ Public Class esc_f_pago
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click, ListBox1.DoubleClick
         If ListBox1.SelectedIndex < 0 Then Exit Sub
         tpv.formapago.Text = ListBox1.Text
-        Hide()
+        Hide() : DialogResult = DialogResult.OK
     End Sub
 
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
-        Hide()
+        Hide() : DialogResult = DialogResult.OK
     End Sub
 End Class

@@ -4,7 +4,7 @@
 Public Class fpago
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
-        Hide()
+        Hide() : DialogResult = DialogResult.OK
         tpv.formapago.Text = "Contado"
         metalico.impt.Text = Form1.poner_ceros_importes(tpv.total.Text)
         metalico.impe.Text = metalico.impt.Text
@@ -16,7 +16,7 @@ Public Class fpago
     End Sub
 
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
-        Hide()
+        Hide() : DialogResult = DialogResult.OK
         tpv.formapago.Text = ""
         esc_f_pago.ShowDialog()
         If tpv.formapago.Text = "" Then Exit Sub
@@ -27,18 +27,18 @@ Public Class fpago
     End Sub
 
     Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
-        tpv.formapago.Text = "Fidelizacion"
+        tpv.formapago.Text = "Tarjeta"
         tpv.finalizar_pago_huella()
-        Hide()
+        Hide() : DialogResult = DialogResult.OK
     End Sub
 
     Private Sub Button4_Click(sender As Object, e As EventArgs) Handles Button4.Click
-        Hide()
+        Hide() : DialogResult = DialogResult.OK
         pago_fraccionado.tot_compra.Text = tpv.total.Text
         pago_fraccionado.ShowDialog()
     End Sub
 
     Private Sub Button5_Click(sender As Object, e As EventArgs) Handles Button5.Click
-        Hide()
+        Hide() : DialogResult = DialogResult.OK
     End Sub
 End Class

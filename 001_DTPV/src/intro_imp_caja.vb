@@ -8,6 +8,6 @@ Public Class intro_imp_caja
             MsgBox("Introduzca un importe", MsgBoxStyle.Exclamation)
             Exit Sub
         End If
-        Hide()
+        Hide() : DialogResult = DialogResult.OK
     End Sub
 End Class

@@ -23,13 +23,13 @@ Public Class metalico
             MsgBox("El importe entregado no cubre el total", MsgBoxStyle.Exclamation)
             Exit Sub
         End If
-        Hide()
+        Hide() : DialogResult = DialogResult.OK
         tpv.cantidad.Text = impe.Text
         tpv.btn_cerrar_Ticket()
     End Sub
 
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
-        Hide()
+        Hide() : DialogResult = DialogResult.OK
         tpv.actualizar_saldo_meta()
         tpv.pasar_lineas_temporales_Afinales(True)
         tpv.cerrar_ticket_hu()
@@ -39,6 +39,6 @@ Public Class metalico
     End Sub
 
     Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
-        Hide()
+        Hide() : DialogResult = DialogResult.OK
     End Sub
 End Class

@@ -18,11 +18,11 @@ Public Class mod_lin
             con.Open()
             cmd.ExecuteNonQuery()
         End Using
-        Hide()
+        Hide() : DialogResult = DialogResult.OK
         tpv.actualizar_ticket()
     End Sub
 
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
-        Hide()
+        Hide() : DialogResult = DialogResult.OK
     End Sub
 End Class

@@ -21,11 +21,11 @@ Public Class recargartpv
         tpv.importe_c = TextBox1.Text
         tpv.a_aquien_c = cliente.Text
         tpv.importe_n_saldo_c = nuevo
-        Hide()
+        Hide() : DialogResult = DialogResult.OK
         tpv.imprimir_cosa_a_alguien()
     End Sub
 
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
-        Hide()
+        Hide() : DialogResult = DialogResult.OK
     End Sub
 End Class

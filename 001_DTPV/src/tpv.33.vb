@@ -16,7 +16,7 @@ Partial Public Class tpv
     '-----------------------------------------------------------------------------------
     ' FUNCION ABRIR CAJON 
 
-    Private Sub prt_Print_ABRIR2(ByVal sender As Object, ByVal e As PrintPageEventArgs)
+    Private Sub prt_Print_ABRIR2(ByVal sender As Object, ByVal e As PrintPageEventArgs) Handles PrintDocument2.PrintPage
 
         'declaramos las fuentes a utilizar
 

@@ -18,7 +18,20 @@ Partial Public Class tpv
 
     Private Sub cerrar_Ticket_Click(sender As Object, e As EventArgs) Handles cerrar_Ticket.Click
         If Not hay_lineas() Then Exit Sub
+        aplicar_dto_ticket()
         fpago.ShowDialog()
+    End Sub
+
+    ''' <summary>
+    ''' Descuento del ticket (ndto %) sobre el total al cobrar, una sola vez; imp_sdto guarda el total
+    ''' sin descuento (el ticket impreso muestra los dos). Como en el cobro con saldo.
+    ''' </summary>
+    Sub aplicar_dto_ticket()
+        If ndto.Text <> "0" And Not descuento_aplicado Then
+            imp_sdto.Text = total.Text
+            total.Text = Math.Round(CDbl(total.Text) - (CDbl(total.Text) * CDbl(ndto.Text) / 100), 2)
+            descuento_aplicado = True
+        End If
     End Sub
 
     ''' <summary>
@@ -37,6 +50,7 @@ Partial Public Class tpv
 
     Private Sub Button65_Click(sender As Object, e As EventArgs) Handles Button65.Click
         If Not hay_lineas() Then Exit Sub
+        aplicar_dto_ticket()
         formapago.Text = "Contado"
         cantidad.Text = total.Text
         btn_cerrar_Ticket()
@@ -139,19 +153,160 @@ Partial Public Class tpv
     End Sub
 #End Region
 
+#Region "botones de la pantalla"
+    ''' <summary>
+    ''' Invitacion: la siguiente linea va a precio cero (se apaga tras añadirla, ver cargar_Datos_art).
+    ''' </summary>
+    Private Sub Button5_Click(sender As Object, e As EventArgs) Handles Button5.Click
+        en_invitacion.Text = If(en_invitacion.Text = "1", "0", "1")
+        Button5.BackColor = If(en_invitacion.Text = "1", Color.Red, Color.Transparent)
+    End Sub
+
+    Private Sub Button8_Click_1(sender As Object, e As EventArgs) Handles Button8.Click
+        versaldo.Show()
+    End Sub
+
+    Private Sub Button10_Click(sender As Object, e As EventArgs) Handles Button10.Click
+        If codcli.Text = "" Or codcli.Text = "0" Then
+            MsgBox("Seleccione antes un cliente", MsgBoxStyle.Exclamation)
+            Exit Sub
+        End If
+        Clientes.Show()
+        Clientes.cargar_datos(codcli.Text)
+    End Sub
+
+    Private Sub Button11_Click(sender As Object, e As EventArgs) Handles Button11.Click
+        Clientes.ToolStripMenuItem1.PerformClick()
+    End Sub
+
+    ''' <summary>
+    ''' Cliente contado: el ticket queda sin cliente.
+    ''' </summary>
+    Private Sub Button21_Click(sender As Object, e As EventArgs) Handles Button21.Click
+        codcli.Text = "0" : ncli.Text = "Ninguno" : Ncliente.Text = "Ninguno"
+        APEL_CLI.Text = "" : DNI_CLI.Text = "" : DIRECC_CLI.Text = "" : tel_cli.Text = ""
+        scli.Text = "0,00" : scli_reg.Text = "0,00"
+    End Sub
+
+    Private Sub Button22_Click(sender As Object, e As EventArgs) Handles Button22.Click
+        ident_tarj()
+    End Sub
+
+    ''' <summary>
+    ''' El cliente tecleado o leido de su tarjeta (ntc: n de tarjeta o codigo) pasa al ticket; en una
+    ''' comprobacion de saldo (versaldo) solo se muestra su saldo.
+    ''' </summary>
+    Private Sub ntc_TextChanged(sender As Object, e As EventArgs) Handles ntc.TextChanged
+        If ntc.Text = "" Then Exit Sub
+        Dim t = tabla_tpv("SELECT id, nombre, apellidos, dni, direccion, telefono, saldo, saldo_regalo, puntos, tipo_cliente FROM clientes WHERE (N_Tarjeta = @n OR id = @n) AND activo = '1' LIMIT 1", "@n", ntc.Text)
+        ntc.Text = ""
+        If t.Rows.Count = 0 Then
+            MsgBox("Cliente no encontrado", MsgBoxStyle.Exclamation)
+            Exit Sub
+        End If
+        Dim c = t.Rows(0)
+        If tipooperacion.Text = "Comprobacion" Then
+            tipooperacion.Text = "Venta" : formapago.Text = ""
+            MsgBox(c("nombre") & " " & c("apellidos") & vbCrLf & "Saldo: " & Form1.poner_ceros_importes(c("saldo")) & " + " & Form1.poner_ceros_importes(c("saldo_regalo")) & " " & Form1.simbolo_moneda.Text, MsgBoxStyle.Information)
+            Exit Sub
+        End If
+        codcli.Text = c("id").ToString : ncli.Text = c("nombre").ToString : Ncliente.Text = ncli.Text
+        APEL_CLI.Text = c("apellidos").ToString : DNI_CLI.Text = c("dni").ToString
+        DIRECC_CLI.Text = c("direccion").ToString : tel_cli.Text = c("telefono").ToString
+        scli.Text = Form1.poner_ceros_importes(c("saldo")) : scli_reg.Text = Form1.poner_ceros_importes(c("saldo_regalo"))
+        tcli.Text = c("tipo_cliente").ToString
+    End Sub
+
+    Private Sub Button32_Click(sender As Object, e As EventArgs) Handles Button32.Click
+        Imprimir_list_clientes()
+    End Sub
+
+    Private Sub Button33_Click(sender As Object, e As EventArgs) Handles Button33.Click
+        Dim t As Type = Type.GetType("D_TPV.Asistencias")
+        If t Is Nothing Then
+            MsgBox("Pantalla no disponible: Asistencias")
+            Exit Sub
+        End If
+        CType(Activator.CreateInstance(t), Form).Show()
+    End Sub
+
+    Private Sub Button34_Click(sender As Object, e As EventArgs) Handles Button34.Click
+        If codcli.Text = "" Or codcli.Text = "0" Then
+            MsgBox("Seleccione antes un cliente", MsgBoxStyle.Exclamation)
+            Exit Sub
+        End If
+        MsgBox(ncli.Text & " " & APEL_CLI.Text & vbCrLf & "Puntos: " & tabla_tpv("SELECT puntos FROM clientes WHERE id = @id", "@id", codcli.Text).Rows(0)(0).ToString, MsgBoxStyle.Information)
+    End Sub
+
+    Private Sub Button61_Click(sender As Object, e As EventArgs) Handles Button61.Click
+        canjeO_puntos.Show()
+    End Sub
+
+    Private Sub Button67_Click(sender As Object, e As EventArgs) Handles Button67.Click
+        recargas_gratuitas.Show()
+    End Sub
+
+    Private Sub Button63_Click(sender As Object, e As EventArgs) Handles Button63.Click
+        Cons_stock.Show()
+    End Sub
+
+    ''' <summary>
+    ''' Ticket regalo del ticket en curso (sin importes).
+    ''' </summary>
+    Private Sub Button62_Click(sender As Object, e As EventArgs) Handles Button62.Click
+        If Not hay_lineas() Then Exit Sub
+        Dim pd As New PrintDocument()
+        AddHandler pd.PrintPage, AddressOf prt_PrintPage_regalo
+        pd.Print()
+    End Sub
+
+    ''' <summary>
+    ''' Teclado de tarifas: la tarifa puntual (1 a 9) vale para las lineas que se añaden hasta cerrar
+    ''' el ticket o volver a la tarifa por defecto.
+    ''' </summary>
+    Private Sub tarifa_Click(sender As Object, e As EventArgs) Handles Button54.Click, Button41.Click, Button40.Click, Button57.Click, Button56.Click, Button55.Click, Button60.Click, Button59.Click, Button58.Click
+        tarifa_puntual = CType(sender, Button).Text
+        la_tarifa_puntual.Text = "Tarifa " & tarifa_puntual
+    End Sub
+
+    Private Sub Button36_Click(sender As Object, e As EventArgs) Handles Button36.Click
+        tarifa_puntual = ""
+        la_tarifa_puntual.Text = "Tarifa Puntual"
+    End Sub
+
+    Private Sub Button37_Click(sender As Object, e As EventArgs) Handles Button37.Click
+        Form1.conn.Text = "1"
+        Form1.Conexion()
+        Try
+            Form1.dbCon.Open()
+            Form1.dbCon.Close()
+            Button37.Enabled = False
+        Catch ex As Exception
+            Form1.conn.Text = "2"
+            Form1.Conexion()
+            MsgBox("No se puede conectar con el servidor principal: " & ex.Message, MsgBoxStyle.Exclamation)
+        End Try
+    End Sub
+#End Region
+
 #Region "cajon"
     ''' <summary>
-    ''' Abre el cajon portamonedas (puerto Puerto_cajon) y guarda la apertura.
+    ''' Abre el cajon portamonedas: por su puerto serie (puerto_cajon) o, sin puerto, el que va
+    ''' conectado a la impresora de tickets (PrintDocument2); guarda la apertura si se pide.
     ''' </summary>
     Sub abrir_cajon()
-        Try
-            Using p As New IO.Ports.SerialPort(If(My.Settings.Puerto_cajon = "", "COM1", My.Settings.Puerto_cajon))
-                p.Open()
-                p.Write(Chr(27) & "p" & Chr(0) & Chr(25) & Chr(250))
-            End Using
-        Catch ex As Exception
-            Form1.gestion_de_error("Cajon: " & ex.Message)
-        End Try
+        If puerto_cajon.Text = "" Then
+            PrintDocument2.Print()
+        Else
+            Try
+                Using p As New IO.Ports.SerialPort(puerto_cajon.Text)
+                    p.Open()
+                    p.Write(Chr(27) & "p" & Chr(0) & Chr(25) & Chr(250))
+                End Using
+            Catch ex As Exception
+                Form1.gestion_de_error("Cajon: " & ex.Message)
+            End Try
+        End If
         If My.Settings.guardar_Aperturas_cajon = "1" Then guardar_apertura_de_cajon()
     End Sub
 
@@ -161,33 +316,57 @@ Partial Public Class tpv
 #End Region
 
 #Region "tickets aparcados y ultimos"
+    ''' <summary>
+    ''' Ultimos tickets de esta tpv (el numero en la primera columna) para reimprimir uno.
+    ''' </summary>
     Private Sub Button16_Click(sender As Object, e As EventArgs) Handles Button16.Click
+        ultitick.DataGrid4.DataSource = tabla_tpv("SELECT CAST(N_ticket AS UNSIGNED) AS Ticket, fecha AS Fecha, hora AS Hora, nombre_cliente AS Cliente, f_pago AS Forma_Pago, importe_total AS Importe FROM tickets WHERE tpv = @t AND local = @l AND anulado <> '1' ORDER BY id DESC LIMIT 50", "@t", Ntpv.Text, "@l", Nlocal.Text)
         ultitick.Show()
     End Sub
 
     Private Sub Button17_Click(sender As Object, e As EventArgs) Handles Button17.Click
+        showgrid2()
         listtickapar.Show()
     End Sub
 
     ''' <summary>
-    ''' Recupera un ticket aparcado: sus lineas pasan a la tabla temporal del ticket en curso.
+    ''' Recupera un ticket aparcado como ticket en curso: sus lineas siguen en su tabla temporal
+    ''' (temp_linea_tpv_sesion_ticket); si se aparco en otra sesion pasan a la de la sesion en curso.
+    ''' Deja de estar aparcado y su fila provisional de tickets se quita (al cerrarlo se guarda).
     ''' </summary>
     Public Sub pasar_lineas_aparcadas_A_temporales(ByVal ticket As String)
         reintento()
-        Dim tabla As String = "temp_linea_" & Ntpv.Text & "_" & Nsesion.Text & "_" & Nticket.Text
+        Dim s = tabla_tpv("SELECT sesion FROM tickets_apar WHERE ticket = @t AND tpv = @v ORDER BY id DESC LIMIT 1", "@t", ticket, "@v", Ntpv.Text)
+        Dim sesion_apar As String = If(s.Rows.Count = 0, Nsesion.Text, s.Rows(0)(0).ToString)
         Using con As New MySqlConnection(Form1.dbCon.ConnectionString)
             con.Open()
-            Dim cmd As New MySqlCommand("INSERT INTO " & tabla & " (Cod_Articulo,Articulo,cant,importe,grupo,iva) SELECT cod_art,desc_art,num_art,total_importe,grupo,iva_art FROM l_tickets_apar WHERE n_ticket = @t", con)
-            cmd.Parameters.AddWithValue("@t", ticket)
-            cmd.ExecuteNonQuery()
+            Dim cmd As MySqlCommand
+            If sesion_apar <> Nsesion.Text Then
+                Dim antigua As String = "temp_linea_" & Ntpv.Text & "_" & sesion_apar & "_" & ticket
+                Dim cols As String = "Cod_Articulo,Articulo,Cant,Importe,grupo,iva,impr_coci,dto_linea,imp_sin_dto,ID_TAG_serie,Tag_Serie,mr,dr"
+                Try
+                    Call New MySqlCommand("INSERT INTO temp_linea_" & Ntpv.Text & "_" & Nsesion.Text & "_" & ticket & " (" & cols & ") SELECT " & cols & " FROM " & antigua, con).ExecuteNonQuery()
+                    Call New MySqlCommand("DROP TABLE " & antigua, con).ExecuteNonQuery()
+                Catch ex As Exception
+                    Form1.gestion_de_error(ex.Message)
+                End Try
+            End If
             cmd = New MySqlCommand("UPDATE tickets_apar SET anulado = '1' WHERE ticket = @t", con)
             cmd.Parameters.AddWithValue("@t", ticket)
+            cmd.ExecuteNonQuery()
+            cmd = New MySqlCommand("DELETE FROM tickets WHERE N_ticket = @t AND tpv = @v AND local = @l", con)
+            cmd.Parameters.AddWithValue("@t", ticket)
+            cmd.Parameters.AddWithValue("@v", Ntpv.Text)
+            cmd.Parameters.AddWithValue("@l", Nlocal.Text)
             cmd.ExecuteNonQuery()
         End Using
     End Sub
 
+    ''' <summary>
+    ''' Lista de tickets aparcados (sin recuperar ni anular) de esta tpv.
+    ''' </summary>
     Public Sub showgrid2()
-        actualizar_ticket()
+        listtickapar.DataGrid4.DataSource = tabla_tpv("SELECT CAST(ticket AS UNSIGNED) AS Ticket, n_cliente AS Cliente, mesa AS Mesa, vendedor AS Vendedor, hora AS Hora, importe AS Importe FROM tickets_apar WHERE tpv = @t AND anulado <> '1' ORDER BY id", "@t", Ntpv.Text)
     End Sub
 #End Region
 
@@ -222,14 +401,13 @@ Partial Public Class tpv
 
     Sub comprobar_tipo_cliente()
         If codcli.Text = "" Or codcli.Text = "0" Then Exit Sub
-        Using con As New MySqlConnection(Form1.dbCon.ConnectionString), cmd As New MySqlCommand("SELECT saldo, saldo_regalo, dto FROM clientes WHERE id = @id", con)
+        Using con As New MySqlConnection(Form1.dbCon.ConnectionString), cmd As New MySqlCommand("SELECT saldo, saldo_regalo FROM clientes WHERE id = @id", con)
             cmd.Parameters.AddWithValue("@id", codcli.Text)
             con.Open()
             Dim r = cmd.ExecuteReader()
             If r.Read() Then
                 scli.Text = r("saldo").ToString
                 scli_reg.Text = r("saldo_regalo").ToString
-                dto.Text = r("dto").ToString
             End If
         End Using
     End Sub
