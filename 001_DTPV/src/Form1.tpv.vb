@@ -30,7 +30,7 @@ Partial Class Form1
             New ToolStripMenuItem("Pantalla de venta", Nothing, Sub() abrir_tpv()),
             New ToolStripMenuItem("Prueba de TPV", Nothing, Sub() prueba_tpv.Show()),
             New ToolStripMenuItem("Anotaciones de caja", Nothing, Sub() list_anot_caja.Show()),
-            New ToolStripMenuItem("Aperturas de cajón", Nothing, Sub() aperturas_cajon.Show()),
+            New ToolStripMenuItem("Aperturas de cajón", Nothing, Sub() abrir_aperturas_cajon()),
             New ToolStripMenuItem("Reimprimir arqueo", Nothing, Sub() seleccion_impresion_Arqueos.Show())}
         TPVMenu.DropDownItems.AddRange(items.ToArray())
     End Sub
@@ -287,10 +287,20 @@ Partial Class Form1
             "@d", Replace(list_anot_caja.fechalistados1.Text, "-", "/"), "@h", Replace(If(list_anot_caja.fechalistados2.Text = "", "9999/12/31", list_anot_caja.fechalistados2.Text), "-", "/"))
     End Sub
 
+    Sub abrir_aperturas_cajon()
+        aperturas_cajon.ComboBox1.Items.Clear()
+        aperturas_cajon.ComboBox1.Items.Add("Todos los Locales")
+        For Each f As DataRow In tabla_sql("SELECT descripcion FROM locales ORDER BY id").Rows
+            aperturas_cajon.ComboBox1.Items.Add(f(0).ToString)
+        Next
+        aperturas_cajon.ComboBox1.SelectedIndex = 0
+        aperturas_cajon.Show()
+    End Sub
+
     Sub llenartpv_list_apert(ByVal local As Integer)
         aperturas_cajon.usuarioslistados.Items.Clear()
         aperturas_cajon.usuarioslistados.Items.Add("Todas las TPV")
-        For Each f As DataRow In tabla_sql("SELECT DISTINCT tpv FROM apertura_de_cajon WHERE local = @l ORDER BY tpv", "@l", aperturas_cajon.ComboBox1.Text).Rows
+        For Each f As DataRow In tabla_sql("SELECT DISTINCT tpv FROM apertura_de_cajon WHERE local = @l ORDER BY tpv", "@l", local).Rows
             aperturas_cajon.usuarioslistados.Items.Add(f(0).ToString)
         Next
         aperturas_cajon.usuarioslistados.SelectedIndex = 0
@@ -302,9 +312,9 @@ Partial Class Form1
     Sub showgrid_aper(ByVal local As Integer, ByVal tpv As Integer, ByVal vendedor As Integer)
         Dim a = aperturas_cajon
         a.DataGrid4.DataSource = tabla_sql("SELECT id, local, tpv, id_vendedor, vendedor, fecha, hora FROM apertura_de_cajon WHERE fecha BETWEEN @d AND @h" &
-            " AND (@l = 0 OR local = @lt) AND (@t = 0 OR tpv = @tt) AND (@v = 0 OR vendedor = @vt) ORDER BY id",
+            " AND (@l = 0 OR local = @l) AND (@t = 0 OR tpv = @tt) AND (@v = 0 OR vendedor = @vt) ORDER BY id",
             "@d", Replace(a.fechalistados1.Text, "-", "/"), "@h", Replace(If(a.fechalistados2.Text = "", "9999/12/31", a.fechalistados2.Text), "-", "/"),
-            "@l", local, "@lt", a.ComboBox1.Text, "@t", tpv, "@tt", a.usuarioslistados.Text, "@v", vendedor, "@vt", a.vendedor.Text)
+            "@l", local, "@t", tpv, "@tt", a.usuarioslistados.Text, "@v", vendedor, "@vt", a.vendedor.Text)
     End Sub
 #End Region
 

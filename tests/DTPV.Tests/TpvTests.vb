@@ -49,7 +49,7 @@ Public Class TpvTests
         If D_TPV.My.MyProject.Forms.tpv IsNot Nothing Then Forms.tpv.Dispose()
         With D_TPV.My.Settings
             .no_mos_anot_ini = "1" : .no_ident_cama_tpv = "1" : .impr_ticket_auto = "0" : .cajon_conectado = "0"
-            .usar_display = "0" : .controlar_tags = "0" : .intro_imp_caja = "0" : .idioma = "1"
+            .usar_display = "0" : .controlar_tags = "0" : .intro_imp_caja = "0" : .idioma = "1" : .iva_defecto = "0"
         End With
         Consulta(bd, "INSERT INTO familias (id, descripcion, pagina, posicion, grupo, iva) VALUES (3, 'Bebidas', '1', '1', '1', '1')")
         Consulta(bd, "UPDATE articulos SET familia = 3, pagina = 1, posicion = id, pc1 = IF(id = 1, 1.10, 2.00)")
@@ -93,6 +93,11 @@ Public Class TpvTests
     Private Shared Sub ClicFila(fila As Integer)
         GetType(tpv).GetMethod("DataGridView1_CellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance) _
             .Invoke(Forms.tpv, {Forms.tpv.DataGridView1, New DataGridViewCellEventArgs(1, fila)})
+    End Sub
+
+    ''' <summary>A click on row fila of a screen's grid, through its own (private) CellClick handler.</summary>
+    Private Shared Sub ClicCelda(f As Form, manejador As String, g As DataGridView, fila As Integer)
+        f.GetType().GetMethod(manejador, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {g, New DataGridViewCellEventArgs(0, fila)})
     End Sub
 
     ''' <summary>Answers the data entry keypad (entrdat) with texto.</summary>
@@ -161,5 +166,144 @@ Public Class TpvTests
         CobrarEnMetalico("10")
         Assert.Equal({"10"}, Importes(bd))
         Assert.Equal(0, Lineas())
+    End Sub
+
+    ''' <summary>Runs accion and returns the text of the PDF it prints on the CUPS PDF printer ("" if none within 20 s).</summary>
+    Private Shared Function Impreso(accion As Action) As String
+        Dim dir = IO.Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
+        IO.Directory.CreateDirectory(dir)
+        Dim antes = IO.Directory.GetFiles(dir, "*.pdf").ToList()
+        accion()
+        For i As Integer = 1 To 200
+            Dim nuevos = IO.Directory.GetFiles(dir, "*.pdf").Except(antes).ToList()
+            If nuevos.Count > 0 Then
+                Threading.Thread.Sleep(500)
+                Dim p = Process.Start(New ProcessStartInfo("pdftotext", "-layout """ & nuevos(0) & """ -") With {.RedirectStandardOutput = True, .UseShellExecute = False})
+                Dim texto = p.StandardOutput.ReadToEnd()
+                p.WaitForExit()
+                Return texto
+            End If
+            Threading.Thread.Sleep(100)
+        Next
+        Return ""
+    End Function
+
+    <Fact>
+    Public Sub Cliente_en_el_ticket_por_su_tarjeta()
+        Dim bd = Caja("tpvcli")
+        Dim t = Forms.tpv
+        Assert.Contains("Cliente no encontrado", Modal(Sub() t.Button22.PerformClick(), Teclear("999"))(0))
+        Assert.Equal("0", t.codcli.Text)
+        Modal(Sub() t.Button22.PerformClick(), Teclear("1001"))
+        Assert.Equal("1", t.codcli.Text)
+        Assert.Equal("Ana", t.Ncliente.Text)
+        t.fam1.PerformClick()
+        t.art1.PerformClick()
+        CobrarEnMetalico("5")
+        Assert.Equal("Ana Ruiz", CStr(Valor(bd, "SELECT nombre_cliente FROM tickets")))
+        Assert.Equal("1", CStr(Valor(bd, "SELECT cliente FROM tickets")))
+    End Sub
+
+    <Fact>
+    Public Sub Aparcar_y_recuperar_un_ticket()
+        Dim bd = Caja("tpvapar")
+        Dim t = Forms.tpv
+        t.fam1.PerformClick()
+        t.art2.PerformClick()
+        t.art2.PerformClick()
+        Dim aparcado = t.Nticket.Text
+        t.boton_apar_ticket.PerformClick()
+        Assert.Equal(0, Lineas())
+        Assert.NotEqual(aparcado, t.Nticket.Text)
+        t.Button17.PerformClick()
+        Dim l = Forms.listtickapar
+        Assert.Equal(aparcado, l.DataGrid4.Rows(0).Cells(0).Value.ToString)
+        ClicCelda(l, "DataGrid4_CellContentClick", l.DataGrid4, 0)
+        l.Button1.PerformClick()
+        Assert.Equal(aparcado, t.Nticket.Text)
+        Assert.Equal(2, Lineas())
+        CobrarEnMetalico("4")
+        Assert.Equal({"4"}, Importes(bd))
+        Assert.Equal("1", CStr(Valor(bd, "SELECT anulado FROM tickets_apar")))
+    End Sub
+
+    <Fact>
+    Public Sub Cobrar_con_otra_forma_de_pago_y_con_cash_cube()
+        Dim bd = Caja("tpvfp")
+        D_TPV.My.Settings.ip_cash_cube = "127.0.0.1" : D_TPV.My.Settings.puerto_cash_cube = "5800"
+        Dim t = Forms.tpv
+        t.fam1.PerformClick()
+        t.art2.PerformClick()
+        Modal(Sub() t.cerrar_Ticket.PerformClick(),
+              Sub(f)
+                  If f Is Forms.fpago Then Pulsar(Forms.fpago.Button2)
+                  If f Is Forms.esc_f_pago Then Forms.esc_f_pago.ListBox1.SelectedIndex = 2 : Pulsar(Forms.esc_f_pago.Button1)
+              End Sub)
+        Assert.Equal("Transferencia 30 dias", CStr(Valor(bd, "SELECT f_pago FROM tickets")))
+        ' Cash Cube: the machine is asked for 2,00; a 5 euro note is fed in; the ticket closes on its own.
+        t.art2.PerformClick()
+        t.Button68.PerformClick()
+        Assert.True(Forms.Control_pago_Cash_Cube.Visible)
+        t.Enviar_comando_con_respuesta_cas_cube("INSERT;500")
+        Dim fin = Now.AddSeconds(15)
+        While Now < fin AndAlso CLng(Valor(bd, "SELECT COUNT(*) FROM tickets")) < 2
+            Application.DoEvents() : Threading.Thread.Sleep(50)
+        End While
+        Assert.Equal("Contado", CStr(Valor(bd, "SELECT f_pago FROM tickets ORDER BY id DESC LIMIT 1")))
+        Assert.Equal("3", t.vueltas.Text)
+        ' Without a started payment the machine refuses the end of it.
+        Assert.Equal("ENDPAY;0", Mid(t.Enviar_comando_con_respuesta_cas_cube("ENDPAY"), 2, 8))
+    End Sub
+
+    <Fact>
+    Public Sub Pago_fraccionado_reparte_el_total_en_partes_e_imprime_cada_una()
+        Dim bd = Caja("tpvfrac")
+        Dim p = Forms.pago_fraccionado
+        p.Show()
+        p.tot_compra.Text = "10"
+        p.TextBox1.Text = "4"
+        p.TextBox2.Text = "5"
+        p.s_partes.Text = "9"
+        Assert.Equal("1", p.imp_pendiente.Text)
+        Assert.False(p.Button7.Enabled)
+        p.s_partes.Text = "10"
+        Assert.True(p.Button7.Enabled)
+        p.n_partes.Text = "1"
+        Assert.Contains("4", Impreso(Sub() p.Button7.PerformClick()))
+        p.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Imprimir_el_ticket_no_imprimirlo_y_reimprimir_uno_de_los_ultimos()
+        Dim bd = Caja("tpvimp")
+        D_TPV.My.Settings.impr_ticket_auto = "1"
+        Dim t = Forms.tpv
+        t.imprimir_Ticket_Aut.Text = "1"
+        t.fam1.PerformClick()
+        t.art1.PerformClick()
+        Dim texto = Impreso(Sub() CobrarEnMetalico("2"))
+        Assert.Contains("Cafe solo", texto)
+        t.Button29.PerformClick()
+        t.art2.PerformClick()
+        Assert.Equal("", Impreso(Sub() CobrarEnMetalico("2")))
+        t.Button16.PerformClick()
+        Dim u = Forms.ultitick
+        Assert.Equal(2, Consulta(bd, "SELECT * FROM tickets").Rows.Count)
+        ClicCelda(u, "DataGrid4_CellClick", u.DataGrid4, 1)
+        Assert.Contains("Cafe solo", Impreso(Sub() u.Button1.PerformClick()))
+    End Sub
+
+    <Fact>
+    Public Sub Abrir_el_cajon_y_listar_sus_aperturas()
+        Dim bd = Caja("tpvcaj")
+        D_TPV.My.Settings.guardar_Aperturas_cajon = "1"
+        Dim t = Forms.tpv
+        Assert.Contains("Apertura de Cajon", Impreso(Sub() t.Button13.PerformClick()))
+        Assert.Equal(1L, CLng(Valor(bd, "SELECT COUNT(*) FROM apertura_de_cajon")))
+        Forms.Form1.abrir_aperturas_cajon()
+        Dim a = Forms.aperturas_cajon
+        a.fechalistados1.Text = Format(Now, "yyyy-MM-dd") : a.fechalistados2.Text = Format(Now, "yyyy-MM-dd")
+        a.Button1.PerformClick()
+        Assert.Equal("Encargado", a.DataGrid4.Rows(0).Cells("vendedor").Value.ToString)
     End Sub
 End Class
