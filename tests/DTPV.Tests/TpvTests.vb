@@ -7,8 +7,8 @@ Public Class TpvTests
 
     ''' <summary>
     ''' Runs accion while a UI timer answers the modal windows it opens: message boxes are closed
-    ''' (their text returned); each other modal form is handed once per showing to responder, which
-    ''' fills it and posts its click with BeginInvoke.
+    ''' (their text returned); each other modal form is handed to responder once per showing, and
+    ''' again after a message box it raised is closed; responder fills it and posts its click.
     ''' </summary>
     Private Shared Function Modal(accion As Action, Optional responder As Action(Of Form) = Nothing) As List(Of String)
         Dim textos As New List(Of String)
@@ -20,6 +20,7 @@ Public Class TpvTests
                                        textos.Add(String.Join(" ", f.GetType().GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance) _
                                            .Where(Function(c) c.FieldType Is GetType(String)).Select(Function(c) Convert.ToString(c.GetValue(f)))))
                                        f.Close()
+                                       vistos.Clear()
                                    ElseIf f.Modal AndAlso f.Visible AndAlso Not vistos.Contains(f) Then
                                        vistos.Add(f)
                                        If responder IsNot Nothing Then responder(f) Else f.Hide()
@@ -45,8 +46,6 @@ Public Class TpvTests
     ''' <summary>A fresh database with a family on page 1 holding two articles, and the till opened from the menu.</summary>
     Private Shared Function Caja(prefijo As String) As String
         Dim bd = NuevaBD(prefijo)
-        ' Each test starts with a new till window (the previous test's one is discarded).
-        If D_TPV.My.MyProject.Forms.tpv IsNot Nothing Then Forms.tpv.Dispose()
         With D_TPV.My.Settings
             .no_mos_anot_ini = "1" : .no_ident_cama_tpv = "1" : .impr_ticket_auto = "0" : .cajon_conectado = "0"
             .usar_display = "0" : .controlar_tags = "0" : .intro_imp_caja = "0" : .idioma = "1" : .iva_defecto = "0"
@@ -55,6 +54,7 @@ Public Class TpvTests
         Consulta(bd, "UPDATE articulos SET familia = 3, pagina = 1, posicion = id, pc1 = IF(id = 1, 1.10, 2.00)")
         Forms.Form1.ID_Usuario = "1" : Forms.Form1.N_usuario = "Encargado"
         Forms.Form1.abrir_tpv()
+        Forms.tpv.TabControl1.SelectedTab = Forms.tpv.TabPage1
         Return bd
     End Function
 
@@ -305,5 +305,137 @@ Public Class TpvTests
         a.fechalistados1.Text = Format(Now, "yyyy-MM-dd") : a.fechalistados2.Text = Format(Now, "yyyy-MM-dd")
         a.Button1.PerformClick()
         Assert.Equal("Encargado", a.DataGrid4.Rows(0).Cells("vendedor").Value.ToString)
+    End Sub
+
+    <Fact>
+    Public Sub Anotaciones_de_caja_entrada_salida_y_su_listado()
+        Dim bd = Caja("tpvano")
+        D_TPV.My.Settings.no_imp_ano_caja = "1"
+        Dim t = Forms.tpv
+        t.TabControl1.SelectedTab = t.TabPage2
+        ' The opening note of the session: 50 in the drawer.
+        Modal(Sub() t.Button25.PerformClick(),
+              Sub(f)
+                  If f Is Forms.anot_ini Then Forms.anot_ini.TextBox1.Text = "50" : Pulsar(Forms.anot_ini.Button1)
+              End Sub)
+        ' 0 is refused with a message; then 20 is taken.
+        Dim a = Forms.añadir_saldo_caja
+        Assert.Contains("Introduzca un importe mayor que cero", Modal(Sub() t.Button26.PerformClick(),
+              Sub(f)
+                  If f Is a Then a.TextBox1.Text = If(a.TextBox1.Text = "0", "20", "0") : a.TextBox2.Text = "Cambio" : Pulsar(a.Button1)
+              End Sub)(0))
+        Modal(Sub() t.Button27.PerformClick(),
+              Sub(f)
+                  If f Is Forms.descontar_saldo_caja Then Forms.descontar_saldo_caja.TextBox1.Text = "5,5" : Forms.descontar_saldo_caja.TextBox2.Text = "Proveedor" : Pulsar(Forms.descontar_saldo_caja.Button1)
+              End Sub)
+        Assert.Equal({"50", "70", "64,5"}, Consulta(bd, "SELECT saldo_caja FROM anotaciones_de_caja ORDER BY id").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString).ToArray())
+        Dim l = Forms.list_anot_caja
+        l.Show()
+        l.fechalistados1.Text = Format(Now, "yyyy-MM-dd") : l.fechalistados2.Text = Format(Now, "yyyy-MM-dd")
+        l.Button1.PerformClick()
+        Assert.Equal("Proveedor", l.DataGrid4.Rows(2).Cells("descripcion").Value.ToString)
+    End Sub
+
+    <Fact>
+    Public Sub Recarga_del_saldo_del_cliente_desde_la_caja()
+        Dim bd = Caja("tpvrec")
+        D_TPV.My.Settings.usa_rec_Grat = "0"
+        Dim t = Forms.tpv
+        t.TabControl1.SelectedTab = t.TabPage3
+        Dim responder = Sub(f As Form)
+                            If f Is Forms.recargartpv Then Forms.recargartpv.TextBox1.Text = "20" : Pulsar(Forms.recargartpv.Button1)
+                        End Sub
+        Dim r = Forms.recargartpv
+        Assert.Contains("Seleccione antes un cliente", Modal(Sub() t.Button9.PerformClick(),
+              Sub(f)
+                  If f Is r Then r.TextBox1.Text = If(r.TextBox1.Text = "20", "", "20") : Pulsar(If(r.TextBox1.Text = "", r.Button2, r.Button1))
+              End Sub)(0))
+        Modal(Sub() t.Button22.PerformClick(), Teclear("1001"))
+        Dim texto = Impreso(Sub() Modal(Sub() t.Button9.PerformClick(), responder))
+        Assert.Equal(40.0, CDbl(Valor(bd, "SELECT saldo FROM clientes WHERE id = 1")))
+        Assert.Equal(20.0, CDbl(Valor(bd, "SELECT importe FROM recargas")))
+        Assert.Contains("Ana", texto)
+    End Sub
+
+    <Fact>
+    Public Sub Vale_por_importe_al_vender_y_canjearlo_en_otro_ticket()
+        Dim bd = Caja("tpvvale")
+        D_TPV.My.Settings.esta_tpv_usa_promo_imp = "1"
+        Consulta(bd, "INSERT INTO promo_importe (importe_desde, importe_hasta, importe_Vale, dias_valido) VALUES ('5', '10', '1,5', '30')")
+        Dim t = Forms.tpv
+        t.imprimir_Ticket_Aut.Text = "1"
+        t.fam1.PerformClick()
+        t.cantidad.Text = "3"
+        t.art2.PerformClick()
+        CobrarEnMetalico("6")
+        Assert.Equal("1,5", CStr(Valor(bd, "SELECT importe_total FROM vales WHERE n_vale = '1'")))
+        t.art1.PerformClick()
+        Dim v = Forms.vales
+        t.Button30.PerformClick()
+        v.n_vale.Text = "1"
+        v.Button1.PerformClick()
+        Assert.Equal("-0,40", t.total.Text)
+        Assert.Equal("1", CStr(Valor(bd, "SELECT usado FROM vales")))
+        v.Show()
+        v.n_vale.Text = "1"
+        Assert.Contains("ya está usado", Modal(Sub() v.Button1.PerformClick())(0))
+    End Sub
+
+    <Fact>
+    Public Sub Numero_de_serie_TAG_al_vender_queda_vendido()
+        Dim bd = Caja("tpvtag")
+        D_TPV.My.Settings.controlar_tags = "1"
+        Consulta(bd, "INSERT INTO tags_numeros (ID_articulo, N_TAG_Serie, Vendido) VALUES ('2', 'SN-001', '0'), ('2', 'SN-002', '0')")
+        Dim t = Forms.tpv
+        t.fam1.PerformClick()
+        Modal(Sub() t.art2.PerformClick(),
+              Sub(f)
+                  If f Is Forms.TAG_numero_de_serie Then
+                      Dim g = Forms.TAG_numero_de_serie.DataGrid1
+                      g.CurrentCell = g.Rows(1).Cells(0)
+                      Pulsar(Forms.TAG_numero_de_serie.Button1)
+                  End If
+              End Sub)
+        CobrarEnMetalico("2")
+        Assert.Equal("SN-002", CStr(Valor(bd, "SELECT tag_serie FROM l_tickets")))
+        Assert.Equal({"0", "1"}, Consulta(bd, "SELECT Vendido FROM tags_numeros ORDER BY ID").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString).ToArray())
+    End Sub
+
+    <Fact>
+    Public Sub Arqueo_cierra_la_sesion_imprime_sus_totales_y_abre_otra()
+        Dim bd = Caja("tpvarq")
+        D_TPV.My.Settings.intro_imp_caja = "1" : D_TPV.My.Settings.imp_mov_caja = "1"
+        Dim t = Forms.tpv
+        Dim s = t.Nsesion.Text
+        t.fam1.PerformClick()
+        t.art2.PerformClick()
+        CobrarEnMetalico("2")
+        t.TabControl1.SelectedTab = t.TabPage2
+        Dim texto = Impreso(Sub() Modal(Sub() t.Button3.PerformClick(),
+              Sub(f)
+                  If f Is Forms.intro_imp_caja Then Forms.intro_imp_caja.TextBox1.Text = "12" : Pulsar(Forms.intro_imp_caja.Button1)
+              End Sub))
+        Assert.Contains("Arqueo de Sesion Nº" & s, texto)
+        Assert.Contains("Total Ventas Contado = 2,00", texto)
+        Assert.Contains("Total Metalico en Caja: 12,00", texto)
+        Assert.Equal("0", CStr(Valor(bd, "SELECT abierta FROM sesiones WHERE id = " & s)))
+        Assert.NotEqual(s, t.Nsesion.Text)
+    End Sub
+
+    ''' <summary>The session totals follow the ticket list's rules for each way of paying.</summary>
+    <Fact>
+    Public Sub Totales_de_sesion_por_forma_de_pago()
+        Dim bd = Caja("tpvtot")
+        Dim t = Forms.tpv
+        Dim s = t.Nsesion.Text
+        Consulta(bd, "INSERT INTO tickets (N_ticket, sesion, f_pago, tipo, importe_entregado_fp1, importe_entregado_fp2, importe_total, saldo_regalo, anulado) VALUES " &
+                 "('1'," & s & ",'Contado','Venta','10','0','10','0','0'), ('2'," & s & ",'Tarjeta','Venta','6','4','10','1,5','0'), ('3'," & s & ",'Huella','Venta','3','0','3','0','0')," &
+                 "('4'," & s & ",'TC','Venta','7','0','7','0','0'), ('5'," & s & ",'Contado','Invitacion','2,5','0','2,5','0','0'), ('6'," & s & ",'Contado','Venta','99','0','99','0','1')")
+        Consulta(bd, "INSERT INTO facturas (estado, ticket, sesion, importe) VALUES ('Cerrada', '1', " & s & ", 10), ('Cerrada', '4', " & s & ", 7), ('Anulada', '2', " & s & ", 10)")
+        t.sesion_arqueo.Text = s
+        t.sacar_ventas_sesion()
+        Assert.Equal({"5", "16,5", "6", "3", "7", "2,5", "1,5", "2"},
+                     {t.totti.Text, t.totvc.Text, t.totvt.Text, t.totvh.Text, t.totc.Text, t.toti.Text, t.tot_sal_reg.Text, t.totfact.Text})
+        Assert.Equal({"1", "10", "1", "7"}, {t.n_fact_c.Text, t.imp_fact_cont.Text, t.n_fact_TC.Text, t.imp_fact_TC.Text})
     End Sub
 End Class
