@@ -85,6 +85,7 @@ Partial Class Form1
         End With
         t.Button34.Enabled = My.Settings.usa_puntos = "1" : t.Button61.Enabled = t.Button34.Enabled
         t.Button37.Enabled = conn.Text = "2"
+        t.Button20.Enabled = My.Settings.usar_boton_impri_ticket = "1"
         t.no_imprimir_Este_ticket.Text = "0"
         t.tipooperacion.Text = "Venta"
         t.Show()

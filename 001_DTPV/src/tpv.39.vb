@@ -43,7 +43,6 @@ Partial Public Class tpv
         metalico.impe.Text = cantidad.Text
         metalico.impp.Text = CStr(Math.Round(CDbl(total.Text) - CDbl(cantidad.Text), 2))
         metalico.impfp1.Text = total.Text
-        cantidad.Text = "1"
         pasar_lineas_temporales_Afinales(True)
         cerrar_ticket_me()
     End Sub

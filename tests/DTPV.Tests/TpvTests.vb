@@ -45,6 +45,7 @@ Public Class TpvTests
 
     ''' <summary>A fresh database with a family on page 1 holding two articles, and the till opened from the menu.</summary>
     Private Shared Function Caja(prefijo As String) As String
+        MySqlConnection.ClearAllPools()
         Dim bd = NuevaBD(prefijo)
         With D_TPV.My.Settings
             .no_mos_anot_ini = "1" : .no_ident_cama_tpv = "1" : .impr_ticket_auto = "0" : .cajon_conectado = "0"
@@ -52,9 +53,12 @@ Public Class TpvTests
         End With
         Consulta(bd, "INSERT INTO familias (id, descripcion, pagina, posicion, grupo, iva) VALUES (3, 'Bebidas', '1', '1', '1', '1')")
         Consulta(bd, "UPDATE articulos SET familia = 3, pagina = 1, posicion = id, pc1 = IF(id = 1, 1.10, 2.00)")
+        ' The company name heads every printed page: it tells this test's PDFs from other runs'.
+        Consulta(bd, "UPDATE empresa SET empresa = '" & bd & "'")
         Forms.Form1.ID_Usuario = "1" : Forms.Form1.N_usuario = "Encargado"
         Forms.Form1.abrir_tpv()
         Forms.tpv.TabControl1.SelectedTab = Forms.tpv.TabPage1
+        Forms.opciones.n_copias.Text = "1"
         Return bd
     End Function
 
@@ -168,23 +172,25 @@ Public Class TpvTests
         Assert.Equal(0, Lineas())
     End Sub
 
-    ''' <summary>Runs accion and returns the text of the PDF it prints on the CUPS PDF printer ("" if none within 20 s).</summary>
-    Private Shared Function Impreso(accion As Action) As String
+    ''' <summary>Runs accion and returns the text of the PDF holding marca that it prints on the CUPS PDF printer ("" if none in time).</summary>
+    Private Shared Function Impreso(accion As Action, marca As String, Optional segundos As Integer = 20) As String
         Dim dir = IO.Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
         IO.Directory.CreateDirectory(dir)
-        Dim antes = IO.Directory.GetFiles(dir, "*.pdf").ToList()
+        Dim vistos = IO.Directory.GetFiles(dir, "*.pdf").ToList()
         accion()
-        For i As Integer = 1 To 200
-            Dim nuevos = IO.Directory.GetFiles(dir, "*.pdf").Except(antes).ToList()
-            If nuevos.Count > 0 Then
-                Threading.Thread.Sleep(500)
-                Dim p = Process.Start(New ProcessStartInfo("pdftotext", "-layout """ & nuevos(0) & """ -") With {.RedirectStandardOutput = True, .UseShellExecute = False})
+        Dim fin = Now.AddSeconds(segundos)
+        While Now < fin
+            For Each pdf In IO.Directory.GetFiles(dir, "*.pdf").Except(vistos).ToList()
+                Threading.Thread.Sleep(300)
+                vistos.Add(pdf)
+                Dim p = Process.Start(New ProcessStartInfo("pdftotext", "-layout """ & pdf & """ -") With {.RedirectStandardOutput = True, .UseShellExecute = False})
                 Dim texto = p.StandardOutput.ReadToEnd()
                 p.WaitForExit()
-                Return texto
-            End If
+                ' The PDF printer is shared with other runs on this machine: only ours carries marca.
+                If texto.Contains(marca) Then Return texto
+            Next
             Threading.Thread.Sleep(100)
-        Next
+        End While
         Return ""
     End Function
 
@@ -269,28 +275,32 @@ Public Class TpvTests
         p.s_partes.Text = "10"
         Assert.True(p.Button7.Enabled)
         p.n_partes.Text = "1"
-        Assert.Contains("4", Impreso(Sub() p.Button7.PerformClick()))
+        Assert.Contains("4", Impreso(Sub() p.Button7.PerformClick(), bd))
         p.Close()
     End Sub
 
     <Fact>
     Public Sub Imprimir_el_ticket_no_imprimirlo_y_reimprimir_uno_de_los_ultimos()
+        D_TPV.My.Settings.usar_boton_impri_ticket = "1"
         Dim bd = Caja("tpvimp")
         D_TPV.My.Settings.impr_ticket_auto = "1"
         Dim t = Forms.tpv
         t.imprimir_Ticket_Aut.Text = "1"
         t.fam1.PerformClick()
         t.art1.PerformClick()
-        Dim texto = Impreso(Sub() CobrarEnMetalico("2"))
+        Dim texto = Impreso(Sub() CobrarEnMetalico("2"), bd)
         Assert.Contains("Cafe solo", texto)
+        Assert.Matches("IMPORTE ENTREGADO:\s+2,00", texto)
         t.Button29.PerformClick()
         t.art2.PerformClick()
-        Assert.Equal("", Impreso(Sub() CobrarEnMetalico("2")))
+        Assert.Equal("", Impreso(Sub() CobrarEnMetalico("2"), bd, 6))
         t.Button16.PerformClick()
         Dim u = Forms.ultitick
         Assert.Equal(2, Consulta(bd, "SELECT * FROM tickets").Rows.Count)
         ClicCelda(u, "DataGrid4_CellClick", u.DataGrid4, 1)
-        Assert.Contains("Cafe solo", Impreso(Sub() u.Button1.PerformClick()))
+        Assert.Contains("Cafe solo", Impreso(Sub() u.Button1.PerformClick(), bd))
+        ' "Imprimir en Otra": the last ticket again, on the printer picked in the print dialog.
+        Assert.Contains("Cafe solo", Impreso(Sub() Modal(Sub() t.Button20.PerformClick(), Sub(d) d.BeginInvoke(Sub() d.AcceptButton.PerformClick())), bd))
     End Sub
 
     <Fact>
@@ -298,7 +308,7 @@ Public Class TpvTests
         Dim bd = Caja("tpvcaj")
         D_TPV.My.Settings.guardar_Aperturas_cajon = "1"
         Dim t = Forms.tpv
-        Assert.Contains("Apertura de Cajon", Impreso(Sub() t.Button13.PerformClick()))
+        Assert.Contains("Apertura de Cajon", Impreso(Sub() t.Button13.PerformClick(), "Apertura de Cajon"))
         Assert.Equal(1L, CLng(Valor(bd, "SELECT COUNT(*) FROM apertura_de_cajon")))
         Forms.Form1.abrir_aperturas_cajon()
         Dim a = Forms.aperturas_cajon
@@ -351,7 +361,7 @@ Public Class TpvTests
                   If f Is r Then r.TextBox1.Text = If(r.TextBox1.Text = "20", "", "20") : Pulsar(If(r.TextBox1.Text = "", r.Button2, r.Button1))
               End Sub)(0))
         Modal(Sub() t.Button22.PerformClick(), Teclear("1001"))
-        Dim texto = Impreso(Sub() Modal(Sub() t.Button9.PerformClick(), responder))
+        Dim texto = Impreso(Sub() Modal(Sub() t.Button9.PerformClick(), responder), bd)
         Assert.Equal(40.0, CDbl(Valor(bd, "SELECT saldo FROM clientes WHERE id = 1")))
         Assert.Equal(20.0, CDbl(Valor(bd, "SELECT importe FROM recargas")))
         Assert.Contains("Ana", texto)
@@ -414,7 +424,7 @@ Public Class TpvTests
         Dim texto = Impreso(Sub() Modal(Sub() t.Button3.PerformClick(),
               Sub(f)
                   If f Is Forms.intro_imp_caja Then Forms.intro_imp_caja.TextBox1.Text = "12" : Pulsar(Forms.intro_imp_caja.Button1)
-              End Sub))
+              End Sub), bd)
         Assert.Contains("Arqueo de Sesion Nº" & s, texto)
         Assert.Contains("Total Ventas Contado = 2,00", texto)
         Assert.Contains("Total Metalico en Caja: 12,00", texto)
@@ -437,5 +447,36 @@ Public Class TpvTests
         Assert.Equal({"5", "16,5", "6", "3", "7", "2,5", "1,5", "2"},
                      {t.totti.Text, t.totvc.Text, t.totvt.Text, t.totvh.Text, t.totc.Text, t.toti.Text, t.tot_sal_reg.Text, t.totfact.Text})
         Assert.Equal({"1", "10", "1", "7"}, {t.n_fact_c.Text, t.imp_fact_cont.Text, t.n_fact_TC.Text, t.imp_fact_TC.Text})
+    End Sub
+
+    ''' <summary>
+    ''' From the main menu: the till opens its session asking for the opening note; the test screen
+    ''' opens; a closed session's cash count is printed again from "Reimprimir arqueo".
+    ''' </summary>
+    <Fact>
+    Public Sub Menu_abre_la_caja_con_su_nota_de_apertura_la_prueba_y_la_reimpresion_del_arqueo()
+        MySqlConnection.ClearAllPools()
+        Dim bd = NuevaBD("tpvmenu")
+        Consulta(bd, "UPDATE empresa SET empresa = '" & bd & "'")
+        D_TPV.My.Settings.no_mos_anot_ini = "0" : D_TPV.My.Settings.no_ident_cama_tpv = "1"
+        Dim f = Forms.Form1
+        f.Nlocal.Text = "" : f.ntpv.Text = ""
+        Dim menu = Function(texto As String) f.TPVMenu.DropDownItems.Cast(Of ToolStripItem).First(Function(i) i.Text = texto)
+        Modal(Sub() menu("Pantalla de venta").PerformClick(),
+              Sub(d)
+                  If d Is Forms.anot_ini Then Forms.anot_ini.TextBox1.Text = "100" : Pulsar(Forms.anot_ini.Button1)
+              End Sub)
+        Assert.True(Forms.tpv.Visible)
+        Assert.Equal("1", Forms.tpv.Ntpv.Text)
+        Assert.Equal("100", CStr(Valor(bd, "SELECT saldo_caja FROM anotaciones_de_caja WHERE tipo_movimiento = 'Saldo inicial' OR descripcion = 'Saldo inicial'")))
+        menu("Prueba de TPV").PerformClick()
+        Assert.True(Forms.prueba_tpv.Visible)
+        Forms.prueba_tpv.Hide()
+        f.cerrar_sesion(Forms.tpv.Nsesion.Text)
+        menu("Reimprimir arqueo").PerformClick()
+        Dim s = Forms.seleccion_impresion_Arqueos
+        ClicCelda(s, "DataGrid1_CellClick", s.DataGrid1, 0)
+        Assert.Contains("Total Tickets", Impreso(Sub() s.Button1.PerformClick(), bd))
+        s.Hide()
     End Sub
 End Class
