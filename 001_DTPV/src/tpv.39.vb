@@ -216,6 +216,14 @@ Partial Public Class tpv
         tcli.Text = c("tipo_cliente").ToString
     End Sub
 
+    ''' <summary>
+    ''' El recuadro "Ultimo Ticket" repite los datos del ticket anterior (total, cambio, cliente,
+    ''' saldo y descuento) que el cierre deja en atotal, vueltas, ancli, ascli y andto.
+    ''' </summary>
+    Private Sub ultimo_ticket_TextChanged(sender As Object, e As EventArgs) Handles atotal.TextChanged, vueltas.TextChanged, ancli.TextChanged, ascli.TextChanged, andto.TextChanged
+        atotal2.Text = atotal.Text : vueltas2.Text = vueltas.Text : ancli2.Text = ancli.Text : ascli2.Text = ascli.Text : andto2.Text = andto.Text
+    End Sub
+
     Private Sub Button32_Click(sender As Object, e As EventArgs) Handles Button32.Click
         Imprimir_list_clientes()
     End Sub

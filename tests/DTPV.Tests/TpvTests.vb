@@ -90,6 +90,7 @@ Public Class TpvTests
         Assert.Equal("Venta", r(0)("tipo"))
         Assert.Equal(2L, CLng(Valor(bd, "SELECT COUNT(*) FROM l_tickets")))
         Assert.Equal("2,9", t.vueltas.Text)
+        Assert.Equal("7,10", t.atotal2.Text)
         Assert.Equal(0, Lineas())
     End Sub
 
