@@ -110,8 +110,8 @@ Partial Class Form1
             con += CDbl(r("total_linea")) * (1 + tasa / 100)
         Next
         grid.DataSource = t
-        total_sin.Text = poner_ceros_importes(Math.Round(sin, 2).ToString(Globalization.CultureInfo.InvariantCulture))
-        total_con.Text = poner_ceros_importes(Math.Round(con, 2).ToString(Globalization.CultureInfo.InvariantCulture))
+        total_sin.Text = poner_ceros_importes(Math.Round(sin, 2).ToString())
+        total_con.Text = poner_ceros_importes(Math.Round(con, 2).ToString())
     End Sub
 
     ' ---- lists of the delivery-note screens ----

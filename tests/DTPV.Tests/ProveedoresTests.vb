@@ -3,7 +3,9 @@ Imports D_TPV
 ''' <summary>
 ''' Part 5: supplier orders and delivery notes, driven through the screens from the main menu.
 ''' A timer answers the modal windows: each message box (its text is kept, Yes/OK pressed) and
-''' each dialog the test gives an action for.
+''' each dialog the test gives an action for; a dialog still open after its action, or open with
+''' no action for 20 seconds, is hidden, so a test never hangs. The program runs with Spanish
+''' regional settings: amounts are stored and shown as "0,50".
 ''' </summary>
 Public Class ProveedoresTests
 
@@ -12,12 +14,17 @@ Public Class ProveedoresTests
         Public Mensajes As New List(Of String)
         Public Acciones As New List(Of Tuple(Of Func(Of Form, Boolean), Action(Of Form)))
         Private hechos As New HashSet(Of Form)
+        Private en_curso As New HashSet(Of Form)
+        Private desde As New Dictionary(Of Form, DateTime)
 
         Public Sub Cuando(condicion As Func(Of Form, Boolean), accion As Action(Of Form))
             Acciones.Add(Tuple.Create(condicion, accion))
         End Sub
 
         Private Sub T_Tick(sender As Object, e As EventArgs) Handles T.Tick
+            For Each k In desde.Keys.Where(Function(x) Not x.Visible).ToList()
+                desde.Remove(k)
+            Next
             For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
                 If Not f.Visible OrElse hechos.Contains(f) Then Continue For
                 If f.GetType().Name.Contains("MessageBox") Then
@@ -36,22 +43,33 @@ Public Class ProveedoresTests
                     Acciones.Remove(a)
                     Dim g = f
                     Dim act = a.Item2
+                    en_curso.Add(g)
                     f.BeginInvoke(Sub()
                                       Try
                                           act(g)
                                       Catch ex As Exception
                                           Mensajes.Add("ERROR " & ex.ToString())
-                                          g.Hide()
-                                          IO.File.AppendAllText("/tmp/p5dbg.txt", "ERROR " & ex.ToString() & vbLf)
+                                      Finally
+                                          en_curso.Remove(g)
+                                          If g.Visible AndAlso g.Modal Then g.Hide()
                                       End Try
                                   End Sub)
                     Exit For
+                End If
+                If f.Modal AndAlso Not en_curso.Contains(f) Then
+                    If Not desde.ContainsKey(f) Then desde(f) = Now
+                    If Now - desde(f) > TimeSpan.FromSeconds(20) Then
+                        Mensajes.Add("SIN RESPUESTA " & f.Name)
+                        desde.Remove(f)
+                        f.Hide()
+                    End If
                 End If
             Next
         End Sub
 
         Public Sub Limpiar()
             hechos.RemoveWhere(Function(f) Not f.Visible)
+            desde.Clear()
         End Sub
     End Class
 
@@ -108,7 +126,7 @@ Public Class ProveedoresTests
             c("articulo").Text = articulo
         Else
             c("articulo").Text = "" : CType(c("CheckBox1"), CheckBox).Checked = True : c("articulo_pers").Text = libre
-            c("precio_unidad").Text = "2.00" : CType(c("iva"), ComboBox).SelectedIndex = 2
+            c("precio_unidad").Text = "2,00" : CType(c("iva"), ComboBox).SelectedIndex = 2
         End If
         c("cantidad").Text = cantidad : c("descuento_linea").Text = descuento
         CType(c("Button9"), Button).PerformClick()
@@ -119,53 +137,58 @@ Public Class ProveedoresTests
         Dim bd = Datos("prove_ped")
         Dim r As New Robot
         r.T.Start()
-        Dim alta = Forms.alta_pedido_a_proveedores
-        Dim hecho = False
-        ' Guardar with no line yet, then the lines: two from the catalogue, one free text.
-        r.Cuando(Function(f) f Is alta, Sub(f)
-                                             alta.Button9.PerformClick()
-                                             alta.cod_prove.Text = "000092"
-                                             alta.COD_DIV.Text = "0091" : alta.COD_F_PAGO.Text = "0091" : alta.cod_loc.Text = "0091"
-                                             For Each l In {({"Agua", "10", "0", ""}), ({"Vino", "3", "10", ""}), ({"", "1", "0", "Portes"})}
-                                                 Dim d = l
-                                                 r.Cuando(Function(g) g Is Forms.Linea_de_Pedido_a_Proveedores, Sub(g) Linea(g, d(0), d(1), d(2), d(3)))
-                                                 alta.Button7.PerformClick() : Reactivar(alta)
-                                             Next
-                                             ' Modify the wine line: 6 bottles at 10% off.
-                                             Clic_fila(alta, alta.DataGrid4, 1)
-                                             Dim m = Forms.modificar_linea_de_pedido_a_proveedores
-                                             r.Cuando(Function(g) g Is m AndAlso Not m.Timer1.Enabled, Sub(g)
-                                                                                                            m.cantidad.Text = "6"
-                                                                                                            m.Button9.PerformClick()
-                                                                                                        End Sub)
-                                             alta.Button6.PerformClick() : Reactivar(alta)
-                                             ' Delete the free-text line.
-                                             Clic_fila(alta, alta.DataGrid4, 2)
-                                             alta.Button5.PerformClick() : Reactivar(alta)
-                                             alta.Button9.PerformClick()
-                                             hecho = True
-                                         End Sub)
-        Menu("Pedidos a proveedores")
-        Dim lista = Application.OpenForms.Cast(Of Form).First(Function(f) f.Text = "Pedidos a Proveedores")
-        CType(lista.Controls.Find("Button1", False)(0), Button).PerformClick()
-        Esperar(Function() hecho)
-        r.T.Stop()
+        Try
+            Dim alta = Forms.alta_pedido_a_proveedores
+            Dim hecho = False
+            ' Guardar with no line yet, then the lines: two from the catalogue, one free text.
+            r.Cuando(Function(f) f Is alta, Sub(f)
+                                                 alta.Button9.PerformClick()
+                                                 alta.cod_prove.Text = "000092"
+                                                 alta.COD_DIV.Text = "0091" : alta.COD_F_PAGO.Text = "0091" : alta.cod_loc.Text = "0091"
+                                                 For Each l In {({"Agua", "10", "0", ""}), ({"Vino", "3", "10", ""}), ({"", "1", "0", "Portes"})}
+                                                     Dim d = l
+                                                     r.Cuando(Function(g) g Is Forms.Linea_de_Pedido_a_Proveedores, Sub(g) Linea(g, d(0), d(1), d(2), d(3)))
+                                                     alta.Button7.PerformClick() : Reactivar(alta)
+                                                 Next
+                                                 ' Modify the wine line: 6 bottles at 10% off.
+                                                 Clic_fila(alta, alta.DataGrid4, 1)
+                                                 Dim m = Forms.modificar_linea_de_pedido_a_proveedores
+                                                 r.Cuando(Function(g) g Is m AndAlso Not m.Timer1.Enabled, Sub(g)
+                                                                                                                m.cantidad.Text = "6"
+                                                                                                                m.Button9.PerformClick()
+                                                                                                            End Sub)
+                                                 alta.Button6.PerformClick() : Reactivar(alta)
+                                                 ' Delete the free-text line.
+                                                 Clic_fila(alta, alta.DataGrid4, 2)
+                                                 alta.Button5.PerformClick() : Reactivar(alta)
+                                                 alta.Button9.PerformClick()
+                                                 hecho = True
+                                             End Sub)
+            Menu("Pedidos a proveedores")
+            Dim lista = Application.OpenForms.Cast(Of Form).First(Function(f) f.Text = "Pedidos a Proveedores")
+            CType(lista.Controls.Find("Button1", False)(0), Button).PerformClick()
+            Esperar(Function() hecho)
+            Assert.DoesNotContain(r.Mensajes, Function(x) x.StartsWith("ERROR") OrElse x.StartsWith("SIN RESPUESTA"))
+            r.T.Stop()
 
-        Assert.Contains(r.Mensajes, Function(m) m.Contains("Introduzca algun articulo al pedido"))
-        Dim lineas = Consulta(bd, "SELECT descripcion_articulo, tipo_iva, cantidad, precio_compra_unidad, descuento_linea, total_linea FROM lineas_pedidos_a_proveedores WHERE codigo_pedido = 1 ORDER BY ID")
-        Assert.Equal(2, lineas.Rows.Count)
-        Assert.Equal({"Agua", "0", "10.00", "0.50", "0.00", "5.00"}, lineas.Rows(0).ItemArray.Select(Function(x) Convert.ToString(x, Globalization.CultureInfo.InvariantCulture)).ToArray())
-        Assert.Equal({"Vino", "1", "6.00", "4.00", "10.00", "21.60"}, lineas.Rows(1).ItemArray.Select(Function(x) Convert.ToString(x, Globalization.CultureInfo.InvariantCulture)).ToArray())
-        Dim p = Consulta(bd, "SELECT codigo_proveedor, proveedor, codigo_divisa, Importe, Recibido FROM pedidos_a_proveedores").Rows
-        Assert.Equal(1, p.Count)
-        Assert.Equal({"92", "Bebidas Sur", "91", "26.60", "No"}, p(0).ItemArray.Select(Function(x) Convert.ToString(x, Globalization.CultureInfo.InvariantCulture)).ToArray())
-        ' Totals: 5.00 at 21% (list position 0) and 21.60 at 10% (position 1).
-        Assert.Equal("26.60", alta.total_sin.Text)
-        Assert.Equal("29.81", alta.total_con.Text)
-        Dim grid = CType(lista.Controls.Find("DataGrid4", False)(0), DataGridView)
-        Assert.Equal(1, grid.Rows.Count)
-        lista.Close()
-        Cerrar(alta, Forms.Linea_de_Pedido_a_Proveedores, Forms.modificar_linea_de_pedido_a_proveedores)
+            Assert.Contains(r.Mensajes, Function(m) m.Contains("Introduzca algun articulo al pedido"))
+            Dim lineas = Consulta(bd, "SELECT descripcion_articulo, tipo_iva, cantidad, precio_compra_unidad, descuento_linea, total_linea FROM lineas_pedidos_a_proveedores WHERE codigo_pedido = 1 ORDER BY ID")
+            Assert.Equal(2, lineas.Rows.Count)
+            Assert.Equal({"Agua", "0", "10,00", "0,50", "0,00", "5,00"}, lineas.Rows(0).ItemArray.Select(Function(x) Convert.ToString(x, Globalization.CultureInfo.InvariantCulture)).ToArray())
+            Assert.Equal({"Vino", "1", "6,00", "4,00", "10,00", "21,60"}, lineas.Rows(1).ItemArray.Select(Function(x) Convert.ToString(x, Globalization.CultureInfo.InvariantCulture)).ToArray())
+            Dim p = Consulta(bd, "SELECT codigo_proveedor, proveedor, codigo_divisa, Importe, Recibido FROM pedidos_a_proveedores").Rows
+            Assert.Equal(1, p.Count)
+            Assert.Equal({"92", "Bebidas Sur", "91", "26,60", "No"}, p(0).ItemArray.Select(Function(x) Convert.ToString(x, Globalization.CultureInfo.InvariantCulture)).ToArray())
+            ' Totals: 5,00 at 21% (list position 0) and 21,60 at 10% (position 1).
+            Assert.Equal("26,60", alta.total_sin.Text)
+            Assert.Equal("29,81", alta.total_con.Text)
+            Dim grid = CType(lista.Controls.Find("DataGrid4", False)(0), DataGridView)
+            Assert.Equal(1, grid.Rows.Count)
+            lista.Close()
+            Cerrar(alta, Forms.Linea_de_Pedido_a_Proveedores, Forms.modificar_linea_de_pedido_a_proveedores)
+        Finally
+            r.T.Stop()
+        End Try
     End Sub
 
     <Fact>
@@ -173,73 +196,79 @@ Public Class ProveedoresTests
         Dim bd = Datos("prove_alb")
         Dim r As New Robot
         r.T.Start()
-        Dim alta = Forms.alta_albaran_a_proveedores
-        Dim hecho = False
-        Dim visto As New List(Of String)
-        r.Cuando(Function(f) f Is alta, Sub(f)
-                                             alta.cod_prove.Text = "000091"
-                                             visto.Add(alta.prove.Text)
-                                             alta.COD_DIV.Text = "0091" : alta.cod_loc.Text = "0091"
-                                             ' A zero quantity is refused; then two lines.
-                                             r.Cuando(Function(g) g Is Forms.linea_de_Albaran_a_proveedores, Sub(g)
-                                                                                                    Linea(g, "Agua", "0", "0")
-                                                                                                    Forms.linea_de_Albaran_a_proveedores.Button8.PerformClick()
-                                                                                                End Sub)
-                                             alta.Button7.PerformClick() : Reactivar(alta)
-                                             For Each l In {({"Agua", "24", "0"}), ({"Vino", "2", "50"})}
-                                                 Dim d = l
-                                                 r.Cuando(Function(g) g Is Forms.linea_de_Albaran_a_proveedores, Sub(g) Linea(g, d(0), d(1), d(2)))
+        Try
+            Dim alta = Forms.alta_albaran_a_proveedores
+            Dim hecho = False
+            Dim visto As New List(Of String)
+            r.Cuando(Function(f) f Is alta, Sub(f)
+                                                 alta.cod_prove.Text = "000091"
+                                                 visto.Add(alta.prove.Text)
+                                                 alta.COD_DIV.Text = "0091" : alta.cod_loc.Text = "0091"
+                                                 ' A zero quantity is refused; then two lines.
+                                                 r.Cuando(Function(g) g Is Forms.linea_de_Albaran_a_proveedores, Sub(g)
+                                                                                                        Linea(g, "Agua", "0", "0")
+                                                                                                        Forms.linea_de_Albaran_a_proveedores.Button8.PerformClick()
+                                                                                                    End Sub)
                                                  alta.Button7.PerformClick() : Reactivar(alta)
-                                             Next
-                                             alta.Button9.PerformClick()           ' no payment method yet: refused
-                                             alta.COD_F_PAGO.Text = "0091"
-                                             alta.referencia_del_pedido.Text = "P-7"
-                                             alta.Button9.PerformClick()
-                                             hecho = True
-                                         End Sub)
-        Menu("Albaranes de proveedores")
-        Dim lista = Forms.Albaranes_a_proveedores
-        lista.Button1.PerformClick() : Reactivar(lista)
-        Esperar(Function() hecho)
-        Assert.Contains(r.Mensajes, Function(x) x.Contains("Por favor introduzca una cantidad."))
-        Assert.Contains(r.Mensajes, Function(x) x.Contains("Por favor seleccione Forma de Pago."))
-        Dim a = Consulta(bd, "SELECT id, codigo_proveedor, proveedor, codigo_forma_de_pago, referencia_pedido, Importe FROM albaranes_a_proveedores").Rows
-        Assert.Equal({"1", "91", "Suministros Norte", "91", "P-7", "16.00"}, a(0).ItemArray.Select(Function(x) Convert.ToString(x, Globalization.CultureInfo.InvariantCulture)).ToArray())
-        Assert.Equal(1, lista.DataGrid4.Rows.Count)
+                                                 For Each l In {({"Agua", "24", "0"}), ({"Vino", "2", "50"})}
+                                                     Dim d = l
+                                                     r.Cuando(Function(g) g Is Forms.linea_de_Albaran_a_proveedores, Sub(g) Linea(g, d(0), d(1), d(2)))
+                                                     alta.Button7.PerformClick() : Reactivar(alta)
+                                                 Next
+                                                 alta.Button9.PerformClick()           ' no payment method yet: refused
+                                                 alta.COD_F_PAGO.Text = "0091"
+                                                 alta.referencia_del_pedido.Text = "P-7"
+                                                 alta.Button9.PerformClick()
+                                                 hecho = True
+                                             End Sub)
+            Menu("Albaranes de proveedores")
+            Dim lista = Forms.Albaranes_a_proveedores
+            lista.Button1.PerformClick() : Reactivar(lista)
+            Esperar(Function() hecho)
+            Assert.DoesNotContain(r.Mensajes, Function(x) x.StartsWith("ERROR") OrElse x.StartsWith("SIN RESPUESTA"))
+            Assert.Contains(r.Mensajes, Function(x) x.Contains("Por favor introduzca una cantidad."))
+            Assert.Contains(r.Mensajes, Function(x) x.Contains("Por favor seleccione Forma de Pago."))
+            Dim a = Consulta(bd, "SELECT id, codigo_proveedor, proveedor, codigo_forma_de_pago, referencia_pedido, Importe FROM albaranes_a_proveedores").Rows
+            Assert.Equal({"1", "91", "Suministros Norte", "91", "P-7", "16,00"}, a(0).ItemArray.Select(Function(x) Convert.ToString(x, Globalization.CultureInfo.InvariantCulture)).ToArray())
+            Assert.Equal(1, lista.DataGrid4.Rows.Count)
 
-        ' Modify: another supplier and the wine line to 4 bottles (4 x 2.00 = 8.00).
-        Dim m = Forms.Modificar_Albaran_a_Proveedores
-        hecho = False
-        r.Limpiar()
-        r.Cuando(Function(f) f Is m AndAlso Not m.Timer1.Enabled, Sub(f)
-                                                                       visto.Add(m.referencia_del_pedido.Text)
-                                                                       visto.Add(m.cod_prove.Text)
-                                                                       m.prove.Text = "Bebidas Sur"
-                                                                       Clic_fila(m, m.DataGrid4, 1)
-                                                                       Dim ml = Forms.Modificar_linea_de_albaran_a_proveedores
-                                                                       r.Cuando(Function(g) g Is ml AndAlso Not ml.Timer1.Enabled, Sub(g)
-                                                                                                                                       ml.cantidad.Text = "4"
-                                                                                                                                       ml.Button9.PerformClick()
-                                                                                                                                   End Sub)
-                                                                       m.Button6.PerformClick() : Reactivar(m)
-                                                                       m.Button9.PerformClick()
-                                                                       hecho = True
-                                                                   End Sub)
-        Clic_fila(lista, lista.DataGrid4, 0)
-        lista.Button2.PerformClick() : Reactivar(lista)
-        Esperar(Function() hecho)
-        Assert.Equal({"Suministros Norte", "P-7", "000091"}, visto.ToArray())
-        Assert.Equal("8.00", Convert.ToString(Valor(bd, "SELECT total_linea FROM lineas_albaranes_a_proveedores WHERE descripcion_articulo = 'Vino'"), Globalization.CultureInfo.InvariantCulture))
-        Assert.Equal({"92", "Bebidas Sur", "20.00"}, Consulta(bd, "SELECT codigo_proveedor, proveedor, Importe FROM albaranes_a_proveedores").Rows(0).ItemArray.Select(Function(x) Convert.ToString(x, Globalization.CultureInfo.InvariantCulture)).ToArray())
+            ' Modify: another supplier and the wine line to 4 bottles (4 x 2,00 = 8,00).
+            Dim m = Forms.Modificar_Albaran_a_Proveedores
+            hecho = False
+            r.Limpiar()
+            r.Cuando(Function(f) f Is m AndAlso Not m.Timer1.Enabled, Sub(f)
+                                                                           visto.Add(m.referencia_del_pedido.Text)
+                                                                           visto.Add(m.cod_prove.Text)
+                                                                           m.prove.Text = "Bebidas Sur"
+                                                                           Clic_fila(m, m.DataGrid4, 1)
+                                                                           Dim ml = Forms.Modificar_linea_de_albaran_a_proveedores
+                                                                           r.Cuando(Function(g) g Is ml AndAlso Not ml.Timer1.Enabled, Sub(g)
+                                                                                                                                           ml.cantidad.Text = "4"
+                                                                                                                                           ml.Button9.PerformClick()
+                                                                                                                                       End Sub)
+                                                                           m.Button6.PerformClick() : Reactivar(m)
+                                                                           m.Button9.PerformClick()
+                                                                           hecho = True
+                                                                       End Sub)
+            Clic_fila(lista, lista.DataGrid4, 0)
+            lista.Button2.PerformClick() : Reactivar(lista)
+            Esperar(Function() hecho)
+            Assert.DoesNotContain(r.Mensajes, Function(x) x.StartsWith("ERROR") OrElse x.StartsWith("SIN RESPUESTA"))
+            Assert.Equal({"Suministros Norte", "P-7", "000091"}, visto.ToArray())
+            Assert.Equal("8,00", Convert.ToString(Valor(bd, "SELECT total_linea FROM lineas_albaranes_a_proveedores WHERE descripcion_articulo = 'Vino'"), Globalization.CultureInfo.InvariantCulture))
+            Assert.Equal({"92", "Bebidas Sur", "20,00"}, Consulta(bd, "SELECT codigo_proveedor, proveedor, Importe FROM albaranes_a_proveedores").Rows(0).ItemArray.Select(Function(x) Convert.ToString(x, Globalization.CultureInfo.InvariantCulture)).ToArray())
 
-        ' Delete the note with its lines.
-        r.Limpiar()
-        Clic_fila(lista, lista.DataGrid4, 0)
-        lista.Button3.PerformClick() : Reactivar(lista)
-        r.T.Stop()
-        Assert.Equal(0L, Valor(bd, "SELECT COUNT(*) FROM albaranes_a_proveedores"))
-        Assert.Equal(0L, Valor(bd, "SELECT COUNT(*) FROM lineas_albaranes_a_proveedores"))
-        lista.Hide()
-        Cerrar(alta, m, Forms.linea_de_Albaran_a_proveedores, Forms.Modificar_linea_de_albaran_a_proveedores, lista)
+            ' Delete the note with its lines.
+            r.Limpiar()
+            Clic_fila(lista, lista.DataGrid4, 0)
+            lista.Button3.PerformClick() : Reactivar(lista)
+            r.T.Stop()
+            Assert.Equal(0L, Valor(bd, "SELECT COUNT(*) FROM albaranes_a_proveedores"))
+            Assert.Equal(0L, Valor(bd, "SELECT COUNT(*) FROM lineas_albaranes_a_proveedores"))
+            lista.Hide()
+            Cerrar(alta, m, Forms.linea_de_Albaran_a_proveedores, Forms.Modificar_linea_de_albaran_a_proveedores, lista)
+        Finally
+            r.T.Stop()
+        End Try
     End Sub
 End Class

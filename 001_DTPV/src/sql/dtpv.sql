@@ -741,10 +741,11 @@ CREATE TABLE IF NOT EXISTS pedidos_a_proveedores (
   Recibido VARCHAR(2) DEFAULT 'No',
   Albaran VARCHAR(2) DEFAULT 'No',
   Factura VARCHAR(2) DEFAULT 'No',
-  Importe DECIMAL(14,2) DEFAULT 0,
+  Importe VARCHAR(20) DEFAULT '0',
   PRIMARY KEY (id)
 ) DEFAULT CHARSET=utf8;
 
+-- Amounts are kept as the screens write them, in the regional format ("0,50").
 -- tipo_iva is the position in the line screens' VAT list ("21","10","4","21","22","0","5").
 -- codigo_Articulo is "-" for a free-text article.
 CREATE TABLE IF NOT EXISTS lineas_pedidos_a_proveedores (
@@ -755,10 +756,10 @@ CREATE TABLE IF NOT EXISTS lineas_pedidos_a_proveedores (
   referencia_proveedor VARCHAR(100) DEFAULT '',
   descripcion_articulo VARCHAR(255) DEFAULT '',
   tipo_iva INT DEFAULT 0,
-  cantidad DECIMAL(14,2) DEFAULT 0,
-  precio_compra_unidad DECIMAL(14,2) DEFAULT 0,
-  descuento_linea DECIMAL(14,2) DEFAULT 0,
-  total_linea DECIMAL(14,2) DEFAULT 0,
+  cantidad VARCHAR(20) DEFAULT '0',
+  precio_compra_unidad VARCHAR(20) DEFAULT '0',
+  descuento_linea VARCHAR(20) DEFAULT '0',
+  total_linea VARCHAR(20) DEFAULT '0',
   Articulo_recibido VARCHAR(2) DEFAULT 'No',
   comentarios_Articulo TEXT,
   PRIMARY KEY (ID),
@@ -781,7 +782,7 @@ CREATE TABLE IF NOT EXISTS albaranes_a_proveedores (
   Fecha DATE,
   Enviado VARCHAR(2) DEFAULT 'No',
   Factura VARCHAR(2) DEFAULT 'No',
-  Importe DECIMAL(14,2) DEFAULT 0,
+  Importe VARCHAR(20) DEFAULT '0',
   PRIMARY KEY (id)
 ) DEFAULT CHARSET=utf8;
 
@@ -793,10 +794,10 @@ CREATE TABLE IF NOT EXISTS lineas_albaranes_a_proveedores (
   referencia_proveedor VARCHAR(100) DEFAULT '',
   descripcion_articulo VARCHAR(255) DEFAULT '',
   tipo_iva INT DEFAULT 0,
-  cantidad DECIMAL(14,2) DEFAULT 0,
-  precio_compra_unidad DECIMAL(14,2) DEFAULT 0,
-  descuento_linea DECIMAL(14,2) DEFAULT 0,
-  total_linea DECIMAL(14,2) DEFAULT 0,
+  cantidad VARCHAR(20) DEFAULT '0',
+  precio_compra_unidad VARCHAR(20) DEFAULT '0',
+  descuento_linea VARCHAR(20) DEFAULT '0',
+  total_linea VARCHAR(20) DEFAULT '0',
   Articulo_recibido VARCHAR(2) DEFAULT 'No',
   comentarios_Articulo TEXT,
   PRIMARY KEY (ID),
