@@ -193,11 +193,11 @@ Partial Class Form1
 
 #Region "ventas"
     Sub SACAR_vENTAS_MES()
-        estado.Text = "Ventas del mes: " & poner_ceros_importes(CStr(If(valor_sql("SELECT SUM(importe_total) FROM tickets WHERE anulado <> '1' AND fecha BETWEEN @d AND LAST_DAY(@d)", "@d", Format(Now, "yyyy-MM-01")), 0)))
+        estado.Text = "Ventas del mes: " & poner_ceros_importes(CStr(If(valor_sql("SELECT SUM(importe_total) FROM tickets WHERE anulado <> '1' AND fecha LIKE @m", "@m", Format(Now, "yyyy/MM") & "%"), 0)))
     End Sub
 
     Sub SACAR_vENTAS_dia()
-        estado.Text &= " - Ventas del día: " & poner_ceros_importes(CStr(If(valor_sql("SELECT SUM(importe_total) FROM tickets WHERE anulado <> '1' AND fecha = @d", "@d", Format(Now, "yyyy-MM-dd")), 0)))
+        estado.Text &= " - Ventas del día: " & poner_ceros_importes(CStr(If(valor_sql("SELECT SUM(importe_total) FROM tickets WHERE anulado <> '1' AND fecha = @d", "@d", Format(Now, "yyyy/MM/dd")), 0)))
     End Sub
 
     ''' <summary>
