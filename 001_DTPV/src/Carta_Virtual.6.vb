@@ -348,5 +348,12 @@ Partial Public Class Carta_Virtual
         cargar_Datos_art(idart12.Text)
     End Sub
 
+    ''' <summary>
+    ''' The other article positions, as art1, art4 and art12: the id is in the idart label of the same number.
+    ''' </summary>
+    Private Sub art_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles art2.Click, art3.Click, art5.Click, art6.Click, art7.Click, art8.Click, art9.Click, art10.Click, art11.Click, art13.Click, art14.Click, art15.Click, art16.Click, art17.Click, art18.Click, art19.Click, art20.Click, art21.Click, art22.Click, art23.Click, art24.Click, art25.Click, art26.Click, art27.Click, art28.Click, art29.Click, art30.Click, art31.Click, art32.Click, art33.Click, art34.Click, art35.Click, art36.Click, art37.Click, art38.Click, art39.Click
+        cargar_Datos_art(Controls.Find("id" & CType(sender, Button).Name, True)(0).Text)
+    End Sub
+
 
 End Class

@@ -73,6 +73,16 @@ Partial Class Form1
     Private Sub abrir_carta_virtual()
         modo_Carta = True
         MODO_TPV = True
+        ' El logo de los botones de familia (c:\logomini.jpg), en blanco si falta. Bajo Mono es un
+        ' fichero de ese nombre en el directorio de trabajo.
+        If Not IO.File.Exists("c:\logomini.jpg") Then
+            Using b As New Bitmap(100, 100)
+                b.Save("c:\logomini.jpg", Imaging.ImageFormat.Jpeg)
+            End Using
+        End If
+        ' El mismo local y tpv que la caja (abrir_tpv), que recupera sus pedidos aparcados.
+        If Nlocal.Text = "" Then Nlocal.Text = "1"
+        If ntpv.Text = "" Then ntpv.Text = "1"
         With Carta_Virtual
             .Nlocal.Text = Nlocal.Text
             .Ntpv.Text = ntpv.Text

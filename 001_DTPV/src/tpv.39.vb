@@ -358,6 +358,11 @@ Partial Public Class tpv
                     Form1.gestion_de_error(ex.Message)
                 End Try
             End If
+            ' La carta virtual aparca sus lineas en l_tickets_apar (y borra su tabla temporal): vuelven aqui,
+            ' marcadas para cocina como su articulo.
+            cmd = New MySqlCommand("INSERT INTO temp_linea_" & Ntpv.Text & "_" & Nsesion.Text & "_" & ticket & " (Cod_Articulo,Articulo,Cant,Importe,grupo,impr_coci) SELECT l.cod_art,l.desc_Art,l.num_Art,l.TOTAL_IMPORTE,l.grupo,IFNULL(a.imprimir_cocina,'0') FROM l_tickets_apar l LEFT JOIN articulos a ON a.id = l.cod_art WHERE l.n_ticket = @t ORDER BY l.id; DELETE FROM l_tickets_apar WHERE n_ticket = @t", con)
+            cmd.Parameters.AddWithValue("@t", ticket)
+            cmd.ExecuteNonQuery()
             cmd = New MySqlCommand("UPDATE tickets_apar SET anulado = '1' WHERE ticket = @t", con)
             cmd.Parameters.AddWithValue("@t", ticket)
             cmd.ExecuteNonQuery()

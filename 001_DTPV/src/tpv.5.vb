@@ -106,6 +106,13 @@ Partial Public Class tpv
         If imprimir_Ticket_Aut.Text = "1" And no_imprimir_Este_ticket.Text = "0" Then
             imprimir_ticket()
         End If
+        ' Con impresora de cocina e impresion automatica, las lineas marcadas para cocina salen en ella.
+        If tiene_impre_coci.Text = "1" And impri_Auto_tick_coci.Text = "1" Then
+            Dim pd_coci As New System.Drawing.Printing.PrintDocument()
+            pd_coci.PrinterSettings.PrinterName = n_impre_coci.Text
+            AddHandler pd_coci.PrintPage, AddressOf prt_Print_art_coci
+            pd_coci.Print()
+        End If
 
 
         Dim fechaActual As String 'formatear la hora 

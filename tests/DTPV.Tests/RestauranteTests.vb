@@ -46,19 +46,26 @@ Public Class RestauranteTests
         Return textos
     End Function
 
-    Private Shared Sub ConLogo(accion As Action)
-        ' The logo that the sales screens load from the drive root (C:\logomini.jpg, "\logomini.jpg"), as
-        ' installed; here the first is a file of the working directory, the second (MONO_IOMAP) /logomini.jpg.
-        For Each n In {"c:\logomini.jpg", "\logomini.jpg"}
-            If Not IO.File.Exists(n) Then
-                Using b As New Bitmap(8, 8), m As New IO.MemoryStream
-                    b.Save(m, Imaging.ImageFormat.Jpeg)
-                    IO.File.WriteAllBytes(n, m.ToArray())
-                End Using
-            End If
-        Next
+    ''' <summary>Runs accion and returns the text of the PDF holding marca that it prints on the CUPS PDF printer ("" if none in time).</summary>
+    Private Shared Function Impreso(accion As Action, marca As String) As String
+        Dim dir = IO.Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
+        IO.Directory.CreateDirectory(dir)
+        Dim vistos = IO.Directory.GetFiles(dir, "*.pdf").ToList()
         accion()
-    End Sub
+        Dim fin = Now.AddSeconds(20)
+        While Now < fin
+            For Each pdf In IO.Directory.GetFiles(dir, "*.pdf").Except(vistos).ToList()
+                Threading.Thread.Sleep(300)
+                vistos.Add(pdf)
+                Dim p = Process.Start(New ProcessStartInfo("pdftotext", "-layout """ & pdf & """ -") With {.RedirectStandardOutput = True, .UseShellExecute = False})
+                Dim texto = p.StandardOutput.ReadToEnd()
+                p.WaitForExit()
+                If texto.Contains(marca) Then Return texto
+            Next
+            Threading.Thread.Sleep(100)
+        End While
+        Return ""
+    End Function
 
     ''' <summary>The keypad (entrdat) answered with texto.</summary>
     Private Shared Function Teclado(texto As String) As Action(Of Form)
@@ -72,22 +79,20 @@ Public Class RestauranteTests
 
     <Fact>
     Public Sub Configurar_comedores()
-        ConLogo(Sub()
-                      Dim bd = NuevaBD("comedores")
-                      Forms.Form1.RestauranteMenu.DropDownItems(0).PerformClick()
-                      Dim c = Forms.configmesas
-                      Assert.Equal("3", c.coddepartamento.Text)
-                      ' An empty description is refused.
-                      Assert.Equal(1, Modal(Sub() c.Button1.PerformClick()).Count)
-                      c.descdepartamento.Text = "Patio" : c.Button1.PerformClick()
-                      c.descdepartamento.Text = "Barra" : c.Button1.PerformClick()
-                      Assert.Equal(4, c.DataGrid2.RowCount)
-                      ' A room picked in the grid is renamed; an empty name is refused.
-                      c.descdepartamenton.Text = "" : c.coddepartamenton.Text = "1" : c.guardep.Enabled = True
-                      Assert.Equal(1, Modal(Sub() c.guardep.PerformClick()).Count)
-                      c.descdepartamenton.Text = "Salon grande" : c.guardep.PerformClick()
-                      Assert.Equal("Salon grande,Terraza,Patio,Barra", String.Join(",", Consulta(bd, "SELECT descripcion FROM comedores ORDER BY id").Rows.Cast(Of DataRow).Select(Function(r) r(0))))
-                  End Sub)
+        Dim bd = NuevaBD("comedores")
+        Forms.Form1.RestauranteMenu.DropDownItems(0).PerformClick()
+        Dim c = Forms.configmesas
+        Assert.Equal("3", c.coddepartamento.Text)
+        ' An empty description is refused.
+        Assert.Equal(1, Modal(Sub() c.Button1.PerformClick()).Count)
+        c.descdepartamento.Text = "Patio" : c.Button1.PerformClick()
+        c.descdepartamento.Text = "Barra" : c.Button1.PerformClick()
+        Assert.Equal(4, c.DataGrid2.RowCount)
+        ' A room picked in the grid is renamed; an empty name is refused.
+        c.descdepartamenton.Text = "" : c.coddepartamenton.Text = "1" : c.guardep.Enabled = True
+        Assert.Equal(1, Modal(Sub() c.guardep.PerformClick()).Count)
+        c.descdepartamenton.Text = "Salon grande" : c.guardep.PerformClick()
+        Assert.Equal("Salon grande,Terraza,Patio,Barra", String.Join(",", Consulta(bd, "SELECT descripcion FROM comedores ORDER BY id").Rows.Cast(Of DataRow).Select(Function(r) r(0))))
     End Sub
 
     ''' <summary>
@@ -97,55 +102,66 @@ Public Class RestauranteTests
     ''' </summary>
     <Fact>
     Public Sub Pedido_de_mesa_por_la_carta_virtual_hasta_la_caja()
-        ConLogo(Sub()
-                      Dim bd = NuevaBD("carta")
-                      D_TPV.My.Settings.no_mos_anot_ini = "1" : D_TPV.My.Settings.pass_cv = "1234"
-                      Consulta(bd, "INSERT INTO familias (id, descripcion, pagina, posicion, grupo) VALUES (5, 'Platos', '1', '1', '2')")
-                      Consulta(bd, "UPDATE articulos SET familia = 5, pagina = 1, posicion = 1 WHERE id = 1")
-                      Consulta(bd, "UPDATE articulos SET familia = 5, pagina = 1, posicion = 4 WHERE id = 2")
-                      Modal(Sub() Forms.Form1.RestauranteMenu.DropDownItems(1).PerformClick(), Teclado("1"))
-                      Dim c = Forms.Carta_Virtual
-                      Assert.Equal("Platos", c.fam1.Text)
-                      c.fam1.PerformClick()
-                      Assert.Equal("Cafe solo", c.art1.Text) : Assert.Equal("Agua 50cl", c.art4.Text)
-                      c.art1.PerformClick() : c.art4.PerformClick() : c.art1.PerformClick()
-                      Assert.Equal("3,20", c.total.Text)
-                      ' Tables stay locked until the right password.
-                      Assert.Equal(1, Modal(Sub() c.Button3.PerformClick(), Teclado("99")).Count)
-                      Assert.False(c.Button14.Enabled)
-                      Modal(Sub() c.Button3.PerformClick(), Teclado("1234"))
-                      Dim mesas As String = "", comensales As String = ""
-                      Modal(Sub() c.Button14.PerformClick(), Sub(f)
-                                                                  Dim m = CType(f, tpv_mesas_2)
-                                                                  m.fam1.PerformClick()
-                                                                  mesas = m.art1.Text & "," & m.art2.Text & "," & m.art3.Text
-                                                                  m.art2.PerformClick()
-                                                                  comensales = m.N_comensales.Text
-                                                                  m.Button38.PerformClick()
-                                                                  m.Button1.PerformClick()
-                                                              End Sub)
-                      ' The program enables again the windows under a dialog that hid itself (My/ApplicationEvents.vb, on Idle; not
-                      ' started under the test runner).
-                      c.Enabled = True
-                      Assert.Equal("Mesa 1,Mesa 2,Mesa 3", mesas) : Assert.Equal("2", comensales)
-                      Assert.Equal("1/2", c.comedor.Text & "/" & c.nmesa.Text)
-                      Assert.Equal("6", CStr(Valor(bd, "SELECT n_comensales_temp FROM mesas WHERE id = 2")))
-                      Dim tk = c.Nticket.Text
-                      Modal(Sub() c.aparcar_boton.PerformClick())
-                      Assert.Equal(CStr(CInt(tk) + 1), c.Nticket.Text)
-                      Assert.Equal("1,10+1,00+1,10", String.Join("+", Consulta(bd, "SELECT total_importe FROM l_tickets_apar WHERE n_ticket = '" & tk & "' AND comedor = '1' AND mesa = '2' ORDER BY id").Rows.Cast(Of DataRow).Select(Function(r) r(0))))
-                      Assert.Equal("3,20", CStr(Valor(bd, "SELECT importe FROM tickets_apar WHERE ticket = '" & tk & "' AND mesa = '2'")))
-                      ' The till recalls the parked table (as a click on its row in the parked list does).
-                      Dim t = Forms.tpv
-                      t.Nlocal.Text = Forms.Form1.Nlocal.Text : t.Ntpv.Text = c.Ntpv.Text : t.Nsesion.Text = c.Nsesion.Text
-                      Modal(Sub() t.Show(), Teclado("1"))
-                      Dim l = Forms.listtickapar
-                      l.Show()
-                      l.id_t.Text = tk : l.Button1.Enabled = True
-                      l.Button1.PerformClick()
-                      Assert.Equal({tk, "1", "2", "3", "3,20"}, {t.Nticket.Text, t.comedor.Text, t.nmesa.Text, CStr(t.DataGridView1.RowCount), t.total.Text})
-                      t.Hide()
-                  End Sub)
+        Dim bd = NuevaBD("carta")
+        D_TPV.My.Settings.no_mos_anot_ini = "1" : D_TPV.My.Settings.pass_cv = "1234"
+        Consulta(bd, "INSERT INTO familias (id, descripcion, pagina, posicion, grupo) VALUES (5, 'Platos', '1', '1', '2')")
+        ' Dish 1 goes to the kitchen; its name marks this test's kitchen slip on the shared PDF printer.
+        Dim marca = "Paella" & bd.Substring(bd.Length - 8)
+        Consulta(bd, "UPDATE articulos SET familia = 5, pagina = 1, posicion = 1, imprimir_cocina = '1', descripcion = '" & marca & "' WHERE id = 1")
+        Consulta(bd, "UPDATE articulos SET familia = 5, pagina = 1, posicion = 4 WHERE id = 2")
+        Modal(Sub() Forms.Form1.RestauranteMenu.DropDownItems(1).PerformClick(), Teclado("1"))
+        Dim c = Forms.Carta_Virtual
+        Assert.Equal("Platos", c.fam1.Text)
+        c.fam1.PerformClick()
+        Assert.Equal(marca, c.art1.Text) : Assert.Equal("Agua 50cl", c.art4.Text)
+        c.art1.PerformClick() : c.art4.PerformClick() : c.art1.PerformClick()
+        Assert.Equal("3,20", c.total.Text)
+        ' Tables stay locked until the right password.
+        Assert.Equal(1, Modal(Sub() c.Button3.PerformClick(), Teclado("99")).Count)
+        Assert.False(c.Button14.Enabled)
+        Modal(Sub() c.Button3.PerformClick(), Teclado("1234"))
+        Dim mesas As String = "", comensales As String = ""
+        Modal(Sub() c.Button14.PerformClick(), Sub(f)
+                                                    Dim m = CType(f, tpv_mesas_2)
+                                                    m.fam1.PerformClick()
+                                                    mesas = m.art1.Text & "," & m.art2.Text & "," & m.art3.Text
+                                                    m.art2.PerformClick()
+                                                    comensales = m.N_comensales.Text
+                                                    m.Button38.PerformClick()
+                                                    m.Button1.PerformClick()
+                                                End Sub)
+        ' The program enables again the windows under a dialog that hid itself (My/ApplicationEvents.vb, on Idle; not
+        ' started under the test runner).
+        c.Enabled = True
+        Assert.Equal("Mesa 1,Mesa 2,Mesa 3", mesas) : Assert.Equal("2", comensales)
+        Assert.Equal("1/2", c.comedor.Text & "/" & c.nmesa.Text)
+        Assert.Equal("6", CStr(Valor(bd, "SELECT n_comensales_temp FROM mesas WHERE id = 2")))
+        Dim tk = c.Nticket.Text
+        Modal(Sub() c.aparcar_boton.PerformClick())
+        Assert.Equal(CStr(CInt(tk) + 1), c.Nticket.Text)
+        Assert.Equal("1,10+1,00+1,10", String.Join("+", Consulta(bd, "SELECT total_importe FROM l_tickets_apar WHERE n_ticket = '" & tk & "' AND comedor = '1' AND mesa = '2' ORDER BY id").Rows.Cast(Of DataRow).Select(Function(r) r(0))))
+        Assert.Equal("3,20", CStr(Valor(bd, "SELECT importe FROM tickets_apar WHERE ticket = '" & tk & "' AND mesa = '2'")))
+        ' The till opens from the menu, recalls the parked table from its parked list and charges it
+        ' ("Cierre rápido"); the kitchen printer (the PDF printer) gets the dishes marked for the kitchen.
+        With D_TPV.My.Settings
+            .no_ident_cama_tpv = "1" : .impr_ticket_auto = "0" : .cajon_conectado = "0" : .usar_display = "0"
+            .controlar_tags = "0" : .intro_imp_caja = "0" : .idioma = "1"
+            .tiene_impre_cocina = "1" : .impr_cocina_Auto = "1" : .impresora_cocina = "PDF"
+        End With
+        Forms.Form1.abrir_tpv()
+        Dim t = Forms.tpv
+        t.Button17.PerformClick()
+        Dim l = Forms.listtickapar
+        Assert.Equal(1, l.DataGrid4.RowCount)
+        l.GetType().GetMethod("DataGrid4_CellContentClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(l, {l.DataGrid4, New DataGridViewCellEventArgs(0, 0)})
+        l.Button1.PerformClick()
+        Assert.Equal({tk, "1", "2", "3", "3,20"}, {t.Nticket.Text, t.comedor.Text, t.nmesa.Text, CStr(t.DataGridView1.RowCount), t.total.Text})
+        Dim cocina = Impreso(Sub() Modal(Sub() t.Button65.PerformClick()), marca)
+        Assert.Equal(2, Text.RegularExpressions.Regex.Matches(cocina, marca).Count) : Assert.DoesNotContain("Agua", cocina)
+        Assert.Equal(3.2, CDbl(Valor(bd, "SELECT importe_total FROM tickets WHERE n_ticket = '" & tk & "'")))
+        Assert.Equal(3L, CLng(Valor(bd, "SELECT COUNT(*) FROM l_tickets WHERE n_ticket = '" & tk & "'")))
+        Assert.Equal(0L, CLng(Valor(bd, "SELECT COUNT(*) FROM l_tickets_apar")))
+        t.Hide()
     End Sub
 
     <Fact>
