@@ -141,6 +141,9 @@ Public Class RestauranteTests
         Assert.Equal(CStr(CInt(tk) + 1), c.Nticket.Text)
         Assert.Equal("1,10+1,00+1,10", String.Join("+", Consulta(bd, "SELECT total_importe FROM l_tickets_apar WHERE n_ticket = '" & tk & "' AND comedor = '1' AND mesa = '2' ORDER BY id").Rows.Cast(Of DataRow).Select(Function(r) r(0))))
         Assert.Equal("3,20", CStr(Valor(bd, "SELECT importe FROM tickets_apar WHERE ticket = '" & tk & "' AND mesa = '2'")))
+        ' The waiter leaves the virtual menu (its ticket is empty now) for the main window.
+        c.Button1.PerformClick()
+        Assert.False(Forms.Form1.modo_Carta)
         ' The till opens from the menu, recalls the parked table from its parked list and charges it
         ' ("Cierre rápido"); the kitchen printer (the PDF printer) gets the dishes marked for the kitchen.
         With D_TPV.My.Settings
@@ -161,7 +164,9 @@ Public Class RestauranteTests
         Assert.Equal(3.2, CDbl(Valor(bd, "SELECT importe_total FROM tickets WHERE n_ticket = '" & tk & "'")))
         Assert.Equal(3L, CLng(Valor(bd, "SELECT COUNT(*) FROM l_tickets WHERE n_ticket = '" & tk & "'")))
         Assert.Equal(0L, CLng(Valor(bd, "SELECT COUNT(*) FROM l_tickets_apar")))
-        t.Hide()
+        ' The till read this database's families when it loaded: the next test gets a new one.
+        D_TPV.My.Settings.tiene_impre_cocina = "0"
+        t.Close()
     End Sub
 
     <Fact>
