@@ -67,6 +67,16 @@ Public Class RestauranteTests
         Return ""
     End Function
 
+    ''' <summary>
+    ''' What the program does on Idle (My/ApplicationEvents.vb, not started under the test runner): the windows
+    ''' that a dialog which hid itself left disabled under Mono are enabled again.
+    ''' </summary>
+    Private Shared Sub Reactivar()
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            f.Enabled = True
+        Next
+    End Sub
+
     ''' <summary>The keypad (entrdat) answered with texto.</summary>
     Private Shared Function Teclado(texto As String) As Action(Of Form)
         Return Sub(f)
@@ -93,6 +103,7 @@ Public Class RestauranteTests
         Assert.Equal(1, Modal(Sub() c.guardep.PerformClick()).Count)
         c.descdepartamenton.Text = "Salon grande" : c.guardep.PerformClick()
         Assert.Equal("Salon grande,Terraza,Patio,Barra", String.Join(",", Consulta(bd, "SELECT descripcion FROM comedores ORDER BY id").Rows.Cast(Of DataRow).Select(Function(r) r(0))))
+        c.Close()
     End Sub
 
     ''' <summary>
@@ -130,9 +141,7 @@ Public Class RestauranteTests
                                                     m.Button38.PerformClick()
                                                     m.Button1.PerformClick()
                                                 End Sub)
-        ' The program enables again the windows under a dialog that hid itself (My/ApplicationEvents.vb, on Idle; not
-        ' started under the test runner).
-        c.Enabled = True
+        Reactivar()
         Assert.Equal("Mesa 1,Mesa 2,Mesa 3", mesas) : Assert.Equal("2", comensales)
         Assert.Equal("1/2", c.comedor.Text & "/" & c.nmesa.Text)
         Assert.Equal("6", CStr(Valor(bd, "SELECT n_comensales_temp FROM mesas WHERE id = 2")))
@@ -153,8 +162,10 @@ Public Class RestauranteTests
         End With
         Forms.Form1.abrir_tpv()
         Dim t = Forms.tpv
+        Reactivar()
         t.Button17.PerformClick()
         Dim l = Forms.listtickapar
+        Reactivar()
         Assert.Equal(1, l.DataGrid4.RowCount)
         l.GetType().GetMethod("DataGrid4_CellContentClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(l, {l.DataGrid4, New DataGridViewCellEventArgs(0, 0)})
         l.Button1.PerformClick()
@@ -164,9 +175,11 @@ Public Class RestauranteTests
         Assert.Equal(3.2, CDbl(Valor(bd, "SELECT importe_total FROM tickets WHERE n_ticket = '" & tk & "'")))
         Assert.Equal(3L, CLng(Valor(bd, "SELECT COUNT(*) FROM l_tickets WHERE n_ticket = '" & tk & "'")))
         Assert.Equal(0L, CLng(Valor(bd, "SELECT COUNT(*) FROM l_tickets_apar")))
-        ' The till read this database's families when it loaded: the next test gets a new one.
+        ' The till read this database's families when it loaded, and a window left open stays disabled under the
+        ' next test's dialogs: the next test gets new ones.
         D_TPV.My.Settings.tiene_impre_cocina = "0"
-        t.Close()
+        t.Close() : l.Close() : c.Close()
+        Reactivar()
     End Sub
 
     <Fact>
@@ -174,6 +187,6 @@ Public Class RestauranteTests
         NuevaBD("comvir")
         Forms.Form1.RestauranteMenu.DropDownItems(2).PerformClick()
         Assert.True(Forms.COMEDOR_VIRTUAL.Visible)
-        Forms.COMEDOR_VIRTUAL.Hide()
+        Forms.COMEDOR_VIRTUAL.Close()
     End Sub
 End Class
