@@ -57,4 +57,6 @@ Partial Class Asistencias
     Friend WithEvents f_nacimiento As System.Windows.Forms.Label
     Friend WithEvents id As System.Windows.Forms.Label
     Friend WithEvents apellidos As System.Windows.Forms.Label
+    Friend WithEvents logo_norlevio As System.Windows.Forms.PictureBox
+    Friend WithEvents logo_norlevio_2 As System.Windows.Forms.PictureBox
 End Class

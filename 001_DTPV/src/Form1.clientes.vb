@@ -4,7 +4,7 @@ Partial Class Form1
     Public ofertas_vip As New DataTable
 
     Private Sub menu_parte3()
-        Dim items() As String = {"Clientes", "Canjeo de Puntos", "Recargas Gratuitas", "Asistencias", "Diseño de Tarjeta de Cliente", "Correo a Clientes", "Buscar Cliente MelroTro"}
+        Dim items() As String = {"Clientes", "Canjeo de Puntos", "Ver Saldo", "Recargas Gratuitas", "Asistencias", "Diseño de Tarjeta de Cliente", "Correo a Clientes", "Buscar Cliente MelroTro"}
         For Each t As String In items
             Dim it As New ToolStripMenuItem(t)
             AddHandler it.Click, AddressOf menu_parte3_Click
@@ -23,28 +23,20 @@ Partial Class Form1
                 llenarclientes_nuevo()
                 Clientes.Show()
             Case "Canjeo de Puntos"
-                abrir_parte3("canjeO_puntos")
+                canjeO_puntos.Show()
+            Case "Ver Saldo"
+                versaldo.Show()
             Case "Recargas Gratuitas"
                 recargas_gratuitas.Show()
             Case "Asistencias"
-                abrir_parte3("Asistencias")
+                Asistencias.MOSTRAR()
             Case "Diseño de Tarjeta de Cliente"
                 dise_tarj2.Show()
             Case "Correo a Clientes"
                 correo.Show()
             Case "Buscar Cliente MelroTro"
-                abrir_parte3("Buscar_Cliente_MelroTro")
+                Buscar_Cliente_MelroTro.Show()
         End Select
-    End Sub
-
-    ' Abre por nombre las pantallas de la parte que aun no compilan con el resto.
-    Private Sub abrir_parte3(ByVal nombre As String)
-        Dim t As Type = Type.GetType("D_TPV." & nombre)
-        If t Is Nothing Then
-            MsgBox("Pantalla no disponible: " & nombre)
-            Exit Sub
-        End If
-        CType(Activator.CreateInstance(t), Form).Show()
     End Sub
 
     Function tabla_clientes(ByVal sql As String, ByVal ParamArray pars() As Object) As DataTable
@@ -170,27 +162,27 @@ Partial Class Form1
 
     ' Busquedas de codigo a nombre (pais, provincia, forma de pago) del alta de cliente.
     Sub busqu_pais_alta_Clie(ByVal cod As String)
-        altacliente.pais.Text = CStr(If(valor_clientes("SELECT nombre FROM paises WHERE codigo = @c", "@c", cod), ""))
+        altacliente.pais.Text = CStr(If(valor_clientes("SELECT descripcion FROM paises WHERE id = @c", "@c", cod), ""))
     End Sub
 
     Sub busqu_pais_clie_nombre(ByVal nombre As String)
-        altacliente.cod_pais.Text = CStr(If(valor_clientes("SELECT codigo FROM paises WHERE nombre = @n", "@n", nombre), "0000"))
+        altacliente.cod_pais.Text = CStr(If(valor_clientes("SELECT id FROM paises WHERE descripcion = @n", "@n", nombre), "0000"))
     End Sub
 
     Sub busqu_prov_alta_Clie(ByVal cod As String)
-        altacliente.prov.Text = CStr(If(valor_clientes("SELECT nombre FROM provincias WHERE codigo = @c", "@c", cod), ""))
+        altacliente.prov.Text = CStr(If(valor_clientes("SELECT descripcion FROM provincias WHERE id = @c", "@c", cod), ""))
     End Sub
 
     Sub busqu_prov_clie_nombre(ByVal nombre As String)
-        altacliente.cod_prov.Text = CStr(If(valor_clientes("SELECT codigo FROM provincias WHERE nombre = @n", "@n", nombre), "0000"))
+        altacliente.cod_prov.Text = CStr(If(valor_clientes("SELECT id FROM provincias WHERE descripcion = @n", "@n", nombre), "0000"))
     End Sub
 
     Sub busqu_forma_pago_alta_Clie(ByVal cod As String)
-        altacliente.f_pago.Text = CStr(If(valor_clientes("SELECT descripcion FROM formas_de_pago WHERE codigo = @c", "@c", cod), ""))
+        altacliente.f_pago.Text = CStr(If(valor_clientes("SELECT descripcion FROM formas_de_pago WHERE id = @c", "@c", cod), ""))
     End Sub
 
     Sub busqu_forma_pago_clie_nombre(ByVal nombre As String)
-        altacliente.cod_fp.Text = CStr(If(valor_clientes("SELECT codigo FROM formas_de_pago WHERE descripcion = @n", "@n", nombre), "0000"))
+        altacliente.cod_fp.Text = CStr(If(valor_clientes("SELECT id FROM formas_de_pago WHERE descripcion = @n", "@n", nombre), "0000"))
     End Sub
 
     Sub Guardar_cliente(ByVal id As String, ByVal foto As String)
@@ -238,12 +230,14 @@ Partial Class Form1
         Dim imp As Double = Val(Replace(importe, ",", "."))
         Dim regalo As Double = 0
         Dim ahora As DateTime = Now
-        Dim conf As DataTable = tabla_clientes("SELECT * FROM CONF_rec_Grat WHERE ID = @id", "@id", CInt(ahora.DayOfWeek) + 1)
+        ' recargas_gratuitas guarda los dias con ID 1 (lunes) a 7 (domingo) y los importes como texto.
+        Dim conf As DataTable = tabla_clientes("SELECT * FROM CONF_rec_Grat WHERE ID = @id", "@id", (CInt(ahora.DayOfWeek) + 6) Mod 7 + 1)
         If conf.Rows.Count > 0 Then
             Dim r As DataRow = conf.Rows(0)
             Dim hora As String = Format(ahora, "HH:mm")
-            If r("en_uso") = "1" And hora >= r("h_desde") And hora <= r("h_hasta") And r("cada_x_euros") > 0 Then
-                regalo = Int(imp / r("cada_x_euros")) * r("imp_rec_grat")
+            Dim cada As Double = Val(Replace(r("cada_x_euros"), ",", "."))
+            If r("en_uso") = "1" And hora >= r("h_desde") And hora <= r("h_hasta") And cada > 0 Then
+                regalo = Int(imp / cada) * Val(Replace(r("imp_rec_grat"), ",", "."))
             End If
         End If
         orden_clientes("UPDATE clientes SET saldo = saldo + @imp, saldo_regalo = saldo_regalo + @regalo WHERE id = @id", "@imp", imp, "@regalo", regalo, "@id", Val(codigo))
@@ -328,4 +322,54 @@ Partial Class Form1
             Return False
         End Try
     End Function
+    ' Asistencias: busca el cliente por su tarjeta y lo muestra; sin cliente deja id vacio.
+    Sub identificacion_cliente_TARJETA_Asistencia(ByVal tarjeta As String)
+        Dim dt As DataTable = tabla_clientes("SELECT c.*, IFNULL(t.descripcion,'') AS tipo, IFNULL(p.descripcion,'') AS nprov FROM clientes c LEFT JOIN tipo_cliente t ON t.id = c.tipo_cliente LEFT JOIN provincias p ON CAST(p.id AS CHAR) = c.provincia WHERE c.N_Tarjeta = @t AND @t <> ''", "@t", tarjeta)
+        With Asistencias
+            .id.Text = ""
+            If dt.Rows.Count = 0 Then
+                .TARJ_DESC.Visible = True
+                Exit Sub
+            End If
+            Dim r As DataRow = dt.Rows(0)
+            .id.Text = r("id")
+            .nombre.Text = r("nombre")
+            .apellidos.Text = r("apellidos")
+            .email.Text = r("email")
+            .telefono.Text = r("telefono")
+            .f_nacimiento.Text = r("FECHA_NACIMIENTO")
+            .provincia.Text = r("nprov")
+            .t_cliente.Text = r("tipo")
+            .activo.Text = If(r("activo") = "1", "Activo", "No activo")
+            .PictureBox1.Image = Nothing
+            If Not IsDBNull(r("imagen")) Then Bytes_imagen(r("imagen"), r("id"), .PictureBox1)
+            .GroupBox1.Visible = True
+        End With
+    End Sub
+
+    ' Cuenta las asistencias (a_d1..a_d7, lunes a domingo) y las entradas pagadas (e_D1..e_D7) del mes.
+    Sub Sacar_Datos_asistencias_cliente(ByVal id As String, ByVal ano As String, ByVal mes As String)
+        If ano = "" Then ano = Now.Year
+        If mes = "" Then mes = Now.Month
+        Dim dt As DataTable = tabla_clientes("SELECT WEEKDAY(fecha) AS d, COUNT(*) AS a, SUM(entrada = '1') AS e FROM asistencias WHERE id_cliente = @id AND YEAR(fecha) = @y AND MONTH(fecha) = @m GROUP BY WEEKDAY(fecha)", "@id", Val(id), "@y", Val(ano), "@m", Val(mes))
+        With Asistencias
+            Dim a() As Label = {.a_d1, .a_D2, .a_d3, .a_d4, .a_d5, .a_d6, .a_d7}
+            Dim en() As Label = {.e_D1, .e_D2, .e_d3, .e_d4, .e_D5, .e_d6, .e_D7}
+            Dim ta As Integer = 0, te As Integer = 0
+            For i As Integer = 0 To 6
+                a(i).Text = "0" : en(i).Text = "0"
+            Next
+            For Each r As DataRow In dt.Rows
+                a(r("d")).Text = r("a") : en(r("d")).Text = r("e")
+                ta += r("a") : te += r("e")
+            Next
+            .t_a.Text = ta
+            .t_e.Text = te
+        End With
+    End Sub
+
+    Sub añadir_asistencia()
+        orden_clientes("INSERT INTO asistencias (id_cliente, fecha, hora, entrada) VALUES (@id, @f, @h, @e)",
+            "@id", Val(Asistencias.id.Text), "@f", Now.Date, "@h", Format(Now, "HH:mm:ss"), "@e", If(Asistencias.pagar_Entrada, "1", "0"))
+    End Sub
 End Class

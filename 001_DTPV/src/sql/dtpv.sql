@@ -354,7 +354,7 @@ CREATE TABLE IF NOT EXISTS articulos_bolsa (
 
 -- == Parte 3: clientes y fidelizacion ==
 CREATE TABLE IF NOT EXISTS clientes (
-  id INT NOT NULL,
+  id INT NOT NULL AUTO_INCREMENT,
   nombre VARCHAR(100) NOT NULL DEFAULT '',
   apellidos VARCHAR(150) NOT NULL DEFAULT '',
   telefono VARCHAR(50) NOT NULL DEFAULT '',
@@ -379,6 +379,7 @@ CREATE TABLE IF NOT EXISTS clientes (
   datos_adicionales BLOB,
   N_CUENTA VARCHAR(50) NOT NULL DEFAULT '',
   tarifa_defecto INT NOT NULL DEFAULT 0,
+  dto DOUBLE NOT NULL DEFAULT 0,
   PRIMARY KEY (id)
 ) DEFAULT CHARSET=utf8;
 
@@ -418,8 +419,8 @@ CREATE TABLE IF NOT EXISTS CONF_rec_Grat (
   en_uso VARCHAR(1) NOT NULL DEFAULT '0',
   h_desde VARCHAR(5) NOT NULL DEFAULT '00:00',
   h_hasta VARCHAR(5) NOT NULL DEFAULT '23:59',
-  cada_x_euros DOUBLE NOT NULL DEFAULT 0,
-  imp_rec_grat DOUBLE NOT NULL DEFAULT 0,
+  cada_x_euros VARCHAR(20) NOT NULL DEFAULT '0,00',
+  imp_rec_grat VARCHAR(20) NOT NULL DEFAULT '0,00',
   PRIMARY KEY (ID)
 ) DEFAULT CHARSET=utf8;
 INSERT IGNORE INTO CONF_rec_Grat (ID) VALUES (1),(2),(3),(4),(5),(6),(7);
@@ -429,6 +430,7 @@ CREATE TABLE IF NOT EXISTS asistencias (
   id_cliente INT NOT NULL,
   fecha DATE,
   hora VARCHAR(8) NOT NULL DEFAULT '',
+  entrada VARCHAR(1) NOT NULL DEFAULT '1',
   PRIMARY KEY (id)
 ) DEFAULT CHARSET=utf8;
 
@@ -439,15 +441,6 @@ CREATE TABLE IF NOT EXISTS disenos_tarjeta (
   PRIMARY KEY (id)
 ) DEFAULT CHARSET=utf8;
 
--- prestada de parte 1: ARTICULOS_PUNTOS
-CREATE TABLE IF NOT EXISTS ARTICULOS_PUNTOS (
-  ID INT NOT NULL,
-  DESCRIPCION VARCHAR(150) NOT NULL DEFAULT '',
-  REFERENCIA VARCHAR(50) NOT NULL DEFAULT '',
-  COSTE_PUNTOS INT NOT NULL DEFAULT 0,
-  PRIMARY KEY (ID)
-) DEFAULT CHARSET=utf8;
--- fin prestada
 
 -- DATOS DE MUESTRA
 INSERT IGNORE INTO tipo_cliente (id, descripcion) VALUES (0, 'General'), (1, 'Socio');
@@ -679,18 +672,6 @@ CREATE TABLE IF NOT EXISTS d_tar (
   n_comen_Y VARCHAR(10) DEFAULT '0',
   PRIMARY KEY (ID)
 ) DEFAULT CHARSET=utf8;
-
--- prestada de parte 3: clientes
-CREATE TABLE IF NOT EXISTS clientes (
-  ID INT NOT NULL AUTO_INCREMENT,
-  nombre VARCHAR(100) DEFAULT '',
-  apellidos VARCHAR(100) DEFAULT '',
-  dni VARCHAR(20) DEFAULT '',
-  direccion VARCHAR(200) DEFAULT '',
-  telefono VARCHAR(30) DEFAULT '',
-  PRIMARY KEY (ID)
-) DEFAULT CHARSET=utf8;
--- fin prestada
 
 -- prestada de parte 7: tickets
 CREATE TABLE IF NOT EXISTS tickets (
