@@ -42,7 +42,7 @@ Public Class Buscar_Cliente_MelroTro
         Dim xml As String = "<?xml version=""1.0"" encoding=""UTF-8""?> <ws-v1c> <login>" + Form1.identificador_vip + "</login> <pass><![CDATA[" + Form1.contraseña_vip + "]]></pass> <comando nombre=""OfertasListado"" /> </ws-v1c>"
         Dim resp_vip As Boolean
 
-        resp_vip = Form1.PostData_list_ofertas(xml, "https://melrotro.com/ws")
+        resp_vip = Form1.PostData_list_ofertas(xml, My.Settings.url_melrotro)
 
         If resp_vip = True Then
 
@@ -63,6 +63,14 @@ Public Class Buscar_Cliente_MelroTro
     End Sub
 
     Private Sub n_tarjeta_TextChanged(sender As Object, e As EventArgs) Handles n_tarjeta.TextChanged
+        If n_tarjeta.Text = "" Then Exit Sub
+        'Respuesta de buscar usuario ************************
+        Dim xml As String = "<?xml version=""1.0"" encoding=""UTF-8""?> <ws-v1c> <login>" + Form1.identificador_vip + "</login> <pass><![CDATA[" + Form1.contraseña_vip + "]]></pass> <comando nombre=""UsuarioConsultar"" > <tarjeta>" + n_tarjeta.Text + "</tarjeta> </comando> </ws-v1c>"
+        If Form1.PostData_usuario_vip(xml, My.Settings.url_melrotro) Then
+            Button2.Enabled = True
+        Else
+            MsgBox("Tarjeta no encontrada en MelroTro")
+        End If
 
     End Sub
 End Class

@@ -296,31 +296,52 @@ Partial Class Form1
         End Get
     End Property
 
-    ' Envia el XML al servicio de fidelizacion y deja las ofertas recibidas en ofertas_vip.
-    Function PostData_list_ofertas(ByVal xml As String, ByVal url As String) As Boolean
+    ' Envia el XML al servicio de fidelizacion (My.Settings.url_melrotro); Nothing si no responde OK.
+    Function enviar_vip(ByVal xml As String, ByVal url As String) As XDocument
         Try
             Dim wc As New Net.WebClient
             wc.Headers(Net.HttpRequestHeader.ContentType) = "text/xml; charset=utf-8"
             wc.Encoding = System.Text.Encoding.UTF8
-            Dim resp As String = wc.UploadString(url, xml)
-            Dim doc As XDocument = XDocument.Parse(resp)
-            If doc.Root.Element("resultado") Is Nothing OrElse doc.Root.Element("resultado").Value <> "OK" Then Return False
-            ofertas_vip = New DataTable
-            For Each campo As String In {"id", "titulo", "descripcion", "condiciones", "precio_normal", "precio_oferta", "descuento", "simbolo", "vipis", "cardis", "f_inicio", "f_fin"}
-                ofertas_vip.Columns.Add(campo)
-            Next
-            For Each o As XElement In doc.Root.Descendants("oferta")
-                Dim r As DataRow = ofertas_vip.NewRow
-                For Each col As DataColumn In ofertas_vip.Columns
-                    If o.Element(col.ColumnName) IsNot Nothing Then r(col.ColumnName) = o.Element(col.ColumnName).Value
-                Next
-                ofertas_vip.Rows.Add(r)
-            Next
-            Return True
+            Dim doc As XDocument = XDocument.Parse(wc.UploadString(url, xml))
+            If doc.Root.Element("resultado") Is Nothing OrElse doc.Root.Element("resultado").Value <> "OK" Then Return Nothing
+            Return doc
         Catch ex As Exception
             insertar_notificacion("MelroTro: " & ex.Message)
-            Return False
+            Return Nothing
         End Try
+    End Function
+
+    ' Deja las ofertas recibidas en ofertas_vip.
+    Function PostData_list_ofertas(ByVal xml As String, ByVal url As String) As Boolean
+        Dim doc As XDocument = enviar_vip(xml, url)
+        If doc Is Nothing Then Return False
+        ofertas_vip = New DataTable
+        For Each campo As String In {"id", "titulo", "descripcion", "condiciones", "precio_normal", "precio_oferta", "descuento", "simbolo", "vipis", "cardis", "f_inicio", "f_fin"}
+            ofertas_vip.Columns.Add(campo)
+        Next
+        For Each o As XElement In doc.Root.Descendants("oferta")
+            Dim r As DataRow = ofertas_vip.NewRow
+            For Each col As DataColumn In ofertas_vip.Columns
+                If o.Element(col.ColumnName) IsNot Nothing Then r(col.ColumnName) = o.Element(col.ColumnName).Value
+            Next
+            ofertas_vip.Rows.Add(r)
+        Next
+        Return True
+    End Function
+
+    ' Pone en Buscar_Cliente_MelroTro los datos del usuario de la tarjeta.
+    Function PostData_usuario_vip(ByVal xml As String, ByVal url As String) As Boolean
+        Dim doc As XDocument = enviar_vip(xml, url)
+        If doc Is Nothing OrElse doc.Root.Element("usuario") Is Nothing Then Return False
+        Dim u As XElement = doc.Root.Element("usuario")
+        With Buscar_Cliente_MelroTro
+            .nombre.Text = u.Element("nombre").Value
+            .apellidos.Text = u.Element("apellidos").Value
+            .dni.Text = u.Element("dni").Value
+            .vipis.Text = u.Element("vipis").Value
+            .cardis.Text = u.Element("cardis").Value
+        End With
+        Return True
     End Function
     ' Asistencias: busca el cliente por su tarjeta y lo muestra; sin cliente deja id vacio.
     Sub identificacion_cliente_TARJETA_Asistencia(ByVal tarjeta As String)

@@ -19,12 +19,14 @@ Module NSDK
     Public Function NSDK_Ini() As String
         Dim uuid As System.Guid
         uuid = New System.Guid("F66B9251-67CA-4D78-90A3-28C2BFAE89BF")
-        ' Under Mono there is no COM: creating the class from its CLSID aborts the runtime.
+        ' Under Mono there is no COM (creating the class from its CLSID aborts the runtime): the
+        ' stand-in reader of stubs/lector_huellas takes its place.
         If System.Type.GetType("Mono.Runtime") IsNot Nothing Then
-            Throw New PlatformNotSupportedException("Lector de huellas COM no disponible")
+            objNBioBSP = New NBioBSPCOMLib.LectorHuellas()
+        Else
+            ' The SDK object is created at run time from its CLSID.
+            objNBioBSP = CType(System.Activator.CreateInstance(System.Type.GetTypeFromCLSID(uuid)), NBioBSPCOMLib.NBioBSP)
         End If
-        ' The SDK object is created at run time from its CLSID.
-        objNBioBSP = CType(System.Activator.CreateInstance(System.Type.GetTypeFromCLSID(uuid)), NBioBSPCOMLib.NBioBSP)
         objNSearch = objNBioBSP.NSearch
         objDevice = objNBioBSP.Device
         objExtraction = objNBioBSP.Extraction

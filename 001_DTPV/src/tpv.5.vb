@@ -348,7 +348,7 @@ Partial Public Class tpv
 
             ' A failed post only shows a message. The ticket lines are already saved and are not
             ' rolled back.
-            If Form1.PostData_CompraRegistrar(mi_texto, "https://melrotro.com/ws") Then
+            If Form1.PostData_CompraRegistrar(mi_texto, My.Settings.url_melrotro) Then
 
             Else
                 MsgBox("Error en el envio de datos a MelroTro")

@@ -2792,6 +2792,18 @@ Namespace My
         
         <Global.System.Configuration.UserScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("https://melrotro.com/ws")>  _
+        Public Property url_melrotro() As String
+            Get
+                Return CType(Me("url_melrotro"),String)
+            End Get
+            Set
+                Me("url_melrotro") = value
+            End Set
+        End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.Configuration.DefaultSettingValueAttribute("")>  _
         Public Property añadir_recargas() As String
             Get
