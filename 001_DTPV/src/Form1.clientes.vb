@@ -4,7 +4,7 @@ Partial Class Form1
     Public ofertas_vip As New DataTable
 
     Private Sub menu_parte3()
-        Dim items() As String = {"Clientes", "Canjeo de Puntos", "Ver Saldo", "Recargas Gratuitas", "Asistencias", "Diseño de Tarjeta de Cliente", "Correo a Clientes", "Buscar Cliente MelroTro"}
+        Dim items() As String = {"Clientes", "Identificar Cliente", "Canjeo de Puntos", "Ver Saldo", "Recargas Gratuitas", "Asistencias", "Diseño de Tarjeta de Cliente", "Correo a Clientes", "Buscar Cliente MelroTro"}
         For Each t As String In items
             Dim it As New ToolStripMenuItem(t)
             AddHandler it.Click, AddressOf menu_parte3_Click
@@ -23,7 +23,10 @@ Partial Class Form1
                 llenarclientes_nuevo()
                 Clientes.Show()
             Case "Canjeo de Puntos"
+                showgridart_Canjeo()
                 canjeO_puntos.Show()
+            Case "Identificar Cliente"
+                f_ident.ShowDialog()
             Case "Ver Saldo"
                 versaldo.Show()
             Case "Recargas Gratuitas"

@@ -94,14 +94,14 @@ Public Class listclie
     End Sub
 
     Private Sub pais_SelectedIndexChanged(sender As Object, e As EventArgs) Handles pais.SelectedIndexChanged
-        cod_pais.Text = CStr(If(Form1.valor_clientes("SELECT codigo FROM paises WHERE nombre = @n", "@n", pais.Text), "0000"))
+        cod_pais.Text = CStr(If(Form1.valor_clientes("SELECT id FROM paises WHERE descripcion = @n", "@n", pais.Text), "0000"))
     End Sub
 
     Private Sub prov_SelectedIndexChanged(sender As Object, e As EventArgs) Handles prov.SelectedIndexChanged
-        cod_prov.Text = CStr(If(Form1.valor_clientes("SELECT codigo FROM provincias WHERE nombre = @n", "@n", prov.Text), "0000"))
+        cod_prov.Text = CStr(If(Form1.valor_clientes("SELECT id FROM provincias WHERE descripcion = @n", "@n", prov.Text), "0000"))
     End Sub
 
     Private Sub f_pago_SelectedIndexChanged(sender As Object, e As EventArgs) Handles f_pago.SelectedIndexChanged
-        cod_fp.Text = CStr(If(Form1.valor_clientes("SELECT codigo FROM formas_de_pago WHERE descripcion = @n", "@n", f_pago.Text), "0000"))
+        cod_fp.Text = CStr(If(Form1.valor_clientes("SELECT id FROM formas_de_pago WHERE descripcion = @n", "@n", f_pago.Text), "0000"))
     End Sub
 End Class
