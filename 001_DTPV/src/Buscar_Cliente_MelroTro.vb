@@ -69,6 +69,7 @@ Public Class Buscar_Cliente_MelroTro
         If Form1.PostData_usuario_vip(xml, My.Settings.url_melrotro) Then
             Button2.Enabled = True
         Else
+            Button2.Enabled = False
             MsgBox("Tarjeta no encontrada en MelroTro")
         End If
 

@@ -102,7 +102,7 @@ Partial Class Form1
     End Function
 
     Function ulttipcli() As String
-        Return CStr(CInt(valor_clientes("SELECT IFNULL(MAX(id),-1) FROM tipo_cliente")) + 1)
+        Return CStr(CInt(valor_clientes("SELECT IFNULL(MAX(id),0) FROM tipo_cliente")) + 1)
     End Function
 
     Function ex_TAR_cli(ByVal tarjeta As String) As Integer
@@ -113,25 +113,26 @@ Partial Class Form1
         Return CInt(valor_clientes("SELECT COUNT(*) FROM clientes WHERE dni = @d", "@d", dni))
     End Function
 
-    ' Tipos de cliente: el indice del desplegable es el id del tipo.
-    Sub llenartipo_cliente()
-        Dim dt As DataTable = tabla_clientes("SELECT id, descripcion FROM tipo_cliente ORDER BY id")
-        For Each combo As ComboBox In {altacliente.Tcli, listclie.Tcli}
-            combo.Items.Clear()
-            For Each r As DataRow In dt.Rows
-                combo.Items.Add(r("descripcion"))
-            Next
-            If combo.Items.Count > 0 Then combo.SelectedIndex = 0
+    ' Tipos de cliente: el indice del desplegable es el id del tipo; el 0 es "sin tipo", que altacliente no admite.
+    Private Sub llenar_tipos_en(ByVal combo As ComboBox)
+        combo.Items.Clear()
+        combo.Items.Add("Seleccione Tipo")
+        For Each r As DataRow In tabla_clientes("SELECT id, descripcion FROM tipo_cliente WHERE id > 0 ORDER BY id").Rows
+            While combo.Items.Count < r("id")
+                combo.Items.Add("")
+            End While
+            combo.Items.Add(r("descripcion"))
         Next
+        combo.SelectedIndex = 0
+    End Sub
+
+    Sub llenartipo_cliente()
+        llenar_tipos_en(altacliente.Tcli)
+        llenar_tipos_en(listclie.Tcli)
     End Sub
 
     Sub llenartipo_cliente_importacion()
-        Dim dt As DataTable = tabla_clientes("SELECT id, descripcion FROM tipo_cliente ORDER BY id")
-        Importar_desde_Excel.Tcli.Items.Clear()
-        For Each r As DataRow In dt.Rows
-            Importar_desde_Excel.Tcli.Items.Add(r("descripcion"))
-        Next
-        If Importar_desde_Excel.Tcli.Items.Count > 0 Then Importar_desde_Excel.Tcli.SelectedIndex = 0
+        llenar_tipos_en(Importar_desde_Excel.Tcli)
     End Sub
 
     Sub llenartipocli()

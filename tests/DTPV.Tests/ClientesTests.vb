@@ -1,23 +1,88 @@
 Imports D_TPV
 
 ''' <summary>
-''' Part 3: clients, recharges, points and the client lists.
+''' Part 3: clients, identification (card and fingerprint through the reader stand-in), points,
+''' balance, recharges, attendance, client cards, mail (SMTP sink on 127.0.0.1:2525) and the
+''' loyalty service (its stand-in on 127.0.0.1:8089, started by scripts/services.sh).
 ''' </summary>
 Public Class ClientesTests
 
-    <Fact>
-    Public Sub Recargar_suma_el_importe_y_la_recarga_gratuita_del_dia()
-        Dim bd = NuevaBD("recarga")
-        Dim dia = CInt(Now.DayOfWeek) + 1
-        Forms.Form1.orden_clientes("UPDATE CONF_rec_Grat SET en_uso='1', h_desde='00:00', h_hasta='23:59', cada_x_euros=10, imp_rec_grat=2 WHERE ID=@d", "@d", dia)
-        Dim r = Forms.recargar
-        r.codigo.Text = "1" : r.cliente.Text = "Ana" : r.TextBox1.Text = "25"
-        r.Show()
-        r.Button31.PerformClick()
-        Dim c = Consulta(bd, "SELECT saldo, saldo_regalo FROM clientes WHERE id=1").Rows(0)
-        Assert.Equal(45.0, CDbl(c("saldo")))
-        Assert.Equal(4.0, CDbl(c("saldo_regalo")))
-        Assert.Equal(1L, CLng(Valor(bd, "SELECT COUNT(*) FROM recargas WHERE id_cliente=1 AND importe=25")))
+    ''' <summary>
+    ''' Runs accion while a UI timer answers the modal windows it opens: message boxes are closed
+    ''' (their text kept in the returned list); any other modal form is passed to enDialogo once
+    ''' per showing, which posts its clicks with BeginInvoke.
+    ''' </summary>
+    Private Shared Function Modal(accion As Action, Optional enDialogo As Action(Of Form) = Nothing) As List(Of String)
+        Dim textos As New List(Of String)
+        Dim atendidos As New HashSet(Of Form)
+        Dim t As New Timer With {.Interval = 150}
+        AddHandler t.Tick, Sub()
+                               For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                   If f.GetType().Name = "MessageBoxForm" Then
+                                       textos.Add(String.Join(" ", f.GetType().GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance) _
+                                           .Where(Function(c) c.FieldType Is GetType(String)).Select(Function(c) Convert.ToString(c.GetValue(f)))))
+                                       f.Close()
+                                   ElseIf f.Modal AndAlso f.Visible AndAlso enDialogo IsNot Nothing AndAlso Not atendidos.Contains(f) Then
+                                       atendidos.Add(f)
+                                       enDialogo(f)
+                                   ElseIf Not f.Visible Then
+                                       atendidos.Remove(f)
+                                   End If
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            accion()
+        Finally
+            t.Stop()
+            t.Dispose()
+        End Try
+        Return textos
+    End Function
+
+    Private Shared Sub Pulsar(b As Button)
+        b.FindForm().Show()
+        b.PerformClick()
+    End Sub
+
+    ''' <summary>Text of the PDF that the CUPS PDF printer writes for what accion prints.</summary>
+    Private Shared Function Impreso(accion As Action) As String
+        Dim dir = IO.Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
+        IO.Directory.CreateDirectory(dir)
+        Dim antes = IO.Directory.GetFiles(dir, "*.pdf").ToList()
+        accion()
+        Dim fin = Now.AddSeconds(20)
+        While Now < fin
+            Dim nuevo = IO.Directory.GetFiles(dir, "*.pdf").Except(antes).FirstOrDefault()
+            If nuevo IsNot Nothing AndAlso New IO.FileInfo(nuevo).Length > 0 Then
+                Threading.Thread.Sleep(500)
+                Dim p = Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("pdftotext", """" & nuevo & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+                Dim texto = p.StandardOutput.ReadToEnd()
+                p.WaitForExit()
+                Return texto
+            End If
+            Threading.Thread.Sleep(200)
+        End While
+        Return ""
+    End Function
+
+    ' Client 3 typed in altacliente as Clientes' "Nuevo" opens it.
+    Private Shared Sub Alta(tarjeta As String, tipo As Integer, Optional huella As Boolean = False)
+        Dim alta As Action(Of Form) = Sub(f)
+                                          Dim a = TryCast(f, altacliente)
+                                          If a Is Nothing Then Exit Sub
+                                          a.BeginInvoke(Sub()
+                                                            a.nombrealta.Text = "Eva" : a.apellidosalta.Text = "Sanz"
+                                                            a.ntarjeta.Text = tarjeta : a.Tcli.SelectedIndex = tipo
+                                                            a.pw1.Text = "1" : a.pw2.Text = "1"
+                                                            If huella Then a.Button4.PerformClick() Else a.CheckBox2.Checked = True
+                                                            a.Button1.PerformClick()
+                                                            If a.Visible Then a.Hide()
+                                                        End Sub)
+                                      End Sub
+        Modal(Sub() Pulsar(Forms.Clientes.Button1), alta)
+        ' Mono leaves the owner of a dialog closed by Hide disabled under this timer-driven run.
+        Forms.Clientes.Enabled = True
     End Sub
 
     <Fact>
@@ -37,13 +102,299 @@ Public Class ClientesTests
     End Sub
 
     <Fact>
-    Public Sub Tarjetas_y_numeros_de_cliente()
+    Public Sub Alta_y_modificacion_de_cliente_con_su_tipo()
+        Dim bd = NuevaBD("alta")
+        D_TPV.My.Settings.no_rec_saldo_Alta = "1" : D_TPV.My.Settings.no_usa_huella = "1"
+        ' A new client type from tipcli.
+        Dim t = Forms.tipcli
+        t.cod.Text = Forms.Form1.ulttipcli()
+        t.descripcion.Text = "Empresa"
+        Pulsar(t.Button1)
+        t.Hide()
+        Assert.Equal("Empresa", Valor(bd, "SELECT descripcion FROM tipo_cliente WHERE id=3"))
+        Alta("3003", 3)
+        Dim r = Consulta(bd, "SELECT nombre, apellidos, N_Tarjeta, tipo_cliente, password FROM clientes WHERE id=3").Rows(0)
+        Assert.Equal("Eva", r("nombre")) : Assert.Equal("3003", r("N_Tarjeta")) : Assert.Equal(3, CInt(r("tipo_cliente")))
+        ' The card of another client, and a client without type, are refused.
+        Alta("1001", 1)
+        Alta("4004", 0)
+        Assert.Equal(3L, CLng(Valor(bd, "SELECT COUNT(*) FROM clientes")))
+        ' Edit: listclie loaded with client 3 by Clientes' "Modificar".
+        Forms.Clientes.a_modificar = "3"
+        Dim visto As String = ""
+        Modal(Sub() Pulsar(Forms.Clientes.Button2),
+              Sub(f)
+                  Dim l = TryCast(f, listclie)
+                  If l Is Nothing Then Exit Sub
+                  l.BeginInvoke(Sub()
+                                    visto = l.nombre.Text & "/" & l.Tcli.SelectedIndex
+                                    l.telefono.Text = "699999999" : l.Tcli.SelectedIndex = 1
+                                    l.Button1.PerformClick()
+                                End Sub)
+              End Sub)
+        Assert.Equal("Eva/3", visto)
+        r = Consulta(bd, "SELECT telefono, tipo_cliente FROM clientes WHERE id=3").Rows(0)
+        Assert.Equal("699999999", r("telefono")) : Assert.Equal(1, CInt(r("tipo_cliente")))
+        Forms.Clientes.Hide()
+    End Sub
+
+    <Fact>
+    Public Sub Importar_clientes_desde_una_hoja_de_calculo()
+        Dim bd = NuevaBD("excel")
+        ' Header, Eva (new), Juan (card 1001 is Ana's: skipped), a row without name (skipped), Rosa.
+        Dim archivo = IO.Path.Combine(IO.Path.GetTempPath(), "clientes_" & Guid.NewGuid().ToString("N") & ".xlsx")
+        IO.File.WriteAllBytes(archivo, Convert.FromBase64String("UEsDBBQAAAAIAGC/jl3faR5QDAEAALUCAAATAAAAW0NvbnRlbnRfVHlwZXNdLnhtbK1SyU7DMBD9FcvXKnbLASGUtAeWIyBRPmCwJ4lVb/K4Jf17nLQghAq99DSy36rR1KvBWbbDRCb4hi/EnDP0Kmjju4a/rR+rG84og9dgg8eG75H4almv9xGJFa2nhvc5x1spSfXogESI6AvShuQgl2fqZAS1gQ7l1Xx+LVXwGX2u8ujBl/U9trC1mT0M5fvQI6Elzu4OxDGr4RCjNQpyweXO618p1TFBFOXEod5EmhUClycTRuTvgKPuuSwmGY3sBVJ+AldYcrDyI6TNewgb8b/JiZahbY1CHdTWFYmgmBA09YjZWTFN4cD42fn8iUxyGosLF/n2P9ODekioX3Mqx0IXX8YP768ecjq75SdQSwMEFAAAAAgAYL+OXZja64uuAAAAJwEAAAsAAABfcmVscy8ucmVsc43PwQ6CMAwG4FdZepeBB2MMg4sx4WrwAeZWBgHWZZsKb++OYjx4bPr3+9OyXuaJPdGHgayAIsuBoVWkB2sE3NrL7ggsRGm1nMiigBUD1FV5xUnGdBL6wQWWDBsE9DG6E+dB9TjLkJFDmzYd+VnGNHrDnVSjNMj3eX7g/tOArckaLcA3ugDWrg7/sanrBoVnUo8ZbfxR8ZVIsvQGo4Bl4i/y451ozBIKvCr55sHqDVBLAwQUAAAACABgv45dQipPubkAAAAdAQAADwAAAHhsL3dvcmtib29rLnhtbI1PuW7DMAz9FYF7LKdDURi2MyQokL39AMWiYyESaZDq9fclcuyZeL6r3/2W7L5RNDENsG1acEgTx0TnAT4/3jdv4LQGiiEz4QB/qLAb+x+Wy4n54gxOOsBS69p5r9OCJWjDK5JdZpYSqo1y9roKhqgLYi3Zv7Ttqy8hEdwYOnmGg+c5TXjg6asg1RuJYA7VzOuSVoWxvyrovToKxUzvc7J/c+6u22O0pOCkS9bIMW7Bj71/AP0j2/gPUEsDBBQAAAAIAGC/jl3W33yWyAAAALUBAAAaAAAAeGwvX3JlbHMvd29ya2Jvb2sueG1sLnJlbHOtkM9qwzAMh1/F6L4o6WGUUbeXMuh16x5A2EocmthG8tb27WsG+xPoYYedhCT06eO32V3myXyw6Jiiha5pwXB0yY9xsPB2fH5Yg9FC0dOUIlu4ssJuu3nhiUo90TBmNZUR1UIoJT8hqgs8kzYpc6ybPslMpbYyYCZ3ooFx1baPKL8ZsGSag7cgB9+BOV4z/4Wd+n50vE/ufeZY7rzAc5KTBuZSoSQDFwvfI8XP0jWVCnhfZvWfMhpI2L8WqUnrj9Bi/CWDi7i3N1BLAwQUAAAACABgv45dmtAeATEBAAAeBAAAGAAAAHhsL3dvcmtzaGVldHMvc2hlZXQxLnhtbG3TW27DIBAF0K0g/hv8SJy0sh3V8WMD7QKQTZOoMUSAknb3pVGLZkb+M5xB4l6Zcv81X9hNWXc2uuLpKuFM6dFMZ32s+Ptb/7TjzHmpJ3kxWlX8Wzm+r8u7sZ/upJRn4bx2FT95f30Rwo0nNUu3Mlelg3wYO0sflvYo3NUqOT0OzReRJUkhZnnWvC4fe630si6tuTMb7hF2x9+P15QzX3EX1rc6KcWtLsX4Zw20FNsBWoathZZj66CtsfXQNtgGaEU0EfLEUFkMlYHhLQkFbUdCQXsmoaClpKkOIamqR0i6GhDmy8HyGCyH06S+BiHp74CwINkQksI6hKSxHiGpbICYJcvZ1v/ZmjWcTpenN7GJDZwmpTYIyR94QEg6bBGSDjuEpMMe4ZZcX4AnKOLbrn8AUEsDBBQAAAAIAGC/jl2e6bJ3MgEAADgDAAAUAAAAeGwvc2hhcmVkU3RyaW5ncy54bWyFUmFPwjAU/CtNv0u3EYkx29CgRkkgRNDvz+0BJV3fbDsC/HpLJMa0oPetd7l71/blw12j2BaNlaQLnvYSzlBXVEu9Kvjb4unqhjPrQNegSGPB92j5sMytdcw7tS342rn2VghbrbEB26MWtVeWZBpw/mhWwrYGobZrRNcokSXJQDQgNWcVddoVPPMzOi0/Oxz9EH6ELHNXTqn5MJgLV+biyHyz9y0qJWuyofAwfQmpBSpckqaQf/QdVOSXBqvKv0WUAmaDDqKQbUTNQR9CLj3hORQGaZockYYCbuEOd9C0CnsVNaE8AqWQTWBPhkXe6zN54w6iO03IRO2zE8aXmmahsPHJ/1edk2KRNT1TdAq1jP77lWzU9F36nQzJ/gmzS/X7oWB89F/1ZwoOwH7ZhN/98gtQSwECFAMUAAAACABgv45d32keUAwBAAC1AgAAEwAAAAAAAAAAAAAAgAEAAAAAW0NvbnRlbnRfVHlwZXNdLnhtbFBLAQIUAxQAAAAIAGC/jl2Y2uuLrgAAACcBAAALAAAAAAAAAAAAAACAAT0BAABfcmVscy8ucmVsc1BLAQIUAxQAAAAIAGC/jl1CKk+5uQAAAB0BAAAPAAAAAAAAAAAAAACAARQCAAB4bC93b3JrYm9vay54bWxQSwECFAMUAAAACABgv45d1t98lsgAAAC1AQAAGgAAAAAAAAAAAAAAgAH6AgAAeGwvX3JlbHMvd29ya2Jvb2sueG1sLnJlbHNQSwECFAMUAAAACABgv45dmtAeATEBAAAeBAAAGAAAAAAAAAAAAAAAgAH6AwAAeGwvd29ya3NoZWV0cy9zaGVldDEueG1sUEsBAhQDFAAAAAgAYL+OXZ7psncyAQAAOAMAABQAAAAAAAAAAAAAAIABYQUAAHhsL3NoYXJlZFN0cmluZ3MueG1sUEsFBgAAAAAGAAYAhwEAAMUGAAAAAA=="))
+        Dim i = Forms.Importar_desde_Excel
+        Modal(Sub() Pulsar(Forms.Clientes.Button7),
+              Sub(f)
+                  If f IsNot i Then Exit Sub
+                  i.BeginInvoke(Sub()
+                                    i.Tcli.SelectedIndex = 2
+                                    i.CheckBox1.Checked = True
+                                    i.archivo.Text = archivo
+                                    i.Button1.PerformClick()
+                                    i.Hide()
+                                End Sub)
+              End Sub)
+        Assert.Equal("2 clientes importados, 2 omitidos", i.resultado.Text)
+        Dim t = Consulta(bd, "SELECT nombre, dni, email, N_Tarjeta, tipo_cliente FROM clientes WHERE id > 2 ORDER BY id")
+        Assert.Equal(2, t.Rows.Count)
+        Assert.Equal("Eva", t.Rows(0)("nombre")) : Assert.Equal("5001", t.Rows(0)("N_Tarjeta")) : Assert.Equal(2, CInt(t.Rows(0)("tipo_cliente")))
+        Assert.Equal("rosa@example.com", t.Rows(1)("email"))
+        IO.File.Delete(archivo)
+        Forms.Clientes.Hide()
+    End Sub
+
+    <Fact>
+    Public Sub Huella_se_registra_en_el_alta_e_identifica_al_cliente()
+        Dim bd = NuevaBD("huella")
+        Dim captura = IO.Path.Combine(IO.Path.GetTempPath(), "huella_" & Guid.NewGuid().ToString("N") & ".txt")
+        Environment.SetEnvironmentVariable("DTPV_HUELLA", captura)
+        D_TPV.My.Settings.no_rec_saldo_Alta = "1" : D_TPV.My.Settings.no_usa_huella = "0"
+        Forms.Form1.Show()
+        IO.File.WriteAllText(captura, "10,10,0 40,12,30 25,50,90 60,60,180 15,80,270 70,30,45")
+        Alta("3003", 1, huella:=True)
+        Assert.StartsWith("SFIR:", CStr(Valor(bd, "SELECT UserFIR FROM clientes WHERE id=3")))
+        ' The same finger, placed 5 units to the right with one point lost, identifies client 3.
+        IO.File.WriteAllText(captura, "15,10,0 45,12,30 30,50,90 65,60,180 20,80,270")
+        Dim f = Forms.f_ident
+        Pulsar(f.Button2)
+        Assert.Equal("3", Forms.Form1.ident_cod)
+        ' Another finger matches nobody; no finger on the reader gives the reader's message.
+        IO.File.WriteAllText(captura, "100,5,10 130,90,200 160,40,300")
+        Modal(Sub() Pulsar(f.Button2))
+        Assert.Equal("Cliente no encontrado", f.resultado.Text)
+        IO.File.Delete(captura)
+        Assert.Contains("No hay dedo", Modal(Sub() Pulsar(f.Button2))(0))
+        ' Enrolling the first finger again for client 1 is refused: it belongs to client 3.
+        IO.File.WriteAllText(captura, "10,10,0 40,12,30 25,50,90 60,60,180 15,80,270 70,30,45")
+        Dim l = Forms.listclie
+        l.ncod.Text = "1" : l.Huella_FIR = ""
+        Assert.Contains("Huella ya registrada", String.Join("|", Modal(Sub() Pulsar(l.Button4))))
+        Assert.Equal("", l.Huella_FIR)
+        IO.File.Delete(captura)
+        f.Hide() : l.Hide()
+    End Sub
+
+    <Fact>
+    Public Sub Identificar_por_tarjeta()
         Dim bd = NuevaBD("tarjeta")
         Assert.Equal("3", Forms.Form1.ultcli())
-        Assert.Equal(1, Forms.Form1.ex_TAR_cli("1001"))
-        Assert.Equal(0, Forms.Form1.ex_TAR_cli("9999"))
-        Dim r = Forms.f_ident.identificar_tarjeta("1002")
-        Assert.Equal("Luis", r("nombre").ToString)
-        Assert.Null(Forms.f_ident.identificar_tarjeta("9999"))
+        Dim f = Forms.f_ident
+        f.tarjeta.Text = "1002"
+        Pulsar(f.Button1)
+        Assert.Equal("2", Forms.Form1.ident_cod)
+        Assert.Equal("Luis Gil", Forms.Form1.ident_nombre)
+        ' An unknown card and the card of an inactive client identify nobody.
+        Forms.Form1.orden_clientes("UPDATE clientes SET activo='0' WHERE id=1")
+        For Each n In {"9999", "1001"}
+            f.tarjeta.Text = n
+            Pulsar(f.Button1)
+            Assert.Equal("Cliente no encontrado", f.resultado.Text)
+        Next
+        f.Hide()
+    End Sub
+
+    <Fact>
+    Public Sub Canjear_puntos_descuenta_el_coste_del_articulo()
+        Dim bd = NuevaBD("canjeo")
+        Forms.Form1.orden_clientes("INSERT INTO articulos_puntos (ID, REFERENCIA, DESCRIPCION, COSTE_PUNTOS) VALUES (1, 'TZ', 'Taza', '50'), (2, 'CM', 'Camiseta', '200')")
+        Dim c = Forms.canjeO_puntos
+        Forms.Form1.showgridart_Canjeo()
+        c.Show()
+        ' Ana (150 points) identified by her card in F_IDENT_CANJEO.
+        Modal(Sub() Pulsar(c.Button17),
+              Sub(f)
+                  Dim d = TryCast(f, F_IDENT_CANJEO)
+                  If d Is Nothing Then Exit Sub
+                  d.BeginInvoke(Sub()
+                                    d.tarjeta.Text = "1001"
+                                    d.Button1.PerformClick()
+                                End Sub)
+              End Sub)
+        Assert.Equal("150", c.pd.Text)
+        Dim elegir = Sub(fila As Integer) GetType(canjeO_puntos).GetMethod("DataGrid3_CellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {c.DataGrid3, New DataGridViewCellEventArgs(0, fila)})
+        ' The shirt costs more than she has: redeeming stays disabled.
+        elegir(1)
+        Assert.Equal("-50", c.pr.Text)
+        Assert.False(c.Button16.Enabled)
+        ' Two mugs: 100 points, 50 left.
+        elegir(0)
+        c.nart.Text = "2"
+        Assert.Equal("100", c.tcp.Text) : Assert.Equal("50", c.pr.Text)
+        c.Button16.PerformClick()
+        Assert.Equal(50.0, CDbl(Valor(bd, "SELECT puntos FROM clientes WHERE id=1")))
+        Assert.Equal("Taza", Valor(bd, "SELECT descripcion FROM canjeos WHERE id_cliente=1 AND cantidad=2 AND puntos=100"))
+    End Sub
+
+    <Fact>
+    Public Sub Recarga_con_recarga_gratuita_del_dia()
+        Dim bd = NuevaBD("recarga")
+        ' Free recharges set for today (recargas_gratuitas: Monday "l" ... Sunday "d"): 2,00 for
+        ' each 10,00 recharged.
+        Dim g = Forms.recargas_gratuitas
+        Dim dia = "lmxjvsd".Substring((CInt(Now.DayOfWeek) + 6) Mod 7, 1)
+        CType(g.Controls.Find("usa_" & dia, True)(0), CheckBox).Checked = True
+        g.Controls.Find("e_r_" & dia, True)(0).Text = "10,00"
+        g.Controls.Find("r_g_" & dia, True)(0).Text = "2,00"
+        Pulsar(g.Button2)
+        g.Hide()
+        Dim r = Forms.recargar
+        r.codigo.Text = "1" : r.cliente.Text = "Ana" : r.TextBox1.Text = "25"
+        Pulsar(r.Button31)
+        Dim c = Consulta(bd, "SELECT saldo, saldo_regalo FROM clientes WHERE id=1").Rows(0)
+        Assert.Equal(45.0, CDbl(c("saldo")))
+        Assert.Equal(4.0, CDbl(c("saldo_regalo")))
+        Assert.Equal(1L, CLng(Valor(bd, "SELECT COUNT(*) FROM recargas WHERE id_cliente=1 AND importe=25 AND regalo=4")))
+        ' With today's free recharge off, only the amount is added.
+        CType(g.Controls.Find("usa_" & dia, True)(0), CheckBox).Checked = False
+        Pulsar(g.Button2)
+        g.Hide()
+        r.TextBox1.Text = "9"
+        Pulsar(r.Button31)
+        Assert.Equal(54.0, CDbl(Valor(bd, "SELECT saldo FROM clientes WHERE id=1")))
+        Assert.Equal(4.0, CDbl(Valor(bd, "SELECT saldo_regalo FROM clientes WHERE id=1")))
+        r.Hide()
+    End Sub
+
+    <Fact>
+    Public Sub Asistencia_se_anota_cuenta_e_imprime()
+        Dim bd = NuevaBD("asis")
+        Forms.opciones.CheckBox30.Checked = True
+        Dim a = Forms.Asistencias
+        a.Show()
+        Dim texto = Impreso(Sub()
+                                a.n_tarj.Text = "1001"
+                                a.Button16.PerformClick()
+                            End Sub)
+        Assert.Contains("FECHA", texto)
+        Forms.opciones.CheckBox30.Checked = False
+        a.n_tarj.Text = "1001"
+        a.Button16.PerformClick()
+        Assert.Equal("Ana", a.nombre.Text)
+        Assert.Equal(2L, CLng(Valor(bd, "SELECT COUNT(*) FROM asistencias WHERE id_cliente=1 AND fecha=CURDATE()")))
+        Dim hoy = {a.a_d1, a.a_D2, a.a_d3, a.a_d4, a.a_d5, a.a_d6, a.a_d7}((CInt(Now.DayOfWeek) + 6) Mod 7)
+        ' The counts are read before the visit being recorded is added.
+        Assert.Equal("1", hoy.Text) : Assert.Equal("1", a.t_a.Text)
+        ' An unknown card records nothing.
+        a.n_tarj.Text = "9999"
+        a.Button16.PerformClick()
+        Assert.True(a.TARJ_DESC.Visible)
+        Assert.Equal(2L, CLng(Valor(bd, "SELECT COUNT(*) FROM asistencias")))
+        a.Hide()
+    End Sub
+
+    <Fact>
+    Public Sub Diseno_de_tarjeta_se_guarda_y_se_imprime()
+        Dim bd = NuevaBD("tarj")
+        D_TPV.My.Settings.impresora = ""
+        Dim d = Forms.dise_tarj2
+        d.Show()
+        ' A design needs a name.
+        d.N_N_DISE.Text = ""
+        Assert.Contains("nombre para el nuevo", Modal(Sub() d.GuardarToolStripMenuItem.PerformClick())(0))
+        d.N_N_DISE.Text = "Socios"
+        d.GuardarToolStripMenuItem.PerformClick()
+        d.Nombre.Left = 57
+        d.GuardarDiseñoDeTarjetaToolStripMenuItem.PerformClick()
+        Assert.Contains("Nombre;57;", CStr(Valor(bd, "SELECT datos FROM disenos_tarjeta WHERE nombre='Socios'")))
+        d.Hide()
+        ' listclie prints the card of the client it shows.
+        Dim l = Forms.listclie
+        l.ncod.Text = "2"
+        Dim texto = Impreso(Sub() Pulsar(l.Button6))
+        Assert.Contains("Luis", texto) : Assert.Contains("Gil", texto) : Assert.Contains("1002", texto)
+        l.Hide()
+    End Sub
+
+    <Fact>
+    Public Sub Correo_a_clientes_por_el_servidor_configurado()
+        Dim bd = NuevaBD("correo")
+        Dim c = Forms.correo
+        D_TPV.My.Settings.smpt_serv = "sin configurar"
+        c.Show()
+        Dim cfg = Forms.configuracion_correo
+        Dim configurar = Sub(servidor As String)
+                             Modal(Sub() Pulsar(c.Button8),
+                                   Sub(f)
+                                       If f IsNot cfg Then Exit Sub
+                                       cfg.BeginInvoke(Sub()
+                                                           cfg.servi_smpt.Text = servidor : cfg.port_smpt.Text = "2525" : cfg.CheckBox1.Checked = False
+                                                           cfg.Button1.PerformClick()
+                                                           If cfg.Visible Then cfg.Hide()
+                                                       End Sub)
+                                   End Sub)
+                         End Sub
+        ' Without server the settings are refused.
+        configurar("")
+        Assert.Equal("sin configurar", D_TPV.My.Settings.smpt_serv)
+        configurar("127.0.0.1")
+        Assert.Equal("127.0.0.1", D_TPV.My.Settings.smpt_serv)
+        Pulsar(c.Button2)
+        c.TextBox1.Text = "Tienda" : c.TextBox2.Text = "tienda@example.com"
+        c.Button3.PerformClick()
+        c.Button7.PerformClick()
+        c.Button9.PerformClick()
+        Dim asunto = "Oferta " & Guid.NewGuid().ToString("N")
+        c.txtSubject.Text = asunto : c.txtBody.Text = "Dos por uno esta semana"
+        c.btnEnviar.PerformClick()
+        Assert.Equal("Mensaje Enviado satisfactoriamente", c.Label8.Text)
+        Dim fin = Now.AddSeconds(10), guardado As String = Nothing
+        While guardado Is Nothing AndAlso Now < fin
+            guardado = IO.Directory.GetFiles("/tmp/dtpv-correo", "*", IO.SearchOption.AllDirectories).Select(Function(x) IO.File.ReadAllText(x)).FirstOrDefault(Function(x) x.Contains(asunto))
+            Threading.Thread.Sleep(200)
+        End While
+        Assert.NotNull(guardado)
+        Assert.Contains("ana@example.com", guardado) : Assert.Contains("luis@example.com", guardado)
+        c.Hide()
+    End Sub
+
+    <Fact>
+    Public Sub Servicio_de_fidelizacion_busca_la_tarjeta_y_lista_sus_ofertas()
+        NuevaBD("vip")
+        D_TPV.My.Settings.url_melrotro = "http://127.0.0.1:8089/ws"
+        D_TPV.My.Settings.identificador_melrotro = "dtpv" : D_TPV.My.Settings.contrasena_melrotro = "dtpv"
+        Dim b = Forms.Buscar_Cliente_MelroTro
+        b.Show()
+        b.n_tarjeta.Text = "700001"
+        Assert.Equal("Marta", b.nombre.Text) : Assert.Equal("12345678Z", b.dni.Text)
+        Assert.True(b.Button2.Enabled)
+        Dim filas As Integer = -1
+        Modal(Sub() Pulsar(b.Button2),
+              Sub(f)
+                  Dim l = TryCast(f, Listado_de_ofertas_vip)
+                  If l Is Nothing Then Exit Sub
+                  l.BeginInvoke(Sub()
+                                    filas = l.DataGrid1.RowCount
+                                    l.Button2.PerformClick()
+                                End Sub)
+              End Sub)
+        ' The stand-in's seed data holds two current offers and one past one.
+        Assert.Equal(2, filas)
+        Assert.Equal("Cafe y tostada", Forms.Form1.ofertas_vip.Rows(0)("titulo"))
+        ' An unknown card is said so and leaves the offers button off.
+        Assert.Contains("no encontrada", Modal(Sub() b.n_tarjeta.Text = "999999")(0))
+        Assert.False(b.Button2.Enabled)
+        b.Hide()
     End Sub
 End Class

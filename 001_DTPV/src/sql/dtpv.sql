@@ -443,8 +443,8 @@ CREATE TABLE IF NOT EXISTS disenos_tarjeta (
 
 
 -- DATOS DE MUESTRA
-INSERT IGNORE INTO tipo_cliente (id, descripcion) VALUES (0, 'General'), (1, 'Socio');
-INSERT IGNORE INTO clientes (id, nombre, apellidos, telefono, email, fechaalta, N_Tarjeta, saldo, puntos) VALUES (1, 'Ana', 'Ruiz', '600000001', 'ana@example.com', '2024-01-10', '1001', 20, 150), (2, 'Luis', 'Gil', '600000002', 'luis@example.com', '2024-02-11', '1002', 5, 40);
+INSERT IGNORE INTO tipo_cliente (id, descripcion) VALUES (1, 'General'), (2, 'Socio');
+INSERT IGNORE INTO clientes (id, nombre, apellidos, telefono, email, fechaalta, tipo_cliente, N_Tarjeta, saldo, puntos) VALUES (1, 'Ana', 'Ruiz', '600000001', 'ana@example.com', '2024-01-10', 1, '1001', 20, 150), (2, 'Luis', 'Gil', '600000002', 'luis@example.com', '2024-02-11', 2, '1002', 5, 40);
 -- == Fin parte 3 ==
 
 -- == Parte 4: pedidos, albaranes, facturas y tickets de clientes ==
