@@ -117,7 +117,8 @@ Partial Public Class dise_tarj2
     Private Sub tarjeta_PrintPage(sender As Object, e As Printing.PrintPageEventArgs)
         For Each c As Object() In campos()
             Dim ctl As Control = c(0)
-            If ctl.Visible Then e.Graphics.DrawString(datos_tarjeta(ctl), ctl.Font, Brushes.Black, ctl.Left, ctl.Top)
+            ' La marca del menu sigue la visibilidad del campo aunque la ventana este oculta.
+            If CType(c(1), ToolStripMenuItem).Checked Then e.Graphics.DrawString(datos_tarjeta(ctl), ctl.Font, Brushes.Black, ctl.Left, ctl.Top)
         Next
         e.HasMorePages = False
     End Sub

@@ -36,6 +36,10 @@ Public Class ClientesTests
         Finally
             t.Stop()
             t.Dispose()
+            ' Mono leaves the other windows disabled when a dialog ends by Hide (as the program's do).
+            For Each f As Form In Application.OpenForms
+                f.Enabled = True
+            Next
         End Try
         Return textos
     End Function
@@ -81,8 +85,6 @@ Public Class ClientesTests
                                                         End Sub)
                                       End Sub
         Modal(Sub() Pulsar(Forms.Clientes.Button1), alta)
-        ' Mono leaves the owner of a dialog closed by Hide disabled under this timer-driven run.
-        Forms.Clientes.Enabled = True
     End Sub
 
     <Fact>
@@ -257,7 +259,8 @@ Public Class ClientesTests
         CType(g.Controls.Find("usa_" & dia, True)(0), CheckBox).Checked = True
         g.Controls.Find("e_r_" & dia, True)(0).Text = "10,00"
         g.Controls.Find("r_g_" & dia, True)(0).Text = "2,00"
-        Pulsar(g.Button2)
+        g.Controls.Find("hh_" & dia, True)(0).Text = "2359"
+        Assert.StartsWith("Guardado", Modal(Sub() Pulsar(g.Button2))(0))
         g.Hide()
         Dim r = Forms.recargar
         r.codigo.Text = "1" : r.cliente.Text = "Ana" : r.TextBox1.Text = "25"
@@ -268,7 +271,7 @@ Public Class ClientesTests
         Assert.Equal(1L, CLng(Valor(bd, "SELECT COUNT(*) FROM recargas WHERE id_cliente=1 AND importe=25 AND regalo=4")))
         ' With today's free recharge off, only the amount is added.
         CType(g.Controls.Find("usa_" & dia, True)(0), CheckBox).Checked = False
-        Pulsar(g.Button2)
+        Modal(Sub() Pulsar(g.Button2))
         g.Hide()
         r.TextBox1.Text = "9"
         Pulsar(r.Button31)
@@ -318,11 +321,15 @@ Public Class ClientesTests
         d.Nombre.Left = 57
         d.GuardarDiseñoDeTarjetaToolStripMenuItem.PerformClick()
         Assert.Contains("Nombre;57;", CStr(Valor(bd, "SELECT datos FROM disenos_tarjeta WHERE nombre='Socios'")))
+        ' Name, surname and card number shown on the card (menu ticks, kept in the settings).
+        For Each m In {d.ToolStripMenuItem2, d.ToolStripMenuItem1, d.ToolStripMenuItem4}
+            If Not m.Checked Then m.PerformClick()
+        Next
         d.Hide()
         ' listclie prints the card of the client it shows.
         Dim l = Forms.listclie
         l.ncod.Text = "2"
-        Dim texto = Impreso(Sub() Pulsar(l.Button6))
+        Dim texto = Impreso(Sub() Pulsar(l.Button6)).Replace(" ", "")
         Assert.Contains("Luis", texto) : Assert.Contains("Gil", texto) : Assert.Contains("1002", texto)
         l.Hide()
     End Sub
@@ -357,6 +364,9 @@ Public Class ClientesTests
         c.Button9.PerformClick()
         Dim asunto = "Oferta " & Guid.NewGuid().ToString("N")
         c.txtSubject.Text = asunto : c.txtBody.Text = "Dos por uno esta semana"
+        For Each sub_dir In {"cur", "new", "tmp"}
+            IO.Directory.CreateDirectory("/tmp/dtpv-correo/" & sub_dir)
+        Next
         c.btnEnviar.PerformClick()
         Assert.Equal("Mensaje Enviado satisfactoriamente", c.Label8.Text)
         Dim fin = Now.AddSeconds(10), guardado As String = Nothing
