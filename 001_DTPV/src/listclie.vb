@@ -73,7 +73,8 @@ Public Class listclie
         Form1.ActInfoDB()
     End Sub
 
-    Private Sub CheckBox2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox2.CheckedChanged
+    ' Guardar se habilita sin huella (CheckBox2) o con la huella del cliente, tambien al abrirse.
+    Private Sub CheckBox2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox2.CheckedChanged, Me.VisibleChanged
         Button1.Enabled = CheckBox2.Checked Or Huella_FIR <> ""
     End Sub
 

@@ -10,20 +10,26 @@ Public Class ClientesTests
     ''' <summary>
     ''' Runs accion while a UI timer answers the modal windows it opens: message boxes are closed
     ''' (their text kept in the returned list); any other modal form is passed to enDialogo once
-    ''' per showing, which posts its clicks with BeginInvoke.
+    ''' per showing, which posts its clicks with BeginInvoke. Under Mono a dialog that ends by
+    ''' Hide leaves the other windows disabled: they are enabled again before use.
     ''' </summary>
     Private Shared Function Modal(accion As Action, Optional enDialogo As Action(Of Form) = Nothing) As List(Of String)
         Dim textos As New List(Of String)
-        Dim atendidos As New HashSet(Of Form)
+        Dim atendidos As New HashSet(Of Form), dialogos As New HashSet(Of Form)
         Dim t As New Timer With {.Interval = 150}
+        Dim limite = Now.AddSeconds(20)
         AddHandler t.Tick, Sub()
                                For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                   If f.GetType().Name = "MessageBoxForm" Then
+                                   If Now > limite AndAlso f.Modal AndAlso f.Visible Then
+                                       ' A dialog the test could not finish: closed so the run goes on (the test's asserts fail).
+                                       f.Hide()
+                                   ElseIf f.GetType().Name = "MessageBoxForm" Then
                                        textos.Add(String.Join(" ", f.GetType().GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance) _
                                            .Where(Function(c) c.FieldType Is GetType(String)).Select(Function(c) Convert.ToString(c.GetValue(f)))))
                                        f.Close()
                                    ElseIf f.Modal AndAlso f.Visible AndAlso enDialogo IsNot Nothing AndAlso Not atendidos.Contains(f) Then
-                                       atendidos.Add(f)
+                                       atendidos.Add(f) : dialogos.Add(f)
+                                       f.Enabled = True
                                        enDialogo(f)
                                    ElseIf Not f.Visible Then
                                        atendidos.Remove(f)
@@ -39,6 +45,10 @@ Public Class ClientesTests
             ' Mono leaves the other windows disabled when a dialog ends by Hide (as the program's do).
             For Each f As Form In Application.OpenForms
                 f.Enabled = True
+            Next
+            ' Mono's finalizer of an owned dialog lays out its owner, which may be gone by then.
+            For Each f In dialogos
+                f.Owner = Nothing
             Next
         End Try
         Return textos
