@@ -8,6 +8,21 @@ Imports D_TPV
 Public Class ClientesTests
 
     ''' <summary>
+    ''' At the end of the run Mono finalizes the program's forms in any order, and a dialog whose
+    ''' owner is already gone crashes the runner (GDI+ InvalidParameter in Form.Dispose). Closed
+    ''' dialogs are finalized after each Modal, while GDI+ and their owners live; the program's
+    ''' default instances (My.Forms) are left to the process end without finalizer.
+    ''' </summary>
+    Shared Sub New()
+        AddHandler AppDomain.CurrentDomain.ProcessExit, Sub()
+                For Each c In GetType(D_TPV.My.MyProject.MyForms).GetFields(Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic)
+                    Dim f = TryCast(c.GetValue(Forms), Form)
+                    If f IsNot Nothing Then GC.SuppressFinalize(f)
+                Next
+            End Sub
+    End Sub
+
+    ''' <summary>
     ''' Runs accion while a UI timer answers the modal windows it opens: message boxes are closed
     ''' (their text kept in the returned list); any other modal form is passed to enDialogo once
     ''' per showing, which posts its clicks with BeginInvoke. Under Mono a dialog that ends by
@@ -26,6 +41,7 @@ Public Class ClientesTests
                                    ElseIf f.GetType().Name = "MessageBoxForm" Then
                                        textos.Add(String.Join(" ", f.GetType().GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance) _
                                            .Where(Function(c) c.FieldType Is GetType(String)).Select(Function(c) Convert.ToString(c.GetValue(f)))))
+                                       f.Owner = Nothing
                                        f.Close()
                                    ElseIf f.Modal AndAlso f.Visible AndAlso enDialogo IsNot Nothing AndAlso Not atendidos.Contains(f) Then
                                        atendidos.Add(f) : dialogos.Add(f)
@@ -50,6 +66,8 @@ Public Class ClientesTests
             For Each f In dialogos
                 f.Owner = Nothing
             Next
+            GC.Collect()
+            GC.WaitForPendingFinalizers()
         End Try
         Return textos
     End Function
