@@ -8,16 +8,25 @@ Partial Class Form1
     Public modo_rellenar_dat_fact As Boolean = False
 
     Private Sub menu_parte4()
-        Dim items As New List(Of KeyValuePair(Of String, Form)) From {
-            New KeyValuePair(Of String, Form)("Pedidos de Clientes", Pedidos_De_clientes),
-            New KeyValuePair(Of String, Form)("Albaranes de Clientes", albaranes_De_clientes),
-            New KeyValuePair(Of String, Form)("Tickets / Ventas de Clientes", Tickets_ventas_de_clientes),
-            New KeyValuePair(Of String, Form)("Listado de Facturas", list_fact),
-            New KeyValuePair(Of String, Form)("Diseño de Factura", dise_tarj)}
+        ' The default instance is looked up on each click, so a window closed with its X opens
+        ' again; the order and delivery note lists are filled by their opener.
+        Dim items As New List(Of Tuple(Of String, Func(Of Form), Action)) From {
+            Tuple.Create(Of String, Func(Of Form), Action)("Pedidos de Clientes", Function() Pedidos_De_clientes, AddressOf llenar_pedidos_de_clientes),
+            Tuple.Create(Of String, Func(Of Form), Action)("Albaranes de Clientes", Function() albaranes_De_clientes, AddressOf llenar_albaranes_de_clientes),
+            Tuple.Create(Of String, Func(Of Form), Action)("Facturas de Clientes", Function() Facturas_de_Clientes, Nothing),
+            Tuple.Create(Of String, Func(Of Form), Action)("Alta Factura Cliente Gestion", Function() alta_Factura_cliente_gestion, Nothing),
+            Tuple.Create(Of String, Func(Of Form), Action)("Crear Factura", Function() crear_factura, Nothing),
+            Tuple.Create(Of String, Func(Of Form), Action)("Tickets / Ventas de Clientes", Function() Tickets_ventas_de_clientes, Nothing),
+            Tuple.Create(Of String, Func(Of Form), Action)("Listado de Facturas", Function() list_fact, Nothing),
+            Tuple.Create(Of String, Func(Of Form), Action)("Diseño de Factura", Function() dise_tarj, Nothing)}
         For Each it In items
-            Dim f As Form = it.Value
-            Dim mi As New ToolStripMenuItem(it.Key)
-            AddHandler mi.Click, Sub() f.Show()
+            Dim f As Func(Of Form) = it.Item2
+            Dim antes As Action = it.Item3
+            Dim mi As New ToolStripMenuItem(it.Item1)
+            AddHandler mi.Click, Sub()
+                                     If antes IsNot Nothing Then antes()
+                                     f().Show()
+                                 End Sub
             DocumentosMenu.DropDownItems.Add(mi)
         Next
     End Sub
@@ -83,8 +92,10 @@ Partial Class Form1
     End Function
 
     ' ---------- client orders ----------
+    ' The list screens read series (0), number (1), the sent/delivery note/invoice flags and look
+    ' at nine columns when they pass the selected rows on.
     Sub llenar_pedidos_de_clientes()
-        Pedidos_De_clientes.DataGrid4.DataSource = consulta_doc("SELECT serie_pedido AS Serie, numero_pedido AS Pedido, Fecha, cliente AS Cliente, Importe, Enviado, Albaran, Factura FROM pedidos_de_clientes ORDER BY ID")
+        Pedidos_De_clientes.DataGrid4.DataSource = consulta_doc("SELECT serie_pedido AS Serie, numero_pedido AS Pedido, Fecha, cliente AS Cliente, Importe, Enviado, Albaran, Factura, referencia_pedido AS Referencia FROM pedidos_de_clientes ORDER BY ID")
     End Sub
 
     Function ultpedido_cliente() As String
@@ -135,9 +146,49 @@ Partial Class Form1
         llenar_lineas_doc(modificar_pedido_De_clientes, "lineas_pedidos_de_clientes", "codigo_pedido", "serie_pedido", cod, serie)
     End Sub
 
+    ' ---------- article of a line editor, by reference (busqu_articulo_*) or description (busqu_art_*_nombre) ----------
+    ' Fills description, reference, sale price without VAT, VAT type (the index in the editor's
+    ' VAT list) and article code, as the Articulos picker gives them. Nothing changes when no
+    ' article matches.
+    Private Sub busqu_art_linea(ByVal editor As Form, ByVal columna As String, ByVal valor As String)
+        Dim t = consulta_doc("SELECT id, referencia, descripcion, ps1, iva FROM articulos WHERE " & columna & " = @v ORDER BY id LIMIT 1", "@v", valor)
+        If t.Rows.Count = 0 Then Exit Sub
+        Dim r As DataRow = t.Rows(0)
+        editor.Controls.Find("articulo", True)(0).Text = r("descripcion").ToString
+        editor.Controls.Find("referencia_articulo", True)(0).Text = r("referencia").ToString
+        editor.Controls.Find("precio_unidad", True)(0).Text = poner_ceros_importes(r("ps1").ToString)
+        CType(editor.Controls.Find("iva", True)(0), ComboBox).SelectedIndex = CInt(r("iva"))
+        editor.Controls.Find("id", True)(0).Text = r("id").ToString
+    End Sub
+
+    Sub busqu_articulo_linea_alta_pedido_cliente(ByVal referencia As String)
+        busqu_art_linea(linea_de_pedido_de_clientes, "referencia", referencia)
+    End Sub
+    Sub busqu_art_linea_albaran_cliente_nombre(ByVal nombre As String)
+        busqu_art_linea(linea_de_pedido_de_clientes, "descripcion", nombre)
+    End Sub
+    Sub busqu_articulo_mod_linea_pedido_cliente(ByVal referencia As String)
+        busqu_art_linea(modificar_linea_de_pedido_de_Cliente, "referencia", referencia)
+    End Sub
+    Sub busqu_art_mod_linea_pedido_cliente_nombre(ByVal nombre As String)
+        busqu_art_linea(modificar_linea_de_pedido_de_Cliente, "descripcion", nombre)
+    End Sub
+    Sub busqu_articulo_mod_linea_alta_albaran_cliente(ByVal referencia As String)
+        busqu_art_linea(modificar_linea_de_albaran_de_cliente, "referencia", referencia)
+    End Sub
+    Sub busqu_art_mod_linea_alta_albaran_cliente_nombre(ByVal nombre As String)
+        busqu_art_linea(modificar_linea_de_albaran_de_cliente, "descripcion", nombre)
+    End Sub
+    Sub busqu_articulo_linea_factura_Cliente(ByVal referencia As String)
+        busqu_art_linea(Linea_factura_a_cliente, "referencia", referencia)
+    End Sub
+    Sub busqu_art_linea_pedido_cliente_nombre(ByVal nombre As String)
+        busqu_art_linea(Linea_factura_a_cliente, "descripcion", nombre)
+    End Sub
+
     ' ---------- delivery notes ----------
     Sub llenar_albaranes_de_clientes()
-        albaranes_De_clientes.DataGrid4.DataSource = consulta_doc("SELECT serie_albaran AS Serie, numero_albaran AS Albaran, pedido AS Pedido, Fecha, cliente AS Cliente, Importe, Enviado, Factura FROM albaranes_de_clientes ORDER BY ID")
+        albaranes_De_clientes.DataGrid4.DataSource = consulta_doc("SELECT serie_albaran AS Serie, numero_albaran AS Albaran, pedido AS Pedido, Fecha, cliente AS Cliente, Importe, Enviado, Factura, referencia_pedido AS Referencia FROM albaranes_de_clientes ORDER BY ID")
     End Sub
 
     Function ult_albaran_cliente() As String
@@ -193,7 +244,7 @@ Partial Class Form1
         If vendedor <> 0 Then sql &= " AND vendedor = @vendedor"
         If cliente <> "0" Then sql &= " AND cliente = @cliente"
         If Not anulados Then sql &= " AND anulado <> '1'"
-        Tickets_ventas_de_clientes.DataGrid4.DataSource = consulta_doc(sql & " ORDER BY ID", "@f1", f.fechalistados1.Text, "@f2", f.fechalistados2.Text,
+        Tickets_ventas_de_clientes.DataGrid4.DataSource = consulta_doc(sql & " ORDER BY ID", "@f1", Format(CDate(f.fechalistados1.Text), "yyyy/MM/dd"), "@f2", Format(CDate(f.fechalistados2.Text), "yyyy/MM/dd"),
             "@local", CStr(local), "@tpv", CStr(tpv), "@vendedor", CStr(vendedor), "@cliente", cliente)
     End Sub
 

@@ -27,12 +27,69 @@ Partial Class Form1
 
     Private Sub menu_parte7()
         Dim items As New List(Of ToolStripMenuItem) From {
-            New ToolStripMenuItem("Pantalla de venta", Nothing, Sub() tpv.Show()),
+            New ToolStripMenuItem("Pantalla de venta", Nothing, Sub() abrir_tpv()),
             New ToolStripMenuItem("Prueba de TPV", Nothing, Sub() prueba_tpv.Show()),
             New ToolStripMenuItem("Anotaciones de caja", Nothing, Sub() list_anot_caja.Show()),
-            New ToolStripMenuItem("Aperturas de cajón", Nothing, Sub() aperturas_cajon.Show()),
+            New ToolStripMenuItem("Aperturas de cajón", Nothing, Sub() abrir_aperturas_cajon()),
             New ToolStripMenuItem("Reimprimir arqueo", Nothing, Sub() seleccion_impresion_Arqueos.Show())}
         TPVMenu.DropDownItems.AddRange(items.ToArray())
+    End Sub
+
+    ''' <summary>
+    ''' Abre la pantalla de venta en este local y tpv (1 si no estan configurados): su sesion abierta
+    ''' (si no hay, la abre con su nota de apertura), el siguiente numero de ticket, los datos de la
+    ''' empresa para el ticket y los ajustes de la caja que la pantalla lee de sus campos ocultos.
+    ''' </summary>
+    Sub abrir_tpv()
+        If Nlocal.Text = "" Then Nlocal.Text = "1"
+        If ntpv.Text = "" Then ntpv.Text = "1"
+        Dim t = tpv
+        t.Nlocal.Text = Nlocal.Text
+        t.Ntpv.Text = ntpv.Text
+        ' El logo de los botones de familia (AppPath & "\logomini.jpg"), en blanco si falta. Aqui el
+        ' "\" es parte del nombre (y con MONO_IOMAP se busca tambien logomini.jpg en AppPath).
+        t.AppPath = IO.Path.GetDirectoryName(GetType(tpv).Assembly.Location)
+        For Each logo As String In {t.AppPath & "\logomini.jpg", IO.Path.Combine(t.AppPath, "logomini.jpg")}
+            If Not IO.Directory.GetFiles(IO.Path.GetDirectoryName(logo)).Contains(logo) Then
+                Using b As New Bitmap(100, 100)
+                    b.Save(logo, Imaging.ImageFormat.Jpeg)
+                End Using
+            End If
+        Next
+        If Not tiene_sesion_Abierta(ntpv.Text) Then abrir_sesion(ntpv.Text)
+        t.Nsesion.Text = n_d_sesion
+        t.Nticket.Text = ultticket()
+        For Each f As DataRow In tabla_sql("SELECT empresa, nif, direccion, telefono FROM empresa WHERE id = 1").Rows
+            t.nempresa.Text = f(0).ToString : t.nif.Text = f(1).ToString : t.direccion.Text = f(2).ToString : t.telefono.Text = f(3).ToString
+        Next
+        t.dto.Text = "0"
+        For Each f As DataRow In tabla_sql("SELECT tarifa, eur_punto, dto_vip FROM tpv WHERE id = @t", "@t", Val(ntpv.Text)).Rows
+            t.ntarifa.Text = f(0).ToString : t.euros_para_punto.Text = f(1).ToString : t.dto.Text = f(2).ToString
+        Next
+        With My.Settings
+            t.tiene_Cajon.Text = .cajon_conectado
+            t.puerto_cajon.Text = .Puerto_cajon
+            t.imprimir_Ticket_Aut.Text = .impr_ticket_auto
+            t.impr_arqueo_auto.Text = .impr_arqueo_auto
+            t.tiene_impre_coci.Text = .tiene_impre_cocina
+            t.impri_Auto_tick_coci.Text = .impr_cocina_Auto
+            t.n_impre_coci.Text = .impresora_cocina
+            t.ide_cama.Text = .no_ident_cama_tpv
+            t.modo_domi.Text = .modo_domiciliacion
+            t.impresora_facturas.Text = .impresora_facturas
+            t.tipo_impresora_facturas.Text = .tipo_impr_fact
+            t.obli_factura.Text = .obligatoria_factura
+            t.cod_bar_s.Text = .cod_barr_def
+            t.impri_image.Text = .impr_imagen
+            t.impri_image_200.Text = .impr_imagen_200
+        End With
+        t.Button34.Enabled = My.Settings.usa_puntos = "1" : t.Button61.Enabled = t.Button34.Enabled
+        t.Button37.Enabled = conn.Text = "2"
+        t.Button20.Enabled = My.Settings.usar_boton_impri_ticket = "1"
+        t.no_imprimir_Este_ticket.Text = "0"
+        t.tipooperacion.Text = "Venta"
+        t.Show()
+        t.actualizar_ticket()
     End Sub
 
     Private Function valor_sql(ByVal sql As String, ParamArray pars() As Object) As Object
@@ -153,7 +210,7 @@ Partial Class Form1
     End Sub
 
     Function UserIdentify(ByVal huella As String) As String
-        Return CStr(If(valor_sql("SELECT id FROM camareros WHERE huella = @h LIMIT 1", "@h", huella), ""))
+        Return NSDK.NDSK_IdentifyUser(huella, 5)
     End Function
 
     Function PostData_CompraRegistrar(ByVal datos As String, ByVal url As String) As Boolean
@@ -169,11 +226,17 @@ Partial Class Form1
         End Try
     End Function
 
+    ''' <summary>
+    ''' The ingredient lists of datosarttemp (ingre_1 to 9 and the combination positions ComboBox3 to
+    ''' 20 but 12): index 0 is "no ingredient", then the ingredients by id, as the articles store them.
+    ''' </summary>
     Sub llenaringtpvdatart()
-        Dim t = tabla_sql("SELECT nombre FROM ingredientes ORDER BY id")
-        For i As Integer = 1 To 9
-            Dim c = CType(datosarttemp.Controls.Find("ingre_" & i, True)(0), ComboBox)
+        Dim t = tabla_sql("SELECT descripcion FROM ingredientes ORDER BY id")
+        Dim listas = Enumerable.Range(1, 9).Select(Function(i) "ingre_" & i).Concat(Enumerable.Range(3, 18).Where(Function(i) i <> 12).Select(Function(i) "ComboBox" & i))
+        For Each n In listas
+            Dim c = CType(datosarttemp.Controls.Find(n, True)(0), ComboBox)
             c.Items.Clear()
+            c.Items.Add("-")
             For Each f As DataRow In t.Rows
                 c.Items.Add(f(0).ToString)
             Next
@@ -231,10 +294,20 @@ Partial Class Form1
             "@d", Replace(list_anot_caja.fechalistados1.Text, "-", "/"), "@h", Replace(If(list_anot_caja.fechalistados2.Text = "", "9999/12/31", list_anot_caja.fechalistados2.Text), "-", "/"))
     End Sub
 
+    Sub abrir_aperturas_cajon()
+        aperturas_cajon.ComboBox1.Items.Clear()
+        aperturas_cajon.ComboBox1.Items.Add("Todos los Locales")
+        For Each f As DataRow In tabla_sql("SELECT descripcion FROM locales ORDER BY id").Rows
+            aperturas_cajon.ComboBox1.Items.Add(f(0).ToString)
+        Next
+        aperturas_cajon.ComboBox1.SelectedIndex = 0
+        aperturas_cajon.Show()
+    End Sub
+
     Sub llenartpv_list_apert(ByVal local As Integer)
         aperturas_cajon.usuarioslistados.Items.Clear()
         aperturas_cajon.usuarioslistados.Items.Add("Todas las TPV")
-        For Each f As DataRow In tabla_sql("SELECT DISTINCT tpv FROM apertura_de_cajon WHERE local = @l ORDER BY tpv", "@l", aperturas_cajon.ComboBox1.Text).Rows
+        For Each f As DataRow In tabla_sql("SELECT DISTINCT tpv FROM apertura_de_cajon WHERE local = @l ORDER BY tpv", "@l", local).Rows
             aperturas_cajon.usuarioslistados.Items.Add(f(0).ToString)
         Next
         aperturas_cajon.usuarioslistados.SelectedIndex = 0
@@ -246,23 +319,23 @@ Partial Class Form1
     Sub showgrid_aper(ByVal local As Integer, ByVal tpv As Integer, ByVal vendedor As Integer)
         Dim a = aperturas_cajon
         a.DataGrid4.DataSource = tabla_sql("SELECT id, local, tpv, id_vendedor, vendedor, fecha, hora FROM apertura_de_cajon WHERE fecha BETWEEN @d AND @h" &
-            " AND (@l = 0 OR local = @lt) AND (@t = 0 OR tpv = @tt) AND (@v = 0 OR vendedor = @vt) ORDER BY id",
+            " AND (@l = 0 OR local = @l) AND (@t = 0 OR tpv = @tt) AND (@v = 0 OR vendedor = @vt) ORDER BY id",
             "@d", Replace(a.fechalistados1.Text, "-", "/"), "@h", Replace(If(a.fechalistados2.Text = "", "9999/12/31", a.fechalistados2.Text), "-", "/"),
-            "@l", local, "@lt", a.ComboBox1.Text, "@t", tpv, "@tt", a.usuarioslistados.Text, "@v", vendedor, "@vt", a.vendedor.Text)
+            "@l", local, "@t", tpv, "@tt", a.usuarioslistados.Text, "@v", vendedor, "@vt", a.vendedor.Text)
     End Sub
 #End Region
 
 #Region "tags"
     Function ex_tag_en_art(ByVal cod As String) As Integer
-        Return CInt(valor_sql("SELECT COUNT(*) FROM TAGS_Numeros WHERE id_art = @a AND vendido <> '1'", "@a", cod))
+        Return CInt(valor_sql("SELECT COUNT(*) FROM tags_numeros WHERE ID_articulo = @a AND Vendido <> '1'", "@a", cod))
     End Function
 
     Sub showgridbus_tpv_tag()
-        TAG_numero_de_serie.DataGrid1.DataSource = tabla_sql("SELECT id, id_art, tag_numero FROM TAGS_Numeros WHERE id_art = @a AND vendido <> '1' ORDER BY id", "@a", datosarttemp.cod.Text)
+        TAG_numero_de_serie.DataGrid1.DataSource = tabla_sql("SELECT ID, ID_articulo, N_TAG_Serie FROM tags_numeros WHERE ID_articulo = @a AND Vendido <> '1' ORDER BY ID", "@a", datosarttemp.cod.Text)
     End Sub
 
     Sub guardartag_numero(ByVal id As String, ByVal tag As String, ByVal vendido As String)
-        valor_sql("UPDATE TAGS_Numeros SET tag_numero = @tag, vendido = @v WHERE id = @id", "@tag", tag, "@v", vendido, "@id", id)
+        valor_sql("UPDATE tags_numeros SET N_TAG_Serie = @tag, Vendido = @v WHERE ID = @id", "@tag", tag, "@v", vendido, "@id", id)
     End Sub
 #End Region
 End Class

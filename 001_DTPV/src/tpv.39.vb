@@ -18,7 +18,20 @@ Partial Public Class tpv
 
     Private Sub cerrar_Ticket_Click(sender As Object, e As EventArgs) Handles cerrar_Ticket.Click
         If Not hay_lineas() Then Exit Sub
+        aplicar_dto_ticket()
         fpago.ShowDialog()
+    End Sub
+
+    ''' <summary>
+    ''' Descuento del ticket (ndto %) sobre el total al cobrar, una sola vez; imp_sdto guarda el total
+    ''' sin descuento (el ticket impreso muestra los dos). Como en el cobro con saldo.
+    ''' </summary>
+    Sub aplicar_dto_ticket()
+        If ndto.Text <> "0" And Not descuento_aplicado Then
+            imp_sdto.Text = total.Text
+            total.Text = Math.Round(CDbl(total.Text) - (CDbl(total.Text) * CDbl(ndto.Text) / 100), 2)
+            descuento_aplicado = True
+        End If
     End Sub
 
     ''' <summary>
@@ -30,13 +43,13 @@ Partial Public Class tpv
         metalico.impe.Text = cantidad.Text
         metalico.impp.Text = CStr(Math.Round(CDbl(total.Text) - CDbl(cantidad.Text), 2))
         metalico.impfp1.Text = total.Text
-        cantidad.Text = "1"
         pasar_lineas_temporales_Afinales(True)
         cerrar_ticket_me()
     End Sub
 
     Private Sub Button65_Click(sender As Object, e As EventArgs) Handles Button65.Click
         If Not hay_lineas() Then Exit Sub
+        aplicar_dto_ticket()
         formapago.Text = "Contado"
         cantidad.Text = total.Text
         btn_cerrar_Ticket()
@@ -107,19 +120,200 @@ Partial Public Class tpv
     End Function
 #End Region
 
+#Region "articulos"
+    ''' <summary>
+    ''' Botones de articulos de la familia fam en la pagina Npagart: cada articulo va al boton de su
+    ''' posicion (art1..art39) por cualquiera de sus seis familia/pagina/posicion.
+    ''' </summary>
+    Sub actualizar_articulos(ByVal fam As String)
+        reset_articulos()
+        For i As Integer = 1 To 39
+            Controls.Find("idart" & i, True)(0).Text = ""
+        Next
+        Dim sql As String = ""
+        For Each k As String In {"", "2", "3", "4", "5", "6"}
+            sql &= If(sql = "", "", " UNION ALL ") & "SELECT id, descripcion, imagen, filename, posicion" & k & " AS pos FROM articulos WHERE familia" & k & " = @f AND pagina" & k & " = @p"
+        Next
+        For Each f As DataRow In tabla_tpv(sql, "@f", Val(fam), "@p", Val(Npagart.Text)).Rows
+            Dim pos As Integer = CInt(f("pos"))
+            If pos < 1 Or pos > 39 Then Continue For
+            Dim b = Controls.Find("art" & pos, True)(0)
+            b.Text = f("descripcion").ToString : b.Visible = True
+            Controls.Find("idart" & pos, True)(0).Text = f("id").ToString
+            If Not IsDBNull(f("imagen")) Then
+                Try
+                    PictureBox1.Image = Nothing
+                    Form1.Bytes_imagen(CType(f("imagen"), Byte()), f("filename").ToString, PictureBox1)
+                    CType(b, Button).Image = PictureBox1.Image
+                Catch
+                End Try
+            End If
+        Next
+    End Sub
+#End Region
+
+#Region "botones de la pantalla"
+    ''' <summary>
+    ''' Invitacion: la siguiente linea va a precio cero (se apaga tras añadirla, ver cargar_Datos_art).
+    ''' </summary>
+    Private Sub Button5_Click(sender As Object, e As EventArgs) Handles Button5.Click
+        en_invitacion.Text = If(en_invitacion.Text = "1", "0", "1")
+        Button5.BackColor = If(en_invitacion.Text = "1", Color.Red, Color.Transparent)
+    End Sub
+
+    Private Sub Button8_Click_1(sender As Object, e As EventArgs) Handles Button8.Click
+        versaldo.Show()
+    End Sub
+
+    Private Sub Button10_Click(sender As Object, e As EventArgs) Handles Button10.Click
+        If codcli.Text = "" Or codcli.Text = "0" Then
+            MsgBox("Seleccione antes un cliente", MsgBoxStyle.Exclamation)
+            Exit Sub
+        End If
+        Clientes.Show()
+        Clientes.cargar_datos(codcli.Text)
+    End Sub
+
+    Private Sub Button11_Click(sender As Object, e As EventArgs) Handles Button11.Click
+        Clientes.ToolStripMenuItem1.PerformClick()
+    End Sub
+
+    ''' <summary>
+    ''' Cliente contado: el ticket queda sin cliente.
+    ''' </summary>
+    Private Sub Button21_Click(sender As Object, e As EventArgs) Handles Button21.Click
+        codcli.Text = "0" : ncli.Text = "Ninguno" : Ncliente.Text = "Ninguno"
+        APEL_CLI.Text = "" : DNI_CLI.Text = "" : DIRECC_CLI.Text = "" : tel_cli.Text = ""
+        scli.Text = "0,00" : scli_reg.Text = "0,00"
+    End Sub
+
+    Private Sub Button22_Click(sender As Object, e As EventArgs) Handles Button22.Click
+        ident_tarj()
+    End Sub
+
+    ''' <summary>
+    ''' El cliente tecleado o leido de su tarjeta (ntc: n de tarjeta o codigo) pasa al ticket; en una
+    ''' comprobacion de saldo (versaldo) solo se muestra su saldo.
+    ''' </summary>
+    Private Sub ntc_TextChanged(sender As Object, e As EventArgs) Handles ntc.TextChanged
+        If ntc.Text = "" Then Exit Sub
+        Dim t = tabla_tpv("SELECT id, nombre, apellidos, dni, direccion, telefono, saldo, saldo_regalo, puntos, tipo_cliente FROM clientes WHERE (N_Tarjeta = @n OR id = @n) AND activo = '1' LIMIT 1", "@n", ntc.Text)
+        ntc.Text = ""
+        If t.Rows.Count = 0 Then
+            MsgBox("Cliente no encontrado", MsgBoxStyle.Exclamation)
+            Exit Sub
+        End If
+        Dim c = t.Rows(0)
+        If tipooperacion.Text = "Comprobacion" Then
+            tipooperacion.Text = "Venta" : formapago.Text = ""
+            MsgBox(c("nombre") & " " & c("apellidos") & vbCrLf & "Saldo: " & Form1.poner_ceros_importes(c("saldo")) & " + " & Form1.poner_ceros_importes(c("saldo_regalo")) & " " & Form1.simbolo_moneda.Text, MsgBoxStyle.Information)
+            Exit Sub
+        End If
+        codcli.Text = c("id").ToString : ncli.Text = c("nombre").ToString : Ncliente.Text = ncli.Text
+        APEL_CLI.Text = c("apellidos").ToString : DNI_CLI.Text = c("dni").ToString
+        DIRECC_CLI.Text = c("direccion").ToString : tel_cli.Text = c("telefono").ToString
+        scli.Text = Form1.poner_ceros_importes(c("saldo")) : scli_reg.Text = Form1.poner_ceros_importes(c("saldo_regalo"))
+        tcli.Text = c("tipo_cliente").ToString
+    End Sub
+
+    ''' <summary>
+    ''' El recuadro "Ultimo Ticket" repite los datos del ticket anterior (total, cambio, cliente,
+    ''' saldo y descuento) que el cierre deja en atotal, vueltas, ancli, ascli y andto.
+    ''' </summary>
+    Private Sub ultimo_ticket_TextChanged(sender As Object, e As EventArgs) Handles atotal.TextChanged, vueltas.TextChanged, ancli.TextChanged, ascli.TextChanged, andto.TextChanged
+        atotal2.Text = atotal.Text : vueltas2.Text = vueltas.Text : ancli2.Text = ancli.Text : ascli2.Text = ascli.Text : andto2.Text = andto.Text
+    End Sub
+
+    Private Sub Button32_Click(sender As Object, e As EventArgs) Handles Button32.Click
+        Imprimir_list_clientes()
+    End Sub
+
+    Private Sub Button33_Click(sender As Object, e As EventArgs) Handles Button33.Click
+        Dim t As Type = Type.GetType("D_TPV.Asistencias")
+        If t Is Nothing Then
+            MsgBox("Pantalla no disponible: Asistencias")
+            Exit Sub
+        End If
+        CType(Activator.CreateInstance(t), Form).Show()
+    End Sub
+
+    Private Sub Button34_Click(sender As Object, e As EventArgs) Handles Button34.Click
+        If codcli.Text = "" Or codcli.Text = "0" Then
+            MsgBox("Seleccione antes un cliente", MsgBoxStyle.Exclamation)
+            Exit Sub
+        End If
+        MsgBox(ncli.Text & " " & APEL_CLI.Text & vbCrLf & "Puntos: " & tabla_tpv("SELECT puntos FROM clientes WHERE id = @id", "@id", codcli.Text).Rows(0)(0).ToString, MsgBoxStyle.Information)
+    End Sub
+
+    Private Sub Button61_Click(sender As Object, e As EventArgs) Handles Button61.Click
+        canjeO_puntos.Show()
+    End Sub
+
+    Private Sub Button67_Click(sender As Object, e As EventArgs) Handles Button67.Click
+        recargas_gratuitas.Show()
+    End Sub
+
+    Private Sub Button63_Click(sender As Object, e As EventArgs) Handles Button63.Click
+        Cons_stock.Show()
+    End Sub
+
+    ''' <summary>
+    ''' Ticket regalo del ticket en curso (sin importes).
+    ''' </summary>
+    Private Sub Button62_Click(sender As Object, e As EventArgs) Handles Button62.Click
+        If Not hay_lineas() Then Exit Sub
+        Dim pd As New PrintDocument()
+        AddHandler pd.PrintPage, AddressOf prt_PrintPage_regalo
+        pd.Print()
+    End Sub
+
+    ''' <summary>
+    ''' Teclado de tarifas: la tarifa puntual (1 a 9) vale para las lineas que se añaden hasta cerrar
+    ''' el ticket o volver a la tarifa por defecto.
+    ''' </summary>
+    Private Sub tarifa_Click(sender As Object, e As EventArgs) Handles Button54.Click, Button41.Click, Button40.Click, Button57.Click, Button56.Click, Button55.Click, Button60.Click, Button59.Click, Button58.Click
+        tarifa_puntual = CType(sender, Button).Text
+        la_tarifa_puntual.Text = "Tarifa " & tarifa_puntual
+    End Sub
+
+    Private Sub Button36_Click(sender As Object, e As EventArgs) Handles Button36.Click
+        tarifa_puntual = ""
+        la_tarifa_puntual.Text = "Tarifa Puntual"
+    End Sub
+
+    Private Sub Button37_Click(sender As Object, e As EventArgs) Handles Button37.Click
+        Form1.conn.Text = "1"
+        Form1.Conexion()
+        Try
+            Form1.dbCon.Open()
+            Form1.dbCon.Close()
+            Button37.Enabled = False
+        Catch ex As Exception
+            Form1.conn.Text = "2"
+            Form1.Conexion()
+            MsgBox("No se puede conectar con el servidor principal: " & ex.Message, MsgBoxStyle.Exclamation)
+        End Try
+    End Sub
+#End Region
+
 #Region "cajon"
     ''' <summary>
-    ''' Abre el cajon portamonedas (puerto Puerto_cajon) y guarda la apertura.
+    ''' Abre el cajon portamonedas: por su puerto serie (puerto_cajon) o, sin puerto, el que va
+    ''' conectado a la impresora de tickets (PrintDocument2); guarda la apertura si se pide.
     ''' </summary>
     Sub abrir_cajon()
-        Try
-            Using p As New IO.Ports.SerialPort(If(My.Settings.Puerto_cajon = "", "COM1", My.Settings.Puerto_cajon))
-                p.Open()
-                p.Write(Chr(27) & "p" & Chr(0) & Chr(25) & Chr(250))
-            End Using
-        Catch ex As Exception
-            Form1.gestion_de_error("Cajon: " & ex.Message)
-        End Try
+        If puerto_cajon.Text = "" Then
+            PrintDocument2.Print()
+        Else
+            Try
+                Using p As New IO.Ports.SerialPort(puerto_cajon.Text)
+                    p.Open()
+                    p.Write(Chr(27) & "p" & Chr(0) & Chr(25) & Chr(250))
+                End Using
+            Catch ex As Exception
+                Form1.gestion_de_error("Cajon: " & ex.Message)
+            End Try
+        End If
         If My.Settings.guardar_Aperturas_cajon = "1" Then guardar_apertura_de_cajon()
     End Sub
 
@@ -129,33 +323,57 @@ Partial Public Class tpv
 #End Region
 
 #Region "tickets aparcados y ultimos"
+    ''' <summary>
+    ''' Ultimos tickets de esta tpv (el numero en la primera columna) para reimprimir uno.
+    ''' </summary>
     Private Sub Button16_Click(sender As Object, e As EventArgs) Handles Button16.Click
+        ultitick.DataGrid4.DataSource = tabla_tpv("SELECT CAST(N_ticket AS UNSIGNED) AS Ticket, fecha AS Fecha, hora AS Hora, nombre_cliente AS Cliente, f_pago AS Forma_Pago, importe_total AS Importe FROM tickets WHERE tpv = @t AND local = @l AND anulado <> '1' ORDER BY id DESC LIMIT 50", "@t", Ntpv.Text, "@l", Nlocal.Text)
         ultitick.Show()
     End Sub
 
     Private Sub Button17_Click(sender As Object, e As EventArgs) Handles Button17.Click
+        showgrid2()
         listtickapar.Show()
     End Sub
 
     ''' <summary>
-    ''' Recupera un ticket aparcado: sus lineas pasan a la tabla temporal del ticket en curso.
+    ''' Recupera un ticket aparcado como ticket en curso: sus lineas siguen en su tabla temporal
+    ''' (temp_linea_tpv_sesion_ticket); si se aparco en otra sesion pasan a la de la sesion en curso.
+    ''' Deja de estar aparcado y su fila provisional de tickets se quita (al cerrarlo se guarda).
     ''' </summary>
     Public Sub pasar_lineas_aparcadas_A_temporales(ByVal ticket As String)
         reintento()
-        Dim tabla As String = "temp_linea_" & Ntpv.Text & "_" & Nsesion.Text & "_" & Nticket.Text
+        Dim s = tabla_tpv("SELECT sesion FROM tickets_apar WHERE ticket = @t AND tpv = @v ORDER BY id DESC LIMIT 1", "@t", ticket, "@v", Ntpv.Text)
+        Dim sesion_apar As String = If(s.Rows.Count = 0, Nsesion.Text, s.Rows(0)(0).ToString)
         Using con As New MySqlConnection(Form1.dbCon.ConnectionString)
             con.Open()
-            Dim cmd As New MySqlCommand("INSERT INTO " & tabla & " (Cod_Articulo,Articulo,cant,importe,grupo,iva) SELECT cod_art,desc_art,num_art,total_importe,grupo,iva_art FROM l_tickets_apar WHERE n_ticket = @t", con)
-            cmd.Parameters.AddWithValue("@t", ticket)
-            cmd.ExecuteNonQuery()
+            Dim cmd As MySqlCommand
+            If sesion_apar <> Nsesion.Text Then
+                Dim antigua As String = "temp_linea_" & Ntpv.Text & "_" & sesion_apar & "_" & ticket
+                Dim cols As String = "Cod_Articulo,Articulo,Cant,Importe,grupo,iva,impr_coci,dto_linea,imp_sin_dto,ID_TAG_serie,Tag_Serie,mr,dr"
+                Try
+                    Call New MySqlCommand("INSERT INTO temp_linea_" & Ntpv.Text & "_" & Nsesion.Text & "_" & ticket & " (" & cols & ") SELECT " & cols & " FROM " & antigua, con).ExecuteNonQuery()
+                    Call New MySqlCommand("DROP TABLE " & antigua, con).ExecuteNonQuery()
+                Catch ex As Exception
+                    Form1.gestion_de_error(ex.Message)
+                End Try
+            End If
             cmd = New MySqlCommand("UPDATE tickets_apar SET anulado = '1' WHERE ticket = @t", con)
             cmd.Parameters.AddWithValue("@t", ticket)
+            cmd.ExecuteNonQuery()
+            cmd = New MySqlCommand("DELETE FROM tickets WHERE N_ticket = @t AND tpv = @v AND local = @l", con)
+            cmd.Parameters.AddWithValue("@t", ticket)
+            cmd.Parameters.AddWithValue("@v", Ntpv.Text)
+            cmd.Parameters.AddWithValue("@l", Nlocal.Text)
             cmd.ExecuteNonQuery()
         End Using
     End Sub
 
+    ''' <summary>
+    ''' Lista de tickets aparcados (sin recuperar ni anular) de esta tpv.
+    ''' </summary>
     Public Sub showgrid2()
-        actualizar_ticket()
+        listtickapar.DataGrid4.DataSource = tabla_tpv("SELECT CAST(ticket AS UNSIGNED) AS Ticket, n_cliente AS Cliente, mesa AS Mesa, vendedor AS Vendedor, hora AS Hora, importe AS Importe FROM tickets_apar WHERE tpv = @t AND anulado <> '1' ORDER BY id", "@t", Ntpv.Text)
     End Sub
 #End Region
 
@@ -190,14 +408,13 @@ Partial Public Class tpv
 
     Sub comprobar_tipo_cliente()
         If codcli.Text = "" Or codcli.Text = "0" Then Exit Sub
-        Using con As New MySqlConnection(Form1.dbCon.ConnectionString), cmd As New MySqlCommand("SELECT saldo, saldo_regalo, dto FROM clientes WHERE id = @id", con)
+        Using con As New MySqlConnection(Form1.dbCon.ConnectionString), cmd As New MySqlCommand("SELECT saldo, saldo_regalo FROM clientes WHERE id = @id", con)
             cmd.Parameters.AddWithValue("@id", codcli.Text)
             con.Open()
             Dim r = cmd.ExecuteReader()
             If r.Read() Then
                 scli.Text = r("saldo").ToString
                 scli_reg.Text = r("saldo_regalo").ToString
-                dto.Text = r("dto").ToString
             End If
         End Using
     End Sub
@@ -279,7 +496,7 @@ Partial Public Class tpv
     ''' </summary>
     Private Sub nt_TextChanged(sender As Object, e As EventArgs) Handles nt.TextChanged
         If nt.Text = "" Then Exit Sub
-        Using con As New MySqlConnection(Form1.dbCon.ConnectionString), cmd As New MySqlCommand("SELECT id, nombre FROM camareros WHERE id = @n OR tarjeta = @n LIMIT 1", con)
+        Using con As New MySqlConnection(Form1.dbCon.ConnectionString), cmd As New MySqlCommand("SELECT id, nombre FROM camareros WHERE id = @n OR n_tarjeta = @n LIMIT 1", con)
             cmd.Parameters.AddWithValue("@n", nt.Text)
             con.Open()
             Dim r = cmd.ExecuteReader()
@@ -302,28 +519,81 @@ Partial Public Class tpv
 
 #Region "sesion"
     ''' <summary>
-    ''' Totales de la sesion sesion_arqueo (no anulados): tickets, contado, tarjeta (otras formas),
-    ''' fidelizacion, facturas y anotaciones de caja.
+    ''' Totales de la sesion sesion_arqueo (tickets no anulados), como los suma el listado de tickets:
+    ''' f_pago Contado (o forma de pago en metalico) va a contado salvo las recargas; Tarjeta y
+    ''' Huella (fidelizacion) llevan en fp1 lo pagado con saldo y en fp2 lo pagado en metalico; el
+    ''' resto de formas de pago va a tarjeta de credito. Invitaciones por tipo; recargas (y las
+    ''' gratuitas) de esta tpv desde la apertura de la sesion; facturas de la sesion por forma de pago.
     ''' </summary>
     Public Sub sacar_ventas_sesion()
+        Dim s As String = sesion_arqueo.Text
+        Dim metalico_fp As New List(Of String) From {"Contado"}
+        For Each f As DataRow In tabla_tpv("SELECT descripcion FROM formas_de_pago WHERE pago_metalico = '1'").Rows
+            metalico_fp.Add(f(0).ToString)
+        Next
+        Dim n As Integer, cont, tarj, hue, tc, inv, sreg As Double
+        For Each f As DataRow In tabla_tpv("SELECT f_pago, tipo, importe_entregado_fp1, importe_entregado_fp2, importe_total, saldo_regalo FROM tickets WHERE sesion = @s AND anulado <> '1'", "@s", s).Rows
+            n += 1
+            Dim fp1 As Double = Val(Replace(f("importe_entregado_fp1").ToString, ",", "."))
+            Dim fp2 As Double = Val(Replace(f("importe_entregado_fp2").ToString, ",", "."))
+            Select Case f("f_pago").ToString
+                Case "Tarjeta"
+                    tarj += fp1 : cont += fp2
+                Case "Huella"
+                    hue += fp1 : cont += fp2
+                Case Else
+                    If metalico_fp.Contains(f("f_pago").ToString) Then
+                        If f("tipo").ToString <> "Recarga" Then cont += fp1
+                    Else
+                        tc += fp1
+                    End If
+            End Select
+            If f("tipo").ToString = "Invitacion" Then inv += Val(Replace(f("importe_total").ToString, ",", "."))
+            sreg += Val(Replace(f("saldo_regalo").ToString, ",", "."))
+        Next
+        totti.Text = n
+        totvc.Text = Math.Round(cont, 2)
+        totvt.Text = Math.Round(tarj, 2)
+        totvh.Text = Math.Round(hue, 2)
+        totc.Text = Math.Round(tc, 2)
+        toti.Text = Math.Round(inv, 2)
+        tot_sal_reg.Text = Math.Round(sreg, 2)
+        Dim r = tabla_tpv("SELECT IFNULL(SUM(r.importe), 0), IFNULL(SUM(r.regalo), 0) FROM recargas r JOIN sesiones x ON x.id = @s" &
+            " WHERE r.tpv = x.tpv AND r.local = x.local AND r.fecha >= CONCAT(REPLACE(x.fecha_apertura, '/', '-'), ' ', x.hora_apertura)" &
+            " AND (x.fecha_cierre IS NULL OR r.fecha <= CONCAT(REPLACE(x.fecha_cierre, '/', '-'), ' ', x.hora_cierre))", "@s", s).Rows(0)
+        totr.Text = Math.Round(CDbl(r(0)), 2)
+        totrg.Text = Math.Round(CDbl(r(1)), 2)
+        sum_cont_rec.Text = Math.Round(cont + CDbl(r(0)), 2)
+        Dim fc, ft, ff As Integer, ic, it, iff As Double
+        For Each f As DataRow In tabla_tpv("SELECT IFNULL(t.f_pago, ''), f.importe FROM facturas f LEFT JOIN tickets t ON t.N_ticket = f.ticket WHERE f.sesion = @s AND f.estado <> 'Anulada'", "@s", s).Rows
+            Dim imp As Double = Val(Replace(f(1).ToString, ",", "."))
+            Select Case f(0).ToString
+                Case "Tarjeta", "Huella"
+                    ff += 1 : iff += imp
+                Case Else
+                    If metalico_fp.Contains(f(0).ToString) Then
+                        fc += 1 : ic += imp
+                    Else
+                        ft += 1 : it += imp
+                    End If
+            End Select
+        Next
+        totfact.Text = fc + ft + ff
+        n_fact_c.Text = fc : imp_fact_cont.Text = Math.Round(ic, 2)
+        n_fact_TC.Text = ft : imp_fact_TC.Text = Math.Round(it, 2)
+        n_fact_f.Text = ff : imp_fact_fide.Text = Math.Round(iff, 2)
+    End Sub
+
+    Private Function tabla_tpv(ByVal sql As String, ParamArray pars() As Object) As DataTable
         Dim t As New DataTable
-        Using con As New MySqlConnection(Form1.dbCon.ConnectionString), cmd As New MySqlCommand("SELECT COUNT(*) n, IFNULL(SUM(importe_total),0) tot, IFNULL(SUM(IF(f_pago = 'Contado', importe_total, 0)),0) c, IFNULL(SUM(IF(f_pago = 'Fidelizacion', importe_total, 0)),0) h FROM tickets WHERE sesion = @s AND anulado <> '1'", con)
-            cmd.Parameters.AddWithValue("@s", sesion_arqueo.Text)
+        Using con As New MySqlConnection(Form1.dbCon.ConnectionString), cmd As New MySqlCommand(sql, con)
+            For i As Integer = 0 To pars.Length - 1 Step 2
+                cmd.Parameters.AddWithValue(pars(i), pars(i + 1))
+            Next
             Call New MySqlDataAdapter(cmd).Fill(t)
         End Using
-        Dim f = t.Rows(0)
-        totti.Text = f("n").ToString
-        totvc.Text = Form1.poner_ceros_importes(f("c").ToString)
-        totvh.Text = Form1.poner_ceros_importes(f("h").ToString)
-        totvt.Text = Form1.poner_ceros_importes(CStr(CDbl(f("tot")) - CDbl(f("c")) - CDbl(f("h"))))
-        Dim r As New DataTable
-        Using con As New MySqlConnection(Form1.dbCon.ConnectionString), cmd As New MySqlCommand("SELECT IFNULL(SUM(IF(tipo_movimiento = 'Salida', -importe, importe)),0) FROM anotaciones_de_caja WHERE sesion = @s AND tipo_movimiento IN ('Entrada','Salida')", con)
-            cmd.Parameters.AddWithValue("@s", sesion_arqueo.Text)
-            Call New MySqlDataAdapter(cmd).Fill(r)
-        End Using
-        totr.Text = Form1.poner_ceros_importes(r.Rows(0)(0).ToString)
-        totfact.Text = "0"
-    End Sub
+        Return t
+    End Function
 
     Private Sub Button66_Click(sender As Object, e As EventArgs) Handles Button66.Click
         sesion_arqueo.Text = Nsesion.Text

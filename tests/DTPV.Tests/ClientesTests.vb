@@ -209,7 +209,7 @@ Public Class ClientesTests
         IO.File.WriteAllText(captura, "15,10,0 45,12,30 30,50,90 65,60,180 20,80,270")
         Dim f = Forms.f_ident
         Pulsar(f.Button2)
-        Assert.Equal("3", Forms.Form1.ident_cod)
+        Assert.Equal("3", Forms.tpv.codcli.Text)
         ' Another finger matches nobody; no finger on the reader gives the reader's message.
         IO.File.WriteAllText(captura, "100,5,10 130,90,200 160,40,300")
         Modal(Sub() Pulsar(f.Button2))
@@ -233,8 +233,9 @@ Public Class ClientesTests
         Dim f = Forms.f_ident
         f.tarjeta.Text = "1002"
         Pulsar(f.Button1)
-        Assert.Equal("2", Forms.Form1.ident_cod)
-        Assert.Equal("Luis Gil", Forms.Form1.ident_nombre)
+        ' The identified client goes to the till, as Form1.CodeSearch does.
+        Assert.Equal("2", Forms.tpv.codcli.Text)
+        Assert.Equal("Gil", Forms.tpv.APEL_CLI.Text)
         ' An unknown card and the card of an inactive client identify nobody.
         Forms.Form1.orden_clientes("UPDATE clientes SET activo='0' WHERE id=1")
         For Each n In {"9999", "1001"}

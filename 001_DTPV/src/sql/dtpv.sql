@@ -256,46 +256,6 @@ ALTER TABLE articulos ADD COLUMN IF NOT EXISTS cant_ingrediente_8 VARCHAR(20) DE
 ALTER TABLE articulos ADD COLUMN IF NOT EXISTS ingrediente_9 VARCHAR(20) DEFAULT '0';
 ALTER TABLE articulos ADD COLUMN IF NOT EXISTS cant_ingrediente_9 VARCHAR(20) DEFAULT '0';
 
-CREATE TABLE IF NOT EXISTS ingredientes (
-  id INT NOT NULL,
-  stock_minimo VARCHAR(20) DEFAULT '0',
-  avisar VARCHAR(5) DEFAULT '0',
-  codigo VARCHAR(50) DEFAULT '',
-  descripcion VARCHAR(255) DEFAULT '',
-  ps1 VARCHAR(20) DEFAULT '0',
-  ps2 VARCHAR(20) DEFAULT '0',
-  ps3 VARCHAR(20) DEFAULT '0',
-  ps4 VARCHAR(20) DEFAULT '0',
-  ps5 VARCHAR(20) DEFAULT '0',
-  ps6 VARCHAR(20) DEFAULT '0',
-  ps7 VARCHAR(20) DEFAULT '0',
-  ps8 VARCHAR(20) DEFAULT '0',
-  ps9 VARCHAR(20) DEFAULT '0',
-  pc1 VARCHAR(20) DEFAULT '0',
-  pc2 VARCHAR(20) DEFAULT '0',
-  pc3 VARCHAR(20) DEFAULT '0',
-  pc4 VARCHAR(20) DEFAULT '0',
-  pc5 VARCHAR(20) DEFAULT '0',
-  pc6 VARCHAR(20) DEFAULT '0',
-  pc7 VARCHAR(20) DEFAULT '0',
-  pc8 VARCHAR(20) DEFAULT '0',
-  pc9 VARCHAR(20) DEFAULT '0',
-  stock VARCHAR(20) DEFAULT '0',
-  filename VARCHAR(255) DEFAULT '',
-  imagen LONGBLOB,
-  stock2 VARCHAR(20) DEFAULT '0',
-  stock3 VARCHAR(20) DEFAULT '0',
-  stock4 VARCHAR(20) DEFAULT '0',
-  stock5 VARCHAR(20) DEFAULT '0',
-  stock6 VARCHAR(20) DEFAULT '0',
-  stock7 VARCHAR(20) DEFAULT '0',
-  stock8 VARCHAR(20) DEFAULT '0',
-  stock9 VARCHAR(20) DEFAULT '0',
-  mr VARCHAR(20) DEFAULT '0',
-  dr VARCHAR(10) DEFAULT '0',
-  PRIMARY KEY (id)
-) DEFAULT CHARSET=utf8;
-
 CREATE TABLE IF NOT EXISTS incrementos_de_stock (
   id INT NOT NULL AUTO_INCREMENT,
   id_ingrediente VARCHAR(20),
@@ -313,14 +273,6 @@ CREATE TABLE IF NOT EXISTS lotes (
   descripcion VARCHAR(255),
   cant_articulo_lote VARCHAR(20) DEFAULT '1',
   PRIMARY KEY (id)
-) DEFAULT CHARSET=utf8;
-
-CREATE TABLE IF NOT EXISTS tags_numeros (
-  ID INT NOT NULL AUTO_INCREMENT,
-  ID_articulo VARCHAR(20),
-  N_TAG_Serie VARCHAR(100),
-  Vendido VARCHAR(5) DEFAULT '0',
-  PRIMARY KEY (ID)
 ) DEFAULT CHARSET=utf8;
 
 CREATE TABLE IF NOT EXISTS articulos_puntos (
@@ -350,6 +302,92 @@ CREATE TABLE IF NOT EXISTS articulos_bolsa (
 -- == Fin parte 1 ==
 
 -- == Parte 2: familias, IVA, ofertas, etiquetas, cocina ==
+CREATE TABLE IF NOT EXISTS familias (
+  id INT NOT NULL,
+  descripcion VARCHAR(100),
+  description VARCHAR(100),
+  grupo VARCHAR(5) DEFAULT '0',
+  iva VARCHAR(5) DEFAULT '0',
+  cobro_unico VARCHAR(1) DEFAULT '0',
+  precio_c_iva VARCHAR(20) DEFAULT '0',
+  precio_s_iva VARCHAR(20) DEFAULT '0',
+  codigo VARCHAR(50),
+  cod_barr_especial VARCHAR(50),
+  pagina VARCHAR(10) DEFAULT '0',
+  posicion VARCHAR(10) DEFAULT '0',
+  filename VARCHAR(255),
+  imagen LONGBLOB,
+  PRIMARY KEY (id)
+) DEFAULT CHARSET=utf8;
+
+CREATE TABLE IF NOT EXISTS grupo (
+  ID INT NOT NULL AUTO_INCREMENT,
+  descripcion VARCHAR(100),
+  description VARCHAR(100),
+  PRIMARY KEY (ID)
+) DEFAULT CHARSET=utf8;
+
+CREATE TABLE IF NOT EXISTS tipos_de_iva (
+  ID INT NOT NULL,
+  tipo VARCHAR(10),
+  PRIMARY KEY (ID)
+) DEFAULT CHARSET=utf8;
+
+CREATE TABLE IF NOT EXISTS ofertas (
+  ID INT NOT NULL AUTO_INCREMENT,
+  art VARCHAR(100),
+  ID_art VARCHAR(20),
+  fecha_desde DATE,
+  fecha_hasta DATE,
+  precio_oferta VARCHAR(20) DEFAULT '0',
+  precio_oferta_C VARCHAR(20) DEFAULT '0',
+  PRIMARY KEY (ID)
+) DEFAULT CHARSET=utf8;
+
+CREATE TABLE IF NOT EXISTS ingredientes (
+  id INT NOT NULL,
+  codigo VARCHAR(50),
+  descripcion VARCHAR(100),
+  iva VARCHAR(5) DEFAULT '0',
+  ps1 VARCHAR(20) DEFAULT '0', ps2 VARCHAR(20) DEFAULT '0', ps3 VARCHAR(20) DEFAULT '0',
+  ps4 VARCHAR(20) DEFAULT '0', ps5 VARCHAR(20) DEFAULT '0', ps6 VARCHAR(20) DEFAULT '0',
+  ps7 VARCHAR(20) DEFAULT '0', ps8 VARCHAR(20) DEFAULT '0', ps9 VARCHAR(20) DEFAULT '0',
+  pc1 VARCHAR(20) DEFAULT '0', pc2 VARCHAR(20) DEFAULT '0', pc3 VARCHAR(20) DEFAULT '0',
+  pc4 VARCHAR(20) DEFAULT '0', pc5 VARCHAR(20) DEFAULT '0', pc6 VARCHAR(20) DEFAULT '0',
+  pc7 VARCHAR(20) DEFAULT '0', pc8 VARCHAR(20) DEFAULT '0', pc9 VARCHAR(20) DEFAULT '0',
+  stock DOUBLE DEFAULT 0, stock2 DOUBLE DEFAULT 0, stock3 DOUBLE DEFAULT 0,
+  stock4 DOUBLE DEFAULT 0, stock5 DOUBLE DEFAULT 0, stock6 DOUBLE DEFAULT 0,
+  stock7 DOUBLE DEFAULT 0, stock8 DOUBLE DEFAULT 0, stock9 DOUBLE DEFAULT 0,
+  stock_minimo DOUBLE DEFAULT 0, stock_minimo2 DOUBLE DEFAULT 0, stock_minimo3 DOUBLE DEFAULT 0,
+  stock_minimo4 DOUBLE DEFAULT 0, stock_minimo5 DOUBLE DEFAULT 0, stock_minimo6 DOUBLE DEFAULT 0,
+  stock_minimo7 DOUBLE DEFAULT 0, stock_minimo8 DOUBLE DEFAULT 0, stock_minimo9 DOUBLE DEFAULT 0,
+  avisar VARCHAR(1) DEFAULT '0',
+  filename VARCHAR(255),
+  imagen LONGBLOB,
+  mr VARCHAR(20) DEFAULT '0',
+  dr VARCHAR(10) DEFAULT '0',
+  PRIMARY KEY (id)
+) DEFAULT CHARSET=utf8;
+
+CREATE TABLE IF NOT EXISTS ingredientes_platos (
+  id INT NOT NULL AUTO_INCREMENT,
+  id_plato VARCHAR(20),
+  id_ingrediente VARCHAR(20),
+  ingrediente VARCHAR(100),
+  cantidad VARCHAR(20) DEFAULT '1',
+  PRIMARY KEY (id)
+) DEFAULT CHARSET=utf8;
+
+CREATE TABLE IF NOT EXISTS lista_impresion (
+  id INT NOT NULL AUTO_INCREMENT,
+  id_art VARCHAR(20),
+  PRIMARY KEY (id)
+) DEFAULT CHARSET=utf8;
+
+INSERT IGNORE INTO tipos_de_iva (ID, tipo) VALUES (1, '21'), (2, '10'), (3, '4'), (4, '0');
+-- DATOS DE MUESTRA
+INSERT IGNORE INTO grupo (ID, descripcion) VALUES (1, 'Bebidas'), (2, 'Comidas');
+INSERT IGNORE INTO familias (id, descripcion, grupo) VALUES (1, 'Refrescos', '1'), (2, 'Bocadillos', '2');
 -- == Fin parte 2 ==
 
 -- == Parte 3: clientes y fidelizacion ==
@@ -440,7 +478,6 @@ CREATE TABLE IF NOT EXISTS disenos_tarjeta (
   datos TEXT,
   PRIMARY KEY (id)
 ) DEFAULT CHARSET=utf8;
-
 
 -- DATOS DE MUESTRA
 INSERT IGNORE INTO tipo_cliente (id, descripcion) VALUES (1, 'General'), (2, 'Socio');
@@ -588,16 +625,17 @@ CREATE TABLE IF NOT EXISTS facturas (
   tpv VARCHAR(20),
   sesion VARCHAR(20),
   vendedor VARCHAR(100),
-  cliente VARCHAR(100),
+  cliente VARCHAR(120),
   fecha VARCHAR(20),
   hora VARCHAR(20),
-  base_imponible DOUBLE DEFAULT 0,
-  importe_iva DOUBLE DEFAULT 0,
-  importe DOUBLE DEFAULT 0,
+  base_imponible VARCHAR(20) DEFAULT '0',
+  importe_iva VARCHAR(20) DEFAULT '0',
+  importe VARCHAR(20) DEFAULT '0',
   serie VARCHAR(10) DEFAULT '',
   n_factura VARCHAR(20),
-  n_cliente VARCHAR(20),
-  n_vendedor VARCHAR(20),
+  n_cliente VARCHAR(120),
+  n_vendedor VARCHAR(60),
+  f_pago VARCHAR(60),
   PRIMARY KEY (ID)
 ) DEFAULT CHARSET=utf8;
 
@@ -673,53 +711,93 @@ CREATE TABLE IF NOT EXISTS d_tar (
   PRIMARY KEY (ID)
 ) DEFAULT CHARSET=utf8;
 
--- prestada de parte 7: tickets
-CREATE TABLE IF NOT EXISTS tickets (
-  ID INT NOT NULL AUTO_INCREMENT,
-  nombre_cliente VARCHAR(100) DEFAULT '',
-  comedor VARCHAR(20) DEFAULT '',
-  mesa VARCHAR(20) DEFAULT '',
-  N_ticket VARCHAR(20),
-  local VARCHAR(20),
-  tpv VARCHAR(20),
-  sesion VARCHAR(20),
-  vendedor VARCHAR(20),
-  cliente VARCHAR(20),
-  f_pago VARCHAR(50),
-  f_pago_2 VARCHAR(50) DEFAULT '',
-  fecha DATE,
-  hora VARCHAR(20),
-  importe_entregado_fp1 VARCHAR(20) DEFAULT '0',
-  importe_entregado_fp2 VARCHAR(20) DEFAULT '0',
-  importe_devuelto VARCHAR(20) DEFAULT '0',
-  importe_total VARCHAR(20) DEFAULT '0',
-  tipo VARCHAR(10) DEFAULT '',
-  saldo_regalo VARCHAR(20) DEFAULT '0',
-  mr VARCHAR(20) DEFAULT '0',
-  anulado VARCHAR(5) DEFAULT '0',
-  PRIMARY KEY (ID)
-) DEFAULT CHARSET=utf8;
--- fin prestada
-
--- prestada de parte 7: l_tickets
-CREATE TABLE IF NOT EXISTS l_tickets (
-  ID INT NOT NULL AUTO_INCREMENT,
-  n_ticket VARCHAR(20),
-  cod_art VARCHAR(20),
-  desc_art VARCHAR(100),
-  num_art VARCHAR(20),
-  Precio_CIVA VARCHAR(20) DEFAULT '0',
-  iva_art VARCHAR(10) DEFAULT '1',
-  total_importe VARCHAR(20) DEFAULT '0',
-  grupo VARCHAR(20) DEFAULT '',
-  local VARCHAR(20),
-  fecha DATE,
-  PRIMARY KEY (ID)
-) DEFAULT CHARSET=utf8;
--- fin prestada
 -- == Fin parte 4 ==
 
 -- == Parte 5: proveedores ==
+-- Pedidos a proveedores: the header id is the number the order screen shows (cod_pedido); its
+-- lines are written as they are added, under codigo_pedido, before the header exists.
+CREATE TABLE IF NOT EXISTS pedidos_a_proveedores (
+  id INT NOT NULL,
+  codigo_proveedor INT,
+  proveedor VARCHAR(150),
+  codigo_divisa INT,
+  codigo_forma_de_pago INT,
+  codigo_local INT,
+  referencia_pedido VARCHAR(100),
+  expedicion VARCHAR(100),
+  observaciones TEXT,
+  Ccondiciones TEXT,
+  detalles_envio TEXT,
+  portes VARCHAR(100),
+  albara_valorado VARCHAR(100),
+  Fecha DATE,
+  Fecha_recepcion DATE,
+  Recibido VARCHAR(2) DEFAULT 'No',
+  Albaran VARCHAR(2) DEFAULT 'No',
+  Factura VARCHAR(2) DEFAULT 'No',
+  Importe VARCHAR(20) DEFAULT '0',
+  PRIMARY KEY (id)
+) DEFAULT CHARSET=utf8;
+
+-- Amounts are kept as the screens write them, in the regional format ("0,50").
+-- tipo_iva is the position in the line screens' VAT list ("21","10","4","21","22","0","5").
+-- codigo_Articulo is "-" for a free-text article.
+CREATE TABLE IF NOT EXISTS lineas_pedidos_a_proveedores (
+  ID INT NOT NULL AUTO_INCREMENT,
+  codigo_pedido INT,
+  codigo_Articulo VARCHAR(20),
+  referencia VARCHAR(100) DEFAULT '',
+  referencia_proveedor VARCHAR(100) DEFAULT '',
+  descripcion_articulo VARCHAR(255) DEFAULT '',
+  tipo_iva INT DEFAULT 0,
+  cantidad VARCHAR(20) DEFAULT '0',
+  precio_compra_unidad VARCHAR(20) DEFAULT '0',
+  descuento_linea VARCHAR(20) DEFAULT '0',
+  total_linea VARCHAR(20) DEFAULT '0',
+  Articulo_recibido VARCHAR(2) DEFAULT 'No',
+  comentarios_Articulo TEXT,
+  PRIMARY KEY (ID),
+  KEY codigo_pedido (codigo_pedido)
+) DEFAULT CHARSET=utf8;
+
+CREATE TABLE IF NOT EXISTS albaranes_a_proveedores (
+  id INT NOT NULL,
+  codigo_proveedor INT,
+  proveedor VARCHAR(150),
+  codigo_divisa INT,
+  codigo_forma_de_pago INT,
+  codigo_local INT,
+  referencia_pedido VARCHAR(100),
+  expedicion VARCHAR(100),
+  observaciones TEXT,
+  Ccondiciones TEXT,
+  detalles_envio TEXT,
+  portes VARCHAR(100),
+  Fecha DATE,
+  Enviado VARCHAR(2) DEFAULT 'No',
+  Factura VARCHAR(2) DEFAULT 'No',
+  Importe VARCHAR(20) DEFAULT '0',
+  PRIMARY KEY (id)
+) DEFAULT CHARSET=utf8;
+
+CREATE TABLE IF NOT EXISTS lineas_albaranes_a_proveedores (
+  ID INT NOT NULL AUTO_INCREMENT,
+  codigo_albaran INT,
+  codigo_Articulo VARCHAR(20),
+  referencia VARCHAR(100) DEFAULT '',
+  referencia_proveedor VARCHAR(100) DEFAULT '',
+  descripcion_articulo VARCHAR(255) DEFAULT '',
+  tipo_iva INT DEFAULT 0,
+  cantidad VARCHAR(20) DEFAULT '0',
+  precio_compra_unidad VARCHAR(20) DEFAULT '0',
+  descuento_linea VARCHAR(20) DEFAULT '0',
+  total_linea VARCHAR(20) DEFAULT '0',
+  Articulo_recibido VARCHAR(2) DEFAULT 'No',
+  comentarios_Articulo TEXT,
+  PRIMARY KEY (ID),
+  KEY codigo_albaran (codigo_albaran)
+) DEFAULT CHARSET=utf8;
+
 -- == Fin parte 5 ==
 
 -- == Parte 6: configuracion y administracion ==
@@ -786,23 +864,8 @@ CREATE TABLE IF NOT EXISTS reservas (
   PRIMARY KEY (id)
 ) DEFAULT CHARSET=utf8;
 
--- prestada de parte 2: familias
-CREATE TABLE IF NOT EXISTS familias (
-  id INT NOT NULL AUTO_INCREMENT,
-  Cod_Barr_especial VARCHAR(50) DEFAULT '',
-  grupo VARCHAR(10) DEFAULT '',
-  cobro_unico VARCHAR(10) DEFAULT '0',
-  precio_c_IVA VARCHAR(20) DEFAULT '0',
-  precio_s_IVA VARCHAR(20) DEFAULT '0',
-  codigo VARCHAR(20) DEFAULT '',
-  descripcion VARCHAR(200) DEFAULT '',
-  pagina VARCHAR(10) DEFAULT '',
-  posicion VARCHAR(10) DEFAULT '',
-  filename VARCHAR(250) DEFAULT '',
-  imagen LONGBLOB,
-  PRIMARY KEY (id)
-) DEFAULT CHARSET=utf8;
--- fin prestada
+-- The exchange screen's groups of an article (alta_articulo/listart "Grupo Bolsa", "Grupo Bolsa adicional").
+ALTER TABLE articulos ADD COLUMN IF NOT EXISTS pb_grupo INT NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS pb_grupo2 INT NOT NULL DEFAULT 0;
 
 -- DATOS DE MUESTRA
 INSERT IGNORE INTO divisas (id, descripcion, simbolo) VALUES (1, 'Euro', '€'), (2, 'Dolar', '$');
@@ -812,7 +875,7 @@ INSERT IGNORE INTO locales (id, descripcion) VALUES (1, 'Tienda Centro');
 
 -- == Parte 7: pantalla de venta ==
 CREATE TABLE IF NOT EXISTS sesiones (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, local VARCHAR(10), tpv VARCHAR(10), fecha_apertura VARCHAR(10), hora_apertura VARCHAR(8), fecha_cierre VARCHAR(10), hora_cierre VARCHAR(8), vendedor VARCHAR(20), abierta VARCHAR(1) NOT NULL DEFAULT '1');
-CREATE TABLE IF NOT EXISTS tickets (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, nombre_cliente VARCHAR(120), comedor VARCHAR(10) DEFAULT '0', mesa VARCHAR(10) DEFAULT '0', N_ticket VARCHAR(20), local VARCHAR(10), tpv VARCHAR(10), sesion VARCHAR(20), vendedor VARCHAR(20), cliente VARCHAR(20), f_pago VARCHAR(60), f_pago_2 VARCHAR(60), fecha VARCHAR(10), hora VARCHAR(8), importe_entregado_fp1 VARCHAR(20) DEFAULT '0', importe_entregado_fp2 VARCHAR(20) DEFAULT '0', importe_devuelto VARCHAR(20) DEFAULT '0', importe_total VARCHAR(20) DEFAULT '0', tipo VARCHAR(20), saldo_regalo VARCHAR(20) DEFAULT '0', mr VARCHAR(20), anulado VARCHAR(1) NOT NULL DEFAULT '0');
+CREATE TABLE IF NOT EXISTS tickets (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, nombre_cliente VARCHAR(120), comedor VARCHAR(10) DEFAULT '0', mesa VARCHAR(10) DEFAULT '0', N_ticket VARCHAR(20), local VARCHAR(10), tpv VARCHAR(10), sesion VARCHAR(20), vendedor VARCHAR(20), cliente VARCHAR(20), f_pago VARCHAR(60), f_pago_2 VARCHAR(60), fecha VARCHAR(10), hora VARCHAR(8), importe_entregado_fp1 VARCHAR(20) DEFAULT '0', importe_entregado_fp2 VARCHAR(20) DEFAULT '0', importe_devuelto VARCHAR(20) DEFAULT '0', importe_total VARCHAR(20) DEFAULT '0', tipo VARCHAR(20), saldo_regalo VARCHAR(20) DEFAULT '0', mr VARCHAR(20) DEFAULT '0', anulado VARCHAR(1) NOT NULL DEFAULT '0');
 CREATE TABLE IF NOT EXISTS tickets_temp LIKE tickets;
 CREATE TABLE IF NOT EXISTS L_tickets (ID INT NOT NULL AUTO_INCREMENT PRIMARY KEY, N_ticket VARCHAR(20), cod_art VARCHAR(20), desc_Art VARCHAR(120), num_Art VARCHAR(12), Cod_cliente VARCHAR(20), Nombre_cliente VARCHAR(120), fecha VARCHAR(10), hora VARCHAR(8), Cod_Camarero VARCHAR(20), Nombre_camarero VARCHAR(60), tarifa VARCHAR(10), precio_SIVA VARCHAR(20), precio_CIVA VARCHAR(20), dto VARCHAR(10), TOTAL_IMPORTE_SDTO VARCHAR(20), TOTAL_IMPORTE VARCHAR(20), grupo VARCHAR(10), iva_art VARCHAR(10), id_tag_serie VARCHAR(20) DEFAULT '0', tag_serie VARCHAR(60) DEFAULT '0', local VARCHAR(10), mr VARCHAR(20), dr VARCHAR(20), tpv VARCHAR(10));
 CREATE TABLE IF NOT EXISTS L_tickets_temp LIKE L_tickets;
@@ -823,14 +886,41 @@ CREATE TABLE IF NOT EXISTS anotaciones_de_caja (id INT NOT NULL AUTO_INCREMENT P
 CREATE TABLE IF NOT EXISTS apertura_de_cajon (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, local VARCHAR(10), tpv VARCHAR(10), id_vendedor VARCHAR(20), vendedor VARCHAR(60), fecha VARCHAR(10), hora VARCHAR(8));
 CREATE TABLE IF NOT EXISTS vales (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, n_vale VARCHAR(20), local VARCHAR(10), tpv VARCHAR(10), sesion VARCHAR(20), vendedor VARCHAR(20), cliente VARCHAR(20), fecha VARCHAR(10), importe_total VARCHAR(20), usado VARCHAR(1) DEFAULT '0', anulado VARCHAR(1) DEFAULT '0');
 CREATE TABLE IF NOT EXISTS promo_importe (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, importe_desde VARCHAR(20), importe_hasta VARCHAR(20), importe_Vale VARCHAR(20), dias_valido VARCHAR(5));
-CREATE TABLE IF NOT EXISTS TAGS_Numeros (ID INT NOT NULL AUTO_INCREMENT PRIMARY KEY, id_art VARCHAR(20), tag_numero VARCHAR(60), vendido VARCHAR(1) NOT NULL DEFAULT '0');
-CREATE TABLE IF NOT EXISTS camareros (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, nombre VARCHAR(60), tarjeta VARCHAR(60), huella TEXT, password VARCHAR(60), encargado VARCHAR(1) DEFAULT '0', activo VARCHAR(1) DEFAULT '1');
-CREATE TABLE IF NOT EXISTS excepciones (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, fecha VARCHAR(10), tpv VARCHAR(10), tramo_horario VARCHAR(5), tarifa VARCHAR(5));
--- prestada de parte 4: Facturas
-CREATE TABLE IF NOT EXISTS Facturas (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, estado VARCHAR(20), comedor VARCHAR(10), mesa VARCHAR(10), ticket VARCHAR(20), local VARCHAR(10), tpv VARCHAR(10), sesion VARCHAR(20), vendedor VARCHAR(20), cliente VARCHAR(20), fecha VARCHAR(10), hora VARCHAR(8), base_imponible VARCHAR(20), importe_iva VARCHAR(20), importe VARCHAR(20), serie VARCHAR(10), n_factura VARCHAR(20), n_cliente VARCHAR(120), n_vendedor VARCHAR(60), f_pago VARCHAR(60));
--- fin prestada
-INSERT IGNORE INTO camareros (id, nombre, tarjeta) VALUES (1, 'Encargado', '1');
+CREATE TABLE IF NOT EXISTS tags_numeros (ID INT NOT NULL AUTO_INCREMENT PRIMARY KEY, ID_articulo VARCHAR(20), N_TAG_Serie VARCHAR(100), Vendido VARCHAR(5) NOT NULL DEFAULT '0');
+CREATE TABLE IF NOT EXISTS camareros (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, nombre VARCHAR(60) DEFAULT '', apellidos VARCHAR(100) DEFAULT '', telefono VARCHAR(30) DEFAULT '', EMAIL VARCHAR(100) DEFAULT '', fechaalta DATE, usuario VARCHAR(60) DEFAULT '', password VARCHAR(60) DEFAULT '', n_tarjeta VARCHAR(60) DEFAULT '', filename VARCHAR(250) DEFAULT '---', activo VARCHAR(1) DEFAULT '1', encargado VARCHAR(1) DEFAULT '0', gestion VARCHAR(1) DEFAULT '0', imagen LONGBLOB);
+INSERT IGNORE INTO camareros (id, nombre, n_tarjeta, fechaalta, encargado) VALUES (1, 'Encargado', '1', '2024-01-01', '1');
 -- == Fin parte 7 ==
 
 -- == Parte 8: restaurante ==
+-- comedores: the dining rooms (configmesas); tpv_mesas_2 shows ids 1 to 9. COPIA_SEGURIDAD copies
+-- id, descripcion.
+CREATE TABLE IF NOT EXISTS comedores (
+  id INT NOT NULL AUTO_INCREMENT,
+  descripcion VARCHAR(200) NOT NULL DEFAULT '',
+  PRIMARY KEY (id)
+) DEFAULT CHARSET=utf8;
+
+-- mesas: the tables of each dining room (n_comedor), shown by tpv_mesas_2 on its buttons
+-- (descripcion); n_comensales is the table's usual diners, n_comensales_temp the diners now
+-- seated (guardarcomensales_temp, read back by tpv for the invoice). COPIA_SEGURIDAD copies the
+-- first five columns.
+CREATE TABLE IF NOT EXISTS mesas (
+  id INT NOT NULL AUTO_INCREMENT,
+  n_comedor INT NOT NULL DEFAULT 0,
+  n_mesa INT NOT NULL DEFAULT 0,
+  descripcion VARCHAR(200) NOT NULL DEFAULT '',
+  n_comensales VARCHAR(10) NOT NULL DEFAULT '0',
+  n_comensales_temp VARCHAR(10) NOT NULL DEFAULT '0',
+  PRIMARY KEY (id)
+) DEFAULT CHARSET=utf8;
+
+-- The virtual menu parks a table's order with its dining room and table (Carta_Virtual).
+ALTER TABLE l_tickets_apar ADD COLUMN IF NOT EXISTS comedor VARCHAR(10) DEFAULT '0';
+ALTER TABLE l_tickets_apar ADD COLUMN IF NOT EXISTS mesa VARCHAR(10) DEFAULT '0';
+
+-- DATOS DE MUESTRA
+INSERT IGNORE INTO comedores (id, descripcion) VALUES (1, 'Salon'), (2, 'Terraza');
+INSERT IGNORE INTO mesas (id, n_comedor, n_mesa, descripcion, n_comensales) VALUES
+  (1, 1, 1, 'Mesa 1', '4'), (2, 1, 2, 'Mesa 2', '2'), (3, 1, 3, 'Mesa 3', '6'),
+  (4, 2, 4, 'Terraza 4', '4'), (5, 2, 5, 'Terraza 5', '2');
 -- == Fin parte 8 ==
