@@ -15,9 +15,8 @@ Public Class ClientesTests
     ''' </summary>
     Shared Sub New()
         AddHandler AppDomain.CurrentDomain.ProcessExit, Sub()
-                For Each c In GetType(D_TPV.My.MyProject.MyForms).GetFields(Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic)
-                    Dim f = TryCast(c.GetValue(Forms), Form)
-                    If f IsNot Nothing Then GC.SuppressFinalize(f)
+                For Each f In FormulariosDelPrograma()
+                    GC.SuppressFinalize(f)
                 Next
             End Sub
     End Sub
@@ -58,8 +57,9 @@ Public Class ClientesTests
         Finally
             t.Stop()
             t.Dispose()
-            ' Mono leaves the other windows disabled when a dialog ends by Hide (as the program's do).
-            For Each f As Form In Application.OpenForms
+            ' Mono leaves the other windows, shown or hidden, disabled when a dialog ends by Hide (as
+            ' the program's do); the program's Idle handler is not running here.
+            For Each f As Form In Application.OpenForms.Cast(Of Form).Concat(FormulariosDelPrograma())
                 f.Enabled = True
             Next
             ' Mono's finalizer of an owned dialog lays out its owner, which may be gone by then.
@@ -70,6 +70,12 @@ Public Class ClientesTests
             GC.WaitForPendingFinalizers()
         End Try
         Return textos
+    End Function
+
+    '''<summary>The program's default form instances made so far (My.Forms).</summary>
+    Private Shared Function FormulariosDelPrograma() As List(Of Form)
+        Return GetType(D_TPV.My.MyProject.MyForms).GetFields(Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic) _
+            .Select(Function(c) TryCast(c.GetValue(Forms), Form)).Where(Function(f) f IsNot Nothing AndAlso Not f.IsDisposed).ToList()
     End Function
 
     Private Shared Sub Pulsar(b As Button)
