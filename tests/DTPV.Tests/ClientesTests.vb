@@ -284,6 +284,29 @@ Public Class ClientesTests
         Assert.Equal("Taza", Valor(bd, "SELECT descripcion FROM canjeos WHERE id_cliente=1 AND cantidad=2 AND puntos=100"))
     End Sub
 
+    '''<summary>The keypad (entrdat) answered with the card number.</summary>
+    Private Shared Function Teclear(tarjeta As String) As Action(Of Form)
+        Return Sub(f)
+                   Dim k = TryCast(f, entrdat)
+                   If k Is Nothing Then Exit Sub
+                   k.BeginInvoke(Sub()
+                                     k.TextBox1.Text = tarjeta
+                                     k.Button1.PerformClick()
+                                 End Sub)
+               End Sub
+    End Function
+
+    <Fact>
+    Public Sub Ver_saldo_por_tarjeta()
+        NuevaBD("saldo")
+        Dim v = Forms.versaldo
+        ' versaldo hands the card to the till, whose keypad (entrdat) takes it.
+        Dim avisos = Modal(Sub() Pulsar(v.Button2), Teclear("1001"))
+        Assert.Contains("Saldo: 20,00 + 0,00", String.Join("|", avisos))
+        avisos = Modal(Sub() Pulsar(v.Button2), Teclear("9999"))
+        Assert.Contains("Cliente no encontrado", String.Join("|", avisos))
+    End Sub
+
     <Fact>
     Public Sub Recarga_con_recarga_gratuita_del_dia()
         Dim bd = NuevaBD("recarga")
