@@ -392,7 +392,7 @@ INSERT IGNORE INTO familias (id, descripcion, grupo) VALUES (1, 'Refrescos', '1'
 
 -- == Parte 3: clientes y fidelizacion ==
 CREATE TABLE IF NOT EXISTS clientes (
-  id INT NOT NULL,
+  id INT NOT NULL AUTO_INCREMENT,
   nombre VARCHAR(100) NOT NULL DEFAULT '',
   apellidos VARCHAR(150) NOT NULL DEFAULT '',
   telefono VARCHAR(50) NOT NULL DEFAULT '',
@@ -417,6 +417,7 @@ CREATE TABLE IF NOT EXISTS clientes (
   datos_adicionales BLOB,
   N_CUENTA VARCHAR(50) NOT NULL DEFAULT '',
   tarifa_defecto INT NOT NULL DEFAULT 0,
+  dto DOUBLE NOT NULL DEFAULT 0,
   PRIMARY KEY (id)
 ) DEFAULT CHARSET=utf8;
 
@@ -456,8 +457,8 @@ CREATE TABLE IF NOT EXISTS CONF_rec_Grat (
   en_uso VARCHAR(1) NOT NULL DEFAULT '0',
   h_desde VARCHAR(5) NOT NULL DEFAULT '00:00',
   h_hasta VARCHAR(5) NOT NULL DEFAULT '23:59',
-  cada_x_euros DOUBLE NOT NULL DEFAULT 0,
-  imp_rec_grat DOUBLE NOT NULL DEFAULT 0,
+  cada_x_euros VARCHAR(20) NOT NULL DEFAULT '0,00',
+  imp_rec_grat VARCHAR(20) NOT NULL DEFAULT '0,00',
   PRIMARY KEY (ID)
 ) DEFAULT CHARSET=utf8;
 INSERT IGNORE INTO CONF_rec_Grat (ID) VALUES (1),(2),(3),(4),(5),(6),(7);
@@ -467,6 +468,7 @@ CREATE TABLE IF NOT EXISTS asistencias (
   id_cliente INT NOT NULL,
   fecha DATE,
   hora VARCHAR(8) NOT NULL DEFAULT '',
+  entrada VARCHAR(1) NOT NULL DEFAULT '1',
   PRIMARY KEY (id)
 ) DEFAULT CHARSET=utf8;
 
@@ -478,8 +480,8 @@ CREATE TABLE IF NOT EXISTS disenos_tarjeta (
 ) DEFAULT CHARSET=utf8;
 
 -- DATOS DE MUESTRA
-INSERT IGNORE INTO tipo_cliente (id, descripcion) VALUES (0, 'General'), (1, 'Socio');
-INSERT IGNORE INTO clientes (id, nombre, apellidos, telefono, email, fechaalta, N_Tarjeta, saldo, puntos) VALUES (1, 'Ana', 'Ruiz', '600000001', 'ana@example.com', '2024-01-10', '1001', 20, 150), (2, 'Luis', 'Gil', '600000002', 'luis@example.com', '2024-02-11', '1002', 5, 40);
+INSERT IGNORE INTO tipo_cliente (id, descripcion) VALUES (1, 'General'), (2, 'Socio');
+INSERT IGNORE INTO clientes (id, nombre, apellidos, telefono, email, fechaalta, tipo_cliente, N_Tarjeta, saldo, puntos) VALUES (1, 'Ana', 'Ruiz', '600000001', 'ana@example.com', '2024-01-10', 1, '1001', 20, 150), (2, 'Luis', 'Gil', '600000002', 'luis@example.com', '2024-02-11', 2, '1002', 5, 40);
 -- == Fin parte 3 ==
 
 -- == Parte 4: pedidos, albaranes, facturas y tickets de clientes ==
