@@ -732,14 +732,14 @@ Partial Class Form1
     End Sub
 
     Function ex_tag_nun(ByVal tag As String) As Integer
-        Return CInt(valor_p1("SELECT COUNT(*) FROM TAGS_Numeros WHERE N_TAG_Serie = @t", "@t", tag))
+        Return CInt(valor_p1("SELECT COUNT(*) FROM tags_numeros WHERE N_TAG_Serie = @t", "@t", tag))
     End Function
 
     Sub nuevo_tag_numero(ByVal cod As String, ByVal tag As String, ByVal vendido As String)
-        valor_p1("INSERT INTO TAGS_Numeros (id_art, N_TAG_Serie, Vendido) VALUES (@a, @t, @v)", "@a", cod, "@t", tag, "@v", vendido)
+        valor_p1("INSERT INTO tags_numeros (ID_articulo, N_TAG_Serie, Vendido) VALUES (@a, @t, @v)", "@a", cod, "@t", tag, "@v", vendido)
     End Sub
 
-    Private Const sql_tag_p1 As String = "SELECT ID, N_TAG_Serie AS TAG_Numero_Serie, Vendido FROM TAGS_Numeros WHERE id_art = @a AND Vendido = @v"
+    Private Const sql_tag_p1 As String = "SELECT ID, N_TAG_Serie AS TAG_Numero_Serie, Vendido FROM tags_numeros WHERE ID_articulo = @a AND Vendido = @v"
 
     Sub showgridbus_list_tag(ByVal vendido As String)
         rejilla_p1(listart.DataGridView1, sql_tag_p1, "@a", listart.cod.Text, "@v", vendido)

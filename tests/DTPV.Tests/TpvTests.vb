@@ -1,46 +1,483 @@
 Imports D_TPV
 
 ''' <summary>
-''' Part 7: the sales screen — sessions, ticket numbers, cash notes and the Cash Cube machine.
+''' Part 7: the sales screen (tpv) and its dialogs, driven as a user would from the main window.
 ''' </summary>
 Public Class TpvTests
 
+    ''' <summary>
+    ''' Runs accion while a UI timer answers the modal windows it opens: message boxes are closed
+    ''' (their text returned); each other modal form is handed to responder once per showing, and
+    ''' again after a message box it raised is closed; responder fills it and posts its click.
+    ''' </summary>
+    Private Shared Function Modal(accion As Action, Optional responder As Action(Of Form) = Nothing) As List(Of String)
+        Dim textos As New List(Of String)
+        Dim vistos As New HashSet(Of Form)
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                   If f.GetType().Name = "MessageBoxForm" Then
+                                       textos.Add(String.Join(" ", f.GetType().GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance) _
+                                           .Where(Function(c) c.FieldType Is GetType(String)).Select(Function(c) Convert.ToString(c.GetValue(f)))))
+                                       f.Close()
+                                       vistos.Clear()
+                                   ElseIf f.Modal AndAlso f.Visible AndAlso Not vistos.Contains(f) Then
+                                       vistos.Add(f)
+                                       If responder IsNot Nothing Then responder(f) Else f.Hide()
+                                   ElseIf Not f.Visible Then
+                                       vistos.Remove(f)
+                                   End If
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            accion()
+        Finally
+            t.Stop()
+            t.Dispose()
+        End Try
+        Return textos
+    End Function
+
+    Private Shared Sub Pulsar(b As Control)
+        b.FindForm().BeginInvoke(Sub() CType(b, Button).PerformClick())
+    End Sub
+
+    ''' <summary>A fresh database with a family on page 1 holding two articles, and the till opened from the menu.</summary>
+    Private Shared Function Caja(prefijo As String) As String
+        MySqlConnection.ClearAllPools()
+        Dim bd = NuevaBD(prefijo)
+        With D_TPV.My.Settings
+            .no_mos_anot_ini = "1" : .no_ident_cama_tpv = "1" : .impr_ticket_auto = "0" : .cajon_conectado = "0"
+            .usar_display = "0" : .controlar_tags = "0" : .intro_imp_caja = "0" : .idioma = "1" : .iva_defecto = "0"
+        End With
+        Consulta(bd, "INSERT INTO familias (id, descripcion, pagina, posicion, grupo, iva) VALUES (3, 'Bebidas', '1', '1', '1', '1')")
+        Consulta(bd, "UPDATE articulos SET familia = 3, pagina = 1, posicion = id, pc1 = IF(id = 1, 1.10, 2.00)")
+        ' The company name heads every printed page: it tells this test's PDFs from other runs'.
+        Consulta(bd, "UPDATE empresa SET empresa = '" & bd & "'")
+        Forms.Form1.ID_Usuario = "1" : Forms.Form1.N_usuario = "Encargado"
+        Forms.Form1.abrir_tpv()
+        Forms.tpv.TabControl1.SelectedTab = Forms.tpv.TabPage1
+        Forms.opciones.n_copias.Text = "1"
+        Return bd
+    End Function
+
+    Private Shared Function Lineas() As Integer
+        Return Forms.tpv.DataGridView1.RowCount
+    End Function
+
     <Fact>
-    Public Sub Abrir_y_cerrar_sesion_con_su_nota_de_apertura()
-        Dim bd = NuevaBD("tpv")
-        D_TPV.My.Settings.no_mos_anot_ini = "1"
-        Dim f = Forms.Form1
-        Assert.False(f.tiene_sesion_Abierta("1"))
-        f.abrir_sesion("1")
-        Assert.True(f.tiene_sesion_Abierta("1"))
-        Dim s = f.n_d_sesion
-        Forms.tpv.Nlocal.Text = f.Nlocal.Text : Forms.tpv.Ntpv.Text = "1"
-        Forms.anot_ini.Show()
-        Forms.anot_ini.TextBox1.Text = "50"
-        Forms.anot_ini.Button1.PerformClick()
-        Assert.Equal("50", CStr(Valor(bd, "SELECT saldo_caja FROM anotaciones_de_caja WHERE sesion = " & s)))
-        f.cerrar_sesion(s)
-        Assert.False(f.tiene_sesion_Abierta("1"))
+    Public Sub Vender_por_boton_y_cobrar_en_metalico_con_cambio()
+        Dim bd = Caja("tpvven")
+        Dim t = Forms.tpv
+        t.fam1.PerformClick()
+        Assert.Equal("Cafe solo", t.art1.Text)
+        t.art1.PerformClick()
+        t.cantidad.Text = "3"
+        t.art2.PerformClick()
+        Assert.Equal(2, Lineas())
+        Assert.Equal("7,10", t.total.Text)
+        Dim avisos = Modal(Sub() t.cerrar_Ticket.PerformClick(),
+                           Sub(f)
+                               If f Is Forms.fpago Then Pulsar(Forms.fpago.Button1)
+                               If f Is Forms.metalico Then Forms.metalico.impe.Text = "10" : Pulsar(Forms.metalico.Button1)
+                           End Sub)
+        Assert.Empty(avisos)
+        Dim r = Consulta(bd, "SELECT f_pago, importe_total, importe_entregado_fp1, tipo FROM tickets").Rows
+        Assert.Equal(1, r.Count)
+        Assert.Equal("Contado", r(0)("f_pago"))
+        Assert.Equal("7,1", r(0)("importe_total"))
+        Assert.Equal("Venta", r(0)("tipo"))
+        Assert.Equal(2L, CLng(Valor(bd, "SELECT COUNT(*) FROM l_tickets")))
+        Assert.Equal("2,9", t.vueltas.Text)
+        Assert.Equal("7,10", t.atotal2.Text)
+        Assert.Equal(0, Lineas())
+    End Sub
+
+    ''' <summary>Invokes a private handler of the till the way a click on a grid cell does.</summary>
+    Private Shared Sub ClicFila(fila As Integer)
+        GetType(tpv).GetMethod("DataGridView1_CellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance) _
+            .Invoke(Forms.tpv, {Forms.tpv.DataGridView1, New DataGridViewCellEventArgs(1, fila)})
+    End Sub
+
+    ''' <summary>A click on row fila of a screen's grid, through its own (private) CellClick handler.</summary>
+    Private Shared Sub ClicCelda(f As Form, manejador As String, g As DataGridView, fila As Integer)
+        f.GetType().GetMethod(manejador, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {g, New DataGridViewCellEventArgs(0, fila)})
+    End Sub
+
+    ''' <summary>Answers the data entry keypad (entrdat) with texto.</summary>
+    Private Shared Function Teclear(texto As String) As Action(Of Form)
+        Return Sub(f)
+                   If f Is Forms.entrdat Then Forms.entrdat.TextBox1.Text = texto : Pulsar(Forms.entrdat.Button1)
+               End Sub
+    End Function
+
+    Private Shared Function Importes(bd As String) As String()
+        Return Consulta(bd, "SELECT importe_total FROM tickets ORDER BY id").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString).ToArray()
+    End Function
+
+    Private Shared Sub CobrarEnMetalico(entregado As String)
+        Dim avisos = Modal(Sub() Forms.tpv.cerrar_Ticket.PerformClick(),
+              Sub(f)
+                  If f Is Forms.fpago Then Pulsar(Forms.fpago.Button1)
+                  If f Is Forms.metalico Then Forms.metalico.impe.Text = entregado : Pulsar(Forms.metalico.Button1)
+              End Sub)
+        Assert.Empty(avisos)
     End Sub
 
     <Fact>
-    Public Sub El_numero_de_ticket_cuenta_los_aparcados()
-        Dim bd = NuevaBD("tpvnum")
-        Assert.Equal("1", Forms.Form1.ultticket())
-        Consulta(bd, "INSERT INTO tickets (N_ticket, importe_total) VALUES ('4', '10')")
-        Assert.Equal("5", Forms.Form1.ultticket())
-        Consulta(bd, "INSERT INTO tickets_apar (ticket, importe) VALUES ('9', '3')")
-        Assert.Equal("10", Forms.Form1.ultticket())
+    Public Sub Vender_por_codigo_de_barras_y_buscando_el_articulo()
+        Dim bd = Caja("tpvcod")
+        Dim l = Forms.LECT_COD_BARRAS
+        l.Show()
+        l.TextBox1.Text = "8400000000024"
+        l.Button2.PerformClick()
+        Assert.Equal(1, Lineas())
+        Dim b = Forms.BUSC_ART
+        b.Show()
+        b.TextBox1.Text = "CAF"
+        b.Button1.PerformClick()
+        Assert.Equal("Cafe solo", b.DataGrid1.Rows(0).Cells(2).Value)
+        GetType(BUSC_ART).GetMethod("DataGrid1_CellDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(b, {b.DataGrid1, New DataGridViewCellEventArgs(0, 0)})
+        Assert.Equal(2, Lineas())
+        Assert.Equal("3,10", Forms.tpv.total.Text)
+        l.Hide()
     End Sub
 
     <Fact>
-    Public Sub Cash_Cube_cobra_y_rechaza_un_fin_sin_cobro()
+    Public Sub Descuentos_cambio_de_linea_y_borrado()
+        Dim bd = Caja("tpvdto")
+        Dim t = Forms.tpv
+        t.fam1.PerformClick()
+        Modal(Sub() t.Button12.PerformClick(), Teclear("10"))
+        t.cantidad.Text = "10"
+        t.art2.PerformClick()
+        Assert.Equal("18,00", t.total.Text)
+        t.art1.PerformClick()
+        t.art1.PerformClick()
+        Assert.Equal(3, Lineas())
+        ClicFila(0)
+        t.Button2.PerformClick()
+        Assert.Equal(2, Lineas())
+        Assert.Equal("19,10", t.total.Text)
+        ' The remaining coffee line becomes two coffees at 2,00.
+        ClicFila(0)
+        Modal(Sub() t.Button24.PerformClick(),
+              Sub(f)
+                  If f Is Forms.mod_lin Then Forms.mod_lin.cant.Text = "2" : Forms.mod_lin.importe.Text = "2" : Pulsar(Forms.mod_lin.Button1)
+              End Sub)
+        Assert.Equal("20,00", t.total.Text)
+        Modal(Sub() t.Button31.PerformClick(), Teclear("50"))
+        CobrarEnMetalico("10")
+        Assert.Equal({"10"}, Importes(bd))
+        Assert.Equal(0, Lineas())
+    End Sub
+
+    ''' <summary>Runs accion and returns the text of the PDF holding marca that it prints on the CUPS PDF printer ("" if none in time).</summary>
+    Private Shared Function Impreso(accion As Action, marca As String, Optional segundos As Integer = 20) As String
+        Dim dir = IO.Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
+        IO.Directory.CreateDirectory(dir)
+        Dim vistos = IO.Directory.GetFiles(dir, "*.pdf").ToList()
+        accion()
+        Dim fin = Now.AddSeconds(segundos)
+        While Now < fin
+            For Each pdf In IO.Directory.GetFiles(dir, "*.pdf").Except(vistos).ToList()
+                Threading.Thread.Sleep(300)
+                vistos.Add(pdf)
+                Dim p = Process.Start(New ProcessStartInfo("pdftotext", "-layout """ & pdf & """ -") With {.RedirectStandardOutput = True, .UseShellExecute = False})
+                Dim texto = p.StandardOutput.ReadToEnd()
+                p.WaitForExit()
+                ' The PDF printer is shared with other runs on this machine: only ours carries marca.
+                If texto.Contains(marca) Then Return texto
+            Next
+            Threading.Thread.Sleep(100)
+        End While
+        Return ""
+    End Function
+
+    <Fact>
+    Public Sub Cliente_en_el_ticket_por_su_tarjeta()
+        Dim bd = Caja("tpvcli")
+        Dim t = Forms.tpv
+        Assert.Contains("Cliente no encontrado", Modal(Sub() t.Button22.PerformClick(), Teclear("999"))(0))
+        Assert.Equal("0", t.codcli.Text)
+        Modal(Sub() t.Button22.PerformClick(), Teclear("1001"))
+        Assert.Equal("1", t.codcli.Text)
+        Assert.Equal("Ana", t.Ncliente.Text)
+        t.fam1.PerformClick()
+        t.art1.PerformClick()
+        CobrarEnMetalico("5")
+        Assert.Equal("Ana Ruiz", CStr(Valor(bd, "SELECT nombre_cliente FROM tickets")))
+        Assert.Equal("1", CStr(Valor(bd, "SELECT cliente FROM tickets")))
+    End Sub
+
+    <Fact>
+    Public Sub Aparcar_y_recuperar_un_ticket()
+        Dim bd = Caja("tpvapar")
+        Dim t = Forms.tpv
+        t.fam1.PerformClick()
+        t.art2.PerformClick()
+        t.art2.PerformClick()
+        Dim aparcado = t.Nticket.Text
+        t.boton_apar_ticket.PerformClick()
+        Assert.Equal(0, Lineas())
+        Assert.NotEqual(aparcado, t.Nticket.Text)
+        t.Button17.PerformClick()
+        Dim l = Forms.listtickapar
+        Assert.Equal(aparcado, l.DataGrid4.Rows(0).Cells(0).Value.ToString)
+        ClicCelda(l, "DataGrid4_CellContentClick", l.DataGrid4, 0)
+        l.Button1.PerformClick()
+        Assert.Equal(aparcado, t.Nticket.Text)
+        Assert.Equal(2, Lineas())
+        CobrarEnMetalico("4")
+        Assert.Equal({"4"}, Importes(bd))
+        Assert.Equal("1", CStr(Valor(bd, "SELECT anulado FROM tickets_apar")))
+    End Sub
+
+    <Fact>
+    Public Sub Cobrar_con_otra_forma_de_pago_y_con_cash_cube()
+        Dim bd = Caja("tpvfp")
         D_TPV.My.Settings.ip_cash_cube = "127.0.0.1" : D_TPV.My.Settings.puerto_cash_cube = "5800"
         Dim t = Forms.tpv
+        t.fam1.PerformClick()
+        t.art2.PerformClick()
+        Modal(Sub() t.cerrar_Ticket.PerformClick(),
+              Sub(f)
+                  If f Is Forms.fpago Then Pulsar(Forms.fpago.Button2)
+                  If f Is Forms.esc_f_pago Then Forms.esc_f_pago.ListBox1.SelectedIndex = 2 : Pulsar(Forms.esc_f_pago.Button1)
+              End Sub)
+        Assert.Equal("Transferencia 30 dias", CStr(Valor(bd, "SELECT f_pago FROM tickets")))
+        ' Cash Cube: the machine is asked for 2,00; a 5 euro note is fed in; the ticket closes on its own.
+        t.art2.PerformClick()
+        t.Button68.PerformClick()
+        Assert.True(Forms.Control_pago_Cash_Cube.Visible)
+        t.Enviar_comando_con_respuesta_cas_cube("INSERT;500")
+        Dim fin = Now.AddSeconds(15)
+        While Now < fin AndAlso CLng(Valor(bd, "SELECT COUNT(*) FROM tickets")) < 2
+            Application.DoEvents() : Threading.Thread.Sleep(50)
+        End While
+        Assert.Equal("Contado", CStr(Valor(bd, "SELECT f_pago FROM tickets ORDER BY id DESC LIMIT 1")))
+        Assert.Equal("3", t.vueltas.Text)
+        ' Without a started payment the machine refuses the end of it.
         Assert.Equal("ENDPAY;0", Mid(t.Enviar_comando_con_respuesta_cas_cube("ENDPAY"), 2, 8))
-        Assert.Equal("STARTPAY;1", Mid(t.Enviar_comando_con_respuesta_cas_cube("STARTPAY;1250"), 2, 10))
-        t.Enviar_comando_con_respuesta_cas_cube("INSERT;2000")
-        Assert.Equal(Chr(2) & "1;3;0;2000;2000;" & Chr(3), t.Enviar_comando_con_respuesta_cas_cube("PAYSTATUS"))
-        Assert.Equal("ENDPAY;1", Mid(t.Enviar_comando_con_respuesta_cas_cube("ENDPAY"), 2, 8))
+    End Sub
+
+    <Fact>
+    Public Sub Pago_fraccionado_reparte_el_total_en_partes_e_imprime_cada_una()
+        Dim bd = Caja("tpvfrac")
+        Dim p = Forms.pago_fraccionado
+        p.Show()
+        p.tot_compra.Text = "10"
+        p.TextBox1.Text = "4"
+        p.TextBox2.Text = "5"
+        p.s_partes.Text = "9"
+        Assert.Equal("1", p.imp_pendiente.Text)
+        Assert.False(p.Button7.Enabled)
+        p.s_partes.Text = "10"
+        Assert.True(p.Button7.Enabled)
+        p.n_partes.Text = "1"
+        Assert.Contains("4", Impreso(Sub() p.Button7.PerformClick(), bd))
+        p.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Imprimir_el_ticket_no_imprimirlo_y_reimprimir_uno_de_los_ultimos()
+        D_TPV.My.Settings.usar_boton_impri_ticket = "1"
+        Dim bd = Caja("tpvimp")
+        D_TPV.My.Settings.impr_ticket_auto = "1"
+        Dim t = Forms.tpv
+        t.imprimir_Ticket_Aut.Text = "1"
+        t.fam1.PerformClick()
+        t.art1.PerformClick()
+        Dim texto = Impreso(Sub() CobrarEnMetalico("2"), bd)
+        Assert.Contains("Cafe solo", texto)
+        Assert.Matches("IMPORTE ENTREGADO:\s+2,00", texto)
+        t.Button29.PerformClick()
+        t.art2.PerformClick()
+        Assert.Equal("", Impreso(Sub() CobrarEnMetalico("2"), bd, 6))
+        t.Button16.PerformClick()
+        Dim u = Forms.ultitick
+        Assert.Equal(2, Consulta(bd, "SELECT * FROM tickets").Rows.Count)
+        ClicCelda(u, "DataGrid4_CellClick", u.DataGrid4, 1)
+        Assert.Contains("Cafe solo", Impreso(Sub() u.Button1.PerformClick(), bd))
+        ' "Imprimir en Otra": the last ticket again, on the printer picked in the print dialog.
+        Assert.Contains("Cafe solo", Impreso(Sub() Modal(Sub() t.Button20.PerformClick(), Sub(d) d.BeginInvoke(Sub() d.AcceptButton.PerformClick())), bd))
+    End Sub
+
+    <Fact>
+    Public Sub Abrir_el_cajon_y_listar_sus_aperturas()
+        Dim bd = Caja("tpvcaj")
+        D_TPV.My.Settings.guardar_Aperturas_cajon = "1"
+        Dim t = Forms.tpv
+        Assert.Contains("Apertura de Cajon", Impreso(Sub() t.Button13.PerformClick(), "Apertura de Cajon"))
+        Assert.Equal(1L, CLng(Valor(bd, "SELECT COUNT(*) FROM apertura_de_cajon")))
+        Forms.Form1.abrir_aperturas_cajon()
+        Dim a = Forms.aperturas_cajon
+        a.fechalistados1.Text = Format(Now, "yyyy-MM-dd") : a.fechalistados2.Text = Format(Now, "yyyy-MM-dd")
+        a.Button1.PerformClick()
+        Assert.Equal("Encargado", a.DataGrid4.Rows(0).Cells("vendedor").Value.ToString)
+    End Sub
+
+    <Fact>
+    Public Sub Anotaciones_de_caja_entrada_salida_y_su_listado()
+        Dim bd = Caja("tpvano")
+        D_TPV.My.Settings.no_imp_ano_caja = "1"
+        Dim t = Forms.tpv
+        t.TabControl1.SelectedTab = t.TabPage2
+        ' The opening note of the session: 50 in the drawer.
+        Modal(Sub() t.Button25.PerformClick(),
+              Sub(f)
+                  If f Is Forms.anot_ini Then Forms.anot_ini.TextBox1.Text = "50" : Pulsar(Forms.anot_ini.Button1)
+              End Sub)
+        ' 0 is refused with a message; then 20 is taken.
+        Dim a = Forms.añadir_saldo_caja
+        Assert.Contains("Introduzca un importe mayor que cero", Modal(Sub() t.Button26.PerformClick(),
+              Sub(f)
+                  If f Is a Then a.TextBox1.Text = If(a.TextBox1.Text = "0", "20", "0") : a.TextBox2.Text = "Cambio" : Pulsar(a.Button1)
+              End Sub)(0))
+        Modal(Sub() t.Button27.PerformClick(),
+              Sub(f)
+                  If f Is Forms.descontar_saldo_caja Then Forms.descontar_saldo_caja.TextBox1.Text = "5,5" : Forms.descontar_saldo_caja.TextBox2.Text = "Proveedor" : Pulsar(Forms.descontar_saldo_caja.Button1)
+              End Sub)
+        Assert.Equal({"50", "70", "64,5"}, Consulta(bd, "SELECT saldo_caja FROM anotaciones_de_caja ORDER BY id").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString).ToArray())
+        Dim l = Forms.list_anot_caja
+        l.Show()
+        l.fechalistados1.Text = Format(Now, "yyyy-MM-dd") : l.fechalistados2.Text = Format(Now, "yyyy-MM-dd")
+        l.Button1.PerformClick()
+        Assert.Equal("Proveedor", l.DataGrid4.Rows(2).Cells("descripcion").Value.ToString)
+    End Sub
+
+    <Fact>
+    Public Sub Recarga_del_saldo_del_cliente_desde_la_caja()
+        Dim bd = Caja("tpvrec")
+        D_TPV.My.Settings.usa_rec_Grat = "0"
+        Dim t = Forms.tpv
+        t.TabControl1.SelectedTab = t.TabPage3
+        Dim responder = Sub(f As Form)
+                            If f Is Forms.recargartpv Then Forms.recargartpv.TextBox1.Text = "20" : Pulsar(Forms.recargartpv.Button1)
+                        End Sub
+        Dim r = Forms.recargartpv
+        Assert.Contains("Seleccione antes un cliente", Modal(Sub() t.Button9.PerformClick(),
+              Sub(f)
+                  If f Is r Then r.TextBox1.Text = If(r.TextBox1.Text = "20", "", "20") : Pulsar(If(r.TextBox1.Text = "", r.Button2, r.Button1))
+              End Sub)(0))
+        Modal(Sub() t.Button22.PerformClick(), Teclear("1001"))
+        Dim texto = Impreso(Sub() Modal(Sub() t.Button9.PerformClick(), responder), bd)
+        Assert.Equal(40.0, CDbl(Valor(bd, "SELECT saldo FROM clientes WHERE id = 1")))
+        Assert.Equal(20.0, CDbl(Valor(bd, "SELECT importe FROM recargas")))
+        Assert.Contains("Ana", texto)
+    End Sub
+
+    <Fact>
+    Public Sub Vale_por_importe_al_vender_y_canjearlo_en_otro_ticket()
+        Dim bd = Caja("tpvvale")
+        D_TPV.My.Settings.esta_tpv_usa_promo_imp = "1"
+        Consulta(bd, "INSERT INTO promo_importe (importe_desde, importe_hasta, importe_Vale, dias_valido) VALUES ('5', '10', '1,5', '30')")
+        Dim t = Forms.tpv
+        t.imprimir_Ticket_Aut.Text = "1"
+        t.fam1.PerformClick()
+        t.cantidad.Text = "3"
+        t.art2.PerformClick()
+        CobrarEnMetalico("6")
+        Assert.Equal("1,5", CStr(Valor(bd, "SELECT importe_total FROM vales WHERE n_vale = '1'")))
+        t.art1.PerformClick()
+        Dim v = Forms.vales
+        t.Button30.PerformClick()
+        v.n_vale.Text = "1"
+        v.Button1.PerformClick()
+        Assert.Equal("-0,40", t.total.Text)
+        Assert.Equal("1", CStr(Valor(bd, "SELECT usado FROM vales")))
+        v.Show()
+        v.n_vale.Text = "1"
+        Assert.Contains("ya está usado", Modal(Sub() v.Button1.PerformClick())(0))
+    End Sub
+
+    <Fact>
+    Public Sub Numero_de_serie_TAG_al_vender_queda_vendido()
+        Dim bd = Caja("tpvtag")
+        D_TPV.My.Settings.controlar_tags = "1"
+        Consulta(bd, "INSERT INTO tags_numeros (ID_articulo, N_TAG_Serie, Vendido) VALUES ('2', 'SN-001', '0'), ('2', 'SN-002', '0')")
+        Dim t = Forms.tpv
+        t.fam1.PerformClick()
+        Modal(Sub() t.art2.PerformClick(),
+              Sub(f)
+                  If f Is Forms.TAG_numero_de_serie Then
+                      Dim g = Forms.TAG_numero_de_serie.DataGrid1
+                      g.CurrentCell = g.Rows(1).Cells(0)
+                      Pulsar(Forms.TAG_numero_de_serie.Button1)
+                  End If
+              End Sub)
+        CobrarEnMetalico("2")
+        Assert.Equal("SN-002", CStr(Valor(bd, "SELECT tag_serie FROM l_tickets")))
+        Assert.Equal({"0", "1"}, Consulta(bd, "SELECT Vendido FROM tags_numeros ORDER BY ID").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString).ToArray())
+    End Sub
+
+    <Fact>
+    Public Sub Arqueo_cierra_la_sesion_imprime_sus_totales_y_abre_otra()
+        Dim bd = Caja("tpvarq")
+        D_TPV.My.Settings.intro_imp_caja = "1" : D_TPV.My.Settings.imp_mov_caja = "1"
+        Dim t = Forms.tpv
+        Dim s = t.Nsesion.Text
+        t.fam1.PerformClick()
+        t.art2.PerformClick()
+        CobrarEnMetalico("2")
+        t.TabControl1.SelectedTab = t.TabPage2
+        Dim texto = Impreso(Sub() Modal(Sub() t.Button3.PerformClick(),
+              Sub(f)
+                  If f Is Forms.intro_imp_caja Then Forms.intro_imp_caja.TextBox1.Text = "12" : Pulsar(Forms.intro_imp_caja.Button1)
+              End Sub), bd)
+        Assert.Contains("Arqueo de Sesion Nº" & s, texto)
+        Assert.Contains("Total Ventas Contado = 2,00", texto)
+        Assert.Contains("Total Metalico en Caja: 12,00", texto)
+        Assert.Equal("0", CStr(Valor(bd, "SELECT abierta FROM sesiones WHERE id = " & s)))
+        Assert.NotEqual(s, t.Nsesion.Text)
+    End Sub
+
+    ''' <summary>The session totals follow the ticket list's rules for each way of paying.</summary>
+    <Fact>
+    Public Sub Totales_de_sesion_por_forma_de_pago()
+        Dim bd = Caja("tpvtot")
+        Dim t = Forms.tpv
+        Dim s = t.Nsesion.Text
+        Consulta(bd, "INSERT INTO tickets (N_ticket, sesion, f_pago, tipo, importe_entregado_fp1, importe_entregado_fp2, importe_total, saldo_regalo, anulado) VALUES " &
+                 "('1'," & s & ",'Contado','Venta','10','0','10','0','0'), ('2'," & s & ",'Tarjeta','Venta','6','4','10','1,5','0'), ('3'," & s & ",'Huella','Venta','3','0','3','0','0')," &
+                 "('4'," & s & ",'TC','Venta','7','0','7','0','0'), ('5'," & s & ",'Contado','Invitacion','2,5','0','2,5','0','0'), ('6'," & s & ",'Contado','Venta','99','0','99','0','1')")
+        Consulta(bd, "INSERT INTO facturas (estado, ticket, sesion, importe) VALUES ('Cerrada', '1', " & s & ", 10), ('Cerrada', '4', " & s & ", 7), ('Anulada', '2', " & s & ", 10)")
+        t.sesion_arqueo.Text = s
+        t.sacar_ventas_sesion()
+        Assert.Equal({"5", "16,5", "6", "3", "7", "2,5", "1,5", "2"},
+                     {t.totti.Text, t.totvc.Text, t.totvt.Text, t.totvh.Text, t.totc.Text, t.toti.Text, t.tot_sal_reg.Text, t.totfact.Text})
+        Assert.Equal({"1", "10", "1", "7"}, {t.n_fact_c.Text, t.imp_fact_cont.Text, t.n_fact_TC.Text, t.imp_fact_TC.Text})
+    End Sub
+
+    ''' <summary>
+    ''' From the main menu: the till opens its session asking for the opening note; the test screen
+    ''' opens; a closed session's cash count is printed again from "Reimprimir arqueo".
+    ''' </summary>
+    <Fact>
+    Public Sub Menu_abre_la_caja_con_su_nota_de_apertura_la_prueba_y_la_reimpresion_del_arqueo()
+        MySqlConnection.ClearAllPools()
+        Dim bd = NuevaBD("tpvmenu")
+        Consulta(bd, "UPDATE empresa SET empresa = '" & bd & "'")
+        D_TPV.My.Settings.no_mos_anot_ini = "0" : D_TPV.My.Settings.no_ident_cama_tpv = "1"
+        Dim f = Forms.Form1
+        f.Nlocal.Text = "" : f.ntpv.Text = ""
+        Dim menu = Function(texto As String) f.TPVMenu.DropDownItems.Cast(Of ToolStripItem).First(Function(i) i.Text = texto)
+        Modal(Sub() menu("Pantalla de venta").PerformClick(),
+              Sub(d)
+                  If d Is Forms.anot_ini Then Forms.anot_ini.TextBox1.Text = "100" : Pulsar(Forms.anot_ini.Button1)
+              End Sub)
+        Assert.True(Forms.tpv.Visible)
+        Assert.Equal("1", Forms.tpv.Ntpv.Text)
+        Assert.Equal("100", CStr(Valor(bd, "SELECT saldo_caja FROM anotaciones_de_caja WHERE tipo_movimiento = 'Saldo inicial' OR descripcion = 'Saldo inicial'")))
+        menu("Prueba de TPV").PerformClick()
+        Assert.True(Forms.prueba_tpv.Visible)
+        Forms.prueba_tpv.Hide()
+        f.cerrar_sesion(Forms.tpv.Nsesion.Text)
+        menu("Reimprimir arqueo").PerformClick()
+        Dim s = Forms.seleccion_impresion_Arqueos
+        ClicCelda(s, "DataGrid1_CellClick", s.DataGrid1, 0)
+        Assert.Contains("Total Tickets", Impreso(Sub() s.Button1.PerformClick(), bd))
+        s.Hide()
     End Sub
 End Class

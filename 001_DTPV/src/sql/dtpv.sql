@@ -407,7 +407,7 @@ INSERT IGNORE INTO familias (id, descripcion, grupo) VALUES (1, 'Refrescos', '1'
 
 -- == Parte 3: clientes y fidelizacion ==
 CREATE TABLE IF NOT EXISTS clientes (
-  id INT NOT NULL,
+  id INT NOT NULL AUTO_INCREMENT,
   nombre VARCHAR(100) NOT NULL DEFAULT '',
   apellidos VARCHAR(150) NOT NULL DEFAULT '',
   telefono VARCHAR(50) NOT NULL DEFAULT '',
@@ -432,6 +432,7 @@ CREATE TABLE IF NOT EXISTS clientes (
   datos_adicionales BLOB,
   N_CUENTA VARCHAR(50) NOT NULL DEFAULT '',
   tarifa_defecto INT NOT NULL DEFAULT 0,
+  dto DOUBLE NOT NULL DEFAULT 0,
   PRIMARY KEY (id)
 ) DEFAULT CHARSET=utf8;
 
@@ -471,8 +472,8 @@ CREATE TABLE IF NOT EXISTS CONF_rec_Grat (
   en_uso VARCHAR(1) NOT NULL DEFAULT '0',
   h_desde VARCHAR(5) NOT NULL DEFAULT '00:00',
   h_hasta VARCHAR(5) NOT NULL DEFAULT '23:59',
-  cada_x_euros DOUBLE NOT NULL DEFAULT 0,
-  imp_rec_grat DOUBLE NOT NULL DEFAULT 0,
+  cada_x_euros VARCHAR(20) NOT NULL DEFAULT '0,00',
+  imp_rec_grat VARCHAR(20) NOT NULL DEFAULT '0,00',
   PRIMARY KEY (ID)
 ) DEFAULT CHARSET=utf8;
 INSERT IGNORE INTO CONF_rec_Grat (ID) VALUES (1),(2),(3),(4),(5),(6),(7);
@@ -482,6 +483,7 @@ CREATE TABLE IF NOT EXISTS asistencias (
   id_cliente INT NOT NULL,
   fecha DATE,
   hora VARCHAR(8) NOT NULL DEFAULT '',
+  entrada VARCHAR(1) NOT NULL DEFAULT '1',
   PRIMARY KEY (id)
 ) DEFAULT CHARSET=utf8;
 
@@ -493,8 +495,8 @@ CREATE TABLE IF NOT EXISTS disenos_tarjeta (
 ) DEFAULT CHARSET=utf8;
 
 -- DATOS DE MUESTRA
-INSERT IGNORE INTO tipo_cliente (id, descripcion) VALUES (0, 'General'), (1, 'Socio');
-INSERT IGNORE INTO clientes (id, nombre, apellidos, telefono, email, fechaalta, N_Tarjeta, saldo, puntos) VALUES (1, 'Ana', 'Ruiz', '600000001', 'ana@example.com', '2024-01-10', '1001', 20, 150), (2, 'Luis', 'Gil', '600000002', 'luis@example.com', '2024-02-11', '1002', 5, 40);
+INSERT IGNORE INTO tipo_cliente (id, descripcion) VALUES (1, 'General'), (2, 'Socio');
+INSERT IGNORE INTO clientes (id, nombre, apellidos, telefono, email, fechaalta, tipo_cliente, N_Tarjeta, saldo, puntos) VALUES (1, 'Ana', 'Ruiz', '600000001', 'ana@example.com', '2024-01-10', 1, '1001', 20, 150), (2, 'Luis', 'Gil', '600000002', 'luis@example.com', '2024-02-11', 2, '1002', 5, 40);
 -- == Fin parte 3 ==
 
 -- == Parte 4: pedidos, albaranes, facturas y tickets de clientes ==
@@ -748,10 +750,11 @@ CREATE TABLE IF NOT EXISTS pedidos_a_proveedores (
   Recibido VARCHAR(2) DEFAULT 'No',
   Albaran VARCHAR(2) DEFAULT 'No',
   Factura VARCHAR(2) DEFAULT 'No',
-  Importe DECIMAL(14,2) DEFAULT 0,
+  Importe VARCHAR(20) DEFAULT '0',
   PRIMARY KEY (id)
 ) DEFAULT CHARSET=utf8;
 
+-- Amounts are kept as the screens write them, in the regional format ("0,50").
 -- tipo_iva is the position in the line screens' VAT list ("21","10","4","21","22","0","5").
 -- codigo_Articulo is "-" for a free-text article.
 CREATE TABLE IF NOT EXISTS lineas_pedidos_a_proveedores (
@@ -762,10 +765,10 @@ CREATE TABLE IF NOT EXISTS lineas_pedidos_a_proveedores (
   referencia_proveedor VARCHAR(100) DEFAULT '',
   descripcion_articulo VARCHAR(255) DEFAULT '',
   tipo_iva INT DEFAULT 0,
-  cantidad DECIMAL(14,2) DEFAULT 0,
-  precio_compra_unidad DECIMAL(14,2) DEFAULT 0,
-  descuento_linea DECIMAL(14,2) DEFAULT 0,
-  total_linea DECIMAL(14,2) DEFAULT 0,
+  cantidad VARCHAR(20) DEFAULT '0',
+  precio_compra_unidad VARCHAR(20) DEFAULT '0',
+  descuento_linea VARCHAR(20) DEFAULT '0',
+  total_linea VARCHAR(20) DEFAULT '0',
   Articulo_recibido VARCHAR(2) DEFAULT 'No',
   comentarios_Articulo TEXT,
   PRIMARY KEY (ID),
@@ -788,7 +791,7 @@ CREATE TABLE IF NOT EXISTS albaranes_a_proveedores (
   Fecha DATE,
   Enviado VARCHAR(2) DEFAULT 'No',
   Factura VARCHAR(2) DEFAULT 'No',
-  Importe DECIMAL(14,2) DEFAULT 0,
+  Importe VARCHAR(20) DEFAULT '0',
   PRIMARY KEY (id)
 ) DEFAULT CHARSET=utf8;
 
@@ -800,10 +803,10 @@ CREATE TABLE IF NOT EXISTS lineas_albaranes_a_proveedores (
   referencia_proveedor VARCHAR(100) DEFAULT '',
   descripcion_articulo VARCHAR(255) DEFAULT '',
   tipo_iva INT DEFAULT 0,
-  cantidad DECIMAL(14,2) DEFAULT 0,
-  precio_compra_unidad DECIMAL(14,2) DEFAULT 0,
-  descuento_linea DECIMAL(14,2) DEFAULT 0,
-  total_linea DECIMAL(14,2) DEFAULT 0,
+  cantidad VARCHAR(20) DEFAULT '0',
+  precio_compra_unidad VARCHAR(20) DEFAULT '0',
+  descuento_linea VARCHAR(20) DEFAULT '0',
+  total_linea VARCHAR(20) DEFAULT '0',
   Articulo_recibido VARCHAR(2) DEFAULT 'No',
   comentarios_Articulo TEXT,
   PRIMARY KEY (ID),
@@ -898,10 +901,9 @@ CREATE TABLE IF NOT EXISTS anotaciones_de_caja (id INT NOT NULL AUTO_INCREMENT P
 CREATE TABLE IF NOT EXISTS apertura_de_cajon (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, local VARCHAR(10), tpv VARCHAR(10), id_vendedor VARCHAR(20), vendedor VARCHAR(60), fecha VARCHAR(10), hora VARCHAR(8));
 CREATE TABLE IF NOT EXISTS vales (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, n_vale VARCHAR(20), local VARCHAR(10), tpv VARCHAR(10), sesion VARCHAR(20), vendedor VARCHAR(20), cliente VARCHAR(20), fecha VARCHAR(10), importe_total VARCHAR(20), usado VARCHAR(1) DEFAULT '0', anulado VARCHAR(1) DEFAULT '0');
 CREATE TABLE IF NOT EXISTS promo_importe (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, importe_desde VARCHAR(20), importe_hasta VARCHAR(20), importe_Vale VARCHAR(20), dias_valido VARCHAR(5));
-CREATE TABLE IF NOT EXISTS TAGS_Numeros (ID INT NOT NULL AUTO_INCREMENT PRIMARY KEY, id_art VARCHAR(20), N_TAG_Serie VARCHAR(60), vendido VARCHAR(1) NOT NULL DEFAULT '0');
-CREATE TABLE IF NOT EXISTS camareros (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, nombre VARCHAR(60), tarjeta VARCHAR(60), huella TEXT, password VARCHAR(60), encargado VARCHAR(1) DEFAULT '0', activo VARCHAR(1) DEFAULT '1');
-CREATE TABLE IF NOT EXISTS excepciones (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, fecha VARCHAR(10), tpv VARCHAR(10), tramo_horario VARCHAR(5), tarifa VARCHAR(5));
-INSERT IGNORE INTO camareros (id, nombre, tarjeta) VALUES (1, 'Encargado', '1');
+CREATE TABLE IF NOT EXISTS tags_numeros (ID INT NOT NULL AUTO_INCREMENT PRIMARY KEY, ID_articulo VARCHAR(20), N_TAG_Serie VARCHAR(100), Vendido VARCHAR(5) NOT NULL DEFAULT '0');
+CREATE TABLE IF NOT EXISTS camareros (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, nombre VARCHAR(60) DEFAULT '', apellidos VARCHAR(100) DEFAULT '', telefono VARCHAR(30) DEFAULT '', EMAIL VARCHAR(100) DEFAULT '', fechaalta DATE, usuario VARCHAR(60) DEFAULT '', password VARCHAR(60) DEFAULT '', n_tarjeta VARCHAR(60) DEFAULT '', filename VARCHAR(250) DEFAULT '---', activo VARCHAR(1) DEFAULT '1', encargado VARCHAR(1) DEFAULT '0', gestion VARCHAR(1) DEFAULT '0', imagen LONGBLOB);
+INSERT IGNORE INTO camareros (id, nombre, n_tarjeta, fechaalta, encargado) VALUES (1, 'Encargado', '1', '2024-01-01', '1');
 -- == Fin parte 7 ==
 
 -- == Parte 8: restaurante ==
