@@ -31,8 +31,8 @@ Public Class Incremento_de_precio
         Form1.dbCon2.Open()
 
         Dim cmd As New MySqlCommand
-        Dim precio As String
-        Dim precio2 As String
+        Dim precio As Double
+        Dim precio2 As Double
         cmd.Connection = Form1.dbCon2
         cmd.CommandText = "SELECT * FROM `articulos` where iva = @tipo;"
         cmd.Parameters.AddWithValue("@tipo", tipo)
@@ -66,7 +66,7 @@ Public Class Incremento_de_precio
 
             ' A slot holding "0" or an empty string is treated as unused and is skipped, so it
             ' keeps no pc value either. And evaluates both comparisons.
-            If dr.Item("ps1") <> "0" And dr.Item("ps1") <> "" Then
+            If CStr(dr.Item("ps1")) <> "0" And CStr(dr.Item("ps1")) <> "" Then
                 ' Example: ps1 10 with a_incrementar "5" gives 10 + 10 / 100 * 5 = 10.5. The text
                 ' is converted to a number with the current culture, so the default "0,00" needs a
                 ' comma decimal separator. A value of 0 still rewrites the price unchanged.
@@ -108,7 +108,7 @@ Public Class Incremento_de_precio
             End If
             ' Slots 2 to 9 repeat the slot 1 steps. A change to the formula or to the skip rule
             ' has to be made in all nine blocks.
-            If dr.Item("ps2") <> "0" And dr.Item("ps2") <> "" Then
+            If CStr(dr.Item("ps2")) <> "0" And CStr(dr.Item("ps2")) <> "" Then
                 precio = Math.Round((CDbl(dr.Item("ps2")) + (CDbl(dr.Item("ps2")) / 100) * a_incrementar.Text), 2)
 
 
@@ -138,7 +138,7 @@ Public Class Incremento_de_precio
             Else
             End If
 
-            If dr.Item("ps3") <> "0" And dr.Item("ps3") <> "" Then
+            If CStr(dr.Item("ps3")) <> "0" And CStr(dr.Item("ps3")) <> "" Then
                 precio = Math.Round((CDbl(dr.Item("ps3")) + (CDbl(dr.Item("ps3")) / 100) * a_incrementar.Text), 2)
 
                 precio = Form1.poner_ceros_importes(precio)
@@ -168,7 +168,7 @@ Public Class Incremento_de_precio
 
             Else
             End If
-            If dr.Item("ps4") <> "0" And dr.Item("ps4") <> "" Then
+            If CStr(dr.Item("ps4")) <> "0" And CStr(dr.Item("ps4")) <> "" Then
                 precio = Math.Round((CDbl(dr.Item("ps4")) + (CDbl(dr.Item("ps4")) / 100) * a_incrementar.Text), 2)
 
 
@@ -199,7 +199,7 @@ Public Class Incremento_de_precio
 
             Else
             End If
-            If dr.Item("ps5") <> "0" And dr.Item("ps5") <> "" Then
+            If CStr(dr.Item("ps5")) <> "0" And CStr(dr.Item("ps5")) <> "" Then
                 precio = Math.Round((CDbl(dr.Item("ps5")) + (CDbl(dr.Item("ps5")) / 100) * a_incrementar.Text), 2)
 
 
@@ -229,7 +229,7 @@ Public Class Incremento_de_precio
 
             Else
             End If
-            If dr.Item("ps6") <> "0" And dr.Item("ps6") <> "" Then
+            If CStr(dr.Item("ps6")) <> "0" And CStr(dr.Item("ps6")) <> "" Then
                 precio = Math.Round((CDbl(dr.Item("ps6")) + (CDbl(dr.Item("ps6")) / 100) * a_incrementar.Text), 2)
 
 
@@ -260,7 +260,7 @@ Public Class Incremento_de_precio
 
             Else
             End If
-            If dr.Item("ps7") <> "0" And dr.Item("ps7") <> "" Then
+            If CStr(dr.Item("ps7")) <> "0" And CStr(dr.Item("ps7")) <> "" Then
                 precio = Math.Round((CDbl(dr.Item("ps7")) + (CDbl(dr.Item("ps7")) / 100) * a_incrementar.Text), 2)
 
                 precio = Form1.poner_ceros_importes(precio)
@@ -290,7 +290,7 @@ Public Class Incremento_de_precio
 
             Else
             End If
-            If dr.Item("ps8") <> "0" And dr.Item("ps8") <> "" Then
+            If CStr(dr.Item("ps8")) <> "0" And CStr(dr.Item("ps8")) <> "" Then
                 precio = Math.Round((CDbl(dr.Item("ps8")) + (CDbl(dr.Item("ps8")) / 100) * a_incrementar.Text), 2)
 
 
@@ -320,7 +320,7 @@ Public Class Incremento_de_precio
 
             Else
             End If
-            If dr.Item("ps9") <> "0" And dr.Item("ps9") <> "" Then
+            If CStr(dr.Item("ps9")) <> "0" And CStr(dr.Item("ps9")) <> "" Then
                 precio = Math.Round((CDbl(dr.Item("ps9")) + (CDbl(dr.Item("ps9")) / 100) * a_incrementar.Text), 2)
 
                 precio = Form1.poner_ceros_importes(precio)
