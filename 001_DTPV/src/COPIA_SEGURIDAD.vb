@@ -23,6 +23,11 @@ Public Class COPIA_SEGURIDAD
         Dim rdr31, rdr32 As IDataReader
         Dim cmd As MySqlCommand
         Dim cmdins As MySqlCommand
+        ' The rows are copied as SQL text: numbers read from the main server go into it with a
+        ' point, as the server reads them, whatever the regional decimal separator.
+        Dim cultura = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = Globalization.CultureInfo.InvariantCulture
+        Try
 
         constr = "server=" & Form1.server.Text & ";uid=" & Form1.usu_prin.Text & ";password=" & Form1.password.Text & ";database=" & Form1.nbd.Text
         constr2 = "server=" & Form1.server2.Text & ";uid=" & Form1.usu_loc.Text & ";password=" & Form1.password2.Text & ";database=" & Form1.nbd.Text
@@ -1215,6 +1220,9 @@ e6:
         Panel3.Visible = True
         Panel1.Visible = False
 
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = cultura
+        End Try
     End Sub
     Public Function UpdateBD(ByVal Sql As String, ByVal Data() As Byte) As String
 

@@ -86,7 +86,7 @@ Partial Public Class pantalla_bolsa
 
             Dim dbCmd As New MySqlCommand
             dbCmd.CommandText = sSQl
-            dbCmd.Parameters.AddWithValue("@precio", precio_act)
+            dbCmd.Parameters.AddWithValue("@precio", CDbl(precio_act))
             dbCmd.Parameters.AddWithValue("@id", id)
             dbCmd.CommandType = CommandType.Text
             dbCmd.Connection = Form1.dbCon2

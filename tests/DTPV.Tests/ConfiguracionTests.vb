@@ -318,7 +318,8 @@ Public Class ConfiguracionTests
             Consulta(bd, "INSERT INTO articulos (id, descripcion) VALUES (99, 'Solo local')")
             Dim cs = Forms.COPIA_SEGURIDAD
             cs.Show()
-            Modal(Sub() cs.Button1.PerformClick())
+            Dim avisos = Modal(Sub() cs.Button1.PerformClick())
+            Assert.Empty(avisos)
             Assert.True(cs.Panel3.Visible)
             Assert.Equal("Cafe,Te", String.Join(",", Consulta(bd, "SELECT descripcion FROM articulos ORDER BY id").Rows.Cast(Of DataRow).Select(Function(r) r(0))))
             Assert.Equal(2L, CLng(Valor(bd, "SELECT COUNT(*) FROM camareros WHERE id IN (5, 6)")))
@@ -338,14 +339,14 @@ Public Class ConfiguracionTests
         Dim bd = NuevaBD("bolsa")
         ' Cafe (groups 1 and 2) sold 3 units in the last minutes, Te (group 3) none.
         Consulta(bd, "INSERT INTO articulos (id, descripcion, pc1, pb_imp_vari, pb_grupo, pb_grupo2) VALUES (7, 'Cafe', 1.2, 0, 1, 2), (8, 'Te', 2, 0, 3, 0), (9, 'Agua', 1, 0, 0, 0)")
-        Consulta(bd, "INSERT INTO articulos_bolsa (id_articulo, tarifa, minimo, maximo, umin, umax, t, imp_vari, cr) VALUES ('7', 1, '-1', '0.8', '0', '2', '20', '0.5', '0'), ('8', 1, '-0.3', '1', '0', '2', '20', '0.5', '0')")
+        Consulta(bd, "INSERT INTO articulos_bolsa (id_articulo, tarifa, minimo, maximo, umin, umax, t, imp_vari, cr) VALUES ('7', 1, '-1', '0,8', '0', '2', '20', '0,5', '0'), ('8', 1, '-0,3', '1', '0', '2', '20', '0,5', '0')")
         Consulta(bd, "INSERT INTO l_tickets (cod_art, num_Art, local, fecha, hora) VALUES ('7', '3', '1', '" & Format(Now, "yyyy-MM-dd") & "', '" & Format(Now.AddMinutes(-2), "HH:mm:ss") & "')")
         Forms.tpv.Nlocal.Text = "1"
         Dim cb = Forms.configuracion_bolsa
         cb.pc1.Image = New Bitmap(4, 4) : cb.pc2.Image = New Bitmap(4, 4)
         Dim p = Forms.pantalla_bolsa
         p.Show()
-        Assert.Equal({"Cafe", "1.20", "Cafe", "Te", "2.00"}, {p.gr1_art1.Text, p.gr1_precio_1.Text, p.gr2_art1.Text, p.gr3_art1.Text, p.gr3_precio_1.Text})
+        Assert.Equal({"Cafe", "1,20", "Cafe", "Te", "2,00"}, {p.gr1_art1.Text, p.gr1_precio_1.Text, p.gr2_art1.Text, p.gr3_art1.Text, p.gr3_precio_1.Text})
         Assert.False(p.gr1_art2.Visible)
         p.Timer2.Interval = 100
         Dim hasta = Now.AddSeconds(10)
@@ -361,7 +362,7 @@ Public Class ConfiguracionTests
         Assert.Equal(-0.3, CDbl(Valor(bd, "SELECT pb_imp_vari FROM articulos WHERE id = 8")))
         Assert.Equal(0.0, CDbl(Valor(bd, "SELECT pb_imp_vari FROM articulos WHERE id = 9")))
         p.mostrar_grupos()
-        Assert.Equal("2.00", p.gr1_precio_1.Text)
+        Assert.Equal("2,00", p.gr1_precio_1.Text)
         ' The header cycles through the configured images.
         hasta = Now.AddSeconds(3)
         While Now < hasta AndAlso p.cabecero_bolsa.Image Is Nothing
