@@ -170,7 +170,7 @@ Partial Class Form1
     End Function
 
     Sub llenaringtpvdatart()
-        Dim t = tabla_sql("SELECT nombre FROM ingredientes ORDER BY id")
+        Dim t = tabla_sql("SELECT descripcion FROM ingredientes ORDER BY id")
         For i As Integer = 1 To 9
             Dim c = CType(datosarttemp.Controls.Find("ingre_" & i, True)(0), ComboBox)
             c.Items.Clear()

@@ -161,21 +161,21 @@ inicio:
             GoTo inicio
         End Try
         DataGridView1.DataSource = ds.Tables(0).DefaultView
-        ' A width of 1 hides the technical columns while they stay readable by index below.
-        DataGridView1.Columns(0).Width = 1
+        ' The narrowest width (the minimum, 5) hides the technical columns while they stay readable by index below.
+        DataGridView1.Columns(0).Width = 5
         DataGridView1.Columns(1).Width = 145
         DataGridView1.Columns(2).Width = 32
         DataGridView1.Columns(3).Width = 45
         Try
-            DataGridView1.Columns(4).Width = 1
+            DataGridView1.Columns(4).Width = 5
         Catch
         End Try
         Try
-            DataGridView1.Columns(5).Width = 1
+            DataGridView1.Columns(5).Width = 5
         Catch
         End Try
         Try
-            DataGridView1.Columns(6).Width = 1
+            DataGridView1.Columns(6).Width = 5
         Catch
         End Try
 
