@@ -23,6 +23,7 @@ Partial Class Form1
         Dim m As ToolStripMenuItem = FamiliasMenu
         m.DropDownItems.Add("Familias", Nothing, Sub()
                                                      llenarfamilias()
+                                                     llenar_ivas_ventanas()
                                                      familias.Show()
                                                  End Sub)
         m.DropDownItems.Add("Grupos", Nothing, Sub()
