@@ -4,6 +4,19 @@ Imports D_TPV
 ''' Part 4: client orders, delivery notes, invoices (list and layout design) and tickets.
 ''' </summary>
 Public Class DocumentosTests
+    Implements IDisposable
+
+    ' The dialogs these tests open modally are disposed after each test: left to the finalizer at
+    ' the end of the run, Mono lays them out again after GDI+ is gone and the run aborts.
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If f IsNot Forms.Form1 Then f.Dispose()
+        Next
+        For Each f As Form In {Forms.linea_de_pedido_de_clientes, Forms.modificar_linea_de_pedido_de_Cliente, Forms.modificar_linea_de_albaran_de_cliente,
+                                Forms.alta_facturas_A_clientes_tpv, Forms.Modtick, Forms.Filtro_busqueda_ALBARANES_TICKETS_de_clientes, Forms.ultitick}
+            f.Dispose()
+        Next
+    End Sub
 
     Private Sub Ejecutar(bd As String, sql As String)
         Using con As New MySql.Data.MySqlClient.MySqlConnection(Cadena(bd))
@@ -12,10 +25,49 @@ Public Class DocumentosTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' Runs accion while a UI timer answers the modal windows it opens: a message box is answered
+    ''' Yes when it has that button and si is set, else closed (its text is kept in the returned
+    ''' list); any other modal form is handed once to enDialogo (which posts its clicks with
+    ''' BeginInvoke, so the timer keeps answering the boxes they raise).
+    ''' </summary>
+    Private Shared Function Modal(accion As Action, Optional enDialogo As Action(Of Form) = Nothing, Optional si As Boolean = False) As List(Of String)
+        Dim textos As New List(Of String)
+        Dim vistos As New HashSet(Of Form)
+        Dim t As New Timer With {.Interval = 150}
+        AddHandler t.Tick, Sub()
+                               For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                   If f.GetType().Name = "MessageBoxForm" Then
+                                       textos.Add(String.Join(" ", f.GetType().GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance) _
+                                           .Where(Function(c) c.FieldType Is GetType(String)).Select(Function(c) Convert.ToString(c.GetValue(f)))))
+                                       Dim boton = f.Controls.OfType(Of Button).FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Yes")
+                                       If si AndAlso boton IsNot Nothing Then boton.PerformClick() Else f.Close()
+                                   ElseIf f.Modal AndAlso f.Visible AndAlso enDialogo IsNot Nothing AndAlso vistos.Add(f) Then
+                                       enDialogo(f)
+                                   End If
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            accion()
+        Finally
+            t.Stop()
+            t.Dispose()
+        End Try
+        Return textos
+    End Function
+
+    ' Mono leaves a window disabled after a modal dialog it opened has been hidden; a user's click
+    ' reaches it again, so the test re-enables it before clicking.
+    Private Shared Sub Pulsar(b As Button)
+        b.FindForm().Show()
+        b.FindForm().Enabled = True
+        b.PerformClick()
+    End Sub
+
     <Fact>
     Public Sub Alta_de_pedido_guarda_cabecera_con_total_con_iva_y_descuento()
         Dim bd = NuevaBD("pedido")
-        Ejecutar(bd, "INSERT INTO clientes (nombre, apellidos) VALUES ('Ana', 'Ruiz'), ('Luis', 'Gil')")
         ' Two lines of order 1 series 0: 2 x 10,00 with 10% discount at VAT type 1 (10%),
         ' and 1 x 5,00 at VAT type 0 (21%).
         Ejecutar(bd, "INSERT INTO lineas_pedidos_de_clientes (codigo_pedido, serie_pedido, referencia, descripcion_articulo, tipo_iva, cantidad, precio_compra_unidad, descuento_linea, total_linea) VALUES " &
@@ -49,7 +101,6 @@ Public Class DocumentosTests
     <Fact>
     Public Sub Modificar_pedido_carga_la_cabecera_y_guarda_los_cambios()
         Dim bd = NuevaBD("modped")
-        Ejecutar(bd, "INSERT INTO clientes (nombre, apellidos) VALUES ('Ana', 'Ruiz'), ('Luis', 'Gil')")
         Ejecutar(bd, "INSERT INTO pedidos_de_clientes (numero_pedido, serie_pedido, codigo_cliente, cliente, referencia_pedido, Fecha, fecha_Envio) VALUES ('4','1','1','Ana Ruiz','X','2024-01-10','2024-01-12')")
         Ejecutar(bd, "INSERT INTO lineas_pedidos_de_clientes (codigo_pedido, serie_pedido, tipo_iva, total_linea) VALUES ('4','1','0','100,00')")
         Dim m = Forms.modificar_pedido_De_clientes
@@ -74,31 +125,46 @@ Public Class DocumentosTests
     <Fact>
     Public Sub Tickets_de_clientes_se_listan_filtran_y_se_editan()
         Dim bd = NuevaBD("tickets")
-        Ejecutar(bd, "INSERT INTO clientes (nombre, apellidos) VALUES ('Ana', 'Ruiz'), ('Luis', 'Gil')")
         Ejecutar(bd, "INSERT INTO tickets (nombre_cliente, N_ticket, local, tpv, sesion, vendedor, cliente, f_pago, fecha, hora, importe_total, tipo) VALUES " &
-                     "('Ana Ruiz','101','0','0','7','0','1','Metalico','2024-03-01','10:00:00','12,50','N'), ('Luis Gil','102','0','0','8','0','2','Tarjeta','2024-03-01','11:00:00','30,00','N')")
-        Ejecutar(bd, "INSERT INTO l_tickets (n_ticket, cod_art, desc_art, num_art, Precio_CIVA, total_importe) VALUES ('102','5','Pan','2','15,00','30,00')")
+                     "('Ana Ruiz','101','0','0','7','0','1','Metalico','2024/03/01','10:00:00','12.50','Venta'), ('Luis Gil','102','0','0','8','0','2','Tarjeta','2024/03/01','11:00:00','30.00','Venta'), ('Luis Gil','103','0','0','8','0','2','Metalico','2024/04/01','12:00:00','5.00','Venta')")
+        Ejecutar(bd, "INSERT INTO l_tickets (n_ticket, cod_art, desc_art, num_art, Precio_CIVA, total_importe) VALUES ('102','5','Pan','2','15.00','30.00')")
         Dim t = Forms.Tickets_ventas_de_clientes
         t.Show()
-        Assert.Equal(2, t.DataGrid4.RowCount)
-        Forms.Form1.showgridbus_list_tick_alba_cliente("Gil")
+        Assert.Equal(3, t.DataGrid4.RowCount)
+        ' The search box filters by client name.
+        t.que.Text = "Ana"
         Assert.Equal(1, t.DataGrid4.RowCount)
-        Forms.Form1.showgrid4_tick_sesi("7")
-        Assert.Equal("101", t.DataGrid4.Rows(0).Cells(1).Value.ToString)
-        ' Edit ticket 102 through Modtick as the grid does.
+        ' The search filter: March 2024, client 2 (Luis Gil).
+        Dim fb = Forms.Filtro_busqueda_ALBARANES_TICKETS_de_clientes
+        Modal(Sub() Pulsar(t.Button5),
+              Sub(f) f.BeginInvoke(Sub()
+                                       fb.fechalistados1.Text = "2024-03-01" : fb.fechalistados2.Text = "2024-03-31"
+                                       fb.cliente.SelectedIndex = 2
+                                       fb.Button1.PerformClick()
+                                   End Sub))
+        Assert.Equal(1, t.DataGrid4.RowCount)
+        Assert.Equal("102", t.DataGrid4.Rows(0).Cells(1).Value.ToString)
+        ' Clicking the ticket opens Modtick with it; an amount that is not a number is refused,
+        ' then the client and the amount are changed.
         Dim m = Forms.Modtick
-        m.llenarlocales() : m.llenar_cliente() : m.llenar_vendedores()
-        Forms.Form1.llenartpv_mod()
-        m.nticket.Text = "102" : m.fecha.Text = "2024-03-01" : m.hora.Text = "11:00:00"
-        m.cliente.SelectedIndex = 1 : m.imp_tot.Text = "28,00" : m.fpago.Text = "Metalico"
-        m.llenar_ltickect()
-        Assert.Equal(1, m.DataGrid1.RowCount)
-        m.Show()
-        m.Button1.PerformClick()
-        Dim r = Consulta(bd, "SELECT cliente, nombre_cliente, importe_total, f_pago FROM tickets WHERE N_ticket='102'")
+        Dim avisos = Modal(Sub()
+                               t.Enabled = True
+                               GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(t.DataGrid4, {New DataGridViewCellEventArgs(1, 0)})
+                           End Sub,
+                           Sub(f) f.BeginInvoke(Sub()
+                                                    Assert.Equal("102", m.nticket.Text)
+                                                    Assert.Equal(1, m.DataGrid1.RowCount)
+                                                    m.imp_tot.Text = "veinte"
+                                                    m.Button1.PerformClick()
+                                                    m.cliente.SelectedIndex = 1 : m.imp_tot.Text = "28.00"
+                                                    m.Button1.PerformClick()
+                                                End Sub))
+        Assert.Contains(avisos, Function(x) x.Contains("importe valido"))
+        Dim r = Consulta(bd, "SELECT cliente, nombre_cliente, importe_total, f_pago, fecha FROM tickets WHERE N_ticket='102'")
         Assert.Equal("1", r.Rows(0)("cliente"))
         Assert.Equal("Ana Ruiz", r.Rows(0)("nombre_cliente"))
-        Assert.Equal("28,00", r.Rows(0)("importe_total"))
+        Assert.Equal("28.00", r.Rows(0)("importe_total"))
+        Assert.Equal("2024/03/01", r.Rows(0)("fecha"))
     End Sub
 
     <Fact>
@@ -133,5 +199,191 @@ Public Class DocumentosTests
         l.Button1.PerformClick()
         Assert.Equal(2, l.DataGrid4.RowCount)
         Assert.Equal("2", l.totfac.Text)
+    End Sub
+    ' As Pedidos_De_clientes' Añadir prepares the new order (the dialog is then shown modeless).
+    Private Function Nuevo_pedido() As alta_pedido_De_clientes
+        Dim a = Forms.alta_pedido_De_clientes
+        Modal(Sub() Pulsar(Forms.Pedidos_De_clientes.Button1), Sub(f) f.BeginInvoke(Sub() f.Hide()))
+        a.Show()
+        Return a
+    End Function
+
+    ' One line through linea_de_pedido_de_clientes: the article by its reference, quantity, discount
+    ' (Cancelar when the line is refused).
+    Private Function Nueva_linea(boton As Button, referencia As String, cantidad As String, descuento As String) As List(Of String)
+        Return Modal(Sub() Pulsar(boton),
+                     Sub(f) f.BeginInvoke(Sub()
+                                              Dim l = Forms.linea_de_pedido_de_clientes
+                                              l.referencia_articulo.Text = referencia
+                                              l.Button2.PerformClick()
+                                              l.cantidad.Text = cantidad : l.descuento_linea.Text = descuento
+                                              l.Button9.PerformClick()
+                                              If l.Visible Then l.Button8.PerformClick()
+                                          End Sub))
+    End Function
+
+    <Fact>
+    Public Sub Lineas_de_pedido_se_anaden_modifican_y_borran()
+        Dim bd = NuevaBD("lineasped")
+        Dim a = Nuevo_pedido()
+        Assert.Equal("1", a.cod_pedido.Text)
+        ' An empty reference and a zero quantity are refused; nothing is saved.
+        Dim avisos = Nueva_linea(a.Button1, "", "0", "0")
+        Assert.Contains(avisos, Function(x) x.Contains("referencia de Articulo"))
+        Assert.Contains(avisos, Function(x) x.Contains("escoja un Articulo"))
+        ' 3 x 1.00 (Cafe solo, VAT type 1 = 10%) less 10% = 2.70, and 2 x 0.91 = 1.82.
+        Assert.Contains(Nueva_linea(a.Button1, "CAF-01", "3", "10"), Function(x) x.Contains("Datos Guardados"))
+        Nueva_linea(a.Button1, "AGU-50", "2", "0")
+        Dim t = Consulta(bd, "SELECT codigo_pedido, serie_pedido, referencia, descripcion_articulo, tipo_iva, cantidad, total_linea FROM lineas_pedidos_de_clientes ORDER BY ID")
+        Assert.Equal(2, t.Rows.Count)
+        Assert.Equal("1", t.Rows(0)("codigo_pedido"))
+        Assert.Equal("Cafe solo", t.Rows(0)("descripcion_articulo"))
+        Assert.Equal("1", t.Rows(0)("tipo_iva"))
+        Assert.Equal("2.70", t.Rows(0)("total_linea"))
+        Assert.Equal("1.82", t.Rows(1)("total_linea"))
+        Assert.Equal(2, a.DataGrid4.RowCount)
+        Assert.Equal("4.52", a.total_sin.Text)
+        Assert.Equal("4.97", a.total_con.Text)
+        ' Modify the first line: 5 units.
+        a.DataGrid4.CurrentCell = a.DataGrid4.Rows(0).Cells(1)
+        Modal(Sub() Pulsar(a.Button2),
+              Sub(f) f.BeginInvoke(Sub()
+                                       Dim m = Forms.modificar_linea_de_pedido_de_Cliente
+                                       Dim fin = Now.AddSeconds(5)
+                                       While m.Timer1.Enabled AndAlso Now < fin
+                                           Application.DoEvents()
+                                       End While
+                                       m.cantidad.Text = "5"
+                                       m.Button9.PerformClick()
+                                   End Sub))
+        Assert.Equal("4.50", CStr(Valor(bd, "SELECT total_linea FROM lineas_pedidos_de_clientes ORDER BY ID LIMIT 1")))
+        ' Delete the second line, then save the order.
+        a.DataGrid4.CurrentCell = a.DataGrid4.Rows(1).Cells(1)
+        Pulsar(a.Button3)
+        Assert.Equal(1, a.DataGrid4.RowCount)
+        a.cli.SelectedIndex = 1
+        Pulsar(a.Button4)
+        Assert.Equal("4.95", CStr(Valor(bd, "SELECT Importe FROM pedidos_de_clientes WHERE numero_pedido='1'")))
+    End Sub
+
+    ' The rows whose cells are selected are the ones the list screens pass on.
+    Private Shared Sub Elegir_fila(g As DataGridView, fila As Integer)
+        g.ClearSelection()
+        g.Rows(fila).Cells(0).Selected = True
+    End Sub
+
+    <Fact>
+    Public Sub Pedido_pasa_a_albaran_y_el_albaran_a_factura()
+        Dim bd = NuevaBD("albfac")
+        Ejecutar(bd, "INSERT INTO pedidos_de_clientes (numero_pedido, serie_pedido, codigo_cliente, cliente, Fecha, fecha_Envio, Importe) VALUES ('1','0','2','Luis Gil','2024-05-02','2024-05-03','4.97')")
+        Ejecutar(bd, "INSERT INTO lineas_pedidos_de_clientes (codigo_pedido, serie_pedido, referencia, descripcion_articulo, tipo_iva, cantidad, precio_compra_unidad, descuento_linea, total_linea) VALUES " &
+                     "('1','0','CAF-01','Cafe solo','1','3.00','1.00','10.00','2.70'), ('1','0','AGU-50','Agua 50cl','1','2.00','0.91','0.00','1.82')")
+        Dim p = Forms.Pedidos_De_clientes
+        p.Show()
+        Forms.Form1.llenar_pedidos_de_clientes()
+        Elegir_fila(p.DataGrid4, 0)
+        Assert.Contains(Modal(Sub() Pulsar(p.Button10), si:=True), Function(x) x.Contains("Pedidos Actualizados"))
+        Assert.Equal("Si", p.DataGrid4.Item(6, 0).Value)
+        Dim t = Consulta(bd, "SELECT pedido, numero_albaran, serie_albaran, cliente, Importe FROM albaranes_de_clientes")
+        Assert.Equal(1, t.Rows.Count)
+        Assert.Equal("1", t.Rows(0)("pedido")) : Assert.Equal("1", t.Rows(0)("numero_albaran")) : Assert.Equal("Luis Gil", t.Rows(0)("cliente"))
+        Assert.Equal(2L, CLng(Valor(bd, "SELECT COUNT(*) FROM lineas_albaranes_de_clientes WHERE codigo_albaran='1' AND serie_albaran='0'")))
+        ' An order that has its delivery note is refused the second time.
+        Elegir_fila(p.DataGrid4, 0)
+        Assert.Contains(Modal(Sub() Pulsar(p.Button10), si:=True), Function(x) x.Contains("ya tiene un albaran creado"))
+        Assert.Equal(1L, CLng(Valor(bd, "SELECT COUNT(*) FROM albaranes_de_clientes")))
+
+        ' A delivery note line modified through its editor: 4 coffees.
+        Dim a = Forms.alta_albaran_de_clientes
+        a.cod_pedido.Text = "1" : a.serie.SelectedIndex = 0
+        Forms.Form1.llenar_lineas_albaran_de_clientes("1", 0)
+        a.DataGrid4.CurrentCell = a.DataGrid4.Rows(0).Cells(1)
+        Modal(Sub() Pulsar(a.Button2),
+              Sub(f) f.BeginInvoke(Sub()
+                                       Dim m = Forms.modificar_linea_de_albaran_de_cliente
+                                       Dim fin = Now.AddSeconds(5)
+                                       While m.Timer1.Enabled AndAlso Now < fin
+                                           Application.DoEvents()
+                                       End While
+                                       m.cantidad.Text = "4"
+                                       m.Button9.PerformClick()
+                                   End Sub))
+        Assert.Equal("3.60", CStr(Valor(bd, "SELECT total_linea FROM lineas_albaranes_de_clientes WHERE referencia='CAF-01'")))
+
+        ' The delivery note becomes an invoice with its lines; the second time it is refused.
+        Dim l = Forms.albaranes_De_clientes
+        l.Show()
+        Forms.Form1.llenar_albaranes_de_clientes()
+        Elegir_fila(l.DataGrid4, 0)
+        Assert.Contains(Modal(Sub() Pulsar(l.Button11), si:=True), Function(x) x.Contains("Albaranes Actualizados"))
+        t = Consulta(bd, "SELECT albaran, numero_factura, serie_factura, cliente FROM facturas_de_clientes")
+        Assert.Equal(1, t.Rows.Count)
+        Assert.Equal("1", t.Rows(0)("albaran")) : Assert.Equal("1", t.Rows(0)("numero_factura")) : Assert.Equal("Luis Gil", t.Rows(0)("cliente"))
+        Assert.Equal("3.60", CStr(Valor(bd, "SELECT total_linea FROM lineas_facturas_de_clientes WHERE referencia='CAF-01' AND codigo_factura='1'")))
+        Elegir_fila(l.DataGrid4, 0)
+        Assert.Contains(Modal(Sub() Pulsar(l.Button11), si:=True), Function(x) x.Contains("ya tiene"))
+        Assert.Equal(1L, CLng(Valor(bd, "SELECT COUNT(*) FROM facturas_de_clientes")))
+    End Sub
+
+    <Fact>
+    Public Sub Factura_de_un_ticket_se_guarda_imprime_cierra_y_anula()
+        Dim bd = NuevaBD("facttick")
+        Ejecutar(bd, "INSERT INTO tickets (nombre_cliente, N_ticket, local, tpv, sesion, vendedor, cliente, f_pago, fecha, hora, importe_total, tipo) VALUES ('Luis Gil','102','1','1','8','1','2','Metalico','2024/03/01','11:00:00','30.00','Venta')")
+        Ejecutar(bd, "INSERT INTO grupo (ID, descripcion) VALUES (1, 'Bebidas')")
+        Ejecutar(bd, "INSERT INTO l_tickets (n_ticket, cod_art, desc_art, num_art, Precio_CIVA, total_importe, grupo) VALUES ('102','1','Cafe solo','2','1.10','2.20','1'), ('102','2','Agua 50cl','1','1.00','1.00','1')")
+        ' The till as it stands when its last tickets are listed: shop, till, session, invoice printer
+        ' (the PDF printer, A4 with the designed layout), invoice series.
+        Dim v = Forms.tpv
+        v.Nlocal.Text = "1" : v.Ntpv.Text = "1" : v.Nsesion.Text = "8" : v.Nvend.Text = "Encargado" : v.codcam.Text = "1" : v.ncli.Text = "Luis"
+        v.impresora_facturas.Text = "PDF" : v.tipo_impresora_facturas.Text = "3"
+        D_TPV.My.Settings.dise_per = "1" : D_TPV.My.Settings.Serie_facturas = "A"
+        ' The layout designed and saved before (d_tar), loaded in the layout screen.
+        Ejecutar(bd, "INSERT INTO d_tar (NOMBRE, n_fact_X, n_fact_Y, nom_cli_X, nom_cli_Y) VALUES ('A4', '250', '60', '60', '160')")
+        Dim dt = Forms.dise_tarj
+        dt.Show()
+        Forms.Form1.llenardiseños()
+        dt.disenos.SelectedIndex = 1
+        dt.CargarToolStripMenuItem.PerformClick()
+        Assert.Equal("250", D_TPV.My.Settings.n_fact_x)
+        Dim u = Forms.ultitick
+        u.id_t.Text = "102"
+        u.Button3.Enabled = True
+        Dim desde = Now.AddSeconds(-1)
+        Dim f = Forms.alta_facturas_A_clientes_tpv
+        Modal(Sub() Pulsar(u.Button3),
+              Sub(d) d.BeginInvoke(Sub()
+                                       Assert.Equal(2, f.DataGridView1.RowCount)
+                                       f.ID_CLI.Text = "2" : f.N_CLI.Text = "Luis" : f.APE_CLI.Text = "Gil" : f.DNI_CLI.Text = "12345678Z"
+                                       f.Button9.PerformClick()
+                                       f.Button10.PerformClick()
+                                       f.Button8.PerformClick()
+                                   End Sub))
+        ' Saved from the ticket, numbered in series A, closed when the dialog returns.
+        Dim t = Consulta(bd, "SELECT n_factura, serie, ticket, cliente, n_cliente, estado FROM facturas")
+        Assert.Equal(1, t.Rows.Count)
+        Assert.Equal("1", t.Rows(0)("n_factura")) : Assert.Equal("A", t.Rows(0)("serie")) : Assert.Equal("102", t.Rows(0)("ticket"))
+        Assert.Equal("Luis Gil", t.Rows(0)("cliente")) : Assert.Equal("Cerrada", t.Rows(0)("estado"))
+        ' The printed invoice (PDF printer) carries its number and the client.
+        Dim pdf As IO.FileInfo = Nothing
+        Dim fin = Now.AddSeconds(20)
+        While pdf Is Nothing AndAlso Now < fin
+            Threading.Thread.Sleep(300)
+            pdf = New IO.DirectoryInfo(IO.Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")).GetFiles("*.pdf").Where(Function(x) x.LastWriteTime > desde).OrderBy(Function(x) x.LastWriteTime).LastOrDefault()
+        End While
+        Assert.NotNull(pdf)
+        Threading.Thread.Sleep(500)
+        Dim texto = Process.Start(New ProcessStartInfo("pdftotext", """" & pdf.FullName & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True}).StandardOutput.ReadToEnd()
+        Assert.Contains("Factura Nº:A/1", texto)
+        Assert.Contains("Luis", texto)
+        ' A closed invoice can only be reprinted: no second invoice for the ticket, not modified.
+        u.Button3.Enabled = True
+        Dim avisos = Modal(Sub() Pulsar(u.Button3), Sub(d) d.BeginInvoke(Sub() f.Button8.PerformClick()))
+        Assert.Contains(avisos, Function(x) x.Contains("solo se puede reimprimir"))
+        Forms.Form1.Modificar_Factura("1")
+        Assert.Equal("Luis Gil", CStr(Valor(bd, "SELECT cliente FROM facturas")))
+        Assert.Equal(1L, CLng(Valor(bd, "SELECT COUNT(*) FROM facturas")))
+        ' Cancelled with its ticket (listtickapar): the invoice list leaves it out unless asked.
+        Forms.Form1.anular_Factura(Forms.Form1.sacar_numero_Factura("102"))
+        Assert.Equal("Anulada", CStr(Valor(bd, "SELECT estado FROM facturas")))
     End Sub
 End Class

@@ -631,16 +631,17 @@ CREATE TABLE IF NOT EXISTS facturas (
   tpv VARCHAR(20),
   sesion VARCHAR(20),
   vendedor VARCHAR(100),
-  cliente VARCHAR(100),
+  cliente VARCHAR(120),
   fecha VARCHAR(20),
   hora VARCHAR(20),
-  base_imponible DOUBLE DEFAULT 0,
-  importe_iva DOUBLE DEFAULT 0,
-  importe DOUBLE DEFAULT 0,
+  base_imponible VARCHAR(20) DEFAULT '0',
+  importe_iva VARCHAR(20) DEFAULT '0',
+  importe VARCHAR(20) DEFAULT '0',
   serie VARCHAR(10) DEFAULT '',
   n_factura VARCHAR(20),
-  n_cliente VARCHAR(20),
-  n_vendedor VARCHAR(20),
+  n_cliente VARCHAR(120),
+  n_vendedor VARCHAR(60),
+  f_pago VARCHAR(60),
   PRIMARY KEY (ID)
 ) DEFAULT CHARSET=utf8;
 
@@ -716,63 +717,6 @@ CREATE TABLE IF NOT EXISTS d_tar (
   PRIMARY KEY (ID)
 ) DEFAULT CHARSET=utf8;
 
--- prestada de parte 3: clientes
-CREATE TABLE IF NOT EXISTS clientes (
-  ID INT NOT NULL AUTO_INCREMENT,
-  nombre VARCHAR(100) DEFAULT '',
-  apellidos VARCHAR(100) DEFAULT '',
-  dni VARCHAR(20) DEFAULT '',
-  direccion VARCHAR(200) DEFAULT '',
-  telefono VARCHAR(30) DEFAULT '',
-  PRIMARY KEY (ID)
-) DEFAULT CHARSET=utf8;
--- fin prestada
-
--- prestada de parte 7: tickets
-CREATE TABLE IF NOT EXISTS tickets (
-  ID INT NOT NULL AUTO_INCREMENT,
-  nombre_cliente VARCHAR(100) DEFAULT '',
-  comedor VARCHAR(20) DEFAULT '',
-  mesa VARCHAR(20) DEFAULT '',
-  N_ticket VARCHAR(20),
-  local VARCHAR(20),
-  tpv VARCHAR(20),
-  sesion VARCHAR(20),
-  vendedor VARCHAR(20),
-  cliente VARCHAR(20),
-  f_pago VARCHAR(50),
-  f_pago_2 VARCHAR(50) DEFAULT '',
-  fecha DATE,
-  hora VARCHAR(20),
-  importe_entregado_fp1 VARCHAR(20) DEFAULT '0',
-  importe_entregado_fp2 VARCHAR(20) DEFAULT '0',
-  importe_devuelto VARCHAR(20) DEFAULT '0',
-  importe_total VARCHAR(20) DEFAULT '0',
-  tipo VARCHAR(10) DEFAULT '',
-  saldo_regalo VARCHAR(20) DEFAULT '0',
-  mr VARCHAR(20) DEFAULT '0',
-  anulado VARCHAR(5) DEFAULT '0',
-  PRIMARY KEY (ID)
-) DEFAULT CHARSET=utf8;
--- fin prestada
-
--- prestada de parte 7: l_tickets
-CREATE TABLE IF NOT EXISTS l_tickets (
-  ID INT NOT NULL AUTO_INCREMENT,
-  n_ticket VARCHAR(20),
-  cod_art VARCHAR(20),
-  desc_art VARCHAR(100),
-  num_art VARCHAR(20),
-  Precio_CIVA VARCHAR(20) DEFAULT '0',
-  iva_art VARCHAR(10) DEFAULT '1',
-  total_importe VARCHAR(20) DEFAULT '0',
-  grupo VARCHAR(20) DEFAULT '',
-  local VARCHAR(20),
-  fecha DATE,
-  hora VARCHAR(8) DEFAULT '',
-  PRIMARY KEY (ID)
-) DEFAULT CHARSET=utf8;
--- fin prestada
 -- == Fin parte 4 ==
 
 -- == Parte 5: proveedores ==
@@ -928,25 +872,6 @@ CREATE TABLE IF NOT EXISTS reservas (
 -- The exchange screen's groups of an article (alta_articulo/listart "Grupo Bolsa", "Grupo Bolsa adicional").
 ALTER TABLE articulos ADD COLUMN IF NOT EXISTS pb_grupo INT NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS pb_grupo2 INT NOT NULL DEFAULT 0;
 
--- prestada de parte 8: comedores
-CREATE TABLE IF NOT EXISTS comedores (
-  id INT NOT NULL AUTO_INCREMENT,
-  descripcion VARCHAR(200) DEFAULT '',
-  PRIMARY KEY (id)
-) DEFAULT CHARSET=utf8;
--- fin prestada
-
--- prestada de parte 8: mesas
-CREATE TABLE IF NOT EXISTS mesas (
-  id INT NOT NULL AUTO_INCREMENT,
-  n_comedor VARCHAR(10) DEFAULT '',
-  n_mesa VARCHAR(10) DEFAULT '',
-  descripcion VARCHAR(200) DEFAULT '',
-  n_comensales VARCHAR(10) DEFAULT '',
-  PRIMARY KEY (id)
-) DEFAULT CHARSET=utf8;
--- fin prestada
-
 -- DATOS DE MUESTRA
 INSERT IGNORE INTO divisas (id, descripcion, simbolo) VALUES (1, 'Euro', '€'), (2, 'Dolar', '$');
 INSERT IGNORE INTO paises (id, descripcion) VALUES (1, 'España'), (2, 'Francia');
@@ -955,7 +880,7 @@ INSERT IGNORE INTO locales (id, descripcion) VALUES (1, 'Tienda Centro');
 
 -- == Parte 7: pantalla de venta ==
 CREATE TABLE IF NOT EXISTS sesiones (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, local VARCHAR(10), tpv VARCHAR(10), fecha_apertura VARCHAR(10), hora_apertura VARCHAR(8), fecha_cierre VARCHAR(10), hora_cierre VARCHAR(8), vendedor VARCHAR(20), abierta VARCHAR(1) NOT NULL DEFAULT '1');
-CREATE TABLE IF NOT EXISTS tickets (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, nombre_cliente VARCHAR(120), comedor VARCHAR(10) DEFAULT '0', mesa VARCHAR(10) DEFAULT '0', N_ticket VARCHAR(20), local VARCHAR(10), tpv VARCHAR(10), sesion VARCHAR(20), vendedor VARCHAR(20), cliente VARCHAR(20), f_pago VARCHAR(60), f_pago_2 VARCHAR(60), fecha VARCHAR(10), hora VARCHAR(8), importe_entregado_fp1 VARCHAR(20) DEFAULT '0', importe_entregado_fp2 VARCHAR(20) DEFAULT '0', importe_devuelto VARCHAR(20) DEFAULT '0', importe_total VARCHAR(20) DEFAULT '0', tipo VARCHAR(20), saldo_regalo VARCHAR(20) DEFAULT '0', mr VARCHAR(20), anulado VARCHAR(1) NOT NULL DEFAULT '0');
+CREATE TABLE IF NOT EXISTS tickets (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, nombre_cliente VARCHAR(120), comedor VARCHAR(10) DEFAULT '0', mesa VARCHAR(10) DEFAULT '0', N_ticket VARCHAR(20), local VARCHAR(10), tpv VARCHAR(10), sesion VARCHAR(20), vendedor VARCHAR(20), cliente VARCHAR(20), f_pago VARCHAR(60), f_pago_2 VARCHAR(60), fecha VARCHAR(10), hora VARCHAR(8), importe_entregado_fp1 VARCHAR(20) DEFAULT '0', importe_entregado_fp2 VARCHAR(20) DEFAULT '0', importe_devuelto VARCHAR(20) DEFAULT '0', importe_total VARCHAR(20) DEFAULT '0', tipo VARCHAR(20), saldo_regalo VARCHAR(20) DEFAULT '0', mr VARCHAR(20) DEFAULT '0', anulado VARCHAR(1) NOT NULL DEFAULT '0');
 CREATE TABLE IF NOT EXISTS tickets_temp LIKE tickets;
 CREATE TABLE IF NOT EXISTS L_tickets (ID INT NOT NULL AUTO_INCREMENT PRIMARY KEY, N_ticket VARCHAR(20), cod_art VARCHAR(20), desc_Art VARCHAR(120), num_Art VARCHAR(12), Cod_cliente VARCHAR(20), Nombre_cliente VARCHAR(120), fecha VARCHAR(10), hora VARCHAR(8), Cod_Camarero VARCHAR(20), Nombre_camarero VARCHAR(60), tarifa VARCHAR(10), precio_SIVA VARCHAR(20), precio_CIVA VARCHAR(20), dto VARCHAR(10), TOTAL_IMPORTE_SDTO VARCHAR(20), TOTAL_IMPORTE VARCHAR(20), grupo VARCHAR(10), iva_art VARCHAR(10), id_tag_serie VARCHAR(20) DEFAULT '0', tag_serie VARCHAR(60) DEFAULT '0', local VARCHAR(10), mr VARCHAR(20), dr VARCHAR(20), tpv VARCHAR(10));
 CREATE TABLE IF NOT EXISTS L_tickets_temp LIKE L_tickets;
@@ -967,12 +892,41 @@ CREATE TABLE IF NOT EXISTS apertura_de_cajon (id INT NOT NULL AUTO_INCREMENT PRI
 CREATE TABLE IF NOT EXISTS vales (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, n_vale VARCHAR(20), local VARCHAR(10), tpv VARCHAR(10), sesion VARCHAR(20), vendedor VARCHAR(20), cliente VARCHAR(20), fecha VARCHAR(10), importe_total VARCHAR(20), usado VARCHAR(1) DEFAULT '0', anulado VARCHAR(1) DEFAULT '0');
 CREATE TABLE IF NOT EXISTS promo_importe (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, importe_desde VARCHAR(20), importe_hasta VARCHAR(20), importe_Vale VARCHAR(20), dias_valido VARCHAR(5));
 CREATE TABLE IF NOT EXISTS TAGS_Numeros (ID INT NOT NULL AUTO_INCREMENT PRIMARY KEY, id_art VARCHAR(20), tag_numero VARCHAR(60), vendido VARCHAR(1) NOT NULL DEFAULT '0');
-CREATE TABLE IF NOT EXISTS camareros (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, nombre VARCHAR(60), tarjeta VARCHAR(60), huella TEXT, password VARCHAR(60), encargado VARCHAR(1) DEFAULT '0', activo VARCHAR(1) DEFAULT '1', apellidos VARCHAR(120) DEFAULT '', telefono VARCHAR(50) DEFAULT '', email VARCHAR(120) DEFAULT '', fechaalta DATE DEFAULT (CURRENT_DATE), usuario VARCHAR(60) DEFAULT '', n_tarjeta VARCHAR(60) DEFAULT '', filename VARCHAR(250) DEFAULT '', gestion VARCHAR(1) DEFAULT '0', imagen LONGBLOB);
--- prestada de parte 4: Facturas
-CREATE TABLE IF NOT EXISTS Facturas (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, estado VARCHAR(20), comedor VARCHAR(10), mesa VARCHAR(10), ticket VARCHAR(20), local VARCHAR(10), tpv VARCHAR(10), sesion VARCHAR(20), vendedor VARCHAR(20), cliente VARCHAR(20), fecha VARCHAR(10), hora VARCHAR(8), base_imponible VARCHAR(20), importe_iva VARCHAR(20), importe VARCHAR(20), serie VARCHAR(10), n_factura VARCHAR(20), n_cliente VARCHAR(120), n_vendedor VARCHAR(60), f_pago VARCHAR(60));
--- fin prestada
+CREATE TABLE IF NOT EXISTS camareros (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, nombre VARCHAR(60), tarjeta VARCHAR(60), huella TEXT, password VARCHAR(60), encargado VARCHAR(1) DEFAULT '0', activo VARCHAR(1) DEFAULT '1');
+CREATE TABLE IF NOT EXISTS excepciones (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, fecha VARCHAR(10), tpv VARCHAR(10), tramo_horario VARCHAR(5), tarifa VARCHAR(5));
 INSERT IGNORE INTO camareros (id, nombre, tarjeta) VALUES (1, 'Encargado', '1');
 -- == Fin parte 7 ==
 
 -- == Parte 8: restaurante ==
+-- comedores: the dining rooms (configmesas); tpv_mesas_2 shows ids 1 to 9. COPIA_SEGURIDAD copies
+-- id, descripcion.
+CREATE TABLE IF NOT EXISTS comedores (
+  id INT NOT NULL AUTO_INCREMENT,
+  descripcion VARCHAR(200) NOT NULL DEFAULT '',
+  PRIMARY KEY (id)
+) DEFAULT CHARSET=utf8;
+
+-- mesas: the tables of each dining room (n_comedor), shown by tpv_mesas_2 on its buttons
+-- (descripcion); n_comensales is the table's usual diners, n_comensales_temp the diners now
+-- seated (guardarcomensales_temp, read back by tpv for the invoice). COPIA_SEGURIDAD copies the
+-- first five columns.
+CREATE TABLE IF NOT EXISTS mesas (
+  id INT NOT NULL AUTO_INCREMENT,
+  n_comedor INT NOT NULL DEFAULT 0,
+  n_mesa INT NOT NULL DEFAULT 0,
+  descripcion VARCHAR(200) NOT NULL DEFAULT '',
+  n_comensales VARCHAR(10) NOT NULL DEFAULT '0',
+  n_comensales_temp VARCHAR(10) NOT NULL DEFAULT '0',
+  PRIMARY KEY (id)
+) DEFAULT CHARSET=utf8;
+
+-- The virtual menu parks a table's order with its dining room and table (Carta_Virtual).
+ALTER TABLE l_tickets_apar ADD COLUMN IF NOT EXISTS comedor VARCHAR(10) DEFAULT '0';
+ALTER TABLE l_tickets_apar ADD COLUMN IF NOT EXISTS mesa VARCHAR(10) DEFAULT '0';
+
+-- DATOS DE MUESTRA
+INSERT IGNORE INTO comedores (id, descripcion) VALUES (1, 'Salon'), (2, 'Terraza');
+INSERT IGNORE INTO mesas (id, n_comedor, n_mesa, descripcion, n_comensales) VALUES
+  (1, 1, 1, 'Mesa 1', '4'), (2, 1, 2, 'Mesa 2', '2'), (3, 1, 3, 'Mesa 3', '6'),
+  (4, 2, 4, 'Terraza 4', '4'), (5, 2, 5, 'Terraza 5', '2');
 -- == Fin parte 8 ==
