@@ -168,15 +168,15 @@ inicio:
         DataGridView1.Columns(2).Width = 32
         DataGridView1.Columns(3).Width = 45
         Try
-            DataGridView1.Columns(4).Width = 1
+            DataGridView1.Columns(4).Width = 5
         Catch
         End Try
         Try
-            DataGridView1.Columns(5).Width = 1
+            DataGridView1.Columns(5).Width = 5
         Catch
         End Try
         Try
-            DataGridView1.Columns(6).Width = 1
+            DataGridView1.Columns(6).Width = 5
         Catch
         End Try
 

@@ -275,14 +275,6 @@ CREATE TABLE IF NOT EXISTS lotes (
   PRIMARY KEY (id)
 ) DEFAULT CHARSET=utf8;
 
-CREATE TABLE IF NOT EXISTS tags_numeros (
-  ID INT NOT NULL AUTO_INCREMENT,
-  ID_articulo VARCHAR(20),
-  N_TAG_Serie VARCHAR(100),
-  Vendido VARCHAR(5) DEFAULT '0',
-  PRIMARY KEY (ID)
-) DEFAULT CHARSET=utf8;
-
 CREATE TABLE IF NOT EXISTS articulos_puntos (
   ID INT NOT NULL,
   REFERENCIA VARCHAR(50) DEFAULT '',
@@ -741,10 +733,11 @@ CREATE TABLE IF NOT EXISTS pedidos_a_proveedores (
   Recibido VARCHAR(2) DEFAULT 'No',
   Albaran VARCHAR(2) DEFAULT 'No',
   Factura VARCHAR(2) DEFAULT 'No',
-  Importe DECIMAL(14,2) DEFAULT 0,
+  Importe VARCHAR(20) DEFAULT '0',
   PRIMARY KEY (id)
 ) DEFAULT CHARSET=utf8;
 
+-- Amounts are kept as the screens write them, in the regional format ("0,50").
 -- tipo_iva is the position in the line screens' VAT list ("21","10","4","21","22","0","5").
 -- codigo_Articulo is "-" for a free-text article.
 CREATE TABLE IF NOT EXISTS lineas_pedidos_a_proveedores (
@@ -755,10 +748,10 @@ CREATE TABLE IF NOT EXISTS lineas_pedidos_a_proveedores (
   referencia_proveedor VARCHAR(100) DEFAULT '',
   descripcion_articulo VARCHAR(255) DEFAULT '',
   tipo_iva INT DEFAULT 0,
-  cantidad DECIMAL(14,2) DEFAULT 0,
-  precio_compra_unidad DECIMAL(14,2) DEFAULT 0,
-  descuento_linea DECIMAL(14,2) DEFAULT 0,
-  total_linea DECIMAL(14,2) DEFAULT 0,
+  cantidad VARCHAR(20) DEFAULT '0',
+  precio_compra_unidad VARCHAR(20) DEFAULT '0',
+  descuento_linea VARCHAR(20) DEFAULT '0',
+  total_linea VARCHAR(20) DEFAULT '0',
   Articulo_recibido VARCHAR(2) DEFAULT 'No',
   comentarios_Articulo TEXT,
   PRIMARY KEY (ID),
@@ -781,7 +774,7 @@ CREATE TABLE IF NOT EXISTS albaranes_a_proveedores (
   Fecha DATE,
   Enviado VARCHAR(2) DEFAULT 'No',
   Factura VARCHAR(2) DEFAULT 'No',
-  Importe DECIMAL(14,2) DEFAULT 0,
+  Importe VARCHAR(20) DEFAULT '0',
   PRIMARY KEY (id)
 ) DEFAULT CHARSET=utf8;
 
@@ -793,10 +786,10 @@ CREATE TABLE IF NOT EXISTS lineas_albaranes_a_proveedores (
   referencia_proveedor VARCHAR(100) DEFAULT '',
   descripcion_articulo VARCHAR(255) DEFAULT '',
   tipo_iva INT DEFAULT 0,
-  cantidad DECIMAL(14,2) DEFAULT 0,
-  precio_compra_unidad DECIMAL(14,2) DEFAULT 0,
-  descuento_linea DECIMAL(14,2) DEFAULT 0,
-  total_linea DECIMAL(14,2) DEFAULT 0,
+  cantidad VARCHAR(20) DEFAULT '0',
+  precio_compra_unidad VARCHAR(20) DEFAULT '0',
+  descuento_linea VARCHAR(20) DEFAULT '0',
+  total_linea VARCHAR(20) DEFAULT '0',
   Articulo_recibido VARCHAR(2) DEFAULT 'No',
   comentarios_Articulo TEXT,
   PRIMARY KEY (ID),
@@ -891,10 +884,9 @@ CREATE TABLE IF NOT EXISTS anotaciones_de_caja (id INT NOT NULL AUTO_INCREMENT P
 CREATE TABLE IF NOT EXISTS apertura_de_cajon (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, local VARCHAR(10), tpv VARCHAR(10), id_vendedor VARCHAR(20), vendedor VARCHAR(60), fecha VARCHAR(10), hora VARCHAR(8));
 CREATE TABLE IF NOT EXISTS vales (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, n_vale VARCHAR(20), local VARCHAR(10), tpv VARCHAR(10), sesion VARCHAR(20), vendedor VARCHAR(20), cliente VARCHAR(20), fecha VARCHAR(10), importe_total VARCHAR(20), usado VARCHAR(1) DEFAULT '0', anulado VARCHAR(1) DEFAULT '0');
 CREATE TABLE IF NOT EXISTS promo_importe (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, importe_desde VARCHAR(20), importe_hasta VARCHAR(20), importe_Vale VARCHAR(20), dias_valido VARCHAR(5));
-CREATE TABLE IF NOT EXISTS TAGS_Numeros (ID INT NOT NULL AUTO_INCREMENT PRIMARY KEY, id_art VARCHAR(20), tag_numero VARCHAR(60), vendido VARCHAR(1) NOT NULL DEFAULT '0');
-CREATE TABLE IF NOT EXISTS camareros (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, nombre VARCHAR(60), tarjeta VARCHAR(60), huella TEXT, password VARCHAR(60), encargado VARCHAR(1) DEFAULT '0', activo VARCHAR(1) DEFAULT '1');
-CREATE TABLE IF NOT EXISTS excepciones (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, fecha VARCHAR(10), tpv VARCHAR(10), tramo_horario VARCHAR(5), tarifa VARCHAR(5));
-INSERT IGNORE INTO camareros (id, nombre, tarjeta) VALUES (1, 'Encargado', '1');
+CREATE TABLE IF NOT EXISTS tags_numeros (ID INT NOT NULL AUTO_INCREMENT PRIMARY KEY, ID_articulo VARCHAR(20), N_TAG_Serie VARCHAR(100), Vendido VARCHAR(5) NOT NULL DEFAULT '0');
+CREATE TABLE IF NOT EXISTS camareros (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, nombre VARCHAR(60) DEFAULT '', apellidos VARCHAR(100) DEFAULT '', telefono VARCHAR(30) DEFAULT '', EMAIL VARCHAR(100) DEFAULT '', fechaalta DATE, usuario VARCHAR(60) DEFAULT '', password VARCHAR(60) DEFAULT '', n_tarjeta VARCHAR(60) DEFAULT '', filename VARCHAR(250) DEFAULT '---', activo VARCHAR(1) DEFAULT '1', encargado VARCHAR(1) DEFAULT '0', gestion VARCHAR(1) DEFAULT '0', imagen LONGBLOB);
+INSERT IGNORE INTO camareros (id, nombre, n_tarjeta, fechaalta, encargado) VALUES (1, 'Encargado', '1', '2024-01-01', '1');
 -- == Fin parte 7 ==
 
 -- == Parte 8: restaurante ==
