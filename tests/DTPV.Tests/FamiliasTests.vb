@@ -213,17 +213,11 @@ Public Class FamiliasTests
     Public Sub Ofertas_vip_del_listado_pasan_a_la_venta()
         Dim bd = NuevaBD("vip")
         D_TPV.My.Settings.iva_defecto = "1"
-        ' La caja, abierta desde el menu, pinta sus botones con el logo AppPath & "\logomini.jpg"
-        ' (bajo Mono, PictureBox.Load mira si existe con "/" y lo lee con "\" en el nombre)
-        Dim t = Forms.tpv
-        t.AppPath = IO.Path.GetDirectoryName(GetType(D_TPV.tpv).Assembly.Location)
-        Using b As New Drawing.Bitmap(10, 10)
-            b.Save(t.AppPath & "\logomini.jpg", Drawing.Imaging.ImageFormat.Jpeg)
-            b.Save(IO.Path.Combine(t.AppPath, "logomini.jpg"), Drawing.Imaging.ImageFormat.Jpeg)
-        End Using
-        D_TPV.My.Settings.no_ident_cama_tpv = "1" : t.ide_cama.Text = "1" ' sin pedir vendedor
+        With D_TPV.My.Settings
+            .no_ident_cama_tpv = "1" : .no_mos_anot_ini = "1" : .usar_display = "0" ' sin pedir vendedor ni nota de apertura
+        End With
         Forms.Form1.TPVMenu.DropDownItems.Cast(Of ToolStripItem).First(Function(i) i.Text = "Pantalla de venta").PerformClick()
-        t.Ntpv.Text = "1" : t.Nsesion.Text = "1" : t.Nticket.Text = "1"
+        Dim t = Forms.tpv
         ' El cliente que dejo Buscar_Cliente_MelroTro (su tarjeta no: al cambiarla se consulta el servicio)
         Dim c = Forms.Buscar_Cliente_MelroTro
         c.nombre.Text = "Marta" : c.apellidos.Text = "Soler" : c.vipis.Text = "120" : c.cardis.Text = "3"
@@ -232,8 +226,8 @@ Public Class FamiliasTests
         For Each col In {"id", "titulo", "descripcion", "condiciones", "precio_normal", "precio_oferta", "descuento", "simbolo", "vipis", "cardis", "f_inicio", "f_fin"}
             ofs.Columns.Add(col)
         Next
-        ofs.Rows.Add("1", "Cafe y tostada", "Desayuno", "", "4", "3", "25", "%", "5", "1", "2024-01-01", "2099-12-31")
-        ofs.Rows.Add("2", "Menu del dia", "Menu", "", "12", "9", "3", "E", "10", "2", "2024-01-01", "2099-12-31")
+        ofs.Rows.Add("1", "Cafe y tostada", "Desayuno", "", "3,50", "2,80", "20", "%", "5", "1", "2024-01-01", "2099-12-31")
+        ofs.Rows.Add("2", "Menu del dia", "Menu", "", "12,00", "9,00", "3", "E", "10", "2", "2024-01-01", "2099-12-31")
         Forms.Form1.ofertas_vip = ofs
         Dim l = Forms.Listado_de_ofertas_vip
         Dim o = Forms.Ofertas_vip
@@ -259,8 +253,8 @@ Public Class FamiliasTests
             Assert.False(o.antart.Enabled)
         Next
         ' Con "%" el descuento es el de la oferta; si no, el precio de oferta en % del normal. IVA: el de la fila iva_defecto + 1
-        Dim tabla = "temp_linea_1_1_1"
-        Assert.Equal("VOC-1|Cafe y tostada|2|6|10|25|8,VOC-2|Menu del dia|2|18|10|75|24", Valor(bd, "SELECT GROUP_CONCAT(CONCAT(Cod_Articulo,'|',Articulo,'|',Cant,'|',REPLACE(Importe,',','.')+0,'|',iva,'|',dto_linea,'|',REPLACE(imp_sin_dto,',','.')+0) ORDER BY id) FROM " & tabla))
+        Dim tabla = "temp_linea_" & t.Ntpv.Text & "_" & t.Nsesion.Text & "_" & t.Nticket.Text
+        Assert.Equal("VOC-1|Cafe y tostada|2|5.6|10|20|7,VOC-2|Menu del dia|2|18|10|75|24", Valor(bd, "SELECT GROUP_CONCAT(CONCAT(Cod_Articulo,'|',Articulo,'|',Cant,'|',REPLACE(Importe,',','.')+0,'|',iva,'|',dto_linea,'|',REPLACE(imp_sin_dto,',','.')+0) ORDER BY id) FROM " & tabla))
         Assert.Equal("30|6", t.L_vipis.Text & "|" & t.l_cardis.Text)
         Assert.Equal("Marta Soler|120|3", t.l_Nombre_Apellidos_VIPIS.Text & "|" & t.l_ant_vipis.Text & "|" & t.l_ant_cardis.Text)
         Assert.Contains("<id_oferta>2</id_oferta> <cantidad>2</cantidad>", t.l_ofertas_Cantidades.Text)
