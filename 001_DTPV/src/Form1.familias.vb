@@ -51,6 +51,9 @@ Partial Class Form1
                                                    For Each r As DataRow In tabla_parte2("SELECT id, descripcion FROM ingredientes ORDER BY id").Rows
                                                        altaPlatos.ComboBox1.Items.Add(r("id") & " - " & r("descripcion"))
                                                    Next
+                                                   ' Nothing else numbers the dish: each opening starts the next one
+                                                   altaPlatos.cod.Text = CStr(Convert.ToInt32(tabla_parte2("SELECT IFNULL(MAX(id_plato + 0), 0) + 1 FROM ingredientes_platos").Rows(0)(0)))
+                                                   showgrid_ingredientes_plato()
                                                    altaPlatos.Show()
                                                End Sub)
     End Sub

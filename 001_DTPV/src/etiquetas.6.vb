@@ -32,12 +32,12 @@ Partial Public Class etiquetas
 
     ''' <summary>Shows the print queue and how many labels it holds.</summary>
     Sub mostrar_cola()
-        DataGrid5.DataSource = consulta("SELECT l.id, l.id_art, a.descripcion FROM lista_impresion l LEFT JOIN articulos a ON a.id = l.id_art ORDER BY l.id")
-        n_Eti.Text = DataGrid5.Rows.Count - If(DataGrid5.AllowUserToAddRows, 1, 0)
+        DataGrid1.DataSource = consulta("SELECT l.id, l.id_art, a.descripcion FROM lista_impresion l LEFT JOIN articulos a ON a.id = l.id_art ORDER BY l.id")
+        n_Eti.Text = DataGrid1.Rows.Count - If(DataGrid1.AllowUserToAddRows, 1, 0)
     End Sub
 
     Private Sub mostrar_articulos(ByVal sql As String, ParamArray parametros() As Object)
-        DataGrid1.DataSource = consulta(sql, parametros)
+        DataGrid5.DataSource = consulta(sql, parametros)
     End Sub
 
     Private Sub ComboBox2_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox2.SelectedIndexChanged
@@ -48,9 +48,9 @@ Partial Public Class etiquetas
         mostrar_articulos("SELECT id, descripcion, codigo_de_barras, pc1 FROM articulos WHERE descripcion LIKE @q OR codigo_de_barras = @c OR referencia = @c ORDER BY id", "@q", "%" & que.Text & "%", "@c", que.Text)
     End Sub
 
-    Private Sub DataGrid1_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles DataGrid1.CellClick
+    Private Sub DataGrid5_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles DataGrid5.CellClick
         If e.RowIndex < 0 Then Exit Sub
-        id_Art_para_Añadir.Text = Convert.ToString(DataGrid1.Rows(e.RowIndex).Cells(0).Value)
+        id_Art_para_Añadir.Text = Convert.ToString(DataGrid5.Rows(e.RowIndex).Cells(0).Value)
     End Sub
 
     Private Sub Button8_Click(sender As Object, e As EventArgs) Handles Button8.Click
@@ -71,7 +71,7 @@ Partial Public Class etiquetas
     End Function
 
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
-        Dim filas = ids_de(DataGrid1, CheckBox2.Checked, "id")
+        Dim filas = ids_de(DataGrid5, CheckBox2.Checked, "id")
         imprimir(filas.Select(Function(f) Convert.ToString(f.Cells("id").Value)).ToList, Nothing, Nothing, Nothing)
     End Sub
 

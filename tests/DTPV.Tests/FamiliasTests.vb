@@ -302,22 +302,22 @@ Public Class FamiliasTests
         Assert.Equal("3", e.n_Eti.Text)
         Dim pdf = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
         IO.Directory.CreateDirectory(pdf)
-        Dim antes = IO.Directory.GetFiles(pdf).Length
+        Dim antes = IO.Directory.GetFiles(pdf, "*.pdf").ToList()
         e.RadioButton6.Checked = True
         e.Button7.PerformClick()
-        Dim texto = ""
+        ' The printer is shared: the labels are the new PDF that holds both articles and the EAN-13 digits
+        Dim hallado = False
         For i = 1 To 100
             Threading.Thread.Sleep(200)
-            Dim nuevos = IO.Directory.GetFiles(pdf, "*.pdf").OrderBy(Function(f) IO.File.GetLastWriteTime(f)).ToList()
-            If nuevos.Count > antes Then
-                Threading.Thread.Sleep(500)
-                Dim p = Process.Start(New ProcessStartInfo("pdftotext", """" & nuevos.Last() & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-                texto = p.StandardOutput.ReadToEnd() : p.WaitForExit()
-                Exit For
-            End If
+            For Each nuevo In IO.Directory.GetFiles(pdf, "*.pdf").Except(antes)
+                Threading.Thread.Sleep(300)
+                Dim p = Process.Start(New ProcessStartInfo("pdftotext", """" & nuevo & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+                Dim texto = p.StandardOutput.ReadToEnd() : p.WaitForExit()
+                hallado = hallado OrElse (texto.Contains("Cafe solo") AndAlso texto.Contains("Agua 50cl") AndAlso texto.Contains("000017"))
+            Next
+            If hallado Then Exit For
         Next
-        Assert.Contains("Cafe solo", texto)
-        Assert.Contains("Agua 50cl", texto)
+        Assert.True(hallado)
         ' Vaciar la cola; imprimir sin nada elegido avisa
         e.Button8.PerformClick()
         Assert.Equal("0", e.n_Eti.Text)
@@ -341,10 +341,10 @@ Public Class PlatosTests
         a.Hide()
         f1.FamiliasMenu.DropDownItems.Cast(Of ToolStripItem).First(Function(i) i.Text = "Platos").PerformClick()
         Dim p = Forms.altaPlatos
-        p.cod.Text = "7"
+        Assert.Equal("1", p.cod.Text) ' the menu numbers the new dish
         p.ComboBox1.SelectedIndex = 0 : p.cant.Text = "2" : p.Button2.PerformClick()
         p.ComboBox1.SelectedIndex = 1 : p.cant.Text = "1" : p.Button2.PerformClick()
-        Assert.Equal("1|2,2|1", Valor(bd, "SELECT GROUP_CONCAT(CONCAT(id_ingrediente,'|',cantidad) ORDER BY id) FROM ingredientes_platos WHERE id_plato = '7'"))
+        Assert.Equal("1|2,2|1", Valor(bd, "SELECT GROUP_CONCAT(CONCAT(id_ingrediente,'|',cantidad) ORDER BY id) FROM ingredientes_platos WHERE id_plato = '1'"))
         Assert.Equal(2, p.DataGrid4.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
         ' Eliminar sin elegir avisa; elegido, lo quita
         p.seleccionado.Text = "-"
@@ -360,6 +360,10 @@ Public Class PlatosTests
         p.seleccionado.Text = CStr(Valor(bd, "SELECT MIN(id) FROM ingredientes_platos"))
         p.Button6.PerformClick()
         Assert.Equal(1, CInt(Valor(bd, "SELECT COUNT(*) FROM ingredientes_platos")))
+        p.Hide()
+        f1.FamiliasMenu.DropDownItems.Cast(Of ToolStripItem).First(Function(i) i.Text = "Platos").PerformClick()
+        Assert.Equal("2", p.cod.Text)
+        Assert.Equal(0, p.DataGrid4.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
         p.Hide()
     End Sub
 End Class
