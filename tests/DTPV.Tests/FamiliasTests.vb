@@ -259,7 +259,7 @@ Public Class FamiliasTests
         Assert.Equal("Marta Soler|120|3", t.l_Nombre_Apellidos_VIPIS.Text & "|" & t.l_ant_vipis.Text & "|" & t.l_ant_cardis.Text)
         Assert.Contains("<id_oferta>2</id_oferta> <cantidad>2</cantidad>", t.l_ofertas_Cantidades.Text)
         Soltar(l, o)
-        t.Hide()
+        t.Dispose() ' the next till loads its family buttons from its own database
         D_TPV.My.Settings.iva_defecto = "0"
     End Sub
 
