@@ -25,6 +25,7 @@ Friend Module Entorno
     ''' settings, with the main window connected to it by iniciar_todo.
     ''' </summary>
     Public Function NuevaBD(prefijo As String) As String
+        reactivar_ventanas()
         Dim nombre = prefijo & "_" & Guid.NewGuid().ToString("N").Substring(0, 8)
         Dim c = Forms.CrearBD
         c.serv.Text = Servidor : c.usuario.Text = Usuario : c.pass.Text = Clave : c.nbd.Text = nombre
@@ -39,6 +40,17 @@ Friend Module Entorno
         Forms.Form1.iniciar_todo()
         Return nombre
     End Function
+
+    ''' <summary>
+    ''' Between tests no dialog is open: every window the program has made is enabled again, as the
+    ''' program's idle handler does (a test before may have left one disabled under Mono).
+    ''' </summary>
+    Public Sub reactivar_ventanas()
+        For Each campo In GetType(D_TPV.My.MyProject.MyForms).GetFields(Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic)
+            Dim f = TryCast(campo.GetValue(Forms), Form)
+            If f IsNot Nothing AndAlso Not f.IsDisposed Then f.Enabled = True
+        Next
+    End Sub
 
     Public Function Consulta(bd As String, sql As String) As DataTable
         Dim t As New DataTable
