@@ -96,9 +96,13 @@ Partial Class Form1
             dni = t.Rows(0)("dni").ToString : dir = t.Rows(0)("direccion").ToString
         End If
         If modo_rellenar_dat_fact Then
-            For Each f As Object In New Object() {crear_factura, alta_facturas_A_clientes_tpv}
-                f.ID_CLI.Text = cod : f.N_CLI.Text = nom : f.APE_CLI.Text = ape : f.DNI_CLI.Text = dni : f.DIRECC_CLI.Text = dir
-            Next
+            ' The client boxes are Friend fields, which late binding on Object cannot reach.
+            With crear_factura
+                .ID_CLI.Text = cod : .N_CLI.Text = nom : .APE_CLI.Text = ape : .DNI_CLI.Text = dni : .DIRECC_CLI.Text = dir
+            End With
+            With alta_facturas_A_clientes_tpv
+                .ID_CLI.Text = cod : .N_CLI.Text = nom : .APE_CLI.Text = ape : .DNI_CLI.Text = dni : .DIRECC_CLI.Text = dir
+            End With
         ElseIf modo_Carta Then
             With Carta_Virtual
                 .codcli.Text = cod : .Ncliente.Text = nombre : .ncli.Text = nom

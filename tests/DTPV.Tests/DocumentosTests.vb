@@ -6,9 +6,30 @@ Imports D_TPV
 Public Class DocumentosTests
     Implements IDisposable
 
+    ' A modal window that a test opens outside Modal (where none is expected) is closed by this
+    ' guard, so the test cannot hang, and the test fails in Dispose.
+    Private Shared activos As Integer
+    Private ReadOnly guardia As New Timer With {.Interval = 300}
+    Private ReadOnly inesperados As New List(Of String)
+
+    Public Sub New()
+        AddHandler guardia.Tick, Sub()
+                                     If activos > 0 Then Exit Sub
+                                     For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                         If f.GetType().Name = "MessageBoxForm" OrElse (f.Modal AndAlso f.Visible) Then
+                                             inesperados.Add(f.Text)
+                                             If f.GetType().Name = "MessageBoxForm" Then f.Close() Else f.Hide()
+                                         End If
+                                     Next
+                                 End Sub
+        guardia.Start()
+    End Sub
+
     ' The dialogs these tests open modally are disposed after each test: left to the finalizer at
     ' the end of the run, Mono lays them out again after GDI+ is gone and the run aborts.
     Public Sub Dispose() Implements IDisposable.Dispose
+        guardia.Stop()
+        guardia.Dispose()
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
             If f IsNot Forms.Form1 Then f.Dispose()
         Next
@@ -16,6 +37,7 @@ Public Class DocumentosTests
                                 Forms.alta_facturas_A_clientes_tpv, Forms.Modtick, Forms.Filtro_busqueda_ALBARANES_TICKETS_de_clientes, Forms.ultitick}
             f.Dispose()
         Next
+        Assert.True(inesperados.Count = 0, "Ventana modal inesperada: " & String.Join(", ", inesperados))
     End Sub
 
     Private Sub Ejecutar(bd As String, sql As String)
@@ -28,12 +50,16 @@ Public Class DocumentosTests
     ''' <summary>
     ''' Runs accion while a UI timer answers the modal windows it opens: a message box is answered
     ''' Yes when it has that button and si is set, else closed (its text is kept in the returned
-    ''' list); any other modal form is handed once to enDialogo (which posts its clicks with
-    ''' BeginInvoke, so the timer keeps answering the boxes they raise).
+    ''' list); any other modal form is handed once to enDialogo (run later through BeginInvoke,
+    ''' so the timer keeps answering the boxes its clicks raise), or closed when there is none.
+    ''' So that no test can hang, an exception raised in enDialogo, or 30 seconds gone, closes
+    ''' every modal window, and the test fails once accion returns.
     ''' </summary>
     Private Shared Function Modal(accion As Action, Optional enDialogo As Action(Of Form) = Nothing, Optional si As Boolean = False) As List(Of String)
         Dim textos As New List(Of String)
         Dim vistos As New HashSet(Of Form)
+        Dim fallo As Exception = Nothing
+        Dim limite = Now.AddSeconds(30)
         Dim t As New Timer With {.Interval = 150}
         AddHandler t.Tick, Sub()
                                For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
@@ -41,19 +67,33 @@ Public Class DocumentosTests
                                        textos.Add(String.Join(" ", f.GetType().GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance) _
                                            .Where(Function(c) c.FieldType Is GetType(String)).Select(Function(c) Convert.ToString(c.GetValue(f)))))
                                        Dim boton = f.Controls.OfType(Of Button).FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Yes")
-                                       If si AndAlso boton IsNot Nothing Then boton.PerformClick() Else f.Close()
-                                   ElseIf f.Modal AndAlso f.Visible AndAlso enDialogo IsNot Nothing AndAlso vistos.Add(f) Then
-                                       enDialogo(f)
+                                       If si AndAlso boton IsNot Nothing AndAlso fallo Is Nothing Then boton.PerformClick() Else f.Close()
+                                   ElseIf f.Modal AndAlso f.Visible Then
+                                       If fallo IsNot Nothing OrElse Now > limite OrElse enDialogo Is Nothing Then
+                                           f.Hide()
+                                       ElseIf vistos.Add(f) Then
+                                           f.BeginInvoke(Sub()
+                                                             Try
+                                                                 enDialogo(f)
+                                                             Catch ex As Exception
+                                                                 fallo = ex
+                                                             End Try
+                                                         End Sub)
+                                       End If
                                    End If
                                Next
                            End Sub
         t.Start()
+        activos += 1
         Try
             accion()
         Finally
+            activos -= 1
             t.Stop()
             t.Dispose()
         End Try
+        If fallo IsNot Nothing Then Throw New Exception("Fallo dentro de un dialogo: " & fallo.Message, fallo)
+        Assert.True(Now <= limite, "Un dialogo no se cerro en 30 s")
         Return textos
     End Function
 
@@ -80,8 +120,8 @@ Public Class DocumentosTests
         Assert.Equal("1", a.cod_pedido.Text)
         f1.llenar_lineas_pedido_de_clientes(a.cod_pedido.Text, a.serie.SelectedIndex)
         Assert.Equal(2, a.DataGrid4.RowCount)
-        Assert.Equal(23.0, CDbl(Replace(a.total_sin.Text, ",", ".")), 2)
-        Assert.Equal(25.85, CDbl(Replace(a.total_con.Text, ",", ".")), 2)
+        Assert.Equal("23,00", a.total_sin.Text)
+        Assert.Equal("25,85", a.total_con.Text)
         a.cli.SelectedIndex = 2
         a.referencia_del_pedido.Text = "REF-7"
         a.Show()
@@ -119,15 +159,15 @@ Public Class DocumentosTests
         m.Button4.PerformClick()
         Dim t = Consulta(bd, "SELECT cliente, Importe FROM pedidos_de_clientes WHERE numero_pedido='4' AND serie_pedido='1'")
         Assert.Equal("Luis Gil", t.Rows(0)("cliente"))
-        Assert.Equal("121,00", t.Rows(0)("Importe").ToString.Replace(".", ","))
+        Assert.Equal("121,00", t.Rows(0)("Importe"))
     End Sub
 
     <Fact>
     Public Sub Tickets_de_clientes_se_listan_filtran_y_se_editan()
         Dim bd = NuevaBD("tickets")
         Ejecutar(bd, "INSERT INTO tickets (nombre_cliente, N_ticket, local, tpv, sesion, vendedor, cliente, f_pago, fecha, hora, importe_total, tipo) VALUES " &
-                     "('Ana Ruiz','101','0','0','7','0','1','Metalico','2024/03/01','10:00:00','12.50','Venta'), ('Luis Gil','102','0','0','8','0','2','Tarjeta','2024/03/01','11:00:00','30.00','Venta'), ('Luis Gil','103','0','0','8','0','2','Metalico','2024/04/01','12:00:00','5.00','Venta')")
-        Ejecutar(bd, "INSERT INTO l_tickets (n_ticket, cod_art, desc_art, num_art, Precio_CIVA, total_importe) VALUES ('102','5','Pan','2','15.00','30.00')")
+                     "('Ana Ruiz','101','0','0','7','0','1','Metalico','2024/03/01','10:00:00','12,50','Venta'), ('Luis Gil','102','0','0','8','0','2','Tarjeta','2024/03/01','11:00:00','30,00','Venta'), ('Luis Gil','103','0','0','8','0','2','Metalico','2024/04/01','12:00:00','5,00','Venta')")
+        Ejecutar(bd, "INSERT INTO l_tickets (n_ticket, cod_art, desc_art, num_art, Precio_CIVA, total_importe) VALUES ('102','5','Pan','2','15,00','30,00')")
         Dim t = Forms.Tickets_ventas_de_clientes
         t.Show()
         Assert.Equal(3, t.DataGrid4.RowCount)
@@ -137,11 +177,11 @@ Public Class DocumentosTests
         ' The search filter: March 2024, client 2 (Luis Gil).
         Dim fb = Forms.Filtro_busqueda_ALBARANES_TICKETS_de_clientes
         Modal(Sub() Pulsar(t.Button5),
-              Sub(f) f.BeginInvoke(Sub()
+              Sub(f)
                                        fb.fechalistados1.Text = "2024-03-01" : fb.fechalistados2.Text = "2024-03-31"
                                        fb.cliente.SelectedIndex = 2
                                        fb.Button1.PerformClick()
-                                   End Sub))
+                                   End Sub)
         Assert.Equal(1, t.DataGrid4.RowCount)
         Assert.Equal("102", t.DataGrid4.Rows(0).Cells(1).Value.ToString)
         ' Clicking the ticket opens Modtick with it; an amount that is not a number is refused,
@@ -151,19 +191,19 @@ Public Class DocumentosTests
                                t.Enabled = True
                                GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(t.DataGrid4, {New DataGridViewCellEventArgs(1, 0)})
                            End Sub,
-                           Sub(f) f.BeginInvoke(Sub()
+                           Sub(f)
                                                     Assert.Equal("102", m.nticket.Text)
                                                     Assert.Equal(1, m.DataGrid1.RowCount)
                                                     m.imp_tot.Text = "veinte"
                                                     m.Button1.PerformClick()
-                                                    m.cliente.SelectedIndex = 1 : m.imp_tot.Text = "28.00"
+                                                    m.cliente.SelectedIndex = 1 : m.imp_tot.Text = "28,00"
                                                     m.Button1.PerformClick()
-                                                End Sub))
+                                                End Sub)
         Assert.Contains(avisos, Function(x) x.Contains("importe valido"))
         Dim r = Consulta(bd, "SELECT cliente, nombre_cliente, importe_total, f_pago, fecha FROM tickets WHERE N_ticket='102'")
         Assert.Equal("1", r.Rows(0)("cliente"))
         Assert.Equal("Ana Ruiz", r.Rows(0)("nombre_cliente"))
-        Assert.Equal("28.00", r.Rows(0)("importe_total"))
+        Assert.Equal("28,00", r.Rows(0)("importe_total"))
         Assert.Equal("2024/03/01", r.Rows(0)("fecha"))
     End Sub
 
@@ -187,7 +227,7 @@ Public Class DocumentosTests
     Public Sub Listado_de_facturas_filtra_por_fecha_y_anuladas()
         Dim bd = NuevaBD("listfact")
         Ejecutar(bd, "INSERT INTO facturas (estado, ticket, local, tpv, cliente, fecha, base_imponible, importe_iva, importe, serie, n_factura) VALUES " &
-                     "('Cerrada','1','1','1','Ana Ruiz','2024/02/01',10,2.1,12.1,'A','1'), ('Anulada','2','1','1','Ana Ruiz','2024/02/02',20,4.2,24.2,'A','2'), ('Abierta','3','1','1','Luis Gil','2024/04/01',5,1.05,6.05,'A','3')")
+                     "('Cerrada','1','1','1','Ana Ruiz','2024/02/01','10,00','2,10','12,10','A','1'), ('Anulada','2','1','1','Ana Ruiz','2024/02/02','20,00','4,20','24,20','A','2'), ('Abierta','3','1','1','Luis Gil','2024/04/01','5,00','1,05','6,05','A','3')")
         Dim l = Forms.list_fact
         l.Show()
         l.fechalistados1.Text = "2024-02-01" : l.fechalistados2.Text = "2024-02-28"
@@ -203,7 +243,7 @@ Public Class DocumentosTests
     ' As Pedidos_De_clientes' Añadir prepares the new order (the dialog is then shown modeless).
     Private Function Nuevo_pedido() As alta_pedido_De_clientes
         Dim a = Forms.alta_pedido_De_clientes
-        Modal(Sub() Pulsar(Forms.Pedidos_De_clientes.Button1), Sub(f) f.BeginInvoke(Sub() f.Hide()))
+        Modal(Sub() Pulsar(Forms.Pedidos_De_clientes.Button1), Sub(f) f.Hide())
         a.Show()
         Return a
     End Function
@@ -212,14 +252,14 @@ Public Class DocumentosTests
     ' (Cancelar when the line is refused).
     Private Function Nueva_linea(boton As Button, referencia As String, cantidad As String, descuento As String) As List(Of String)
         Return Modal(Sub() Pulsar(boton),
-                     Sub(f) f.BeginInvoke(Sub()
+                     Sub(f)
                                               Dim l = Forms.linea_de_pedido_de_clientes
                                               l.referencia_articulo.Text = referencia
                                               l.Button2.PerformClick()
                                               l.cantidad.Text = cantidad : l.descuento_linea.Text = descuento
                                               l.Button9.PerformClick()
                                               If l.Visible Then l.Button8.PerformClick()
-                                          End Sub))
+                                          End Sub)
     End Function
 
     <Fact>
@@ -231,7 +271,7 @@ Public Class DocumentosTests
         Dim avisos = Nueva_linea(a.Button1, "", "0", "0")
         Assert.Contains(avisos, Function(x) x.Contains("referencia de Articulo"))
         Assert.Contains(avisos, Function(x) x.Contains("escoja un Articulo"))
-        ' 3 x 1.00 (Cafe solo, VAT type 1 = 10%) less 10% = 2.70, and 2 x 0.91 = 1.82.
+        ' 3 x 1,00 (Cafe solo, VAT type 1 = 10%) less 10% = 2,70, and 2 x 0,91 = 1,82.
         Assert.Contains(Nueva_linea(a.Button1, "CAF-01", "3", "10"), Function(x) x.Contains("Datos Guardados"))
         Nueva_linea(a.Button1, "AGU-50", "2", "0")
         Dim t = Consulta(bd, "SELECT codigo_pedido, serie_pedido, referencia, descripcion_articulo, tipo_iva, cantidad, total_linea FROM lineas_pedidos_de_clientes ORDER BY ID")
@@ -239,15 +279,15 @@ Public Class DocumentosTests
         Assert.Equal("1", t.Rows(0)("codigo_pedido"))
         Assert.Equal("Cafe solo", t.Rows(0)("descripcion_articulo"))
         Assert.Equal("1", t.Rows(0)("tipo_iva"))
-        Assert.Equal("2.70", t.Rows(0)("total_linea"))
-        Assert.Equal("1.82", t.Rows(1)("total_linea"))
+        Assert.Equal("2,70", t.Rows(0)("total_linea"))
+        Assert.Equal("1,82", t.Rows(1)("total_linea"))
         Assert.Equal(2, a.DataGrid4.RowCount)
-        Assert.Equal("4.52", a.total_sin.Text)
-        Assert.Equal("4.97", a.total_con.Text)
+        Assert.Equal("4,52", a.total_sin.Text)
+        Assert.Equal("4,97", a.total_con.Text)
         ' Modify the first line: 5 units.
         a.DataGrid4.CurrentCell = a.DataGrid4.Rows(0).Cells(1)
         Modal(Sub() Pulsar(a.Button2),
-              Sub(f) f.BeginInvoke(Sub()
+              Sub(f)
                                        Dim m = Forms.modificar_linea_de_pedido_de_Cliente
                                        Dim fin = Now.AddSeconds(5)
                                        While m.Timer1.Enabled AndAlso Now < fin
@@ -255,15 +295,15 @@ Public Class DocumentosTests
                                        End While
                                        m.cantidad.Text = "5"
                                        m.Button9.PerformClick()
-                                   End Sub))
-        Assert.Equal("4.50", CStr(Valor(bd, "SELECT total_linea FROM lineas_pedidos_de_clientes ORDER BY ID LIMIT 1")))
+                                   End Sub)
+        Assert.Equal("4,50", CStr(Valor(bd, "SELECT total_linea FROM lineas_pedidos_de_clientes ORDER BY ID LIMIT 1")))
         ' Delete the second line, then save the order.
         a.DataGrid4.CurrentCell = a.DataGrid4.Rows(1).Cells(1)
         Pulsar(a.Button3)
         Assert.Equal(1, a.DataGrid4.RowCount)
         a.cli.SelectedIndex = 1
         Pulsar(a.Button4)
-        Assert.Equal("4.95", CStr(Valor(bd, "SELECT Importe FROM pedidos_de_clientes WHERE numero_pedido='1'")))
+        Assert.Equal("4,95", CStr(Valor(bd, "SELECT Importe FROM pedidos_de_clientes WHERE numero_pedido='1'")))
     End Sub
 
     ' The rows whose cells are selected are the ones the list screens pass on.
@@ -275,9 +315,9 @@ Public Class DocumentosTests
     <Fact>
     Public Sub Pedido_pasa_a_albaran_y_el_albaran_a_factura()
         Dim bd = NuevaBD("albfac")
-        Ejecutar(bd, "INSERT INTO pedidos_de_clientes (numero_pedido, serie_pedido, codigo_cliente, cliente, Fecha, fecha_Envio, Importe) VALUES ('1','0','2','Luis Gil','2024-05-02','2024-05-03','4.97')")
+        Ejecutar(bd, "INSERT INTO pedidos_de_clientes (numero_pedido, serie_pedido, codigo_cliente, cliente, Fecha, fecha_Envio, Importe) VALUES ('1','0','2','Luis Gil','2024-05-02','2024-05-03','4,97')")
         Ejecutar(bd, "INSERT INTO lineas_pedidos_de_clientes (codigo_pedido, serie_pedido, referencia, descripcion_articulo, tipo_iva, cantidad, precio_compra_unidad, descuento_linea, total_linea) VALUES " &
-                     "('1','0','CAF-01','Cafe solo','1','3.00','1.00','10.00','2.70'), ('1','0','AGU-50','Agua 50cl','1','2.00','0.91','0.00','1.82')")
+                     "('1','0','CAF-01','Cafe solo','1','3,00','1,00','10,00','2,70'), ('1','0','AGU-50','Agua 50cl','1','2,00','0,91','0,00','1,82')")
         Dim p = Forms.Pedidos_De_clientes
         p.Show()
         Forms.Form1.llenar_pedidos_de_clientes()
@@ -299,7 +339,7 @@ Public Class DocumentosTests
         Forms.Form1.llenar_lineas_albaran_de_clientes("1", 0)
         a.DataGrid4.CurrentCell = a.DataGrid4.Rows(0).Cells(1)
         Modal(Sub() Pulsar(a.Button2),
-              Sub(f) f.BeginInvoke(Sub()
+              Sub(f)
                                        Dim m = Forms.modificar_linea_de_albaran_de_cliente
                                        Dim fin = Now.AddSeconds(5)
                                        While m.Timer1.Enabled AndAlso Now < fin
@@ -307,8 +347,8 @@ Public Class DocumentosTests
                                        End While
                                        m.cantidad.Text = "4"
                                        m.Button9.PerformClick()
-                                   End Sub))
-        Assert.Equal("3.60", CStr(Valor(bd, "SELECT total_linea FROM lineas_albaranes_de_clientes WHERE referencia='CAF-01'")))
+                                   End Sub)
+        Assert.Equal("3,60", CStr(Valor(bd, "SELECT total_linea FROM lineas_albaranes_de_clientes WHERE referencia='CAF-01'")))
 
         ' The delivery note becomes an invoice with its lines; the second time it is refused.
         Dim l = Forms.albaranes_De_clientes
@@ -319,7 +359,7 @@ Public Class DocumentosTests
         t = Consulta(bd, "SELECT albaran, numero_factura, serie_factura, cliente FROM facturas_de_clientes")
         Assert.Equal(1, t.Rows.Count)
         Assert.Equal("1", t.Rows(0)("albaran")) : Assert.Equal("1", t.Rows(0)("numero_factura")) : Assert.Equal("Luis Gil", t.Rows(0)("cliente"))
-        Assert.Equal("3.60", CStr(Valor(bd, "SELECT total_linea FROM lineas_facturas_de_clientes WHERE referencia='CAF-01' AND codigo_factura='1'")))
+        Assert.Equal("3,60", CStr(Valor(bd, "SELECT total_linea FROM lineas_facturas_de_clientes WHERE referencia='CAF-01' AND codigo_factura='1'")))
         Elegir_fila(l.DataGrid4, 0)
         Assert.Contains(Modal(Sub() Pulsar(l.Button11), si:=True), Function(x) x.Contains("ya tiene"))
         Assert.Equal(1L, CLng(Valor(bd, "SELECT COUNT(*) FROM facturas_de_clientes")))
@@ -328,9 +368,9 @@ Public Class DocumentosTests
     <Fact>
     Public Sub Factura_de_un_ticket_se_guarda_imprime_cierra_y_anula()
         Dim bd = NuevaBD("facttick")
-        Ejecutar(bd, "INSERT INTO tickets (nombre_cliente, N_ticket, local, tpv, sesion, vendedor, cliente, f_pago, fecha, hora, importe_total, tipo) VALUES ('Luis Gil','102','1','1','8','1','2','Metalico','2024/03/01','11:00:00','30.00','Venta')")
-        Ejecutar(bd, "INSERT INTO grupo (ID, descripcion) VALUES (1, 'Bebidas')")
-        Ejecutar(bd, "INSERT INTO l_tickets (n_ticket, cod_art, desc_art, num_art, Precio_CIVA, total_importe, grupo) VALUES ('102','1','Cafe solo','2','1.10','2.20','1'), ('102','2','Agua 50cl','1','1.00','1.00','1')")
+        Ejecutar(bd, "INSERT INTO tickets (nombre_cliente, N_ticket, local, tpv, sesion, vendedor, cliente, f_pago, fecha, hora, importe_total, tipo) VALUES ('Luis Gil','102','1','1','8','1','2','Metalico','2024/03/01','11:00:00','3,20','Venta')")
+        ' Group 1 (Bebidas) is in the sample data.
+        Ejecutar(bd, "INSERT INTO l_tickets (n_ticket, cod_art, desc_art, num_art, Precio_CIVA, total_importe, grupo) VALUES ('102','1','Cafe solo','2','1,10','2,20','1'), ('102','2','Agua 50cl','1','1,00','1,00','1')")
         ' The till as it stands when its last tickets are listed: shop, till, session, invoice printer
         ' (the PDF printer, A4 with the designed layout), invoice series.
         Dim v = Forms.tpv
@@ -351,18 +391,20 @@ Public Class DocumentosTests
         Dim desde = Now.AddSeconds(-1)
         Dim f = Forms.alta_facturas_A_clientes_tpv
         Modal(Sub() Pulsar(u.Button3),
-              Sub(d) d.BeginInvoke(Sub()
+              Sub(d)
                                        Assert.Equal(2, f.DataGridView1.RowCount)
                                        f.ID_CLI.Text = "2" : f.N_CLI.Text = "Luis" : f.APE_CLI.Text = "Gil" : f.DNI_CLI.Text = "12345678Z"
                                        f.Button9.PerformClick()
                                        f.Button10.PerformClick()
                                        f.Button8.PerformClick()
-                                   End Sub))
+                                   End Sub)
         ' Saved from the ticket, numbered in series A, closed when the dialog returns.
-        Dim t = Consulta(bd, "SELECT n_factura, serie, ticket, cliente, n_cliente, estado FROM facturas")
+        Dim t = Consulta(bd, "SELECT n_factura, serie, ticket, cliente, n_cliente, estado, base_imponible, importe_iva, importe FROM facturas")
         Assert.Equal(1, t.Rows.Count)
         Assert.Equal("1", t.Rows(0)("n_factura")) : Assert.Equal("A", t.Rows(0)("serie")) : Assert.Equal("102", t.Rows(0)("ticket"))
         Assert.Equal("Luis Gil", t.Rows(0)("cliente")) : Assert.Equal("Cerrada", t.Rows(0)("estado"))
+        ' The ticket's 3,20 with 21% VAT, in the regional format.
+        Assert.Equal("2,64", t.Rows(0)("base_imponible")) : Assert.Equal("0,56", t.Rows(0)("importe_iva")) : Assert.Equal("3,20", t.Rows(0)("importe"))
         ' The printed invoice (PDF printer) carries its number and the client.
         Dim pdf As IO.FileInfo = Nothing
         Dim fin = Now.AddSeconds(20)
@@ -375,9 +417,10 @@ Public Class DocumentosTests
         Dim texto = Process.Start(New ProcessStartInfo("pdftotext", """" & pdf.FullName & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True}).StandardOutput.ReadToEnd()
         Assert.Contains("Factura Nº:A/1", texto)
         Assert.Contains("Luis", texto)
+        Assert.Contains("Sub Total Bebidas = 3,20", texto)
         ' A closed invoice can only be reprinted: no second invoice for the ticket, not modified.
         u.Button3.Enabled = True
-        Dim avisos = Modal(Sub() Pulsar(u.Button3), Sub(d) d.BeginInvoke(Sub() f.Button8.PerformClick()))
+        Dim avisos = Modal(Sub() Pulsar(u.Button3), Sub(d) f.Button8.PerformClick())
         Assert.Contains(avisos, Function(x) x.Contains("solo se puede reimprimir"))
         Forms.Form1.Modificar_Factura("1")
         Assert.Equal("Luis Gil", CStr(Valor(bd, "SELECT cliente FROM facturas")))
