@@ -111,6 +111,18 @@ Partial Class Form1
     Sub llenar_clientes_alta_albaran_de_cliente()
         llenar_combo_doc(alta_albaran_de_clientes.cli, "Seleccione Cliente", "SELECT * FROM clientes ORDER BY ID", {"ID", "nombre", "apellidos"})
     End Sub
+    Sub llenar_clientes_mod_albaran_de_cliente()
+        llenar_combo_doc(modificar_albaran_de_clientes.cli, "Seleccione Cliente", "SELECT * FROM clientes ORDER BY ID", {"ID", "nombre", "apellidos"})
+    End Sub
+    Sub llenar_formas_de_pago_mod_albaran_cliente()
+        llenar_combo_doc(modificar_albaran_de_clientes.F_PAGO, "Seleccione Forma de Pago", "SELECT * FROM formas_de_pago ORDER BY 1", {"0", "1"})
+    End Sub
+    Sub llenar_locales_mod_albaran_cliente()
+        llenar_combo_doc(modificar_albaran_de_clientes.loc, "Seleccione Local", "SELECT * FROM locales ORDER BY 1", {"0", "1"})
+    End Sub
+    Sub llenar_divisAS_mod_albaran_cliente()
+        llenar_combo_doc(modificar_albaran_de_clientes.div, "Seleccione Divisa", "SELECT * FROM divisas ORDER BY 1", {"0", "1"})
+    End Sub
     Sub llenar_formas_de_pago_Alta_pedido_cliente()
         llenar_combo_doc(alta_pedido_De_clientes.F_PAGO, "Seleccione Forma de Pago", "SELECT * FROM formas_de_pago ORDER BY 1", {"0", "1"})
     End Sub

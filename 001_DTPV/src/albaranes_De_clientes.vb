@@ -27,7 +27,7 @@ Public Class albaranes_De_clientes
     ''' Prepares the new delivery note dialog: it fills the combos, sets both dates to today and
     ''' proposes the next note number, all before the modal dialog opens.
     ''' </summary>
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click, ToolStripMenuItem1.Click
 
         Form1.llenar_clientes_alta_albaran_de_cliente()
 
@@ -69,22 +69,22 @@ Public Class albaranes_De_clientes
                     ' The serie code is used directly as the zero-based index of the serie combo.
                     ' Serie "2" selects the third item, so the series codes must follow the order
                     ' of the combo items.
-                    modificar_pedido_De_clientes.serie.SelectedIndex = Int(serie_a_modificar)
+                    modificar_albaran_de_clientes.serie.SelectedIndex = Int(serie_a_modificar)
 
-                    Form1.llenar_clientes_mod_pedido_de_clientes()
+                    Form1.llenar_clientes_mod_albaran_de_cliente()
 
-                    modificar_pedido_De_clientes.fechalistados1.Text = Format(Now.Date(), "yyyy-MM-dd")
-                    modificar_pedido_De_clientes.fechalistados2.Text = Format(Now.Date(), "yyyy-MM-dd")
+                    modificar_albaran_de_clientes.fechalistados1.Text = Format(Now.Date(), "yyyy-MM-dd")
+                    modificar_albaran_de_clientes.fechalistados2.Text = Format(Now.Date(), "yyyy-MM-dd")
 
-                    Form1.llenar_formas_de_pago_mod_pedido_cliente()
+                    Form1.llenar_formas_de_pago_mod_albaran_cliente()
 
-                    Form1.llenar_locales_mod_pedido_cliente()
-                    Form1.llenar_divisAS_mod_pedido_cliente()
-                    Form1.llenar_lineas_mod_pedido_de_Clientes(modificar_pedido_De_clientes.cod_pedido.Text, modificar_pedido_De_clientes.serie.SelectedIndex)
+                    Form1.llenar_locales_mod_albaran_cliente()
+                    Form1.llenar_divisAS_mod_albaran_cliente()
+                    Form1.llenar_lineas_mod_albaran_de_Clientes(modificar_albaran_de_clientes.cod_pedido.Text, modificar_albaran_de_clientes.serie.SelectedIndex)
                     ' The timer is started before ShowDialog because ShowDialog blocks until the
                     ' dialog closes.
-                    modificar_pedido_De_clientes.Timer1.Enabled = True
-                    modificar_pedido_De_clientes.ShowDialog()
+                    modificar_albaran_de_clientes.Timer1.Enabled = True
+                    modificar_albaran_de_clientes.ShowDialog()
                 End If
             End If
         End If
@@ -154,8 +154,8 @@ Public Class albaranes_De_clientes
 
     ''' <summary>
     ''' This handler and the three that follow hold the same code. If the grid column layout
-    ''' changes, all four must be changed together. They read serie from cell 1, number from cell 2,
-    ''' the shipped flag from cell 6 and the invoice flag from cell 7.
+    ''' changes, all four must be changed together. They read serie from cell 0, number from cell 1
+    ''' (as Pasar a Factura does), the shipped flag from cell 6 and the invoice flag from cell 7.
     ''' </summary>
     Private Sub DataGrid4_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGrid4.CellClick
 
@@ -168,13 +168,13 @@ Public Class albaranes_De_clientes
             Exit Sub
         End If
 
-        Dim valueString As Object = DataGrid4.Rows(e.RowIndex).Cells(1).Value
+        Dim valueString As Object = DataGrid4.Rows(e.RowIndex).Cells(0).Value
         ' Str puts a leading space before a positive number, so the result has to be trimmed. For
         ' example, a serie of 3 gives " 3", and Trim turns it into "3".
         serie_a_modificar = Str(valueString)
         serie_a_modificar = serie_a_modificar.Trim
 
-        num_ped_a_modificar = DataGrid4.Rows(e.RowIndex).Cells(2).Value
+        num_ped_a_modificar = DataGrid4.Rows(e.RowIndex).Cells(1).Value
         num_ped_a_modificar = num_ped_a_modificar.Trim
 
         ' These flags are compared with the literal "Si" by the Modify action.
@@ -190,11 +190,11 @@ Public Class albaranes_De_clientes
         If jmg.ToString = "" Then
             Exit Sub
         End If
-        Dim valueString As Object = DataGrid4.Rows(e.RowIndex).Cells(1).Value
+        Dim valueString As Object = DataGrid4.Rows(e.RowIndex).Cells(0).Value
         serie_a_modificar = Str(valueString)
         serie_a_modificar = serie_a_modificar.Trim
 
-        num_ped_a_modificar = DataGrid4.Rows(e.RowIndex).Cells(2).Value
+        num_ped_a_modificar = DataGrid4.Rows(e.RowIndex).Cells(1).Value
         num_ped_a_modificar = num_ped_a_modificar.Trim
 
         enviado_pedido = DataGrid4.Rows(e.RowIndex).Cells(6).Value
@@ -211,11 +211,11 @@ Public Class albaranes_De_clientes
             Exit Sub
         End If
 
-        Dim valueString As Object = DataGrid4.Rows(e.RowIndex).Cells(1).Value
+        Dim valueString As Object = DataGrid4.Rows(e.RowIndex).Cells(0).Value
         serie_a_modificar = Str(valueString)
         serie_a_modificar = serie_a_modificar.Trim
 
-        num_ped_a_modificar = DataGrid4.Rows(e.RowIndex).Cells(2).Value
+        num_ped_a_modificar = DataGrid4.Rows(e.RowIndex).Cells(1).Value
         num_ped_a_modificar = num_ped_a_modificar.Trim
 
         enviado_pedido = DataGrid4.Rows(e.RowIndex).Cells(6).Value
@@ -231,11 +231,11 @@ Public Class albaranes_De_clientes
             Exit Sub
         End If
 
-        Dim valueString As Object = DataGrid4.Rows(e.RowIndex).Cells(1).Value
+        Dim valueString As Object = DataGrid4.Rows(e.RowIndex).Cells(0).Value
         serie_a_modificar = Str(valueString)
         serie_a_modificar = serie_a_modificar.Trim
 
-        num_ped_a_modificar = DataGrid4.Rows(e.RowIndex).Cells(2).Value
+        num_ped_a_modificar = DataGrid4.Rows(e.RowIndex).Cells(1).Value
         num_ped_a_modificar = num_ped_a_modificar.Trim
 
         enviado_pedido = DataGrid4.Rows(e.RowIndex).Cells(6).Value
@@ -252,7 +252,7 @@ Public Class albaranes_De_clientes
     ''' Opens the new customer order dialog with its combos filled, both dates set to today and the
     ''' next order number proposed.
     ''' </summary>
-    Private Sub ToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem1.Click
+    Private Sub ToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Form1.llenar_clientes_alta_pedido_de_cliente()
 
         alta_pedido_De_clientes.fechalistados1.Text = Format(Now.Date(), "yyyy-MM-dd")
@@ -276,22 +276,22 @@ Public Class albaranes_De_clientes
         If num_ped_a_modificar = "" Then
             MsgBox("Seleccione Pedido a Modificar")
         Else
-            modificar_pedido_De_clientes.cod_pedido.Text = num_ped_a_modificar
-            modificar_pedido_De_clientes.serie.SelectedIndex = Int(serie_a_modificar)
+            modificar_albaran_de_clientes.cod_pedido.Text = num_ped_a_modificar
+            modificar_albaran_de_clientes.serie.SelectedIndex = Int(serie_a_modificar)
 
-            Form1.llenar_clientes_mod_pedido_de_clientes()
+            Form1.llenar_clientes_mod_albaran_de_cliente()
 
-            modificar_pedido_De_clientes.fechalistados1.Text = Format(Now.Date(), "yyyy-MM-dd")
-            modificar_pedido_De_clientes.fechalistados2.Text = Format(Now.Date(), "yyyy-MM-dd")
+            modificar_albaran_de_clientes.fechalistados1.Text = Format(Now.Date(), "yyyy-MM-dd")
+            modificar_albaran_de_clientes.fechalistados2.Text = Format(Now.Date(), "yyyy-MM-dd")
 
 
-            Form1.llenar_formas_de_pago_mod_pedido_cliente()
+            Form1.llenar_formas_de_pago_mod_albaran_cliente()
 
-            Form1.llenar_locales_mod_pedido_cliente()
-            Form1.llenar_divisAS_mod_pedido_cliente()
-            Form1.llenar_lineas_mod_pedido_de_Clientes(modificar_pedido_De_clientes.cod_pedido.Text, modificar_pedido_De_clientes.serie.SelectedIndex)
-            modificar_pedido_De_clientes.Timer1.Enabled = True
-            modificar_pedido_De_clientes.ShowDialog()
+            Form1.llenar_locales_mod_albaran_cliente()
+            Form1.llenar_divisAS_mod_albaran_cliente()
+            Form1.llenar_lineas_mod_albaran_de_Clientes(modificar_albaran_de_clientes.cod_pedido.Text, modificar_albaran_de_clientes.serie.SelectedIndex)
+            modificar_albaran_de_clientes.Timer1.Enabled = True
+            modificar_albaran_de_clientes.ShowDialog()
         End If
     End Sub
 

@@ -202,14 +202,16 @@ Public Class linea_de_pedido_de_clientes
             serie_linea = alta_pedido_De_clientes.serie.SelectedIndex
         ElseIf proviene_de = "Albaran" Then
             serie_linea = alta_albaran_de_clientes.serie.SelectedIndex
+        ElseIf proviene_de = "Mod_Albaran" Then
+            serie_linea = modificar_albaran_de_clientes.serie.SelectedIndex
         Else
             serie_linea = modificar_pedido_De_clientes.serie.SelectedIndex
         End If
 
-        ' Order lines go to the order lines table, where the order screens read them; a new
-        ' delivery note's lines ("Albaran") go to the delivery note lines.
+        ' Order lines go to the order lines table, where the order screens read them; a delivery
+        ' note's lines ("Albaran", "Mod_Albaran") go to the delivery note lines.
         Dim cmd As New MySqlCommand
-        If proviene_de = "Albaran" Then
+        If proviene_de = "Albaran" Or proviene_de = "Mod_Albaran" Then
             cmd.CommandText = "INSERT INTO lineas_albaranes_de_clientes (codigo_albaran,serie_albaran,codigo_Articulo, referencia,descripcion_articulo,tipo_iva,cantidad,precio_compra_unidad,descuento_linea,total_linea,Articulo_Enviado,comentarios_Articulo) values(@codigo_albaran,@serie_albaran,@codigo_articulo,@referencia,@descripcion_articulo,@tipo_iva,@cantidad,@precio_compra_unidad,@descuento_linea,@total_linea,'No',@comentarios_articulo)"
         Else
             cmd.CommandText = "INSERT INTO lineas_pedidos_de_clientes (codigo_pedido,serie_pedido,codigo_Articulo, referencia,descripcion_articulo,tipo_iva,cantidad,precio_compra_unidad,descuento_linea,total_linea,Articulo_Enviado,comentarios_Articulo) values(@codigo_albaran,@serie_albaran,@codigo_articulo,@referencia,@descripcion_articulo,@tipo_iva,@cantidad,@precio_compra_unidad,@descuento_linea,@total_linea,'No',@comentarios_articulo)"

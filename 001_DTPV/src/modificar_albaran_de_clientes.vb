@@ -54,6 +54,7 @@ Public Class modificar_albaran_de_clientes
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         'nueva linea
+        linea_de_pedido_de_clientes.proviene_de = "Mod_Albaran"
         linea_de_pedido_de_clientes.n_pedido.Text = cod_pedido.Text
         linea_de_pedido_de_clientes.ShowDialog()
         Form1.llenar_lineas_mod_albaran_de_Clientes(cod_pedido.Text, serie.SelectedIndex)

@@ -34,7 +34,7 @@ Public Class DocumentosTests
             If f IsNot Forms.Form1 Then f.Dispose()
         Next
         For Each f As Form In {Forms.linea_de_pedido_de_clientes, Forms.modificar_linea_de_pedido_de_Cliente, Forms.modificar_linea_de_albaran_de_cliente,
-                                Forms.alta_facturas_A_clientes_tpv, Forms.Modtick, Forms.Filtro_busqueda_ALBARANES_TICKETS_de_clientes, Forms.ultitick}
+                                Forms.alta_facturas_A_clientes_tpv, Forms.Modtick, Forms.Filtro_busqueda_ALBARANES_TICKETS_de_clientes, Forms.ultitick, Forms.modificar_albaran_de_clientes}
             f.Dispose()
         Next
         Assert.True(inesperados.Count = 0, "Ventana modal inesperada: " & String.Join(", ", inesperados))
@@ -143,20 +143,21 @@ Public Class DocumentosTests
         Dim bd = NuevaBD("modped")
         Ejecutar(bd, "INSERT INTO pedidos_de_clientes (numero_pedido, serie_pedido, codigo_cliente, cliente, referencia_pedido, Fecha, fecha_Envio) VALUES ('4','1','1','Ana Ruiz','X','2024-01-10','2024-01-12')")
         Ejecutar(bd, "INSERT INTO lineas_pedidos_de_clientes (codigo_pedido, serie_pedido, tipo_iva, total_linea) VALUES ('4','1','0','100,00')")
+        ' The order list's row, clicked, then Modificar: the editor loads the order's header.
+        Dim p = Forms.Pedidos_De_clientes
+        p.Show()
+        Forms.Form1.llenar_pedidos_de_clientes()
+        Clic_fila(p.DataGrid4, 0)
         Dim m = Forms.modificar_pedido_De_clientes
-        m.cod_pedido.Text = "4" : m.serie.SelectedIndex = 1
-        Forms.Form1.llenar_clientes_mod_pedido_de_clientes()
-        Forms.Form1.llenar_lineas_mod_pedido_de_Clientes("4", 1)
-        m.Show()
-        m.Timer1.Enabled = True
-        Dim fin = Now.AddSeconds(5)
-        While m.Timer1.Enabled AndAlso Now < fin
-            Application.DoEvents()
-        End While
-        Assert.Equal("2024-01-10", m.fechalistados1.Text)
-        Assert.Equal(1, m.cli.SelectedIndex)
-        m.cli.SelectedIndex = 2
-        m.Button4.PerformClick()
+        Modal(Sub() Pulsar(p.Button2),
+              Sub(f)
+                  Esperar(m.Timer1)
+                  Assert.Equal("2024-01-10", m.fechalistados1.Text)
+                  Assert.Equal(1, m.cli.SelectedIndex)
+                  Assert.Equal("100,00", m.total_sin.Text)
+                  m.cli.SelectedIndex = 2
+                  m.Button4.PerformClick()
+              End Sub)
         Dim t = Consulta(bd, "SELECT cliente, Importe FROM pedidos_de_clientes WHERE numero_pedido='4' AND serie_pedido='1'")
         Assert.Equal("Luis Gil", t.Rows(0)("cliente"))
         Assert.Equal("121,00", t.Rows(0)("Importe"))
@@ -178,10 +179,10 @@ Public Class DocumentosTests
         Dim fb = Forms.Filtro_busqueda_ALBARANES_TICKETS_de_clientes
         Modal(Sub() Pulsar(t.Button5),
               Sub(f)
-                                       fb.fechalistados1.Text = "2024-03-01" : fb.fechalistados2.Text = "2024-03-31"
-                                       fb.cliente.SelectedIndex = 2
-                                       fb.Button1.PerformClick()
-                                   End Sub)
+                  fb.fechalistados1.Text = "2024-03-01" : fb.fechalistados2.Text = "2024-03-31"
+                  fb.cliente.SelectedIndex = 2
+                  fb.Button1.PerformClick()
+              End Sub)
         Assert.Equal(1, t.DataGrid4.RowCount)
         Assert.Equal("102", t.DataGrid4.Rows(0).Cells(1).Value.ToString)
         ' Clicking the ticket opens Modtick with it; an amount that is not a number is refused,
@@ -192,13 +193,13 @@ Public Class DocumentosTests
                                GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(t.DataGrid4, {New DataGridViewCellEventArgs(1, 0)})
                            End Sub,
                            Sub(f)
-                                                    Assert.Equal("102", m.nticket.Text)
-                                                    Assert.Equal(1, m.DataGrid1.RowCount)
-                                                    m.imp_tot.Text = "veinte"
-                                                    m.Button1.PerformClick()
-                                                    m.cliente.SelectedIndex = 1 : m.imp_tot.Text = "28,00"
-                                                    m.Button1.PerformClick()
-                                                End Sub)
+                               Assert.Equal("102", m.nticket.Text)
+                               Assert.Equal(1, m.DataGrid1.RowCount)
+                               m.imp_tot.Text = "veinte"
+                               m.Button1.PerformClick()
+                               m.cliente.SelectedIndex = 1 : m.imp_tot.Text = "28,00"
+                               m.Button1.PerformClick()
+                           End Sub)
         Assert.Contains(avisos, Function(x) x.Contains("importe valido"))
         Dim r = Consulta(bd, "SELECT cliente, nombre_cliente, importe_total, f_pago, fecha FROM tickets WHERE N_ticket='102'")
         Assert.Equal("1", r.Rows(0)("cliente"))
@@ -253,13 +254,13 @@ Public Class DocumentosTests
     Private Function Nueva_linea(boton As Button, referencia As String, cantidad As String, descuento As String) As List(Of String)
         Return Modal(Sub() Pulsar(boton),
                      Sub(f)
-                                              Dim l = Forms.linea_de_pedido_de_clientes
-                                              l.referencia_articulo.Text = referencia
-                                              l.Button2.PerformClick()
-                                              l.cantidad.Text = cantidad : l.descuento_linea.Text = descuento
-                                              l.Button9.PerformClick()
-                                              If l.Visible Then l.Button8.PerformClick()
-                                          End Sub)
+                         Dim l = Forms.linea_de_pedido_de_clientes
+                         l.referencia_articulo.Text = referencia
+                         l.Button2.PerformClick()
+                         l.cantidad.Text = cantidad : l.descuento_linea.Text = descuento
+                         l.Button9.PerformClick()
+                         If l.Visible Then l.Button8.PerformClick()
+                     End Sub)
     End Function
 
     <Fact>
@@ -288,14 +289,11 @@ Public Class DocumentosTests
         a.DataGrid4.CurrentCell = a.DataGrid4.Rows(0).Cells(1)
         Modal(Sub() Pulsar(a.Button2),
               Sub(f)
-                                       Dim m = Forms.modificar_linea_de_pedido_de_Cliente
-                                       Dim fin = Now.AddSeconds(5)
-                                       While m.Timer1.Enabled AndAlso Now < fin
-                                           Application.DoEvents()
-                                       End While
-                                       m.cantidad.Text = "5"
-                                       m.Button9.PerformClick()
-                                   End Sub)
+                  Dim m = Forms.modificar_linea_de_pedido_de_Cliente
+                  Esperar(m.Timer1)
+                  m.cantidad.Text = "5"
+                  m.Button9.PerformClick()
+              End Sub)
         Assert.Equal("4,50", CStr(Valor(bd, "SELECT total_linea FROM lineas_pedidos_de_clientes ORDER BY ID LIMIT 1")))
         ' Delete the second line, then save the order.
         a.DataGrid4.CurrentCell = a.DataGrid4.Rows(1).Cells(1)
@@ -304,6 +302,20 @@ Public Class DocumentosTests
         a.cli.SelectedIndex = 1
         Pulsar(a.Button4)
         Assert.Equal("4,95", CStr(Valor(bd, "SELECT Importe FROM pedidos_de_clientes WHERE numero_pedido='1'")))
+    End Sub
+
+    ' A user's click on a row of a list (the list keeps that row for Modificar).
+    Private Shared Sub Clic_fila(g As DataGridView, fila As Integer)
+        g.FindForm().Enabled = True
+        GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(g, {New DataGridViewCellEventArgs(1, fila)})
+    End Sub
+
+    ' A dialog loads its record from a timer started before ShowDialog.
+    Private Shared Sub Esperar(t As Timer)
+        Dim fin = Now.AddSeconds(5)
+        While t.Enabled AndAlso Now < fin
+            Application.DoEvents()
+        End While
     End Sub
 
     ' The rows whose cells are selected are the ones the list screens pass on.
@@ -333,27 +345,34 @@ Public Class DocumentosTests
         Assert.Contains(Modal(Sub() Pulsar(p.Button10), si:=True), Function(x) x.Contains("ya tiene un albaran creado"))
         Assert.Equal(1L, CLng(Valor(bd, "SELECT COUNT(*) FROM albaranes_de_clientes")))
 
-        ' A delivery note line modified through its editor: 4 coffees.
-        Dim a = Forms.alta_albaran_de_clientes
-        a.cod_pedido.Text = "1" : a.serie.SelectedIndex = 0
-        Forms.Form1.llenar_lineas_albaran_de_clientes("1", 0)
-        a.DataGrid4.CurrentCell = a.DataGrid4.Rows(0).Cells(1)
-        Modal(Sub() Pulsar(a.Button2),
-              Sub(f)
-                                       Dim m = Forms.modificar_linea_de_albaran_de_cliente
-                                       Dim fin = Now.AddSeconds(5)
-                                       While m.Timer1.Enabled AndAlso Now < fin
-                                           Application.DoEvents()
-                                       End While
-                                       m.cantidad.Text = "4"
-                                       m.Button9.PerformClick()
-                                   End Sub)
-        Assert.Equal("3,60", CStr(Valor(bd, "SELECT total_linea FROM lineas_albaranes_de_clientes WHERE referencia='CAF-01'")))
-
-        ' The delivery note becomes an invoice with its lines; the second time it is refused.
+        ' The delivery note list: its row, clicked, opens the delivery note editor with its lines;
+        ' the first line is modified there (4 coffees) and the note saved.
         Dim l = Forms.albaranes_De_clientes
         l.Show()
         Forms.Form1.llenar_albaranes_de_clientes()
+        Clic_fila(l.DataGrid4, 0)
+        Dim ma = Forms.modificar_albaran_de_clientes
+        Modal(Sub() Pulsar(l.Button2),
+              Sub(f)
+                  If f Is ma Then
+                      Esperar(ma.Timer1)
+                      Assert.Equal(2, ma.DataGrid4.RowCount)
+                      ma.DataGrid4.CurrentCell = ma.DataGrid4.Rows(0).Cells(1)
+                      ma.Button2.PerformClick()
+                      ma.Enabled = True ' as Pulsar: Mono leaves it disabled after the line editor
+                      ma.Button4.PerformClick()
+                  Else
+                      Dim m = Forms.modificar_linea_de_albaran_de_cliente
+                      Esperar(m.Timer1)
+                      m.cantidad.Text = "4"
+                      m.Button9.PerformClick()
+                  End If
+              End Sub)
+        Assert.Equal("3,60", CStr(Valor(bd, "SELECT total_linea FROM lineas_albaranes_de_clientes WHERE referencia='CAF-01'")))
+        Assert.Equal("5,96", CStr(Valor(bd, "SELECT Importe FROM albaranes_de_clientes")))
+
+        ' The delivery note becomes an invoice with its lines; the second time it is refused, and
+        ' an invoiced note is not opened for changes.
         Elegir_fila(l.DataGrid4, 0)
         Assert.Contains(Modal(Sub() Pulsar(l.Button11), si:=True), Function(x) x.Contains("Albaranes Actualizados"))
         t = Consulta(bd, "SELECT albaran, numero_factura, serie_factura, cliente FROM facturas_de_clientes")
@@ -363,6 +382,8 @@ Public Class DocumentosTests
         Elegir_fila(l.DataGrid4, 0)
         Assert.Contains(Modal(Sub() Pulsar(l.Button11), si:=True), Function(x) x.Contains("ya tiene"))
         Assert.Equal(1L, CLng(Valor(bd, "SELECT COUNT(*) FROM facturas_de_clientes")))
+        Clic_fila(l.DataGrid4, 0)
+        Assert.Contains(Modal(Sub() Pulsar(l.Button2)), Function(x) x.Contains("tiene una Factura creada"))
     End Sub
 
     <Fact>
@@ -392,12 +413,12 @@ Public Class DocumentosTests
         Dim f = Forms.alta_facturas_A_clientes_tpv
         Modal(Sub() Pulsar(u.Button3),
               Sub(d)
-                                       Assert.Equal(2, f.DataGridView1.RowCount)
-                                       f.ID_CLI.Text = "2" : f.N_CLI.Text = "Luis" : f.APE_CLI.Text = "Gil" : f.DNI_CLI.Text = "12345678Z"
-                                       f.Button9.PerformClick()
-                                       f.Button10.PerformClick()
-                                       f.Button8.PerformClick()
-                                   End Sub)
+                  Assert.Equal(2, f.DataGridView1.RowCount)
+                  f.ID_CLI.Text = "2" : f.N_CLI.Text = "Luis" : f.APE_CLI.Text = "Gil" : f.DNI_CLI.Text = "12345678Z"
+                  f.Button9.PerformClick()
+                  f.Button10.PerformClick()
+                  f.Button8.PerformClick()
+              End Sub)
         ' Saved from the ticket, numbered in series A, closed when the dialog returns.
         Dim t = Consulta(bd, "SELECT n_factura, serie, ticket, cliente, n_cliente, estado, base_imponible, importe_iva, importe FROM facturas")
         Assert.Equal(1, t.Rows.Count)
