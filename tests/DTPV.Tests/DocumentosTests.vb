@@ -426,16 +426,17 @@ Public Class DocumentosTests
         Assert.Equal("Luis Gil", t.Rows(0)("cliente")) : Assert.Equal("Cerrada", t.Rows(0)("estado"))
         ' The ticket's 3,20 with 21% VAT, in the regional format.
         Assert.Equal("2,64", t.Rows(0)("base_imponible")) : Assert.Equal("0,56", t.Rows(0)("importe_iva")) : Assert.Equal("3,20", t.Rows(0)("importe"))
-        ' The printed invoice (PDF printer) carries its number and the client.
-        Dim pdf As IO.FileInfo = Nothing
+        ' The printed invoice (PDF printer, where other jobs may land beside it) carries its
+        ' number, the client and the group's subtotal in the regional format.
+        Dim texto As String = ""
         Dim fin = Now.AddSeconds(20)
-        While pdf Is Nothing AndAlso Now < fin
-            Threading.Thread.Sleep(300)
-            pdf = New IO.DirectoryInfo(IO.Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")).GetFiles("*.pdf").Where(Function(x) x.LastWriteTime > desde).OrderBy(Function(x) x.LastWriteTime).LastOrDefault()
+        While Not texto.Contains("Factura Nº:A/1") AndAlso Now < fin
+            Threading.Thread.Sleep(500)
+            For Each pdf In New IO.DirectoryInfo(IO.Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")).GetFiles("*.pdf").Where(Function(x) x.LastWriteTime > desde)
+                Dim t2 = Process.Start(New ProcessStartInfo("pdftotext", """" & pdf.FullName & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True}).StandardOutput.ReadToEnd()
+                If t2.Contains("Factura Nº:A/1") Then texto = t2
+            Next
         End While
-        Assert.NotNull(pdf)
-        Threading.Thread.Sleep(500)
-        Dim texto = Process.Start(New ProcessStartInfo("pdftotext", """" & pdf.FullName & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True}).StandardOutput.ReadToEnd()
         Assert.Contains("Factura Nº:A/1", texto)
         Assert.Contains("Luis", texto)
         Assert.Contains("Sub Total Bebidas = 3,20", texto)
