@@ -242,10 +242,11 @@ Partial Class Form1
         If tpv <> 0 Then sql &= " AND tpv = '" & tpv & "'"
         If list_fact.vendedor.SelectedIndex > 0 Then sql &= " AND cliente = @cli"
         If anuladas = CheckState.Unchecked Then sql &= " AND estado <> 'Anulada'"
-        list_fact.DataGrid4.DataSource = consulta_doc(sql & " ORDER BY ID", "@f1", Format(CDate(list_fact.fechalistados1.Text), "yyyy/MM/dd"), "@f2", Format(CDate(list_fact.fechalistados2.Text), "yyyy/MM/dd"), "@cli", cliente)
+        list_fact.DataGrid4.DataSource = consulta_doc(sql & " ORDER BY ID", "@f1", Replace(list_fact.fechalistados1.Text, "-", "/"), "@f2", Replace(list_fact.fechalistados2.Text, "-", "/"), "@cli", cliente)
     End Sub
 
     ' ---------- tickets ----------
+    ' Dates are stored as text yyyy/MM/dd; the filters' boxes hold yyyy-MM-dd (empty boxes list nothing).
     Private Const sql_tickets As String = "SELECT ID, N_ticket AS Ticket, fecha AS Fecha, hora AS Hora, local AS Local, tpv AS TPV, sesion AS Sesion, nombre_cliente AS Cliente, f_pago AS Forma_Pago, importe_total AS Importe, tipo AS Tipo FROM tickets"
 
     Sub showgrid4(ByVal local As Integer, ByVal tpv As Integer, ByVal vendedor As Integer, ByVal cliente As String, ByVal anulados As Boolean)
@@ -256,7 +257,7 @@ Partial Class Form1
         If vendedor <> 0 Then sql &= " AND vendedor = @vendedor"
         If cliente <> "0" Then sql &= " AND cliente = @cliente"
         If Not anulados Then sql &= " AND anulado <> '1'"
-        Tickets_ventas_de_clientes.DataGrid4.DataSource = consulta_doc(sql & " ORDER BY ID", "@f1", Format(CDate(f.fechalistados1.Text), "yyyy/MM/dd"), "@f2", Format(CDate(f.fechalistados2.Text), "yyyy/MM/dd"),
+        Tickets_ventas_de_clientes.DataGrid4.DataSource = consulta_doc(sql & " ORDER BY ID", "@f1", Replace(f.fechalistados1.Text, "-", "/"), "@f2", Replace(f.fechalistados2.Text, "-", "/"),
             "@local", CStr(local), "@tpv", CStr(tpv), "@vendedor", CStr(vendedor), "@cliente", cliente)
     End Sub
 
