@@ -111,9 +111,9 @@ Partial Class Form1
         Catch ex As Exception
             gestion_de_error(ex.Message)
         End Try
-        For Each c As ComboBox In {tpvs.depsec, alta_tpvs.depsec, Filtro_busqueda_ALBARANES_TICKETS_de_clientes.ComboBox1}
+        For Each c As ComboBox In {tpvs.depsec, alta_tpvs.depsec, Filtro_busqueda_ALBARANES_TICKETS_de_clientes.ComboBox1, list_fact.ComboBox1}
             c.Items.Clear()
-            c.Items.Add(If(c Is Filtro_busqueda_ALBARANES_TICKETS_de_clientes.ComboBox1, "Todos", "Seleccione Local"))
+            c.Items.Add(If(c Is Filtro_busqueda_ALBARANES_TICKETS_de_clientes.ComboBox1 Or c Is list_fact.ComboBox1, "Todos", "Seleccione Local"))
             c.Items.AddRange(nombres.ToArray())
             c.SelectedIndex = 0
         Next

@@ -9,7 +9,8 @@ Partial Class Form1
 
     Private Sub menu_parte4()
         ' The default instance is looked up on each click, so a window closed with its X opens
-        ' again; the order and delivery note lists are filled by their opener.
+        ' again; the order and delivery note lists are filled by their opener, the invoice list's
+        ' shops by llenarlocales.
         Dim items As New List(Of Tuple(Of String, Func(Of Form), Action)) From {
             Tuple.Create(Of String, Func(Of Form), Action)("Pedidos de Clientes", Function() Pedidos_De_clientes, AddressOf llenar_pedidos_de_clientes),
             Tuple.Create(Of String, Func(Of Form), Action)("Albaranes de Clientes", Function() albaranes_De_clientes, AddressOf llenar_albaranes_de_clientes),
@@ -17,7 +18,7 @@ Partial Class Form1
             Tuple.Create(Of String, Func(Of Form), Action)("Alta Factura Cliente Gestion", Function() alta_Factura_cliente_gestion, Nothing),
             Tuple.Create(Of String, Func(Of Form), Action)("Crear Factura", Function() crear_factura, Nothing),
             Tuple.Create(Of String, Func(Of Form), Action)("Tickets / Ventas de Clientes", Function() Tickets_ventas_de_clientes, Nothing),
-            Tuple.Create(Of String, Func(Of Form), Action)("Listado de Facturas", Function() list_fact, Nothing),
+            Tuple.Create(Of String, Func(Of Form), Action)("Listado de Facturas", Function() list_fact, AddressOf llenarlocales),
             Tuple.Create(Of String, Func(Of Form), Action)("Diseño de Factura", Function() dise_tarj, Nothing)}
         For Each it In items
             Dim f As Func(Of Form) = it.Item2

@@ -229,10 +229,12 @@ Public Class DocumentosTests
         Dim bd = NuevaBD("listfact")
         Ejecutar(bd, "INSERT INTO facturas (estado, ticket, local, tpv, cliente, fecha, base_imponible, importe_iva, importe, serie, n_factura) VALUES " &
                      "('Cerrada','1','1','1','Ana Ruiz','2024/02/01','10,00','2,10','12,10','A','1'), ('Anulada','2','1','1','Ana Ruiz','2024/02/02','20,00','4,20','24,20','A','2'), ('Abierta','3','1','1','Luis Gil','2024/04/01','5,00','1,05','6,05','A','3')")
+        ' As the menu opens it: the shops' list filled first ("Todos" first).
         Dim l = Forms.list_fact
+        Forms.Form1.llenarlocales()
         l.Show()
+        Assert.Equal("Todos", l.ComboBox1.Text)
         l.fechalistados1.Text = "2024-02-01" : l.fechalistados2.Text = "2024-02-28"
-        l.ComboBox1.Items.Clear() : l.ComboBox1.Items.Add("Todos") : l.ComboBox1.SelectedIndex = 0
         l.CheckBox1.Checked = False
         l.Button1.PerformClick()
         Assert.Equal(1, l.DataGrid4.RowCount)
@@ -240,6 +242,7 @@ Public Class DocumentosTests
         l.Button1.PerformClick()
         Assert.Equal(2, l.DataGrid4.RowCount)
         Assert.Equal("2", l.totfac.Text)
+        Assert.Equal("30", l.totbi.Text) : Assert.Equal("6,3", l.totii.Text) : Assert.Equal("36,3", l.toti.Text)
     End Sub
     ' As Pedidos_De_clientes' Añadir prepares the new order (the dialog is then shown modeless).
     Private Function Nuevo_pedido() As alta_pedido_De_clientes
