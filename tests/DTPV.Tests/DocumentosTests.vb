@@ -60,35 +60,40 @@ Public Class DocumentosTests
         Dim vistos As New HashSet(Of Form)
         Dim fallo As Exception = Nothing
         Dim limite = Now.AddSeconds(30)
+        Dim leidos As New HashSet(Of Form)
         Dim t As New Timer With {.Interval = 150}
-        AddHandler t.Tick, Sub()
-                               For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                   If f.GetType().Name = "MessageBoxForm" Then
-                                       textos.Add(String.Join(" ", f.GetType().GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance) _
-                                           .Where(Function(c) c.FieldType Is GetType(String)).Select(Function(c) Convert.ToString(c.GetValue(f)))))
-                                       Dim boton = f.Controls.OfType(Of Button).FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Yes")
-                                       If si AndAlso boton IsNot Nothing AndAlso fallo Is Nothing Then boton.PerformClick() Else f.Close()
-                                   ElseIf f.Modal AndAlso f.Visible Then
-                                       If fallo IsNot Nothing OrElse Now > limite OrElse enDialogo Is Nothing Then
-                                           f.Hide()
-                                       ElseIf vistos.Add(f) Then
-                                           f.BeginInvoke(Sub()
-                                                             Try
-                                                                 enDialogo(f)
-                                                             Catch ex As Exception
-                                                                 fallo = ex
-                                                             End Try
-                                                         End Sub)
-                                       End If
-                                   End If
-                               Next
-                           End Sub
+        Dim atender As EventHandler = Sub()
+            For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                If f.GetType().Name = "MessageBoxForm" Then
+                    If leidos.Add(f) Then textos.Add(String.Join(" ", f.GetType().GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance) _
+                        .Where(Function(c) c.FieldType Is GetType(String)).Select(Function(c) Convert.ToString(c.GetValue(f)))))
+                    Dim boton = f.Controls.OfType(Of Button).FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Yes")
+                    If si AndAlso boton IsNot Nothing AndAlso fallo Is Nothing Then boton.PerformClick() Else f.Close()
+                ElseIf f.Modal AndAlso f.Visible Then
+                    If fallo IsNot Nothing OrElse Now > limite OrElse enDialogo Is Nothing Then
+                        f.Hide()
+                    ElseIf vistos.Add(f) Then
+                        f.BeginInvoke(Sub()
+                                          Try
+                                              enDialogo(f)
+                                          Catch ex As Exception
+                                              fallo = ex
+                                          End Try
+                                      End Sub)
+                    End If
+                End If
+            Next
+        End Sub
+        ' Also on Idle, so a box is answered as soon as it shows.
+        AddHandler t.Tick, atender
+        AddHandler Application.Idle, atender
         t.Start()
         activos += 1
         Try
             accion()
         Finally
             activos -= 1
+            RemoveHandler Application.Idle, atender
             t.Stop()
             t.Dispose()
         End Try
