@@ -113,6 +113,7 @@ Partial Class Form1
             With alta_facturas_A_clientes_tpv
                 .ID_CLI.Text = cod : .N_CLI.Text = nom : .APE_CLI.Text = ape : .DNI_CLI.Text = dni : .DIRECC_CLI.Text = dir
             End With
+            modo_rellenar_dat_fact = False
         ElseIf modo_Carta Then
             With Carta_Virtual
                 .codcli.Text = cod : .Ncliente.Text = nombre : .ncli.Text = nom
