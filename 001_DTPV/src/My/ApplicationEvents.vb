@@ -10,6 +10,13 @@ Namespace My
         ''' </summary>
         Private Sub MyApplication_Startup(sender As Object, e As ApplicationServices.StartupEventArgs) Handles Me.Startup
             AddHandler System.Windows.Forms.Application.Idle, AddressOf reactivar_ventanas
+            ' Mono's first save writes every text setting never read as empty: those get their
+            ' default back, as Windows keeps it.
+            For Each p As System.Configuration.SettingsProperty In My.Settings.Properties
+                If p.PropertyType Is GetType(String) AndAlso CStr(My.Settings(p.Name)) = "" AndAlso CStr(p.DefaultValue) <> "" Then
+                    My.Settings(p.Name) = CStr(p.DefaultValue)
+                End If
+            Next
         End Sub
 
         Private Sub reactivar_ventanas(sender As Object, e As EventArgs)
