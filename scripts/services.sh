@@ -7,9 +7,10 @@
 set -e
 here=$(cd "$(dirname "$0")/.." && pwd)
 if ! pgrep -f "Xvfb :99" >/dev/null; then (setsid Xvfb :99 -screen 0 1280x1024x24 >/dev/null 2>&1 < /dev/null &); sleep 1; fi
-# The program names one table in several letter cases (as on Windows): names are case-insensitive.
+# The program names one table in several letter cases (as on Windows): names are case-insensitive;
+# and it was written for the non-strict SQL mode of the MySQL of its time (values are cut, not refused).
 cnf=/etc/mysql/mariadb.conf.d/99-dtpv.cnf
-want='[mysqld]\nlower_case_table_names=1\nmax_connections=1000\n'
+want='[mysqld]\nlower_case_table_names=1\nmax_connections=1000\nsql_mode=NO_ENGINE_SUBSTITUTION\n'
 if [ "$(cat "$cnf" 2>/dev/null)" != "$(printf "$want")" ]; then
   printf "$want" > "$cnf"
   if mariadb -e "select 1" >/dev/null 2>&1; then mariadb-admin shutdown; sleep 2; fi
