@@ -4,7 +4,7 @@ Partial Class Form1
     Public ofertas_vip As New DataTable
 
     Private Sub menu_parte3()
-        Dim items() As String = {"Clientes", "Canjeo de Puntos", "Recargas Gratuitas", "Asistencias", "Diseño de Tarjeta de Cliente", "Correo a Clientes", "Buscar Cliente MelroTro"}
+        Dim items() As String = {"Clientes", "Identificar Cliente", "Canjeo de Puntos", "Ver Saldo", "Recargas Gratuitas", "Asistencias", "Diseño de Tarjeta de Cliente", "Correo a Clientes", "Buscar Cliente MelroTro"}
         For Each t As String In items
             Dim it As New ToolStripMenuItem(t)
             AddHandler it.Click, AddressOf menu_parte3_Click
@@ -23,28 +23,23 @@ Partial Class Form1
                 llenarclientes_nuevo()
                 Clientes.Show()
             Case "Canjeo de Puntos"
-                abrir_parte3("canjeO_puntos")
+                showgridart_Canjeo()
+                canjeO_puntos.Show()
+            Case "Identificar Cliente"
+                f_ident.ShowDialog()
+            Case "Ver Saldo"
+                versaldo.Show()
             Case "Recargas Gratuitas"
                 recargas_gratuitas.Show()
             Case "Asistencias"
-                abrir_parte3("Asistencias")
+                Asistencias.MOSTRAR()
             Case "Diseño de Tarjeta de Cliente"
                 dise_tarj2.Show()
             Case "Correo a Clientes"
                 correo.Show()
             Case "Buscar Cliente MelroTro"
-                abrir_parte3("Buscar_Cliente_MelroTro")
+                Buscar_Cliente_MelroTro.Show()
         End Select
-    End Sub
-
-    ' Abre por nombre las pantallas de la parte que aun no compilan con el resto.
-    Private Sub abrir_parte3(ByVal nombre As String)
-        Dim t As Type = Type.GetType("D_TPV." & nombre)
-        If t Is Nothing Then
-            MsgBox("Pantalla no disponible: " & nombre)
-            Exit Sub
-        End If
-        CType(Activator.CreateInstance(t), Form).Show()
     End Sub
 
     Function tabla_clientes(ByVal sql As String, ByVal ParamArray pars() As Object) As DataTable
@@ -107,7 +102,7 @@ Partial Class Form1
     End Function
 
     Function ulttipcli() As String
-        Return CStr(CInt(valor_clientes("SELECT IFNULL(MAX(id),-1) FROM tipo_cliente")) + 1)
+        Return CStr(CInt(valor_clientes("SELECT IFNULL(MAX(id),0) FROM tipo_cliente")) + 1)
     End Function
 
     Function ex_TAR_cli(ByVal tarjeta As String) As Integer
@@ -118,25 +113,26 @@ Partial Class Form1
         Return CInt(valor_clientes("SELECT COUNT(*) FROM clientes WHERE dni = @d", "@d", dni))
     End Function
 
-    ' Tipos de cliente: el indice del desplegable es el id del tipo.
-    Sub llenartipo_cliente()
-        Dim dt As DataTable = tabla_clientes("SELECT id, descripcion FROM tipo_cliente ORDER BY id")
-        For Each combo As ComboBox In {altacliente.Tcli, listclie.Tcli}
-            combo.Items.Clear()
-            For Each r As DataRow In dt.Rows
-                combo.Items.Add(r("descripcion"))
-            Next
-            If combo.Items.Count > 0 Then combo.SelectedIndex = 0
+    ' Tipos de cliente: el indice del desplegable es el id del tipo; el 0 es "sin tipo", que altacliente no admite.
+    Private Sub llenar_tipos_en(ByVal combo As ComboBox)
+        combo.Items.Clear()
+        combo.Items.Add("Seleccione Tipo")
+        For Each r As DataRow In tabla_clientes("SELECT id, descripcion FROM tipo_cliente WHERE id > 0 ORDER BY id").Rows
+            While combo.Items.Count < r("id")
+                combo.Items.Add("")
+            End While
+            combo.Items.Add(r("descripcion"))
         Next
+        combo.SelectedIndex = 0
+    End Sub
+
+    Sub llenartipo_cliente()
+        llenar_tipos_en(altacliente.Tcli)
+        llenar_tipos_en(listclie.Tcli)
     End Sub
 
     Sub llenartipo_cliente_importacion()
-        Dim dt As DataTable = tabla_clientes("SELECT id, descripcion FROM tipo_cliente ORDER BY id")
-        Importar_desde_Excel.Tcli.Items.Clear()
-        For Each r As DataRow In dt.Rows
-            Importar_desde_Excel.Tcli.Items.Add(r("descripcion"))
-        Next
-        If Importar_desde_Excel.Tcli.Items.Count > 0 Then Importar_desde_Excel.Tcli.SelectedIndex = 0
+        llenar_tipos_en(Importar_desde_Excel.Tcli)
     End Sub
 
     Sub llenartipocli()
@@ -170,27 +166,27 @@ Partial Class Form1
 
     ' Busquedas de codigo a nombre (pais, provincia, forma de pago) del alta de cliente.
     Sub busqu_pais_alta_Clie(ByVal cod As String)
-        altacliente.pais.Text = CStr(If(valor_clientes("SELECT nombre FROM paises WHERE codigo = @c", "@c", cod), ""))
+        altacliente.pais.Text = CStr(If(valor_clientes("SELECT descripcion FROM paises WHERE id = @c", "@c", cod), ""))
     End Sub
 
     Sub busqu_pais_clie_nombre(ByVal nombre As String)
-        altacliente.cod_pais.Text = CStr(If(valor_clientes("SELECT codigo FROM paises WHERE nombre = @n", "@n", nombre), "0000"))
+        altacliente.cod_pais.Text = CStr(If(valor_clientes("SELECT id FROM paises WHERE descripcion = @n", "@n", nombre), "0000"))
     End Sub
 
     Sub busqu_prov_alta_Clie(ByVal cod As String)
-        altacliente.prov.Text = CStr(If(valor_clientes("SELECT nombre FROM provincias WHERE codigo = @c", "@c", cod), ""))
+        altacliente.prov.Text = CStr(If(valor_clientes("SELECT descripcion FROM provincias WHERE id = @c", "@c", cod), ""))
     End Sub
 
     Sub busqu_prov_clie_nombre(ByVal nombre As String)
-        altacliente.cod_prov.Text = CStr(If(valor_clientes("SELECT codigo FROM provincias WHERE nombre = @n", "@n", nombre), "0000"))
+        altacliente.cod_prov.Text = CStr(If(valor_clientes("SELECT id FROM provincias WHERE descripcion = @n", "@n", nombre), "0000"))
     End Sub
 
     Sub busqu_forma_pago_alta_Clie(ByVal cod As String)
-        altacliente.f_pago.Text = CStr(If(valor_clientes("SELECT descripcion FROM formas_de_pago WHERE codigo = @c", "@c", cod), ""))
+        altacliente.f_pago.Text = CStr(If(valor_clientes("SELECT descripcion FROM formas_de_pago WHERE id = @c", "@c", cod), ""))
     End Sub
 
     Sub busqu_forma_pago_clie_nombre(ByVal nombre As String)
-        altacliente.cod_fp.Text = CStr(If(valor_clientes("SELECT codigo FROM formas_de_pago WHERE descripcion = @n", "@n", nombre), "0000"))
+        altacliente.cod_fp.Text = CStr(If(valor_clientes("SELECT id FROM formas_de_pago WHERE descripcion = @n", "@n", nombre), "0000"))
     End Sub
 
     Sub Guardar_cliente(ByVal id As String, ByVal foto As String)
@@ -238,12 +234,14 @@ Partial Class Form1
         Dim imp As Double = Val(Replace(importe, ",", "."))
         Dim regalo As Double = 0
         Dim ahora As DateTime = Now
-        Dim conf As DataTable = tabla_clientes("SELECT * FROM CONF_rec_Grat WHERE ID = @id", "@id", CInt(ahora.DayOfWeek) + 1)
+        ' recargas_gratuitas guarda los dias con ID 1 (lunes) a 7 (domingo) y los importes como texto.
+        Dim conf As DataTable = tabla_clientes("SELECT * FROM CONF_rec_Grat WHERE ID = @id", "@id", (CInt(ahora.DayOfWeek) + 6) Mod 7 + 1)
         If conf.Rows.Count > 0 Then
             Dim r As DataRow = conf.Rows(0)
             Dim hora As String = Format(ahora, "HH:mm")
-            If r("en_uso") = "1" And hora >= r("h_desde") And hora <= r("h_hasta") And r("cada_x_euros") > 0 Then
-                regalo = Int(imp / r("cada_x_euros")) * r("imp_rec_grat")
+            Dim cada As Double = Val(Replace(r("cada_x_euros"), ",", "."))
+            If r("en_uso") = "1" And hora >= r("h_desde") And hora <= r("h_hasta") And cada > 0 Then
+                regalo = Int(imp / cada) * Val(Replace(r("imp_rec_grat"), ",", "."))
             End If
         End If
         orden_clientes("UPDATE clientes SET saldo = saldo + @imp, saldo_regalo = saldo_regalo + @regalo WHERE id = @id", "@imp", imp, "@regalo", regalo, "@id", Val(codigo))
@@ -302,30 +300,101 @@ Partial Class Form1
         End Get
     End Property
 
-    ' Envia el XML al servicio de fidelizacion y deja las ofertas recibidas en ofertas_vip.
-    Function PostData_list_ofertas(ByVal xml As String, ByVal url As String) As Boolean
+    ' Envia el XML al servicio de fidelizacion (My.Settings.url_melrotro); Nothing si no responde OK.
+    Function enviar_vip(ByVal xml As String, ByVal url As String) As XDocument
         Try
             Dim wc As New Net.WebClient
             wc.Headers(Net.HttpRequestHeader.ContentType) = "text/xml; charset=utf-8"
             wc.Encoding = System.Text.Encoding.UTF8
-            Dim resp As String = wc.UploadString(url, xml)
-            Dim doc As XDocument = XDocument.Parse(resp)
-            If doc.Root.Element("resultado") Is Nothing OrElse doc.Root.Element("resultado").Value <> "OK" Then Return False
-            ofertas_vip = New DataTable
-            For Each campo As String In {"id", "titulo", "descripcion", "condiciones", "precio_normal", "precio_oferta", "descuento", "simbolo", "vipis", "cardis", "f_inicio", "f_fin"}
-                ofertas_vip.Columns.Add(campo)
-            Next
-            For Each o As XElement In doc.Root.Descendants("oferta")
-                Dim r As DataRow = ofertas_vip.NewRow
-                For Each col As DataColumn In ofertas_vip.Columns
-                    If o.Element(col.ColumnName) IsNot Nothing Then r(col.ColumnName) = o.Element(col.ColumnName).Value
-                Next
-                ofertas_vip.Rows.Add(r)
-            Next
-            Return True
+            Dim doc As XDocument = XDocument.Parse(wc.UploadString(url, xml))
+            If doc.Root.Element("resultado") Is Nothing OrElse doc.Root.Element("resultado").Value <> "OK" Then Return Nothing
+            Return doc
         Catch ex As Exception
             insertar_notificacion("MelroTro: " & ex.Message)
-            Return False
+            Return Nothing
         End Try
     End Function
+
+    ' Deja las ofertas recibidas en ofertas_vip.
+    Function PostData_list_ofertas(ByVal xml As String, ByVal url As String) As Boolean
+        Dim doc As XDocument = enviar_vip(xml, url)
+        If doc Is Nothing Then Return False
+        ofertas_vip = New DataTable
+        For Each campo As String In {"id", "titulo", "descripcion", "condiciones", "precio_normal", "precio_oferta", "descuento", "simbolo", "vipis", "cardis", "f_inicio", "f_fin"}
+            ofertas_vip.Columns.Add(campo)
+        Next
+        For Each o As XElement In doc.Root.Descendants("oferta")
+            Dim r As DataRow = ofertas_vip.NewRow
+            For Each col As DataColumn In ofertas_vip.Columns
+                If o.Element(col.ColumnName) IsNot Nothing Then r(col.ColumnName) = o.Element(col.ColumnName).Value
+            Next
+            ofertas_vip.Rows.Add(r)
+        Next
+        Return True
+    End Function
+
+    ' Pone en Buscar_Cliente_MelroTro los datos del usuario de la tarjeta.
+    Function PostData_usuario_vip(ByVal xml As String, ByVal url As String) As Boolean
+        Dim doc As XDocument = enviar_vip(xml, url)
+        If doc Is Nothing OrElse doc.Root.Element("usuario") Is Nothing Then Return False
+        Dim u As XElement = doc.Root.Element("usuario")
+        With Buscar_Cliente_MelroTro
+            .nombre.Text = u.Element("nombre").Value
+            .apellidos.Text = u.Element("apellidos").Value
+            .dni.Text = u.Element("dni").Value
+            .vipis.Text = u.Element("vipis").Value
+            .cardis.Text = u.Element("cardis").Value
+        End With
+        Return True
+    End Function
+    ' Asistencias: busca el cliente por su tarjeta y lo muestra; sin cliente deja id vacio.
+    Sub identificacion_cliente_TARJETA_Asistencia(ByVal tarjeta As String)
+        Dim dt As DataTable = tabla_clientes("SELECT c.*, IFNULL(t.descripcion,'') AS tipo, IFNULL(p.descripcion,'') AS nprov FROM clientes c LEFT JOIN tipo_cliente t ON t.id = c.tipo_cliente LEFT JOIN provincias p ON CAST(p.id AS CHAR) = c.provincia WHERE c.N_Tarjeta = @t AND @t <> ''", "@t", tarjeta)
+        With Asistencias
+            .id.Text = ""
+            If dt.Rows.Count = 0 Then
+                .TARJ_DESC.Visible = True
+                Exit Sub
+            End If
+            Dim r As DataRow = dt.Rows(0)
+            .id.Text = r("id")
+            .nombre.Text = r("nombre")
+            .apellidos.Text = r("apellidos")
+            .email.Text = r("email")
+            .telefono.Text = r("telefono")
+            .f_nacimiento.Text = r("FECHA_NACIMIENTO")
+            .provincia.Text = r("nprov")
+            .t_cliente.Text = r("tipo")
+            .activo.Text = If(r("activo") = "1", "Activo", "No activo")
+            .PictureBox1.Image = Nothing
+            If Not IsDBNull(r("imagen")) Then Bytes_imagen(r("imagen"), r("id"), .PictureBox1)
+            .GroupBox1.Visible = True
+        End With
+    End Sub
+
+    ' Cuenta las asistencias (a_d1..a_d7, lunes a domingo) y las entradas pagadas (e_D1..e_D7) del mes.
+    Sub Sacar_Datos_asistencias_cliente(ByVal id As String, ByVal ano As String, ByVal mes As String)
+        If ano = "" Then ano = Now.Year
+        If mes = "" Then mes = Now.Month
+        Dim dt As DataTable = tabla_clientes("SELECT WEEKDAY(fecha) AS d, COUNT(*) AS a, SUM(entrada = '1') AS e FROM asistencias WHERE id_cliente = @id AND YEAR(fecha) = @y AND MONTH(fecha) = @m GROUP BY WEEKDAY(fecha)", "@id", Val(id), "@y", Val(ano), "@m", Val(mes))
+        With Asistencias
+            Dim a() As Label = {.a_d1, .a_D2, .a_d3, .a_d4, .a_d5, .a_d6, .a_d7}
+            Dim en() As Label = {.e_D1, .e_D2, .e_d3, .e_d4, .e_D5, .e_d6, .e_D7}
+            Dim ta As Integer = 0, te As Integer = 0
+            For i As Integer = 0 To 6
+                a(i).Text = "0" : en(i).Text = "0"
+            Next
+            For Each r As DataRow In dt.Rows
+                a(r("d")).Text = r("a") : en(r("d")).Text = r("e")
+                ta += r("a") : te += r("e")
+            Next
+            .t_a.Text = ta
+            .t_e.Text = te
+        End With
+    End Sub
+
+    Sub añadir_asistencia()
+        orden_clientes("INSERT INTO asistencias (id_cliente, fecha, hora, entrada) VALUES (@id, @f, @h, @e)",
+            "@id", Val(Asistencias.id.Text), "@f", Now.Date, "@h", Format(Now, "HH:mm:ss"), "@e", If(Asistencias.pagar_Entrada, "1", "0"))
+    End Sub
 End Class

@@ -9,7 +9,8 @@ Partial Class Form1
 
     Private Sub menu_parte4()
         ' The default instance is looked up on each click, so a window closed with its X opens
-        ' again; the order and delivery note lists are filled by their opener.
+        ' again; the order and delivery note lists are filled by their opener, the invoice list's
+        ' shops by llenarlocales.
         Dim items As New List(Of Tuple(Of String, Func(Of Form), Action)) From {
             Tuple.Create(Of String, Func(Of Form), Action)("Pedidos de Clientes", Function() Pedidos_De_clientes, AddressOf llenar_pedidos_de_clientes),
             Tuple.Create(Of String, Func(Of Form), Action)("Albaranes de Clientes", Function() albaranes_De_clientes, AddressOf llenar_albaranes_de_clientes),
@@ -17,7 +18,7 @@ Partial Class Form1
             Tuple.Create(Of String, Func(Of Form), Action)("Alta Factura Cliente Gestion", Function() alta_Factura_cliente_gestion, Nothing),
             Tuple.Create(Of String, Func(Of Form), Action)("Crear Factura", Function() crear_factura, Nothing),
             Tuple.Create(Of String, Func(Of Form), Action)("Tickets / Ventas de Clientes", Function() Tickets_ventas_de_clientes, Nothing),
-            Tuple.Create(Of String, Func(Of Form), Action)("Listado de Facturas", Function() list_fact, Nothing),
+            Tuple.Create(Of String, Func(Of Form), Action)("Listado de Facturas", Function() list_fact, AddressOf llenarlocales),
             Tuple.Create(Of String, Func(Of Form), Action)("Diseño de Factura", Function() dise_tarj, Nothing)}
         For Each it In items
             Dim f As Func(Of Form) = it.Item2
@@ -110,6 +111,18 @@ Partial Class Form1
     End Sub
     Sub llenar_clientes_alta_albaran_de_cliente()
         llenar_combo_doc(alta_albaran_de_clientes.cli, "Seleccione Cliente", "SELECT * FROM clientes ORDER BY ID", {"ID", "nombre", "apellidos"})
+    End Sub
+    Sub llenar_clientes_mod_albaran_de_cliente()
+        llenar_combo_doc(modificar_albaran_de_clientes.cli, "Seleccione Cliente", "SELECT * FROM clientes ORDER BY ID", {"ID", "nombre", "apellidos"})
+    End Sub
+    Sub llenar_formas_de_pago_mod_albaran_cliente()
+        llenar_combo_doc(modificar_albaran_de_clientes.F_PAGO, "Seleccione Forma de Pago", "SELECT * FROM formas_de_pago ORDER BY 1", {"0", "1"})
+    End Sub
+    Sub llenar_locales_mod_albaran_cliente()
+        llenar_combo_doc(modificar_albaran_de_clientes.loc, "Seleccione Local", "SELECT * FROM locales ORDER BY 1", {"0", "1"})
+    End Sub
+    Sub llenar_divisAS_mod_albaran_cliente()
+        llenar_combo_doc(modificar_albaran_de_clientes.div, "Seleccione Divisa", "SELECT * FROM divisas ORDER BY 1", {"0", "1"})
     End Sub
     Sub llenar_formas_de_pago_Alta_pedido_cliente()
         llenar_combo_doc(alta_pedido_De_clientes.F_PAGO, "Seleccione Forma de Pago", "SELECT * FROM formas_de_pago ORDER BY 1", {"0", "1"})
@@ -230,10 +243,11 @@ Partial Class Form1
         If tpv <> 0 Then sql &= " AND tpv = '" & tpv & "'"
         If list_fact.vendedor.SelectedIndex > 0 Then sql &= " AND cliente = @cli"
         If anuladas = CheckState.Unchecked Then sql &= " AND estado <> 'Anulada'"
-        list_fact.DataGrid4.DataSource = consulta_doc(sql & " ORDER BY ID", "@f1", Format(CDate(list_fact.fechalistados1.Text), "yyyy/MM/dd"), "@f2", Format(CDate(list_fact.fechalistados2.Text), "yyyy/MM/dd"), "@cli", cliente)
+        list_fact.DataGrid4.DataSource = consulta_doc(sql & " ORDER BY ID", "@f1", Replace(list_fact.fechalistados1.Text, "-", "/"), "@f2", Replace(list_fact.fechalistados2.Text, "-", "/"), "@cli", cliente)
     End Sub
 
     ' ---------- tickets ----------
+    ' Dates are stored as text yyyy/MM/dd; the filters' boxes hold yyyy-MM-dd (empty boxes list nothing).
     Private Const sql_tickets As String = "SELECT ID, N_ticket AS Ticket, fecha AS Fecha, hora AS Hora, local AS Local, tpv AS TPV, sesion AS Sesion, nombre_cliente AS Cliente, f_pago AS Forma_Pago, importe_total AS Importe, tipo AS Tipo FROM tickets"
 
     Sub showgrid4(ByVal local As Integer, ByVal tpv As Integer, ByVal vendedor As Integer, ByVal cliente As String, ByVal anulados As Boolean)
@@ -244,7 +258,7 @@ Partial Class Form1
         If vendedor <> 0 Then sql &= " AND vendedor = @vendedor"
         If cliente <> "0" Then sql &= " AND cliente = @cliente"
         If Not anulados Then sql &= " AND anulado <> '1'"
-        Tickets_ventas_de_clientes.DataGrid4.DataSource = consulta_doc(sql & " ORDER BY ID", "@f1", Format(CDate(f.fechalistados1.Text), "yyyy/MM/dd"), "@f2", Format(CDate(f.fechalistados2.Text), "yyyy/MM/dd"),
+        Tickets_ventas_de_clientes.DataGrid4.DataSource = consulta_doc(sql & " ORDER BY ID", "@f1", Replace(f.fechalistados1.Text, "-", "/"), "@f2", Replace(f.fechalistados2.Text, "-", "/"),
             "@local", CStr(local), "@tpv", CStr(tpv), "@vendedor", CStr(vendedor), "@cliente", cliente)
     End Sub
 
