@@ -12,7 +12,7 @@ if [ ! -d "$datos/mysql" ]; then
   mariadb-install-db --user=root --datadir="$datos" --lower-case-table-names=1 --auth-root-authentication-method=socket >/dev/null 2>&1
 fi
 (setsid mariadbd --no-defaults --user=root --datadir="$datos" --socket="$sock" --pid-file="$datos/mysqld.pid" \
-  --bind-address=127.0.0.2 --port=3306 --lower-case-table-names=1 --skip-log-bin >"$datos/error.log" 2>&1 < /dev/null &)
+  --bind-address=127.0.0.2 --port=3306 --lower-case-table-names=1 --sql-mode=NO_ENGINE_SUBSTITUTION --skip-log-bin >"$datos/error.log" 2>&1 < /dev/null &)
 for i in $(seq 1 60); do mariadb -S "$sock" -e "select 1" >/dev/null 2>&1 && break; sleep 0.5; done
 for h in localhost 127.0.0.1 127.0.0.2; do
   mariadb -S "$sock" -e "CREATE USER IF NOT EXISTS 'dtpv'@'$h' IDENTIFIED BY 'dtpv'; GRANT ALL PRIVILEGES ON *.* TO 'dtpv'@'$h' WITH GRANT OPTION;"

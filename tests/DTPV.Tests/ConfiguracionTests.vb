@@ -322,6 +322,8 @@ Public Class ConfiguracionTests
             Assert.Empty(avisos)
             Assert.True(cs.Panel3.Visible)
             Assert.Equal("Cafe,Te", String.Join(",", Consulta(bd, "SELECT descripcion FROM articulos ORDER BY id").Rows.Cast(Of DataRow).Select(Function(r) r(0))))
+            ' Prices with decimals arrive whole, whatever the regional decimal separator.
+            Assert.Equal(2.2, CDbl(Valor(bd, "SELECT pc1 FROM articulos WHERE id = 8")))
             Assert.Equal(2L, CLng(Valor(bd, "SELECT COUNT(*) FROM camareros WHERE id IN (5, 6)")))
             Assert.Equal("Playa", Valor(bd, "SELECT descripcion FROM locales WHERE id = 2"))
             Assert.Equal("Central SL", Valor(bd, "SELECT empresa FROM empresa WHERE id = 1"))
