@@ -210,6 +210,60 @@ Public Class FamiliasTests
     End Sub
 
     <Fact>
+    Public Sub Ofertas_vip_del_listado_pasan_a_la_venta()
+        Dim bd = NuevaBD("vip")
+        D_TPV.My.Settings.iva_defecto = "1"
+        With D_TPV.My.Settings
+            .no_ident_cama_tpv = "1" : .no_mos_anot_ini = "1" : .usar_display = "0" ' sin pedir vendedor ni nota de apertura
+        End With
+        Forms.Form1.TPVMenu.DropDownItems.Cast(Of ToolStripItem).First(Function(i) i.Text = "Pantalla de venta").PerformClick()
+        Dim t = Forms.tpv
+        ' El cliente que dejo Buscar_Cliente_MelroTro (su tarjeta no: al cambiarla se consulta el servicio)
+        Dim c = Forms.Buscar_Cliente_MelroTro
+        c.nombre.Text = "Marta" : c.apellidos.Text = "Soler" : c.vipis.Text = "120" : c.cardis.Text = "3"
+        ' Las ofertas como las deja Form1.PostData_list_ofertas
+        Dim ofs As New DataTable
+        For Each col In {"id", "titulo", "descripcion", "condiciones", "precio_normal", "precio_oferta", "descuento", "simbolo", "vipis", "cardis", "f_inicio", "f_fin"}
+            ofs.Columns.Add(col)
+        Next
+        ofs.Rows.Add("1", "Cafe y tostada", "Desayuno", "", "3,50", "2,80", "20", "%", "5", "1", "2024-01-01", "2099-12-31")
+        ofs.Rows.Add("2", "Menu del dia", "Menu", "", "12,00", "9,00", "3", "E", "10", "2", "2024-01-01", "2099-12-31")
+        Forms.Form1.ofertas_vip = ofs
+        Dim l = Forms.Listado_de_ofertas_vip
+        Dim o = Forms.Ofertas_vip
+        l.cargar_pag(1)
+        For Each i In {0, 1}
+            Dim n = i
+            AlMostrarse(l, Sub()
+                               l.DataGrid1.CurrentCell = l.DataGrid1.Rows(n).Cells(0)
+                               AlMostrarse(o, Sub()
+                                                  ' 1 + 2 - 1 = 2 unidades; el boton menos se apaga en 1
+                                                  o.sigart.PerformClick() : o.sigart.PerformClick() : o.antart.PerformClick()
+                                                  o.Button1.PerformClick()
+                                              End Sub)
+                               l.Button1.PerformClick()
+                               l.Enabled = True ' Mono leaves the window disabled after a dialog ended by Hide
+                               l.Button2.PerformClick()
+                           End Sub)
+            l.ShowDialog()
+            For Each f In Application.OpenForms.Cast(Of Form) ' Mono leaves the windows under the hidden dialogs disabled
+                f.Enabled = True
+            Next
+            Assert.Equal("1", o.cantidad.Text)
+            Assert.False(o.antart.Enabled)
+        Next
+        ' Con "%" el descuento es el de la oferta; si no, el precio de oferta en % del normal. IVA: el de la fila iva_defecto + 1
+        Dim tabla = "temp_linea_" & t.Ntpv.Text & "_" & t.Nsesion.Text & "_" & t.Nticket.Text
+        Assert.Equal("VOC-1|Cafe y tostada|2|5.6|10|20|7,VOC-2|Menu del dia|2|18|10|75|24", Valor(bd, "SELECT GROUP_CONCAT(CONCAT(Cod_Articulo,'|',Articulo,'|',Cant,'|',REPLACE(Importe,',','.')+0,'|',iva,'|',dto_linea,'|',REPLACE(imp_sin_dto,',','.')+0) ORDER BY id) FROM " & tabla))
+        Assert.Equal("30|6", t.L_vipis.Text & "|" & t.l_cardis.Text)
+        Assert.Equal("Marta Soler|120|3", t.l_Nombre_Apellidos_VIPIS.Text & "|" & t.l_ant_vipis.Text & "|" & t.l_ant_cardis.Text)
+        Assert.Contains("<id_oferta>2</id_oferta> <cantidad>2</cantidad>", t.l_ofertas_Cantidades.Text)
+        Soltar(l, o)
+        t.Dispose() ' the next till loads its family buttons from its own database
+        D_TPV.My.Settings.iva_defecto = "0"
+    End Sub
+
+    <Fact>
     Public Sub EAN13_digito_de_control_y_barras()
         Dim e As New ean13 With {.CountryCode = "840000000001"}
         Assert.Equal("7", e.CalculateChecksumDigit())
@@ -248,22 +302,22 @@ Public Class FamiliasTests
         Assert.Equal("3", e.n_Eti.Text)
         Dim pdf = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
         IO.Directory.CreateDirectory(pdf)
-        Dim antes = IO.Directory.GetFiles(pdf).Length
+        Dim antes = IO.Directory.GetFiles(pdf, "*.pdf").ToList()
         e.RadioButton6.Checked = True
         e.Button7.PerformClick()
-        Dim texto = ""
+        ' The printer is shared: the labels are the new PDF that holds both articles and the EAN-13 digits
+        Dim hallado = False
         For i = 1 To 100
             Threading.Thread.Sleep(200)
-            Dim nuevos = IO.Directory.GetFiles(pdf, "*.pdf").OrderBy(Function(f) IO.File.GetLastWriteTime(f)).ToList()
-            If nuevos.Count > antes Then
-                Threading.Thread.Sleep(500)
-                Dim p = Process.Start(New ProcessStartInfo("pdftotext", """" & nuevos.Last() & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-                texto = p.StandardOutput.ReadToEnd() : p.WaitForExit()
-                Exit For
-            End If
+            For Each nuevo In IO.Directory.GetFiles(pdf, "*.pdf").Except(antes)
+                Threading.Thread.Sleep(300)
+                Dim p = Process.Start(New ProcessStartInfo("pdftotext", """" & nuevo & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+                Dim texto = p.StandardOutput.ReadToEnd() : p.WaitForExit()
+                hallado = hallado OrElse (texto.Contains("Cafe solo") AndAlso texto.Contains("Agua 50cl") AndAlso texto.Contains("000017"))
+            Next
+            If hallado Then Exit For
         Next
-        Assert.Contains("Cafe solo", texto)
-        Assert.Contains("Agua 50cl", texto)
+        Assert.True(hallado)
         ' Vaciar la cola; imprimir sin nada elegido avisa
         e.Button8.PerformClick()
         Assert.Equal("0", e.n_Eti.Text)
@@ -287,10 +341,10 @@ Public Class PlatosTests
         a.Hide()
         f1.FamiliasMenu.DropDownItems.Cast(Of ToolStripItem).First(Function(i) i.Text = "Platos").PerformClick()
         Dim p = Forms.altaPlatos
-        p.cod.Text = "7"
+        Assert.Equal("1", p.cod.Text) ' the menu numbers the new dish
         p.ComboBox1.SelectedIndex = 0 : p.cant.Text = "2" : p.Button2.PerformClick()
         p.ComboBox1.SelectedIndex = 1 : p.cant.Text = "1" : p.Button2.PerformClick()
-        Assert.Equal("1|2,2|1", Valor(bd, "SELECT GROUP_CONCAT(CONCAT(id_ingrediente,'|',cantidad) ORDER BY id) FROM ingredientes_platos WHERE id_plato = '7'"))
+        Assert.Equal("1|2,2|1", Valor(bd, "SELECT GROUP_CONCAT(CONCAT(id_ingrediente,'|',cantidad) ORDER BY id) FROM ingredientes_platos WHERE id_plato = '1'"))
         Assert.Equal(2, p.DataGrid4.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
         ' Eliminar sin elegir avisa; elegido, lo quita
         p.seleccionado.Text = "-"
@@ -306,6 +360,10 @@ Public Class PlatosTests
         p.seleccionado.Text = CStr(Valor(bd, "SELECT MIN(id) FROM ingredientes_platos"))
         p.Button6.PerformClick()
         Assert.Equal(1, CInt(Valor(bd, "SELECT COUNT(*) FROM ingredientes_platos")))
+        p.Hide()
+        f1.FamiliasMenu.DropDownItems.Cast(Of ToolStripItem).First(Function(i) i.Text = "Platos").PerformClick()
+        Assert.Equal("2", p.cod.Text)
+        Assert.Equal(0, p.DataGrid4.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
         p.Hide()
     End Sub
 End Class
