@@ -9,20 +9,70 @@ Partial Class Form1
 
     Private Sub menu_parte1()
         ArticulosMenu.DropDownItems.Add("Alta de Articulos", Nothing, Sub() abrir_alta_articulo())
-        ArticulosMenu.DropDownItems.Add("Listado / Modificar Articulos", Nothing, Sub() listart.Show())
-        ArticulosMenu.DropDownItems.Add("Modificar por Codigo de Barras", Nothing, Sub() mod_Art_cod_bar.Show())
+        ArticulosMenu.DropDownItems.Add("Listado / Modificar Articulos", Nothing, Sub() abrir_listart())
+        ArticulosMenu.DropDownItems.Add("Modificar por Codigo de Barras", Nothing, Sub() abrir_mod_Art_cod_bar(InputBox("Codigo de Barras", "Modificar Articulo")))
         ArticulosMenu.DropDownItems.Add("Añadir Stock por Codigo de Barras", Nothing, Sub() abrir_stock_cb())
         ArticulosMenu.DropDownItems.Add("Consulta de Stock", Nothing, Sub() cons_stock.Show())
         ArticulosMenu.DropDownItems.Add("Consulta de Stock M.R.", Nothing, Sub() Con_stock_mr.Show())
         ArticulosMenu.DropDownItems.Add("Incrementos de Stock", Nothing, Sub() Incrementos_de_stock.Show())
         ArticulosMenu.DropDownItems.Add("Incremento de Precio", Nothing, Sub() Incremento_de_precio.Show())
         ArticulosMenu.DropDownItems.Add("Catalogo de Puntos", Nothing, Sub() abrir_art_catalogo())
-        ArticulosMenu.DropDownItems.Add("Articulos Vendidos", Nothing, Sub() art_vend.Show())
+        ArticulosMenu.DropDownItems.Add("Articulos Vendidos", Nothing, Sub() abrir_art_vend())
     End Sub
 
     Private Sub abrir_alta_articulo()
+        llenar_listas_art(alta_articulo)
         alta_articulo.cod.Text = ultart()
         alta_articulo.Show()
+    End Sub
+
+    Private Sub abrir_listart()
+        llenar_listas_art(listart)
+        listart.Show()
+    End Sub
+
+    Sub abrir_mod_Art_cod_bar(ByVal cb As String)
+        If cb = "" Then Exit Sub
+        llenar_listas_art(mod_Art_cod_bar)
+        mod_Art_cod_bar.cargar_datos_art(cb)
+        mod_Art_cod_bar.Show()
+    End Sub
+
+    ''' <summary>
+    ''' The lists of an article screen. Families (fam1..fam10): "Seleccione Familia", then "id - name",
+    ''' the family saved being Val of the text. Ingredients (ingre_N, combiN, ComboBoxN but the VAT
+    ''' one): position = ingredient id, 0 none. Suppliers (prove): "id - name".
+    ''' </summary>
+    Sub llenar_listas_art(ByVal f As Form)
+        Dim familias As New List(Of String) From {"Seleccione Familia"}
+        Dim ingredientes As New List(Of String) From {"0 - Ninguno"}
+        Dim proveedores As New List(Of String) From {"Seleccione Proveedor"}
+        Using con = con_p1()
+            For Each par In {Tuple.Create("SELECT id, descripcion FROM familias ORDER BY id", familias),
+                             Tuple.Create("SELECT id, descripcion FROM ingredientes ORDER BY id", ingredientes),
+                             Tuple.Create("SELECT id, nombre FROM proveedores ORDER BY id", proveedores)}
+                Using cmd As New MySqlCommand(par.Item1, con), r = cmd.ExecuteReader()
+                    While r.Read()
+                        par.Item2.Add(r(0).ToString & " - " & r(1).ToString)
+                    End While
+                End Using
+            Next
+        End Using
+        Dim nombres As New List(Of Tuple(Of String, List(Of String)))
+        For n = 1 To 20
+            nombres.Add(Tuple.Create("fam" & n, familias))
+            nombres.Add(Tuple.Create("ingre_" & n, ingredientes))
+            nombres.Add(Tuple.Create("combi" & n, ingredientes))
+            If (f Is mod_Art_cod_bar And n > 1) Or f Is alta_articulo Or (f Is datosarttemp And n > 2 And n <> 12) Then nombres.Add(Tuple.Create("ComboBox" & n, ingredientes))
+        Next
+        nombres.Add(Tuple.Create("prove", proveedores))
+        For Each par In nombres
+            Dim c = TryCast(control_p1(f, par.Item1), ComboBox)
+            If c Is Nothing Then Continue For
+            c.Items.Clear()
+            c.Items.AddRange(par.Item2.ToArray())
+            c.SelectedIndex = 0
+        Next
     End Sub
 
     Private Sub abrir_stock_cb()
@@ -30,11 +80,44 @@ Partial Class Form1
         Añadir_Stock_cb.Show()
     End Sub
 
+    ''' <summary>The report's shop list: position 0 all shops, then each shop by its code (position = code).</summary>
+    Private Sub abrir_art_vend()
+        art_vend.ComboBox1.Items.Clear()
+        art_vend.ComboBox1.Items.Add("Todos los Locales")
+        Using con = con_p1(), cmd As New MySqlCommand("SELECT id, descripcion FROM locales ORDER BY id", con), r = cmd.ExecuteReader()
+            While r.Read()
+                art_vend.ComboBox1.Items.Add(r("id") & " " & r("descripcion"))
+            End While
+        End Using
+        art_vend.ComboBox1.SelectedIndex = 0
+        art_vend.Show()
+    End Sub
+
     Private Sub abrir_art_catalogo()
+        ' The category is kept as its position in these lists (articulos_puntos.CATEGORIA).
+        For Each c In {art_catalogo.nempresa, art_catalogo.nempresan}
+            If c.Items.Count = 0 Then
+                c.Items.Add("Seleccione Categoria")
+                For n = 1 To 9
+                    c.Items.Add("Categoria " & n)
+                Next
+                c.SelectedIndex = 0
+            End If
+        Next
         art_catalogo.Show()
         ultidART_CATALOGO()
         showgridART_PUNTOS()
     End Sub
+
+    ''' <summary>
+    ''' A screen's control by its name, also when it sits on a tab page taken off its tab strip
+    ''' (Parent = Nothing), where Controls.Find does not reach. Nothing when the screen has none.
+    ''' </summary>
+    Friend Function control_p1(ByVal f As Form, ByVal nombre As String) As Control
+        Dim p = f.GetType().GetProperty(nombre, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.IgnoreCase)
+        If p Is Nothing Then Return Nothing
+        Return TryCast(p.GetValue(f), Control)
+    End Function
 
     Private Function con_p1() As MySqlConnection
         Dim con As New MySqlConnection(dbCon.ConnectionString)
@@ -83,9 +166,9 @@ Partial Class Form1
         End Select
     End Function
 
-    ''' <summary>An amount typed with a decimal comma ("1,50") as the number the price columns hold.</summary>
+    ''' <summary>An amount in the regional format ("1,50") as the number the price columns hold.</summary>
     Private Function num_p1(ByVal importe As String) As Double
-        Return Double.Parse(poner_ceros_importes(importe), Globalization.CultureInfo.InvariantCulture)
+        Return Double.Parse(poner_ceros_importes(importe))
     End Function
 
     '----------------------------------------------------------------- articulos
@@ -258,11 +341,38 @@ Partial Class Form1
                 cmd.Parameters.AddWithValue("@tarificacion_minutos", If(alta_articulo.tari_minutos.Checked, "1", "0"))
                 cmd.ExecuteNonQuery()
             End Using
+            guardar_combinacion_p1(alta_articulo, CInt(cod))
             guardar_imagen_p1("articulos", CInt(cod), archivo)
         Catch ex As Exception
             gestion_de_error(ex.ToString)
             MsgBox(ex.Message)
         End Try
+    End Sub
+
+    ''' <summary>
+    ''' What "Combina con ..." holds: combinable, chupito and copa (CheckBox2/3/4), the combined
+    ''' ingredients ingpos1..17 (alta/mod: ComboBox3..11 then ComboBox20 down to 13; listart:
+    ''' combi1..17, as posventcomb/posventcommod read them) and their quantities ingcant1..17 (c1..c17).
+    ''' </summary>
+    Private Sub guardar_combinacion_p1(ByVal f As Form, ByVal cod As Integer)
+        Dim combos As String() = {"ComboBox3", "ComboBox4", "ComboBox5", "ComboBox6", "ComboBox7", "ComboBox8", "ComboBox9", "ComboBox10", "ComboBox11",
+                                  "ComboBox20", "ComboBox19", "ComboBox18", "ComboBox17", "ComboBox16", "ComboBox15", "ComboBox14", "ComboBox13"}
+        Dim control = Function(nombre As String) control_p1(f, nombre)
+        Using con = con_p1(), cmd As New MySqlCommand("", con)
+            Dim sql As String = "UPDATE articulos SET combinable = @combinable, chupito = @chupito, copa = @copa"
+            cmd.Parameters.AddWithValue("@combinable", If(CType(control("CheckBox2"), CheckBox).Checked, "1", "0"))
+            cmd.Parameters.AddWithValue("@chupito", If(CType(control("CheckBox3"), CheckBox).Checked, "1", "0"))
+            cmd.Parameters.AddWithValue("@copa", If(CType(control("CheckBox4"), CheckBox).Checked, "1", "0"))
+            For n = 1 To 17
+                sql &= ", ingpos" & n & " = @ingpos" & n & ", ingcant" & n & " = @ingcant" & n
+                Dim combo As ComboBox = control(If(f Is listart, "combi" & n, combos(n - 1)))
+                cmd.Parameters.AddWithValue("@ingpos" & n, Math.Max(combo.SelectedIndex, 0))
+                cmd.Parameters.AddWithValue("@ingcant" & n, Val(control("c" & n).Text))
+            Next
+            cmd.CommandText = sql & " WHERE id = @id"
+            cmd.Parameters.AddWithValue("@id", cod)
+            cmd.ExecuteNonQuery()
+        End Using
     End Sub
 
     Sub Modificar_articulo(ByVal cod As Integer, ByVal archivo As String, ByVal imagen_nueva As String)
@@ -421,6 +531,7 @@ Partial Class Form1
                 cmd.Parameters.AddWithValue("@posicion", CInt(Val(listart.POS.Text)))
                 cmd.ExecuteNonQuery()
             End Using
+            guardar_combinacion_p1(listart, cod)
             If imagen_nueva = "Si" Then guardar_imagen_p1("articulos", cod, archivo)
         Catch ex As Exception
             gestion_de_error(ex.ToString)
@@ -542,6 +653,7 @@ Partial Class Form1
                 cmd.Parameters.AddWithValue("@posicion", CInt(Val(mod_Art_cod_bar.POS.Text)))
                 cmd.ExecuteNonQuery()
             End Using
+            guardar_combinacion_p1(mod_Art_cod_bar, cod)
             If imagen_nueva = "Si" Then guardar_imagen_p1("articulos", cod, archivo)
         Catch ex As Exception
             gestion_de_error(ex.ToString)
@@ -558,7 +670,7 @@ Partial Class Form1
             cmd.ExecuteNonQuery()
             cmd.CommandText = "INSERT INTO articulos_bolsa (id_articulo, tarifa, minimo, maximo, umin, umax, t, imp_vari, cr) VALUES (@id, @n, @min, @max, @umin, @umax, @t, @iv, @cr)"
             For n = 1 To 9
-                Dim campo = Function(sufijo As String) f.Controls.Find("pbt" & n & sufijo, True)(0).Text
+                Dim campo = Function(sufijo As String) control_p1(f, "pbt" & n & sufijo).Text
                 cmd.Parameters.Clear()
                 cmd.Parameters.AddWithValue("@id", cod)
                 cmd.Parameters.AddWithValue("@n", n)

@@ -238,6 +238,17 @@ INSERT IGNORE INTO articulos (id, codigo, descripcion, codigo_de_barras, referen
 -- == Fin dialogos comunes ==
 
 -- == Parte 1: articulos y stock ==
+-- mod_Art_cod_bar reads familia..familia10 as text (reader("familia") <> "").
+ALTER TABLE articulos MODIFY COLUMN familia VARCHAR(20) NOT NULL DEFAULT '0';
+ALTER TABLE articulos MODIFY COLUMN familia2 VARCHAR(20) NOT NULL DEFAULT '0';
+ALTER TABLE articulos MODIFY COLUMN familia3 VARCHAR(20) NOT NULL DEFAULT '0';
+ALTER TABLE articulos MODIFY COLUMN familia4 VARCHAR(20) NOT NULL DEFAULT '0';
+ALTER TABLE articulos MODIFY COLUMN familia5 VARCHAR(20) NOT NULL DEFAULT '0';
+ALTER TABLE articulos MODIFY COLUMN familia6 VARCHAR(20) NOT NULL DEFAULT '0';
+ALTER TABLE articulos MODIFY COLUMN familia7 VARCHAR(20) NOT NULL DEFAULT '0';
+ALTER TABLE articulos MODIFY COLUMN familia8 VARCHAR(20) NOT NULL DEFAULT '0';
+ALTER TABLE articulos MODIFY COLUMN familia9 VARCHAR(20) NOT NULL DEFAULT '0';
+ALTER TABLE articulos MODIFY COLUMN familia10 VARCHAR(20) NOT NULL DEFAULT '0';
 ALTER TABLE articulos ADD COLUMN IF NOT EXISTS imprimir_cocina VARCHAR(5) DEFAULT '0';
 ALTER TABLE articulos ADD COLUMN IF NOT EXISTS ingrediente_2 VARCHAR(20) DEFAULT '0';
 ALTER TABLE articulos ADD COLUMN IF NOT EXISTS cant_ingrediente_2 VARCHAR(20) DEFAULT '0';
