@@ -134,4 +134,11 @@ Partial Class Form1
         End Try
         Return Convert.ToString(n).PadLeft(digitos, "0"c)
     End Function
+
+    ''' <summary>
+    ''' The Locales list (the shop screens and the Locales menu item call it).
+    ''' </summary>
+    Sub showgrid2()
+        llenar_rejilla(Locales.DataGrid4, "SELECT id, descripcion FROM locales ORDER BY id")
+    End Sub
 End Class
