@@ -126,6 +126,7 @@ Partial Public Class tpv
     ''' posicion (art1..art39) por cualquiera de sus seis familia/pagina/posicion.
     ''' </summary>
     Sub actualizar_articulos(ByVal fam As String)
+        id_fam = fam
         reset_articulos()
         For i As Integer = 1 To 39
             Controls.Find("idart" & i, True)(0).Text = ""
