@@ -59,6 +59,7 @@ Public Class DialogosComunesTests
         f.llenar_paises_paises()
         Forms.paises.reclamado_por = f : Forms.paises.respuesta = "0000"
         AlMostrarse(Forms.paises, Sub() Elegir(Forms.paises.DataGrid4, Forms.paises.Button3, 2))
+        Forms.paises.Enabled = True
         Forms.paises.ShowDialog()
         Assert.Equal("0002", Forms.paises.respuesta)
 
@@ -70,6 +71,7 @@ Public Class DialogosComunesTests
                            listadas = p.DataGrid4.Rows.Count
                            Elegir(p.DataGrid4, p.Button3, 4)
                        End Sub)
+        p.Enabled = True
         p.ShowDialog()
         Assert.Equal(1, listadas)
         Assert.Equal("0004", p.respuesta)
@@ -77,18 +79,21 @@ Public Class DialogosComunesTests
         f.llenar_formas_depago_formas_de_pago()
         Forms.FORMAS_DE_PAGO.reclamado_por = f : Forms.FORMAS_DE_PAGO.respuesta = "0000"
         AlMostrarse(Forms.FORMAS_DE_PAGO, Sub() Elegir(Forms.FORMAS_DE_PAGO.DataGrid4, Forms.FORMAS_DE_PAGO.Button3, 3))
+        Forms.FORMAS_DE_PAGO.Enabled = True
         Forms.FORMAS_DE_PAGO.ShowDialog()
         Assert.Equal("0003", Forms.FORMAS_DE_PAGO.respuesta)
 
         f.showgrid2()
         Forms.Locales.reclamado_por = f : Forms.Locales.respuesta = "0000"
         AlMostrarse(Forms.Locales, Sub() Elegir(Forms.Locales.DataGrid4, Forms.Locales.Button3, 1))
+        Forms.Locales.Enabled = True
         Forms.Locales.ShowDialog()
         Assert.Equal("0001", Forms.Locales.respuesta)
 
         f.llenar_PROVEEDORES()
         Forms.proveedores.reclamado_por = f : Forms.proveedores.respuesta = "000000"
         AlMostrarse(Forms.proveedores, Sub() Elegir(Forms.proveedores.DataGrid4, Forms.proveedores.Button3, 2))
+        Forms.proveedores.Enabled = True
         Forms.proveedores.ShowDialog()
         Assert.Equal("000002", Forms.proveedores.respuesta)
 
@@ -100,6 +105,7 @@ Public Class DialogosComunesTests
                                            abierta = Forms.proveedores.Visible
                                            Forms.proveedores.Button4.PerformClick()
                                        End Sub)
+        Forms.proveedores.Enabled = True
         Forms.proveedores.ShowDialog()
         Assert.True(abierta)
         Assert.Equal("000000", Forms.proveedores.respuesta)
