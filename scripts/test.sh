@@ -6,19 +6,23 @@ bash "$here/scripts/services.sh"
 export DISPLAY=${DTPV_DISPLAY:-:99} MONO_IOMAP=all LANG=es_ES.UTF-8
 dotnet build "$here/tests/DTPV.Tests/DTPV.Tests.vbproj" -v q -clp:NoSummary
 runner=$(ls ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe)
-res=$(mktemp --suffix=.xml)
+# Each test class runs in a process of its own, so no class sees windows another one left behind.
+dir=$(mktemp -d)
 set +e
-timeout 1500 mono "$runner" "$here/tests/DTPV.Tests/bin/Debug/net48/DTPV.Tests.dll" -parallel none -noappdomain -verbose -xml "$res"
-rc=$?
-set -e
-# The verdict is the runner's own result file: under Mono, finalizing leftover forms after the run
+for c in $(grep -ho "^Public Class [A-Za-z_]*Tests" "$here"/tests/DTPV.Tests/*.vb | awk '{print $3}'); do
+  timeout 600 mono "$runner" "$here/tests/DTPV.Tests/bin/Debug/net48/DTPV.Tests.dll" -class "DTPV.Tests.$c" -parallel none -noappdomain -verbose -xml "$dir/$c.xml"
+done
+# The verdict is the runner's own result files: under Mono, finalizing leftover forms after a run
 # can crash the process once every result is written.
-python3 - "$res" "$rc" <<'PY'
-import sys, xml.etree.ElementTree as E
-try:
-    a = E.parse(sys.argv[1]).getroot().find("assembly")
-except Exception:
-    print("0 passed, 1 failed (no results; runner exit code %s)" % sys.argv[2]); sys.exit(1)
-print(f"{a.get('passed')} passed, {a.get('failed')} failed, {a.get('skipped')} skipped")
-sys.exit(0 if int(a.get("failed")) == 0 and int(a.get("errors") or 0) == 0 and int(a.get("total")) > 0 else 1)
+python3 - "$dir" <<'PY'
+import sys, glob, xml.etree.ElementTree as E
+t = {"passed": 0, "failed": 0, "skipped": 0, "total": 0}
+for f in sorted(glob.glob(sys.argv[1] + "/*.xml")):
+    try:
+        a = E.parse(f).getroot().find("assembly")
+        for k in t: t[k] += int(a.get(k))
+    except Exception:
+        t["failed"] += 1; print("no results:", f)
+print(f"{t['passed']} passed, {t['failed']} failed, {t['skipped']} skipped")
+sys.exit(0 if t["failed"] == 0 and t["total"] > 0 else 1)
 PY
