@@ -18,7 +18,7 @@ Public Class Albaranes_a_proveedores
     Public a_modificar As String = ""
     Public desc_a_modificar As String
 
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click, ToolStripMenuItem1.Click
         Form1.llenar_proveedores_alta_albaran_a_prove()
         ' The date is written as zero-padded year-month-day text.
         alta_albaran_a_proveedores.fechalistados1.Text = Format(Now.Date, "yyyy-MM-dd")
@@ -83,7 +83,7 @@ Public Class Albaranes_a_proveedores
 
     End Sub
 
-    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
+    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click, ToolStripMenuItem2.Click
         If (a_modificar = "") Then
             MsgBox("Seleccione Albaran a Modificar")
             Exit Sub

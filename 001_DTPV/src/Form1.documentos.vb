@@ -19,7 +19,7 @@ Partial Class Form1
             Tuple.Create(Of String, Func(Of Form), Action)("Crear Factura", Function() crear_factura, Nothing),
             Tuple.Create(Of String, Func(Of Form), Action)("Tickets / Ventas de Clientes", Function() Tickets_ventas_de_clientes, Nothing),
             Tuple.Create(Of String, Func(Of Form), Action)("Listado de Facturas", Function() list_fact, AddressOf llenarlocales),
-            Tuple.Create(Of String, Func(Of Form), Action)("Diseño de Factura", Function() dise_tarj, Nothing)}
+            Tuple.Create(Of String, Func(Of Form), Action)("Diseño de Factura", Function() dise_tarj, Sub() dise_tarj.cargar_posiciones())}
         For Each it In items
             Dim f As Func(Of Form) = it.Item2
             Dim antes As Action = it.Item3
@@ -46,11 +46,11 @@ Partial Class Form1
         Return t
     End Function
 
-    Private Sub llenar_combo_doc(ByVal combo As ComboBox, ByVal primero As String, ByVal sql As String, ByVal columnas() As String)
+    Private Sub llenar_combo_doc(ByVal combo As ComboBox, ByVal primero As String, ByVal sql As String, ByVal columnas() As String, ParamArray pars() As Object)
         combo.Items.Clear()
         combo.Items.Add(primero)
         Try
-            For Each r As DataRow In consulta_doc(sql).Rows
+            For Each r As DataRow In consulta_doc(sql, pars).Rows
                 Dim partes As New List(Of String)
                 For Each col In columnas
                     partes.Add(If(IsNumeric(col), r(CInt(col)).ToString, r(col).ToString))
@@ -224,9 +224,13 @@ Partial Class Form1
         consulta_doc("UPDATE facturas SET estado = 'Cerrada' WHERE n_factura = @n AND estado = 'Abierta'", "@n", n_factura)
     End Sub
 
+    ' The open invoice keeps its number and takes what the invoice screen shows.
     Sub Modificar_Factura(ByVal n_factura As String)
-        consulta_doc("UPDATE facturas SET n_cliente = @c, cliente = @nombre WHERE n_factura = @n AND estado = 'Abierta'",
-                     "@c", alta_facturas_A_clientes_tpv.ID_CLI.Text, "@nombre", Trim(alta_facturas_A_clientes_tpv.N_CLI.Text & " " & alta_facturas_A_clientes_tpv.APE_CLI.Text), "@n", n_factura)
+        With alta_facturas_A_clientes_tpv
+            consulta_doc("UPDATE facturas SET n_cliente = @c, cliente = @nombre, comedor = @comedor, mesa = @mesa, base_imponible = @base, importe_iva = @iva, importe = @importe WHERE n_factura = @n AND estado = 'Abierta'",
+                         "@c", .ID_CLI.Text, "@nombre", Trim(.N_CLI.Text & " " & .APE_CLI.Text), "@comedor", .comedor.Text, "@mesa", .mesa.Text,
+                         "@base", .base_i.Text, "@iva", .imp_iva.Text, "@importe", .total.Text, "@n", n_factura)
+        End With
     End Sub
 
     Sub Modificar_Factura_nuevo(ByVal n_factura As String)
@@ -234,16 +238,16 @@ Partial Class Form1
     End Sub
 
     Sub llenartpv_listfact(ByVal local As Integer)
-        llenar_combo_doc(list_fact.usuarioslistados, "Todas las TPV", "SELECT * FROM tpv WHERE local = " & local & " ORDER BY 1", {"0"})
+        llenar_combo_doc(list_fact.usuarioslistados, "Todas las TPV", "SELECT * FROM tpv WHERE n_local = @local ORDER BY 1", {"0"}, "@local", CStr(local))
     End Sub
 
     Sub showgridfact(ByVal local As Integer, ByVal tpv As Integer, ByVal cliente As String, ByVal anuladas As CheckState)
         Dim sql As String = "SELECT ID, n_factura AS Factura, serie AS Serie, fecha AS Fecha, hora AS Hora, cliente AS Cliente, base_imponible AS Base, importe_iva AS IVA, importe AS Importe, estado AS Estado, ticket AS Ticket FROM facturas WHERE fecha BETWEEN @f1 AND @f2"
-        If local <> 0 Then sql &= " AND local = '" & local & "'"
-        If tpv <> 0 Then sql &= " AND tpv = '" & tpv & "'"
+        If local <> 0 Then sql &= " AND local = @local"
+        If tpv <> 0 Then sql &= " AND tpv = @tpv"
         If list_fact.vendedor.SelectedIndex > 0 Then sql &= " AND cliente = @cli"
         If anuladas = CheckState.Unchecked Then sql &= " AND estado <> 'Anulada'"
-        list_fact.DataGrid4.DataSource = consulta_doc(sql & " ORDER BY ID", "@f1", Replace(list_fact.fechalistados1.Text, "-", "/"), "@f2", Replace(list_fact.fechalistados2.Text, "-", "/"), "@cli", cliente)
+        list_fact.DataGrid4.DataSource = consulta_doc(sql & " ORDER BY ID", "@f1", Replace(list_fact.fechalistados1.Text, "-", "/"), "@f2", Replace(list_fact.fechalistados2.Text, "-", "/"), "@cli", cliente, "@local", CStr(local), "@tpv", CStr(tpv))
     End Sub
 
     ' ---------- tickets ----------
@@ -275,11 +279,17 @@ Partial Class Form1
     End Sub
 
     Sub llenartpv_list(ByVal local As Integer)
-        llenar_combo_doc(Filtro_busqueda_ALBARANES_TICKETS_de_clientes.usuarioslistados, "Todas las TPV", "SELECT * FROM tpv WHERE local = " & local & " ORDER BY 1", {"0"})
+        llenar_combo_doc(Filtro_busqueda_ALBARANES_TICKETS_de_clientes.usuarioslistados, "Todas las TPV", "SELECT * FROM tpv WHERE n_local = @local ORDER BY 1", {"0"}, "@local", CStr(local))
     End Sub
 
+    ' Position n is till n (Modtick selects the ticket's till by position), up to the highest
+    ' till of the tpv table and of the tickets.
     Sub llenartpv_mod()
-        llenar_combo_doc(Modtick.tpv, "0", "SELECT * FROM tpv ORDER BY 1", {"0"})
+        Dim ultima = consulta_doc("SELECT GREATEST((SELECT IFNULL(MAX(id), 0) FROM tpv), (SELECT IFNULL(MAX(CAST(tpv AS UNSIGNED)), 0) FROM tickets))").Rows(0)(0)
+        Modtick.tpv.Items.Clear()
+        For i As Integer = 0 To CInt(ultima)
+            Modtick.tpv.Items.Add(CStr(i))
+        Next
     End Sub
 
     ' ---------- invoice layout design ----------

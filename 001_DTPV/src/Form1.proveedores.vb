@@ -153,10 +153,12 @@ Partial Class Form1
 
     Sub llenar_articulos_alta_linea_albaran_prove()
         llenar_combo(linea_de_Albaran_a_proveedores.articulo, "SELECT descripcion FROM articulos ORDER BY descripcion", "Seleccione Articulo")
+        linea_de_Albaran_a_proveedores.articulo.Text = "" ' no article picked yet: the line's empty check refuses it
     End Sub
 
     Sub llenar_articulos_alta_linea_pedido_prove()
         llenar_combo(Linea_de_Pedido_a_Proveedores.articulo, "SELECT descripcion FROM articulos ORDER BY descripcion", "Seleccione Articulo")
+        Linea_de_Pedido_a_Proveedores.articulo.Text = ""
     End Sub
 
     ' ---- look-ups: a code or a name in, both halves out ----

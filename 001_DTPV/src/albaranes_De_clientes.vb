@@ -39,7 +39,7 @@ Public Class albaranes_De_clientes
 
         Form1.llenar_locales_Alta_albaran_cliente()
         Form1.llenar_divisAS_alta_albaran_cliente()
-        Form1.llenar_lineas_albaran_de_clientes(alta_pedido_De_clientes.cod_pedido.Text, alta_pedido_De_clientes.serie.SelectedIndex)  'borra por refrescar el pedido
+        Form1.llenar_lineas_albaran_de_clientes(alta_albaran_de_clientes.cod_pedido.Text, alta_albaran_de_clientes.serie.SelectedIndex) ' the new note's own lines
 
         alta_albaran_de_clientes.ShowDialog()
 

@@ -172,7 +172,7 @@ Public Class DocumentosTests
     Public Sub Tickets_de_clientes_se_listan_filtran_y_se_editan()
         Dim bd = NuevaBD("tickets")
         Ejecutar(bd, "INSERT INTO tickets (nombre_cliente, N_ticket, local, tpv, sesion, vendedor, cliente, f_pago, fecha, hora, importe_total, tipo) VALUES " &
-                     "('Ana Ruiz','101','0','0','7','0','1','Metalico','2024/03/01','10:00:00','12,50','Venta'), ('Luis Gil','102','0','0','8','0','2','Tarjeta','2024/03/01','11:00:00','30,00','Venta'), ('Luis Gil','103','0','0','8','0','2','Metalico','2024/04/01','12:00:00','5,00','Venta')")
+                     "('Ana Ruiz','101','0','0','7','0','1','Metalico','2024/03/01','10:00:00','12,50','Venta'), ('Luis Gil','102','0','2','8','0','2','Tarjeta','2024/03/01','11:00:00','30,00','Venta'), ('Luis Gil','103','0','0','8','0','2','Metalico','2024/04/01','12:00:00','5,00','Venta')")
         Ejecutar(bd, "INSERT INTO l_tickets (n_ticket, cod_art, desc_art, num_art, Precio_CIVA, total_importe) VALUES ('102','5','Pan','2','15,00','30,00')")
         Dim t = Forms.Tickets_ventas_de_clientes
         t.Show()
@@ -190,7 +190,7 @@ Public Class DocumentosTests
               End Sub)
         Assert.Equal(1, t.DataGrid4.RowCount)
         Assert.Equal("102", t.DataGrid4.Rows(0).Cells(1).Value.ToString)
-        ' Clicking the ticket opens Modtick with it; an amount that is not a number is refused,
+        ' Clicking the ticket opens Modtick with it (its till 2 shown, with no till in the tpv table); an amount that is not a number is refused,
         ' then the client and the amount are changed.
         Dim m = Forms.Modtick
         Dim avisos = Modal(Sub()
@@ -200,13 +200,15 @@ Public Class DocumentosTests
                            Sub(f)
                                Assert.Equal("102", m.nticket.Text)
                                Assert.Equal(1, m.DataGrid1.RowCount)
+                               Assert.Equal("2", m.tpv.Text)
                                m.imp_tot.Text = "veinte"
                                m.Button1.PerformClick()
                                m.cliente.SelectedIndex = 1 : m.imp_tot.Text = "28,00"
                                m.Button1.PerformClick()
                            End Sub)
         Assert.Contains(avisos, Function(x) x.Contains("importe valido"))
-        Dim r = Consulta(bd, "SELECT cliente, nombre_cliente, importe_total, f_pago, fecha FROM tickets WHERE N_ticket='102'")
+        Dim r = Consulta(bd, "SELECT cliente, nombre_cliente, importe_total, f_pago, fecha, tpv FROM tickets WHERE N_ticket='102'")
+        Assert.Equal("2", r.Rows(0)("tpv"))
         Assert.Equal("1", r.Rows(0)("cliente"))
         Assert.Equal("Ana Ruiz", r.Rows(0)("nombre_cliente"))
         Assert.Equal("28,00", r.Rows(0)("importe_total"))
@@ -227,6 +229,11 @@ Public Class DocumentosTests
         D_TPV.My.Settings.n_fact_x = "300"
         Forms.Form1.guardardiseno(CStr(Valor(bd, "SELECT ID FROM d_tar")))
         Assert.Equal(300, CInt(Valor(bd, "SELECT n_fact_X FROM d_tar")))
+        ' Opened from the menu, the designer shows the saved layout.
+        D_TPV.My.Settings.n_fact_y = "45"
+        Forms.Form1.DocumentosMenu.DropDownItems.Cast(Of ToolStripItem).First(Function(i) i.Text = "Diseño de Factura").PerformClick()
+        Assert.Equal(New Drawing.Point(300, 45), d.n_fact.Location)
+        d.Hide()
     End Sub
 
     <Fact>
@@ -310,6 +317,28 @@ Public Class DocumentosTests
         a.cli.SelectedIndex = 1
         Pulsar(a.Button4)
         Assert.Equal("4,95", CStr(Valor(bd, "SELECT Importe FROM pedidos_de_clientes WHERE numero_pedido='1'")))
+    End Sub
+
+    <Fact>
+    Public Sub Albaran_nuevo_empieza_con_su_numero_y_sin_lineas_tras_abrir_un_pedido()
+        Dim bd = NuevaBD("albnuevo")
+        Ejecutar(bd, "INSERT INTO albaranes_de_clientes (numero_albaran, serie_albaran, codigo_cliente, cliente, Importe) VALUES ('1','0','2','Luis Gil','2,70')")
+        Ejecutar(bd, "INSERT INTO lineas_albaranes_de_clientes (codigo_albaran, serie_albaran, referencia, descripcion_articulo, tipo_iva, total_linea) VALUES ('1','0','CAF-01','Cafe solo','1','2,70')")
+        Assert.Equal("1", Nuevo_pedido().cod_pedido.Text)
+        ' Añadir on the delivery note list: note 2, no lines, so saving it is refused.
+        Dim l = Forms.albaranes_De_clientes
+        Dim a = Forms.alta_albaran_de_clientes
+        l.Show()
+        Dim avisos = Modal(Sub() Pulsar(l.Button1),
+                           Sub(f)
+                               Assert.Equal("2", a.cod_pedido.Text)
+                               Assert.Equal(0, a.DataGrid4.RowCount)
+                               a.cli.SelectedIndex = 1
+                               a.Button4.PerformClick()
+                               a.Hide()
+                           End Sub)
+        Assert.Contains(avisos, Function(x) x.Contains("al menos una Linea"))
+        Assert.Equal(1L, CLng(Valor(bd, "SELECT COUNT(*) FROM albaranes_de_clientes")))
     End Sub
 
     ' A user's click on a row of a list (the list keeps that row for Modificar).

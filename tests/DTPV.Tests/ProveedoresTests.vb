@@ -145,6 +145,9 @@ Public Class ProveedoresTests
                                                  alta.Button9.PerformClick()
                                                  alta.cod_prove.Text = "000092"
                                                  alta.COD_DIV.Text = "0091" : alta.COD_F_PAGO.Text = "0091" : alta.cod_loc.Text = "0091"
+                                                 ' No article picked: refused.
+                                                 r.Cuando(Function(g) g Is Forms.Linea_de_Pedido_a_Proveedores, Sub(g) Forms.Linea_de_Pedido_a_Proveedores.Button9.PerformClick())
+                                                 alta.Button7.PerformClick() : Reactivar(alta)
                                                  For Each l In {({"Agua", "10", "0", ""}), ({"Vino", "3", "10", ""}), ({"", "1", "0", "Portes"})}
                                                      Dim d = l
                                                      r.Cuando(Function(g) g Is Forms.Linea_de_Pedido_a_Proveedores, Sub(g) Linea(g, d(0), d(1), d(2), d(3)))
@@ -172,6 +175,7 @@ Public Class ProveedoresTests
             r.T.Stop()
 
             Assert.Contains(r.Mensajes, Function(m) m.Contains("Introduzca algun articulo al pedido"))
+            Assert.Contains(r.Mensajes, Function(m) m.Contains("Por favor escoja un Articulo."))
             Dim lineas = Consulta(bd, "SELECT descripcion_articulo, tipo_iva, cantidad, precio_compra_unidad, descuento_linea, total_linea FROM lineas_pedidos_a_proveedores WHERE codigo_pedido = 1 ORDER BY ID")
             Assert.Equal(2, lineas.Rows.Count)
             Assert.Equal({"Agua", "0", "10,00", "0,50", "0,00", "5,00"}, lineas.Rows(0).ItemArray.Select(Function(x) Convert.ToString(x, Globalization.CultureInfo.InvariantCulture)).ToArray())
@@ -210,6 +214,12 @@ Public Class ProveedoresTests
                                                                                                         Forms.linea_de_Albaran_a_proveedores.Button8.PerformClick()
                                                                                                     End Sub)
                                                  alta.Button7.PerformClick() : Reactivar(alta)
+                                                 ' No article picked: refused.
+                                                 r.Cuando(Function(g) g Is Forms.linea_de_Albaran_a_proveedores, Sub(g)
+                                                                                                        Forms.linea_de_Albaran_a_proveedores.Button9.PerformClick()
+                                                                                                        Forms.linea_de_Albaran_a_proveedores.Button8.PerformClick()
+                                                                                                    End Sub)
+                                                 alta.Button7.PerformClick() : Reactivar(alta)
                                                  For Each l In {({"Agua", "24", "0"}), ({"Vino", "2", "50"})}
                                                      Dim d = l
                                                      r.Cuando(Function(g) g Is Forms.linea_de_Albaran_a_proveedores, Sub(g) Linea(g, d(0), d(1), d(2)))
@@ -223,11 +233,12 @@ Public Class ProveedoresTests
                                              End Sub)
             Menu("Albaranes de proveedores")
             Dim lista = Forms.Albaranes_a_proveedores
-            lista.Button1.PerformClick() : Reactivar(lista)
+            lista.ToolStripMenuItem1.PerformClick() : Reactivar(lista)
             Esperar(Function() hecho)
             Assert.DoesNotContain(r.Mensajes, Function(x) x.StartsWith("ERROR") OrElse x.StartsWith("SIN RESPUESTA"))
             Assert.Contains(r.Mensajes, Function(x) x.Contains("Por favor introduzca una cantidad."))
             Assert.Contains(r.Mensajes, Function(x) x.Contains("Por favor seleccione Forma de Pago."))
+            Assert.Contains(r.Mensajes, Function(x) x.Contains("Por favor escoja un Articulo."))
             Dim a = Consulta(bd, "SELECT id, codigo_proveedor, proveedor, codigo_forma_de_pago, referencia_pedido, Importe FROM albaranes_a_proveedores").Rows
             Assert.Equal({"1", "91", "Suministros Norte", "91", "P-7", "16,00"}, a(0).ItemArray.Select(Function(x) Convert.ToString(x, Globalization.CultureInfo.InvariantCulture)).ToArray())
             Assert.Equal(1, lista.DataGrid4.Rows.Count)
@@ -251,7 +262,7 @@ Public Class ProveedoresTests
                                                                            hecho = True
                                                                        End Sub)
             Clic_fila(lista, lista.DataGrid4, 0)
-            lista.Button2.PerformClick() : Reactivar(lista)
+            lista.ToolStripMenuItem2.PerformClick() : Reactivar(lista)
             Esperar(Function() hecho)
             Assert.DoesNotContain(r.Mensajes, Function(x) x.StartsWith("ERROR") OrElse x.StartsWith("SIN RESPUESTA"))
             Assert.Equal({"Suministros Norte", "P-7", "000091"}, visto.ToArray())

@@ -305,6 +305,33 @@ Public Class TpvTests
     End Sub
 
     <Fact>
+    Public Sub Factura_del_ticket_guardada_otra_vez_conserva_su_numero_y_toma_los_importes()
+        Dim bd = Caja("tpvfac")
+        Dim t = Forms.tpv
+        Dim f = Forms.alta_facturas_A_clientes_tpv
+        Dim total As String = ""
+        Dim guardar = Sub(d As Form)
+                          If d IsNot f Then Exit Sub
+                          total = f.total.Text
+                          f.Button9.PerformClick()
+                          Pulsar(f.Button8)
+                      End Sub
+        t.fam1.PerformClick()
+        t.art1.PerformClick()
+        Modal(Sub() t.Button6.PerformClick(), guardar)
+        ' Another article on the same ticket (the till enabled again, as Mono leaves it under a
+        ' dialog that ends by hiding itself), then the invoice saved again.
+        t.Enabled = True
+        t.art2.PerformClick()
+        Modal(Sub() t.Button6.PerformClick(), guardar)
+        Dim r = Consulta(bd, "SELECT n_factura, importe FROM facturas").Rows
+        Assert.Equal(1, r.Count)
+        Assert.Equal("1", r(0)("n_factura"))
+        Assert.Equal(t.total.Text, total)
+        Assert.Equal(total, r(0)("importe"))
+    End Sub
+
+    <Fact>
     Public Sub Abrir_el_cajon_y_listar_sus_aperturas()
         Dim bd = Caja("tpvcaj")
         D_TPV.My.Settings.guardar_Aperturas_cajon = "1"
