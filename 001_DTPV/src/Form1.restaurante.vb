@@ -8,7 +8,7 @@ Partial Class Form1
     ''' </summary>
     Public modo_Carta As Boolean
 
-    Private Function tabla_p8(ByVal sql As String, ParamArray pars() As Object) As DataTable
+    Friend Function tabla_p8(ByVal sql As String, ParamArray pars() As Object) As DataTable
         Dim t As New DataTable
         Using con As New MySqlConnection(dbCon.ConnectionString), cmd As New MySqlCommand(sql, con)
             For i As Integer = 0 To pars.Length - 1 Step 2

@@ -192,12 +192,13 @@ Partial Class Form1
 #End Region
 
 #Region "ventas"
+    ' Amounts are stored as text ("27,28"): each is summed as a number.
     Sub SACAR_vENTAS_MES()
-        estado.Text = "Ventas del mes: " & poner_ceros_importes(CStr(If(valor_sql("SELECT SUM(importe_total) FROM tickets WHERE anulado <> '1' AND fecha LIKE @m", "@m", Format(Now, "yyyy/MM") & "%"), 0)))
+        estado.Text = "Ventas del mes: " & poner_ceros_importes(CStr(If(valor_sql("SELECT SUM(REPLACE(importe_total, ',', '.') + 0) FROM tickets WHERE anulado <> '1' AND fecha LIKE @m", "@m", Format(Now, "yyyy/MM") & "%"), 0)))
     End Sub
 
     Sub SACAR_vENTAS_dia()
-        estado.Text &= " - Ventas del día: " & poner_ceros_importes(CStr(If(valor_sql("SELECT SUM(importe_total) FROM tickets WHERE anulado <> '1' AND fecha = @d", "@d", Format(Now, "yyyy/MM/dd")), 0)))
+        estado.Text &= " - Ventas del día: " & poner_ceros_importes(CStr(If(valor_sql("SELECT SUM(REPLACE(importe_total, ',', '.') + 0) FROM tickets WHERE anulado <> '1' AND fecha = @d", "@d", Format(Now, "yyyy/MM/dd")), 0)))
     End Sub
 
     ''' <summary>
@@ -290,8 +291,9 @@ Partial Class Form1
     End Sub
 
     Sub showgrid_anotaciones_caja()
+        ' An empty "desde" box lists from the first day (VB's Replace would turn it into NULL).
         list_anot_caja.DataGrid4.DataSource = tabla_sql("SELECT id, tipo_movimiento, descripcion, importe, fecha, hora, local, tpv, sesion, saldo_caja FROM anotaciones_de_caja WHERE fecha BETWEEN @d AND @h ORDER BY id",
-            "@d", Replace(list_anot_caja.fechalistados1.Text, "-", "/"), "@h", Replace(If(list_anot_caja.fechalistados2.Text = "", "9999/12/31", list_anot_caja.fechalistados2.Text), "-", "/"))
+            "@d", list_anot_caja.fechalistados1.Text.Replace("-", "/"), "@h", Replace(If(list_anot_caja.fechalistados2.Text = "", "9999/12/31", list_anot_caja.fechalistados2.Text), "-", "/"))
     End Sub
 
     Sub abrir_aperturas_cajon()
@@ -318,9 +320,10 @@ Partial Class Form1
     ''' </summary>
     Sub showgrid_aper(ByVal local As Integer, ByVal tpv As Integer, ByVal vendedor As Integer)
         Dim a = aperturas_cajon
+        ' An empty "desde" box lists from the first day, as in showgrid_anotaciones_caja.
         a.DataGrid4.DataSource = tabla_sql("SELECT id, local, tpv, id_vendedor, vendedor, fecha, hora FROM apertura_de_cajon WHERE fecha BETWEEN @d AND @h" &
             " AND (@l = 0 OR local = @l) AND (@t = 0 OR tpv = @tt) AND (@v = 0 OR vendedor = @vt) ORDER BY id",
-            "@d", Replace(a.fechalistados1.Text, "-", "/"), "@h", Replace(If(a.fechalistados2.Text = "", "9999/12/31", a.fechalistados2.Text), "-", "/"),
+            "@d", a.fechalistados1.Text.Replace("-", "/"), "@h", Replace(If(a.fechalistados2.Text = "", "9999/12/31", a.fechalistados2.Text), "-", "/"),
             "@l", local, "@t", tpv, "@tt", a.usuarioslistados.Text, "@v", vendedor, "@vt", a.vendedor.Text)
     End Sub
 #End Region

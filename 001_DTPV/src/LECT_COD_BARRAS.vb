@@ -174,9 +174,9 @@ Public Class LECT_COD_BARRAS
         End With
         Return rr
     End Function
-    Private Sub LECT_COD_BARRAS_Activated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Activated
-        ' Each time the form is activated, focus returns to the scan box so scanner input lands
-        ' there.
+    Private Sub LECT_COD_BARRAS_Activated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Activated, MyBase.VisibleChanged
+        ' Each time the form is shown or activated, focus returns to the scan box so scanner input
+        ' and its Enter land there. Mono raises no Activated here, so showing it does it too.
         TextBox1.Focus()
     End Sub
 
@@ -246,6 +246,8 @@ Public Class LECT_COD_BARRAS
 
     Private Sub TextBox1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox1.Click
         entrdat.entdatos(TextBox1, Me, 0)
+        ' Back from the keypad (not activated again under Mono) the Enter must reach this box too.
+        TextBox1.Focus()
     End Sub
 
     Private Sub TextBox1_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox1.DoubleClick

@@ -397,6 +397,8 @@ Public Class listtickapar
         lector4 = Nothing
 
         Form1.dbCon4.Close()
+        ' The client's name, surname and balances come back with it (the print reads ncli).
+        If tpv.codcli.Text <> "0" And tpv.codcli.Text <> "" Then tpv.ntc.Text = tpv.codcli.Text
 
         ' Lines are moved only after the header is read and dbCon4 is closed, so the two steps
         ' never share an open reader.

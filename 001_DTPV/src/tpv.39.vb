@@ -65,7 +65,11 @@ Partial Public Class tpv
         Button29.BackColor = If(no_imprimir_Este_ticket.Text = "1", Color.Red, SystemColors.Control)
     End Sub
 
+    ' A duplicate of the last ticket closed at this till (not a parked or voided one).
     Private Sub Button4_Click(sender As Object, e As EventArgs) Handles Button4.Click
+        Dim u = tabla_tpv("SELECT N_ticket FROM tickets t WHERE tpv = @t AND local = @l AND anulado <> '1' AND NOT EXISTS (SELECT 1 FROM tickets_apar a WHERE a.ticket = t.N_ticket AND a.anulado <> '1') ORDER BY id DESC LIMIT 1", "@t", Ntpv.Text, "@l", Nlocal.Text)
+        If u.Rows.Count = 0 Then Exit Sub
+        ultitick.id_t.Text = u.Rows(0)(0).ToString
         imprimir_ult_tick()
     End Sub
 
@@ -601,9 +605,12 @@ Partial Public Class tpv
         Return t
     End Function
 
+    ' Prints the open session's totals and the drawer's balance without closing the session.
     Private Sub Button66_Click(sender As Object, e As EventArgs) Handles Button66.Click
         sesion_arqueo.Text = Nsesion.Text
         sacar_ventas_sesion()
+        Form1.show_anotacion_act_caja()
+        Imprimir_arqueo_ver()
     End Sub
 
     ''' <summary>
@@ -617,6 +624,8 @@ Partial Public Class tpv
         End If
         sesion_arqueo.Text = Nsesion.Text
         sacar_ventas_sesion()
+        ' The drawer's balance (opening note and cash notes) that the cash error subtracts.
+        Form1.show_anotacion_act_caja()
         If My.Settings.intro_imp_caja = "1" Then intro_imp_caja.ShowDialog()
         Imprimir_arqueo()
         Form1.cerrar_sesion(Nsesion.Text)

@@ -35,6 +35,8 @@ Public Class vales
     End Sub
 
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
+        ' The voucher is saved and printed with the number it opens with.
+        vale_X_ticket.n_vale.Text = Form1.ultvale()
         vale_X_ticket.Show()
     End Sub
 

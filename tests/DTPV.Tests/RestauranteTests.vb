@@ -47,12 +47,12 @@ Public Class RestauranteTests
     End Function
 
     ''' <summary>Runs accion and returns the text of the PDF holding marca that it prints on the CUPS PDF printer ("" if none in time).</summary>
-    Private Shared Function Impreso(accion As Action, marca As String) As String
+    Private Shared Function Impreso(accion As Action, marca As String, Optional segundos As Integer = 20) As String
         Dim dir = IO.Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
         IO.Directory.CreateDirectory(dir)
         Dim vistos = IO.Directory.GetFiles(dir, "*.pdf").ToList()
         accion()
-        Dim fin = Now.AddSeconds(20)
+        Dim fin = Now.AddSeconds(segundos)
         While Now < fin
             For Each pdf In IO.Directory.GetFiles(dir, "*.pdf").Except(vistos).ToList()
                 Threading.Thread.Sleep(300)
@@ -120,8 +120,12 @@ Public Class RestauranteTests
         Dim marca = "Paella" & bd.Substring(bd.Length - 8)
         Consulta(bd, "UPDATE articulos SET familia = 5, pagina = 1, posicion = 1, imprimir_cocina = '1', descripcion = '" & marca & "' WHERE id = 1")
         Consulta(bd, "UPDATE articulos SET familia = 5, pagina = 1, posicion = 4 WHERE id = 2")
+        ' The kitchen slip prints the company's NIF: it marks this test's slips.
+        Consulta(bd, "UPDATE empresa SET nif = '" & bd & "'")
         Modal(Sub() Forms.Form1.RestauranteMenu.DropDownItems(1).PerformClick(), Teclado("1"))
         Dim c = Forms.Carta_Virtual
+        ' Waiter 1, identified on opening, serves the order.
+        Assert.Equal("Encargado", c.Nvend.Text)
         Assert.Equal("Platos", c.fam1.Text)
         c.fam1.PerformClick()
         Assert.Equal(marca, c.art1.Text) : Assert.Equal("Agua 50cl", c.art4.Text)
@@ -148,6 +152,7 @@ Public Class RestauranteTests
         Dim tk = c.Nticket.Text
         Modal(Sub() c.aparcar_boton.PerformClick())
         Assert.Equal(CStr(CInt(tk) + 1), c.Nticket.Text)
+        Assert.Equal({"Encargado"}, Consulta(bd, "SELECT DISTINCT Nombre_camarero FROM l_tickets_apar").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString).ToArray())
         Assert.Equal("1,10+1,00+1,10", String.Join("+", Consulta(bd, "SELECT total_importe FROM l_tickets_apar WHERE n_ticket = '" & tk & "' AND comedor = '1' AND mesa = '2' ORDER BY id").Rows.Cast(Of DataRow).Select(Function(r) r(0))))
         Assert.Equal("3,20", CStr(Valor(bd, "SELECT importe FROM tickets_apar WHERE ticket = '" & tk & "' AND mesa = '2'")))
         ' The waiter leaves the virtual menu (its ticket is empty now) for the main window.
@@ -175,6 +180,9 @@ Public Class RestauranteTests
         Assert.Equal(3.2, CDbl(Valor(bd, "SELECT importe_total FROM tickets WHERE n_ticket = '" & tk & "'")))
         Assert.Equal(3L, CLng(Valor(bd, "SELECT COUNT(*) FROM l_tickets WHERE n_ticket = '" & tk & "'")))
         Assert.Equal(0L, CLng(Valor(bd, "SELECT COUNT(*) FROM l_tickets_apar")))
+        ' A ticket with no kitchen line prints no kitchen slip.
+        t.fam1.PerformClick() : t.art4.PerformClick()
+        Assert.Equal("", Impreso(Sub() Modal(Sub() t.Button65.PerformClick()), bd, 8))
         ' The till read this database's families when it loaded, and a window left open stays disabled under the
         ' next test's dialogs: the next test gets new ones.
         D_TPV.My.Settings.tiene_impre_cocina = "0"

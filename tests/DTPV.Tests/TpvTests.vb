@@ -92,6 +92,10 @@ Public Class TpvTests
         Assert.Equal("2,9", t.vueltas.Text)
         Assert.Equal("7,10", t.atotal2.Text)
         Assert.Equal(0, Lineas())
+        ' Leaving the till, the main window sums the month's amounts (stored as "7,1") as numbers.
+        D_TPV.My.Settings.mostrar_resumen_ventas = "1"
+        t.Button1.PerformClick()
+        Assert.Contains("Ventas del mes: 7,10", Forms.Form1.estado.Text)
     End Sub
 
     ''' <summary>Invokes a private handler of the till the way a click on a grid cell does.</summary>
@@ -129,9 +133,12 @@ Public Class TpvTests
     Public Sub Vender_por_codigo_de_barras_y_buscando_el_articulo()
         Dim bd = Caja("tpvcod")
         Dim l = Forms.LECT_COD_BARRAS
+        ' Shown again after "Fin de Articulos" took the focus, the scanner's code and its Enter (a key
+        ' press on the focused control, as the window receives it) add the line.
+        l.Show() : l.Button1.Focus() : l.Button1.PerformClick()
         l.Show()
         l.TextBox1.Text = "8400000000024"
-        l.Button2.PerformClick()
+        l.ActiveControl.PreProcessMessage(Message.Create(l.ActiveControl.Handle, &H100, New IntPtr(Keys.Enter), IntPtr.Zero))
         Assert.Equal(1, Lineas())
         Dim b = Forms.BUSC_ART
         b.Show()
@@ -215,6 +222,7 @@ Public Class TpvTests
     Public Sub Aparcar_y_recuperar_un_ticket()
         Dim bd = Caja("tpvapar")
         Dim t = Forms.tpv
+        Modal(Sub() t.Button22.PerformClick(), Teclear("1001"))
         t.fam1.PerformClick()
         t.art2.PerformClick()
         t.art2.PerformClick()
@@ -229,8 +237,11 @@ Public Class TpvTests
         l.Button1.PerformClick()
         Assert.Equal(aparcado, t.Nticket.Text)
         Assert.Equal(2, Lineas())
+        ' The recalled ticket keeps its client: the printed "Cliente:" line reads ncli.
+        Assert.Equal("Ana", t.ncli.Text)
         CobrarEnMetalico("4")
         Assert.Equal({"4"}, Importes(bd))
+        Assert.Equal("Ana Ruiz", CStr(Valor(bd, "SELECT nombre_cliente FROM tickets")))
         Assert.Equal("1", CStr(Valor(bd, "SELECT anulado FROM tickets_apar")))
     End Sub
 
@@ -295,6 +306,8 @@ Public Class TpvTests
         t.Button29.PerformClick()
         t.art2.PerformClick()
         Assert.Equal("", Impreso(Sub() CobrarEnMetalico("2"), bd, 6))
+        ' "Imprimir Ticket": a duplicate of the last ticket closed here, with nothing picked.
+        Assert.Matches("Agua 50cl[\s\S]*2,00", Impreso(Sub() t.Button4.PerformClick(), bd))
         t.Button16.PerformClick()
         Dim u = Forms.ultitick
         Assert.Equal(2, Consulta(bd, "SELECT * FROM tickets").Rows.Count)
@@ -313,7 +326,8 @@ Public Class TpvTests
         Assert.Equal(1L, CLng(Valor(bd, "SELECT COUNT(*) FROM apertura_de_cajon")))
         Forms.Form1.abrir_aperturas_cajon()
         Dim a = Forms.aperturas_cajon
-        a.fechalistados1.Text = Format(Now, "yyyy-MM-dd") : a.fechalistados2.Text = Format(Now, "yyyy-MM-dd")
+        ' Searched with no dates picked, as the screen opens.
+        a.fechalistados1.Text = "" : a.fechalistados2.Text = ""
         a.Button1.PerformClick()
         Assert.Equal("Encargado", a.DataGrid4.Rows(0).Cells("vendedor").Value.ToString)
     End Sub
@@ -342,7 +356,8 @@ Public Class TpvTests
         Assert.Equal({"50", "70", "64,5"}, Consulta(bd, "SELECT saldo_caja FROM anotaciones_de_caja ORDER BY id").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString).ToArray())
         Dim l = Forms.list_anot_caja
         l.Show()
-        l.fechalistados1.Text = Format(Now, "yyyy-MM-dd") : l.fechalistados2.Text = Format(Now, "yyyy-MM-dd")
+        ' Only "hasta" picked: the list starts from the first day.
+        l.fechalistados1.Text = "" : l.fechalistados2.Text = Format(Now, "yyyy-MM-dd")
         l.Button1.PerformClick()
         Assert.Equal("Proveedor", l.DataGrid4.Rows(2).Cells("descripcion").Value.ToString)
     End Sub
@@ -378,8 +393,18 @@ Public Class TpvTests
         t.fam1.PerformClick()
         t.cantidad.Text = "3"
         t.art2.PerformClick()
+        Dim tk = t.Nticket.Text
         CobrarEnMetalico("6")
         Assert.Equal("1,5", CStr(Valor(bd, "SELECT importe_total FROM vales WHERE n_vale = '1'")))
+        ' A voucher for that ticket (its code: local, tpv, session, ticket) is saved and printed as Nº 2.
+        t.Button30.PerformClick()
+        Forms.vales.Button2.PerformClick()
+        Dim x = Forms.vale_X_ticket
+        x.n_cb_ticket.Text = "101" & t.Nsesion.Text.PadLeft(4, "0"c) & "0" & tk.PadLeft(7, "0"c)
+        x.DataGrid4.Rows(0).Cells("Seleccion").Value = True
+        x.fechalistados2.Text = Format(Now.AddDays(30), "yyyy-MM-dd")
+        Assert.Contains(bd, Impreso(Sub() x.Button3.PerformClick(), "Vale Nº: 2"))
+        Assert.Equal("6", CStr(Valor(bd, "SELECT importe_total FROM vales WHERE n_vale = '2'")))
         t.art1.PerformClick()
         Dim v = Forms.vales
         t.Button30.PerformClick()
@@ -422,6 +447,11 @@ Public Class TpvTests
         t.art2.PerformClick()
         CobrarEnMetalico("2")
         t.TabControl1.SelectedTab = t.TabPage2
+        ' "Sacar ventas de la Sesión" prints the totals and leaves the session open.
+        Assert.Contains("Total Ventas Contado = 2,00", Impreso(Sub() t.Button66.PerformClick(), bd))
+        Assert.Equal("1", CStr(Valor(bd, "SELECT abierta FROM sesiones WHERE id = " & s)))
+        ' A cash note of 10 in the drawer: 12 counted is no error.
+        Consulta(bd, "INSERT INTO anotaciones_de_caja (tipo_movimiento, descripcion, importe, local, tpv, sesion, saldo_caja) VALUES ('Entrada', 'Cambio', '10', '1', '1', '" & s & "', '10')")
         Dim texto = Impreso(Sub() Modal(Sub() t.Button3.PerformClick(),
               Sub(f)
                   If f Is Forms.intro_imp_caja Then Forms.intro_imp_caja.TextBox1.Text = "12" : Pulsar(Forms.intro_imp_caja.Button1)
@@ -429,11 +459,16 @@ Public Class TpvTests
         Assert.Contains("Arqueo de Sesion Nº" & s, texto)
         Assert.Contains("Total Ventas Contado = 2,00", texto)
         Assert.Contains("Total Metalico en Caja: 12,00", texto)
+        Assert.Contains("Saldo Caja = 10,00", texto)
+        Assert.Contains("Error de Caja = 0,00", texto)
         Assert.Equal("0", CStr(Valor(bd, "SELECT abierta FROM sesiones WHERE id = " & s)))
         Assert.NotEqual(s, t.Nsesion.Text)
     End Sub
 
-    ''' <summary>The session totals follow the ticket list's rules for each way of paying.</summary>
+    ''' <summary>
+    ''' The session totals follow the ticket list's rules for each way of paying; the schema's own card
+    ''' payment method (id 2) is credit card, not the loyalty card ("Tarjeta").
+    ''' </summary>
     <Fact>
     Public Sub Totales_de_sesion_por_forma_de_pago()
         Dim bd = Caja("tpvtot")
@@ -441,7 +476,7 @@ Public Class TpvTests
         Dim s = t.Nsesion.Text
         Consulta(bd, "INSERT INTO tickets (N_ticket, sesion, f_pago, tipo, importe_entregado_fp1, importe_entregado_fp2, importe_total, saldo_regalo, anulado) VALUES " &
                  "('1'," & s & ",'Contado','Venta','10','0','10','0','0'), ('2'," & s & ",'Tarjeta','Venta','6','4','10','1,5','0'), ('3'," & s & ",'Huella','Venta','3','0','3','0','0')," &
-                 "('4'," & s & ",'TC','Venta','7','0','7','0','0'), ('5'," & s & ",'Contado','Invitacion','2,5','0','2,5','0','0'), ('6'," & s & ",'Contado','Venta','99','0','99','0','1')")
+                 "('4'," & s & ",(SELECT descripcion FROM formas_de_pago WHERE id = 2),'Venta','7','0','7','0','0'), ('5'," & s & ",'Contado','Invitacion','2,5','0','2,5','0','0'), ('6'," & s & ",'Contado','Venta','99','0','99','0','1')")
         Consulta(bd, "INSERT INTO facturas (estado, ticket, sesion, importe) VALUES ('Cerrada', '1', " & s & ", 10), ('Cerrada', '4', " & s & ", 7), ('Anulada', '2', " & s & ", 10)")
         t.sesion_arqueo.Text = s
         t.sacar_ventas_sesion()

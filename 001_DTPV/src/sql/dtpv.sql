@@ -231,7 +231,7 @@ CREATE TABLE IF NOT EXISTS provincias (
 -- DATOS DE MUESTRA
 INSERT IGNORE INTO paises (id, descripcion) VALUES (1, 'España'), (2, 'Francia'), (3, 'Portugal');
 INSERT IGNORE INTO provincias (id, descripcion, cod_pais) VALUES (1, 'Madrid', 1), (2, 'Barcelona', 1), (3, 'Valencia', 1), (4, 'Gironde', 2), (5, 'Lisboa', 3);
-INSERT IGNORE INTO formas_de_pago (id, descripcion, pago_metalico) VALUES (1, 'Contado', '1'), (2, 'Tarjeta', '0'), (3, 'Transferencia 30 dias', '0');
+INSERT IGNORE INTO formas_de_pago (id, descripcion, pago_metalico) VALUES (1, 'Contado', '1'), (2, 'Tarjeta de crédito', '0'), (3, 'Transferencia 30 dias', '0');
 INSERT IGNORE INTO locales (id, descripcion) VALUES (1, 'Tienda Centro');
 INSERT IGNORE INTO proveedores (id, nombre, cif, poblacion, telefono) VALUES (1, 'Distribuciones Norte SL', 'B11111111', 'Bilbao', '944000000'), (2, 'Bebidas del Sur SA', 'A22222222', 'Sevilla', '954000000');
 INSERT IGNORE INTO articulos (id, codigo, descripcion, codigo_de_barras, referencia, ps1, pc1, psp, pcp, iva) VALUES (1, '1', 'Cafe solo', '8400000000017', 'CAF-01', 1.00, 1.10, 0.30, 0.33, 1), (2, '2', 'Agua 50cl', '8400000000024', 'AGU-50', 0.91, 1.00, 0.20, 0.22, 1);
