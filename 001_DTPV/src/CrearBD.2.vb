@@ -48,10 +48,16 @@ Partial Public Class CrearBD
     End Sub
 
     ''' <summary>
-    ''' Saves the server, user, password and database name as both the main and the local
-    ''' connection, then (unless "Solo Memorizar Password") creates the database and its tables.
+    ''' Creates the database and its tables (unless "Solo Memorizar Password"), then saves the
+    ''' server, user, password and database name as both the main and the local connection.
     ''' </summary>
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+        Try
+            If Not CheckBox1.Checked Then crear(Not CheckBox2.Checked)
+        Catch ex As Exception
+            MsgBox("Error " & ex.Message, MsgBoxStyle.Exclamation)
+            Exit Sub
+        End Try
         My.Settings.ip_servidor_principal = serv.Text
         My.Settings.ip_servidor_local = serv.Text
         My.Settings.usuario_principal = usuario.Text
@@ -62,13 +68,7 @@ Partial Public Class CrearBD
         My.Settings.ruta_comp_servidor_principal = rut.Text
         My.Settings.ruta_comp_servidor_local = rut.Text
         My.Settings.Save()
-        If CheckBox1.Checked Then Exit Sub
-        Try
-            crear(Not CheckBox2.Checked)
-            MsgBox("Base de datos " & nbd.Text & " creada", MsgBoxStyle.Information)
-        Catch ex As Exception
-            MsgBox("Error " & ex.Message, MsgBoxStyle.Exclamation)
-        End Try
+        If Not CheckBox1.Checked Then MsgBox("Base de datos " & nbd.Text & " creada", MsgBoxStyle.Information)
     End Sub
 
     ''' <summary>

@@ -20,16 +20,7 @@ Partial Class Form1
                             divisas.Show()
                         End Sub),
             ("Cargar desde el Servidor Principal", Sub() COPIA_SEGURIDAD.Show()),
-            ("Grafico de Ventas", Sub()
-                                      ' The chart control can't be made where the runtime lacks
-                                      ' it (Mono): say so instead of ending the program.
-                                      Try
-                                          grafico.Show()
-                                      Catch ex As InvalidOperationException
-                                          MsgBox("Error " & ex.Message)
-                                      End Try
-                                  End Sub),
-            ("Pantalla de Bolsa", Sub() pantalla_bolsa.Show()),
+            ("Grafico de Ventas", Sub() grafico.Show()),
             ("Configuracion de Bolsa", Sub() configuracion_bolsa.Show())}
             Dim accion = par.Item2
             Dim it As New ToolStripMenuItem(par.Item1)

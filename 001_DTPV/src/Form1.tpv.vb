@@ -63,8 +63,10 @@ Partial Class Form1
             t.nempresa.Text = f(0).ToString : t.nif.Text = f(1).ToString : t.direccion.Text = f(2).ToString : t.telefono.Text = f(3).ToString
         Next
         t.dto.Text = "0"
-        For Each f As DataRow In tabla_sql("SELECT tarifa, eur_punto, dto_vip FROM tpv WHERE id = @t", "@t", Val(ntpv.Text)).Rows
+        Dim serv_bolsa As Boolean = False
+        For Each f As DataRow In tabla_sql("SELECT tarifa, eur_punto, dto_vip, serv_bolsa FROM tpv WHERE id = @t", "@t", Val(ntpv.Text)).Rows
             t.ntarifa.Text = f(0).ToString : t.euros_para_punto.Text = f(1).ToString : t.dto.Text = f(2).ToString
+            serv_bolsa = f(3).ToString = "1"
         Next
         With My.Settings
             t.tiene_Cajon.Text = .cajon_conectado
@@ -90,6 +92,8 @@ Partial Class Form1
         t.tipooperacion.Text = "Venta"
         t.Show()
         t.actualizar_ticket()
+        ' The till that is the exchange server shows the exchange screen for its shop's sales.
+        If serv_bolsa Then pantalla_bolsa.Show()
     End Sub
 
     Private Function valor_sql(ByVal sql As String, ParamArray pars() As Object) As Object

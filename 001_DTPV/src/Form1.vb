@@ -63,23 +63,49 @@ Public Class Form1
         rut_serv.Text = My.Settings.ruta_comp_servidor_principal
         rut_serv2.Text = My.Settings.ruta_comp_servidor_local
         nbd.Text = My.Settings.n_bd
-        Nlocal.Text = My.Settings.n_local
-        ntpv.Text = My.Settings.n_tpv
+        Nlocal.Text = If(My.Settings.n_local = "", "1", My.Settings.n_local)
+        ntpv.Text = If(My.Settings.n_tpv = "", "1", My.Settings.n_tpv)
         simbolo_moneda.Text = If(My.Settings.Simbolo_moneda = "", "€", My.Settings.Simbolo_moneda)
         ver.Text = Application.ProductVersion
         Me.Show()
+        If Not conectar() Then abrir_datcon()
+    End Sub
+
+    ''' <summary>
+    ''' Connects with the boxes: the main server first, skipped when its address doesn't answer a
+    ''' ping (a name can't be pinged and is tried), then the local one. True when connected.
+    ''' </summary>
+    Function conectar() As Boolean
         For Each c As String In {"1", "2"}
+            Try
+                If c = "1" AndAlso Not reconexion.test(server.Text) Then Continue For
+            Catch
+            End Try
             conn.Text = c
             Conexion()
             Try
                 dbCon.Open()
                 dbCon.Close()
                 estado.Text = "Conectado a " & nbd.Text & " (" & If(c = "1", server.Text, server2.Text) & ")"
-                Exit Sub
+                Return True
             Catch ex As Exception
                 estado.Text = "Sin conexión: " & ex.Message
             End Try
         Next
+        Return False
+    End Function
+
+    ''' <summary>
+    ''' Opens datcon with the saved settings in its boxes (its own defaults where none is saved).
+    ''' </summary>
+    Sub abrir_datcon()
+        With My.Settings
+            For Each p In {(datcon.serv, .ip_servidor_principal), (datcon.serv2, .ip_servidor_local), (datcon.usu_prin, .usuario_principal),
+                           (datcon.usu_loc, .usuario_local), (datcon.pass, .pass_servidor_principal), (datcon.pass2, .pass_Servidor_local),
+                           (datcon.nbd, .n_bd), (datcon.rut, .ruta_comp_servidor_principal), (datcon.rut2, .ruta_comp_servidor_local)}
+                If p.Item2 <> "" Then p.Item1.Text = p.Item2
+            Next
+        End With
         datcon.Show()
     End Sub
 
@@ -163,7 +189,7 @@ Public Class Form1
     ''' </summary>
     Sub show_notificaciones()
         Dim desde As Date = If(IsDate(notificaciones.fechalistados1.Text), CDate(notificaciones.fechalistados1.Text), Date.MinValue)
-        Dim hasta As Date = If(IsDate(notificaciones.fechalistados2.Text), CDate(notificaciones.fechalistados2.Text), Date.MaxValue.Date)
+        Dim hasta As Date = If(IsDate(notificaciones.fechalistados2.Text), CDate(notificaciones.fechalistados2.Text), Date.MaxValue.AddDays(-1))
         Dim tabla As New DataTable
         Try
             Using con As New MySqlConnection(dbCon.ConnectionString), cmd As New MySqlCommand()
@@ -239,7 +265,7 @@ Public Class Form1
     End Function
 
     Private Sub ConexionToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ConexionToolStripMenuItem.Click
-        datcon.Show()
+        abrir_datcon()
     End Sub
 
     Private Sub CrearBDToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CrearBDToolStripMenuItem.Click

@@ -5,7 +5,7 @@
 Partial Public Class alta_articulo
     Inherits System.Windows.Forms.Form
 
-    ''' <summary>Price boxes take digits and the point only, as the tps/cps boxes do.</summary>
+    ''' <summary>Price boxes take digits and the decimal comma only, as the tps/cps boxes do.</summary>
     Private Sub precios_KeyPress(sender As Object, e As KeyPressEventArgs) Handles ps1.KeyPress, ps2.KeyPress, ps3.KeyPress, ps4.KeyPress, ps5.KeyPress, ps6.KeyPress, _
             ps7.KeyPress, ps8.KeyPress, ps9.KeyPress, pc1.KeyPress, pc2.KeyPress, pc3.KeyPress, _
             pc4.KeyPress, pc5.KeyPress, pc6.KeyPress, pc7.KeyPress, pc8.KeyPress, pc9.KeyPress, _

@@ -126,7 +126,7 @@ Public Class canjeO_puntos
 
     Private Sub TextBox1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles nart.KeyPress
         ' Only characters for which SoloNumeros returns 0 are swallowed. The on-screen keypad
-        ' writes to nart.Text directly and bypasses this filter, including ",".
+        ' writes to nart.Text directly and bypasses this filter.
         Dim keyAscii As Int16 = CShort(Asc(e.KeyChar))
         keyAscii = SoloNumeros(keyAscii)
         If keyAscii = 0 Then

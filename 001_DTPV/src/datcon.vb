@@ -5,6 +5,7 @@ Public Class datcon
     ''' </summary>
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         My.Settings.n_bd = nbd.Text
+        Form1.nbd.Text = nbd.Text
         My.Settings.pass_servidor_principal = pass.Text
         Form1.password.Text = pass.Text
         My.Settings.pass_Servidor_local = pass2.Text
@@ -24,6 +25,7 @@ Public Class datcon
         ' The insertar_Configuracion calls below read their values back from My.Settings, so every
         ' setting must be assigned before this point.
         My.Settings.Save()
+        Form1.conectar()
 
         Form1.insertar_Configuracion("pass_p.dp", My.Settings.pass_servidor_principal, True)
         Form1.insertar_Configuracion("server_p.dp", My.Settings.ip_servidor_principal, True)

@@ -141,11 +141,14 @@ Public Class ArticulosTests
     ''' </summary>
     <Fact>
     Public Sub Stock_por_codigo_de_barras_consulta_e_incremento_de_precio()
+        ' A fresh install: no shop or till saved, the start takes 1.
+        D_TPV.My.Settings.n_local = "" : D_TPV.My.Settings.n_tpv = ""
         Dim bd = NuevaBD("stkcb")
         Consulta(bd, "INSERT INTO ingredientes (id, descripcion, stock) VALUES (1, 'Cafe en grano', '10')")
         Consulta(bd, "UPDATE articulos SET ingrediente = 1 WHERE id = 1")
+        Menu("Añadir Stock por Codigo de Barras")
         Dim s = Forms.Añadir_Stock_cb
-        s.nlocal.Text = "1" : s.Show()
+        Assert.Equal("1", s.nlocal.Text)
         s.TextBox1.Text = "8400000000017" : s.cantidad.Text = "4"
         s.Button2.PerformClick()
         Assert.Equal("14", CStr(Valor(bd, "SELECT stock FROM ingredientes WHERE id = 1")))

@@ -11,7 +11,7 @@ Public Class ConfiguracionTests
     ''' on each tick until it returns True (it posts its clicks with BeginInvoke, so the timer keeps
     ''' closing the message boxes they raise).
     ''' </summary>
-    Private Shared Function Modal(accion As Action, Optional enDialogo As Func(Of Form, Boolean) = Nothing) As List(Of String)
+    Friend Shared Function Modal(accion As Action, Optional enDialogo As Func(Of Form, Boolean) = Nothing) As List(Of String)
         Dim textos As New List(Of String)
         Dim vistos As New HashSet(Of Form)
         Dim t As New Timer With {.Interval = 150}
@@ -339,15 +339,23 @@ Public Class ConfiguracionTests
     <Fact>
     Public Sub Pantalla_de_bolsa_sube_y_baja_precios_por_ventas()
         Dim bd = NuevaBD("bolsa")
-        ' Cafe (groups 1 and 2) sold 3 units in the last minutes, Te (group 3) none.
+        ' Till 1 of shop 2 is the exchange server (a Professional or Demo licence lets tpvs set it).
+        Consulta(bd, "INSERT INTO tpv (id, n_local, descripcion, serv_bolsa) VALUES (1, '2', 'Barra', '1')")
+        ' Cafe (groups 1 and 2) sold 3 units in shop 2 in the last minutes, Te (group 3) only in shop 1.
         Consulta(bd, "INSERT INTO articulos (id, descripcion, pc1, pb_imp_vari, pb_grupo, pb_grupo2) VALUES (7, 'Cafe', 1.2, 0, 1, 2), (8, 'Te', 2, 0, 3, 0), (9, 'Agua', 1, 0, 0, 0)")
         Consulta(bd, "INSERT INTO articulos_bolsa (id_articulo, tarifa, minimo, maximo, umin, umax, t, imp_vari, cr) VALUES ('7', 1, '-1', '0,8', '0', '2', '20', '0,5', '0'), ('8', 1, '-0,3', '1', '0', '2', '20', '0,5', '0')")
-        Consulta(bd, "INSERT INTO l_tickets (cod_art, num_Art, local, fecha, hora) VALUES ('7', '3', '1', '" & Format(Now, "yyyy-MM-dd") & "', '" & Format(Now.AddMinutes(-2), "HH:mm:ss") & "')")
-        Forms.tpv.Nlocal.Text = "1"
+        For Each venta In {"'7', '3', '2'", "'8', '3', '1'"}
+            Consulta(bd, "INSERT INTO l_tickets (cod_art, num_Art, local, fecha, hora) VALUES (" & venta & ", '" & Format(Now, "yyyy-MM-dd") & "', '" & Format(Now.AddMinutes(-2), "HH:mm:ss") & "')")
+        Next
         Dim cb = Forms.configuracion_bolsa
         cb.pc1.Image = New Bitmap(4, 4) : cb.pc2.Image = New Bitmap(4, 4)
+        ' The exchange server's sales screen opens the exchange screen.
+        D_TPV.My.Settings.no_mos_anot_ini = "1" : D_TPV.My.Settings.no_ident_cama_tpv = "1"
+        Forms.Form1.Nlocal.Text = "2" : Forms.Form1.ntpv.Text = "1"
+        Forms.Form1.abrir_tpv()
         Dim p = Forms.pantalla_bolsa
-        p.Show()
+        Assert.True(p.Visible)
+        Assert.DoesNotContain("Pantalla de Bolsa", Forms.Form1.ConfiguracionMenu.DropDownItems.Cast(Of ToolStripItem).Select(Function(i) i.Text))
         Assert.Equal({"Cafe", "1,20", "Cafe", "Te", "2,00"}, {p.gr1_art1.Text, p.gr1_precio_1.Text, p.gr2_art1.Text, p.gr3_art1.Text, p.gr3_precio_1.Text})
         Assert.False(p.gr1_art2.Visible)
         p.Timer2.Interval = 100
@@ -359,7 +367,8 @@ Public Class ConfiguracionTests
         p.Timer2.Stop()
         Threading.Thread.Sleep(300)
         Application.DoEvents()
-        ' Twice +0.5 (two groups), held at the maximum 0.8; Te -0.5 held at -0.3; Agua untouched.
+        ' Twice +0.5 (two groups), held at the maximum 0.8; Te (sold in another shop) -0.5 held at -0.3;
+        ' Agua untouched.
         Assert.Equal(0.8, CDbl(Valor(bd, "SELECT pb_imp_vari FROM articulos WHERE id = 7")))
         Assert.Equal(-0.3, CDbl(Valor(bd, "SELECT pb_imp_vari FROM articulos WHERE id = 8")))
         Assert.Equal(0.0, CDbl(Valor(bd, "SELECT pb_imp_vari FROM articulos WHERE id = 9")))
@@ -374,5 +383,16 @@ Public Class ConfiguracionTests
         Assert.Contains(p.cabecero_bolsa.Image, {cb.pc1.Image, cb.pc2.Image})
         p.Timer1.Stop() : p.Timer3.Stop()
         p.Hide()
+        Forms.tpv.Hide()
+    End Sub
+
+    <Fact>
+    Public Sub Grafico_de_ventas_desde_el_menu()
+        Forms.Form1.Show()
+        Forms.Form1.ConfiguracionMenu.DropDownItems.Cast(Of ToolStripItem).First(Function(i) i.Text = "Grafico de Ventas").PerformClick()
+        Dim g = Forms.grafico
+        Assert.True(g.Visible)
+        Assert.Equal(Enumerable.Range(1, 31).Select(Function(i) i * 10.0), g.chartViewer.Series.Single(Function(s) s.Name = "Enero").Points.Select(Function(y) y(0)))
+        g.Hide()
     End Sub
 End Class

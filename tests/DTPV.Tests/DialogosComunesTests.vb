@@ -144,6 +144,9 @@ Public Class DialogosComunesTests
         Assert.Equal(0S, Modsolonumeros.SoloNumeros(Asc("a")))
         Assert.Equal(CShort(Asc("7")), SoloNumeros(Asc("7")))
         Assert.Equal(8S, SoloNumeros(8))
+        ' Amounts take the regional decimal comma, not the point.
+        Assert.Equal(CShort(Asc(",")), SoloNumeros(Asc(",")))
+        Assert.Equal(0S, SoloNumeros(Asc(".")))
     End Sub
 
     <Fact>

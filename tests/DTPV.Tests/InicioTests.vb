@@ -25,22 +25,35 @@ Public Class InicioTests
         Assert.Equal("2", Forms.Form1.conn.Text)
         Forms.Form1.dbCon.Open()
         Forms.Form1.dbCon.Close()
+        ' 0.0.0.0 answers no ping here: the start goes to the local server.
+        D_TPV.My.Settings.ip_servidor_principal = "0.0.0.0"
+        D_TPV.My.Settings.usuario_principal = Usuario
+        Forms.Form1.iniciar_todo()
+        Assert.Equal("2", Forms.Form1.conn.Text)
     End Sub
 
     <Fact>
     Public Sub Datcon_guarda_lo_escrito_y_el_siguiente_inicio_lo_usa()
         Dim bd = NuevaBD("datcon")
+        ' No server answers: the start opens datcon with the saved settings; saving connects.
+        D_TPV.My.Settings.ip_servidor_principal = "127.0.0.1:1" : D_TPV.My.Settings.ip_servidor_local = "127.0.0.1:1"
+        Forms.Form1.iniciar_todo()
         Dim d = Forms.datcon
+        Assert.True(d.Visible)
+        Assert.Equal({"127.0.0.1:1", bd, Usuario}, {d.serv2.Text, d.nbd.Text, d.usu_prin.Text})
         d.serv.Text = Servidor : d.serv2.Text = Servidor
-        d.usu_prin.Text = Usuario : d.usu_loc.Text = Usuario
-        d.pass.Text = Clave : d.pass2.Text = Clave
-        d.nbd.Text = bd : d.rut.Text = "/tmp/huellas" : d.rut2.Text = "/tmp/huellas2"
-        d.Show()
+        d.rut.Text = "/tmp/huellas" : d.rut2.Text = "/tmp/huellas2"
         d.Button1.PerformClick()
+        Assert.Equal("Conectado a " & bd & " (" & Servidor & ")", Forms.Form1.estado.Text)
         Assert.Equal(bd, D_TPV.My.Settings.n_bd)
         Assert.Equal("/tmp/huellas", Forms.Form1.rut_serv.Text)
         Assert.Equal(Servidor, Valor(bd, "SELECT valor FROM configuracion WHERE id = 'server_p.dp'"))
         Assert.Equal("/tmp/huellas2", Valor(bd, "SELECT valor FROM configuracion WHERE id = 'rut_hue_l.dp'"))
+        ' A new datcon (as after a restart) opened from the menu shows what was saved.
+        d.Dispose()
+        Forms.Form1.ConexionToolStripMenuItem.PerformClick()
+        Assert.Equal({bd, Servidor, "/tmp/huellas"}, {Forms.datcon.nbd.Text, Forms.datcon.serv.Text, Forms.datcon.rut.Text})
+        Forms.datcon.Hide()
         Forms.Form1.iniciar_todo()
         Assert.Equal(bd, Forms.Form1.nbd.Text)
         Assert.Equal("/tmp/huellas2", Forms.Form1.rut_serv2.Text)
@@ -54,6 +67,35 @@ Public Class InicioTests
         Dim esperadas = esquema.Select(Function(s) System.Text.RegularExpressions.Regex.Match(s, "^CREATE TABLE IF NOT EXISTS `?(\w+)").Groups(1).Value.ToLower()).Where(Function(n) n <> "").Distinct().Count()
         Assert.Contains("configuracion", tablas)
         Assert.Equal(esperadas, tablas.Count)
+    End Sub
+
+    <Fact>
+    Public Sub CrearBD_solo_guarda_la_conexion_de_una_base_creada()
+        Dim bd = NuevaBD("crearbd")
+        Dim c = Forms.CrearBD
+        Dim nueva = "crearbd_" & Guid.NewGuid().ToString("N").Substring(0, 8)
+        c.Show()
+        c.serv.Text = Servidor : c.usuario.Text = Usuario : c.pass.Text = "mala" : c.nbd.Text = nueva
+        c.CheckBox3.Checked = False
+        Assert.Contains("Error", ConfiguracionTests.Modal(Sub() c.Button1.PerformClick())(0))
+        Assert.Equal({bd, Clave}, {D_TPV.My.Settings.n_bd, D_TPV.My.Settings.pass_Servidor_local})
+        c.pass.Text = Clave
+        Assert.Contains("creada", ConfiguracionTests.Modal(Sub() c.Button1.PerformClick())(0))
+        Assert.Equal(nueva, D_TPV.My.Settings.n_bd)
+        c.Hide()
+    End Sub
+
+    <Fact>
+    Public Sub Notificaciones_sin_fechas_las_lista_todas()
+        Dim bd = NuevaBD("notif")
+        Consulta(bd, "INSERT INTO notificaciones (fecha, texto) VALUES ('2015-03-07 10:00:00', 'antigua')")
+        Forms.Form1.insertar_notificacion("de hoy")
+        Forms.Form1.NotificacionesToolStripMenuItem.PerformClick()
+        Dim n = Forms.notificaciones
+        n.fechalistados1.Text = "" : n.fechalistados2.Text = ""
+        n.Button1.PerformClick()
+        Assert.Equal({"de hoy", "antigua"}, CType(n.DataGrid4.DataSource, DataTable).Rows.Cast(Of DataRow).Select(Function(r) r("texto").ToString))
+        n.Hide()
     End Sub
 
     <Fact>
