@@ -19,8 +19,9 @@ Partial Public Class pantalla_bolsa
 
         Dim dia2 As Date = Now.Date
         dia2 = dia2.AddDays(-1)
-        Dim texto1 As String = Format(dia2, "yyyy-MM-dd")
-        Dim texto2 As String = Format(Now.Date, "yyyy-MM-dd")
+        ' Dates as the till writes them in l_tickets (tpv.5.vb).
+        Dim texto1 As String = Format(dia2, "yyyy/MM/dd")
+        Dim texto2 As String = Format(Now.Date, "yyyy/MM/dd")
         ' Yesterday and today are both fetched, so a sales window that crosses midnight still sees
         ' the earlier tickets. The window itself is applied per row below.
         dbcmd8.CommandText = "SELECT * FROM `l_tickets` WHERE (cod_art = @cod_art) and (local = @local)  and (fecha between @desde And @hasta) "

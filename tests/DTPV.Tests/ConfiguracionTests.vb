@@ -341,11 +341,12 @@ Public Class ConfiguracionTests
         Dim bd = NuevaBD("bolsa")
         ' Till 1 of shop 2 is the exchange server (a Professional or Demo licence lets tpvs set it).
         Consulta(bd, "INSERT INTO tpv (id, n_local, descripcion, serv_bolsa) VALUES (1, '2', 'Barra', '1')")
-        ' Cafe (groups 1 and 2) sold 3 units in shop 2 in the last minutes, Te (group 3) only in shop 1.
+        ' Cafe (groups 1 and 2) sold 3 units in shop 2 in the last minutes, Te (group 3) only in shop 1
+        ' (dates as the till writes them).
         Consulta(bd, "INSERT INTO articulos (id, descripcion, pc1, pb_imp_vari, pb_grupo, pb_grupo2) VALUES (7, 'Cafe', 1.2, 0, 1, 2), (8, 'Te', 2, 0, 3, 0), (9, 'Agua', 1, 0, 0, 0)")
         Consulta(bd, "INSERT INTO articulos_bolsa (id_articulo, tarifa, minimo, maximo, umin, umax, t, imp_vari, cr) VALUES ('7', 1, '-1', '0,8', '0', '2', '20', '0,5', '0'), ('8', 1, '-0,3', '1', '0', '2', '20', '0,5', '0')")
         For Each venta In {"'7', '3', '2'", "'8', '3', '1'"}
-            Consulta(bd, "INSERT INTO l_tickets (cod_art, num_Art, local, fecha, hora) VALUES (" & venta & ", '" & Format(Now, "yyyy-MM-dd") & "', '" & Format(Now.AddMinutes(-2), "HH:mm:ss") & "')")
+            Consulta(bd, "INSERT INTO l_tickets (cod_art, num_Art, local, fecha, hora) VALUES (" & venta & ", '" & Format(Now, "yyyy/MM/dd") & "', '" & Format(Now.AddMinutes(-2), "HH:mm:ss") & "')")
         Next
         Dim cb = Forms.configuracion_bolsa
         cb.pc1.Image = New Bitmap(4, 4) : cb.pc2.Image = New Bitmap(4, 4)
