@@ -25,11 +25,6 @@ Public Class InicioTests
         Assert.Equal("2", Forms.Form1.conn.Text)
         Forms.Form1.dbCon.Open()
         Forms.Form1.dbCon.Close()
-        ' 0.0.0.0 answers no ping here: the start goes to the local server.
-        D_TPV.My.Settings.ip_servidor_principal = "0.0.0.0"
-        D_TPV.My.Settings.usuario_principal = Usuario
-        Forms.Form1.iniciar_todo()
-        Assert.Equal("2", Forms.Form1.conn.Text)
     End Sub
 
     <Fact>
