@@ -13,7 +13,7 @@ Partial Class Form1
         ArticulosMenu.DropDownItems.Add("Modificar por Codigo de Barras", Nothing, Sub() abrir_mod_Art_cod_bar(InputBox("Codigo de Barras", "Modificar Articulo")))
         ArticulosMenu.DropDownItems.Add("Añadir Stock por Codigo de Barras", Nothing, Sub() abrir_stock_cb())
         ArticulosMenu.DropDownItems.Add("Consulta de Stock", Nothing, Sub() cons_stock.Show())
-        ArticulosMenu.DropDownItems.Add("Consulta de Stock M.R.", Nothing, Sub() Con_stock_mr.Show())
+        ArticulosMenu.DropDownItems.Add("Consulta de Stock M.R.", Nothing, Sub() abrir_con_stock_mr())
         ArticulosMenu.DropDownItems.Add("Incrementos de Stock", Nothing, Sub() Incrementos_de_stock.Show())
         ArticulosMenu.DropDownItems.Add("Incremento de Precio", Nothing, Sub() Incremento_de_precio.Show())
         ArticulosMenu.DropDownItems.Add("Catalogo de Puntos", Nothing, Sub() abrir_art_catalogo())
@@ -28,6 +28,8 @@ Partial Class Form1
 
     Private Sub abrir_listart()
         llenar_listas_art(listart)
+        ' The lists were just refilled: the article the screen still holds is shown again as saved.
+        listart.cod_TextChanged(listart.cod, EventArgs.Empty)
         listart.Show()
     End Sub
 
@@ -78,6 +80,17 @@ Partial Class Form1
     Private Sub abrir_stock_cb()
         Añadir_Stock_cb.nlocal.Text = Nlocal.Text
         Añadir_Stock_cb.Show()
+    End Sub
+
+    ''' <summary>
+    ''' Regulated material (M.R.) in stock at this shop: each article with M.R. per unit, its
+    ''' division (D.R.), its ingredient's stock and the M.R. that stock holds.
+    ''' </summary>
+    Private Sub abrir_con_stock_mr()
+        Dim stock = "i." & columna_stock_p1(Nlocal.Text)
+        rejilla_p1(Con_stock_mr.DataGrid5, "SELECT a.id AS ID, IF(a.dr > 0, CONCAT('1.', a.dr), '-') AS `D.R.`, a.mr AS `M.R.`, a.descripcion AS Descripcion, " &
+                   stock & " AS Stock, a.mr * " & stock & " AS `Total M.R.` FROM articulos a JOIN ingredientes i ON i.id = a.ingrediente WHERE a.mr <> 0 ORDER BY a.dr, a.id")
+        Con_stock_mr.Show()
     End Sub
 
     ''' <summary>The report's shop list: position 0 all shops, then each shop by its code (position = code).</summary>
@@ -202,7 +215,7 @@ Partial Class Form1
                     "cant_ingrediente_3, ingrediente_4, cant_ingrediente_4, ingrediente_5, cant_ingrediente_5, " & _
                     "ingrediente_6, cant_ingrediente_6, ingrediente_7, cant_ingrediente_7, ingrediente_8, " & _
                     "cant_ingrediente_8, ingrediente_9, cant_ingrediente_9, imprimir_cocina, mostrar_carta, " & _
-                    "tarificacion_minutos) VALUES (@id, '1', @filename, @descripcion, @descripcion_alta, " & _
+                    "tarificacion_minutos, lote, pirotecnia, promo3x2, cant_promo3x2, mr, dr) VALUES (@id, '1', @filename, @descripcion, @descripcion_alta, " & _
                     "@codigo_de_barras, @codigo, @referencia, @fabricante, @unidades_o_medida, @iva, @pcp, @psp, " & _
                     "@beneficio, @proveedor, @ref_proveedor, @minutos_minimos, @minutos_gratis, @familia, @pagina, " & _
                     "@posicion, @familia2, @pagina2, @posicion2, @familia3, @pagina3, @posicion3, @familia4, @pagina4, " & _
@@ -216,7 +229,7 @@ Partial Class Form1
                     "@cant_ingrediente_3, @ingrediente_4, @cant_ingrediente_4, @ingrediente_5, @cant_ingrediente_5, " & _
                     "@ingrediente_6, @cant_ingrediente_6, @ingrediente_7, @cant_ingrediente_7, @ingrediente_8, " & _
                     "@cant_ingrediente_8, @ingrediente_9, @cant_ingrediente_9, @imprimir_cocina, @mostrar_carta, " & _
-                    "@tarificacion_minutos)"
+                    "@tarificacion_minutos, @lote, @pirotecnia, @promo3x2, @cant_promo3x2, @mr, @dr)"
                 cmd.Parameters.AddWithValue("@id", cod)
                 cmd.Parameters.AddWithValue("@filename", If(archivo = "", "---", Path.GetFileName(archivo)))
                 cmd.Parameters.AddWithValue("@descripcion", CStr(alta_articulo.desc.Text))
@@ -339,6 +352,7 @@ Partial Class Form1
                 cmd.Parameters.AddWithValue("@imprimir_cocina", If(alta_articulo.CheckBox5.Checked, "1", "0"))
                 cmd.Parameters.AddWithValue("@mostrar_carta", If(alta_articulo.mostrar_carta.Checked, "1", "0"))
                 cmd.Parameters.AddWithValue("@tarificacion_minutos", If(alta_articulo.tari_minutos.Checked, "1", "0"))
+                marcas_p1(cmd, alta_articulo.CheckBox9, alta_articulo.CheckBox8, alta_articulo.CheckBox10, alta_articulo.cant_promo3x2, alta_articulo.MR, alta_articulo.DR)
                 cmd.ExecuteNonQuery()
             End Using
             guardar_combinacion_p1(alta_articulo, CInt(cod))
@@ -375,6 +389,16 @@ Partial Class Form1
         End Using
     End Sub
 
+    ''' <summary>The lot, pyrotechnics (its M.R. and D.R.) and 3x2 promotion boxes of an article screen.</summary>
+    Private Sub marcas_p1(ByVal cmd As MySqlCommand, ByVal lote As CheckBox, ByVal pirotecnia As CheckBox, ByVal promo As CheckBox, ByVal cant As TextBox, ByVal mr As TextBox, ByVal dr As ComboBox)
+        cmd.Parameters.AddWithValue("@lote", If(lote.Checked, "1", "0"))
+        cmd.Parameters.AddWithValue("@pirotecnia", If(pirotecnia.Checked, "1", "0"))
+        cmd.Parameters.AddWithValue("@promo3x2", If(promo.Checked, "1", "0"))
+        cmd.Parameters.AddWithValue("@cant_promo3x2", CInt(Val(cant.Text)))
+        cmd.Parameters.AddWithValue("@mr", Val(Replace(mr.Text, ",", ".")))
+        cmd.Parameters.AddWithValue("@dr", dr.SelectedIndex)
+    End Sub
+
     Sub Modificar_articulo(ByVal cod As Integer, ByVal archivo As String, ByVal imagen_nueva As String)
         Try
             Using con = con_p1(), cmd As New MySqlCommand()
@@ -408,7 +432,8 @@ Partial Class Form1
                     "ingrediente_8 = @ingrediente_8, cant_ingrediente_8 = @cant_ingrediente_8, " & _
                     "ingrediente_9 = @ingrediente_9, cant_ingrediente_9 = @cant_ingrediente_9, " & _
                     "imprimir_cocina = @imprimir_cocina, mostrar_carta = @mostrar_carta, " & _
-                    "tarificacion_minutos = @tarificacion_minutos, pagina = @pagina, posicion = @posicion WHERE id = @id"
+                    "tarificacion_minutos = @tarificacion_minutos, pagina = @pagina, posicion = @posicion, activo = @activo, " & _
+                    "lote = @lote, pirotecnia = @pirotecnia, promo3x2 = @promo3x2, cant_promo3x2 = @cant_promo3x2, mr = @mr, dr = @dr WHERE id = @id"
                 cmd.Parameters.AddWithValue("@id", cod)
                 cmd.Parameters.AddWithValue("@descripcion", CStr(listart.desc.Text))
                 cmd.Parameters.AddWithValue("@descripcion_alta", CStr(listart.descripcion_alta.Text))
@@ -529,6 +554,8 @@ Partial Class Form1
                 cmd.Parameters.AddWithValue("@tarificacion_minutos", If(listart.tari_minutos.Checked, "1", "0"))
                 cmd.Parameters.AddWithValue("@pagina", CInt(Val(listart.PAG.Text)))
                 cmd.Parameters.AddWithValue("@posicion", CInt(Val(listart.POS.Text)))
+                cmd.Parameters.AddWithValue("@activo", If(listart.CheckBox1.Checked, "1", "0"))
+                marcas_p1(cmd, listart.CheckBox20, listart.CheckBox21, listart.CheckBox19, listart.cant_promo3x2, listart.MR, listart.DR)
                 cmd.ExecuteNonQuery()
             End Using
             guardar_combinacion_p1(listart, cod)
@@ -544,6 +571,7 @@ Partial Class Form1
             Using con = con_p1(), cmd As New MySqlCommand()
                 cmd.Connection = con
                 cmd.CommandText = "UPDATE articulos SET descripcion = @descripcion, codigo_de_barras = @codigo_de_barras, " & _
+                    "codigo = @codigo, iva = @iva, ingrediente = @ingrediente, activo = @activo, " & _
                     "fabricante = @fabricante, unidades_o_medida = @unidades_o_medida, familia = @familia, " & _
                     "familia2 = @familia2, pagina2 = @pagina2, posicion2 = @posicion2, familia3 = @familia3, " & _
                     "pagina3 = @pagina3, posicion3 = @posicion3, familia4 = @familia4, pagina4 = @pagina4, " & _
@@ -564,6 +592,10 @@ Partial Class Form1
                 cmd.Parameters.AddWithValue("@id", cod)
                 cmd.Parameters.AddWithValue("@descripcion", CStr(mod_Art_cod_bar.desc.Text))
                 cmd.Parameters.AddWithValue("@codigo_de_barras", CStr(mod_Art_cod_bar.codigo_de_barras.Text))
+                cmd.Parameters.AddWithValue("@codigo", CStr(mod_Art_cod_bar.Ncod.Text))
+                cmd.Parameters.AddWithValue("@iva", CStr(mod_Art_cod_bar.ComboBox1.SelectedIndex))
+                cmd.Parameters.AddWithValue("@ingrediente", mod_Art_cod_bar.ComboBox2.SelectedIndex)
+                cmd.Parameters.AddWithValue("@activo", If(mod_Art_cod_bar.CheckBox1.Checked, "1", "0"))
                 cmd.Parameters.AddWithValue("@fabricante", CStr(mod_Art_cod_bar.Fabricante.Text))
                 cmd.Parameters.AddWithValue("@unidades_o_medida", CStr(mod_Art_cod_bar.medida.Text))
                 cmd.Parameters.AddWithValue("@familia", CInt(Val(mod_Art_cod_bar.fam1.Text)))
@@ -768,7 +800,7 @@ Partial Class Form1
     Sub llenartpv_art_vend(ByVal local As Integer)
         art_vend.usuarioslistados.Items.Clear()
         art_vend.usuarioslistados.Items.Add("Todas las TPV")
-        Using con = con_p1(), cmd As New MySqlCommand("SELECT id FROM tpvs WHERE local = @l ORDER BY id", con)
+        Using con = con_p1(), cmd As New MySqlCommand("SELECT id FROM tpv WHERE n_local = @l ORDER BY id", con)
             cmd.Parameters.AddWithValue("@l", local)
             Using r = cmd.ExecuteReader()
                 While r.Read()

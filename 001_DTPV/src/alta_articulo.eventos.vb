@@ -69,9 +69,9 @@ Partial Public Class alta_articulo
         Beneficio_Validated(sender, e)
     End Sub
 
-    ''' <summary>A margin change only moves the sale prices.</summary>
+    ''' <summary>A margin change only moves the sale prices, and only when there is a cost price.</summary>
     Private Sub Beneficio_Validated(sender As Object, e As EventArgs) Handles Beneficio.Validated
-        If psp.Text = "" Then psp.Text = "0"
+        If psp.Text = "" OrElse CDbl(psp.Text) = 0 Then Exit Sub
         If Beneficio.Text = "" Then Beneficio.Text = "0"
         ps1.Text = Form1.poner_ceros_importes(Math.Round(CDbl(psp.Text) + CDbl(psp.Text) / 100 * CDbl(Beneficio.Text), 2))
         con_iva(ps1, pc1)

@@ -9,9 +9,9 @@ Partial Public Class listart
 
     ''' <summary>
     ''' Loads the article with this id into the fields Form1.Modificar_articulo saves back. A code
-    ''' with no article leaves the screen as it was.
+    ''' with no article leaves the screen as it was. Form1.abrir_listart reloads it on each opening.
     ''' </summary>
-    Private Sub cod_TextChanged(sender As Object, e As EventArgs) Handles cod.TextChanged
+    Friend Sub cod_TextChanged(sender As Object, e As EventArgs) Handles cod.TextChanged
         If Val(cod.Text) = 0 Then Exit Sub
         Using con As New MySqlConnection(Form1.dbCon.ConnectionString), cmd As New MySqlCommand("SELECT * FROM articulos WHERE id = @id", con)
             cmd.Parameters.AddWithValue("@id", Val(cod.Text))
@@ -52,6 +52,13 @@ Partial Public Class listart
                 CheckBox5.Checked = reader("imprimir_cocina").ToString = "1"
                 mostrar_carta.Checked = reader("mostrar_carta").ToString = "1"
                 tari_minutos.Checked = reader("tarificacion_minutos").ToString = "1"
+                CheckBox1.Checked = reader("activo").ToString = "1"
+                CheckBox19.Checked = reader("promo3x2").ToString = "1"
+                cant_promo3x2.Text = reader("cant_promo3x2").ToString
+                CheckBox20.Checked = reader("lote").ToString = "1"
+                CheckBox21.Checked = reader("pirotecnia").ToString = "1"
+                MR.Text = reader("mr").ToString
+                DR.SelectedIndex = Val(reader("dr").ToString)
                 Label1.Text = reader("filename").ToString
                 OpenFileDialog1.FileName = ""
                 PictureBox1.Image = Nothing

@@ -54,9 +54,13 @@ Public Class ArticulosTests
         Lanzar(a, "pc_Validated", a.pc2)
         Assert.Equal("10,00", a.ps2.Text)
         a.fam1.SelectedIndex = a.fam1.FindString("5 - ")
+        ' Lot, pyrotechnics with its regulated material, and the 3x2 promotion are saved too.
+        a.CheckBox9.Checked = True : a.CheckBox8.Checked = True : a.MR.Text = "0,5" : a.DR.SelectedIndex = 3
+        a.CheckBox10.Checked = True : a.cant_promo3x2.Text = "2"
         a.Button2.PerformClick()
         Dim r = Consulta(bd, "SELECT * FROM articulos WHERE id = 3").Rows(0)
         Assert.Equal("Zumo", r("descripcion")) : Assert.Equal(3.3, CDbl(r("pc1"))) : Assert.Equal(10.0, CDbl(r("ps2")))
+        Assert.Equal({"1", "1", "1", "2", "0,5", "3"}, {r("lote"), r("pirotecnia"), r("promo3x2"), r("cant_promo3x2"), r("mr"), r("dr")}.Select(Function(x) CStr(x)))
         Assert.Equal(5, CInt(r("familia"))) : Assert.Equal("1", CStr(r("iva"))) : Assert.Equal("8400000000031", r("codigo_de_barras"))
         Assert.Equal("", a.desc.Text) : Assert.Equal("4", a.cod.Text)
         a.desc.Text = "Otro" : a.codigo_de_barras.Text = "8400000000017"
@@ -64,6 +68,11 @@ Public Class ArticulosTests
         a.desc.Text = "" : a.codigo_de_barras.Text = ""
         Assert.Equal(1, ConMensajes(Sub() a.Button2.PerformClick()))
         Assert.Equal(3L, CLng(Valor(bd, "SELECT COUNT(*) FROM articulos")))
+        ' A sale price typed with no cost price stays when the margin box is left.
+        a.desc.Text = "Pan" : a.ps1.Text = "4"
+        Lanzar(a, "ps1_Validated") : Lanzar(a, "Beneficio_Validated")
+        a.Button2.PerformClick()
+        Assert.Equal(4.0, CDbl(Valor(bd, "SELECT ps1 FROM articulos WHERE id = 4")))
         a.Hide()
     End Sub
 
@@ -74,13 +83,23 @@ Public Class ArticulosTests
     <Fact>
     Public Sub Modificar_desde_la_lista_y_por_codigo_de_barras()
         Dim bd = NuevaBD("modif")
+        Consulta(bd, "INSERT INTO familias (id, descripcion) VALUES (5, 'Bebidas')")
+        Consulta(bd, "INSERT INTO ingredientes (id, descripcion) VALUES (1, 'Agua')")
+        Consulta(bd, "UPDATE articulos SET familia = 5, lote = '1' WHERE id = 1")
         Menu("Listado / Modificar Articulos")
         Dim l = Forms.listart
         l.cod.Text = "1"
         Assert.Equal("Cafe solo", l.desc.Text) : Assert.Equal("1,10", l.pc1.Text)
-        l.desc.Text = "Cafe con leche"
+        Assert.True(l.CheckBox1.Checked) : Assert.True(l.CheckBox20.Checked)
+        l.desc.Text = "Cafe con leche" : l.CheckBox1.Checked = False : l.CheckBox19.Checked = True : l.cant_promo3x2.Text = "3"
         l.Button6.PerformClick()
         Assert.Equal("Cafe con leche", Valor(bd, "SELECT descripcion FROM articulos WHERE id = 1"))
+        ' Opened again on the same article, it shows and saves its family and flags as they are.
+        Menu("Listado / Modificar Articulos")
+        Assert.Equal(5, CInt(Val(l.fam1.Text)))
+        l.Button6.PerformClick()
+        Dim r = Consulta(bd, "SELECT familia, activo, lote, promo3x2, cant_promo3x2 FROM articulos WHERE id = 1").Rows(0)
+        Assert.Equal({"5", "0", "1", "1", "3"}, r.ItemArray.Select(Function(x) CStr(x)))
         Menu("Listado / Modificar Articulos")
         l.cod.Text = "2"
         Assert.Equal("Agua 50cl", l.desc.Text)
@@ -90,9 +109,10 @@ Public Class ArticulosTests
         Forms.Form1.abrir_mod_Art_cod_bar("8400000000024")
         Dim m = Forms.mod_Art_cod_bar
         Assert.Equal("2", m.cod.Text) : Assert.Equal("Agua 50cl", m.desc.Text)
-        m.desc.Text = "Agua 1l"
+        m.desc.Text = "Agua 1l" : m.Ncod.Text = "AGU-1L" : m.ComboBox1.SelectedIndex = 2 : m.ComboBox2.SelectedIndex = 1 : m.CheckBox1.Checked = False
         m.Button6.PerformClick()
-        Assert.Equal("Agua 1l", Valor(bd, "SELECT descripcion FROM articulos WHERE id = 2"))
+        r = Consulta(bd, "SELECT descripcion, codigo, iva, ingrediente, activo FROM articulos WHERE id = 2").Rows(0)
+        Assert.Equal({"Agua 1l", "AGU-1L", "2", "1", "0"}, r.ItemArray.Select(Function(x) CStr(x)))
         ' Deleting asks first; closing the question keeps the article.
         Forms.Form1.abrir_mod_Art_cod_bar("8400000000024")
         ConMensajes(Sub() m.Button3.PerformClick())
@@ -159,6 +179,12 @@ Public Class ArticulosTests
         c.que.Text = "8400000000024" : c.Button1.PerformClick()
         Assert.Equal(0, CType(c.DataGrid5.DataSource, DataTable).Rows.Count)
         c.Hide()
+        ' Stock M.R. opens filled with the regulated material that the shop's stock holds.
+        Consulta(bd, "UPDATE articulos SET mr = 0.5, dr = 3 WHERE id = 1")
+        Menu("Consulta de Stock M.R.")
+        Dim mr = CType(Forms.Con_stock_mr.DataGrid5.DataSource, DataTable)
+        Assert.Equal(1, mr.Rows.Count) : Assert.Equal("1.3", mr.Rows(0)("D.R.")) : Assert.Equal(7.0, CDbl(mr.Rows(0)("Total M.R.")))
+        Forms.Con_stock_mr.Hide()
         Dim i = Forms.Incremento_de_precio
         i.Show()
         Consulta(bd, "INSERT INTO articulos (id, descripcion, ps1, iva) VALUES (3, 'Pan', 2, 0)")
@@ -186,6 +212,8 @@ Public Class ArticulosTests
         Assert.Equal("50", CStr(Valor(bd, "SELECT COSTE_PUNTOS FROM articulos_puntos WHERE DESCRIPCION = 'Taza'")))
         c.Hide()
         Dim hoy = Format(Now.Date, "yyyy-MM-dd")
+        Consulta(bd, "INSERT INTO locales (id, descripcion) VALUES (2, 'Norte')")
+        Consulta(bd, "INSERT INTO tpv (id, n_local) VALUES (5, '2'), (6, '2')")
         Consulta(bd, "INSERT INTO tickets (id, N_ticket, local, tpv, fecha) VALUES (1, '1', '1', '1', '" & hoy & "'), (2, '2', '1', '1', '2000-01-01')")
         Consulta(bd, "INSERT INTO L_tickets (N_ticket, cod_art, desc_Art, num_Art, TOTAL_IMPORTE) VALUES ('1', '1', 'Cafe solo', '2', '2.2'), ('1', '1', 'Cafe solo', '1', '1.1'), ('2', '2', 'Agua 50cl', '1', '1')")
         Menu("Articulos Vendidos")
@@ -194,6 +222,15 @@ Public Class ArticulosTests
         v.Button1.PerformClick()
         Dim t = CType(v.DataGrid4.DataSource, DataTable)
         Assert.Equal(1, t.Rows.Count) : Assert.Equal(3.0, CDbl(t.Rows(0)("Cantidad")))
+        ' A shop lists its tills; one till's sales only.
+        Consulta(bd, "INSERT INTO tickets (id, N_ticket, local, tpv, fecha) VALUES (3, '3', '2', '6', '" & hoy & "')")
+        Consulta(bd, "INSERT INTO L_tickets (N_ticket, cod_art, desc_Art, num_Art, TOTAL_IMPORTE) VALUES ('3', '2', 'Agua 50cl', '4', '4')")
+        v.ComboBox1.SelectedIndex = 2
+        Assert.Equal({"Todas las TPV", "5", "6"}, v.usuarioslistados.Items.Cast(Of String))
+        v.usuarioslistados.SelectedIndex = 2
+        v.Button1.PerformClick()
+        t = CType(v.DataGrid4.DataSource, DataTable)
+        Assert.Equal(1, t.Rows.Count) : Assert.Equal("Agua 50cl", t.Rows(0)("Articulo"))
         v.Hide()
     End Sub
 
