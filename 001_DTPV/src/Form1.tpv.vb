@@ -46,16 +46,8 @@ Partial Class Form1
         Dim t = tpv
         t.Nlocal.Text = Nlocal.Text
         t.Ntpv.Text = ntpv.Text
-        ' El logo de los botones de familia (AppPath & "\logomini.jpg"), en blanco si falta. Aqui el
-        ' "\" es parte del nombre (y con MONO_IOMAP se busca tambien logomini.jpg en AppPath).
+        ' The family buttons load AppPath & "\logomini.jpg", shipped with the program (DTPV.vbproj).
         t.AppPath = IO.Path.GetDirectoryName(GetType(tpv).Assembly.Location)
-        For Each logo As String In {t.AppPath & "\logomini.jpg", IO.Path.Combine(t.AppPath, "logomini.jpg")}
-            If Not IO.Directory.GetFiles(IO.Path.GetDirectoryName(logo)).Contains(logo) Then
-                Using b As New Bitmap(100, 100)
-                    b.Save(logo, Imaging.ImageFormat.Jpeg)
-                End Using
-            End If
-        Next
         If Not tiene_sesion_Abierta(ntpv.Text) Then abrir_sesion(ntpv.Text)
         t.Nsesion.Text = n_d_sesion
         t.Nticket.Text = ultticket()

@@ -184,6 +184,8 @@ Public Class ArticulosTests
         Menu("Consulta de Stock M.R.")
         Dim mr = CType(Forms.Con_stock_mr.DataGrid5.DataSource, DataTable)
         Assert.Equal(1, mr.Rows.Count) : Assert.Equal("1.3", mr.Rows(0)("D.R.")) : Assert.Equal(7.0, CDbl(mr.Rows(0)("Total M.R.")))
+        ' Its printout's logo is shipped where the program's code looks for it.
+        Image.FromFile(IO.Path.GetDirectoryName(GetType(D_TPV.Con_stock_mr).Assembly.Location) & "\logotipo2.jpg").Dispose()
         Forms.Con_stock_mr.Hide()
         Dim i = Forms.Incremento_de_precio
         i.Show()
