@@ -34,5 +34,7 @@ if ! pgrep -f "aiosmtpd.*2525" >/dev/null; then
   mkdir -p /tmp/dtpv-correo
   (setsid /usr/bin/python3 -m aiosmtpd -n -l 127.0.0.1:2525 -c aiosmtpd.handlers.Mailbox /tmp/dtpv-correo >/dev/null 2>&1 &)
 fi
+# The folder for the fingerprint reader's database (datcon's "Ruta Compartida BD Huellas").
+mkdir -p /tmp/dtpv-huellas
 for s in "$here"/stubs/*/start.sh; do [ -f "$s" ] && bash "$s"; done
 exit 0

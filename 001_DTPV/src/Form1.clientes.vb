@@ -10,8 +10,14 @@ Partial Class Form1
             AddHandler it.Click, AddressOf menu_parte3_Click
             ClientesMenu.DropDownItems.Add(it)
         Next
+        iniciar_lector()
+    End Sub
+
+    ' Starts the reader and loads its search database, before any identification or enrolment.
+    Sub iniciar_lector()
         Try
             NSDK.NSDK_Ini()
+            cmdLoadDB_Click()
         Catch ex As Exception
             insertar_notificacion("Lector de huellas: " & ex.Message)
         End Try
@@ -38,6 +44,8 @@ Partial Class Form1
             Case "Correo a Clientes"
                 correo.Show()
             Case "Buscar Cliente MelroTro"
+                ' Its offers go to the till's ticket: the till opens first.
+                If Not tpv.Visible Then abrir_tpv()
                 Buscar_Cliente_MelroTro.Show()
         End Select
     End Sub
@@ -90,7 +98,7 @@ Partial Class Form1
     End Sub
 
     Sub showgridbus_cli_f_iden(ByVal que As String)
-        busqu_cli.DataGrid1.DataSource = tabla_clientes("SELECT id AS ID, nombre AS Nombre, apellidos AS Apellidos, telefono AS Telefono FROM clientes WHERE CONCAT(nombre,' ',apellidos) LIKE @q ORDER BY id", "@q", "%" & que & "%")
+        busqu_cli.DataGrid1.DataSource = tabla_clientes("SELECT id AS ID, nombre AS Nombre, apellidos AS Apellidos, telefono AS Telefono FROM clientes WHERE CONCAT(nombre,' ',apellidos) LIKE @q OR telefono LIKE @q OR email LIKE @q ORDER BY id", "@q", "%" & que & "%")
     End Sub
 
     Sub showgridbusid_f_iden(ByVal que As String)
@@ -211,9 +219,9 @@ Partial Class Form1
         Return Mid(f, 9, 2) & "/" & Mid(f, 6, 2) & "/" & Mid(f, 1, 4)
     End Function
 
-    ' Base de datos de huellas del lector: se guarda en un archivo junto al programa.
+    ' The reader's database file lives in the fingerprint folder of the server in use (datcon).
     Private Function archivo_huellas() As String
-        Return IO.Path.Combine(Application.StartupPath, "huellas_" & nbd.Text & ".fdb")
+        Return IO.Path.Combine(If(conn.Text = "2", rut_serv2.Text, rut_serv.Text), "huellas_" & nbd.Text & ".fdb")
     End Function
 
     Sub cmdLoadDB_Click()
@@ -230,7 +238,8 @@ Partial Class Form1
         insertar_notificacion("Huellas registradas: " & NSDK.NSDK_GetNumDB())
     End Sub
 
-    Sub realizar_recarga(ByVal codigo As String, ByVal cliente As String, ByVal id_usuario As String, ByVal usuario As String, ByVal importe As String, ByVal tpv As String, ByVal local As String)
+    ' Returns the gift that the day's free-recharge rule gives.
+    Function realizar_recarga(ByVal codigo As String, ByVal cliente As String, ByVal id_usuario As String, ByVal usuario As String, ByVal importe As String, ByVal tpv As String, ByVal local As String) As Double
         Dim imp As Double = Val(Replace(importe, ",", "."))
         Dim regalo As Double = 0
         Dim ahora As DateTime = Now
@@ -247,7 +256,8 @@ Partial Class Form1
         orden_clientes("UPDATE clientes SET saldo = saldo + @imp, saldo_regalo = saldo_regalo + @regalo WHERE id = @id", "@imp", imp, "@regalo", regalo, "@id", Val(codigo))
         orden_clientes("INSERT INTO recargas (id_cliente,cliente,id_usuario,usuario,importe,regalo,tpv,local,fecha) VALUES (@id,@cliente,@idu,@usu,@imp,@regalo,@tpv,@local,@fecha)",
             "@id", Val(codigo), "@cliente", cliente, "@idu", id_usuario, "@usu", usuario, "@imp", imp, "@regalo", regalo, "@tpv", tpv, "@local", local, "@fecha", ahora)
-    End Sub
+        Return regalo
+    End Function
 
     Sub showgridart_Canjeo()
         canjeO_puntos.DataGrid3.DataSource = tabla_clientes("SELECT ID, DESCRIPCION AS Descripcion, REFERENCIA AS Referencia, COSTE_PUNTOS AS Puntos FROM ARTICULOS_PUNTOS ORDER BY ID")

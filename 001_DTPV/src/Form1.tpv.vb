@@ -209,21 +209,20 @@ Partial Class Form1
         valor_sql("UPDATE clientes SET puntos = puntos + @p WHERE id = @id", "@p", Int(CDbl(total) / e), "@id", cliente)
     End Sub
 
+    ' The identified client goes to the till's ntc box, as a card read does.
     Function UserIdentify(ByVal huella As String) As String
-        Return NSDK.NDSK_IdentifyUser(huella, 5)
+        Dim id As String = NSDK.NDSK_IdentifyUser(huella, 5)
+        If id <> "" Then
+            tpv.ntc.Text = id
+        ElseIf huella <> "" Then
+            MsgBox("Cliente no encontrado", MsgBoxStyle.Exclamation)
+        End If
+        Return id
     End Function
 
+    ' True only when the service answers OK, as the other PostData_* calls read it.
     Function PostData_CompraRegistrar(ByVal datos As String, ByVal url As String) As Boolean
-        Try
-            Using w As New System.Net.WebClient()
-                w.Headers.Add("Content-Type", "text/xml")
-                w.UploadString(url, datos)
-            End Using
-            Return True
-        Catch ex As Exception
-            gestion_de_error(ex.Message)
-            Return False
-        End Try
+        Return enviar_vip(datos, url) IsNot Nothing
     End Function
 
     ''' <summary>

@@ -195,6 +195,10 @@ Partial Public Class dise_tarj2
         Catch ex As Exception
         End Try
         Try
+            Me.n_socio.Font = New Font(My.Settings.t_fuen_n_soc, My.Settings.tama_fuen_n_soc)
+        Catch ex As Exception
+        End Try
+        Try
             Me.f_alta.Font = New Font(My.Settings.t_fuen_f_alta, My.Settings.tama_fuen_f_alta)
         Catch ex As Exception
         End Try

@@ -30,6 +30,8 @@ Partial Public Class dise_tarj2
     End Sub
 
     Private Sub fuente_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ToolStripComboBox1.SelectedIndexChanged, ToolStripComboBox2.SelectedIndexChanged, ToolStripComboBox3.SelectedIndexChanged, ToolStripComboBox4.SelectedIndexChanged, ToolStripComboBox5.SelectedIndexChanged, ToolStripComboBox6.SelectedIndexChanged, ToolStripComboBox7.SelectedIndexChanged, ToolStripComboBox8.SelectedIndexChanged, ToolStripComboBox9.SelectedIndexChanged, ToolStripComboBox10.SelectedIndexChanged, ToolStripComboBox11.SelectedIndexChanged, ToolStripComboBox12.SelectedIndexChanged, ToolStripComboBox13.SelectedIndexChanged, ToolStripComboBox14.SelectedIndexChanged, ToolStripComboBox15.SelectedIndexChanged, ToolStripComboBox16.SelectedIndexChanged, ToolStripComboBox17.SelectedIndexChanged, ToolStripComboBox18.SelectedIndexChanged, ToolStripComboBox19.SelectedIndexChanged, ToolStripComboBox20.SelectedIndexChanged
+        ' The designer's combo texts raise this while the form is built: nothing is chosen then.
+        If Not Created Then Exit Sub
         For Each c As Object() In campos()
             If c(2) Is sender Or c(3) Is sender Then
                 Dim ctl As Control = c(0)
@@ -120,6 +122,17 @@ Partial Public Class dise_tarj2
             ' La marca del menu sigue la visibilidad del campo aunque la ventana este oculta.
             If CType(c(1), ToolStripMenuItem).Checked Then e.Graphics.DrawString(datos_tarjeta(ctl), ctl.Font, Brushes.Black, ctl.Left, ctl.Top)
         Next
+        ' The member number's barcode where its picture sits: one unit per module, odd digits are bars.
+        If CodigoDeBarrasDelNºDeSocioToolStripMenuItem.Checked Then
+            Dim barras As String = New BarCode128().Barras(datos_tarjeta(n_socio))
+            Dim x As Single = Codigo_barras_n_socio.Left
+            For i As Integer = 1 To Len(barras)
+                For j As Integer = 1 To Val(Mid(barras, i, 1))
+                    If i Mod 2 = 1 Then e.Graphics.DrawLine(Pens.Black, x, Codigo_barras_n_socio.Top, x, Codigo_barras_n_socio.Bottom)
+                    x += 1
+                Next
+            Next
+        End If
         e.HasMorePages = False
     End Sub
 

@@ -93,5 +93,6 @@ Partial Public Class dise_tarj2
     <System.Diagnostics.DebuggerNonUserCode()> _
     Public Sub New()
         InitializeComponent()
+        cargar_posiciones()
     End Sub
 End Class

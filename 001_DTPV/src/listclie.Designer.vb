@@ -84,6 +84,7 @@ Partial Class listclie
         Me.Controls.Add(Me.Label_ncod)
         Me.ncod.Location = New System.Drawing.Point(120, 10)
         Me.ncod.Name = "ncod"
+        Me.ncod.ReadOnly = True
         Me.ncod.Size = New System.Drawing.Size(200, 22)
         Me.Controls.Add(Me.ncod)
         Me.Label_nombre.Location = New System.Drawing.Point(10, 41)

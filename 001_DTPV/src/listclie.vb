@@ -30,6 +30,15 @@ Public Class listclie
             MsgBox("Las contraseñas no coinciden")
             Exit Sub
         End If
+        ' A card or DNI that another client holds is refused, as altacliente does on add.
+        If ntarjeta.Text <> "" AndAlso Form1.valor_clientes("SELECT COUNT(*) FROM clientes WHERE N_Tarjeta = @t AND id <> @id", "@t", ntarjeta.Text, "@id", Val(ncod.Text)) > 0 Then
+            MsgBox("Ya existe un cliente con ese Nº de Tarjeta")
+            Exit Sub
+        End If
+        If DNI.Text <> "" AndAlso Form1.valor_clientes("SELECT COUNT(*) FROM clientes WHERE dni = @d AND id <> @id", "@d", DNI.Text, "@id", Val(ncod.Text)) > 0 Then
+            MsgBox("Ya existe un cliente con ese Nº CIF/NIF")
+            Exit Sub
+        End If
         Dim cmd As New MySqlCommand("UPDATE clientes SET nombre=@nombre, apellidos=@apellidos, dni=@dni, telefono=@telefono, email=@email, direccion=@direccion, pais=@pais, provincia=@provincia, forma_de_pago=@fp, tipo_cliente=@tipo, tarifa_defecto=@tarifa, N_Tarjeta=@tarjeta, password=@password, N_CUENTA=@cuenta, saldo_regalo=@regalo, datos_adicionales=@datos, FECHA_NACIMIENTO=@fnac, activo=@activo, UserFIR=@fir WHERE id=@id", Form1.dbCon)
         cmd.Parameters.AddWithValue("@nombre", nombre.Text)
         cmd.Parameters.AddWithValue("@apellidos", apellidos.Text)

@@ -12,17 +12,18 @@ Public Class recargartpv
             MsgBox("Seleccione antes un cliente", MsgBoxStyle.Exclamation)
             Exit Sub
         End If
-        n_s_regalo.Text = "0"
-        Form1.realizar_recarga(codigo.Text, cliente.Text, Form1.ID_Usuario, Form1.N_usuario, TextBox1.Text, Form1.ntpv.Text, Form1.Nlocal.Text)
+        n_s_regalo.Text = Form1.poner_ceros_importes(Form1.realizar_recarga(codigo.Text, cliente.Text, Form1.ID_Usuario, Form1.N_usuario, TextBox1.Text, Form1.ntpv.Text, Form1.Nlocal.Text))
         Dim nuevo As Double = CDbl(saldo.Text) + CDbl(TextBox1.Text)
+        s_regalo.Text = Form1.poner_ceros_importes(CDbl(s_regalo.Text) + CDbl(n_s_regalo.Text))
         tpv.scli.Text = nuevo
+        tpv.scli_reg.Text = s_regalo.Text
         tpv.titulo_c = "Recarga de saldo"
         tpv.concepto_c = "Recarga"
         tpv.importe_c = TextBox1.Text
         tpv.a_aquien_c = cliente.Text
         tpv.importe_n_saldo_c = nuevo
         Hide() : DialogResult = DialogResult.OK
-        tpv.imprimir_cosa_a_alguien()
+        tpv.imprimir_cosa_a_alguien(If(CDbl(n_s_regalo.Text) > 0, "Si", "No"))
     End Sub
 
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click

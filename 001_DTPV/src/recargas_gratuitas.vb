@@ -3,7 +3,15 @@ Public Class recargas_gratuitas
 
 
     Private Sub recargas_gratuitas_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-       
+        ' Shows the saved rules: rows 1 to 7 are Monday to Sunday (l, m, x, j, v, s, d).
+        For Each r As DataRow In Form1.tabla_clientes("SELECT * FROM CONF_rec_Grat WHERE ID BETWEEN 1 AND 7").Rows
+            Dim d As String = "lmxjvsd".Substring(r("ID") - 1, 1)
+            CType(Controls.Find("usa_" & d, True)(0), CheckBox).Checked = r("en_uso") = "1"
+            Controls.Find("hd_" & d, True)(0).Text = r("h_desde")
+            Controls.Find("hh_" & d, True)(0).Text = r("h_hasta")
+            Controls.Find("e_r_" & d, True)(0).Text = r("cada_x_euros")
+            Controls.Find("r_g_" & d, True)(0).Text = r("imp_rec_grat")
+        Next
     End Sub
 
     Private Sub ps1_TextChanged(sender As Object, e As EventArgs) Handles e_r_l.TextChanged

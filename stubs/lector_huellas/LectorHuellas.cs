@@ -44,9 +44,13 @@ namespace NBioBSPCOMLib {
             return r.Count == 0 ? null : r.ToArray();
         }
 
+        // The minutiae as typed, culture-invariant: "x,y,angle;x,y,angle".
+        static string Texto(double[][] p) {
+            return string.Join(";", p.Select(q => string.Join(",", q.Select(v => v.ToString(CultureInfo.InvariantCulture)))));
+        }
+
         static string Codificar(double[][] p) {
-            var t = string.Join(";", p.Select(q => string.Join(",", q.Select(v => v.ToString(CultureInfo.InvariantCulture)))));
-            return PREFIJO + Convert.ToBase64String(Encoding.UTF8.GetBytes(t));
+            return PREFIJO + Convert.ToBase64String(Encoding.UTF8.GetBytes(Texto(p)));
         }
 
         static double[][] Decodificar(object fir) {
@@ -249,7 +253,7 @@ namespace NBioBSPCOMLib {
         int IFPData.TotalFingerCount { get { return exportado == null ? 0 : 1; } }
         int IFPData.this[int index] { get { return 1; } }
         object IFPData.this[int nFingerID, int nSampleNumber] {
-            get { return exportado == null ? null : Encoding.ASCII.GetBytes(string.Join(";", exportado.Select(q => string.Join(",", q)))); }
+            get { return exportado == null ? null : Encoding.ASCII.GetBytes(Texto(exportado)); }
         }
         string IFPData.TextEncodeFIR { get { return firCapturado; } }
         void IFPData.Import(int bRetVal, int nImportationType, int nType, int nTemplateType, int nDataLength, object FPData, object extraData) {

@@ -83,8 +83,8 @@ Public Class ClientesTests
         b.PerformClick()
     End Sub
 
-    ''' <summary>Text of the PDF that the CUPS PDF printer writes for what accion prints.</summary>
-    Private Shared Function Impreso(accion As Action) As String
+    ''' <summary>The PDF that the CUPS PDF printer writes for what accion prints ("" if none in time).</summary>
+    Private Shared Function Pdf(accion As Action) As String
         Dim dir = IO.Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
         IO.Directory.CreateDirectory(dir)
         Dim antes = IO.Directory.GetFiles(dir, "*.pdf").ToList()
@@ -94,14 +94,32 @@ Public Class ClientesTests
             Dim nuevo = IO.Directory.GetFiles(dir, "*.pdf").Except(antes).FirstOrDefault()
             If nuevo IsNot Nothing AndAlso New IO.FileInfo(nuevo).Length > 0 Then
                 Threading.Thread.Sleep(500)
-                Dim p = Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("pdftotext", """" & nuevo & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-                Dim texto = p.StandardOutput.ReadToEnd()
-                p.WaitForExit()
-                Return texto
+                Return nuevo
             End If
             Threading.Thread.Sleep(200)
         End While
         Return ""
+    End Function
+
+    Private Shared Function Ejecutar(programa As String, argumentos As String) As String
+        Dim p = Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo(programa, argumentos) With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True})
+        Dim texto = p.StandardOutput.ReadToEnd()
+        p.StandardError.ReadToEnd()
+        p.WaitForExit()
+        Return texto
+    End Function
+
+    ''' <summary>Text of the PDF that the CUPS PDF printer writes for what accion prints.</summary>
+    Private Shared Function Impreso(accion As Action) As String
+        Dim f = Pdf(accion)
+        Return If(f = "", "", Ejecutar("pdftotext", """" & f & """ -"))
+    End Function
+
+    ''' <summary>The barcodes (zbarimg) on the page printed by accion, rendered at 300 dpi.</summary>
+    Private Shared Function Codigos(accion As Action) As String
+        Dim f = Pdf(accion), png = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N"))
+        Ejecutar("pdftoppm", "-r 300 -png -singlefile """ & f & """ """ & png & """")
+        Return Ejecutar("zbarimg", "-q """ & png & ".png""")
     End Function
 
     ' Client 3 typed in altacliente as Clientes' "Nuevo" opens it.
@@ -155,22 +173,27 @@ Public Class ClientesTests
         Alta("1001", 1)
         Alta("4004", 0)
         Assert.Equal(3L, CLng(Valor(bd, "SELECT COUNT(*) FROM clientes")))
-        ' Edit: listclie loaded with client 3 by Clientes' "Modificar".
+        ' Edit: listclie loaded with client 3 by Clientes' "Modificar". Its code is shown, not
+        ' edited; another client's card or DNI is refused, as on add.
+        Forms.Form1.orden_clientes("UPDATE clientes SET dni='12345678Z' WHERE id=2")
         Forms.Clientes.a_modificar = "3"
         Dim visto As String = ""
-        Modal(Sub() Pulsar(Forms.Clientes.Button2),
+        Dim avisos = Modal(Sub() Pulsar(Forms.Clientes.Button2),
               Sub(f)
                   Dim l = TryCast(f, listclie)
                   If l Is Nothing Then Exit Sub
                   l.BeginInvoke(Sub()
-                                    visto = l.nombre.Text & "/" & l.Tcli.SelectedIndex
-                                    l.telefono.Text = "699999999" : l.Tcli.SelectedIndex = 1
+                                    visto = l.nombre.Text & "/" & l.Tcli.SelectedIndex & "/" & l.ncod.ReadOnly
+                                    l.ntarjeta.Text = "1001" : l.Button1.PerformClick()
+                                    l.ntarjeta.Text = "3003" : l.DNI.Text = "12345678Z" : l.Button1.PerformClick()
+                                    l.DNI.Text = "" : l.telefono.Text = "699999999" : l.Tcli.SelectedIndex = 1
                                     l.Button1.PerformClick()
                                 End Sub)
               End Sub)
-        Assert.Equal("Eva/3", visto)
-        r = Consulta(bd, "SELECT telefono, tipo_cliente FROM clientes WHERE id=3").Rows(0)
-        Assert.Equal("699999999", r("telefono")) : Assert.Equal(1, CInt(r("tipo_cliente")))
+        Assert.Equal("Eva/3/True", visto)
+        Assert.Contains("Ya existe un cliente con ese Nº de Tarjeta", avisos(0)) : Assert.Contains("Ya existe un cliente con ese Nº CIF/NIF", avisos(1))
+        r = Consulta(bd, "SELECT telefono, tipo_cliente, N_Tarjeta FROM clientes WHERE id=3").Rows(0)
+        Assert.Equal("699999999", r("telefono")) : Assert.Equal(1, CInt(r("tipo_cliente"))) : Assert.Equal("3003", r("N_Tarjeta"))
         Forms.Clientes.Hide()
     End Sub
 
@@ -228,6 +251,21 @@ Public Class ClientesTests
         l.ncod.Text = "1" : l.Huella_FIR = ""
         Assert.Contains("Huella ya registrada", String.Join("|", Modal(Sub() Pulsar(l.Button4))))
         Assert.Equal("", l.Huella_FIR)
+        ' A restart loads the prints saved in the shared folder: they identify, and the next
+        ' enrolment adds to them.
+        Dim identificado = Function(huella As String)
+                               IO.File.WriteAllText(captura, huella)
+                               Forms.tpv.codcli.Text = ""
+                               Pulsar(f.Button2)
+                               Return Forms.tpv.codcli.Text
+                           End Function
+        Forms.Form1.iniciar_lector()
+        Assert.Equal("3", identificado("15,10,0 45,12,30 30,50,90 65,60,180 20,80,270"))
+        IO.File.WriteAllText(captura, "100,5,10 130,90,200 160,40,300 120,60,90")
+        Alta("4004", 1, huella:=True)
+        Forms.Form1.iniciar_lector()
+        Assert.Equal("3", identificado("15,10,0 45,12,30 30,50,90 65,60,180 20,80,270"))
+        Assert.Equal("4", identificado("100,5,10 130,90,200 160,40,300 120,60,90"))
         IO.File.Delete(captura)
         f.Hide() : l.Hide()
     End Sub
@@ -250,6 +288,16 @@ Public Class ClientesTests
             Assert.Equal("Cliente no encontrado", f.resultado.Text)
         Next
         f.Hide()
+        ' Its client search (busqu_cli) finds by phone and by e-mail too.
+        Dim b = Forms.busqu_cli
+        b.Show()
+        b.RadioButton1.Checked = True
+        For Each q In {"600000002", "luis@"}
+            b.que.Text = q
+            b.Button4.PerformClick()
+            Assert.Equal("2", b.DataGrid1.Rows(0).Cells(0).Value.ToString)
+        Next
+        b.Hide()
     End Sub
 
     <Fact>
@@ -305,6 +353,15 @@ Public Class ClientesTests
         Assert.Contains("Saldo: 20,00 + 0,00", String.Join("|", avisos))
         avisos = Modal(Sub() Pulsar(v.Button2), Teclear("9999"))
         Assert.Contains("Cliente no encontrado", String.Join("|", avisos))
+        ' By fingerprint: Ana's enrolled finger shows her balance; another finger nobody's.
+        Dim captura = IO.Path.Combine(IO.Path.GetTempPath(), "huella_" & Guid.NewGuid().ToString("N") & ".txt")
+        Environment.SetEnvironmentVariable("DTPV_HUELLA", captura)
+        IO.File.WriteAllText(captura, "5,5,0 50,8,60 30,70,120 80,40,240 10,90,300")
+        NSDK.NSDK_AddFIR(NSDK.NDSK_GetHuella(), 1)
+        Assert.Contains("Saldo: 20,00 + 0,00", String.Join("|", Modal(Sub() Pulsar(v.Button1))))
+        IO.File.WriteAllText(captura, "200,5,10 230,90,200 260,40,300")
+        Assert.Contains("Cliente no encontrado", String.Join("|", Modal(Sub() Pulsar(v.Button1))))
+        IO.File.Delete(captura)
     End Sub
 
     <Fact>
@@ -312,6 +369,8 @@ Public Class ClientesTests
         Dim bd = NuevaBD("recarga")
         ' Free recharges set for today (recargas_gratuitas: Monday "l" ... Sunday "d"): 2,00 for
         ' each 10,00 recharged.
+        Dim abrir = Sub() Forms.Form1.ClientesMenu.DropDownItems.Cast(Of ToolStripItem).First(Function(i) i.Text = "Recargas Gratuitas").PerformClick()
+        abrir()
         Dim g = Forms.recargas_gratuitas
         Dim dia = "lmxjvsd".Substring((CInt(Now.DayOfWeek) + 6) Mod 7, 1)
         CType(g.Controls.Find("usa_" & dia, True)(0), CheckBox).Checked = True
@@ -319,6 +378,13 @@ Public Class ClientesTests
         g.Controls.Find("r_g_" & dia, True)(0).Text = "2,00"
         g.Controls.Find("hh_" & dia, True)(0).Text = "2359"
         Assert.StartsWith("Guardado", Modal(Sub() Pulsar(g.Button2))(0))
+        ' After a restart the screen (from the menu) shows the saved rules, and saving keeps them.
+        Forms.recargas_gratuitas = Nothing
+        abrir()
+        g = Forms.recargas_gratuitas
+        Assert.True(CType(g.Controls.Find("usa_" & dia, True)(0), CheckBox).Checked)
+        Assert.Equal("10,00|2,00|23:59", g.Controls.Find("e_r_" & dia, True)(0).Text & "|" & g.Controls.Find("r_g_" & dia, True)(0).Text & "|" & g.Controls.Find("hh_" & dia, True)(0).Text)
+        Modal(Sub() Pulsar(g.Button2))
         g.Hide()
         Dim r = Forms.recargar
         r.codigo.Text = "1" : r.cliente.Text = "Ana" : r.TextBox1.Text = "25"
@@ -389,6 +455,17 @@ Public Class ClientesTests
         l.ncod.Text = "2"
         Dim texto = Impreso(Sub() Pulsar(l.Button6)).Replace(" ", "")
         Assert.Contains("Luis", texto) : Assert.Contains("Gil", texto) : Assert.Contains("1002", texto)
+        ' Saved positions, a font size and the barcode tick: after a restart the designer opens
+        ' with them (building it saves nothing) and the card prints the member number's barcode.
+        d.Show()
+        d.ToolStripButton1.PerformClick()
+        d.ToolStripComboBox1.Text = "14"
+        If Not d.CodigoDeBarrasDelNºDeSocioToolStripMenuItem.Checked Then d.CodigoDeBarrasDelNºDeSocioToolStripMenuItem.PerformClick()
+        Forms.dise_tarj2 = Nothing
+        d = Forms.dise_tarj2
+        Assert.Equal({"57", "14", "True"}, {CStr(d.Nombre.Left), CStr(d.Nombre.Font.Size), CStr(d.CodigoDeBarrasDelNºDeSocioToolStripMenuItem.Checked)})
+        Dim barras = Codigos(Sub() Pulsar(l.Button6))
+        Assert.Contains("1002", barras)
         l.Hide()
     End Sub
 
@@ -438,28 +515,60 @@ Public Class ClientesTests
     End Sub
 
     <Fact>
-    Public Sub Servicio_de_fidelizacion_busca_la_tarjeta_y_lista_sus_ofertas()
-        NuevaBD("vip")
-        D_TPV.My.Settings.url_melrotro = "http://127.0.0.1:8089/ws"
-        D_TPV.My.Settings.identificador_melrotro = "dtpv" : D_TPV.My.Settings.contrasena_melrotro = "dtpv"
+    Public Sub Servicio_de_fidelizacion_busca_la_tarjeta_lista_sus_ofertas_y_registra_la_compra()
+        Dim bd = NuevaBD("vip")
+        With D_TPV.My.Settings
+            .url_melrotro = "http://127.0.0.1:8089/ws" : .identificador_melrotro = "dtpv" : .contrasena_melrotro = "dtpv"
+            .no_mos_anot_ini = "1" : .no_ident_cama_tpv = "1" : .impr_ticket_auto = "0" : .cajon_conectado = "0" : .iva_defecto = "0" : .idioma = "1"
+        End With
+        ' A card of this run on the service (added as its back office does).
+        Dim tarjeta = "7" & Now.ToString("HHmmssfff")
+        Call New Net.WebClient().UploadString(D_TPV.My.Settings.url_melrotro, "<ws-v1c><login>dtpv</login><pass>dtpv</pass><comando nombre=""UsuarioAlta""><tarjeta>" & tarjeta & "</tarjeta><nombre>Rosa</nombre><apellidos>Mar</apellidos><dni>1Z</dni></comando></ws-v1c>")
+        ' From the Clientes menu with no sales screen open: the till opens first, as the offers go to its ticket.
+        Forms.tpv.Hide()
+        Forms.Form1.ClientesMenu.DropDownItems.Cast(Of ToolStripItem).First(Function(i) i.Text = "Buscar Cliente MelroTro").PerformClick()
+        Assert.True(Forms.tpv.Visible)
         Dim b = Forms.Buscar_Cliente_MelroTro
-        b.Show()
         b.n_tarjeta.Text = "700001"
         Assert.Equal("Marta", b.nombre.Text) : Assert.Equal("12345678Z", b.dni.Text)
         Assert.True(b.Button2.Enabled)
+        b.n_tarjeta.Text = tarjeta
+        ' The first offer added ("Añadir") to the ticket from the list of current offers.
         Dim filas As Integer = -1
-        Modal(Sub() Pulsar(b.Button2),
+        Dim anadir = Sub() Modal(Sub() Pulsar(b.Button2),
               Sub(f)
-                  Dim l = TryCast(f, Listado_de_ofertas_vip)
-                  If l Is Nothing Then Exit Sub
-                  l.BeginInvoke(Sub()
-                                    filas = l.DataGrid1.RowCount
-                                    l.Button2.PerformClick()
-                                End Sub)
+                  Dim l = TryCast(f, Listado_de_ofertas_vip), o = TryCast(f, Ofertas_vip)
+                  If l IsNot Nothing Then l.BeginInvoke(Sub()
+                                                            filas = l.DataGrid1.RowCount
+                                                            l.Button1.PerformClick()
+                                                            ' Enabled again after the offer's dialog, as the program's idle handler does.
+                                                            l.Enabled = True
+                                                            l.Button2.PerformClick()
+                                                        End Sub)
+                  If o IsNot Nothing Then o.BeginInvoke(Sub() o.Button1.PerformClick())
               End Sub)
+        Dim cobrar = Function() Modal(Sub() Forms.tpv.cerrar_Ticket.PerformClick(),
+              Sub(f)
+                  If f Is Forms.fpago Then f.BeginInvoke(Sub() Forms.fpago.Button1.PerformClick())
+                  If f Is Forms.metalico Then f.BeginInvoke(Sub()
+                                                                Forms.metalico.impe.Text = "10"
+                                                                Forms.metalico.Button1.PerformClick()
+                                                            End Sub)
+              End Sub)
+        anadir()
         ' The stand-in's seed data holds two current offers and one past one.
         Assert.Equal(2, filas)
         Assert.Equal("Cafe y tostada", Forms.Form1.ofertas_vip.Rows(0)("titulo"))
+        Assert.Equal("2,50", Forms.tpv.total.Text)
+        ' Closing the ticket registers the purchase: the card gets the offer's 5 vipis.
+        Assert.Empty(cobrar())
+        Assert.Equal("VOC-1", CStr(Valor(bd, "SELECT cod_art FROM l_tickets")))
+        b.n_tarjeta.Text = "" : b.n_tarjeta.Text = tarjeta
+        Assert.Equal("5", b.vipis.Text)
+        ' A purchase that the service answers with ERROR (a card it does not know) is reported so.
+        anadir()
+        Forms.tpv.L_ID_USU_VIPIS.Text = "999999"
+        Assert.Contains("Error en el envio de datos a MelroTro", String.Join("|", cobrar()))
         ' An unknown card is said so and leaves the offers button off.
         Assert.Contains("no encontrada", Modal(Sub() b.n_tarjeta.Text = "999999")(0))
         Assert.False(b.Button2.Enabled)

@@ -16,6 +16,8 @@ Friend Module Entorno
         End Get
     End Property
 
+    Public ReadOnly Huellas As String = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), "dtpv-huellas")).FullName
+
     Public Function Cadena(Optional bd As String = "") As String
         Return Forms.Form1.cadena_conexion(Servidor, Usuario, Clave, bd)
     End Function
@@ -36,6 +38,8 @@ Friend Module Entorno
             .usuario_principal = Usuario : .usuario_local = Usuario
             .pass_servidor_principal = Clave : .pass_Servidor_local = Clave
             .n_bd = nombre
+            ' The reader's database file goes to a folder of this machine (datcon's "Ruta Compartida BD Huellas").
+            .ruta_comp_servidor_principal = Huellas : .ruta_comp_servidor_local = Huellas
         End With
         Forms.Form1.iniciar_todo()
         Return nombre

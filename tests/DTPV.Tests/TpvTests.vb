@@ -362,10 +362,15 @@ Public Class TpvTests
                   If f Is r Then r.TextBox1.Text = If(r.TextBox1.Text = "20", "", "20") : Pulsar(If(r.TextBox1.Text = "", r.Button2, r.Button1))
               End Sub)(0))
         Modal(Sub() t.Button22.PerformClick(), Teclear("1001"))
+        ' Today's free-recharge rule (recargas_gratuitas): 2,00 for each 10,00 recharged.
+        Consulta(bd, "UPDATE CONF_rec_Grat SET en_uso = '1', h_desde = '00:00', h_hasta = '23:59', cada_x_euros = '10,00', imp_rec_grat = '2,00' WHERE ID = " & (CInt(Now.DayOfWeek) + 6) Mod 7 + 1)
         Dim texto = Impreso(Sub() Modal(Sub() t.Button9.PerformClick(), responder), bd)
         Assert.Equal(40.0, CDbl(Valor(bd, "SELECT saldo FROM clientes WHERE id = 1")))
+        Assert.Equal(4.0, CDbl(Valor(bd, "SELECT saldo_regalo FROM clientes WHERE id = 1")))
         Assert.Equal(20.0, CDbl(Valor(bd, "SELECT importe FROM recargas")))
+        Assert.Equal("4,00", t.scli_reg.Text)
         Assert.Contains("Ana", texto)
+        Assert.Matches("Recarga regalo\s+4,00", texto)
     End Sub
 
     <Fact>
