@@ -345,7 +345,7 @@ Public Class ClientesTests
     End Function
 
     <Fact>
-    Public Sub Ver_saldo_por_tarjeta()
+    Public Sub Ver_saldo_por_tarjeta_y_por_huella()
         NuevaBD("saldo")
         Dim v = Forms.versaldo
         ' versaldo hands the card to the till, whose keypad (entrdat) takes it.
