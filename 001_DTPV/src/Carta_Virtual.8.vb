@@ -198,7 +198,7 @@ Partial Public Class Carta_Virtual
     ' The waiter typed or read in nt (number or card) serves this order and is stored on its lines.
     Private Sub nt_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nt.TextChanged
         If nt.Text = "" Then Exit Sub
-        Dim t = Form1.tabla_p8("SELECT id, nombre FROM camareros WHERE id = @n OR n_tarjeta = @n LIMIT 1", "@n", nt.Text)
+        Dim t = Form1.tabla_sql("SELECT id, nombre FROM camareros WHERE id = @n OR n_tarjeta = @n LIMIT 1", "@n", nt.Text)
         nt.Text = ""
         If t.Rows.Count = 0 Then
             MsgBox("Vendedor no encontrado", MsgBoxStyle.Exclamation)

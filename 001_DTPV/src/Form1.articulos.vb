@@ -49,17 +49,13 @@ Partial Class Form1
         Dim familias As New List(Of String) From {"Seleccione Familia"}
         Dim ingredientes As New List(Of String) From {"0 - Ninguno"}
         Dim proveedores As New List(Of String) From {"Seleccione Proveedor"}
-        Using con = con_p1()
-            For Each par In {Tuple.Create("SELECT id, descripcion FROM familias ORDER BY id", familias),
-                             Tuple.Create("SELECT id, descripcion FROM ingredientes ORDER BY id", ingredientes),
-                             Tuple.Create("SELECT id, nombre FROM proveedores ORDER BY id", proveedores)}
-                Using cmd As New MySqlCommand(par.Item1, con), r = cmd.ExecuteReader()
-                    While r.Read()
-                        par.Item2.Add(r(0).ToString & " - " & r(1).ToString)
-                    End While
-                End Using
+        For Each par In {Tuple.Create("SELECT id, descripcion FROM familias ORDER BY id", familias),
+                         Tuple.Create("SELECT id, descripcion FROM ingredientes ORDER BY id", ingredientes),
+                         Tuple.Create("SELECT id, nombre FROM proveedores ORDER BY id", proveedores)}
+            For Each r As DataRow In tabla_sql(par.Item1).Rows
+                par.Item2.Add(r(0).ToString & " - " & r(1).ToString)
             Next
-        End Using
+        Next
         Dim nombres As New List(Of Tuple(Of String, List(Of String)))
         For n = 1 To 20
             nombres.Add(Tuple.Create("fam" & n, familias))
@@ -88,7 +84,7 @@ Partial Class Form1
     ''' </summary>
     Private Sub abrir_con_stock_mr()
         Dim stock = "i." & columna_stock_p1(Nlocal.Text)
-        rejilla_p1(Con_stock_mr.DataGrid5, "SELECT a.id AS ID, IF(a.dr > 0, CONCAT('1.', a.dr), '-') AS `D.R.`, a.mr AS `M.R.`, a.descripcion AS Descripcion, " &
+        Con_stock_mr.DataGrid5.DataSource = tabla_sql("SELECT a.id AS ID, IF(a.dr > 0, CONCAT('1.', a.dr), '-') AS `D.R.`, a.mr AS `M.R.`, a.descripcion AS Descripcion, " &
                    stock & " AS Stock, a.mr * " & stock & " AS `Total M.R.` FROM articulos a JOIN ingredientes i ON i.id = a.ingrediente WHERE a.mr <> 0 ORDER BY a.dr, a.id")
         Con_stock_mr.Show()
     End Sub
@@ -97,11 +93,9 @@ Partial Class Form1
     Private Sub abrir_art_vend()
         art_vend.ComboBox1.Items.Clear()
         art_vend.ComboBox1.Items.Add("Todos los Locales")
-        Using con = con_p1(), cmd As New MySqlCommand("SELECT id, descripcion FROM locales ORDER BY id", con), r = cmd.ExecuteReader()
-            While r.Read()
-                art_vend.ComboBox1.Items.Add(r("id") & " " & r("descripcion"))
-            End While
-        End Using
+        For Each r As DataRow In tabla_sql("SELECT id, descripcion FROM locales ORDER BY id").Rows
+            art_vend.ComboBox1.Items.Add(r("id") & " " & r("descripcion"))
+        Next
         art_vend.ComboBox1.SelectedIndex = 0
         art_vend.Show()
     End Sub
@@ -132,41 +126,9 @@ Partial Class Form1
         Return TryCast(p.GetValue(f), Control)
     End Function
 
-    Private Function con_p1() As MySqlConnection
-        Dim con As New MySqlConnection(dbCon.ConnectionString)
-        con.Open()
-        Return con
-    End Function
-
-    Private Function valor_p1(ByVal sql As String, ByVal ParamArray pares() As Object) As Object
-        Using con = con_p1(), cmd As New MySqlCommand(sql, con)
-            For i = 0 To pares.Length - 1 Step 2
-                cmd.Parameters.AddWithValue(pares(i), pares(i + 1))
-            Next
-            Return cmd.ExecuteScalar()
-        End Using
-    End Function
-
-    Private Sub rejilla_p1(ByVal grid As DataGridView, ByVal sql As String, ByVal ParamArray pares() As Object)
-        Using con = con_p1(), cmd As New MySqlCommand(sql, con)
-            For i = 0 To pares.Length - 1 Step 2
-                cmd.Parameters.AddWithValue(pares(i), pares(i + 1))
-            Next
-            Dim tabla As New DataTable
-            Dim da As New MySqlDataAdapter(cmd)
-            da.Fill(tabla)
-            grid.DataSource = tabla
-        End Using
-    End Sub
-
     Private Sub guardar_imagen_p1(ByVal tabla As String, ByVal id As Integer, ByVal archivo As String)
         If archivo = "" OrElse Not File.Exists(archivo) Then Exit Sub
-        Using con = con_p1(), cmd As New MySqlCommand("UPDATE " & tabla & " SET imagen = @img, filename = @fn WHERE id = @id", con)
-            cmd.Parameters.AddWithValue("@img", File.ReadAllBytes(archivo))
-            cmd.Parameters.AddWithValue("@fn", Path.GetFileName(archivo))
-            cmd.Parameters.AddWithValue("@id", id)
-            cmd.ExecuteNonQuery()
-        End Using
+        valor_sql("UPDATE " & tabla & " SET imagen = @img, filename = @fn WHERE id = @id", "@img", File.ReadAllBytes(archivo), "@fn", Path.GetFileName(archivo), "@id", id)
     End Sub
 
     ''' <summary>The stock column of a shop: shop 1 is stock, shops 2 to 9 are stock2 to stock9.</summary>
@@ -187,20 +149,21 @@ Partial Class Form1
     '----------------------------------------------------------------- articulos
 
     Function ultart() As Integer
-        Return CInt(valor_p1("SELECT IFNULL(MAX(id), 0) + 1 FROM articulos"))
+        Return CInt(valor_sql("SELECT IFNULL(MAX(id), 0) + 1 FROM articulos"))
     End Function
 
     Function ex_codigo_barras(ByVal cb As String) As Integer
-        Return CInt(valor_p1("SELECT COUNT(*) FROM articulos WHERE codigo_de_barras = @cb", "@cb", cb))
+        Return CInt(valor_sql("SELECT COUNT(*) FROM articulos WHERE codigo_de_barras = @cb", "@cb", cb))
     End Function
 
     Function ex_referencia(ByVal referencia As String) As Integer
-        Return CInt(valor_p1("SELECT COUNT(*) FROM articulos WHERE referencia = @r", "@r", referencia))
+        Return CInt(valor_sql("SELECT COUNT(*) FROM articulos WHERE referencia = @r", "@r", referencia))
     End Function
 
     Sub Guardar_articulo(ByVal cod As String, ByVal archivo As String)
         Try
-            Using con = con_p1(), cmd As New MySqlCommand()
+            Using con As New MySqlConnection(dbCon.ConnectionString), cmd As New MySqlCommand()
+                con.Open()
                 cmd.Connection = con
                 cmd.CommandText = "INSERT INTO articulos (id, activo, filename, descripcion, descripcion_alta, codigo_de_barras, " & _
                     "codigo, referencia, fabricante, unidades_o_medida, iva, pcp, psp, beneficio, proveedor, " & _
@@ -372,7 +335,8 @@ Partial Class Form1
         Dim combos As String() = {"ComboBox3", "ComboBox4", "ComboBox5", "ComboBox6", "ComboBox7", "ComboBox8", "ComboBox9", "ComboBox10", "ComboBox11",
                                   "ComboBox20", "ComboBox19", "ComboBox18", "ComboBox17", "ComboBox16", "ComboBox15", "ComboBox14", "ComboBox13"}
         Dim control = Function(nombre As String) control_p1(f, nombre)
-        Using con = con_p1(), cmd As New MySqlCommand("", con)
+        Using con As New MySqlConnection(dbCon.ConnectionString), cmd As New MySqlCommand("", con)
+            con.Open()
             Dim sql As String = "UPDATE articulos SET combinable = @combinable, chupito = @chupito, copa = @copa"
             cmd.Parameters.AddWithValue("@combinable", If(CType(control("CheckBox2"), CheckBox).Checked, "1", "0"))
             cmd.Parameters.AddWithValue("@chupito", If(CType(control("CheckBox3"), CheckBox).Checked, "1", "0"))
@@ -401,7 +365,8 @@ Partial Class Form1
 
     Sub Modificar_articulo(ByVal cod As Integer, ByVal archivo As String, ByVal imagen_nueva As String)
         Try
-            Using con = con_p1(), cmd As New MySqlCommand()
+            Using con As New MySqlConnection(dbCon.ConnectionString), cmd As New MySqlCommand()
+                con.Open()
                 cmd.Connection = con
                 cmd.CommandText = "UPDATE articulos SET descripcion = @descripcion, descripcion_alta = @descripcion_alta, " & _
                     "codigo_de_barras = @codigo_de_barras, codigo = @codigo, referencia = @referencia, " & _
@@ -568,7 +533,8 @@ Partial Class Form1
 
     Sub Modificar_articulo_cb(ByVal cod As Integer, ByVal archivo As String, ByVal imagen_nueva As String)
         Try
-            Using con = con_p1(), cmd As New MySqlCommand()
+            Using con As New MySqlConnection(dbCon.ConnectionString), cmd As New MySqlCommand()
+                con.Open()
                 cmd.Connection = con
                 cmd.CommandText = "UPDATE articulos SET descripcion = @descripcion, codigo_de_barras = @codigo_de_barras, " & _
                     "codigo = @codigo, iva = @iva, ingrediente = @ingrediente, activo = @activo, " & _
@@ -695,7 +661,8 @@ Partial Class Form1
 
     ''' <summary>Stores the dynamic-price settings (pbtN fields, one row per price N) of an article.</summary>
     Private Sub guardar_bolsa_p1(ByVal f As Form, ByVal cod As String)
-        Using con = con_p1(), cmd As New MySqlCommand()
+        Using con As New MySqlConnection(dbCon.ConnectionString), cmd As New MySqlCommand()
+            con.Open()
             cmd.Connection = con
             cmd.CommandText = "DELETE FROM articulos_bolsa WHERE id_articulo = @id"
             cmd.Parameters.AddWithValue("@id", cod)
@@ -734,12 +701,7 @@ Partial Class Form1
     End Sub
 
     Sub Modificar_ingrediente_MD_DR(ByVal id_ingrediente As Integer, ByVal mr As String, ByVal dr As String)
-        Using con = con_p1(), cmd As New MySqlCommand("UPDATE ingredientes SET mr = @mr, dr = @dr WHERE id = @id", con)
-            cmd.Parameters.AddWithValue("@mr", mr)
-            cmd.Parameters.AddWithValue("@dr", dr)
-            cmd.Parameters.AddWithValue("@id", id_ingrediente)
-            cmd.ExecuteNonQuery()
-        End Using
+        valor_sql("UPDATE ingredientes SET mr = @mr, dr = @dr WHERE id = @id", "@mr", mr, "@dr", dr, "@id", id_ingrediente)
     End Sub
 
     '----------------------------------------------------------------- lotes y tags
@@ -747,52 +709,52 @@ Partial Class Form1
     Private Const sql_lote_p1 As String = "SELECT id AS ID, id_articulo AS Articulo, descripcion AS Descripcion, cant_articulo_lote AS Cantidad FROM lotes WHERE id_lote = @lote"
 
     Sub showgrid_lote_alta_art(ByVal cod As String)
-        rejilla_p1(alta_articulo.DataGrid4, sql_lote_p1, "@lote", cod)
+        alta_articulo.DataGrid4.DataSource = tabla_sql(sql_lote_p1, "@lote", cod)
     End Sub
 
     Sub showgrid_lote_list_art(ByVal cod As String)
-        rejilla_p1(listart.DataGrid4, sql_lote_p1, "@lote", cod)
+        listart.DataGrid4.DataSource = tabla_sql(sql_lote_p1, "@lote", cod)
     End Sub
 
     Sub showgrid_lote_temp_art(ByVal cod As String)
-        rejilla_p1(datosarttemp.DataGrid4, sql_lote_p1, "@lote", cod)
+        datosarttemp.DataGrid4.DataSource = tabla_sql(sql_lote_p1, "@lote", cod)
     End Sub
 
     Function ex_tag_nun(ByVal tag As String) As Integer
-        Return CInt(valor_p1("SELECT COUNT(*) FROM tags_numeros WHERE N_TAG_Serie = @t", "@t", tag))
+        Return CInt(valor_sql("SELECT COUNT(*) FROM tags_numeros WHERE N_TAG_Serie = @t", "@t", tag))
     End Function
 
     Sub nuevo_tag_numero(ByVal cod As String, ByVal tag As String, ByVal vendido As String)
-        valor_p1("INSERT INTO tags_numeros (ID_articulo, N_TAG_Serie, Vendido) VALUES (@a, @t, @v)", "@a", cod, "@t", tag, "@v", vendido)
+        valor_sql("INSERT INTO tags_numeros (ID_articulo, N_TAG_Serie, Vendido) VALUES (@a, @t, @v)", "@a", cod, "@t", tag, "@v", vendido)
     End Sub
 
     Private Const sql_tag_p1 As String = "SELECT ID, N_TAG_Serie AS TAG_Numero_Serie, Vendido FROM tags_numeros WHERE ID_articulo = @a AND Vendido = @v"
 
     Sub showgridbus_list_tag(ByVal vendido As String)
-        rejilla_p1(listart.DataGridView1, sql_tag_p1, "@a", listart.cod.Text, "@v", vendido)
+        listart.DataGridView1.DataSource = tabla_sql(sql_tag_p1, "@a", listart.cod.Text, "@v", vendido)
     End Sub
 
     Sub showgridbus_alta_tag(ByVal vendido As String)
-        rejilla_p1(alta_articulo.DataGrid1, sql_tag_p1, "@a", alta_articulo.cod.Text, "@v", vendido)
+        alta_articulo.DataGrid1.DataSource = tabla_sql(sql_tag_p1, "@a", alta_articulo.cod.Text, "@v", vendido)
     End Sub
 
     '----------------------------------------------------------------- stock
 
     Sub showgridbus_compro_stock(ByVal que As String)
-        rejilla_p1(cons_stock.DataGrid5, "SELECT id AS ID, descripcion AS Descripcion, " & columna_stock_p1(Nlocal.Text) & " AS Stock, stock_minimo AS Minimo FROM ingredientes WHERE descripcion LIKE @q ORDER BY id", "@q", "%" & que & "%")
+        cons_stock.DataGrid5.DataSource = tabla_sql("SELECT id AS ID, descripcion AS Descripcion, " & columna_stock_p1(Nlocal.Text) & " AS Stock, stock_minimo AS Minimo FROM ingredientes WHERE descripcion LIKE @q ORDER BY id", "@q", "%" & que & "%")
     End Sub
 
     Sub showgridbus_compro_stock_cb(ByVal cb As String)
-        rejilla_p1(cons_stock.DataGrid5, "SELECT i.id AS ID, i.descripcion AS Descripcion, i." & columna_stock_p1(Nlocal.Text) & " AS Stock, i.stock_minimo AS Minimo FROM ingredientes i JOIN articulos a ON a.ingrediente = i.id WHERE a.codigo_de_barras = @cb", "@cb", cb)
+        cons_stock.DataGrid5.DataSource = tabla_sql("SELECT i.id AS ID, i.descripcion AS Descripcion, i." & columna_stock_p1(Nlocal.Text) & " AS Stock, i.stock_minimo AS Minimo FROM ingredientes i JOIN articulos a ON a.ingrediente = i.id WHERE a.codigo_de_barras = @cb", "@cb", cb)
     End Sub
 
     Sub show_incrementos()
-        rejilla_p1(Incrementos_de_stock.DataGrid4, "SELECT id_ingrediente AS ID, nombre_ingrediente AS Descripcion, cantidad_incrementada_ingrediente AS Cantidad, local AS Local, DATE_FORMAT(fecha, '%Y-%m-%d') AS Fecha FROM incrementos_de_stock WHERE fecha BETWEEN @f1 AND @f2 ORDER BY fecha, id", "@f1", Incrementos_de_stock.fechalistados1.Text, "@f2", Incrementos_de_stock.fechalistados2.Text)
+        Incrementos_de_stock.DataGrid4.DataSource = tabla_sql("SELECT id_ingrediente AS ID, nombre_ingrediente AS Descripcion, cantidad_incrementada_ingrediente AS Cantidad, local AS Local, DATE_FORMAT(fecha, '%Y-%m-%d') AS Fecha FROM incrementos_de_stock WHERE fecha BETWEEN @f1 AND @f2 ORDER BY fecha, id", "@f1", Incrementos_de_stock.fechalistados1.Text, "@f2", Incrementos_de_stock.fechalistados2.Text)
         Incrementos_de_stock.Button2.Enabled = True
     End Sub
 
     Sub llenar_ivas_ivas()
-        rejilla_p1(IVAs.DataGrid4, "SELECT * FROM tipos_de_iva ORDER BY id")
+        IVAs.DataGrid4.DataSource = tabla_sql("SELECT * FROM tipos_de_iva ORDER BY id")
     End Sub
 
     '----------------------------------------------------------------- articulos vendidos
@@ -800,14 +762,9 @@ Partial Class Form1
     Sub llenartpv_art_vend(ByVal local As Integer)
         art_vend.usuarioslistados.Items.Clear()
         art_vend.usuarioslistados.Items.Add("Todas las TPV")
-        Using con = con_p1(), cmd As New MySqlCommand("SELECT id FROM tpv WHERE n_local = @l ORDER BY id", con)
-            cmd.Parameters.AddWithValue("@l", local)
-            Using r = cmd.ExecuteReader()
-                While r.Read()
-                    art_vend.usuarioslistados.Items.Add(CStr(r("id")))
-                End While
-            End Using
-        End Using
+        For Each r As DataRow In tabla_sql("SELECT id FROM tpv WHERE n_local = @l ORDER BY id", "@l", local).Rows
+            art_vend.usuarioslistados.Items.Add(CStr(r("id")))
+        Next
         art_vend.usuarioslistados.SelectedIndex = 0
     End Sub
 
@@ -817,32 +774,32 @@ Partial Class Form1
         If local <> 0 Then sql &= " AND t.local = @l"
         If tpv <> 0 Then sql &= " AND t.tpv = @t"
         sql &= " GROUP BY l.cod_art, l.desc_art ORDER BY l.cod_art"
-        rejilla_p1(art_vend.DataGrid4, sql, "@f1", art_vend.fechalistados1.Text, "@f2", art_vend.fechalistados2.Text, "@l", local, "@t", art_vend.usuarioslistados.Text)
+        art_vend.DataGrid4.DataSource = tabla_sql(sql, "@f1", art_vend.fechalistados1.Text, "@f2", art_vend.fechalistados2.Text, "@l", local, "@t", art_vend.usuarioslistados.Text)
     End Sub
 
     '----------------------------------------------------------------- catalogo de puntos
 
     Sub ultidART_CATALOGO()
-        art_catalogo.codseccion.Text = CStr(valor_p1("SELECT IFNULL(MAX(ID), 0) + 1 FROM articulos_puntos"))
+        art_catalogo.codseccion.Text = CStr(valor_sql("SELECT IFNULL(MAX(ID), 0) + 1 FROM articulos_puntos"))
     End Sub
 
     Sub showgridART_PUNTOS()
         If art_catalogo.nempresa.SelectedIndex > 0 Then
-            rejilla_p1(art_catalogo.DataGrid3, "SELECT ID, REFERENCIA, DESCRIPCION, COSTE_PUNTOS FROM articulos_puntos WHERE CATEGORIA = @c ORDER BY ID", "@c", art_catalogo.nempresa.SelectedIndex)
+            art_catalogo.DataGrid3.DataSource = tabla_sql("SELECT ID, REFERENCIA, DESCRIPCION, COSTE_PUNTOS FROM articulos_puntos WHERE CATEGORIA = @c ORDER BY ID", "@c", art_catalogo.nempresa.SelectedIndex)
         Else
-            rejilla_p1(art_catalogo.DataGrid3, "SELECT ID, REFERENCIA, DESCRIPCION, COSTE_PUNTOS FROM articulos_puntos ORDER BY ID")
+            art_catalogo.DataGrid3.DataSource = tabla_sql("SELECT ID, REFERENCIA, DESCRIPCION, COSTE_PUNTOS FROM articulos_puntos ORDER BY ID")
         End If
     End Sub
 
     Sub nuevoART(ByVal id As Integer, ByVal archivo As String)
-        valor_p1("INSERT INTO articulos_puntos (ID, REFERENCIA, DESCRIPCION, DESCRIPCION_EXTENDIDA, CATEGORIA, COSTE_PUNTOS, filename) VALUES (@id, @r, @d, @de, @c, @p, @f)",
+        valor_sql("INSERT INTO articulos_puntos (ID, REFERENCIA, DESCRIPCION, DESCRIPCION_EXTENDIDA, CATEGORIA, COSTE_PUNTOS, filename) VALUES (@id, @r, @d, @de, @c, @p, @f)",
                  "@id", id, "@r", art_catalogo.REF_aRT.Text, "@d", art_catalogo.nestablecimiento.Text, "@de", art_catalogo.desc_Ext.Text,
                  "@c", art_catalogo.nempresa.SelectedIndex, "@p", art_catalogo.eur_punt.Text, "@f", If(archivo = "", "---", Path.GetFileName(archivo)))
         guardar_imagen_p1("articulos_puntos", id, archivo)
     End Sub
 
     Sub guardarARTICULOS(ByVal id As Integer, ByVal archivo As String, ByVal imagen_nueva As String)
-        valor_p1("UPDATE articulos_puntos SET REFERENCIA = @r, DESCRIPCION = @d, DESCRIPCION_EXTENDIDA = @de, CATEGORIA = @c, COSTE_PUNTOS = @p WHERE ID = @id",
+        valor_sql("UPDATE articulos_puntos SET REFERENCIA = @r, DESCRIPCION = @d, DESCRIPCION_EXTENDIDA = @de, CATEGORIA = @c, COSTE_PUNTOS = @p WHERE ID = @id",
                  "@id", id, "@r", art_catalogo.REF_aRTN.Text, "@d", art_catalogo.nestablecimienton.Text, "@de", art_catalogo.desc_Extn.Text,
                  "@c", art_catalogo.nempresan.SelectedIndex, "@p", art_catalogo.euro_punton.Text)
         If imagen_nueva = "Si" Then guardar_imagen_p1("articulos_puntos", id, archivo)

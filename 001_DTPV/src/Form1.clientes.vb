@@ -1,4 +1,3 @@
-Imports MySql.Data.MySqlClient
 Partial Class Form1
     ' Miembros de Form1 de la parte de clientes y fidelizacion.
     Public ofertas_vip As New DataTable
@@ -50,82 +49,51 @@ Partial Class Form1
         End Select
     End Sub
 
-    Function tabla_clientes(ByVal sql As String, ByVal ParamArray pars() As Object) As DataTable
-        Dim dt As New DataTable
-        Dim cmd As New MySqlCommand(sql, dbCon)
-        For i As Integer = 0 To pars.Length - 1 Step 2
-            cmd.Parameters.AddWithValue(pars(i), pars(i + 1))
-        Next
-        If dbCon.State <> ConnectionState.Closed Then dbCon.Close()
-        dbCon.Open()
-        Dim da As New MySqlDataAdapter(cmd)
-        da.Fill(dt)
-        dbCon.Close()
-        Return dt
-    End Function
-
-    Function valor_clientes(ByVal sql As String, ByVal ParamArray pars() As Object) As Object
-        Dim dt As DataTable = tabla_clientes(sql, pars)
-        If dt.Rows.Count = 0 Then Return Nothing
-        Return dt.Rows(0)(0)
-    End Function
-
-    Sub orden_clientes(ByVal sql As String, ByVal ParamArray pars() As Object)
-        Dim cmd As New MySqlCommand(sql, dbCon)
-        For i As Integer = 0 To pars.Length - 1 Step 2
-            cmd.Parameters.AddWithValue(pars(i), pars(i + 1))
-        Next
-        If dbCon.State <> ConnectionState.Closed Then dbCon.Close()
-        dbCon.Open()
-        cmd.ExecuteNonQuery()
-        dbCon.Close()
-    End Sub
-
     Private Const SQL_LISTA_CLIENTES As String = "SELECT id AS ID, CONCAT(nombre,' ',apellidos) AS Nombre, telefono AS Telefono, email AS Email, N_Tarjeta AS Tarjeta, saldo AS Saldo, saldo_regalo AS Saldo_Regalo, puntos AS Puntos FROM clientes"
 
     Sub llenarclientes_nuevo()
-        Clientes.DataGrid4.DataSource = tabla_clientes(SQL_LISTA_CLIENTES & " WHERE activo='1' ORDER BY id")
+        Clientes.DataGrid4.DataSource = tabla_sql(SQL_LISTA_CLIENTES & " WHERE activo='1' ORDER BY id")
     End Sub
 
     Sub showgridbus_list_clie(ByVal que As String, ByVal inac As String)
         Dim sql As String = SQL_LISTA_CLIENTES & " WHERE (nombre LIKE @q OR apellidos LIKE @q OR telefono LIKE @q OR email LIKE @q OR N_Tarjeta LIKE @q OR dni LIKE @q OR CAST(id AS CHAR) = @id)"
         If inac <> "1" Then sql = sql & " AND activo='1'"
-        Clientes.DataGrid4.DataSource = tabla_clientes(sql & " ORDER BY id", "@q", "%" & que & "%", "@id", que)
+        Clientes.DataGrid4.DataSource = tabla_sql(sql & " ORDER BY id", "@q", "%" & que & "%", "@id", que)
     End Sub
 
     Sub llenarclientes_correo()
-        correo.DataGrid1.DataSource = tabla_clientes("SELECT CONCAT(nombre,' ',apellidos) AS Nombre, email AS Email FROM clientes WHERE email <> '' AND activo='1' ORDER BY id")
+        correo.DataGrid1.DataSource = tabla_sql("SELECT CONCAT(nombre,' ',apellidos) AS Nombre, email AS Email FROM clientes WHERE email <> '' AND activo='1' ORDER BY id")
     End Sub
 
     Sub showgridbus_cli_f_iden(ByVal que As String)
-        busqu_cli.DataGrid1.DataSource = tabla_clientes("SELECT id AS ID, nombre AS Nombre, apellidos AS Apellidos, telefono AS Telefono FROM clientes WHERE CONCAT(nombre,' ',apellidos) LIKE @q OR telefono LIKE @q OR email LIKE @q ORDER BY id", "@q", "%" & que & "%")
+        busqu_cli.DataGrid1.DataSource = tabla_sql("SELECT id AS ID, nombre AS Nombre, apellidos AS Apellidos, telefono AS Telefono FROM clientes WHERE CONCAT(nombre,' ',apellidos) LIKE @q OR telefono LIKE @q OR email LIKE @q ORDER BY id", "@q", "%" & que & "%")
     End Sub
 
     Sub showgridbusid_f_iden(ByVal que As String)
-        busqu_cli.DataGrid1.DataSource = tabla_clientes("SELECT id AS ID, nombre AS Nombre, apellidos AS Apellidos, telefono AS Telefono FROM clientes WHERE id = @id", "@id", Val(que))
+        busqu_cli.DataGrid1.DataSource = tabla_sql("SELECT id AS ID, nombre AS Nombre, apellidos AS Apellidos, telefono AS Telefono FROM clientes WHERE id = @id", "@id", Val(que))
     End Sub
 
     Function ultcli() As String
-        Return CStr(CInt(valor_clientes("SELECT IFNULL(MAX(id),0) FROM clientes")) + 1)
+        Return CStr(CInt(valor_sql("SELECT IFNULL(MAX(id),0) FROM clientes")) + 1)
     End Function
 
     Function ulttipcli() As String
-        Return CStr(CInt(valor_clientes("SELECT IFNULL(MAX(id),0) FROM tipo_cliente")) + 1)
+        Return CStr(CInt(valor_sql("SELECT IFNULL(MAX(id),0) FROM tipo_cliente")) + 1)
     End Function
 
     Function ex_TAR_cli(ByVal tarjeta As String) As Integer
-        Return CInt(valor_clientes("SELECT COUNT(*) FROM clientes WHERE N_Tarjeta = @t", "@t", tarjeta))
+        Return CInt(valor_sql("SELECT COUNT(*) FROM clientes WHERE N_Tarjeta = @t", "@t", tarjeta))
     End Function
 
     Function ex_dni_cli(ByVal dni As String) As Integer
-        Return CInt(valor_clientes("SELECT COUNT(*) FROM clientes WHERE dni = @d", "@d", dni))
+        Return CInt(valor_sql("SELECT COUNT(*) FROM clientes WHERE dni = @d", "@d", dni))
     End Function
 
     ' Tipos de cliente: el indice del desplegable es el id del tipo; el 0 es "sin tipo", que altacliente no admite.
     Private Sub llenar_tipos_en(ByVal combo As ComboBox)
         combo.Items.Clear()
         combo.Items.Add("Seleccione Tipo")
-        For Each r As DataRow In tabla_clientes("SELECT id, descripcion FROM tipo_cliente WHERE id > 0 ORDER BY id").Rows
+        For Each r As DataRow In tabla_sql("SELECT id, descripcion FROM tipo_cliente WHERE id > 0 ORDER BY id").Rows
             While combo.Items.Count < r("id")
                 combo.Items.Add("")
             End While
@@ -144,11 +112,11 @@ Partial Class Form1
     End Sub
 
     Sub llenartipocli()
-        tipcli.DataGrid1.DataSource = tabla_clientes("SELECT id AS ID, descripcion AS Descripcion FROM tipo_cliente ORDER BY id")
+        tipcli.DataGrid1.DataSource = tabla_sql("SELECT id AS ID, descripcion AS Descripcion FROM tipo_cliente ORDER BY id")
     End Sub
 
     Sub llenarformas_de_pago()
-        Dim dt As DataTable = tabla_clientes("SELECT * FROM formas_de_pago")
+        Dim dt As DataTable = tabla_sql("SELECT * FROM formas_de_pago")
         For Each combo As ComboBox In {altacliente.f_pago, listclie.f_pago}
             combo.Items.Clear()
             For Each r As DataRow In dt.Rows
@@ -159,7 +127,7 @@ Partial Class Form1
 
     Private Sub llenar_paises_en(ByVal combo As ComboBox)
         combo.Items.Clear()
-        For Each r As DataRow In tabla_clientes("SELECT * FROM paises").Rows
+        For Each r As DataRow In tabla_sql("SELECT * FROM paises").Rows
             combo.Items.Add(r(1))
         Next
     End Sub
@@ -174,34 +142,34 @@ Partial Class Form1
 
     ' Busquedas de codigo a nombre (pais, provincia, forma de pago) del alta de cliente.
     Sub busqu_pais_alta_Clie(ByVal cod As String)
-        altacliente.pais.Text = CStr(If(valor_clientes("SELECT descripcion FROM paises WHERE id = @c", "@c", cod), ""))
+        altacliente.pais.Text = CStr(If(valor_sql("SELECT descripcion FROM paises WHERE id = @c", "@c", cod), ""))
     End Sub
 
     Sub busqu_pais_clie_nombre(ByVal nombre As String)
-        altacliente.cod_pais.Text = CStr(If(valor_clientes("SELECT id FROM paises WHERE descripcion = @n", "@n", nombre), "0000"))
+        altacliente.cod_pais.Text = CStr(If(valor_sql("SELECT id FROM paises WHERE descripcion = @n", "@n", nombre), "0000"))
     End Sub
 
     Sub busqu_prov_alta_Clie(ByVal cod As String)
-        altacliente.prov.Text = CStr(If(valor_clientes("SELECT descripcion FROM provincias WHERE id = @c", "@c", cod), ""))
+        altacliente.prov.Text = CStr(If(valor_sql("SELECT descripcion FROM provincias WHERE id = @c", "@c", cod), ""))
     End Sub
 
     Sub busqu_prov_clie_nombre(ByVal nombre As String)
-        altacliente.cod_prov.Text = CStr(If(valor_clientes("SELECT id FROM provincias WHERE descripcion = @n", "@n", nombre), "0000"))
+        altacliente.cod_prov.Text = CStr(If(valor_sql("SELECT id FROM provincias WHERE descripcion = @n", "@n", nombre), "0000"))
     End Sub
 
     Sub busqu_forma_pago_alta_Clie(ByVal cod As String)
-        altacliente.f_pago.Text = CStr(If(valor_clientes("SELECT descripcion FROM formas_de_pago WHERE id = @c", "@c", cod), ""))
+        altacliente.f_pago.Text = CStr(If(valor_sql("SELECT descripcion FROM formas_de_pago WHERE id = @c", "@c", cod), ""))
     End Sub
 
     Sub busqu_forma_pago_clie_nombre(ByVal nombre As String)
-        altacliente.cod_fp.Text = CStr(If(valor_clientes("SELECT id FROM formas_de_pago WHERE descripcion = @n", "@n", nombre), "0000"))
+        altacliente.cod_fp.Text = CStr(If(valor_sql("SELECT id FROM formas_de_pago WHERE descripcion = @n", "@n", nombre), "0000"))
     End Sub
 
     Sub Guardar_cliente(ByVal id As String, ByVal foto As String)
         With altacliente
             Dim imagen As Byte() = Nothing
             If IO.File.Exists(foto) Then imagen = IO.File.ReadAllBytes(foto)
-            orden_clientes("INSERT INTO clientes (id,nombre,apellidos,telefono,email,direccion,pais,provincia,forma_de_pago,fechaalta,tipo_cliente,dni,N_Tarjeta,password,UserFIR,imagen,filename,FECHA_NACIMIENTO,activo,saldo,saldo_regalo,puntos,datos_adicionales,N_CUENTA,tarifa_defecto) " &
+            valor_sql("INSERT INTO clientes (id,nombre,apellidos,telefono,email,direccion,pais,provincia,forma_de_pago,fechaalta,tipo_cliente,dni,N_Tarjeta,password,UserFIR,imagen,filename,FECHA_NACIMIENTO,activo,saldo,saldo_regalo,puntos,datos_adicionales,N_CUENTA,tarifa_defecto) " &
                 "VALUES (@id,@nombre,@apellidos,@telefono,@email,@direccion,@pais,@provincia,@fp,@fechaalta,@tipo,@dni,@tarjeta,@password,@fir,@imagen,@filename,@fnac,@activo,0,@regalo,0,@datos,@cuenta,@tarifa)",
                 "@id", Val(id), "@nombre", .nombrealta.Text, "@apellidos", .apellidosalta.Text, "@telefono", .telefonoalta.Text,
                 "@email", .emailalta.Text, "@direccion", .direccion.Text, "@pais", .cod_pais.Text, "@provincia", .cod_prov.Text,
@@ -244,7 +212,7 @@ Partial Class Form1
         Dim regalo As Double = 0
         Dim ahora As DateTime = Now
         ' recargas_gratuitas guarda los dias con ID 1 (lunes) a 7 (domingo) y los importes como texto.
-        Dim conf As DataTable = tabla_clientes("SELECT * FROM CONF_rec_Grat WHERE ID = @id", "@id", (CInt(ahora.DayOfWeek) + 6) Mod 7 + 1)
+        Dim conf As DataTable = tabla_sql("SELECT * FROM CONF_rec_Grat WHERE ID = @id", "@id", (CInt(ahora.DayOfWeek) + 6) Mod 7 + 1)
         If conf.Rows.Count > 0 Then
             Dim r As DataRow = conf.Rows(0)
             Dim hora As String = Format(ahora, "HH:mm")
@@ -253,28 +221,28 @@ Partial Class Form1
                 regalo = Int(imp / cada) * Val(Replace(r("imp_rec_grat"), ",", "."))
             End If
         End If
-        orden_clientes("UPDATE clientes SET saldo = saldo + @imp, saldo_regalo = saldo_regalo + @regalo WHERE id = @id", "@imp", imp, "@regalo", regalo, "@id", Val(codigo))
-        orden_clientes("INSERT INTO recargas (id_cliente,cliente,id_usuario,usuario,importe,regalo,tpv,local,fecha) VALUES (@id,@cliente,@idu,@usu,@imp,@regalo,@tpv,@local,@fecha)",
+        valor_sql("UPDATE clientes SET saldo = saldo + @imp, saldo_regalo = saldo_regalo + @regalo WHERE id = @id", "@imp", imp, "@regalo", regalo, "@id", Val(codigo))
+        valor_sql("INSERT INTO recargas (id_cliente,cliente,id_usuario,usuario,importe,regalo,tpv,local,fecha) VALUES (@id,@cliente,@idu,@usu,@imp,@regalo,@tpv,@local,@fecha)",
             "@id", Val(codigo), "@cliente", cliente, "@idu", id_usuario, "@usu", usuario, "@imp", imp, "@regalo", regalo, "@tpv", tpv, "@local", local, "@fecha", ahora)
         Return regalo
     End Function
 
     Sub showgridart_Canjeo()
-        canjeO_puntos.DataGrid3.DataSource = tabla_clientes("SELECT ID, DESCRIPCION AS Descripcion, REFERENCIA AS Referencia, COSTE_PUNTOS AS Puntos FROM ARTICULOS_PUNTOS ORDER BY ID")
+        canjeO_puntos.DataGrid3.DataSource = tabla_sql("SELECT ID, DESCRIPCION AS Descripcion, REFERENCIA AS Referencia, COSTE_PUNTOS AS Puntos FROM ARTICULOS_PUNTOS ORDER BY ID")
     End Sub
 
     ' Descuenta los puntos del canje (pr = puntos que le quedan) y lo anota.
     Sub anotar_Canjeo(ByVal id_cliente As Integer)
         With canjeO_puntos
-            orden_clientes("UPDATE clientes SET puntos = @pr WHERE id = @id", "@pr", Val(.pr.Text), "@id", id_cliente)
-            orden_clientes("INSERT INTO canjeos (id_cliente,id_articulo,descripcion,cantidad,puntos,fecha) VALUES (@id,@art,@desc,@cant,@puntos,@fecha)",
+            valor_sql("UPDATE clientes SET puntos = @pr WHERE id = @id", "@pr", Val(.pr.Text), "@id", id_cliente)
+            valor_sql("INSERT INTO canjeos (id_cliente,id_articulo,descripcion,cantidad,puntos,fecha) VALUES (@id,@art,@desc,@cant,@puntos,@fecha)",
                 "@id", id_cliente, "@art", Val(.cart.Text), "@desc", .dart.Text, "@cant", Val(.nart.Text), "@puntos", Val(.tcp.Text), "@fecha", Now)
         End With
     End Sub
 
     Sub llenardiseños2()
         dise_tarj2.disenos.Items.Clear()
-        For Each r As DataRow In tabla_clientes("SELECT id, nombre FROM disenos_tarjeta ORDER BY id").Rows
+        For Each r As DataRow In tabla_sql("SELECT id, nombre FROM disenos_tarjeta ORDER BY id").Rows
             dise_tarj2.disenos.Items.Add(r("id") & " - " & r("nombre"))
         Next
     End Sub
@@ -289,13 +257,13 @@ Partial Class Form1
     End Function
 
     Sub nuevODISENO2()
-        orden_clientes("INSERT INTO disenos_tarjeta (nombre, datos) VALUES (@n, @d)", "@n", dise_tarj2.N_N_DISE.Text, "@d", datos_diseno2())
-        dise_tarj2.id_d_t.Text = CStr(valor_clientes("SELECT MAX(id) FROM disenos_tarjeta"))
+        valor_sql("INSERT INTO disenos_tarjeta (nombre, datos) VALUES (@n, @d)", "@n", dise_tarj2.N_N_DISE.Text, "@d", datos_diseno2())
+        dise_tarj2.id_d_t.Text = CStr(valor_sql("SELECT MAX(id) FROM disenos_tarjeta"))
         dise_tarj2.n_d_t.Text = dise_tarj2.N_N_DISE.Text
     End Sub
 
     Sub guardardiseno2(ByVal id As String)
-        orden_clientes("UPDATE disenos_tarjeta SET datos = @d WHERE id = @id", "@d", datos_diseno2(), "@id", Val(id))
+        valor_sql("UPDATE disenos_tarjeta SET datos = @d WHERE id = @id", "@d", datos_diseno2(), "@id", Val(id))
     End Sub
 
     ReadOnly Property identificador_vip As String
@@ -359,7 +327,7 @@ Partial Class Form1
     End Function
     ' Asistencias: busca el cliente por su tarjeta y lo muestra; sin cliente deja id vacio.
     Sub identificacion_cliente_TARJETA_Asistencia(ByVal tarjeta As String)
-        Dim dt As DataTable = tabla_clientes("SELECT c.*, IFNULL(t.descripcion,'') AS tipo, IFNULL(p.descripcion,'') AS nprov FROM clientes c LEFT JOIN tipo_cliente t ON t.id = c.tipo_cliente LEFT JOIN provincias p ON CAST(p.id AS CHAR) = c.provincia WHERE c.N_Tarjeta = @t AND @t <> ''", "@t", tarjeta)
+        Dim dt As DataTable = tabla_sql("SELECT c.*, IFNULL(t.descripcion,'') AS tipo, IFNULL(p.descripcion,'') AS nprov FROM clientes c LEFT JOIN tipo_cliente t ON t.id = c.tipo_cliente LEFT JOIN provincias p ON CAST(p.id AS CHAR) = c.provincia WHERE c.N_Tarjeta = @t AND @t <> ''", "@t", tarjeta)
         With Asistencias
             .id.Text = ""
             If dt.Rows.Count = 0 Then
@@ -386,7 +354,7 @@ Partial Class Form1
     Sub Sacar_Datos_asistencias_cliente(ByVal id As String, ByVal ano As String, ByVal mes As String)
         If ano = "" Then ano = Now.Year
         If mes = "" Then mes = Now.Month
-        Dim dt As DataTable = tabla_clientes("SELECT WEEKDAY(fecha) AS d, COUNT(*) AS a, SUM(entrada = '1') AS e FROM asistencias WHERE id_cliente = @id AND YEAR(fecha) = @y AND MONTH(fecha) = @m GROUP BY WEEKDAY(fecha)", "@id", Val(id), "@y", Val(ano), "@m", Val(mes))
+        Dim dt As DataTable = tabla_sql("SELECT WEEKDAY(fecha) AS d, COUNT(*) AS a, SUM(entrada = '1') AS e FROM asistencias WHERE id_cliente = @id AND YEAR(fecha) = @y AND MONTH(fecha) = @m GROUP BY WEEKDAY(fecha)", "@id", Val(id), "@y", Val(ano), "@m", Val(mes))
         With Asistencias
             Dim a() As Label = {.a_d1, .a_D2, .a_d3, .a_d4, .a_d5, .a_d6, .a_d7}
             Dim en() As Label = {.e_D1, .e_D2, .e_d3, .e_d4, .e_D5, .e_d6, .e_D7}
@@ -404,7 +372,7 @@ Partial Class Form1
     End Sub
 
     Sub añadir_asistencia()
-        orden_clientes("INSERT INTO asistencias (id_cliente, fecha, hora, entrada) VALUES (@id, @f, @h, @e)",
+        valor_sql("INSERT INTO asistencias (id_cliente, fecha, hora, entrada) VALUES (@id, @f, @h, @e)",
             "@id", Val(Asistencias.id.Text), "@f", Now.Date, "@h", Format(Now, "HH:mm:ss"), "@e", If(Asistencias.pagar_Entrada, "1", "0"))
     End Sub
 End Class

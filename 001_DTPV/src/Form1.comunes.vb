@@ -52,12 +52,7 @@ Partial Class Form1
     Private Sub llenar_rejilla(ByVal rejilla As DataGridView, ByVal sql As String, ByVal ParamArray parametros() As Object)
         Dim tabla As New DataTable
         Try
-            Using con As New MySqlConnection(dbCon.ConnectionString), cmd As New MySqlCommand(sql, con)
-                For i As Integer = 0 To parametros.Length - 2 Step 2
-                    cmd.Parameters.AddWithValue(parametros(i), parametros(i + 1))
-                Next
-                Call New MySqlDataAdapter(cmd).Fill(tabla)
-            End Using
+            tabla = tabla_sql(sql, parametros)
         Catch ex As Exception
             gestion_de_error(ex.Message)
         End Try

@@ -43,7 +43,7 @@ Partial Class Form1
     ''' Opens the company window with the saved company data (row id 1).
     ''' </summary>
     Sub abrir_empresa()
-        Dim t = tabla("SELECT * FROM empresa WHERE id = 1", Nothing)
+        Dim t = tabla_sql("SELECT * FROM empresa WHERE id = 1")
         If t.Rows.Count > 0 Then
             Dim r = t.Rows(0)
             empresa.nempresa.Text = Convert.ToString(r("empresa"))
@@ -57,41 +57,15 @@ Partial Class Form1
         empresa.Show()
     End Sub
 
-    Private Function tabla(ByVal sql As String, ByVal parametros As Dictionary(Of String, Object)) As DataTable
-        Dim t As New DataTable
-        Using con As New MySqlConnection(dbCon.ConnectionString), cmd As New MySqlCommand(sql, con)
-            If parametros IsNot Nothing Then
-                For Each p In parametros
-                    cmd.Parameters.AddWithValue(p.Key, p.Value)
-                Next
-            End If
-            Call New MySqlDataAdapter(cmd).Fill(t)
-        End Using
-        Return t
-    End Function
-
-    Private Function ejecutar(ByVal cadena As String, ByVal sql As String, ByVal parametros As Dictionary(Of String, Object)) As Integer
-        Using con As New MySqlConnection(cadena), cmd As New MySqlCommand(sql, con)
-            con.Open()
-            For Each p In parametros
-                cmd.Parameters.AddWithValue(p.Key, p.Value)
-            Next
-            Return cmd.ExecuteNonQuery()
-        End Using
-    End Function
-
     ''' <summary>
     ''' Saves the company data (row id 1) with the logo the company window last loaded (nom2).
     ''' </summary>
     Sub update_empresa(ByVal nombre As String, ByVal nif As String, ByVal direccion As String, ByVal telefono As String, ByVal email As String, ByVal ciudad As String, ByVal n_cuenta As String)
-        Dim p As New Dictionary(Of String, Object) From {
-            {"@empresa", nombre}, {"@nif", nif}, {"@direccion", direccion}, {"@telefono", telefono},
-            {"@email", email}, {"@ciudad", ciudad}, {"@n_cuenta", n_cuenta}}
-        ejecutar(dbCon.ConnectionString, "INSERT INTO empresa (id, empresa, nif, direccion, telefono, email, ciudad, n_cuenta) VALUES (1, @empresa, @nif, @direccion, @telefono, @email, @ciudad, @n_cuenta) " &
-                 "ON DUPLICATE KEY UPDATE empresa = @empresa, nif = @nif, direccion = @direccion, telefono = @telefono, email = @email, ciudad = @ciudad, n_cuenta = @n_cuenta", p)
+        valor_sql("INSERT INTO empresa (id, empresa, nif, direccion, telefono, email, ciudad, n_cuenta) VALUES (1, @empresa, @nif, @direccion, @telefono, @email, @ciudad, @n_cuenta) " &
+                  "ON DUPLICATE KEY UPDATE empresa = @empresa, nif = @nif, direccion = @direccion, telefono = @telefono, email = @email, ciudad = @ciudad, n_cuenta = @n_cuenta",
+                  "@empresa", nombre, "@nif", nif, "@direccion", direccion, "@telefono", telefono, "@email", email, "@ciudad", ciudad, "@n_cuenta", n_cuenta)
         If File.Exists(empresa.nom2.Text) Then
-            ejecutar(dbCon.ConnectionString, "UPDATE empresa SET file_name = @file_name, file = @file WHERE id = 1",
-                     New Dictionary(Of String, Object) From {{"@file_name", empresa.nom2.Text}, {"@file", File.ReadAllBytes(empresa.nom2.Text)}})
+            valor_sql("UPDATE empresa SET file_name = @file_name, file = @file WHERE id = 1", "@file_name", empresa.nom2.Text, "@file", File.ReadAllBytes(empresa.nom2.Text))
         End If
     End Sub
 
@@ -103,9 +77,15 @@ Partial Class Form1
             {"@empresa", nombre}, {"@nif", nif}, {"@direccion", direccion}, {"@telefono", telefono},
             {"@email", email}, {"@ciudad", ciudad}}
         Try
-            ejecutar(cadena_conexion(server2.Text, usu_loc.Text, password2.Text, nbd.Text),
-                     "INSERT INTO empresa (id, empresa, nif, direccion, telefono, email, ciudad) VALUES (1, @empresa, @nif, @direccion, @telefono, @email, @ciudad) " &
-                     "ON DUPLICATE KEY UPDATE empresa = @empresa, nif = @nif, direccion = @direccion, telefono = @telefono, email = @email, ciudad = @ciudad", p)
+            Using con As New MySqlConnection(cadena_conexion(server2.Text, usu_loc.Text, password2.Text, nbd.Text)),
+                  cmd As New MySqlCommand("INSERT INTO empresa (id, empresa, nif, direccion, telefono, email, ciudad) VALUES (1, @empresa, @nif, @direccion, @telefono, @email, @ciudad) " &
+                                          "ON DUPLICATE KEY UPDATE empresa = @empresa, nif = @nif, direccion = @direccion, telefono = @telefono, email = @email, ciudad = @ciudad", con)
+                For Each v In p
+                    cmd.Parameters.AddWithValue(v.Key, v.Value)
+                Next
+                con.Open()
+                cmd.ExecuteNonQuery()
+            End Using
         Catch ex As Exception
             gestion_de_error(ex.Message)
         End Try
@@ -115,7 +95,7 @@ Partial Class Form1
     ''' Next till code: the highest id plus one.
     ''' </summary>
     Function ulttpv() As String
-        Return Convert.ToString(tabla("SELECT IFNULL(MAX(id), 0) + 1 FROM tpv", Nothing).Rows(0)(0))
+        Return Convert.ToString(tabla_sql("SELECT IFNULL(MAX(id), 0) + 1 FROM tpv").Rows(0)(0))
     End Function
 
     ''' <summary>
@@ -131,12 +111,11 @@ Partial Class Form1
     ''' </summary>
     Sub nuevatpv()
         With alta_tpvs
-            ejecutar(dbCon.ConnectionString, "INSERT INTO tpv (id, n_local, descripcion, tarifa, familia, dto_vip, eur_punto, serv_bolsa, usa_bolsa) " &
-                     "VALUES (@id, @n_local, @descripcion, @tarifa, @familia, @dto_vip, @eur_punto, @serv_bolsa, @usa_bolsa)",
-                     New Dictionary(Of String, Object) From {
-                        {"@id", .codseccion.Text}, {"@n_local", codigo_de(.depsec.SelectedItem)}, {"@descripcion", .descseccion.Text},
-                        {"@tarifa", .ComboBox1.SelectedIndex}, {"@familia", codigo_de(.ComboBox2.SelectedItem)}, {"@dto_vip", .TextBox1.Text},
-                        {"@eur_punto", .eur_punt.Text}, {"@serv_bolsa", If(.es_Serv_bolsa.Checked, "1", "0")}, {"@usa_bolsa", If(.es_tpv_usa_bolsa.Checked, "1", "0")}})
+            valor_sql("INSERT INTO tpv (id, n_local, descripcion, tarifa, familia, dto_vip, eur_punto, serv_bolsa, usa_bolsa) " &
+                      "VALUES (@id, @n_local, @descripcion, @tarifa, @familia, @dto_vip, @eur_punto, @serv_bolsa, @usa_bolsa)",
+                      "@id", .codseccion.Text, "@n_local", codigo_de(.depsec.SelectedItem), "@descripcion", .descseccion.Text,
+                      "@tarifa", .ComboBox1.SelectedIndex, "@familia", codigo_de(.ComboBox2.SelectedItem), "@dto_vip", .TextBox1.Text,
+                      "@eur_punto", .eur_punt.Text, "@serv_bolsa", If(.es_Serv_bolsa.Checked, "1", "0"), "@usa_bolsa", If(.es_tpv_usa_bolsa.Checked, "1", "0"))
         End With
     End Sub
 
@@ -172,12 +151,8 @@ Partial Class Form1
     ''' </summary>
     Sub showgrid3()
         Dim sql = "SELECT t.id AS Codigo, t.descripcion AS Descripcion, t.n_local AS Local, l.descripcion AS Desc_Local, t.tarifa AS Tarifa, t.familia AS Familia FROM tpv t LEFT JOIN locales l ON l.id = t.n_local"
-        Dim p As New Dictionary(Of String, Object)
-        If tpvs.depsec.SelectedIndex > 0 Then
-            sql &= " WHERE t.n_local = @local"
-            p.Add("@local", codigo_de(tpvs.depsec.SelectedItem))
-        End If
-        tpvs.DataGrid4.DataSource = tabla(sql & " ORDER BY t.id", p)
+        If tpvs.depsec.SelectedIndex > 0 Then sql &= " WHERE t.n_local = @local"
+        tpvs.DataGrid4.DataSource = tabla_sql(sql & " ORDER BY t.id", "@local", codigo_de(tpvs.depsec.SelectedItem))
     End Sub
 
     ''' <summary>
@@ -187,7 +162,7 @@ Partial Class Form1
         With alta_tpvs.ComboBox2
             .Items.Clear()
             .Items.Add("Seleccionar Familia")
-            For Each r As DataRow In tabla("SELECT id, descripcion FROM familias ORDER BY id", Nothing).Rows
+            For Each r As DataRow In tabla_sql("SELECT id, descripcion FROM familias ORDER BY id").Rows
                 .Items.Add(r("id").ToString & " " & r("descripcion").ToString)
             Next
             .SelectedIndex = 0
@@ -198,23 +173,21 @@ Partial Class Form1
     ''' Saves the shop typed in alta_locales.
     ''' </summary>
     Sub nuevodepartamento()
-        ejecutar(dbCon.ConnectionString, "INSERT INTO locales (descripcion) VALUES (@descripcion)",
-                 New Dictionary(Of String, Object) From {{"@descripcion", alta_locales.descdepartamento.Text}})
+        valor_sql("INSERT INTO locales (descripcion) VALUES (@descripcion)", "@descripcion", alta_locales.descdepartamento.Text)
     End Sub
 
     ''' <summary>
     ''' Saves modificar_local's description for shop cod.
     ''' </summary>
     Sub guardardepartamento(ByVal cod As String)
-        ejecutar(dbCon.ConnectionString, "UPDATE locales SET descripcion = @descripcion WHERE id = @id",
-                 New Dictionary(Of String, Object) From {{"@descripcion", modificar_local.local.Text}, {"@id", cod}})
+        valor_sql("UPDATE locales SET descripcion = @descripcion WHERE id = @id", "@descripcion", modificar_local.local.Text, "@id", cod)
     End Sub
 
     ''' <summary>
     ''' Shows the name of country cod in ALTA_PROVINCIA.
     ''' </summary>
     Sub busqu_pais_alta_provee(ByVal cod As String)
-        Dim t = tabla("SELECT descripcion FROM paises WHERE id = @id", New Dictionary(Of String, Object) From {{"@id", cod}})
+        Dim t = tabla_sql("SELECT descripcion FROM paises WHERE id = @id", "@id", cod)
         If t.Rows.Count > 0 Then ALTA_PROVINCIA.pais.Text = t.Rows(0)(0).ToString
     End Sub
 
@@ -222,7 +195,7 @@ Partial Class Form1
     ''' Shows the code (four digits) of the country named nombre in ALTA_PROVINCIA.
     ''' </summary>
     Sub busqu_pais_alta_provee_nombre(ByVal nombre As String)
-        Dim t = tabla("SELECT id FROM paises WHERE descripcion = @d", New Dictionary(Of String, Object) From {{"@d", nombre}})
+        Dim t = tabla_sql("SELECT id FROM paises WHERE descripcion = @d", "@d", nombre)
         If t.Rows.Count > 0 Then ALTA_PROVINCIA.cod_pais.Text = t.Rows(0)(0).ToString.PadLeft(4, "0"c)
     End Sub
 
@@ -230,14 +203,14 @@ Partial Class Form1
     ''' Fills the currencies grid.
     ''' </summary>
     Sub llenar_divisas_divisa_Cuadro()
-        divisas.DataGrid4.DataSource = tabla("SELECT id AS Codigo, descripcion AS Descripcion, simbolo AS Simbolo FROM divisas ORDER BY id", Nothing)
+        divisas.DataGrid4.DataSource = tabla_sql("SELECT id AS Codigo, descripcion AS Descripcion, simbolo AS Simbolo FROM divisas ORDER BY id")
     End Sub
 
     ''' <summary>
     ''' Next currency code: the highest id plus one.
     ''' </summary>
     Function ultdiv() As String
-        Return Convert.ToString(tabla("SELECT IFNULL(MAX(id), 0) + 1 FROM divisas", Nothing).Rows(0)(0))
+        Return Convert.ToString(tabla_sql("SELECT IFNULL(MAX(id), 0) + 1 FROM divisas").Rows(0)(0))
     End Function
 
     ''' <summary>

@@ -1,5 +1,3 @@
-Imports MySql.Data.MySqlClient
-
 ''' <summary>
 ''' Members of the main window for client orders, delivery notes, invoices, tickets and the
 ''' invoice layout design, and the menu items that open those screens.
@@ -33,24 +31,11 @@ Partial Class Form1
     End Sub
 
     ' ---------- helpers ----------
-    Private Function consulta_doc(ByVal sql As String, ParamArray pars() As Object) As DataTable
-        Dim t As New DataTable
-        Using c As New MySqlConnection(dbCon.ConnectionString)
-            c.Open()
-            Dim cmd As New MySqlCommand(sql, c)
-            For i As Integer = 0 To pars.Length - 1 Step 2
-                cmd.Parameters.AddWithValue(CStr(pars(i)), pars(i + 1))
-            Next
-            t.Load(cmd.ExecuteReader())
-        End Using
-        Return t
-    End Function
-
     Private Sub llenar_combo_doc(ByVal combo As ComboBox, ByVal primero As String, ByVal sql As String, ByVal columnas() As String, ParamArray pars() As Object)
         combo.Items.Clear()
         combo.Items.Add(primero)
         Try
-            For Each r As DataRow In consulta_doc(sql, pars).Rows
+            For Each r As DataRow In tabla_sql(sql, pars).Rows
                 Dim partes As New List(Of String)
                 For Each col In columnas
                     partes.Add(If(IsNumeric(col), r(CInt(col)).ToString, r(col).ToString))
@@ -64,13 +49,13 @@ Partial Class Form1
     End Sub
 
     Private Function siguiente_numero(ByVal tabla As String, ByVal columna As String) As String
-        Dim t = consulta_doc("SELECT IFNULL(MAX(CAST(" & columna & " AS UNSIGNED)),0)+1 FROM " & tabla)
+        Dim t = tabla_sql("SELECT IFNULL(MAX(CAST(" & columna & " AS UNSIGNED)),0)+1 FROM " & tabla)
         Return t.Rows(0)(0).ToString
     End Function
 
     ' Fills a document's line grid and its totals (base, and with VAT from the line's VAT type).
     Private Sub llenar_lineas_doc(ByVal destino As Form, ByVal tabla As String, ByVal col_cod As String, ByVal col_serie As String, ByVal cod As String, ByVal serie As Integer)
-        Dim t = consulta_doc("SELECT ID, referencia, descripcion_articulo, cantidad, precio_compra_unidad, descuento_linea, tipo_iva, total_linea, comentarios_Articulo FROM " & tabla &
+        Dim t = tabla_sql("SELECT ID, referencia, descripcion_articulo, cantidad, precio_compra_unidad, descuento_linea, tipo_iva, total_linea, comentarios_Articulo FROM " & tabla &
                              " WHERE " & col_cod & " = @cod AND " & col_serie & " = @serie ORDER BY ID", "@cod", cod, "@serie", CStr(serie))
         Dim grid As DataGridView = CType(destino.Controls.Find("DataGrid4", True)(0), DataGridView)
         grid.DataSource = t
@@ -96,7 +81,7 @@ Partial Class Form1
     ' The list screens read series (0), number (1), the sent/delivery note/invoice flags and look
     ' at nine columns when they pass the selected rows on.
     Sub llenar_pedidos_de_clientes()
-        Pedidos_De_clientes.DataGrid4.DataSource = consulta_doc("SELECT serie_pedido AS Serie, numero_pedido AS Pedido, Fecha, cliente AS Cliente, Importe, Enviado, Albaran, Factura, referencia_pedido AS Referencia FROM pedidos_de_clientes ORDER BY ID")
+        Pedidos_De_clientes.DataGrid4.DataSource = tabla_sql("SELECT serie_pedido AS Serie, numero_pedido AS Pedido, Fecha, cliente AS Cliente, Importe, Enviado, Albaran, Factura, referencia_pedido AS Referencia FROM pedidos_de_clientes ORDER BY ID")
     End Sub
 
     Function ultpedido_cliente() As String
@@ -164,7 +149,7 @@ Partial Class Form1
     ' VAT list) and article code, as the Articulos picker gives them. Nothing changes when no
     ' article matches.
     Private Sub busqu_art_linea(ByVal editor As Form, ByVal columna As String, ByVal valor As String)
-        Dim t = consulta_doc("SELECT id, referencia, descripcion, ps1, iva FROM articulos WHERE " & columna & " = @v ORDER BY id LIMIT 1", "@v", valor)
+        Dim t = tabla_sql("SELECT id, referencia, descripcion, ps1, iva FROM articulos WHERE " & columna & " = @v ORDER BY id LIMIT 1", "@v", valor)
         If t.Rows.Count = 0 Then Exit Sub
         Dim r As DataRow = t.Rows(0)
         editor.Controls.Find("articulo", True)(0).Text = r("descripcion").ToString
@@ -201,7 +186,7 @@ Partial Class Form1
 
     ' ---------- delivery notes ----------
     Sub llenar_albaranes_de_clientes()
-        albaranes_De_clientes.DataGrid4.DataSource = consulta_doc("SELECT serie_albaran AS Serie, numero_albaran AS Albaran, pedido AS Pedido, Fecha, cliente AS Cliente, Importe, Enviado, Factura, referencia_pedido AS Referencia FROM albaranes_de_clientes ORDER BY ID")
+        albaranes_De_clientes.DataGrid4.DataSource = tabla_sql("SELECT serie_albaran AS Serie, numero_albaran AS Albaran, pedido AS Pedido, Fecha, cliente AS Cliente, Importe, Enviado, Factura, referencia_pedido AS Referencia FROM albaranes_de_clientes ORDER BY ID")
     End Sub
 
     Function ult_albaran_cliente() As String
@@ -221,13 +206,13 @@ Partial Class Form1
     End Function
 
     Sub cerrar_Factura(ByVal n_factura As String)
-        consulta_doc("UPDATE facturas SET estado = 'Cerrada' WHERE n_factura = @n AND estado = 'Abierta'", "@n", n_factura)
+        valor_sql("UPDATE facturas SET estado = 'Cerrada' WHERE n_factura = @n AND estado = 'Abierta'", "@n", n_factura)
     End Sub
 
     ' The open invoice keeps its number and takes what the invoice screen shows.
     Sub Modificar_Factura(ByVal n_factura As String)
         With alta_facturas_A_clientes_tpv
-            consulta_doc("UPDATE facturas SET n_cliente = @c, cliente = @nombre, comedor = @comedor, mesa = @mesa, base_imponible = @base, importe_iva = @iva, importe = @importe WHERE n_factura = @n AND estado = 'Abierta'",
+            valor_sql("UPDATE facturas SET n_cliente = @c, cliente = @nombre, comedor = @comedor, mesa = @mesa, base_imponible = @base, importe_iva = @iva, importe = @importe WHERE n_factura = @n AND estado = 'Abierta'",
                          "@c", .ID_CLI.Text, "@nombre", Trim(.N_CLI.Text & " " & .APE_CLI.Text), "@comedor", .comedor.Text, "@mesa", .mesa.Text,
                          "@base", .base_i.Text, "@iva", .imp_iva.Text, "@importe", .total.Text, "@n", n_factura)
         End With
@@ -247,7 +232,7 @@ Partial Class Form1
         If tpv <> 0 Then sql &= " AND tpv = @tpv"
         If list_fact.vendedor.SelectedIndex > 0 Then sql &= " AND cliente = @cli"
         If anuladas = CheckState.Unchecked Then sql &= " AND estado <> 'Anulada'"
-        list_fact.DataGrid4.DataSource = consulta_doc(sql & " ORDER BY ID", "@f1", Replace(list_fact.fechalistados1.Text, "-", "/"), "@f2", Replace(list_fact.fechalistados2.Text, "-", "/"), "@cli", cliente, "@local", CStr(local), "@tpv", CStr(tpv))
+        list_fact.DataGrid4.DataSource = tabla_sql(sql & " ORDER BY ID", "@f1", Replace(list_fact.fechalistados1.Text, "-", "/"), "@f2", Replace(list_fact.fechalistados2.Text, "-", "/"), "@cli", cliente, "@local", CStr(local), "@tpv", CStr(tpv))
     End Sub
 
     ' ---------- tickets ----------
@@ -262,16 +247,16 @@ Partial Class Form1
         If vendedor <> 0 Then sql &= " AND vendedor = @vendedor"
         If cliente <> "0" Then sql &= " AND cliente = @cliente"
         If Not anulados Then sql &= " AND anulado <> '1'"
-        Tickets_ventas_de_clientes.DataGrid4.DataSource = consulta_doc(sql & " ORDER BY ID", "@f1", Replace(f.fechalistados1.Text, "-", "/"), "@f2", Replace(f.fechalistados2.Text, "-", "/"),
+        Tickets_ventas_de_clientes.DataGrid4.DataSource = tabla_sql(sql & " ORDER BY ID", "@f1", Replace(f.fechalistados1.Text, "-", "/"), "@f2", Replace(f.fechalistados2.Text, "-", "/"),
             "@local", CStr(local), "@tpv", CStr(tpv), "@vendedor", CStr(vendedor), "@cliente", cliente)
     End Sub
 
     Sub showgridbus_list_tick_alba_cliente(ByVal texto As String)
-        Tickets_ventas_de_clientes.DataGrid4.DataSource = consulta_doc(sql_tickets & " WHERE nombre_cliente LIKE @t ORDER BY ID", "@t", "%" & texto & "%")
+        Tickets_ventas_de_clientes.DataGrid4.DataSource = tabla_sql(sql_tickets & " WHERE nombre_cliente LIKE @t ORDER BY ID", "@t", "%" & texto & "%")
     End Sub
 
     Sub showgrid4_tick_sesi(ByVal sesion As String)
-        Tickets_ventas_de_clientes.DataGrid4.DataSource = consulta_doc(sql_tickets & " WHERE sesion = @s ORDER BY ID", "@s", sesion)
+        Tickets_ventas_de_clientes.DataGrid4.DataSource = tabla_sql(sql_tickets & " WHERE sesion = @s ORDER BY ID", "@s", sesion)
     End Sub
 
     Sub llenartodos_clientes()
@@ -285,7 +270,7 @@ Partial Class Form1
     ' Position n is till n (Modtick selects the ticket's till by position), up to the highest
     ' till of the tpv table and of the tickets.
     Sub llenartpv_mod()
-        Dim ultima = consulta_doc("SELECT GREATEST((SELECT IFNULL(MAX(id), 0) FROM tpv), (SELECT IFNULL(MAX(CAST(tpv AS UNSIGNED)), 0) FROM tickets))").Rows(0)(0)
+        Dim ultima = tabla_sql("SELECT GREATEST((SELECT IFNULL(MAX(id), 0) FROM tpv), (SELECT IFNULL(MAX(CAST(tpv AS UNSIGNED)), 0) FROM tickets))").Rows(0)(0)
         Modtick.tpv.Items.Clear()
         For i As Integer = 0 To CInt(ultima)
             Modtick.tpv.Items.Add(CStr(i))
@@ -299,7 +284,7 @@ Partial Class Form1
     Sub llenardiseños()
         dise_tarj.disenos.Items.Clear()
         dise_tarj.disenos.Items.Add("Ninguno")
-        For Each r As DataRow In consulta_doc("SELECT ID, NOMBRE FROM d_tar ORDER BY ID").Rows
+        For Each r As DataRow In tabla_sql("SELECT ID, NOMBRE FROM d_tar ORDER BY ID").Rows
             dise_tarj.disenos.Items.Add(r("NOMBRE").ToString)
         Next
     End Sub
@@ -334,7 +319,7 @@ Partial Class Form1
         For i As Integer = 0 To cols.Count - 1
             pars.Add("@p" & i) : pars.Add(vals(i))
         Next
-        consulta_doc("INSERT INTO d_tar (NOMBRE," & String.Join(",", cols) & ") VALUES (@NOMBRE," & String.Join(",", Enumerable.Range(0, cols.Count).Select(Function(i) "@p" & i)) & ")", pars.ToArray)
+        valor_sql("INSERT INTO d_tar (NOMBRE," & String.Join(",", cols) & ") VALUES (@NOMBRE," & String.Join(",", Enumerable.Range(0, cols.Count).Select(Function(i) "@p" & i)) & ")", pars.ToArray)
     End Sub
 
     Sub guardardiseno(ByVal id As String)
@@ -344,6 +329,6 @@ Partial Class Form1
         For i As Integer = 0 To cols.Count - 1
             pars.Add("@p" & i) : pars.Add(vals(i))
         Next
-        consulta_doc("UPDATE d_tar SET " & String.Join(",", Enumerable.Range(0, cols.Count).Select(Function(i) cols(i) & "=@p" & i)) & " WHERE ID = @id", pars.ToArray)
+        valor_sql("UPDATE d_tar SET " & String.Join(",", Enumerable.Range(0, cols.Count).Select(Function(i) cols(i) & "=@p" & i)) & " WHERE ID = @id", pars.ToArray)
     End Sub
 End Class

@@ -1,5 +1,3 @@
-Imports MySql.Data.MySqlClient
-
 ''' <summary>
 ''' Part 2 of the main window: families, groups, tax types, offers, labels, ingredients and dishes.
 ''' </summary>
@@ -48,40 +46,18 @@ Partial Class Form1
                                                      End Sub)
         m.DropDownItems.Add("Platos", Nothing, Sub()
                                                    altaPlatos.ComboBox1.Items.Clear()
-                                                   For Each r As DataRow In tabla_parte2("SELECT id, descripcion FROM ingredientes ORDER BY id").Rows
+                                                   For Each r As DataRow In tabla_sql("SELECT id, descripcion FROM ingredientes ORDER BY id").Rows
                                                        altaPlatos.ComboBox1.Items.Add(r("id") & " - " & r("descripcion"))
                                                    Next
                                                    ' Nothing else numbers the dish: each opening starts the next one
-                                                   altaPlatos.cod.Text = CStr(Convert.ToInt32(tabla_parte2("SELECT IFNULL(MAX(id_plato + 0), 0) + 1 FROM ingredientes_platos").Rows(0)(0)))
+                                                   altaPlatos.cod.Text = CStr(Convert.ToInt32(tabla_sql("SELECT IFNULL(MAX(id_plato + 0), 0) + 1 FROM ingredientes_platos").Rows(0)(0)))
                                                    showgrid_ingredientes_plato()
                                                    altaPlatos.Show()
                                                End Sub)
     End Sub
 
-    ''' <summary>Runs a query on its own connection and gives back its rows.</summary>
-    Private Function tabla_parte2(ByVal sql As String, ParamArray parametros() As Object) As DataTable
-        Dim t As New DataTable
-        Using con As New MySqlConnection(dbCon.ConnectionString), cmd As New MySqlCommand(sql, con)
-            For i As Integer = 0 To parametros.Length - 2 Step 2
-                cmd.Parameters.AddWithValue(parametros(i), parametros(i + 1))
-            Next
-            Call New MySqlDataAdapter(cmd).Fill(t)
-        End Using
-        Return t
-    End Function
-
-    Private Sub ejecutar_parte2(ByVal sql As String, ParamArray parametros() As Object)
-        Using con As New MySqlConnection(dbCon.ConnectionString), cmd As New MySqlCommand(sql, con)
-            For i As Integer = 0 To parametros.Length - 2 Step 2
-                cmd.Parameters.AddWithValue(parametros(i), parametros(i + 1))
-            Next
-            con.Open()
-            cmd.ExecuteNonQuery()
-        End Using
-    End Sub
-
     Private Function siguiente_id(ByVal tabla As String) As String
-        Return CStr(Convert.ToInt32(tabla_parte2("SELECT IFNULL(MAX(id), 0) + 1 FROM " & tabla).Rows(0)(0)))
+        Return CStr(Convert.ToInt32(tabla_sql("SELECT IFNULL(MAX(id), 0) + 1 FROM " & tabla).Rows(0)(0)))
     End Function
 
     ' ---- Familias ----
@@ -91,11 +67,11 @@ Partial Class Form1
     End Function
 
     Sub llenarfamilias()
-        familias.DataGrid4.DataSource = tabla_parte2("SELECT id AS ID, descripcion AS Descripcion, grupo AS Grupo, iva AS IVA FROM familias ORDER BY id")
+        familias.DataGrid4.DataSource = tabla_sql("SELECT id AS ID, descripcion AS Descripcion, grupo AS Grupo, iva AS IVA FROM familias ORDER BY id")
     End Sub
 
     Sub llenarfamilias_TOTAL_nuevo()
-        familias.DataGrid4.DataSource = tabla_parte2("SELECT id, descripcion, description, grupo, iva, cobro_unico, precio_c_iva, precio_s_iva, codigo, cod_barr_especial, pagina, posicion, filename FROM familias ORDER BY id")
+        familias.DataGrid4.DataSource = tabla_sql("SELECT id, descripcion, description, grupo, iva, cobro_unico, precio_c_iva, precio_s_iva, codigo, cod_barr_especial, pagina, posicion, filename FROM familias ORDER BY id")
     End Sub
 
     Sub Exportar_esp_familias(ByVal grid As DataGridView)
@@ -105,14 +81,14 @@ Partial Class Form1
     ''' <summary>Fills a family list with "id - descripcion" items.</summary>
     Sub llenar_familias_combo(ByVal combo As ComboBox)
         combo.Items.Clear()
-        For Each r As DataRow In tabla_parte2("SELECT id, descripcion FROM familias ORDER BY id").Rows
+        For Each r As DataRow In tabla_sql("SELECT id, descripcion FROM familias ORDER BY id").Rows
             combo.Items.Add(r("id") & " - " & r("descripcion"))
         Next
     End Sub
 
     Private Sub llenar_grupos_combo(ByVal combo As ComboBox)
         combo.Items.Clear()
-        For Each r As DataRow In tabla_parte2("SELECT ID, descripcion FROM grupo ORDER BY ID").Rows
+        For Each r As DataRow In tabla_sql("SELECT ID, descripcion FROM grupo ORDER BY ID").Rows
             combo.Items.Add(r("ID") & " - " & r("descripcion"))
         Next
     End Sub
@@ -128,16 +104,16 @@ Partial Class Form1
     ' ---- Grupos ----
 
     Sub llenar_grid_grupos()
-        grupos.DataGrid2.DataSource = tabla_parte2("SELECT ID, descripcion AS Descripcion FROM grupo ORDER BY ID")
+        grupos.DataGrid2.DataSource = tabla_sql("SELECT ID, descripcion AS Descripcion FROM grupo ORDER BY ID")
     End Sub
 
     Sub nuevogrupo()
-        ejecutar_parte2("INSERT INTO grupo (descripcion) VALUES (@d)", "@d", grupos.descdepartamento.Text)
+        valor_sql("INSERT INTO grupo (descripcion) VALUES (@d)", "@d", grupos.descdepartamento.Text)
         llenar_grid_grupos()
     End Sub
 
     Sub guardarmod_grupo()
-        ejecutar_parte2("UPDATE grupo SET descripcion = @d WHERE ID = @id", "@d", grupos.descdepartamenton.Text, "@id", grupos.coddepartamenton.Text)
+        valor_sql("UPDATE grupo SET descripcion = @d WHERE ID = @id", "@d", grupos.descdepartamenton.Text, "@id", grupos.coddepartamenton.Text)
         llenar_grid_grupos()
     End Sub
 
@@ -149,13 +125,13 @@ Partial Class Form1
 
     ''' <summary>The rate (tipo) of the tax type with that ID; the lists show ID n at index n - 1.</summary>
     Function tipo_iva_indice(ByVal indice As Integer) As String
-        Dim t = tabla_parte2("SELECT tipo FROM tipos_de_iva WHERE ID = @id", "@id", indice)
+        Dim t = tabla_sql("SELECT tipo FROM tipos_de_iva WHERE ID = @id", "@id", indice)
         Return If(t.Rows.Count = 0, "0", CStr(t.Rows(0)(0)))
     End Function
 
     ''' <summary>Fills the tax lists of this part's windows (rates in ID order).</summary>
     Sub llenar_ivas_ventanas()
-        Dim t = tabla_parte2("SELECT tipo FROM tipos_de_iva ORDER BY ID")
+        Dim t = tabla_sql("SELECT tipo FROM tipos_de_iva ORDER BY ID")
         For Each combo As ComboBox In {altafamilia.iva, listfam.iva, alta_Oferta.iva, mod_oferta.iva, altaingredientes.iva}
             Dim sel = combo.SelectedIndex
             combo.Items.Clear()
@@ -173,21 +149,21 @@ Partial Class Form1
     Sub showgrid_ofertas()
         Dim desde = If(IsDate(alta_Oferta.fechalistados1.Text), CDate(alta_Oferta.fechalistados1.Text), Date.MinValue.Date)
         Dim hasta = If(IsDate(alta_Oferta.fechalistados2.Text), CDate(alta_Oferta.fechalistados2.Text), Date.MaxValue.Date)
-        alta_Oferta.DataGrid4.DataSource = tabla_parte2("SELECT ID, art AS Articulo, ID_art, fecha_desde, fecha_hasta, precio_oferta, precio_oferta_C FROM ofertas WHERE fecha_hasta >= @d AND fecha_desde <= @h ORDER BY ID", "@d", desde, "@h", hasta)
+        alta_Oferta.DataGrid4.DataSource = tabla_sql("SELECT ID, art AS Articulo, ID_art, fecha_desde, fecha_hasta, precio_oferta, precio_oferta_C FROM ofertas WHERE fecha_hasta >= @d AND fecha_desde <= @h ORDER BY ID", "@d", desde, "@h", hasta)
     End Sub
 
     ''' <summary>The articles of the family picked in alta_Oferta, as "id - descripcion".</summary>
     Sub Llenar_art_fam_oferta()
         alta_Oferta.articulo.Items.Clear()
         Dim fam = Val(alta_Oferta.familia.Text)
-        For Each r As DataRow In tabla_parte2("SELECT id, descripcion FROM articulos WHERE familia = @f ORDER BY id", "@f", fam).Rows
+        For Each r As DataRow In tabla_sql("SELECT id, descripcion FROM articulos WHERE familia = @f ORDER BY id", "@f", fam).Rows
             alta_Oferta.articulo.Items.Add(r("id") & " - " & r("descripcion"))
         Next
     End Sub
 
     ''' <summary>Shows the picked article's name, tariff 1 prices and tax type in alta_Oferta.</summary>
     Sub Llenar_dar_art_oferta()
-        Dim t = tabla_parte2("SELECT descripcion, ps1, pc1, iva FROM articulos WHERE id = @id", "@id", Val(alta_Oferta.articulo.Text))
+        Dim t = tabla_sql("SELECT descripcion, ps1, pc1, iva FROM articulos WHERE id = @id", "@id", Val(alta_Oferta.articulo.Text))
         If t.Rows.Count = 0 Then Exit Sub
         With alta_Oferta
             .nom_art.Text = CStr(t.Rows(0)("descripcion"))
@@ -211,7 +187,7 @@ Partial Class Form1
                 MsgBox("Seleccione las fechas de la Oferta")
                 Exit Sub
             End If
-            ejecutar_parte2("INSERT INTO ofertas (art, ID_art, fecha_desde, fecha_hasta, precio_oferta, precio_oferta_C) VALUES (@art, @id, @d, @h, @ps, @pc)",
+            valor_sql("INSERT INTO ofertas (art, ID_art, fecha_desde, fecha_hasta, precio_oferta, precio_oferta_C) VALUES (@art, @id, @d, @h, @ps, @pc)",
                             "@art", .nom_art.Text, "@id", CStr(Val(.articulo.Text)), "@d", CDate(.fechalistados1.Text), "@h", CDate(.fechalistados2.Text), "@ps", .pso1.Text, "@pc", .pco1.Text)
         End With
     End Sub
@@ -220,7 +196,7 @@ Partial Class Form1
 
     ''' <summary>Queues one label of the article and shows the queue.</summary>
     Sub añadir_a_lista_impresion(ByVal id_art As String)
-        ejecutar_parte2("INSERT INTO lista_impresion (id_art) VALUES (@id)", "@id", id_art)
+        valor_sql("INSERT INTO lista_impresion (id_art) VALUES (@id)", "@id", id_art)
         etiquetas.mostrar_cola()
     End Sub
 
@@ -245,7 +221,7 @@ Partial Class Form1
             campos.AddRange({"@ps" & i, a.Controls.Find("ps" & i, True)(0).Text, "@pc" & i, a.Controls.Find("pc" & i, True)(0).Text,
                              "@stock" & i, Val(a.Controls.Find("stock" & n, True)(0).Text), "@stockm" & i, Val(a.Controls.Find("stockm" & n, True)(0).Text)})
         Next
-        ejecutar_parte2("REPLACE INTO ingredientes (" & nombres & ") VALUES (" & valores & ")", campos.ToArray())
+        valor_sql("REPLACE INTO ingredientes (" & nombres & ") VALUES (" & valores & ")", campos.ToArray())
     End Sub
 
     ''' <summary>Adds the ingredient picked in altaPlatos, with its quantity, to the dish cod.</summary>
@@ -256,13 +232,13 @@ Partial Class Form1
                 Exit Sub
             End If
             Dim ing = .ComboBox1.Text
-            ejecutar_parte2("INSERT INTO ingredientes_platos (id_plato, id_ingrediente, ingrediente, cantidad) VALUES (@p, @i, @n, @c)",
+            valor_sql("INSERT INTO ingredientes_platos (id_plato, id_ingrediente, ingrediente, cantidad) VALUES (@p, @i, @n, @c)",
                             "@p", .cod.Text, "@i", CStr(Val(ing)), "@n", Mid(ing, InStr(ing, " - ") + 3), "@c", .cant.Text)
         End With
         showgrid_ingredientes_plato()
     End Sub
 
     Sub showgrid_ingredientes_plato()
-        altaPlatos.DataGrid4.DataSource = tabla_parte2("SELECT id, id_ingrediente, ingrediente, cantidad FROM ingredientes_platos WHERE id_plato = @p ORDER BY id", "@p", altaPlatos.cod.Text)
+        altaPlatos.DataGrid4.DataSource = tabla_sql("SELECT id, id_ingrediente, ingrediente, cantidad FROM ingredientes_platos WHERE id_plato = @p ORDER BY id", "@p", altaPlatos.cod.Text)
     End Sub
 End Class

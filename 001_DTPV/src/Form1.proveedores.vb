@@ -1,5 +1,3 @@
-Imports MySql.Data.MySqlClient
-
 ''' <summary>
 ''' Suppliers: their orders (pedidos) and delivery notes (albaranes). The screens keep codes as
 ''' zero-padded text ("000012" for a supplier, "0003" for a currency, payment method or store) and
@@ -57,11 +55,11 @@ Partial Class Form1
 
     Sub llenar_pedidos_A_PROVEEDORES()
         If grid_pedidos_prove Is Nothing Then Exit Sub
-        grid_pedidos_prove.DataSource = tabla_prove("SELECT id, proveedor, Fecha, Fecha_recepcion, referencia_pedido, Importe, Recibido, Albaran, Factura FROM pedidos_a_proveedores ORDER BY id")
+        grid_pedidos_prove.DataSource = tabla_sql("SELECT id, proveedor, Fecha, Fecha_recepcion, referencia_pedido, Importe, Recibido, Albaran, Factura FROM pedidos_a_proveedores ORDER BY id")
     End Sub
 
     Sub llenar_albaranes_A_PROVEEDORES()
-        Albaranes_a_proveedores.DataGrid4.DataSource = tabla_prove("SELECT id, proveedor, Fecha, referencia_pedido, Importe, Enviado, Factura FROM albaranes_a_proveedores ORDER BY id")
+        Albaranes_a_proveedores.DataGrid4.DataSource = tabla_sql("SELECT id, proveedor, Fecha, referencia_pedido, Importe, Enviado, Factura FROM albaranes_a_proveedores ORDER BY id")
     End Sub
 
     ''' <summary>
@@ -73,7 +71,7 @@ Partial Class Form1
     End Function
 
     Private Function siguiente_numero(tabla As String, tabla_lineas As String, col_lineas As String) As String
-        Dim t = tabla_prove("SELECT GREATEST(IFNULL((SELECT MAX(id) FROM " & tabla & "),0), IFNULL((SELECT MAX(" & col_lineas & ") FROM " & tabla_lineas & "),0)) + 1")
+        Dim t = tabla_sql("SELECT GREATEST(IFNULL((SELECT MAX(id) FROM " & tabla & "),0), IFNULL((SELECT MAX(" & col_lineas & ") FROM " & tabla_lineas & "),0)) + 1")
         Return CStr(t.Rows(0)(0))
     End Function
 
@@ -102,7 +100,7 @@ Partial Class Form1
     ''' tipo_iva is a position in the line screens' VAT list, so the rate is read from that list.
     ''' </summary>
     Private Sub lineas_prove(tabla As String, col As String, numero As String, grid As DataGridView, total_sin As TextBox, total_con As TextBox)
-        Dim t = tabla_prove("SELECT ID, descripcion_articulo, referencia, cantidad, precio_compra_unidad, descuento_linea, tipo_iva, total_linea, comentarios_Articulo FROM " & tabla & " WHERE " & col & " = @n ORDER BY ID", numero)
+        Dim t = tabla_sql("SELECT ID, descripcion_articulo, referencia, cantidad, precio_compra_unidad, descuento_linea, tipo_iva, total_linea, comentarios_Articulo FROM " & tabla & " WHERE " & col & " = @n ORDER BY ID", "@n", numero)
         Dim sin, con As Double
         For Each r As DataRow In t.Rows
             Dim tasa As Double = CDbl(Linea_de_Pedido_a_Proveedores.iva.Items(CInt(r("tipo_iva"))))
@@ -258,19 +256,10 @@ Partial Class Form1
     End Sub
 
     ' ---- helpers ----
-    Private Function tabla_prove(sql As String, Optional valor As String = Nothing) As DataTable
-        Dim t As New DataTable
-        Using con As New MySqlConnection(dbCon.ConnectionString), cmd As New MySqlCommand(sql, con)
-            cmd.Parameters.AddWithValue("@n", valor)
-            Call New MySqlDataAdapter(cmd).Fill(t)
-        End Using
-        Return t
-    End Function
-
     Private Sub llenar_combo(combo As ComboBox, sql As String, primero As String)
         combo.Items.Clear()
         combo.Items.Add(primero)
-        For Each r As DataRow In tabla_prove(sql).Rows
+        For Each r As DataRow In tabla_sql(sql).Rows
             combo.Items.Add(Convert.ToString(r(0)))
         Next
         combo.Text = primero
@@ -281,7 +270,7 @@ Partial Class Form1
     ''' name (and the currency label its symbol).
     ''' </summary>
     Private Sub buscar_prove(tabla As String, col_nombre As String, valor As String, codigo As TextBox, digitos As Integer, combo As ComboBox, simbolo As Label)
-        Dim t = tabla_prove("SELECT * FROM " & tabla & " WHERE id = @n OR " & col_nombre & " = @n LIMIT 1", valor)
+        Dim t = tabla_sql("SELECT * FROM " & tabla & " WHERE id = @n OR " & col_nombre & " = @n LIMIT 1", "@n", valor)
         If t.Rows.Count = 0 Then Exit Sub
         Dim r = t.Rows(0)
         If simbolo IsNot Nothing Then simbolo.Text = Convert.ToString(r("simbolo"))
@@ -290,7 +279,7 @@ Partial Class Form1
     End Sub
 
     Private Sub buscar_art_prove(col As String, valor As String, articulo As ComboBox, referencia As TextBox, precio As TextBox, iva As ComboBox, id As Label)
-        Dim t = tabla_prove("SELECT id, referencia, descripcion, pcp, iva FROM articulos WHERE " & col & " = @n LIMIT 1", valor)
+        Dim t = tabla_sql("SELECT id, referencia, descripcion, pcp, iva FROM articulos WHERE " & col & " = @n LIMIT 1", "@n", valor)
         If t.Rows.Count = 0 Then Exit Sub
         Dim r = t.Rows(0)
         id.Text = CStr(r("id"))

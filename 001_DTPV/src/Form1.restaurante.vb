@@ -1,5 +1,3 @@
-Imports MySql.Data.MySqlClient
-
 ' Miembros de Form1 que usa el restaurante (parte 8): comedores (configmesas), comensales de una
 ' mesa (tpv_mesas_2), la carta virtual y el cliente identificado (CodeSearch), y su menu.
 Partial Class Form1
@@ -7,17 +5,6 @@ Partial Class Form1
     ''' True while the virtual menu (Carta_Virtual) is the sales screen in use.
     ''' </summary>
     Public modo_Carta As Boolean
-
-    Friend Function tabla_p8(ByVal sql As String, ParamArray pars() As Object) As DataTable
-        Dim t As New DataTable
-        Using con As New MySqlConnection(dbCon.ConnectionString), cmd As New MySqlCommand(sql, con)
-            For i As Integer = 0 To pars.Length - 1 Step 2
-                cmd.Parameters.AddWithValue(pars(i), pars(i + 1))
-            Next
-            Call New MySqlDataAdapter(cmd).Fill(t)
-        End Using
-        Return t
-    End Function
 
     Private Sub menu_parte8()
         RestauranteMenu.DropDownItems.AddRange(New ToolStripItem() {
@@ -29,7 +16,7 @@ Partial Class Form1
 #Region "comedores"
     Private Sub abrir_configmesas()
         llenarcomedores()
-        configmesas.coddepartamento.Text = tabla_p8("SELECT IFNULL(MAX(id), 0) + 1 FROM comedores").Rows(0)(0).ToString
+        configmesas.coddepartamento.Text = tabla_sql("SELECT IFNULL(MAX(id), 0) + 1 FROM comedores").Rows(0)(0).ToString
         configmesas.Show()
     End Sub
 
@@ -37,14 +24,14 @@ Partial Class Form1
     ''' The dining rooms in configmesas' grid: code (read back by its clicks) and description.
     ''' </summary>
     Private Sub llenarcomedores()
-        configmesas.DataGrid2.DataSource = tabla_p8("SELECT id AS Codigo, descripcion AS Descripcion FROM comedores ORDER BY id")
+        configmesas.DataGrid2.DataSource = tabla_sql("SELECT id AS Codigo, descripcion AS Descripcion FROM comedores ORDER BY id")
     End Sub
 
     ''' <summary>
     ''' Adds the dining room typed in configmesas.
     ''' </summary>
     Sub nuevocomedor()
-        tabla_p8("INSERT INTO comedores (descripcion) VALUES (@d)", "@d", configmesas.descdepartamento.Text)
+        valor_sql("INSERT INTO comedores (descripcion) VALUES (@d)", "@d", configmesas.descdepartamento.Text)
         llenarcomedores()
     End Sub
 
@@ -52,7 +39,7 @@ Partial Class Form1
     ''' Saves the description of the dining room loaded in configmesas' edit fields.
     ''' </summary>
     Sub guardarcomedor()
-        tabla_p8("UPDATE comedores SET descripcion = @d WHERE id = @id", "@d", configmesas.descdepartamenton.Text, "@id", configmesas.coddepartamenton.Text)
+        valor_sql("UPDATE comedores SET descripcion = @d WHERE id = @id", "@d", configmesas.descdepartamenton.Text, "@id", configmesas.coddepartamenton.Text)
         llenarcomedores()
     End Sub
 
@@ -61,7 +48,7 @@ Partial Class Form1
     ''' back for the invoice.
     ''' </summary>
     Sub guardarcomensales_temp(ByVal mesa As String, ByVal comensales As String)
-        tabla_p8("UPDATE mesas SET n_comensales_temp = @n WHERE id = @id", "@n", comensales, "@id", mesa)
+        valor_sql("UPDATE mesas SET n_comensales_temp = @n WHERE id = @id", "@n", comensales, "@id", mesa)
     End Sub
 #End Region
 
@@ -99,7 +86,7 @@ Partial Class Form1
     ''' screen in use (the virtual menu or tpv).
     ''' </summary>
     Sub CodeSearch(ByVal cod As String, ByVal nombre As String, ByVal cod2 As String)
-        Dim t = tabla_p8("SELECT * FROM clientes WHERE id = @id", "@id", cod2)
+        Dim t = tabla_sql("SELECT * FROM clientes WHERE id = @id", "@id", cod2)
         Dim nom As String = nombre, ape As String = "", dni As String = "", dir As String = ""
         If t.Rows.Count > 0 Then
             nom = t.Rows(0)("nombre").ToString : ape = t.Rows(0)("apellidos").ToString

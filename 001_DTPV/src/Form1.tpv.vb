@@ -1,4 +1,3 @@
-Imports MySql.Data.MySqlClient
 Imports System.IO.Ports
 
 ' Miembros de Form1 que usa la pantalla de venta (parte 7): sesiones, numeros de ticket, vale y
@@ -87,28 +86,6 @@ Partial Class Form1
         ' The till that is the exchange server shows the exchange screen for its shop's sales.
         If serv_bolsa Then pantalla_bolsa.Show()
     End Sub
-
-    Private Function valor_sql(ByVal sql As String, ParamArray pars() As Object) As Object
-        Using con As New MySqlConnection(dbCon.ConnectionString), cmd As New MySqlCommand(sql, con)
-            For i As Integer = 0 To pars.Length - 1 Step 2
-                cmd.Parameters.AddWithValue(pars(i), pars(i + 1))
-            Next
-            con.Open()
-            Dim r = cmd.ExecuteScalar()
-            Return If(r Is DBNull.Value, Nothing, r)
-        End Using
-    End Function
-
-    Private Function tabla_sql(ByVal sql As String, ParamArray pars() As Object) As DataTable
-        Dim t As New DataTable
-        Using con As New MySqlConnection(dbCon.ConnectionString), cmd As New MySqlCommand(sql, con)
-            For i As Integer = 0 To pars.Length - 1 Step 2
-                cmd.Parameters.AddWithValue(pars(i), pars(i + 1))
-            Next
-            Call New MySqlDataAdapter(cmd).Fill(t)
-        End Using
-        Return t
-    End Function
 
 #Region "sesiones"
     ''' <summary>

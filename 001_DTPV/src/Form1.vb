@@ -142,6 +142,30 @@ Public Class Form1
     End Function
 
     ''' <summary>
+    ''' Runs a query or command on a connection of its own and gives back its rows; the parameters
+    ''' come as name/value pairs ("@id", 3, ...).
+    ''' </summary>
+    Function tabla_sql(ByVal sql As String, ByVal ParamArray pares() As Object) As DataTable
+        Dim t As New DataTable
+        Using con As New MySqlConnection(dbCon.ConnectionString), cmd As New MySqlCommand(sql, con)
+            For i As Integer = 0 To pares.Length - 2 Step 2
+                cmd.Parameters.AddWithValue(pares(i), pares(i + 1))
+            Next
+            Call New MySqlDataAdapter(cmd).Fill(t)
+        End Using
+        Return t
+    End Function
+
+    ''' <summary>
+    ''' The same, giving back the first value it reads: Nothing when there is none or it is NULL.
+    ''' </summary>
+    Function valor_sql(ByVal sql As String, ByVal ParamArray pares() As Object) As Object
+        Dim t = tabla_sql(sql, pares)
+        If t.Rows.Count = 0 OrElse IsDBNull(t.Rows(0)(0)) Then Return Nothing
+        Return t.Rows(0)(0)
+    End Function
+
+    ''' <summary>
     ''' Stores a setting in the configuracion table (id, valor); reemplazar overwrites an existing one.
     ''' </summary>
     Sub insertar_Configuracion(ByVal id As String, ByVal valor As String, ByVal reemplazar As Boolean)

@@ -57,7 +57,7 @@ Public Class Importar_desde_Excel
                 omitidos = omitidos + 1
                 Continue For
             End If
-            Form1.orden_clientes("INSERT INTO clientes (id,nombre,apellidos,dni,telefono,email,direccion,N_Tarjeta,tipo_cliente,fechaalta) VALUES (@id,@n,@a,@d,@t,@e,@dir,@tar,@tipo,@f)",
+            Form1.valor_sql("INSERT INTO clientes (id,nombre,apellidos,dni,telefono,email,direccion,N_Tarjeta,tipo_cliente,fechaalta) VALUES (@id,@n,@a,@d,@t,@e,@dir,@tar,@tipo,@f)",
                 "@id", Val(Form1.ultcli()), "@n", c(0), "@a", c(1), "@d", c(2), "@t", c(3), "@e", c(4), "@dir", c(5), "@tar", c(6), "@tipo", Math.Max(Tcli.SelectedIndex, 0), "@f", Now.Date)
             n = n + 1
         Next

@@ -94,7 +94,7 @@ Partial Public Class dise_tarj2
             datos_tarjeta(c(0)) = c(0).Text
         Next
         If id <> "" Then
-            Dim dt As DataTable = Form1.tabla_clientes("SELECT c.*, IFNULL(t.descripcion,'') AS tipo FROM clientes c LEFT JOIN tipo_cliente t ON t.id = c.tipo_cliente WHERE c.id = @id", "@id", Val(id))
+            Dim dt As DataTable = Form1.tabla_sql("SELECT c.*, IFNULL(t.descripcion,'') AS tipo FROM clientes c LEFT JOIN tipo_cliente t ON t.id = c.tipo_cliente WHERE c.id = @id", "@id", Val(id))
             If dt.Rows.Count = 0 Then Exit Sub
             Dim r As DataRow = dt.Rows(0)
             datos_tarjeta(Nombre) = r("nombre").ToString
@@ -140,7 +140,7 @@ Partial Public Class dise_tarj2
     Private Sub CargarToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CargarToolStripMenuItem.Click
         If disenos.Text = "" Then Exit Sub
         Dim id As Integer = Val(disenos.Text)
-        Dim dt As DataTable = Form1.tabla_clientes("SELECT nombre, datos FROM disenos_tarjeta WHERE id = @id", "@id", id)
+        Dim dt As DataTable = Form1.tabla_sql("SELECT nombre, datos FROM disenos_tarjeta WHERE id = @id", "@id", id)
         If dt.Rows.Count = 0 Then Exit Sub
         For Each linea As String In dt.Rows(0)("datos").ToString.Split(vbLf)
             Dim p() As String = linea.Split(";")

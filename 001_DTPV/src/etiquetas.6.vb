@@ -8,17 +8,6 @@ Imports System.Drawing.Printing
 ''' </summary>
 Partial Public Class etiquetas
 
-    Private Function consulta(ByVal sql As String, ParamArray parametros() As Object) As DataTable
-        Dim t As New DataTable
-        Using con As New MySqlConnection(Form1.dbCon.ConnectionString), cmd As New MySqlCommand(sql, con)
-            For i As Integer = 0 To parametros.Length - 2 Step 2
-                cmd.Parameters.AddWithValue(parametros(i), parametros(i + 1))
-            Next
-            Call New MySqlDataAdapter(cmd).Fill(t)
-        End Using
-        Return t
-    End Function
-
     Private Sub etiquetas_Shown(sender As Object, e As EventArgs) Handles Me.Shown
         M_sup.Text = Val(My.Settings.m_sup & "")
         m_izq.Text = Val(My.Settings.m_izq & "")
@@ -32,12 +21,12 @@ Partial Public Class etiquetas
 
     ''' <summary>Shows the print queue and how many labels it holds.</summary>
     Sub mostrar_cola()
-        DataGrid1.DataSource = consulta("SELECT l.id, l.id_art, a.descripcion FROM lista_impresion l LEFT JOIN articulos a ON a.id = l.id_art ORDER BY l.id")
+        DataGrid1.DataSource = Form1.tabla_sql("SELECT l.id, l.id_art, a.descripcion FROM lista_impresion l LEFT JOIN articulos a ON a.id = l.id_art ORDER BY l.id")
         n_Eti.Text = DataGrid1.Rows.Count - If(DataGrid1.AllowUserToAddRows, 1, 0)
     End Sub
 
     Private Sub mostrar_articulos(ByVal sql As String, ParamArray parametros() As Object)
-        DataGrid5.DataSource = consulta(sql, parametros)
+        DataGrid5.DataSource = Form1.tabla_sql(sql, parametros)
     End Sub
 
     Private Sub ComboBox2_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox2.SelectedIndexChanged
@@ -76,7 +65,7 @@ Partial Public Class etiquetas
     End Sub
 
     Private Sub Button7_Click(sender As Object, e As EventArgs) Handles Button7.Click
-        Dim t = consulta("SELECT id_art FROM lista_impresion ORDER BY id")
+        Dim t = Form1.tabla_sql("SELECT id_art FROM lista_impresion ORDER BY id")
         imprimir(t.Rows.Cast(Of DataRow).Select(Function(r) Convert.ToString(r(0))).ToList, Nothing, Nothing, Nothing)
     End Sub
 
@@ -108,7 +97,7 @@ Partial Public Class etiquetas
     Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
         Dim desde = If(IsDate(fechalistados1.Text), CDate(fechalistados1.Text), Date.MinValue.Date)
         Dim hasta = If(IsDate(fechalistados2.Text), CDate(fechalistados2.Text), Date.MaxValue.Date)
-        DataGrid4.DataSource = consulta("SELECT ID, ID_art, art, fecha_desde, fecha_hasta, precio_oferta_C FROM ofertas WHERE fecha_hasta >= @d AND fecha_desde <= @h ORDER BY ID", "@d", desde, "@h", hasta)
+        DataGrid4.DataSource = Form1.tabla_sql("SELECT ID, ID_art, art, fecha_desde, fecha_hasta, precio_oferta_C FROM ofertas WHERE fecha_hasta >= @d AND fecha_desde <= @h ORDER BY ID", "@d", desde, "@h", hasta)
     End Sub
 
     ''' <summary>Prints the offers' articles with the offer price and dates.</summary>

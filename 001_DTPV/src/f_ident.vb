@@ -1,7 +1,7 @@
 Public Class f_ident
     ' Cliente identificado: por tarjeta (Button1) o por huella (Button2); Button3 busca por nombre.
     Public Function identificar_tarjeta(ByVal tarjeta As String) As DataRow
-        Dim dt As DataTable = Form1.tabla_clientes("SELECT * FROM clientes WHERE N_Tarjeta = @t AND activo = '1'", "@t", tarjeta)
+        Dim dt As DataTable = Form1.tabla_sql("SELECT * FROM clientes WHERE N_Tarjeta = @t AND activo = '1'", "@t", tarjeta)
         If dt.Rows.Count = 0 Then Return Nothing
         Return dt.Rows(0)
     End Function
@@ -10,7 +10,7 @@ Public Class f_ident
         If firma = "" Then Return Nothing
         Dim id As String = NSDK.NDSK_IdentifyUser(firma, 5)
         If id = "" Then Return Nothing
-        Dim dt As DataTable = Form1.tabla_clientes("SELECT * FROM clientes WHERE id = @id", "@id", Val(id))
+        Dim dt As DataTable = Form1.tabla_sql("SELECT * FROM clientes WHERE id = @id", "@id", Val(id))
         If dt.Rows.Count = 0 Then Return Nothing
         Return dt.Rows(0)
     End Function

@@ -31,11 +31,11 @@ Public Class listclie
             Exit Sub
         End If
         ' A card or DNI that another client holds is refused, as altacliente does on add.
-        If ntarjeta.Text <> "" AndAlso Form1.valor_clientes("SELECT COUNT(*) FROM clientes WHERE N_Tarjeta = @t AND id <> @id", "@t", ntarjeta.Text, "@id", Val(ncod.Text)) > 0 Then
+        If ntarjeta.Text <> "" AndAlso Form1.valor_sql("SELECT COUNT(*) FROM clientes WHERE N_Tarjeta = @t AND id <> @id", "@t", ntarjeta.Text, "@id", Val(ncod.Text)) > 0 Then
             MsgBox("Ya existe un cliente con ese Nº de Tarjeta")
             Exit Sub
         End If
-        If DNI.Text <> "" AndAlso Form1.valor_clientes("SELECT COUNT(*) FROM clientes WHERE dni = @d AND id <> @id", "@d", DNI.Text, "@id", Val(ncod.Text)) > 0 Then
+        If DNI.Text <> "" AndAlso Form1.valor_sql("SELECT COUNT(*) FROM clientes WHERE dni = @d AND id <> @id", "@d", DNI.Text, "@id", Val(ncod.Text)) > 0 Then
             MsgBox("Ya existe un cliente con ese Nº CIF/NIF")
             Exit Sub
         End If
@@ -104,14 +104,14 @@ Public Class listclie
     End Sub
 
     Private Sub pais_SelectedIndexChanged(sender As Object, e As EventArgs) Handles pais.SelectedIndexChanged
-        cod_pais.Text = CStr(If(Form1.valor_clientes("SELECT id FROM paises WHERE descripcion = @n", "@n", pais.Text), "0000"))
+        cod_pais.Text = CStr(If(Form1.valor_sql("SELECT id FROM paises WHERE descripcion = @n", "@n", pais.Text), "0000"))
     End Sub
 
     Private Sub prov_SelectedIndexChanged(sender As Object, e As EventArgs) Handles prov.SelectedIndexChanged
-        cod_prov.Text = CStr(If(Form1.valor_clientes("SELECT id FROM provincias WHERE descripcion = @n", "@n", prov.Text), "0000"))
+        cod_prov.Text = CStr(If(Form1.valor_sql("SELECT id FROM provincias WHERE descripcion = @n", "@n", prov.Text), "0000"))
     End Sub
 
     Private Sub f_pago_SelectedIndexChanged(sender As Object, e As EventArgs) Handles f_pago.SelectedIndexChanged
-        cod_fp.Text = CStr(If(Form1.valor_clientes("SELECT id FROM formas_de_pago WHERE descripcion = @n", "@n", f_pago.Text), "0000"))
+        cod_fp.Text = CStr(If(Form1.valor_sql("SELECT id FROM formas_de_pago WHERE descripcion = @n", "@n", f_pago.Text), "0000"))
     End Sub
 End Class

@@ -4,7 +4,7 @@ Public Class recargas_gratuitas
 
     Private Sub recargas_gratuitas_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' Shows the saved rules: rows 1 to 7 are Monday to Sunday (l, m, x, j, v, s, d).
-        For Each r As DataRow In Form1.tabla_clientes("SELECT * FROM CONF_rec_Grat WHERE ID BETWEEN 1 AND 7").Rows
+        For Each r As DataRow In Form1.tabla_sql("SELECT * FROM CONF_rec_Grat WHERE ID BETWEEN 1 AND 7").Rows
             Dim d As String = "lmxjvsd".Substring(r("ID") - 1, 1)
             CType(Controls.Find("usa_" & d, True)(0), CheckBox).Checked = r("en_uso") = "1"
             Controls.Find("hd_" & d, True)(0).Text = r("h_desde")

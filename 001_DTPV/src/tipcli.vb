@@ -4,7 +4,7 @@ Public Class tipcli
             MsgBox("Introduzca la descripcion del tipo de cliente")
             Exit Sub
         End If
-        Form1.orden_clientes("INSERT INTO tipo_cliente (id, descripcion) VALUES (@id, @d) ON DUPLICATE KEY UPDATE descripcion = @d", "@id", Val(cod.Text), "@d", descripcion.Text)
+        Form1.valor_sql("INSERT INTO tipo_cliente (id, descripcion) VALUES (@id, @d) ON DUPLICATE KEY UPDATE descripcion = @d", "@id", Val(cod.Text), "@d", descripcion.Text)
         descripcion.Text = ""
         Form1.llenartipocli()
         cod.Text = Form1.ulttipcli()

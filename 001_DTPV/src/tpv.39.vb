@@ -67,7 +67,7 @@ Partial Public Class tpv
 
     ' A duplicate of the last ticket closed at this till (not a parked or voided one).
     Private Sub Button4_Click(sender As Object, e As EventArgs) Handles Button4.Click
-        Dim u = tabla_tpv("SELECT N_ticket FROM tickets t WHERE tpv = @t AND local = @l AND anulado <> '1' AND NOT EXISTS (SELECT 1 FROM tickets_apar a WHERE a.ticket = t.N_ticket AND a.anulado <> '1') ORDER BY id DESC LIMIT 1", "@t", Ntpv.Text, "@l", Nlocal.Text)
+        Dim u = Form1.tabla_sql("SELECT N_ticket FROM tickets t WHERE tpv = @t AND local = @l AND anulado <> '1' AND NOT EXISTS (SELECT 1 FROM tickets_apar a WHERE a.ticket = t.N_ticket AND a.anulado <> '1') ORDER BY id DESC LIMIT 1", "@t", Ntpv.Text, "@l", Nlocal.Text)
         If u.Rows.Count = 0 Then Exit Sub
         ultitick.id_t.Text = u.Rows(0)(0).ToString
         imprimir_ult_tick()
@@ -139,7 +139,7 @@ Partial Public Class tpv
         For Each k As String In {"", "2", "3", "4", "5", "6"}
             sql &= If(sql = "", "", " UNION ALL ") & "SELECT id, descripcion, imagen, filename, posicion" & k & " AS pos FROM articulos WHERE familia" & k & " = @f AND pagina" & k & " = @p"
         Next
-        For Each f As DataRow In tabla_tpv(sql, "@f", Val(fam), "@p", Val(Npagart.Text)).Rows
+        For Each f As DataRow In Form1.tabla_sql(sql, "@f", Val(fam), "@p", Val(Npagart.Text)).Rows
             Dim pos As Integer = CInt(f("pos"))
             If pos < 1 Or pos > 39 Then Continue For
             Dim b = Controls.Find("art" & pos, True)(0)
@@ -202,7 +202,7 @@ Partial Public Class tpv
     ''' </summary>
     Private Sub ntc_TextChanged(sender As Object, e As EventArgs) Handles ntc.TextChanged
         If ntc.Text = "" Then Exit Sub
-        Dim t = tabla_tpv("SELECT id, nombre, apellidos, dni, direccion, telefono, saldo, saldo_regalo, puntos, tipo_cliente FROM clientes WHERE (N_Tarjeta = @n OR id = @n) AND activo = '1' LIMIT 1", "@n", ntc.Text)
+        Dim t = Form1.tabla_sql("SELECT id, nombre, apellidos, dni, direccion, telefono, saldo, saldo_regalo, puntos, tipo_cliente FROM clientes WHERE (N_Tarjeta = @n OR id = @n) AND activo = '1' LIMIT 1", "@n", ntc.Text)
         ntc.Text = ""
         If t.Rows.Count = 0 Then
             MsgBox("Cliente no encontrado", MsgBoxStyle.Exclamation)
@@ -247,7 +247,7 @@ Partial Public Class tpv
             MsgBox("Seleccione antes un cliente", MsgBoxStyle.Exclamation)
             Exit Sub
         End If
-        MsgBox(ncli.Text & " " & APEL_CLI.Text & vbCrLf & "Puntos: " & tabla_tpv("SELECT puntos FROM clientes WHERE id = @id", "@id", codcli.Text).Rows(0)(0).ToString, MsgBoxStyle.Information)
+        MsgBox(ncli.Text & " " & APEL_CLI.Text & vbCrLf & "Puntos: " & Form1.tabla_sql("SELECT puntos FROM clientes WHERE id = @id", "@id", codcli.Text).Rows(0)(0).ToString, MsgBoxStyle.Information)
     End Sub
 
     Private Sub Button61_Click(sender As Object, e As EventArgs) Handles Button61.Click
@@ -332,7 +332,7 @@ Partial Public Class tpv
     ''' Ultimos tickets de esta tpv (el numero en la primera columna) para reimprimir uno.
     ''' </summary>
     Private Sub Button16_Click(sender As Object, e As EventArgs) Handles Button16.Click
-        ultitick.DataGrid4.DataSource = tabla_tpv("SELECT CAST(N_ticket AS UNSIGNED) AS Ticket, fecha AS Fecha, hora AS Hora, nombre_cliente AS Cliente, f_pago AS Forma_Pago, importe_total AS Importe FROM tickets WHERE tpv = @t AND local = @l AND anulado <> '1' ORDER BY id DESC LIMIT 50", "@t", Ntpv.Text, "@l", Nlocal.Text)
+        ultitick.DataGrid4.DataSource = Form1.tabla_sql("SELECT CAST(N_ticket AS UNSIGNED) AS Ticket, fecha AS Fecha, hora AS Hora, nombre_cliente AS Cliente, f_pago AS Forma_Pago, importe_total AS Importe FROM tickets WHERE tpv = @t AND local = @l AND anulado <> '1' ORDER BY id DESC LIMIT 50", "@t", Ntpv.Text, "@l", Nlocal.Text)
         ultitick.Show()
     End Sub
 
@@ -348,7 +348,7 @@ Partial Public Class tpv
     ''' </summary>
     Public Sub pasar_lineas_aparcadas_A_temporales(ByVal ticket As String)
         reintento()
-        Dim s = tabla_tpv("SELECT sesion FROM tickets_apar WHERE ticket = @t AND tpv = @v ORDER BY id DESC LIMIT 1", "@t", ticket, "@v", Ntpv.Text)
+        Dim s = Form1.tabla_sql("SELECT sesion FROM tickets_apar WHERE ticket = @t AND tpv = @v ORDER BY id DESC LIMIT 1", "@t", ticket, "@v", Ntpv.Text)
         Dim sesion_apar As String = If(s.Rows.Count = 0, Nsesion.Text, s.Rows(0)(0).ToString)
         Using con As New MySqlConnection(Form1.dbCon.ConnectionString)
             con.Open()
@@ -383,7 +383,7 @@ Partial Public Class tpv
     ''' Lista de tickets aparcados (sin recuperar ni anular) de esta tpv.
     ''' </summary>
     Public Sub showgrid2()
-        listtickapar.DataGrid4.DataSource = tabla_tpv("SELECT CAST(ticket AS UNSIGNED) AS Ticket, n_cliente AS Cliente, mesa AS Mesa, vendedor AS Vendedor, hora AS Hora, importe AS Importe FROM tickets_apar WHERE tpv = @t AND anulado <> '1' ORDER BY id", "@t", Ntpv.Text)
+        listtickapar.DataGrid4.DataSource = Form1.tabla_sql("SELECT CAST(ticket AS UNSIGNED) AS Ticket, n_cliente AS Cliente, mesa AS Mesa, vendedor AS Vendedor, hora AS Hora, importe AS Importe FROM tickets_apar WHERE tpv = @t AND anulado <> '1' ORDER BY id", "@t", Ntpv.Text)
     End Sub
 #End Region
 
@@ -538,11 +538,11 @@ Partial Public Class tpv
     Public Sub sacar_ventas_sesion()
         Dim s As String = sesion_arqueo.Text
         Dim metalico_fp As New List(Of String) From {"Contado"}
-        For Each f As DataRow In tabla_tpv("SELECT descripcion FROM formas_de_pago WHERE pago_metalico = '1'").Rows
+        For Each f As DataRow In Form1.tabla_sql("SELECT descripcion FROM formas_de_pago WHERE pago_metalico = '1'").Rows
             metalico_fp.Add(f(0).ToString)
         Next
         Dim n As Integer, cont, tarj, hue, tc, inv, sreg As Double
-        For Each f As DataRow In tabla_tpv("SELECT f_pago, tipo, importe_entregado_fp1, importe_entregado_fp2, importe_total, saldo_regalo FROM tickets WHERE sesion = @s AND anulado <> '1'", "@s", s).Rows
+        For Each f As DataRow In Form1.tabla_sql("SELECT f_pago, tipo, importe_entregado_fp1, importe_entregado_fp2, importe_total, saldo_regalo FROM tickets WHERE sesion = @s AND anulado <> '1'", "@s", s).Rows
             n += 1
             Dim fp1 As Double = Val(Replace(f("importe_entregado_fp1").ToString, ",", "."))
             Dim fp2 As Double = Val(Replace(f("importe_entregado_fp2").ToString, ",", "."))
@@ -568,14 +568,14 @@ Partial Public Class tpv
         totc.Text = Math.Round(tc, 2)
         toti.Text = Math.Round(inv, 2)
         tot_sal_reg.Text = Math.Round(sreg, 2)
-        Dim r = tabla_tpv("SELECT IFNULL(SUM(r.importe), 0), IFNULL(SUM(r.regalo), 0) FROM recargas r JOIN sesiones x ON x.id = @s" &
+        Dim r = Form1.tabla_sql("SELECT IFNULL(SUM(r.importe), 0), IFNULL(SUM(r.regalo), 0) FROM recargas r JOIN sesiones x ON x.id = @s" &
             " WHERE r.tpv = x.tpv AND r.local = x.local AND r.fecha >= CONCAT(REPLACE(x.fecha_apertura, '/', '-'), ' ', x.hora_apertura)" &
             " AND (x.fecha_cierre IS NULL OR r.fecha <= CONCAT(REPLACE(x.fecha_cierre, '/', '-'), ' ', x.hora_cierre))", "@s", s).Rows(0)
         totr.Text = Math.Round(CDbl(r(0)), 2)
         totrg.Text = Math.Round(CDbl(r(1)), 2)
         sum_cont_rec.Text = Math.Round(cont + CDbl(r(0)), 2)
         Dim fc, ft, ff As Integer, ic, it, iff As Double
-        For Each f As DataRow In tabla_tpv("SELECT IFNULL(t.f_pago, ''), f.importe FROM facturas f LEFT JOIN tickets t ON t.N_ticket = f.ticket WHERE f.sesion = @s AND f.estado <> 'Anulada'", "@s", s).Rows
+        For Each f As DataRow In Form1.tabla_sql("SELECT IFNULL(t.f_pago, ''), f.importe FROM facturas f LEFT JOIN tickets t ON t.N_ticket = f.ticket WHERE f.sesion = @s AND f.estado <> 'Anulada'", "@s", s).Rows
             Dim imp As Double = Val(Replace(f(1).ToString, ",", "."))
             Select Case f(0).ToString
                 Case "Tarjeta", "Huella"
@@ -593,17 +593,6 @@ Partial Public Class tpv
         n_fact_TC.Text = ft : imp_fact_TC.Text = Math.Round(it, 2)
         n_fact_f.Text = ff : imp_fact_fide.Text = Math.Round(iff, 2)
     End Sub
-
-    Private Function tabla_tpv(ByVal sql As String, ParamArray pars() As Object) As DataTable
-        Dim t As New DataTable
-        Using con As New MySqlConnection(Form1.dbCon.ConnectionString), cmd As New MySqlCommand(sql, con)
-            For i As Integer = 0 To pars.Length - 1 Step 2
-                cmd.Parameters.AddWithValue(pars(i), pars(i + 1))
-            Next
-            Call New MySqlDataAdapter(cmd).Fill(t)
-        End Using
-        Return t
-    End Function
 
     ' Prints the open session's totals and the drawer's balance without closing the session.
     Private Sub Button66_Click(sender As Object, e As EventArgs) Handles Button66.Click

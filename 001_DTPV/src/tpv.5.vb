@@ -108,7 +108,7 @@ Partial Public Class tpv
         End If
         ' Con impresora de cocina e impresion automatica, las lineas marcadas para cocina salen en ella.
         ' The slip prints only when some line goes to the kitchen.
-        If tiene_impre_coci.Text = "1" And impri_Auto_tick_coci.Text = "1" AndAlso tabla_tpv("SELECT id FROM temp_linea_" & Ntpv.Text & "_" & Nsesion.Text & "_" & Nticket.Text & " WHERE impr_coci = '1' LIMIT 1").Rows.Count > 0 Then
+        If tiene_impre_coci.Text = "1" And impri_Auto_tick_coci.Text = "1" AndAlso Form1.tabla_sql("SELECT id FROM temp_linea_" & Ntpv.Text & "_" & Nsesion.Text & "_" & Nticket.Text & " WHERE impr_coci = '1' LIMIT 1").Rows.Count > 0 Then
             Dim pd_coci As New System.Drawing.Printing.PrintDocument()
             pd_coci.PrinterSettings.PrinterName = n_impre_coci.Text
             AddHandler pd_coci.PrintPage, AddressOf prt_Print_art_coci

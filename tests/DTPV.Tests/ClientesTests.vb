@@ -142,7 +142,7 @@ Public Class ClientesTests
     <Fact>
     Public Sub Clientes_lista_y_busca_con_y_sin_inactivos()
         Dim bd = NuevaBD("lista")
-        Forms.Form1.orden_clientes("UPDATE clientes SET activo='0' WHERE id=2")
+        Forms.Form1.valor_sql("UPDATE clientes SET activo='0' WHERE id=2")
         Dim c = Forms.Clientes
         c.Show()
         c.CheckBox1.Checked = False
@@ -175,7 +175,7 @@ Public Class ClientesTests
         Assert.Equal(3L, CLng(Valor(bd, "SELECT COUNT(*) FROM clientes")))
         ' Edit: listclie loaded with client 3 by Clientes' "Modificar". Its code is shown, not
         ' edited; another client's card or DNI is refused, as on add.
-        Forms.Form1.orden_clientes("UPDATE clientes SET dni='12345678Z' WHERE id=2")
+        Forms.Form1.valor_sql("UPDATE clientes SET dni='12345678Z' WHERE id=2")
         Forms.Clientes.a_modificar = "3"
         Dim visto As String = ""
         Dim avisos = Modal(Sub() Pulsar(Forms.Clientes.Button2),
@@ -281,7 +281,7 @@ Public Class ClientesTests
         Assert.Equal("2", Forms.tpv.codcli.Text)
         Assert.Equal("Gil", Forms.tpv.APEL_CLI.Text)
         ' An unknown card and the card of an inactive client identify nobody.
-        Forms.Form1.orden_clientes("UPDATE clientes SET activo='0' WHERE id=1")
+        Forms.Form1.valor_sql("UPDATE clientes SET activo='0' WHERE id=1")
         For Each n In {"9999", "1001"}
             f.tarjeta.Text = n
             Pulsar(f.Button1)
@@ -303,7 +303,7 @@ Public Class ClientesTests
     <Fact>
     Public Sub Canjear_puntos_descuenta_el_coste_del_articulo()
         Dim bd = NuevaBD("canjeo")
-        Forms.Form1.orden_clientes("INSERT INTO articulos_puntos (ID, REFERENCIA, DESCRIPCION, COSTE_PUNTOS) VALUES (1, 'TZ', 'Taza', '50'), (2, 'CM', 'Camiseta', '200')")
+        Forms.Form1.valor_sql("INSERT INTO articulos_puntos (ID, REFERENCIA, DESCRIPCION, COSTE_PUNTOS) VALUES (1, 'TZ', 'Taza', '50'), (2, 'CM', 'Camiseta', '200')")
         Dim c = Forms.canjeO_puntos
         Forms.Form1.showgridart_Canjeo()
         c.Show()
