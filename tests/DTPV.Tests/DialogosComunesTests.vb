@@ -52,7 +52,7 @@ Public Class DialogosComunesTests
         Assert.Equal("Seleccione Articulo", a.respuesta_desc)
     End Sub
 
-    <Fact(Skip:="Hangs under Mono depending on test order: a picker shown modally after other tests never gets its Shown event")>
+    <Fact>
     Public Sub Los_selectores_devuelven_el_codigo_de_la_fila_elegida()
         NuevaBD("dc_cod")
         Dim f = Forms.Form1
