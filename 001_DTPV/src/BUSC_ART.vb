@@ -1,6 +1,6 @@
 Imports MySql.Data.MySqlClient
 ''' <summary>
-''' Busqueda de articulos por descripcion o referencia; el elegido se vende en la pantalla de venta.
+''' Article search by description or reference; the chosen one is sold on the sales screen.
 ''' </summary>
 Public Class BUSC_ART
 

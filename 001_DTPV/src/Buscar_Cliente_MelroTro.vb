@@ -64,7 +64,7 @@ Public Class Buscar_Cliente_MelroTro
 
     Private Sub n_tarjeta_TextChanged(sender As Object, e As EventArgs) Handles n_tarjeta.TextChanged
         If n_tarjeta.Text = "" Then Exit Sub
-        'Respuesta de buscar usuario ************************
+        'Answer of the user search ************************
         Dim xml As String = "<?xml version=""1.0"" encoding=""UTF-8""?> <ws-v1c> <login>" + Form1.identificador_vip + "</login> <pass><![CDATA[" + Form1.contraseña_vip + "]]></pass> <comando nombre=""UsuarioConsultar"" > <tarjeta>" + n_tarjeta.Text + "</tarjeta> </comando> </ws-v1c>"
         If Form1.PostData_usuario_vip(xml, My.Settings.url_melrotro) Then
             Button2.Enabled = True

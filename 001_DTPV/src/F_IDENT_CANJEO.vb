@@ -1,5 +1,5 @@
 Public Class F_IDENT_CANJEO
-    ' Identifica al cliente del canje por tarjeta o huella y pasa sus puntos a canjeO_puntos.
+    ' Identifies the redeeming client by card or fingerprint and passes their points to canjeO_puntos.
     Private Sub elegir(ByVal r As DataRow)
         If r Is Nothing Then
             resultado.Text = "Cliente no encontrado"

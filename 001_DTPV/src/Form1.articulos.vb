@@ -146,7 +146,7 @@ Partial Class Form1
         Return Double.Parse(poner_ceros_importes(importe))
     End Function
 
-    '----------------------------------------------------------------- articulos
+    '----------------------------------------------------------------- articles
 
     Function ultart() As Integer
         Return CInt(valor_sql("SELECT IFNULL(MAX(id), 0) + 1 FROM articulos"))
@@ -704,7 +704,7 @@ Partial Class Form1
         valor_sql("UPDATE ingredientes SET mr = @mr, dr = @dr WHERE id = @id", "@mr", mr, "@dr", dr, "@id", id_ingrediente)
     End Sub
 
-    '----------------------------------------------------------------- lotes y tags
+    '----------------------------------------------------------------- lots and tags
 
     Private Const sql_lote_p1 As String = "SELECT id AS ID, id_articulo AS Articulo, descripcion AS Descripcion, cant_articulo_lote AS Cantidad FROM lotes WHERE id_lote = @lote"
 
@@ -757,7 +757,7 @@ Partial Class Form1
         IVAs.DataGrid4.DataSource = tabla_sql("SELECT * FROM tipos_de_iva ORDER BY id")
     End Sub
 
-    '----------------------------------------------------------------- articulos vendidos
+    '----------------------------------------------------------------- sold articles
 
     Sub llenartpv_art_vend(ByVal local As Integer)
         art_vend.usuarioslistados.Items.Clear()
@@ -777,7 +777,7 @@ Partial Class Form1
         art_vend.DataGrid4.DataSource = tabla_sql(sql, "@f1", art_vend.fechalistados1.Text, "@f2", art_vend.fechalistados2.Text, "@l", local, "@t", art_vend.usuarioslistados.Text)
     End Sub
 
-    '----------------------------------------------------------------- catalogo de puntos
+    '----------------------------------------------------------------- points catalogue
 
     Sub ultidART_CATALOGO()
         art_catalogo.codseccion.Text = CStr(valor_sql("SELECT IFNULL(MAX(ID), 0) + 1 FROM articulos_puntos"))

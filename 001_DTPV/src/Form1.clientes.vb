@@ -1,5 +1,5 @@
 Partial Class Form1
-    ' Miembros de Form1 de la parte de clientes y fidelizacion.
+    ' Members of Form1 for clients and loyalty.
     Public ofertas_vip As New DataTable
 
     Private Sub menu_parte3()
@@ -89,7 +89,7 @@ Partial Class Form1
         Return CInt(valor_sql("SELECT COUNT(*) FROM clientes WHERE dni = @d", "@d", dni))
     End Function
 
-    ' Tipos de cliente: el indice del desplegable es el id del tipo; el 0 es "sin tipo", que altacliente no admite.
+    ' Client types: the list's index is the type's id; 0 is "no type", which altacliente refuses.
     Private Sub llenar_tipos_en(ByVal combo As ComboBox)
         combo.Items.Clear()
         combo.Items.Add("Seleccione Tipo")
@@ -140,7 +140,7 @@ Partial Class Form1
         llenar_paises_en(listclie.pais)
     End Sub
 
-    ' Busquedas de codigo a nombre (pais, provincia, forma de pago) del alta de cliente.
+    ' Code-to-name lookups (country, province, payment method) of the client form.
     Sub busqu_pais_alta_Clie(ByVal cod As String)
         altacliente.pais.Text = CStr(If(valor_sql("SELECT descripcion FROM paises WHERE id = @c", "@c", cod), ""))
     End Sub
@@ -181,7 +181,7 @@ Partial Class Form1
         End With
     End Sub
 
-    ' La fecha se escribe yyyy/MM/dd en el formulario y se guarda dd/MM/yyyy, como la lee cargar_datos.
+    ' The date is typed yyyy/MM/dd in the form and stored dd/MM/yyyy, as cargar_datos reads it.
     Function fecha_nacimiento_guardar(ByVal f As String) As String
         If Len(f) < 10 Then Return "01/01/1900"
         Return Mid(f, 9, 2) & "/" & Mid(f, 6, 2) & "/" & Mid(f, 1, 4)
@@ -211,7 +211,7 @@ Partial Class Form1
         Dim imp As Double = Val(Replace(importe, ",", "."))
         Dim regalo As Double = 0
         Dim ahora As DateTime = Now
-        ' recargas_gratuitas guarda los dias con ID 1 (lunes) a 7 (domingo) y los importes como texto.
+        ' recargas_gratuitas stores the days as ID 1 (Monday) to 7 (Sunday) and the amounts as text.
         Dim conf As DataTable = tabla_sql("SELECT * FROM CONF_rec_Grat WHERE ID = @id", "@id", (CInt(ahora.DayOfWeek) + 6) Mod 7 + 1)
         If conf.Rows.Count > 0 Then
             Dim r As DataRow = conf.Rows(0)
@@ -231,7 +231,7 @@ Partial Class Form1
         canjeO_puntos.DataGrid3.DataSource = tabla_sql("SELECT ID, DESCRIPCION AS Descripcion, REFERENCIA AS Referencia, COSTE_PUNTOS AS Puntos FROM ARTICULOS_PUNTOS ORDER BY ID")
     End Sub
 
-    ' Descuenta los puntos del canje (pr = puntos que le quedan) y lo anota.
+    ' Takes the redeemed points off (pr = points left) and records the redemption.
     Sub anotar_Canjeo(ByVal id_cliente As Integer)
         With canjeO_puntos
             valor_sql("UPDATE clientes SET puntos = @pr WHERE id = @id", "@pr", Val(.pr.Text), "@id", id_cliente)
@@ -247,7 +247,7 @@ Partial Class Form1
         Next
     End Sub
 
-    ' Un diseño guarda la posicion, visibilidad y fuente de cada campo de la tarjeta.
+    ' A layout keeps the position, visibility and font of each field of the card.
     Function datos_diseno2() As String
         Dim s As New System.Text.StringBuilder
         For Each c As Control In {dise_tarj2.Nombre, dise_tarj2.Apellidos, dise_tarj2.id_cliente, dise_tarj2.n_socio, dise_tarj2.f_alta, dise_tarj2.email, dise_tarj2.telefono, dise_tarj2.t_cliente, dise_tarj2.empresa, dise_tarj2.establecimiento, dise_tarj2.Codigo_barras_n_socio}
@@ -278,7 +278,7 @@ Partial Class Form1
         End Get
     End Property
 
-    ' Envia el XML al servicio de fidelizacion (My.Settings.url_melrotro); Nothing si no responde OK.
+    ' Posts the XML to the loyalty service (My.Settings.url_melrotro); Nothing when it does not answer OK.
     Function enviar_vip(ByVal xml As String, ByVal url As String) As XDocument
         Try
             Dim wc As New Net.WebClient
@@ -293,7 +293,7 @@ Partial Class Form1
         End Try
     End Function
 
-    ' Deja las ofertas recibidas en ofertas_vip.
+    ' Leaves the offers received in ofertas_vip.
     Function PostData_list_ofertas(ByVal xml As String, ByVal url As String) As Boolean
         Dim doc As XDocument = enviar_vip(xml, url)
         If doc Is Nothing Then Return False
@@ -311,7 +311,7 @@ Partial Class Form1
         Return True
     End Function
 
-    ' Pone en Buscar_Cliente_MelroTro los datos del usuario de la tarjeta.
+    ' Puts the card user's data in Buscar_Cliente_MelroTro.
     Function PostData_usuario_vip(ByVal xml As String, ByVal url As String) As Boolean
         Dim doc As XDocument = enviar_vip(xml, url)
         If doc Is Nothing OrElse doc.Root.Element("usuario") Is Nothing Then Return False
@@ -325,7 +325,7 @@ Partial Class Form1
         End With
         Return True
     End Function
-    ' Asistencias: busca el cliente por su tarjeta y lo muestra; sin cliente deja id vacio.
+    ' Attendance: finds the client by card and shows it; with no client, id is left empty.
     Sub identificacion_cliente_TARJETA_Asistencia(ByVal tarjeta As String)
         Dim dt As DataTable = tabla_sql("SELECT c.*, IFNULL(t.descripcion,'') AS tipo, IFNULL(p.descripcion,'') AS nprov FROM clientes c LEFT JOIN tipo_cliente t ON t.id = c.tipo_cliente LEFT JOIN provincias p ON CAST(p.id AS CHAR) = c.provincia WHERE c.N_Tarjeta = @t AND @t <> ''", "@t", tarjeta)
         With Asistencias
@@ -350,7 +350,7 @@ Partial Class Form1
         End With
     End Sub
 
-    ' Cuenta las asistencias (a_d1..a_d7, lunes a domingo) y las entradas pagadas (e_D1..e_D7) del mes.
+    ' Counts the attendances (a_d1..a_d7, Monday to Sunday) and the paid entries (e_D1..e_D7) of the month.
     Sub Sacar_Datos_asistencias_cliente(ByVal id As String, ByVal ano As String, ByVal mes As String)
         If ano = "" Then ano = Now.Year
         If mes = "" Then mes = Now.Month

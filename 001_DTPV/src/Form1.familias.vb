@@ -60,7 +60,7 @@ Partial Class Form1
         Return CStr(Convert.ToInt32(tabla_sql("SELECT IFNULL(MAX(id), 0) + 1 FROM " & tabla).Rows(0)(0)))
     End Function
 
-    ' ---- Familias ----
+    ' ---- Families ----
 
     Function ultfam() As String
         Return siguiente_id("familias")
@@ -101,7 +101,7 @@ Partial Class Form1
         llenar_grupos_combo(listfam.grupo)
     End Sub
 
-    ' ---- Grupos ----
+    ' ---- Groups ----
 
     Sub llenar_grid_grupos()
         grupos.DataGrid2.DataSource = tabla_sql("SELECT ID, descripcion AS Descripcion FROM grupo ORDER BY ID")
@@ -117,7 +117,7 @@ Partial Class Form1
         llenar_grid_grupos()
     End Sub
 
-    ' ---- Tipos de IVA ----
+    ' ---- Tax types ----
 
     Function ultiva() As String
         Return siguiente_id("tipos_de_iva")
@@ -143,7 +143,7 @@ Partial Class Form1
         index_iva_d.Text = If(My.Settings.iva_defecto = "", "0", My.Settings.iva_defecto)
     End Sub
 
-    ' ---- Ofertas ----
+    ' ---- Offers ----
 
     ''' <summary>The offers whose dates meet the range of alta_Oferta's two dates (all with none).</summary>
     Sub showgrid_ofertas()
@@ -192,7 +192,7 @@ Partial Class Form1
         End With
     End Sub
 
-    ' ---- Etiquetas ----
+    ' ---- Labels ----
 
     ''' <summary>Queues one label of the article and shows the queue.</summary>
     Sub añadir_a_lista_impresion(ByVal id_art As String)
@@ -200,7 +200,7 @@ Partial Class Form1
         etiquetas.mostrar_cola()
     End Sub
 
-    ' ---- Ingredientes y platos ----
+    ' ---- Ingredients and dishes ----
 
     Function ulting() As String
         Return siguiente_id("ingredientes")

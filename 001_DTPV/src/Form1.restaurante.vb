@@ -1,5 +1,5 @@
-' Miembros de Form1 que usa el restaurante (parte 8): comedores (configmesas), comensales de una
-' mesa (tpv_mesas_2), la carta virtual y el cliente identificado (CodeSearch), y su menu.
+' Members of Form1 that the restaurant (part 8) uses: dining rooms (configmesas), a table's diners
+' (tpv_mesas_2), the virtual menu and the identified client (CodeSearch), and its menu.
 Partial Class Form1
     ''' <summary>
     ''' True while the virtual menu (Carta_Virtual) is the sales screen in use.
@@ -60,14 +60,14 @@ Partial Class Form1
     Private Sub abrir_carta_virtual()
         modo_Carta = True
         MODO_TPV = True
-        ' El logo de los botones de familia (c:\logomini.jpg), en blanco si falta. Bajo Mono es un
-        ' fichero de ese nombre en el directorio de trabajo.
+        ' The family buttons' logo (c:\logomini.jpg), blank when missing. Under Mono it is a file of
+        ' that name in the working directory.
         If Not IO.File.Exists("c:\logomini.jpg") Then
             Using b As New Bitmap(100, 100)
                 b.Save("c:\logomini.jpg", Imaging.ImageFormat.Jpeg)
             End Using
         End If
-        ' El mismo local y tpv que la caja (abrir_tpv), que recupera sus pedidos aparcados.
+        ' The same shop and till as the sales screen (abrir_tpv), which recalls its parked orders.
         If Nlocal.Text = "" Then Nlocal.Text = "1"
         If ntpv.Text = "" Then ntpv.Text = "1"
         With Carta_Virtual

@@ -1,7 +1,7 @@
 Imports System.IO.Ports
 
-' Miembros de Form1 que usa la pantalla de venta (parte 7): sesiones, numeros de ticket, vale y
-' factura, visor de cliente, anotaciones y aperturas de cajon, tags y el menu de la parte.
+' Members of Form1 that the sales screen (part 7) uses: sessions, ticket numbers, voucher and
+' invoice, customer display, cash notes and drawer openings, tags and the part's menu.
 Partial Class Form1
     Public CERRANDO_TICKET As Boolean
     Public MODO_TPV As Boolean
@@ -35,9 +35,9 @@ Partial Class Form1
     End Sub
 
     ''' <summary>
-    ''' Abre la pantalla de venta en este local y tpv (1 si no estan configurados): su sesion abierta
-    ''' (si no hay, la abre con su nota de apertura), el siguiente numero de ticket, los datos de la
-    ''' empresa para el ticket y los ajustes de la caja que la pantalla lee de sus campos ocultos.
+    ''' Opens the sales screen on this shop and till (1 when not set): its open session (opened with
+    ''' its opening note when there is none), the next ticket number, the company data for the ticket
+    ''' and the till settings the screen reads from its hidden fields.
     ''' </summary>
     Sub abrir_tpv()
         If Nlocal.Text = "" Then Nlocal.Text = "1"

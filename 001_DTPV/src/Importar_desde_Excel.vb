@@ -1,6 +1,6 @@
 Imports ExcelDataReader
 Public Class Importar_desde_Excel
-    ' Hoja leida; columnas en orden: nombre, apellidos, DNI, telefono, email, direccion, nº tarjeta.
+    ' The sheet read; columns in order: name, surnames, DNI, phone, email, address, card number.
     Private hoja As DataTable
 
     Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
@@ -52,7 +52,7 @@ Public Class Importar_desde_Excel
             For i As Integer = 0 To 6
                 If i < hoja.Columns.Count Then c(i) = r(i).ToString.Trim Else c(i) = ""
             Next
-            ' Sin nombre o con una tarjeta que ya tiene otro cliente, la fila no se importa.
+            ' A row with no name, or with a card another client holds, is not imported.
             If c(0) = "" Or (c(6) <> "" AndAlso Form1.ex_TAR_cli(c(6)) > 0) Then
                 omitidos = omitidos + 1
                 Continue For

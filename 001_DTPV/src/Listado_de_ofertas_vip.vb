@@ -2,7 +2,7 @@ Public Class Listado_de_ofertas_vip
     Private Const POR_PAGINA As Integer = 10
     Private pag As Integer = 1
 
-    ' Muestra la pagina n de las ofertas que dejo Form1.PostData_list_ofertas.
+    ' Shows page n of the offers that Form1.PostData_list_ofertas left.
     Public Sub cargar_pag(ByVal n As Integer)
         Dim total As Integer = Form1.ofertas_vip.Rows.Count
         Dim paginas As Integer = Math.Max(1, Math.Ceiling(total / POR_PAGINA))

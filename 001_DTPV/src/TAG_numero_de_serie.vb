@@ -1,6 +1,6 @@
 ''' <summary>
-''' Eleccion del numero de serie (TAG) del articulo que se vende: id_tag es su id en TAGS_Numeros
-''' e id_tag_m el numero; la venta lo marca como vendido.
+''' Choice of the serial number (TAG) of the article being sold: id_tag is its id in TAGS_Numeros
+''' and id_tag_m the number; the sale marks it as sold.
 ''' </summary>
 Public Class TAG_numero_de_serie
 

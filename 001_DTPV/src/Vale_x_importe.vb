@@ -1,7 +1,7 @@
 Imports MySql.Data.MySqlClient
 Imports System.Drawing.Printing
 ''' <summary>
-''' Vale que regala la promocion por importe (promo_importe): se guarda en vales y se imprime.
+''' The voucher the promotion by amount (promo_importe) gives away: saved in vales and printed.
 ''' </summary>
 Public Class Vale_x_importe
 

@@ -17,7 +17,7 @@ Public Class alta_pedido_De_clientes
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        'nueva linea
+        'new line
         linea_de_pedido_de_clientes.n_pedido.Text = cod_pedido.Text
         linea_de_pedido_de_clientes.proviene_de = "Alta"
         linea_de_pedido_de_clientes.ShowDialog()
@@ -25,7 +25,7 @@ Public Class alta_pedido_De_clientes
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        'modificar la linea seleccionada
+        'modify the selected line
         If DataGrid4.CurrentRow Is Nothing Then
             MsgBox("Seleccione la Linea a Modificar")
             Exit Sub
@@ -39,7 +39,7 @@ Public Class alta_pedido_De_clientes
     End Sub
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
-        'eliminar la linea seleccionada
+        'delete the selected line
         If DataGrid4.CurrentRow Is Nothing Then
             MsgBox("Seleccione la Linea a Eliminar")
             Exit Sub
@@ -54,7 +54,7 @@ Public Class alta_pedido_De_clientes
     End Sub
 
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
-        'guardar la cabecera
+        'save the header
         If cli.SelectedIndex <= 0 Then
             MsgBox("Por favor seleccione un Cliente.")
             Exit Sub

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Nota de apertura de la sesion: el dinero que hay en el cajon, que queda como saldo de caja.
+''' The session's opening note: the money in the drawer, which becomes the drawer's balance.
 ''' </summary>
 Public Class anot_ini
 

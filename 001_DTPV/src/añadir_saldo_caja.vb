@@ -1,5 +1,5 @@
 ''' <summary>
-''' Entrada de dinero en caja: importe y concepto; el saldo de caja queda en saldo + importe.
+''' Cash put in the drawer: amount and concept; the drawer's balance becomes balance + amount.
 ''' </summary>
 Public Class añadir_saldo_caja
 

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Salida de dinero de caja: importe y concepto; el saldo de caja queda en saldo - importe.
+''' Cash taken from the drawer: amount and concept; the drawer's balance becomes balance - amount.
 ''' </summary>
 Public Class descontar_saldo_caja
 

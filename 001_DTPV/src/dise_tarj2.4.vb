@@ -1,5 +1,5 @@
 Partial Public Class dise_tarj2
-    ' Campo de la tarjeta -> (menu de visibilidad, combo de fuente, combo de tamaño, clave de My.Settings)
+    ' Card field -> (visibility menu item, font combo, size combo, My.Settings key)
     Private Function campos() As Object()()
         Return New Object()() {
             New Object() {Nombre, ToolStripMenuItem2, ToolStripComboBox2, ToolStripComboBox1, "nom", "nom"},
@@ -56,7 +56,7 @@ Partial Public Class dise_tarj2
         coord.Text = "(" & Nombre.Left & "," & Nombre.Top & ")"
     End Sub
 
-    ' Guardar Posiciones
+    ' Guardar Posiciones: keeps each field's position in the settings.
     Private Sub ToolStripButton1_Click(sender As Object, e As EventArgs) Handles ToolStripButton1.Click
         For Each c As Object() In campos()
             poner_ajuste(c(5) & "_x", CStr(c(0).Left))
@@ -71,7 +71,7 @@ Partial Public Class dise_tarj2
         Me.Hide()
     End Sub
 
-    ' Imprimir Prueba: la tarjeta con los textos de ejemplo de los campos.
+    ' Imprimir Prueba: the card with the fields' sample texts.
     Private Sub ToolStripButton3_Click(sender As Object, e As EventArgs) Handles ToolStripButton3.Click
         imprimir_tarjeta("")
     End Sub
@@ -87,7 +87,7 @@ Partial Public Class dise_tarj2
 
     Private datos_tarjeta As New Dictionary(Of Control, String)
 
-    ' Imprime la tarjeta del cliente id (vacio: prueba) con el diseño actual.
+    ' Prints the card of client id (empty: a test card) with the current layout.
     Public Sub imprimir_tarjeta(ByVal id As String)
         datos_tarjeta.Clear()
         For Each c As Object() In campos()
@@ -119,7 +119,7 @@ Partial Public Class dise_tarj2
     Private Sub tarjeta_PrintPage(sender As Object, e As Printing.PrintPageEventArgs)
         For Each c As Object() In campos()
             Dim ctl As Control = c(0)
-            ' La marca del menu sigue la visibilidad del campo aunque la ventana este oculta.
+            ' The menu check follows the field's visibility even while the window is hidden.
             If CType(c(1), ToolStripMenuItem).Checked Then e.Graphics.DrawString(datos_tarjeta(ctl), ctl.Font, Brushes.Black, ctl.Left, ctl.Top)
         Next
         ' The member number's barcode where its picture sits: one unit per module, odd digits are bars.
@@ -136,7 +136,7 @@ Partial Public Class dise_tarj2
         e.HasMorePages = False
     End Sub
 
-    ' Cargar el diseño elegido en "disenos" (guardado por Form1.nuevODISENO2 / guardardiseno2).
+    ' Loads the layout chosen in "disenos" (saved by Form1.nuevODISENO2 / guardardiseno2).
     Private Sub CargarToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CargarToolStripMenuItem.Click
         If disenos.Text = "" Then Exit Sub
         Dim id As Integer = Val(disenos.Text)

@@ -1,6 +1,6 @@
 Imports MySql.Data.MySqlClient
 ''' <summary>
-''' Lista de formas de pago; la elegida queda en tpv.formapago.
+''' List of payment methods; the chosen one goes to tpv.formapago.
 ''' </summary>
 Public Class esc_f_pago
 

@@ -1,5 +1,5 @@
 Public Class f_ident
-    ' Cliente identificado: por tarjeta (Button1) o por huella (Button2); Button3 busca por nombre.
+    ' Identifies a client: by card (Button1) or fingerprint (Button2); Button3 searches by name.
     Public Function identificar_tarjeta(ByVal tarjeta As String) As DataRow
         Dim dt As DataTable = Form1.tabla_sql("SELECT * FROM clientes WHERE N_Tarjeta = @t AND activo = '1'", "@t", tarjeta)
         If dt.Rows.Count = 0 Then Return Nothing

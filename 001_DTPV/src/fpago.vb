@@ -1,5 +1,5 @@
 ''' <summary>
-''' Eleccion de como se cobra el ticket al cerrarlo.
+''' Choice of how the ticket is charged when it is closed.
 ''' </summary>
 Public Class fpago
 

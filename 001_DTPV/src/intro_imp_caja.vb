@@ -1,5 +1,5 @@
 ''' <summary>
-''' Importe contado en el cajon al arquear; el arqueo lo compara con lo que deberia haber.
+''' The amount counted in the drawer at the cash count, which compares it with what there should be.
 ''' </summary>
 Public Class intro_imp_caja
 

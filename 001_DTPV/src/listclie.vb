@@ -69,7 +69,7 @@ Public Class listclie
         Me.Hide()
     End Sub
 
-    ' Lee una huella y la registra con el codigo del cliente, sustituyendo la que tuviera.
+    ' Reads a fingerprint and enrols it under the client's code, replacing any it had.
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
         Dim firma As String = NSDK.NSDK_GetUserFIR()
         If firma <> "" Then
@@ -82,7 +82,7 @@ Public Class listclie
         Form1.ActInfoDB()
     End Sub
 
-    ' Guardar se habilita sin huella (CheckBox2) o con la huella del cliente, tambien al abrirse.
+    ' Guardar is enabled with no fingerprint (CheckBox2) or with the client's fingerprint, also on opening.
     Private Sub CheckBox2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox2.CheckedChanged, Me.VisibleChanged
         Button1.Enabled = CheckBox2.Checked Or Huella_FIR <> ""
     End Sub

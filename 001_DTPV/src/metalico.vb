@@ -1,7 +1,7 @@
 ''' <summary>
-''' Cobro de un ticket: impt es el total, impe lo entregado e impp lo que queda por pagar (negativo:
-''' el cambio). Button1 cobra en metalico; Button2 cobra con el saldo del cliente y el resto con la
-''' segunda forma de pago (fp2).
+''' Payment of a ticket: impt is the total, impe what was handed over and impp what is left to pay
+''' (negative: the change). Button1 charges in cash; Button2 charges the client's balance and the
+''' rest with the second payment method (fp2).
 ''' </summary>
 Public Class metalico
 

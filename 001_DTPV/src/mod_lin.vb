@@ -1,6 +1,6 @@
 Imports MySql.Data.MySqlClient
 ''' <summary>
-''' Cambia descripcion, cantidad e importe de la linea seleccionada del ticket en curso.
+''' Changes description, quantity and amount of the selected line of the current ticket.
 ''' </summary>
 Public Class mod_lin
 

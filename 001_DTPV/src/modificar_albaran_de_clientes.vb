@@ -53,7 +53,7 @@ Public Class modificar_albaran_de_clientes
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        'nueva linea
+        'new line
         linea_de_pedido_de_clientes.proviene_de = "Mod_Albaran"
         linea_de_pedido_de_clientes.n_pedido.Text = cod_pedido.Text
         linea_de_pedido_de_clientes.ShowDialog()
@@ -61,7 +61,7 @@ Public Class modificar_albaran_de_clientes
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        'modificar la linea seleccionada
+        'modify the selected line
         If DataGrid4.CurrentRow Is Nothing Then
             MsgBox("Seleccione la Linea a Modificar")
             Exit Sub
@@ -74,7 +74,7 @@ Public Class modificar_albaran_de_clientes
     End Sub
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
-        'eliminar la linea seleccionada
+        'delete the selected line
         If DataGrid4.CurrentRow Is Nothing Then
             MsgBox("Seleccione la Linea a Eliminar")
             Exit Sub
@@ -89,7 +89,7 @@ Public Class modificar_albaran_de_clientes
     End Sub
 
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
-        'guardar la cabecera
+        'save the header
         If cli.SelectedIndex <= 0 Then
             MsgBox("Por favor seleccione un Cliente.")
             Exit Sub

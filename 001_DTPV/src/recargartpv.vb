@@ -1,5 +1,5 @@
 ''' <summary>
-''' Recarga del saldo del cliente del ticket desde la pantalla de venta; imprime el justificante.
+''' Recharges the balance of the ticket's client from the sales screen; prints the receipt.
 ''' </summary>
 Public Class recargartpv
 

@@ -1,7 +1,7 @@
 Imports MySql.Data.MySqlClient
 ''' <summary>
-''' Eleccion de una sesion cerrada para reimprimir su arqueo (tpv.Imprimir_arqueo_re lee de aqui
-''' la sesion, el local, la tpv, la descripcion del local y la desviacion).
+''' Choice of a closed session to reprint its cash count (tpv.Imprimir_arqueo_re reads from here the
+''' session, the shop, the till, the shop's description and the deviation).
 ''' </summary>
 Public Class seleccion_impresion_Arqueos
     Public _nsesion As String = ""

@@ -2,9 +2,8 @@ Imports MySql.Data.MySqlClient
 Imports System.Net.Sockets
 Imports System.Drawing.Printing
 
-' Lo que la pantalla de venta llama y no estaba: cierre y cobro, Cash Cube, cajon, tickets
-' aparcados, reintento de las tablas temporales, totales de la sesion y los manejadores de sus
-' botones.
+' What the sales screen calls that was missing: closing and charging, Cash Cube, drawer, parked
+' tickets, retrying the temporary tables, session totals and its buttons' handlers.
 Partial Public Class tpv
 
 #Region "cierre y cobro"
@@ -23,8 +22,8 @@ Partial Public Class tpv
     End Sub
 
     ''' <summary>
-    ''' Descuento del ticket (ndto %) sobre el total al cobrar, una sola vez; imp_sdto guarda el total
-    ''' sin descuento (el ticket impreso muestra los dos). Como en el cobro con saldo.
+    ''' The ticket discount (ndto %) on the total when charging, once only; imp_sdto keeps the total
+    ''' without discount (the printed ticket shows both). As in the payment with balance.
     ''' </summary>
     Sub aplicar_dto_ticket()
         If ndto.Text <> "0" And Not descuento_aplicado Then
@@ -35,7 +34,7 @@ Partial Public Class tpv
     End Sub
 
     ''' <summary>
-    ''' Cierra el ticket cobrado en metalico: cantidad trae lo entregado; el cambio queda en vueltas.
+    ''' Closes a ticket paid in cash: cantidad holds the amount handed over; the change goes to vueltas.
     ''' </summary>
     Public Sub btn_cerrar_Ticket()
         formapago.Text = If(formapago.Text = "", "Contado", formapago.Text)
@@ -98,8 +97,8 @@ Partial Public Class tpv
     End Sub
 
     ''' <summary>
-    ''' Una orden a la maquina Cash Cube (TCP, direccion y puerto de los ajustes) y su respuesta,
-    ''' enmarcada entre STX y ETX.
+    ''' A command to the Cash Cube machine (TCP, address and port from the settings) and its answer,
+    ''' framed between STX and ETX.
     ''' </summary>
     Public Function Enviar_comando_con_respuesta_cas_cube(ByVal comando As String) As String
         Try
@@ -126,8 +125,8 @@ Partial Public Class tpv
 
 #Region "articulos"
     ''' <summary>
-    ''' Botones de articulos de la familia fam en la pagina Npagart: cada articulo va al boton de su
-    ''' posicion (art1..art39) por cualquiera de sus seis familia/pagina/posicion.
+    ''' Article buttons of family fam on page Npagart: each article goes to the button of its
+    ''' position (art1..art39) by any of its six family/page/position sets.
     ''' </summary>
     Sub actualizar_articulos(ByVal fam As String)
         id_fam = fam
@@ -159,7 +158,7 @@ Partial Public Class tpv
 
 #Region "botones de la pantalla"
     ''' <summary>
-    ''' Invitacion: la siguiente linea va a precio cero (se apaga tras añadirla, ver cargar_Datos_art).
+    ''' Invitation: the next line is priced at zero (turned off once added, see cargar_Datos_art).
     ''' </summary>
     Private Sub Button5_Click(sender As Object, e As EventArgs) Handles Button5.Click
         en_invitacion.Text = If(en_invitacion.Text = "1", "0", "1")
@@ -184,7 +183,7 @@ Partial Public Class tpv
     End Sub
 
     ''' <summary>
-    ''' Cliente contado: el ticket queda sin cliente.
+    ''' Cash client: the ticket is left without a client.
     ''' </summary>
     Private Sub Button21_Click(sender As Object, e As EventArgs) Handles Button21.Click
         codcli.Text = "0" : ncli.Text = "Ninguno" : Ncliente.Text = "Ninguno"
@@ -197,8 +196,8 @@ Partial Public Class tpv
     End Sub
 
     ''' <summary>
-    ''' El cliente tecleado o leido de su tarjeta (ntc: n de tarjeta o codigo) pasa al ticket; en una
-    ''' comprobacion de saldo (versaldo) solo se muestra su saldo.
+    ''' The client typed or read from the card (ntc: card number or code) goes to the ticket; in a
+    ''' balance check (versaldo) only the balance is shown.
     ''' </summary>
     Private Sub ntc_TextChanged(sender As Object, e As EventArgs) Handles ntc.TextChanged
         If ntc.Text = "" Then Exit Sub
@@ -222,8 +221,8 @@ Partial Public Class tpv
     End Sub
 
     ''' <summary>
-    ''' El recuadro "Ultimo Ticket" repite los datos del ticket anterior (total, cambio, cliente,
-    ''' saldo y descuento) que el cierre deja en atotal, vueltas, ancli, ascli y andto.
+    ''' The "Ultimo Ticket" box repeats the previous ticket's data (total, change, client, balance
+    ''' and discount) that the closing leaves in atotal, vueltas, ancli, ascli and andto.
     ''' </summary>
     Private Sub ultimo_ticket_TextChanged(sender As Object, e As EventArgs) Handles atotal.TextChanged, vueltas.TextChanged, ancli.TextChanged, ascli.TextChanged, andto.TextChanged
         atotal2.Text = atotal.Text : vueltas2.Text = vueltas.Text : ancli2.Text = ancli.Text : ascli2.Text = ascli.Text : andto2.Text = andto.Text
@@ -263,7 +262,7 @@ Partial Public Class tpv
     End Sub
 
     ''' <summary>
-    ''' Ticket regalo del ticket en curso (sin importes).
+    ''' Gift ticket of the current ticket (no amounts).
     ''' </summary>
     Private Sub Button62_Click(sender As Object, e As EventArgs) Handles Button62.Click
         If Not hay_lineas() Then Exit Sub
@@ -273,8 +272,8 @@ Partial Public Class tpv
     End Sub
 
     ''' <summary>
-    ''' Teclado de tarifas: la tarifa puntual (1 a 9) vale para las lineas que se añaden hasta cerrar
-    ''' el ticket o volver a la tarifa por defecto.
+    ''' Rates keypad: the one-off rate (1 to 9) applies to the lines added until the ticket is closed
+    ''' or the default rate is chosen again.
     ''' </summary>
     Private Sub tarifa_Click(sender As Object, e As EventArgs) Handles Button54.Click, Button41.Click, Button40.Click, Button57.Click, Button56.Click, Button55.Click, Button60.Click, Button59.Click, Button58.Click
         tarifa_puntual = CType(sender, Button).Text
@@ -303,8 +302,8 @@ Partial Public Class tpv
 
 #Region "cajon"
     ''' <summary>
-    ''' Abre el cajon portamonedas: por su puerto serie (puerto_cajon) o, sin puerto, el que va
-    ''' conectado a la impresora de tickets (PrintDocument2); guarda la apertura si se pide.
+    ''' Opens the cash drawer: through its serial port (puerto_cajon) or, with no port, the one wired
+    ''' to the receipt printer (PrintDocument2); records the opening when asked to.
     ''' </summary>
     Sub abrir_cajon()
         If puerto_cajon.Text = "" Then
@@ -329,7 +328,7 @@ Partial Public Class tpv
 
 #Region "tickets aparcados y ultimos"
     ''' <summary>
-    ''' Ultimos tickets de esta tpv (el numero en la primera columna) para reimprimir uno.
+    ''' Last tickets of this till (the number in the first column) to reprint one.
     ''' </summary>
     Private Sub Button16_Click(sender As Object, e As EventArgs) Handles Button16.Click
         ultitick.DataGrid4.DataSource = Form1.tabla_sql("SELECT CAST(N_ticket AS UNSIGNED) AS Ticket, fecha AS Fecha, hora AS Hora, nombre_cliente AS Cliente, f_pago AS Forma_Pago, importe_total AS Importe FROM tickets WHERE tpv = @t AND local = @l AND anulado <> '1' ORDER BY id DESC LIMIT 50", "@t", Ntpv.Text, "@l", Nlocal.Text)
@@ -342,9 +341,9 @@ Partial Public Class tpv
     End Sub
 
     ''' <summary>
-    ''' Recupera un ticket aparcado como ticket en curso: sus lineas siguen en su tabla temporal
-    ''' (temp_linea_tpv_sesion_ticket); si se aparco en otra sesion pasan a la de la sesion en curso.
-    ''' Deja de estar aparcado y su fila provisional de tickets se quita (al cerrarlo se guarda).
+    ''' Recalls a parked ticket as the current one: its lines stay in its temporary table
+    ''' (temp_linea_tpv_sesion_ticket); parked in another session, they move to the current session's.
+    ''' It is no longer parked and its provisional tickets row is removed (closing saves it).
     ''' </summary>
     Public Sub pasar_lineas_aparcadas_A_temporales(ByVal ticket As String)
         reintento()
@@ -363,8 +362,8 @@ Partial Public Class tpv
                     Form1.gestion_de_error(ex.Message)
                 End Try
             End If
-            ' La carta virtual aparca sus lineas en l_tickets_apar (y borra su tabla temporal): vuelven aqui,
-            ' marcadas para cocina como su articulo.
+            ' The virtual menu parks its lines in l_tickets_apar (and drops its temporary table): they come
+            ' back here, marked for the kitchen as their article is.
             cmd = New MySqlCommand("INSERT INTO temp_linea_" & Ntpv.Text & "_" & Nsesion.Text & "_" & ticket & " (Cod_Articulo,Articulo,Cant,Importe,grupo,impr_coci) SELECT l.cod_art,l.desc_Art,l.num_Art,l.TOTAL_IMPORTE,l.grupo,IFNULL(a.imprimir_cocina,'0') FROM l_tickets_apar l LEFT JOIN articulos a ON a.id = l.cod_art WHERE l.n_ticket = @t ORDER BY l.id; DELETE FROM l_tickets_apar WHERE n_ticket = @t", con)
             cmd.Parameters.AddWithValue("@t", ticket)
             cmd.ExecuteNonQuery()
@@ -380,7 +379,7 @@ Partial Public Class tpv
     End Sub
 
     ''' <summary>
-    ''' Lista de tickets aparcados (sin recuperar ni anular) de esta tpv.
+    ''' Parked tickets (neither recalled nor voided) of this till.
     ''' </summary>
     Public Sub showgrid2()
         listtickapar.DataGrid4.DataSource = Form1.tabla_sql("SELECT CAST(ticket AS UNSIGNED) AS Ticket, n_cliente AS Cliente, mesa AS Mesa, vendedor AS Vendedor, hora AS Hora, importe AS Importe FROM tickets_apar WHERE tpv = @t AND anulado <> '1' ORDER BY id", "@t", Ntpv.Text)
@@ -389,7 +388,7 @@ Partial Public Class tpv
 
 #Region "tablas temporales"
     ''' <summary>
-    ''' Crea la tabla de lineas del ticket en curso si falta (la lectura que fallo se repite).
+    ''' Creates the current ticket's lines table when missing (the failed read is retried).
     ''' </summary>
     Public Sub reintento()
         If Nticket.Text = "---" Or Nsesion.Text = "---" Or Ntpv.Text = "---" Then Exit Sub
@@ -401,7 +400,7 @@ Partial Public Class tpv
     End Sub
 
     ''' <summary>
-    ''' Con la promocion 3x2, cada tercera unidad del mismo articulo va a coste cero.
+    ''' With the 3x2 promotion, every third unit of the same article costs nothing.
     ''' </summary>
     Sub revisar_promo3x2_cod_art_en_lineas(ByVal cod As String, ByVal articulo As String, ByVal cantidad As String, ByVal importe As String, ByVal grupo As String, ByVal iva As String, ByVal impri_coci As String, ByVal dto_linea As String, ByVal imp_sin_dto As String, ByVal id_tag_serie As String, ByVal tag_serie As String, ByVal MR As String, ByVal DR As String)
         Dim tabla As String = "temp_linea_" & Ntpv.Text & "_" & Nsesion.Text & "_" & Nticket.Text
@@ -502,7 +501,7 @@ Partial Public Class tpv
 
 #Region "vendedor"
     ''' <summary>
-    ''' El numero (o tarjeta) de vendedor tecleado en nt identifica al que vende.
+    ''' The seller number (or card) typed in nt identifies who sells.
     ''' </summary>
     Private Sub nt_TextChanged(sender As Object, e As EventArgs) Handles nt.TextChanged
         If nt.Text = "" Then Exit Sub
@@ -529,11 +528,11 @@ Partial Public Class tpv
 
 #Region "sesion"
     ''' <summary>
-    ''' Totales de la sesion sesion_arqueo (tickets no anulados), como los suma el listado de tickets:
-    ''' f_pago Contado (o forma de pago en metalico) va a contado salvo las recargas; Tarjeta y
-    ''' Huella (fidelizacion) llevan en fp1 lo pagado con saldo y en fp2 lo pagado en metalico; el
-    ''' resto de formas de pago va a tarjeta de credito. Invitaciones por tipo; recargas (y las
-    ''' gratuitas) de esta tpv desde la apertura de la sesion; facturas de la sesion por forma de pago.
+    ''' Totals of session sesion_arqueo (tickets not voided), summed as the ticket list sums them:
+    ''' f_pago Contado (or a cash payment method) counts as cash except recharges; Tarjeta and Huella
+    ''' (loyalty) carry in fp1 what was paid from the balance and in fp2 what was paid in cash; other
+    ''' payment methods count as credit card. Invitations by type; recharges (free ones too) of this
+    ''' till since the session opened; the session's invoices by payment method.
     ''' </summary>
     Public Sub sacar_ventas_sesion()
         Dim s As String = sesion_arqueo.Text
@@ -603,8 +602,8 @@ Partial Public Class tpv
     End Sub
 
     ''' <summary>
-    ''' Arqueo: totales de la sesion, dinero contado (si intro_imp_caja), impresion del arqueo,
-    ''' cierre de la sesion y apertura de la siguiente.
+    ''' Cash count: session totals, money counted (if intro_imp_caja), printing the count, closing
+    ''' the session and opening the next one.
     ''' </summary>
     Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
         If DataGridView1.RowCount > 0 Then

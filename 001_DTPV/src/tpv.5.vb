@@ -106,7 +106,7 @@ Partial Public Class tpv
         If imprimir_Ticket_Aut.Text = "1" And no_imprimir_Este_ticket.Text = "0" Then
             imprimir_ticket()
         End If
-        ' Con impresora de cocina e impresion automatica, las lineas marcadas para cocina salen en ella.
+        ' With a kitchen printer and automatic printing, the lines marked for the kitchen print there.
         ' The slip prints only when some line goes to the kitchen.
         If tiene_impre_coci.Text = "1" And impri_Auto_tick_coci.Text = "1" AndAlso Form1.tabla_sql("SELECT id FROM temp_linea_" & Ntpv.Text & "_" & Nsesion.Text & "_" & Nticket.Text & " WHERE impr_coci = '1' LIMIT 1").Rows.Count > 0 Then
             Dim pd_coci As New System.Drawing.Printing.PrintDocument()

@@ -1,7 +1,7 @@
 Imports MySql.Data.MySqlClient
 ''' <summary>
-''' Vales: canjear uno en el ticket en curso (linea en negativo por su importe, el vale queda
-''' usado) o hacer un vale por un ticket (vale_X_ticket).
+''' Vouchers: redeem one on the current ticket (a negative line for its amount; the voucher is
+''' marked used) or make a voucher for a ticket (vale_X_ticket).
 ''' </summary>
 Public Class vales
 

@@ -58,7 +58,7 @@ Public Class FamiliasTests
         Dim f = Forms.familias
         Assert.Equal(2, f.DataGrid4.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
         Dim a = Forms.altafamilia
-        ' Sin descripcion no se guarda
+        ' Without a description nothing is saved
         AlMostrarse(a, Sub()
                            Assert.Equal("3", a.cod.Text)
                            Assert.Equal(1, Avisos(Sub() a.Button1.PerformClick()))
@@ -72,7 +72,7 @@ Public Class FamiliasTests
         Assert.Equal("Vinos|1|1", Valor(bd, "SELECT CONCAT(descripcion,'|',grupo,'|',iva) FROM familias WHERE id = 3"))
         Assert.Equal("Licores|2", Valor(bd, "SELECT CONCAT(descripcion,'|',grupo) FROM familias WHERE id = 4"))
         Assert.Equal(4, f.DataGrid4.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
-        ' Modificar: sin fila elegida avisa; con la familia 3 la carga y guarda el cambio
+        ' Modificar: with no row chosen it warns; with family 3 it loads it and saves the change
         f.Enabled = True ' Mono leaves the window disabled after a dialog ended by Hide
         f.a_modificar = ""
         Assert.Equal(1, Avisos(Sub() f.Button2.PerformClick()))
@@ -102,7 +102,7 @@ Public Class FamiliasTests
         i.Button1.PerformClick()
         Assert.Equal("2 familias importadas", i.resultado.Text)
         Assert.Equal("Cervezas|1|1,Postres|2|2", Valor(bd, "SELECT GROUP_CONCAT(CONCAT(descripcion,'|',grupo,'|',iva) ORDER BY id) FROM familias WHERE id > 2"))
-        ' Sin archivo avisa y no importa
+        ' Without a file it warns and imports nothing
         i.ruta.Text = "/no/existe.xlsx"
         Assert.Equal(1, Avisos(Sub() i.Button1.PerformClick()))
         i.Hide()
@@ -149,11 +149,11 @@ Public Class FamiliasTests
                        End Sub)
         v.Button2.PerformClick()
         Assert.Equal("12", Valor(bd, "SELECT tipo FROM tipos_de_iva WHERE ID = 2"))
-        ' La lista muestra el ID n en la posicion n - 1
+        ' The list shows ID n at position n - 1
         Assert.Equal("12", Forms.Form1.tipo_iva_indice(2))
         D_TPV.My.Settings.iva_defecto = "0"
         Assert.Equal("21", Forms.Form1.IVA_s.Text)
-        ' Al elegir desde otra ventana devuelve la posicion en la lista
+        ' Chosen from another window, it answers the position in the list
         v.reclamado_por = Forms.Form1
         Dim ev = New DataGridViewCellEventArgs(0, v.DataGrid4.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = "3").Index)
         v.GetType().GetMethod("DataGrid4_CellDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(v, {v.DataGrid4, ev})
@@ -170,7 +170,7 @@ Public Class FamiliasTests
         Dim o = Forms.alta_Oferta
         o.familia.SelectedIndex = 0
         Assert.Equal(2, o.articulo.Items.Count)
-        ' Sin fechas no se guarda
+        ' Without dates nothing is saved
         o.fechalistados1.Text = "" : o.fechalistados2.Text = ""
         o.articulo.SelectedIndex = 0
         Assert.Equal("Cafe solo", o.nom_art.Text)
@@ -178,7 +178,7 @@ Public Class FamiliasTests
         o.fechalistados1.Text = "2030-01-01" : o.fechalistados2.Text = "2030-01-31"
         o.pso1.Text = "0,8" : o.pco1.Text = "0,88"
         o.Button1.PerformClick()
-        ' Por codigo de barras
+        ' By barcode
         Dim l = Forms.lect_cod_bar_ofertas
         AlMostrarse(l, Sub()
                            l.TextBox1.Text = "0000"
@@ -192,11 +192,11 @@ Public Class FamiliasTests
         o.pso1.Text = "0,5" : o.pco1.Text = "0,55"
         o.Button1.PerformClick()
         Assert.Equal("Cafe solo|1|2030-01-01|0,88,Agua 50cl|2|2030-02-01|0,55", Valor(bd, "SELECT GROUP_CONCAT(CONCAT(art,'|',ID_art,'|',fecha_desde,'|',precio_oferta_C) ORDER BY ID) FROM ofertas"))
-        ' La busqueda entre fechas solo muestra las que estan en vigor
+        ' The search between dates shows only the offers in force
         o.fechalistados1.Text = "2030-02-10" : o.fechalistados2.Text = "2030-03-10"
         o.Button3.PerformClick()
         Assert.Equal({"2"}, o.DataGrid4.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) CStr(r.Cells(0).Value)).ToArray())
-        ' Modificar la oferta 2
+        ' Modify offer 2
         Dim m = Forms.mod_oferta
         AlMostrarse(m, Sub()
                            Assert.Equal("2030-02-01", m.fechalistados1.Text)
@@ -214,14 +214,14 @@ Public Class FamiliasTests
         Dim bd = NuevaBD("vip")
         D_TPV.My.Settings.iva_defecto = "1"
         With D_TPV.My.Settings
-            .no_ident_cama_tpv = "1" : .no_mos_anot_ini = "1" : .usar_display = "0" ' sin pedir vendedor ni nota de apertura
+            .no_ident_cama_tpv = "1" : .no_mos_anot_ini = "1" : .usar_display = "0" ' asking for no seller and no opening note
         End With
         Forms.Form1.TPVMenu.DropDownItems.Cast(Of ToolStripItem).First(Function(i) i.Text = "Pantalla de venta").PerformClick()
         Dim t = Forms.tpv
-        ' El cliente que dejo Buscar_Cliente_MelroTro (su tarjeta no: al cambiarla se consulta el servicio)
+        ' The client Buscar_Cliente_MelroTro left (not its card: changing it queries the service)
         Dim c = Forms.Buscar_Cliente_MelroTro
         c.nombre.Text = "Marta" : c.apellidos.Text = "Soler" : c.vipis.Text = "120" : c.cardis.Text = "3"
-        ' Las ofertas como las deja Form1.PostData_list_ofertas
+        ' The offers as Form1.PostData_list_ofertas leaves them
         Dim ofs As New DataTable
         For Each col In {"id", "titulo", "descripcion", "condiciones", "precio_normal", "precio_oferta", "descuento", "simbolo", "vipis", "cardis", "f_inicio", "f_fin"}
             ofs.Columns.Add(col)
@@ -237,7 +237,7 @@ Public Class FamiliasTests
             AlMostrarse(l, Sub()
                                l.DataGrid1.CurrentCell = l.DataGrid1.Rows(n).Cells(0)
                                AlMostrarse(o, Sub()
-                                                  ' 1 + 2 - 1 = 2 unidades; el boton menos se apaga en 1
+                                                  ' 1 + 2 - 1 = 2 units; the minus button turns off at 1
                                                   o.sigart.PerformClick() : o.sigart.PerformClick() : o.antart.PerformClick()
                                                   o.Button1.PerformClick()
                                               End Sub)
@@ -252,7 +252,7 @@ Public Class FamiliasTests
             Assert.Equal("1", o.cantidad.Text)
             Assert.False(o.antart.Enabled)
         Next
-        ' Con "%" el descuento es el de la oferta; si no, el precio de oferta en % del normal. IVA: el de la fila iva_defecto + 1
+        ' With "%" the discount is the offer's; otherwise the offer price as a % of the normal one. VAT: that of row iva_defecto + 1
         Dim tabla = "temp_linea_" & t.Ntpv.Text & "_" & t.Nsesion.Text & "_" & t.Nticket.Text
         Assert.Equal("VOC-1|Cafe y tostada|2|5.6|10|20|7,VOC-2|Menu del dia|2|18|10|75|24", Valor(bd, "SELECT GROUP_CONCAT(CONCAT(Cod_Articulo,'|',Articulo,'|',Cant,'|',REPLACE(Importe,',','.')+0,'|',iva,'|',dto_linea,'|',REPLACE(imp_sin_dto,',','.')+0) ORDER BY id) FROM " & tabla))
         Assert.Equal("30|6", t.L_vipis.Text & "|" & t.l_cardis.Text)
@@ -273,7 +273,7 @@ Public Class FamiliasTests
         Assert.Equal(95, m.Length)
         Assert.StartsWith("101", m) : Assert.EndsWith("101", m)
         Assert.Equal("01010", m.Substring(45, 5))
-        ' Primer digito 4: paridades L G L L G G; el 0 en L es 0001101, el 0 en G 0100111
+        ' First digit 4: parities L G L L G G; 0 in L is 0001101, 0 in G 0100111
         Assert.Equal("0001101", m.Substring(3, 7))
         Assert.Equal("0100111", m.Substring(10, 7))
         e.CountryCode = "12345"
@@ -283,7 +283,7 @@ Public Class FamiliasTests
     <Fact>
     Public Sub Code128_patron_de_inicio_datos_control_y_parada()
         Dim b As New BarCode128
-        ' Juego A: inicio 211412, "A" 111323, control (103 + 33) mod 103 = 33 -> "A" otra vez, parada 2331112
+        ' Code set A: start 211412, "A" 111323, check (103 + 33) mod 103 = 33 -> "A" again, stop 2331112
         Assert.Equal("211412" & "111323" & "111323" & "2331112", b.Barras("A", BarCode128.eTipoDeCódigo128.Auto))
         b.GenerarBarrasImpresora("AB")
         Assert.Equal(6 * 4 + 7, Forms.etiquetas.tomate.Length)
@@ -318,7 +318,7 @@ Public Class FamiliasTests
             If hallado Then Exit For
         Next
         Assert.True(hallado)
-        ' Vaciar la cola; imprimir sin nada elegido avisa
+        ' Empty the queue; printing with nothing chosen warns
         e.Button8.PerformClick()
         Assert.Equal("0", e.n_Eti.Text)
         Assert.Equal(1, Avisos(Sub() e.Button7.PerformClick()))
@@ -346,7 +346,7 @@ Public Class PlatosTests
         p.ComboBox1.SelectedIndex = 1 : p.cant.Text = "1" : p.Button2.PerformClick()
         Assert.Equal("1|2,2|1", Valor(bd, "SELECT GROUP_CONCAT(CONCAT(id_ingrediente,'|',cantidad) ORDER BY id) FROM ingredientes_platos WHERE id_plato = '1'"))
         Assert.Equal(2, p.DataGrid4.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
-        ' Eliminar sin elegir avisa; elegido, lo quita
+        ' Eliminar with nothing chosen warns; with a line chosen it removes it
         p.seleccionado.Text = "-"
         Dim n = 0
         Dim t As New Timer With {.Interval = 50}
