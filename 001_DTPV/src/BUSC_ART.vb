@@ -1,16 +1,10 @@
-Imports MySql.Data.MySqlClient
 ''' <summary>
 ''' Article search by description or reference; the chosen one is sold on the sales screen.
 ''' </summary>
 Public Class BUSC_ART
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
-        Dim t As New DataTable
-        Using con As New MySqlConnection(Form1.dbCon.ConnectionString), cmd As New MySqlCommand("SELECT id, referencia, descripcion FROM articulos WHERE descripcion LIKE @b OR referencia LIKE @b ORDER BY descripcion", con)
-            cmd.Parameters.AddWithValue("@b", "%" & TextBox1.Text & "%")
-            Call New MySqlDataAdapter(cmd).Fill(t)
-        End Using
-        DataGrid1.DataSource = t
+        DataGrid1.DataSource = Form1.tabla_sql("SELECT id, referencia, descripcion FROM articulos WHERE descripcion LIKE @b OR referencia LIKE @b ORDER BY descripcion", "@b", "%" & TextBox1.Text & "%")
     End Sub
 
     Private Sub DataGrid1_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles DataGrid1.CellDoubleClick

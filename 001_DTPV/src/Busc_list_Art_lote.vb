@@ -1,4 +1,3 @@
-Imports MySql.Data.MySqlClient
 ''' <summary>
 ''' Looks up articles by description and adds the chosen one, with a quantity, to the lot of the
 ''' article open in listart (lotes.id_lote = listart.cod).
@@ -6,13 +5,7 @@ Imports MySql.Data.MySqlClient
 Public Class Busc_list_Art_lote
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
-        Using con As New MySqlConnection(Form1.dbCon.ConnectionString), cmd As New MySqlCommand("SELECT id AS ID, descripcion AS Descripcion FROM articulos WHERE descripcion LIKE @q ORDER BY id", con)
-            cmd.Parameters.AddWithValue("@q", "%" & que.Text & "%")
-            Dim tabla As New DataTable
-            Dim da As New MySqlDataAdapter(cmd)
-            da.Fill(tabla)
-            DataGrid1.DataSource = tabla
-        End Using
+        DataGrid1.DataSource = Form1.tabla_sql("SELECT id AS ID, descripcion AS Descripcion FROM articulos WHERE descripcion LIKE @q ORDER BY id", "@q", "%" & que.Text & "%")
     End Sub
 
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
@@ -21,14 +14,7 @@ Public Class Busc_list_Art_lote
             Exit Sub
         End If
         If cantidad.Text = "" Then cantidad.Text = "1"
-        Using con As New MySqlConnection(Form1.dbCon.ConnectionString), cmd As New MySqlCommand("INSERT INTO lotes (id_lote, id_articulo, descripcion, cant_articulo_lote) VALUES (@lote, @art, @desc, @cant)", con)
-            con.Open()
-            cmd.Parameters.AddWithValue("@lote", listart.cod.Text)
-            cmd.Parameters.AddWithValue("@art", CStr(DataGrid1.CurrentRow.Cells(0).Value))
-            cmd.Parameters.AddWithValue("@desc", CStr(DataGrid1.CurrentRow.Cells(1).Value))
-            cmd.Parameters.AddWithValue("@cant", cantidad.Text)
-            cmd.ExecuteNonQuery()
-        End Using
+        Form1.tabla_sql("INSERT INTO lotes (id_lote, id_articulo, descripcion, cant_articulo_lote) VALUES (@lote, @art, @desc, @cant)", "@lote", listart.cod.Text, "@art", CStr(DataGrid1.CurrentRow.Cells(0).Value), "@desc", CStr(DataGrid1.CurrentRow.Cells(1).Value), "@cant", cantidad.Text)
         Form1.showgrid_lote_list_art(listart.cod.Text)
     End Sub
 

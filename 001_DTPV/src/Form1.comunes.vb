@@ -1,5 +1,3 @@
-Imports MySql.Data.MySqlClient
-
 ''' <summary>
 ''' Form1's part for the shared dialogs: the fillers of the pickers' lists and the menu items that
 ''' open the lists of countries, provinces, payment methods, shops and suppliers and the options.
@@ -95,14 +93,9 @@ Partial Class Form1
     Sub llenarlocales()
         Dim nombres As New List(Of String)
         Try
-            Using con As New MySqlConnection(dbCon.ConnectionString), cmd As New MySqlCommand("SELECT id, descripcion FROM locales ORDER BY id", con)
-                con.Open()
-                Using r As MySqlDataReader = cmd.ExecuteReader()
-                    While r.Read()
-                        nombres.Add(Convert.ToString(r("id")) & " " & Convert.ToString(r("descripcion")))
-                    End While
-                End Using
-            End Using
+            For Each r As DataRow In tabla_sql("SELECT id, descripcion FROM locales ORDER BY id").Rows
+                nombres.Add(Convert.ToString(r("id")) & " " & Convert.ToString(r("descripcion")))
+            Next
         Catch ex As Exception
             gestion_de_error(ex.Message)
         End Try
@@ -120,10 +113,7 @@ Partial Class Form1
     Function siguiente_codigo(ByVal tabla As String, ByVal digitos As Integer) As String
         Dim n As Object = 0
         Try
-            Using con As New MySqlConnection(dbCon.ConnectionString), cmd As New MySqlCommand("SELECT IFNULL(MAX(id), 0) + 1 FROM " & tabla, con)
-                con.Open()
-                n = cmd.ExecuteScalar()
-            End Using
+            n = valor_sql("SELECT IFNULL(MAX(id), 0) + 1 FROM " & tabla)
         Catch ex As Exception
             gestion_de_error(ex.Message)
         End Try

@@ -170,14 +170,7 @@ Public Class Form1
     ''' </summary>
     Sub insertar_Configuracion(ByVal id As String, ByVal valor As String, ByVal reemplazar As Boolean)
         Try
-            Using con As New MySqlConnection(dbCon.ConnectionString), cmd As New MySqlCommand()
-                con.Open()
-                cmd.Connection = con
-                cmd.CommandText = If(reemplazar, "REPLACE", "INSERT IGNORE") & " INTO configuracion (id, valor) VALUES (@id, @valor)"
-                cmd.Parameters.AddWithValue("@id", id)
-                cmd.Parameters.AddWithValue("@valor", valor)
-                cmd.ExecuteNonQuery()
-            End Using
+            tabla_sql(If(reemplazar, "REPLACE", "INSERT IGNORE") & " INTO configuracion (id, valor) VALUES (@id, @valor)", "@id", id, "@valor", valor)
         Catch ex As Exception
             gestion_de_error(ex.Message)
         End Try
@@ -196,14 +189,7 @@ Public Class Form1
     ''' </summary>
     Sub insertar_notificacion(ByVal texto As String)
         Try
-            Using con As New MySqlConnection(dbCon.ConnectionString), cmd As New MySqlCommand()
-                con.Open()
-                cmd.Connection = con
-                cmd.CommandText = "INSERT INTO notificaciones (fecha, texto) VALUES (@fecha, @texto)"
-                cmd.Parameters.AddWithValue("@fecha", Now)
-                cmd.Parameters.AddWithValue("@texto", texto)
-                cmd.ExecuteNonQuery()
-            End Using
+            tabla_sql("INSERT INTO notificaciones (fecha, texto) VALUES (@fecha, @texto)", "@fecha", Now, "@texto", texto)
         Catch
         End Try
     End Sub
@@ -216,13 +202,7 @@ Public Class Form1
         Dim hasta As Date = If(IsDate(notificaciones.fechalistados2.Text), CDate(notificaciones.fechalistados2.Text), Date.MaxValue.AddDays(-1))
         Dim tabla As New DataTable
         Try
-            Using con As New MySqlConnection(dbCon.ConnectionString), cmd As New MySqlCommand()
-                cmd.Connection = con
-                cmd.CommandText = "SELECT id, fecha, texto FROM notificaciones WHERE fecha >= @desde AND fecha < @hasta ORDER BY fecha DESC"
-                cmd.Parameters.AddWithValue("@desde", desde.Date)
-                cmd.Parameters.AddWithValue("@hasta", hasta.Date.AddDays(1))
-                Call New MySqlDataAdapter(cmd).Fill(tabla)
-            End Using
+            tabla = tabla_sql("SELECT id, fecha, texto FROM notificaciones WHERE fecha >= @desde AND fecha < @hasta ORDER BY fecha DESC", "@desde", desde.Date, "@hasta", hasta.Date.AddDays(1))
         Catch ex As Exception
             estado.Text = ex.Message
         End Try

@@ -1,4 +1,3 @@
-Imports MySql.Data.MySqlClient
 ''' <summary>
 ''' Changes the rate of the tax type that IVAs put in cod.
 ''' </summary>
@@ -9,12 +8,7 @@ Public Class Modificar_IVA
             MsgBox("Introduzca el Tipo de IVA, por favor")
             Exit Sub
         End If
-        Using con As New MySqlConnection(Form1.dbCon.ConnectionString), cmd As New MySqlCommand("UPDATE tipos_de_iva SET tipo = @t WHERE ID = @id", con)
-            cmd.Parameters.AddWithValue("@id", cod.Text)
-            cmd.Parameters.AddWithValue("@t", tipo_iva.Text)
-            con.Open()
-            cmd.ExecuteNonQuery()
-        End Using
+        Form1.tabla_sql("UPDATE tipos_de_iva SET tipo = @t WHERE ID = @id", "@id", cod.Text, "@t", tipo_iva.Text)
         Form1.llenar_ivas_ivas()
         Me.Hide()
     End Sub

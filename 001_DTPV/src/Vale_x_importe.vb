@@ -1,4 +1,3 @@
-Imports MySql.Data.MySqlClient
 Imports System.Drawing.Printing
 ''' <summary>
 ''' The voucher the promotion by amount (promo_importe) gives away: saved in vales and printed.
@@ -6,18 +5,7 @@ Imports System.Drawing.Printing
 Public Class Vale_x_importe
 
     Sub generar_Vale_x_importe()
-        Using con As New MySqlConnection(Form1.dbCon.ConnectionString), cmd As New MySqlCommand("INSERT INTO vales (n_vale,local,tpv,sesion,vendedor,cliente,fecha,importe_total,usado,anulado) VALUES (@n,@l,@t,@s,@v,@c,@f,@i,'0','0')", con)
-            cmd.Parameters.AddWithValue("@n", n_vale.Text)
-            cmd.Parameters.AddWithValue("@l", tpv.Nlocal.Text)
-            cmd.Parameters.AddWithValue("@t", tpv.Ntpv.Text)
-            cmd.Parameters.AddWithValue("@s", tpv.Nsesion.Text)
-            cmd.Parameters.AddWithValue("@v", tpv.codcam.Text)
-            cmd.Parameters.AddWithValue("@c", tpv.codcli.Text)
-            cmd.Parameters.AddWithValue("@f", fechalistados2.Text)
-            cmd.Parameters.AddWithValue("@i", importe_vale.Text)
-            con.Open()
-            cmd.ExecuteNonQuery()
-        End Using
+        Form1.tabla_sql("INSERT INTO vales (n_vale,local,tpv,sesion,vendedor,cliente,fecha,importe_total,usado,anulado) VALUES (@n,@l,@t,@s,@v,@c,@f,@i,'0','0')", "@n", n_vale.Text, "@l", tpv.Nlocal.Text, "@t", tpv.Ntpv.Text, "@s", tpv.Nsesion.Text, "@v", tpv.codcam.Text, "@c", tpv.codcli.Text, "@f", fechalistados2.Text, "@i", importe_vale.Text)
         Dim pd As New PrintDocument()
         AddHandler pd.PrintPage, AddressOf prt_PrintPage
         pd.Print()

@@ -10,16 +10,11 @@ Public Class añadir_estock_ref_desc
         id_ing = "0"
         desc.Text = "-"
         cantidad.Text = ""
-        Using con As New MySqlConnection(Form1.dbCon.ConnectionString), cmd As New MySqlCommand("SELECT * FROM articulos WHERE id = @id;", con)
-            con.Open()
-            cmd.Parameters.AddWithValue("@id", id)
-            Using reader = cmd.ExecuteReader()
-                While reader.Read()
-                    desc.Text = reader("descripcion")
-                    id_ing = reader("ingrediente").ToString
-                End While
-            End Using
-        End Using
+        Dim t = Form1.tabla_sql("SELECT * FROM articulos WHERE id = @id;", "@id", id)
+        If t.Rows.Count > 0 Then
+            desc.Text = t.Rows(0)("descripcion")
+            id_ing = t.Rows(0)("ingrediente").ToString
+        End If
     End Sub
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click

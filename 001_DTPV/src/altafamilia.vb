@@ -1,4 +1,3 @@
-Imports MySql.Data.MySqlClient
 ''' <summary>
 ''' New family: code (next free, from familias), description, group and tax type.
 ''' </summary>
@@ -9,14 +8,7 @@ Public Class altafamilia
             MsgBox("Introduzca Descripcion de la Familia, por favor")
             Exit Sub
         End If
-        Using con As New MySqlConnection(Form1.dbCon.ConnectionString), cmd As New MySqlCommand("INSERT INTO familias (id, descripcion, grupo, iva) VALUES (@id, @d, @g, @i)", con)
-            cmd.Parameters.AddWithValue("@id", cod.Text)
-            cmd.Parameters.AddWithValue("@d", desc.Text)
-            cmd.Parameters.AddWithValue("@g", CStr(Val(grupo.Text)))
-            cmd.Parameters.AddWithValue("@i", CStr(iva.SelectedIndex))
-            con.Open()
-            cmd.ExecuteNonQuery()
-        End Using
+        Form1.tabla_sql("INSERT INTO familias (id, descripcion, grupo, iva) VALUES (@id, @d, @g, @i)", "@id", cod.Text, "@d", desc.Text, "@g", CStr(Val(grupo.Text)), "@i", CStr(iva.SelectedIndex))
         Form1.llenarfamilias()
         desc.Text = ""
         cod.Text = Form1.ultfam

@@ -1,4 +1,3 @@
-Imports MySql.Data.MySqlClient
 ''' <summary>
 ''' New tax type: code (next free, from tipos_de_iva) and its rate.
 ''' </summary>
@@ -9,12 +8,7 @@ Public Class altaiva
             MsgBox("Introduzca el Tipo de IVA, por favor")
             Exit Sub
         End If
-        Using con As New MySqlConnection(Form1.dbCon.ConnectionString), cmd As New MySqlCommand("INSERT INTO tipos_de_iva (ID, tipo) VALUES (@id, @t)", con)
-            cmd.Parameters.AddWithValue("@id", cod.Text)
-            cmd.Parameters.AddWithValue("@t", tipo_iva.Text)
-            con.Open()
-            cmd.ExecuteNonQuery()
-        End Using
+        Form1.tabla_sql("INSERT INTO tipos_de_iva (ID, tipo) VALUES (@id, @t)", "@id", cod.Text, "@t", tipo_iva.Text)
         Form1.llenar_ivas_ivas()
         tipo_iva.Text = ""
         cod.Text = Form1.ultiva()

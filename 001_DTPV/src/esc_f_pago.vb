@@ -1,4 +1,3 @@
-Imports MySql.Data.MySqlClient
 ''' <summary>
 ''' List of payment methods; the chosen one goes to tpv.formapago.
 ''' </summary>
@@ -7,13 +6,9 @@ Public Class esc_f_pago
     Private Sub esc_f_pago_Load(sender As Object, e As EventArgs) Handles Me.Load, Me.VisibleChanged
         If Not Visible Then Exit Sub
         ListBox1.Items.Clear()
-        Using con As New MySqlConnection(Form1.dbCon.ConnectionString), cmd As New MySqlCommand("SELECT descripcion FROM formas_de_pago ORDER BY id", con)
-            con.Open()
-            Dim r = cmd.ExecuteReader()
-            While r.Read()
-                ListBox1.Items.Add(r(0).ToString)
-            End While
-        End Using
+        For Each r As DataRow In Form1.tabla_sql("SELECT descripcion FROM formas_de_pago ORDER BY id").Rows
+            ListBox1.Items.Add(r(0).ToString)
+        Next
         If ListBox1.Items.Count > 0 Then ListBox1.SelectedIndex = 0
     End Sub
 

@@ -1,4 +1,3 @@
-Imports MySql.Data.MySqlClient
 Imports System.Drawing.Printing
 
 ''' <summary>
@@ -43,10 +42,7 @@ Partial Public Class etiquetas
     End Sub
 
     Private Sub Button8_Click(sender As Object, e As EventArgs) Handles Button8.Click
-        Using con As New MySqlConnection(Form1.dbCon.ConnectionString), cmd As New MySqlCommand("DELETE FROM lista_impresion", con)
-            con.Open()
-            cmd.ExecuteNonQuery()
-        End Using
+        Form1.tabla_sql("DELETE FROM lista_impresion")
         mostrar_cola()
     End Sub
 

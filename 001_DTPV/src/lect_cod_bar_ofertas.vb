@@ -1,4 +1,3 @@
-Imports MySql.Data.MySqlClient
 ''' <summary>
 ''' Finds the article of an offer by its barcode and picks its family and the article in alta_Oferta.
 ''' </summary>
@@ -9,11 +8,7 @@ Public Class lect_cod_bar_ofertas
     End Sub
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
-        Dim t As New DataTable
-        Using con As New MySqlConnection(Form1.dbCon.ConnectionString), cmd As New MySqlCommand("SELECT id, familia FROM articulos WHERE codigo_de_barras = @c", con)
-            cmd.Parameters.AddWithValue("@c", TextBox1.Text)
-            Call New MySqlDataAdapter(cmd).Fill(t)
-        End Using
+        Dim t = Form1.tabla_sql("SELECT id, familia FROM articulos WHERE codigo_de_barras = @c", "@c", TextBox1.Text)
         If t.Rows.Count = 0 Then
             MsgBox("No existe ningun Articulo con ese Codigo de Barras")
             Exit Sub

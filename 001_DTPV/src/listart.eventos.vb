@@ -1,5 +1,3 @@
-Imports MySql.Data.MySqlClient
-
 ''' <summary>
 ''' listart: typing an article's code (cod) loads it into the screen for editing, so changing the
 ''' code pages from one article to another; position pickers per family row, picture, checks.
@@ -13,58 +11,54 @@ Partial Public Class listart
     ''' </summary>
     Friend Sub cod_TextChanged(sender As Object, e As EventArgs) Handles cod.TextChanged
         If Val(cod.Text) = 0 Then Exit Sub
-        Using con As New MySqlConnection(Form1.dbCon.ConnectionString), cmd As New MySqlCommand("SELECT * FROM articulos WHERE id = @id", con)
-            cmd.Parameters.AddWithValue("@id", Val(cod.Text))
-            con.Open()
-            Using reader = cmd.ExecuteReader()
-                If Not reader.Read() Then Exit Sub
-                desc.Text = reader("descripcion").ToString
-                descripcion_alta.Text = reader("descripcion_alta").ToString
-                codigo_de_barras.Text = reader("codigo_de_barras").ToString
-                referencia.Text = reader("referencia").ToString
-                Fabricante.Text = reader("fabricante").ToString
-                medida.Text = reader("unidades_o_medida").ToString
-                iva.SelectedIndex = Val(reader("iva").ToString)
-                psp.Text = Form1.poner_ceros_importes(reader("psp").ToString)
-                pcp.Text = Form1.poner_ceros_importes(reader("pcp").ToString)
-                beneficio.Text = Form1.poner_ceros_importes(reader("beneficio").ToString)
-                cod_prove.Text = Format(Val(reader("proveedor").ToString), "000000")
-                ref_prove.Text = reader("ref_proveedor").ToString
-                min_min.Text = reader("minutos_minimos").ToString
-                min_gratu.Text = reader("minutos_gratis").ToString
-                fam1.Text = reader("familia") & " "
-                PAG.Text = reader("pagina").ToString
-                POS.Text = reader("posicion").ToString
-                For n = 2 To 10
-                    Form1.control_p1(Me, "fam" & n).Text = reader("familia" & n) & " "
-                    Form1.control_p1(Me, "pag" & n).Text = reader("pagina" & n).ToString
-                    Form1.control_p1(Me, "pos" & n).Text = reader("posicion" & n).ToString
-                Next
-                For n = 1 To 9
-                    For Each campo In {"ps", "pc", "tps", "tpc", "cps", "cpc"}
-                        Form1.control_p1(Me, campo & n).Text = Form1.poner_ceros_importes(reader(campo & n).ToString)
-                    Next
-                    Dim sufijo As String = If(n = 1, "", "_" & n)
-                    Dim ingre As ComboBox = Form1.control_p1(Me, "ingre_" & n)
-                    If Val(reader("ingrediente" & sufijo).ToString) < ingre.Items.Count Then ingre.SelectedIndex = Val(reader("ingrediente" & sufijo).ToString)
-                    Form1.control_p1(Me, "cant_ingre" & sufijo).Text = reader("cant_ingrediente" & sufijo).ToString
-                Next
-                CheckBox5.Checked = reader("imprimir_cocina").ToString = "1"
-                mostrar_carta.Checked = reader("mostrar_carta").ToString = "1"
-                tari_minutos.Checked = reader("tarificacion_minutos").ToString = "1"
-                CheckBox1.Checked = reader("activo").ToString = "1"
-                CheckBox19.Checked = reader("promo3x2").ToString = "1"
-                cant_promo3x2.Text = reader("cant_promo3x2").ToString
-                CheckBox20.Checked = reader("lote").ToString = "1"
-                CheckBox21.Checked = reader("pirotecnia").ToString = "1"
-                MR.Text = reader("mr").ToString
-                DR.SelectedIndex = Val(reader("dr").ToString)
-                Label1.Text = reader("filename").ToString
-                OpenFileDialog1.FileName = ""
-                PictureBox1.Image = Nothing
-                If Not IsDBNull(reader("imagen")) Then Form1.Bytes_imagen(CType(reader("imagen"), Byte()), Label1.Text, PictureBox1)
-            End Using
-        End Using
+        Dim t = Form1.tabla_sql("SELECT * FROM articulos WHERE id = @id", "@id", Val(cod.Text))
+        If t.Rows.Count = 0 Then Exit Sub
+        Dim fila = t.Rows(0)
+        desc.Text = fila("descripcion").ToString
+        descripcion_alta.Text = fila("descripcion_alta").ToString
+        codigo_de_barras.Text = fila("codigo_de_barras").ToString
+        referencia.Text = fila("referencia").ToString
+        Fabricante.Text = fila("fabricante").ToString
+        medida.Text = fila("unidades_o_medida").ToString
+        iva.SelectedIndex = Val(fila("iva").ToString)
+        psp.Text = Form1.poner_ceros_importes(fila("psp").ToString)
+        pcp.Text = Form1.poner_ceros_importes(fila("pcp").ToString)
+        beneficio.Text = Form1.poner_ceros_importes(fila("beneficio").ToString)
+        cod_prove.Text = Format(Val(fila("proveedor").ToString), "000000")
+        ref_prove.Text = fila("ref_proveedor").ToString
+        min_min.Text = fila("minutos_minimos").ToString
+        min_gratu.Text = fila("minutos_gratis").ToString
+        fam1.Text = fila("familia") & " "
+        PAG.Text = fila("pagina").ToString
+        POS.Text = fila("posicion").ToString
+        For n = 2 To 10
+            Form1.control_p1(Me, "fam" & n).Text = fila("familia" & n) & " "
+            Form1.control_p1(Me, "pag" & n).Text = fila("pagina" & n).ToString
+            Form1.control_p1(Me, "pos" & n).Text = fila("posicion" & n).ToString
+        Next
+        For n = 1 To 9
+            For Each campo In {"ps", "pc", "tps", "tpc", "cps", "cpc"}
+                Form1.control_p1(Me, campo & n).Text = Form1.poner_ceros_importes(fila(campo & n).ToString)
+            Next
+            Dim sufijo As String = If(n = 1, "", "_" & n)
+            Dim ingre As ComboBox = Form1.control_p1(Me, "ingre_" & n)
+            If Val(fila("ingrediente" & sufijo).ToString) < ingre.Items.Count Then ingre.SelectedIndex = Val(fila("ingrediente" & sufijo).ToString)
+            Form1.control_p1(Me, "cant_ingre" & sufijo).Text = fila("cant_ingrediente" & sufijo).ToString
+        Next
+        CheckBox5.Checked = fila("imprimir_cocina").ToString = "1"
+        mostrar_carta.Checked = fila("mostrar_carta").ToString = "1"
+        tari_minutos.Checked = fila("tarificacion_minutos").ToString = "1"
+        CheckBox1.Checked = fila("activo").ToString = "1"
+        CheckBox19.Checked = fila("promo3x2").ToString = "1"
+        cant_promo3x2.Text = fila("cant_promo3x2").ToString
+        CheckBox20.Checked = fila("lote").ToString = "1"
+        CheckBox21.Checked = fila("pirotecnia").ToString = "1"
+        MR.Text = fila("mr").ToString
+        DR.SelectedIndex = Val(fila("dr").ToString)
+        Label1.Text = fila("filename").ToString
+        OpenFileDialog1.FileName = ""
+        PictureBox1.Image = Nothing
+        If Not IsDBNull(fila("imagen")) Then Form1.Bytes_imagen(CType(fila("imagen"), Byte()), Label1.Text, PictureBox1)
         Form1.showgrid_lote_list_art(cod.Text)
     End Sub
 
@@ -76,21 +70,16 @@ Partial Public Class listart
     ''' <summary>A reference another article already has is told on leaving the box.</summary>
     Private Sub referencia_Validated(sender As Object, e As EventArgs) Handles referencia.Validated
         If referencia.Text = "" Then Exit Sub
-        Using con As New MySqlConnection(Form1.dbCon.ConnectionString), cmd As New MySqlCommand("SELECT COUNT(*) FROM articulos WHERE referencia = @r AND id <> @id", con)
-            cmd.Parameters.AddWithValue("@r", referencia.Text)
-            cmd.Parameters.AddWithValue("@id", Val(cod.Text))
-            con.Open()
-            If CInt(cmd.ExecuteScalar()) > 0 Then
-                Select Case My.Settings.idioma
-                    Case "2"
-                        MsgBox("Il existe déjà un produit avec cette référence")
-                    Case "3"
-                        MsgBox("There is already an article with that reference")
-                    Case Else
-                        MsgBox("Ya existe un Articulo con esa Referencia")
-                End Select
-            End If
-        End Using
+        If CInt(Form1.valor_sql("SELECT COUNT(*) FROM articulos WHERE referencia = @r AND id <> @id", "@r", referencia.Text, "@id", Val(cod.Text))) > 0 Then
+            Select Case My.Settings.idioma
+                Case "2"
+                    MsgBox("Il existe déjà un produit avec cette référence")
+                Case "3"
+                    MsgBox("There is already an article with that reference")
+                Case Else
+                    MsgBox("Ya existe un Articulo con esa Referencia")
+            End Select
+        End If
     End Sub
 
     Private Sub pcp_KeyPress(sender As Object, e As KeyPressEventArgs) Handles pcp.KeyPress

@@ -1,4 +1,3 @@
-Imports MySql.Data.MySqlClient
 ''' <summary>
 ''' Edits the family whose code familias puts in cod; Timer1 loads it once the window is up.
 ''' </summary>
@@ -11,11 +10,7 @@ Public Class listfam
 
     ''' <summary>Shows the stored description, group and tax type of the family in cod.</summary>
     Sub cargar()
-        Dim t As New DataTable
-        Using con As New MySqlConnection(Form1.dbCon.ConnectionString), cmd As New MySqlCommand("SELECT descripcion, grupo, iva FROM familias WHERE id = @id", con)
-            cmd.Parameters.AddWithValue("@id", cod.Text)
-            Call New MySqlDataAdapter(cmd).Fill(t)
-        End Using
+        Dim t = Form1.tabla_sql("SELECT descripcion, grupo, iva FROM familias WHERE id = @id", "@id", cod.Text)
         If t.Rows.Count = 0 Then Exit Sub
         desc.Text = t.Rows(0)("descripcion").ToString
         grupo.SelectedIndex = -1
@@ -30,14 +25,7 @@ Public Class listfam
             MsgBox("Introduzca Descripcion de la Familia, por favor")
             Exit Sub
         End If
-        Using con As New MySqlConnection(Form1.dbCon.ConnectionString), cmd As New MySqlCommand("UPDATE familias SET descripcion = @d, grupo = @g, iva = @i WHERE id = @id", con)
-            cmd.Parameters.AddWithValue("@id", cod.Text)
-            cmd.Parameters.AddWithValue("@d", desc.Text)
-            cmd.Parameters.AddWithValue("@g", CStr(Val(grupo.Text)))
-            cmd.Parameters.AddWithValue("@i", CStr(iva.SelectedIndex))
-            con.Open()
-            cmd.ExecuteNonQuery()
-        End Using
+        Form1.tabla_sql("UPDATE familias SET descripcion = @d, grupo = @g, iva = @i WHERE id = @id", "@id", cod.Text, "@d", desc.Text, "@g", CStr(Val(grupo.Text)), "@i", CStr(iva.SelectedIndex))
         Form1.llenarfamilias()
         Me.Hide()
     End Sub

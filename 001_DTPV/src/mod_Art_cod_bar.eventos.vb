@@ -1,5 +1,3 @@
-Imports MySql.Data.MySqlClient
-
 ''' <summary>
 ''' mod_Art_cod_bar: deleting the article shown, and the first family row (its colour, the label
 ''' rf1 that repeats it, nfam with its number).
@@ -11,11 +9,7 @@ Partial Public Class mod_Art_cod_bar
     Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
         If cod.Text = "" Then Exit Sub
         If MessageBox.Show("¿Esta seguro de que desea Eliminar el Articulo " & desc.Text & " con ID " & cod.Text & " ?", "D-TPV - Eliminación de Datos", MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation) <> Windows.Forms.DialogResult.Yes Then Exit Sub
-        Using con As New MySqlConnection(Form1.dbCon.ConnectionString), cmd As New MySqlCommand("DELETE FROM articulos WHERE id = @id", con)
-            cmd.Parameters.AddWithValue("@id", Val(cod.Text))
-            con.Open()
-            cmd.ExecuteNonQuery()
-        End Using
+        Form1.tabla_sql("DELETE FROM articulos WHERE id = @id", "@id", Val(cod.Text))
         Me.Hide()
     End Sub
 

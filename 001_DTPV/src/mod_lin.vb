@@ -1,4 +1,3 @@
-Imports MySql.Data.MySqlClient
 ''' <summary>
 ''' Changes description, quantity and amount of the selected line of the current ticket.
 ''' </summary>
@@ -10,14 +9,7 @@ Public Class mod_lin
             Exit Sub
         End If
         Dim tabla As String = "temp_linea_" & tpv.Ntpv.Text & "_" & tpv.Nsesion.Text & "_" & tpv.Nticket.Text
-        Using con As New MySqlConnection(Form1.dbCon.ConnectionString), cmd As New MySqlCommand("UPDATE " & tabla & " SET articulo = @a, cant = @c, importe = @i WHERE id = @id", con)
-            cmd.Parameters.AddWithValue("@a", Desc.Text)
-            cmd.Parameters.AddWithValue("@c", cant.Text)
-            cmd.Parameters.AddWithValue("@i", importe.Text)
-            cmd.Parameters.AddWithValue("@id", tpv.DataGridView1.CurrentRow.Cells(0).Value)
-            con.Open()
-            cmd.ExecuteNonQuery()
-        End Using
+        Form1.tabla_sql("UPDATE " & tabla & " SET articulo = @a, cant = @c, importe = @i WHERE id = @id", "@a", Desc.Text, "@c", cant.Text, "@i", importe.Text, "@id", tpv.DataGridView1.CurrentRow.Cells(0).Value)
         Hide() : DialogResult = DialogResult.OK
         tpv.actualizar_ticket()
     End Sub

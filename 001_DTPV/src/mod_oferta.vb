@@ -1,4 +1,3 @@
-Imports MySql.Data.MySqlClient
 ''' <summary>
 ''' Changes or deletes the offer alta_Oferta loads into it (id_o): its dates and offer prices.
 ''' </summary>
@@ -44,26 +43,14 @@ Public Class mod_oferta
             MsgBox("Seleccione las fechas de la Oferta")
             Exit Sub
         End If
-        Using con As New MySqlConnection(Form1.dbCon.ConnectionString), cmd As New MySqlCommand("UPDATE ofertas SET fecha_desde = @d, fecha_hasta = @h, precio_oferta = @ps, precio_oferta_C = @pc WHERE ID = @id", con)
-            cmd.Parameters.AddWithValue("@id", id_o.Text)
-            cmd.Parameters.AddWithValue("@d", CDate(fechalistados1.Text))
-            cmd.Parameters.AddWithValue("@h", CDate(fechalistados2.Text))
-            cmd.Parameters.AddWithValue("@ps", pso1.Text)
-            cmd.Parameters.AddWithValue("@pc", pco1.Text)
-            con.Open()
-            cmd.ExecuteNonQuery()
-        End Using
+        Form1.tabla_sql("UPDATE ofertas SET fecha_desde = @d, fecha_hasta = @h, precio_oferta = @ps, precio_oferta_C = @pc WHERE ID = @id", "@id", id_o.Text, "@d", CDate(fechalistados1.Text), "@h", CDate(fechalistados2.Text), "@ps", pso1.Text, "@pc", pco1.Text)
         Form1.showgrid_ofertas()
         Me.Hide()
     End Sub
 
     Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
         If MessageBox.Show("¿Esta seguro de que desea eliminar la Oferta con ID " & id_o.Text & " ?", "D-TPV - Eliminacion de Datos", MessageBoxButtons.YesNo, MessageBoxIcon.Warning) <> DialogResult.Yes Then Exit Sub
-        Using con As New MySqlConnection(Form1.dbCon.ConnectionString), cmd As New MySqlCommand("DELETE FROM ofertas WHERE ID = @id", con)
-            cmd.Parameters.AddWithValue("@id", id_o.Text)
-            con.Open()
-            cmd.ExecuteNonQuery()
-        End Using
+        Form1.tabla_sql("DELETE FROM ofertas WHERE ID = @id", "@id", id_o.Text)
         Form1.showgrid_ofertas()
         Me.Hide()
     End Sub

@@ -1,5 +1,3 @@
-Imports MySql.Data.MySqlClient
-
 ''' <summary>
 ''' The options window. Other screens read its controls: txt_ticket (text before the ticket
 ''' number), n_copias (ticket copies), pde / pdea (first digit of the special family / article
@@ -42,12 +40,8 @@ Public Class opciones
     ''' </summary>
     Private Function leer_configuracion(ByVal id As String, ByVal porDefecto As String) As String
         Try
-            Using con As New MySqlConnection(Form1.dbCon.ConnectionString), cmd As New MySqlCommand("SELECT valor FROM configuracion WHERE id = @id", con)
-                cmd.Parameters.AddWithValue("@id", id)
-                con.Open()
-                Dim v As Object = cmd.ExecuteScalar()
-                If v IsNot Nothing AndAlso Not IsDBNull(v) Then Return v.ToString
-            End Using
+            Dim v As Object = Form1.valor_sql("SELECT valor FROM configuracion WHERE id = @id", "@id", id)
+            If v IsNot Nothing Then Return v.ToString
         Catch
         End Try
         Return porDefecto

@@ -1,4 +1,3 @@
-Imports MySql.Data.MySqlClient
 ''' <summary>
 ''' Choice of a closed session to reprint its cash count (tpv.Imprimir_arqueo_re reads from here the
 ''' session, the shop, the till, the shop's description and the deviation).
@@ -7,11 +6,7 @@ Public Class seleccion_impresion_Arqueos
     Public _nsesion As String = ""
 
     Private Sub seleccion_impresion_Arqueos_Load(sender As Object, e As EventArgs) Handles Me.Load
-        Dim t As New DataTable
-        Using con As New MySqlConnection(Form1.dbCon.ConnectionString), cmd As New MySqlCommand("SELECT id, local, tpv, fecha_apertura, fecha_cierre, hora_cierre FROM sesiones WHERE abierta = '0' ORDER BY id DESC", con)
-            Call New MySqlDataAdapter(cmd).Fill(t)
-        End Using
-        DataGrid1.DataSource = t
+        DataGrid1.DataSource = Form1.tabla_sql("SELECT id, local, tpv, fecha_apertura, fecha_cierre, hora_cierre FROM sesiones WHERE abierta = '0' ORDER BY id DESC")
     End Sub
 
     Private Sub DataGrid1_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles DataGrid1.CellClick

@@ -404,12 +404,7 @@ Partial Public Class tpv
     ''' </summary>
     Sub revisar_promo3x2_cod_art_en_lineas(ByVal cod As String, ByVal articulo As String, ByVal cantidad As String, ByVal importe As String, ByVal grupo As String, ByVal iva As String, ByVal impri_coci As String, ByVal dto_linea As String, ByVal imp_sin_dto As String, ByVal id_tag_serie As String, ByVal tag_serie As String, ByVal MR As String, ByVal DR As String)
         Dim tabla As String = "temp_linea_" & Ntpv.Text & "_" & Nsesion.Text & "_" & Nticket.Text
-        Dim hay As Double
-        Using con As New MySqlConnection(Form1.dbCon.ConnectionString), cmd As New MySqlCommand("SELECT IFNULL(SUM(cant), 0) FROM " & tabla & " WHERE Cod_Articulo = @c", con)
-            cmd.Parameters.AddWithValue("@c", cod)
-            con.Open()
-            hay = CDbl(cmd.ExecuteScalar())
-        End Using
+        Dim hay As Double = CDbl(Form1.valor_sql("SELECT IFNULL(SUM(cant), 0) FROM " & tabla & " WHERE Cod_Articulo = @c", "@c", cod))
         If Int((hay + CDbl(cantidad)) / 3) > Int(hay / 3) Then
             añadir_linea_tras_promo3x2(cod, "(3x2) " & articulo, "1", "0", grupo, iva, impri_coci, dto_linea, "0", id_tag_serie, tag_serie, MR, DR)
         End If
@@ -417,15 +412,11 @@ Partial Public Class tpv
 
     Sub comprobar_tipo_cliente()
         If codcli.Text = "" Or codcli.Text = "0" Then Exit Sub
-        Using con As New MySqlConnection(Form1.dbCon.ConnectionString), cmd As New MySqlCommand("SELECT saldo, saldo_regalo FROM clientes WHERE id = @id", con)
-            cmd.Parameters.AddWithValue("@id", codcli.Text)
-            con.Open()
-            Dim r = cmd.ExecuteReader()
-            If r.Read() Then
-                scli.Text = r("saldo").ToString
-                scli_reg.Text = r("saldo_regalo").ToString
-            End If
-        End Using
+        Dim t = Form1.tabla_sql("SELECT saldo, saldo_regalo FROM clientes WHERE id = @id", "@id", codcli.Text)
+        If t.Rows.Count > 0 Then
+            scli.Text = t.Rows(0)("saldo").ToString
+            scli_reg.Text = t.Rows(0)("saldo_regalo").ToString
+        End If
     End Sub
 
     Private Sub prt_PrintArqueo_ver(ByVal sender As Object, ByVal e As PrintPageEventArgs)
@@ -450,20 +441,13 @@ Partial Public Class tpv
             MsgBox("Por favor seleccione una linea de la lista")
             Exit Sub
         End If
-        Using con As New MySqlConnection(Form1.dbCon.ConnectionString), cmd As New MySqlCommand("DELETE FROM temp_linea_" & Ntpv.Text & "_" & Nsesion.Text & "_" & Nticket.Text & " WHERE id = @id", con)
-            cmd.Parameters.AddWithValue("@id", seleccion)
-            con.Open()
-            cmd.ExecuteNonQuery()
-        End Using
+        Form1.tabla_sql("DELETE FROM temp_linea_" & Ntpv.Text & "_" & Nsesion.Text & "_" & Nticket.Text & " WHERE id = @id", "@id", seleccion)
         seleccion = ""
         actualizar_ticket()
     End Sub
 
     Private Sub Button64_Click(sender As Object, e As EventArgs) Handles Button64.Click
-        Using con As New MySqlConnection(Form1.dbCon.ConnectionString), cmd As New MySqlCommand("DELETE FROM temp_linea_" & Ntpv.Text & "_" & Nsesion.Text & "_" & Nticket.Text, con)
-            con.Open()
-            cmd.ExecuteNonQuery()
-        End Using
+        Form1.tabla_sql("DELETE FROM temp_linea_" & Ntpv.Text & "_" & Nsesion.Text & "_" & Nticket.Text)
         actualizar_ticket()
     End Sub
 
@@ -505,18 +489,14 @@ Partial Public Class tpv
     ''' </summary>
     Private Sub nt_TextChanged(sender As Object, e As EventArgs) Handles nt.TextChanged
         If nt.Text = "" Then Exit Sub
-        Using con As New MySqlConnection(Form1.dbCon.ConnectionString), cmd As New MySqlCommand("SELECT id, nombre FROM camareros WHERE id = @n OR n_tarjeta = @n LIMIT 1", con)
-            cmd.Parameters.AddWithValue("@n", nt.Text)
-            con.Open()
-            Dim r = cmd.ExecuteReader()
-            If r.Read() Then
-                codcam.Text = r("id").ToString
-                Nvend.Text = r("nombre").ToString
-                N_usuario = Nvend.Text
-            Else
-                MsgBox("Vendedor no encontrado", MsgBoxStyle.Exclamation)
-            End If
-        End Using
+        Dim t = Form1.tabla_sql("SELECT id, nombre FROM camareros WHERE id = @n OR n_tarjeta = @n LIMIT 1", "@n", nt.Text)
+        If t.Rows.Count > 0 Then
+            codcam.Text = t.Rows(0)("id").ToString
+            Nvend.Text = t.Rows(0)("nombre").ToString
+            N_usuario = Nvend.Text
+        Else
+            MsgBox("Vendedor no encontrado", MsgBoxStyle.Exclamation)
+        End If
         nt.Text = ""
     End Sub
 

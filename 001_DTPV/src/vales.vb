@@ -1,4 +1,3 @@
-Imports MySql.Data.MySqlClient
 ''' <summary>
 ''' Vouchers: redeem one on the current ticket (a negative line for its amount; the voucher is
 ''' marked used) or make a voucher for a ticket (vale_X_ticket).
@@ -10,11 +9,7 @@ Public Class vales
     End Sub
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
-        Dim t As New DataTable
-        Using con As New MySqlConnection(Form1.dbCon.ConnectionString), cmd As New MySqlCommand("SELECT importe_total, fecha FROM vales WHERE n_vale = @n AND usado = '0' AND anulado = '0'", con)
-            cmd.Parameters.AddWithValue("@n", n_vale.Text)
-            Call New MySqlDataAdapter(cmd).Fill(t)
-        End Using
+        Dim t = Form1.tabla_sql("SELECT importe_total, fecha FROM vales WHERE n_vale = @n AND usado = '0' AND anulado = '0'", "@n", n_vale.Text)
         If t.Rows.Count = 0 Then
             MsgBox("El vale no existe o ya está usado", MsgBoxStyle.Exclamation)
             Exit Sub
@@ -25,11 +20,7 @@ Public Class vales
         End If
         Dim importe As String = Form1.poner_ceros_importes(-CDbl(t.Rows(0)("importe_total")))
         tpv.añadir_linea("VALE" & n_vale.Text, "Vale Nº " & n_vale.Text, "1", importe, tpv.grupo.Text, "0", "0", "0", importe)
-        Using con As New MySqlConnection(Form1.dbCon.ConnectionString), cmd As New MySqlCommand("UPDATE vales SET usado = '1' WHERE n_vale = @n", con)
-            cmd.Parameters.AddWithValue("@n", n_vale.Text)
-            con.Open()
-            cmd.ExecuteNonQuery()
-        End Using
+        Form1.tabla_sql("UPDATE vales SET usado = '1' WHERE n_vale = @n", "@n", n_vale.Text)
         Hide()
         tpv.actualizar_ticket()
     End Sub
