@@ -68,4 +68,28 @@ Friend Module Entorno
         Dim t = Consulta(bd, sql)
         Return If(t.Rows.Count = 0, Nothing, t.Rows(0)(0))
     End Function
+
+    ''' <summary>Runs accion and returns the text of the PDF holding marca that it prints on the CUPS PDF printer ("" if none in time).</summary>
+    Public Function Impreso(accion As Action, marca As String, Optional segundos As Integer = 20) As String
+        Dim dir = IO.Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
+        IO.Directory.CreateDirectory(dir)
+        Dim vistos = IO.Directory.GetFiles(dir, "*.pdf").ToList()
+        accion()
+        Dim fin = Now.AddSeconds(segundos)
+        While Now < fin
+            For Each pdf In IO.Directory.GetFiles(dir, "*.pdf").Except(vistos).ToList()
+                Threading.Thread.Sleep(300)
+                Dim p = Process.Start(New ProcessStartInfo("pdftotext", "-layout """ & pdf & """ -") With {.RedirectStandardOutput = True, .RedirectStandardError = True, .UseShellExecute = False})
+                Dim texto = p.StandardOutput.ReadToEnd()
+                p.StandardError.ReadToEnd()
+                p.WaitForExit()
+                ' A PDF still being written can't be read yet: it is read again on the next look.
+                If p.ExitCode = 0 Then vistos.Add(pdf)
+                ' The PDF printer is shared with other runs on this machine: only ours carries marca.
+                If texto.Contains(marca) Then Return texto
+            Next
+            Threading.Thread.Sleep(100)
+        End While
+        Return ""
+    End Function
 End Module

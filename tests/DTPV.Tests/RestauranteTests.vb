@@ -46,27 +46,6 @@ Public Class RestauranteTests
         Return textos
     End Function
 
-    ''' <summary>Runs accion and returns the text of the PDF holding marca that it prints on the CUPS PDF printer ("" if none in time).</summary>
-    Private Shared Function Impreso(accion As Action, marca As String, Optional segundos As Integer = 20) As String
-        Dim dir = IO.Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
-        IO.Directory.CreateDirectory(dir)
-        Dim vistos = IO.Directory.GetFiles(dir, "*.pdf").ToList()
-        accion()
-        Dim fin = Now.AddSeconds(segundos)
-        While Now < fin
-            For Each pdf In IO.Directory.GetFiles(dir, "*.pdf").Except(vistos).ToList()
-                Threading.Thread.Sleep(300)
-                vistos.Add(pdf)
-                Dim p = Process.Start(New ProcessStartInfo("pdftotext", "-layout """ & pdf & """ -") With {.RedirectStandardOutput = True, .UseShellExecute = False})
-                Dim texto = p.StandardOutput.ReadToEnd()
-                p.WaitForExit()
-                If texto.Contains(marca) Then Return texto
-            Next
-            Threading.Thread.Sleep(100)
-        End While
-        Return ""
-    End Function
-
     ''' <summary>
     ''' What the program does on Idle (My/ApplicationEvents.vb, not started under the test runner): the windows
     ''' that a dialog which hid itself left disabled under Mono are enabled again.
