@@ -62,7 +62,7 @@ Public Class Filtro_busqueda_ALBARANES_TICKETS_de_clientes
         ' Index 0 resets terminals to the single "all" entry. Any other shop asks Form1 to load
         ' its terminals.
         If ComboBox1.SelectedIndex <> 0 Then
-            Form1.llenartpv_list(ComboBox1.SelectedIndex)
+            Form1.llenartpv_list(Val(ComboBox1.Text))
         Else
             usuarioslistados.Items.Clear()
 
@@ -154,9 +154,9 @@ Public Class Filtro_busqueda_ALBARANES_TICKETS_de_clientes
             clienets = "0"
         End If
 
-        ' The shop, terminal and vendor lists are passed by position, not by text. CBool of
-        ' CheckState gives True for both Checked and Indeterminate.
-        Form1.showgrid4(ComboBox1.SelectedIndex, usuarioslistados.SelectedIndex, vendedor.SelectedIndex, clienets, CBool(CheckBox1.CheckState))
+        ' The shop and terminal are passed as their ids (the "all" entries give 0), the vendor
+        ' list by position. CBool of CheckState gives True for both Checked and Indeterminate.
+        Form1.showgrid4(Val(ComboBox1.Text), Val(usuarioslistados.Text), vendedor.SelectedIndex, clienets, CBool(CheckBox1.CheckState))
         ' Totals are recomputed only after the list has been refilled by the previous call.
         Tickets_ventas_de_clientes.sacar_totales()
 

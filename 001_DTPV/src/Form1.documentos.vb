@@ -12,9 +12,6 @@ Partial Class Form1
         Dim items As New List(Of Tuple(Of String, Func(Of Form), Action)) From {
             Tuple.Create(Of String, Func(Of Form), Action)("Pedidos de Clientes", Function() Pedidos_De_clientes, AddressOf llenar_pedidos_de_clientes),
             Tuple.Create(Of String, Func(Of Form), Action)("Albaranes de Clientes", Function() albaranes_De_clientes, AddressOf llenar_albaranes_de_clientes),
-            Tuple.Create(Of String, Func(Of Form), Action)("Facturas de Clientes", Function() Facturas_de_Clientes, Nothing),
-            Tuple.Create(Of String, Func(Of Form), Action)("Alta Factura Cliente Gestion", Function() alta_Factura_cliente_gestion, Nothing),
-            Tuple.Create(Of String, Func(Of Form), Action)("Crear Factura", Function() crear_factura, Nothing),
             Tuple.Create(Of String, Func(Of Form), Action)("Tickets / Ventas de Clientes", Function() Tickets_ventas_de_clientes, Nothing),
             Tuple.Create(Of String, Func(Of Form), Action)("Listado de Facturas", Function() list_fact, AddressOf llenarlocales),
             Tuple.Create(Of String, Func(Of Form), Action)("Diseño de Factura", Function() dise_tarj, Sub() dise_tarj.cargar_posiciones())}
@@ -257,6 +254,17 @@ Partial Class Form1
 
     Sub showgrid4_tick_sesi(ByVal sesion As String)
         Tickets_ventas_de_clientes.DataGrid4.DataSource = tabla_sql(sql_tickets & " WHERE sesion = @s ORDER BY ID", "@s", sesion)
+    End Sub
+
+    ' Modtick saved ticket n: the list's rows of that ticket show it as saved.
+    Sub refrescar_ticket(ByVal n As String)
+        Dim lista = TryCast(Tickets_ventas_de_clientes.DataGrid4.DataSource, DataTable)
+        If lista Is Nothing Then Exit Sub
+        For Each r As DataRow In tabla_sql(sql_tickets & " WHERE N_ticket = @n", "@n", n).Rows
+            For Each fila As DataRow In lista.Select("ID = " & CInt(r("ID")))
+                fila.ItemArray = r.ItemArray
+            Next
+        Next
     End Sub
 
     Sub llenartodos_clientes()

@@ -9,8 +9,7 @@ Partial Class Form1
     Private Sub menu_parte8()
         RestauranteMenu.DropDownItems.AddRange(New ToolStripItem() {
             New ToolStripMenuItem("Configuración de comedores", Nothing, Sub() abrir_configmesas()),
-            New ToolStripMenuItem("Carta virtual", Nothing, Sub() abrir_carta_virtual()),
-            New ToolStripMenuItem("Comedor virtual", Nothing, Sub() COMEDOR_VIRTUAL.Show())})
+            New ToolStripMenuItem("Carta virtual", Nothing, Sub() abrir_carta_virtual())})
     End Sub
 
 #Region "comedores"

@@ -27,7 +27,6 @@ Partial Class Form1
     Private Sub menu_parte7()
         Dim items As New List(Of ToolStripMenuItem) From {
             New ToolStripMenuItem("Pantalla de venta", Nothing, Sub() abrir_tpv()),
-            New ToolStripMenuItem("Prueba de TPV", Nothing, Sub() prueba_tpv.Show()),
             New ToolStripMenuItem("Anotaciones de caja", Nothing, Sub() list_anot_caja.Show()),
             New ToolStripMenuItem("Aperturas de cajón", Nothing, Sub() abrir_aperturas_cajon()),
             New ToolStripMenuItem("Reimprimir arqueo", Nothing, Sub() seleccion_impresion_Arqueos.Show())}

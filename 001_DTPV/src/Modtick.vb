@@ -76,6 +76,7 @@ Public Class Modtick
         End With
         cmd.ExecuteNonQuery()
         Form1.dbCon2.Close()
+        Form1.refrescar_ticket(nticket.Text)
         Me.Hide()
     End Sub
 

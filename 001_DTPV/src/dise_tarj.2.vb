@@ -30,6 +30,7 @@ Partial Public Class dise_tarj
 
     Private Sub dise_tarj_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         AsignarEventos(Me)
+        cargar_fuentes()
 
 
     End Sub

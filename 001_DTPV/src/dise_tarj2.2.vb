@@ -19,6 +19,11 @@ Partial Public Class dise_tarj2
     Private Sub dise_tarj_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         AsignarEventos(Me)
+        ' The font lists hold the installed fonts.
+        Dim fuentes() As String = New Text.InstalledFontCollection().Families.Select(Function(f) f.Name).ToArray
+        For Each c As Object() In campos()
+            c(2).Items.AddRange(fuentes)
+        Next
 
     End Sub
 
@@ -222,6 +227,10 @@ Partial Public Class dise_tarj2
             Me.establecimiento.Font = New Font(My.Settings.t_fuen_esta, My.Settings.tama_fuen_esta)
         Catch ex As Exception
         End Try
+        ' The size lists show the sizes loaded.
+        For Each c As Object() In campos()
+            c(3).Text = CStr(c(0).Font.Size)
+        Next
         Try
             '------------- impresora de facturas
             If My.Settings.impresora_facturas <> "" Then

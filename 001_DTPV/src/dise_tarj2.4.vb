@@ -36,7 +36,7 @@ Partial Public Class dise_tarj2
             If c(2) Is sender Or c(3) Is sender Then
                 Dim ctl As Control = c(0)
                 Dim nombre_f As String = If(c(2).Text <> "", c(2).Text, ctl.Font.Name)
-                Dim tam As Single = If(Val(c(3).Text) > 0, Val(c(3).Text), ctl.Font.Size)
+                Dim tam As Single = If(IsNumeric(c(3).Text) AndAlso CSng(c(3).Text) > 0, CSng(c(3).Text), ctl.Font.Size)
                 ctl.Font = New Font(nombre_f, tam)
                 poner_ajuste("t_fuen_" & c(4), nombre_f)
                 poner_ajuste("tama_fuen_" & c(4), tam)

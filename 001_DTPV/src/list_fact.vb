@@ -3,11 +3,11 @@ Public Class list_fact
 
     Private Sub ComboBox1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox1.SelectedIndexChanged
 
-        ' Index 0 is the "all" entry. Any other shop index is passed on as a position, not as the
-        ' shop's text.
+        ' Index 0 is the "all" entry. Any other shop is passed on as its id (the number its
+        ' entry starts with).
         If ComboBox1.SelectedIndex <> 0 Then
 
-            Form1.llenartpv_listfact(ComboBox1.SelectedIndex)
+            Form1.llenartpv_listfact(Val(ComboBox1.Text))
 
         Else
             usuarioslistados.Items.Clear()
@@ -35,7 +35,7 @@ Public Class list_fact
             End Select
 
             ' Index 0 is selected so the terminal list always has a selection, since the search
-            ' passes usuarioslistados.SelectedIndex.
+            ' passes the chosen terminal.
             usuarioslistados.SelectedIndex = 0
 
         End If
@@ -204,9 +204,9 @@ Public Class list_fact
     End Sub
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
 
-        ' The client is passed as its displayed text, and the checkbox as a CheckState rather than
-        ' a Boolean.
-        Form1.showgridfact(ComboBox1.SelectedIndex, usuarioslistados.SelectedIndex, vendedor.SelectedItem.ToString, CheckBox1.CheckState)
+        ' The shop and terminal are passed as their ids ("Todos" and "Todas las TPV" give 0), the
+        ' client as its displayed text, and the checkbox as a CheckState rather than a Boolean.
+        Form1.showgridfact(Val(ComboBox1.Text), Val(usuarioslistados.Text), vendedor.SelectedItem.ToString, CheckBox1.CheckState)
 
         ' Export is only enabled once a search has filled the grid.
         Button2.Enabled = True

@@ -469,6 +469,27 @@ Public Class ClientesTests
         l.Hide()
     End Sub
 
+    ''' <summary>
+    ''' The card designer, opened from the menu, offers the installed fonts and shows the saved
+    ''' sizes: a font chosen keeps the field's size.
+    ''' </summary>
+    <Fact>
+    Public Sub Diseno_de_tarjeta_ofrece_las_fuentes_instaladas_y_muestra_los_tamanos_guardados()
+        NuevaBD("tarjfuen")
+        Dim antes = {D_TPV.My.Settings.t_fuen_nom, D_TPV.My.Settings.tama_fuen_nom}
+        Dim fuentes = New Drawing.Text.InstalledFontCollection().Families.Select(Function(x) x.Name).ToList()
+        D_TPV.My.Settings.t_fuen_nom = fuentes(0) : D_TPV.My.Settings.tama_fuen_nom = "10,5"
+        Forms.dise_tarj2 = Nothing
+        Forms.Form1.ClientesMenu.DropDownItems.Cast(Of ToolStripItem).First(Function(i) i.Text = "Diseño de Tarjeta de Cliente").PerformClick()
+        Dim d = Forms.dise_tarj2
+        Assert.Equal(fuentes, d.ToolStripComboBox2.Items.Cast(Of String))
+        Assert.Equal("10,5", d.ToolStripComboBox1.Text)
+        d.ToolStripComboBox2.SelectedIndex = 1
+        Assert.Equal({fuentes(1), "10,5"}, {d.Nombre.Font.Name, CStr(d.Nombre.Font.Size)})
+        D_TPV.My.Settings.t_fuen_nom = antes(0) : D_TPV.My.Settings.tama_fuen_nom = antes(1)
+        Forms.dise_tarj2 = Nothing
+    End Sub
+
     <Fact>
     Public Sub Correo_a_clientes_por_el_servidor_configurado()
         Dim bd = NuevaBD("correo")

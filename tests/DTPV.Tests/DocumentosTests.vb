@@ -213,6 +213,18 @@ Public Class DocumentosTests
         Assert.Equal("Ana Ruiz", r.Rows(0)("nombre_cliente"))
         Assert.Equal("28,00", r.Rows(0)("importe_total"))
         Assert.Equal("2024/03/01", r.Rows(0)("fecha"))
+        ' The list shows the saved ticket.
+        Assert.Equal({"Ana Ruiz", "28,00"}, {CStr(t.DataGrid4.Rows(0).Cells("Cliente").Value), CStr(t.DataGrid4.Rows(0).Cells("Importe").Value)})
+        ' Shop 5 with its till 3 (the second entry of each list): the filter lists that till's tickets.
+        Ejecutar(bd, "INSERT INTO locales (id, descripcion) VALUES (5, 'Playa'); INSERT INTO tpv (id, n_local, descripcion) VALUES (3, '5', 'Caja playa'); " &
+                     "INSERT INTO tickets (nombre_cliente, N_ticket, local, tpv, sesion, vendedor, cliente, f_pago, fecha, hora, importe_total, tipo) VALUES ('Bar Playa','104','5','3','9','0','0','Metalico','2024/03/02','09:00:00','4,00','Venta')")
+        Modal(Sub() Pulsar(t.Button5),
+              Sub(f)
+                  fb.cliente.SelectedIndex = 0
+                  fb.ComboBox1.SelectedIndex = 2 : fb.usuarioslistados.SelectedIndex = 1
+                  fb.Button1.PerformClick()
+              End Sub)
+        Assert.Equal({"104"}, t.DataGrid4.Rows.Cast(Of DataGridViewRow).Select(Function(x) CStr(x.Cells(1).Value)))
     End Sub
 
     <Fact>
@@ -233,6 +245,12 @@ Public Class DocumentosTests
         D_TPV.My.Settings.n_fact_y = "45"
         Forms.Form1.DocumentosMenu.DropDownItems.Cast(Of ToolStripItem).First(Function(i) i.Text = "Diseño de Factura").PerformClick()
         Assert.Equal(New Drawing.Point(300, 45), d.n_fact.Location)
+        ' Its font lists hold the installed fonts.
+        Assert.Equal(New Drawing.Text.InstalledFontCollection().Families.Select(Function(x) x.Name), d.ToolStripComboBox2f.Items.Cast(Of String))
+        ' Screens with no code, and crear_factura, are opened by no menu.
+        Dim f1 = Forms.Form1
+        Assert.Empty({f1.DocumentosMenu, f1.RestauranteMenu, f1.TPVMenu}.SelectMany(Function(m) m.DropDownItems.Cast(Of ToolStripItem)).Select(Function(i) i.Text) _
+                     .Intersect({"Facturas de Clientes", "Alta Factura Cliente Gestion", "Crear Factura", "Comedor virtual", "Prueba de TPV"}))
         d.Hide()
     End Sub
 
@@ -255,6 +273,13 @@ Public Class DocumentosTests
         Assert.Equal(2, l.DataGrid4.RowCount)
         Assert.Equal("2", l.totfac.Text)
         Assert.Equal("30", l.totbi.Text) : Assert.Equal("6,3", l.totii.Text) : Assert.Equal("36,3", l.toti.Text)
+        ' Shop 5 with its till 3 (the second entry of each list): the filter lists that till's invoices.
+        Ejecutar(bd, "INSERT INTO locales (id, descripcion) VALUES (5, 'Playa'); INSERT INTO tpv (id, n_local, descripcion) VALUES (3, '5', 'Caja playa'); " &
+                     "INSERT INTO facturas (estado, ticket, local, tpv, cliente, fecha, importe, serie, n_factura) VALUES ('Cerrada','4','5','3','Ana Ruiz','2024/02/03','5,00','A','4')")
+        Forms.Form1.llenarlocales()
+        l.ComboBox1.SelectedIndex = 2 : l.usuarioslistados.SelectedIndex = 1
+        l.Button1.PerformClick()
+        Assert.Equal({"4"}, l.DataGrid4.Rows.Cast(Of DataGridViewRow).Select(Function(x) CStr(x.Cells("Ticket").Value)))
     End Sub
     ' As Pedidos_De_clientes' Añadir prepares the new order (the dialog is then shown modeless).
     Private Function Nuevo_pedido() As alta_pedido_De_clientes

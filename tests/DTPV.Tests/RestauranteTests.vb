@@ -168,12 +168,4 @@ Public Class RestauranteTests
         t.Close() : l.Close() : c.Close()
         Reactivar()
     End Sub
-
-    <Fact>
-    Public Sub Ver_el_comedor_virtual()
-        NuevaBD("comvir")
-        Forms.Form1.RestauranteMenu.DropDownItems(2).PerformClick()
-        Assert.True(Forms.COMEDOR_VIRTUAL.Visible)
-        Forms.COMEDOR_VIRTUAL.Close()
-    End Sub
 End Class

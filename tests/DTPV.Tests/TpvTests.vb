@@ -496,11 +496,11 @@ Public Class TpvTests
     End Sub
 
     ''' <summary>
-    ''' From the main menu: the till opens its session asking for the opening note; the test screen
-    ''' opens; a closed session's cash count is printed again from "Reimprimir arqueo".
+    ''' From the main menu: the till opens its session asking for the opening note; a closed
+    ''' session's cash count is printed again from "Reimprimir arqueo".
     ''' </summary>
     <Fact>
-    Public Sub Menu_abre_la_caja_con_su_nota_de_apertura_la_prueba_y_la_reimpresion_del_arqueo()
+    Public Sub Menu_abre_la_caja_con_su_nota_de_apertura_y_la_reimpresion_del_arqueo()
         MySqlConnection.ClearAllPools()
         Dim bd = NuevaBD("tpvmenu")
         Consulta(bd, "UPDATE empresa SET empresa = '" & bd & "'")
@@ -515,9 +515,6 @@ Public Class TpvTests
         Assert.True(Forms.tpv.Visible)
         Assert.Equal("1", Forms.tpv.Ntpv.Text)
         Assert.Equal("100", CStr(Valor(bd, "SELECT saldo_caja FROM anotaciones_de_caja WHERE tipo_movimiento = 'Saldo inicial' OR descripcion = 'Saldo inicial'")))
-        menu("Prueba de TPV").PerformClick()
-        Assert.True(Forms.prueba_tpv.Visible)
-        Forms.prueba_tpv.Hide()
         f.cerrar_sesion(Forms.tpv.Nsesion.Text)
         menu("Reimprimir arqueo").PerformClick()
         Dim s = Forms.seleccion_impresion_Arqueos
