@@ -195,10 +195,10 @@ Public Class Añadir_Stock_cb
         comando2.CommandType = CommandType.Text
         comando2.Connection = Form1.dbCon2
         ' The new value is the value read plus the quantity. For example, stock "12" with cantidad
-        ' "3" stores "15", and cantidad "-1" stores "11". CDbl uses the current culture, so a
+        ' "3" stores 15, and cantidad "-1" stores 11. CDbl uses the current culture, so a
         ' quantity typed with the keypad's "," key parses as a decimal only where comma is the
-        ' decimal separator.
-        comando2.Parameters.AddWithValue("@valor", CStr(CDbl(stock) + CDbl(cantidad.Text)))
+        ' decimal separator; the sum goes to the column as a number, fraction and all.
+        comando2.Parameters.AddWithValue("@valor", CDbl(stock) + CDbl(cantidad.Text))
         comando2.Parameters.AddWithValue("@id", id)
         comando2.ExecuteNonQuery()
         ' Setting "2" is French, "3" is English, and any other value falls back to Spanish.

@@ -37,6 +37,7 @@ Partial Public Class CrearBD
         If My.Settings.usuario_local <> "" Then usuario.Text = My.Settings.usuario_local
         If My.Settings.n_bd <> "" Then nbd.Text = My.Settings.n_bd
         pass.Text = My.Settings.pass_Servidor_local
+        If My.Settings.ruta_comp_servidor_local <> "" Then rut.Text = My.Settings.ruta_comp_servidor_local
     End Sub
 
     Private Sub pass_TextChanged(sender As Object, e As EventArgs) Handles pass.TextChanged

@@ -768,9 +768,10 @@ Partial Class Form1
         art_vend.usuarioslistados.SelectedIndex = 0
     End Sub
 
-    ''' <summary>Sold articles between the two dates, for one shop (0 = all) and one till (0 = all).</summary>
+    ''' <summary>Sold articles between the two dates, for one shop (0 = all) and one till (0 = all); quantities
+    ''' and amounts, stored as text ("4,84"), are summed as numbers.</summary>
     Sub showgridart_vend(ByVal local As Integer, ByVal tpv As Integer)
-        Dim sql = "SELECT l.cod_art AS Cod, l.desc_art AS Articulo, SUM(l.num_art) AS Cantidad, SUM(l.total_importe) AS Importe FROM l_tickets l JOIN tickets t ON t.id = l.n_ticket WHERE DATE(t.fecha) BETWEEN @f1 AND @f2"
+        Dim sql = "SELECT l.cod_art AS Cod, l.desc_art AS Articulo, SUM(REPLACE(l.num_art, ',', '.') + 0) AS Cantidad, SUM(REPLACE(l.total_importe, ',', '.') + 0) AS Importe FROM l_tickets l JOIN tickets t ON t.id = l.n_ticket WHERE DATE(t.fecha) BETWEEN @f1 AND @f2"
         If local <> 0 Then sql &= " AND t.local = @l"
         If tpv <> 0 Then sql &= " AND t.tpv = @t"
         sql &= " GROUP BY l.cod_art, l.desc_art ORDER BY l.cod_art"

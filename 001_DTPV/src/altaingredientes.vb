@@ -261,15 +261,15 @@ Public Class altaingredientes
     End Sub
 
     Private Sub ComboBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        pc1.Text = Val(ps1.Text) + ((Val(ps1.Text) / 100) * Val(iva.Text))
-        pc2.Text = Val(ps2.Text) + ((Val(ps2.Text) / 100) * Val(iva.Text))
-        pc3.Text = Val(ps3.Text) + ((Val(ps3.Text) / 100) * Val(iva.Text))
-        pc4.Text = Val(ps4.Text) + ((Val(ps4.Text) / 100) * Val(iva.Text))
-        pc5.Text = Val(ps5.Text) + ((Val(ps5.Text) / 100) * Val(iva.Text))
-        pc6.Text = Val(ps6.Text) + ((Val(ps6.Text) / 100) * Val(iva.Text))
-        pc7.Text = Val(ps7.Text) + ((Val(ps7.Text) / 100) * Val(iva.Text))
-        pc8.Text = Val(ps8.Text) + ((Val(ps8.Text) / 100) * Val(iva.Text))
-        pc9.Text = Val(ps9.Text) + ((Val(ps9.Text) / 100) * Val(iva.Text))
+        pc1.Text = CDbl(ps1.Text) + ((CDbl(ps1.Text) / 100) * Val(iva.Text))
+        pc2.Text = CDbl(ps2.Text) + ((CDbl(ps2.Text) / 100) * Val(iva.Text))
+        pc3.Text = CDbl(ps3.Text) + ((CDbl(ps3.Text) / 100) * Val(iva.Text))
+        pc4.Text = CDbl(ps4.Text) + ((CDbl(ps4.Text) / 100) * Val(iva.Text))
+        pc5.Text = CDbl(ps5.Text) + ((CDbl(ps5.Text) / 100) * Val(iva.Text))
+        pc6.Text = CDbl(ps6.Text) + ((CDbl(ps6.Text) / 100) * Val(iva.Text))
+        pc7.Text = CDbl(ps7.Text) + ((CDbl(ps7.Text) / 100) * Val(iva.Text))
+        pc8.Text = CDbl(ps8.Text) + ((CDbl(ps8.Text) / 100) * Val(iva.Text))
+        pc9.Text = CDbl(ps9.Text) + ((CDbl(ps9.Text) / 100) * Val(iva.Text))
 
 
     End Sub
@@ -297,7 +297,7 @@ Public Class altaingredientes
         ' Gross to net: 12.10 with VAT at 21 gives 12.10 / 1.21 = 10.00. Round trip: 10.00 gross
         ' gives 8.26 net, and 8.26 net gives 9.99 gross, so retyping a derived value can move the
         ' other one by a cent.
-        ps1.Text = Math.Round(Val(pc1.Text) / Val(valor), 2)
+        ps1.Text = Math.Round(CDbl(pc1.Text) / Val(valor), 2)
 
     End Sub
 
@@ -311,7 +311,7 @@ Public Class altaingredientes
         ' Net to gross: 10 with VAT at 21 gives 10 + (10 / 100) * 21 = 12.10. Math.Round rounds
         ' half to even by default, so 0.125 becomes 0.12. The resulting Double is turned into text
         ' in the current culture.
-        pc1.Text = Math.Round(Val(ps1.Text) + ((Val(ps1.Text) / 100) * Val(iva.Text)), 2)
+        pc1.Text = Math.Round(CDbl(ps1.Text) + ((CDbl(ps1.Text) / 100) * Val(iva.Text)), 2)
 
 
     End Sub
@@ -329,7 +329,7 @@ Public Class altaingredientes
         End If
         valor = "1." & valor2
 
-        ps2.Text = Math.Round(Val(pc2.Text) / Val(valor), 2)
+        ps2.Text = Math.Round(CDbl(pc2.Text) / Val(valor), 2)
 
     End Sub
 
@@ -346,7 +346,7 @@ Public Class altaingredientes
         End If
         valor = "1." & valor2
 
-        ps3.Text = Math.Round(Val(pc3.Text) / Val(valor), 2)
+        ps3.Text = Math.Round(CDbl(pc3.Text) / Val(valor), 2)
     End Sub
 
     ''' <summary>
@@ -362,7 +362,7 @@ Public Class altaingredientes
         End If
         valor = "1." & valor2
 
-        ps4.Text = Math.Round(Val(pc4.Text) / Val(valor), 2)
+        ps4.Text = Math.Round(CDbl(pc4.Text) / Val(valor), 2)
     End Sub
 
     ''' <summary>
@@ -378,7 +378,7 @@ Public Class altaingredientes
         End If
         valor = "1." & valor2
 
-        ps5.Text = Math.Round(Val(pc5.Text) / Val(valor), 2)
+        ps5.Text = Math.Round(CDbl(pc5.Text) / Val(valor), 2)
     End Sub
 
     ''' <summary>
@@ -394,7 +394,7 @@ Public Class altaingredientes
         End If
         valor = "1." & valor2
 
-        ps6.Text = Math.Round(Val(pc6.Text) / Val(valor), 2)
+        ps6.Text = Math.Round(CDbl(pc6.Text) / Val(valor), 2)
     End Sub
 
     ''' <summary>
@@ -410,7 +410,7 @@ Public Class altaingredientes
         End If
         valor = "1." & valor2
 
-        ps7.Text = Math.Round(Val(pc7.Text) / Val(valor), 2)
+        ps7.Text = Math.Round(CDbl(pc7.Text) / Val(valor), 2)
     End Sub
 
     ''' <summary>
@@ -426,7 +426,7 @@ Public Class altaingredientes
         End If
         valor = "1." & valor2
 
-        ps8.Text = Math.Round(Val(pc8.Text) / Val(valor), 2)
+        ps8.Text = Math.Round(CDbl(pc8.Text) / Val(valor), 2)
     End Sub
 
     ''' <summary>
@@ -442,7 +442,7 @@ Public Class altaingredientes
         End If
         valor = "1." & valor2
 
-        ps9.Text = Math.Round(Val(pc9.Text) / Val(valor), 2)
+        ps9.Text = Math.Round(CDbl(pc9.Text) / Val(valor), 2)
     End Sub
 
     ''' <summary>
@@ -452,7 +452,7 @@ Public Class altaingredientes
         If ps2.Text = "" Then
             ps2.Text = "0"
         End If
-        pc2.Text = Math.Round(Val(ps2.Text) + ((Val(ps2.Text) / 100) * Val(iva.Text)), 2)
+        pc2.Text = Math.Round(CDbl(ps2.Text) + ((CDbl(ps2.Text) / 100) * Val(iva.Text)), 2)
 
     End Sub
 
@@ -463,7 +463,7 @@ Public Class altaingredientes
         If ps3.Text = "" Then
             ps3.Text = "0"
         End If
-        pc3.Text = Math.Round(Val(ps3.Text) + ((Val(ps3.Text) / 100) * Val(iva.Text)), 2)
+        pc3.Text = Math.Round(CDbl(ps3.Text) + ((CDbl(ps3.Text) / 100) * Val(iva.Text)), 2)
 
     End Sub
 
@@ -474,7 +474,7 @@ Public Class altaingredientes
         If ps4.Text = "" Then
             ps4.Text = "0"
         End If
-        pc4.Text = Math.Round(Val(ps4.Text) + ((Val(ps4.Text) / 100) * Val(iva.Text)), 2)
+        pc4.Text = Math.Round(CDbl(ps4.Text) + ((CDbl(ps4.Text) / 100) * Val(iva.Text)), 2)
     End Sub
 
     ''' <summary>
@@ -484,7 +484,7 @@ Public Class altaingredientes
         If ps7.Text = "" Then
             ps7.Text = "0"
         End If
-        pc7.Text = Math.Round(Val(ps7.Text) + ((Val(ps7.Text) / 100) * Val(iva.Text)), 2)
+        pc7.Text = Math.Round(CDbl(ps7.Text) + ((CDbl(ps7.Text) / 100) * Val(iva.Text)), 2)
     End Sub
 
     ''' <summary>
@@ -494,7 +494,7 @@ Public Class altaingredientes
         If ps8.Text = "" Then
             ps8.Text = "0"
         End If
-        pc8.Text = Math.Round(Val(ps8.Text) + ((Val(ps8.Text) / 100) * Val(iva.Text)), 2)
+        pc8.Text = Math.Round(CDbl(ps8.Text) + ((CDbl(ps8.Text) / 100) * Val(iva.Text)), 2)
     End Sub
 
     ''' <summary>
@@ -504,7 +504,7 @@ Public Class altaingredientes
         If ps9.Text = "" Then
             ps9.Text = "0"
         End If
-        pc9.Text = Math.Round(Val(ps9.Text) + ((Val(ps9.Text) / 100) * Val(iva.Text)), 2)
+        pc9.Text = Math.Round(CDbl(ps9.Text) + ((CDbl(ps9.Text) / 100) * Val(iva.Text)), 2)
     End Sub
 
     ''' <summary>
@@ -514,7 +514,7 @@ Public Class altaingredientes
         If ps5.Text = "" Then
             ps5.Text = "0"
         End If
-        pc5.Text = Math.Round(Val(ps5.Text) + ((Val(ps5.Text) / 100) * Val(iva.Text)), 2)
+        pc5.Text = Math.Round(CDbl(ps5.Text) + ((CDbl(ps5.Text) / 100) * Val(iva.Text)), 2)
     End Sub
 
     ''' <summary>
@@ -524,7 +524,7 @@ Public Class altaingredientes
         If ps6.Text = "" Then
             ps6.Text = "0"
         End If
-        pc6.Text = Math.Round(Val(ps6.Text) + ((Val(ps6.Text) / 100) * Val(iva.Text)), 2)
+        pc6.Text = Math.Round(CDbl(ps6.Text) + ((CDbl(ps6.Text) / 100) * Val(iva.Text)), 2)
     End Sub
 
 

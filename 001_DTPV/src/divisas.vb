@@ -165,7 +165,7 @@ Public Class divisas
 
     End Sub
 
-    Private Sub Button2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button2.Click
+    Private Sub Button2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button2.Click, ToolStripMenuItem2.Click
         Dim lector As IDataReader
         Dim comando As MySqlCommand
 
@@ -225,7 +225,7 @@ Public Class divisas
 
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button1.Click
+    Private Sub Button1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button1.Click, ToolStripMenuItem1.Click
         ' The value from Form1.ultdiv is padded to four characters and shown as the new currency's
         ' code.
         Dim siguiente As String = Form1.ultdiv()
@@ -239,7 +239,7 @@ Public Class divisas
         alta_divisa.ShowDialog()
     End Sub
 
-    Private Sub Button3_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button3.Click
+    Private Sub Button3_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button3.Click, EliminarToolStripMenuItem.Click
         Select Case My.Settings.idioma
             Case "1"
                 If a_modificar = "" Then MsgBox("Seleccione Divisa a Eliminar") : Exit Sub

@@ -156,7 +156,7 @@ Public Class ArticulosTests
     End Sub
 
     ''' <summary>
-    ''' Stock by barcode adds to the article's ingredient and an unknown code says so; the stock
+    ''' Stock by barcode adds a quantity with decimals to the article's ingredient and an unknown code says so; the stock
     ''' query finds it by name and by barcode; a price rise by VAT type raises those articles only.
     ''' </summary>
     <Fact>
@@ -169,16 +169,16 @@ Public Class ArticulosTests
         Menu("Añadir Stock por Codigo de Barras")
         Dim s = Forms.Añadir_Stock_cb
         Assert.Equal("1", s.nlocal.Text)
-        s.TextBox1.Text = "8400000000017" : s.cantidad.Text = "4"
+        s.TextBox1.Text = "8400000000017" : s.cantidad.Text = "4,5"
         s.Button2.PerformClick()
-        Assert.Equal("14", CStr(Valor(bd, "SELECT stock FROM ingredientes WHERE id = 1")))
+        Assert.Equal(14.5, CDbl(Valor(bd, "SELECT stock FROM ingredientes WHERE id = 1")))
         s.TextBox1.Text = "999" : s.Button2.PerformClick()
         Assert.True(s.Label4.Visible)
         s.Hide()
         Dim c = Forms.cons_stock
         c.Show()
         c.que.Text = "grano" : c.Button22.PerformClick()
-        Assert.Equal("14", CStr(CType(c.DataGrid5.DataSource, DataTable).Rows(0)("Stock")))
+        Assert.Equal(14.5, CDbl(CType(c.DataGrid5.DataSource, DataTable).Rows(0)("Stock")))
         c.que.Text = "8400000000024" : c.Button1.PerformClick()
         Assert.Equal(0, CType(c.DataGrid5.DataSource, DataTable).Rows.Count)
         c.Hide()
@@ -186,7 +186,7 @@ Public Class ArticulosTests
         Consulta(bd, "UPDATE articulos SET mr = 0.5, dr = 3 WHERE id = 1")
         Menu("Consulta de Stock M.R.")
         Dim mr = CType(Forms.Con_stock_mr.DataGrid5.DataSource, DataTable)
-        Assert.Equal(1, mr.Rows.Count) : Assert.Equal("1.3", mr.Rows(0)("D.R.")) : Assert.Equal(7.0, CDbl(mr.Rows(0)("Total M.R.")))
+        Assert.Equal(1, mr.Rows.Count) : Assert.Equal("1.3", mr.Rows(0)("D.R.")) : Assert.Equal(7.25, CDbl(mr.Rows(0)("Total M.R.")))
         ' Its printout's logo is shipped where the program's code looks for it.
         Image.FromFile(IO.Path.GetDirectoryName(GetType(D_TPV.Con_stock_mr).Assembly.Location) & "\logotipo2.jpg").Dispose()
         Forms.Con_stock_mr.Hide()
@@ -220,13 +220,14 @@ Public Class ArticulosTests
         Consulta(bd, "INSERT INTO locales (id, descripcion) VALUES (2, 'Norte')")
         Consulta(bd, "INSERT INTO tpv (id, n_local) VALUES (5, '2'), (6, '2')")
         Consulta(bd, "INSERT INTO tickets (id, N_ticket, local, tpv, fecha) VALUES (1, '1', '1', '1', '" & hoy & "'), (2, '2', '1', '1', '2000-01-01')")
-        Consulta(bd, "INSERT INTO L_tickets (N_ticket, cod_art, desc_Art, num_Art, TOTAL_IMPORTE) VALUES ('1', '1', 'Cafe solo', '2', '2.2'), ('1', '1', 'Cafe solo', '1', '1.1'), ('2', '2', 'Agua 50cl', '1', '1')")
+        Consulta(bd, "INSERT INTO L_tickets (N_ticket, cod_art, desc_Art, num_Art, TOTAL_IMPORTE) VALUES ('1', '1', 'Cafe solo', '2', '2,20'), ('1', '1', 'Cafe solo', '0,5', '0,55'), ('2', '2', 'Agua 50cl', '1', '1')")
         Menu("Articulos Vendidos")
         Dim v = Forms.art_vend
         v.fechalistados1.Text = hoy : v.fechalistados2.Text = hoy
         v.Button1.PerformClick()
         Dim t = CType(v.DataGrid4.DataSource, DataTable)
-        Assert.Equal(1, t.Rows.Count) : Assert.Equal(3.0, CDbl(t.Rows(0)("Cantidad")))
+        ' Quantities and amounts are the till's text, with the decimal comma.
+        Assert.Equal(1, t.Rows.Count) : Assert.Equal(2.5, CDbl(t.Rows(0)("Cantidad"))) : Assert.Equal(2.75, CDbl(t.Rows(0)("Importe")), 2)
         ' A shop lists its tills; one till's sales only.
         Consulta(bd, "INSERT INTO tickets (id, N_ticket, local, tpv, fecha) VALUES (3, '3', '2', '6', '" & hoy & "')")
         Consulta(bd, "INSERT INTO L_tickets (N_ticket, cod_art, desc_Art, num_Art, TOTAL_IMPORTE) VALUES ('3', '2', 'Agua 50cl', '4', '4')")

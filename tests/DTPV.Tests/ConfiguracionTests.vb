@@ -151,9 +151,9 @@ Public Class ConfiguracionTests
         Dim d = Forms.divisas
         d.Show()
         Assert.Equal(2, d.DataGrid4.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
-        ' Alta from divisas: the next code comes prefilled.
+        ' Alta from divisas' menu (it does what the icon button does): the next code comes prefilled.
         Dim codigo = ""
-        Dim avisos = Modal(Sub() Pulsar(d.Button1),
+        Dim avisos = Modal(Sub() d.ToolStripMenuItem1.PerformClick(),
                            Function(f)
                                Dim a = CType(f, alta_divisa)
                                codigo = a.cod_div.Text
@@ -170,13 +170,17 @@ Public Class ConfiguracionTests
         Assert.Equal("£", Valor(bd, "SELECT simbolo FROM divisas WHERE descripcion = 'Libra'"))
         Assert.Equal(3, d.DataGrid4.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
 
-        ' Modificar the chosen one.
-        d.a_modificar = "2"
         ' Under Mono the window under a dialog that showed a message box stays disabled when the
         ' dialog hides itself; the user's next click needs it enabled.
         d.Enabled = True
+        ' Eliminar from the menu with nothing chosen asks for one.
+        d.a_modificar = ""
+        Assert.Contains("Seleccione Divisa a Eliminar", Modal(Sub() d.EliminarToolStripMenuItem.PerformClick())(0))
+        ' Modificar (from the menu) the chosen one.
+        d.a_modificar = "2"
+        d.Enabled = True
         Dim leido = ""
-        Modal(Sub() Pulsar(d.Button2),
+        Modal(Sub() d.ToolStripMenuItem2.PerformClick(),
               Function(f)
                   Dim m = CType(f, MODIFICAR_DIVISA)
                   leido = m.div.Text & " " & m.cod_div.Text

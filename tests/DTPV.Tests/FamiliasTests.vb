@@ -336,7 +336,12 @@ Public Class PlatosTests
         Assert.Equal("1", a.cod.Text)
         a.desc.Text = "Pan" : a.ps1.Text = "0,5" : a.stock.Text = "10" : a.Button2.PerformClick()
         Assert.Equal("2", a.cod.Text)
-        a.desc.Text = "Queso" : a.ps1.Text = "1" : a.Button2.PerformClick()
+        ' Prices typed with the decimal comma: 2,50 with VAT at 10 % is 2,27 without; 1,5 without is 1,65 with.
+        Dim validar = Sub(caja As String) a.GetType().GetMethod(caja & "_Validated", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(a, {a, EventArgs.Empty})
+        a.desc.Text = "Queso" : a.iva.SelectedIndex = 1 : a.pc1.Text = "2,50" : validar("pc1") : a.ps2.Text = "1,5" : validar("ps2")
+        Assert.Equal({"2,27", "1,65"}, {a.ps1.Text, a.pc2.Text})
+        a.Button2.PerformClick()
+        Assert.Equal("2,27|2,50", Valor(bd, "SELECT CONCAT(ps1,'|',pc1) FROM ingredientes WHERE id = 2"))
         Assert.Equal("Pan|10,Queso|0", Valor(bd, "SELECT GROUP_CONCAT(CONCAT(descripcion,'|',stock) ORDER BY id) FROM ingredientes"))
         a.Hide()
         f1.FamiliasMenu.DropDownItems.Cast(Of ToolStripItem).First(Function(i) i.Text = "Platos").PerformClick()

@@ -77,7 +77,48 @@ Public Class InicioTests
         c.pass.Text = Clave
         Assert.Contains("creada", ConfiguracionTests.Modal(Sub() c.Button1.PerformClick())(0))
         Assert.Equal(nueva, D_TPV.My.Settings.n_bd)
+        ' The fingerprint folder shown is the saved one, and it is kept.
+        Assert.Equal(Huellas, D_TPV.My.Settings.ruta_comp_servidor_local)
+        ' The hidden "Añadir datos Demo a la BD" shows on a double-click of the picture: a target of its designed size.
+        Assert.Equal(New Size(256, 256), c.PictureBox1.Size)
         c.Hide()
+    End Sub
+
+    ''' <summary>
+    ''' The start (My/ApplicationEvents.vb) on a new user's settings: a setting never set keeps its
+    ''' default across a save, and one cleared stays cleared after a restart. Runs again in a
+    ''' process of its own with an empty HOME, where the settings file is new.
+    ''' </summary>
+    <Fact>
+    Public Sub Un_ajuste_borrado_sigue_borrado_y_uno_sin_tocar_guarda_su_valor()
+        If Environment.GetEnvironmentVariable("DTPV_AJUSTES_NUEVOS") Is Nothing Then
+            Dim p As New ProcessStartInfo("mono", """" & Reflection.Assembly.GetEntryAssembly().Location & """ """ & GetType(InicioTests).Assembly.Location & """ -method DTPV.Tests.InicioTests.Un_ajuste_borrado_sigue_borrado_y_uno_sin_tocar_guarda_su_valor -noappdomain") With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True}
+            p.EnvironmentVariables("DTPV_AJUSTES_NUEVOS") = "1"
+            p.EnvironmentVariables("HOME") = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), "dtpv-ajustes-" & Guid.NewGuid().ToString("N"))).FullName
+            p.EnvironmentVariables.Remove("XDG_DATA_HOME") : p.EnvironmentVariables.Remove("XDG_CONFIG_HOME")
+            Dim proceso = Process.Start(p)
+            proceso.StandardError.ReadToEndAsync()
+            Dim salida = proceso.StandardOutput.ReadToEnd()
+            proceso.WaitForExit()
+            Assert.Contains("Total: 1, Errors: 0, Failed: 0", salida)
+            Exit Sub
+        End If
+        Dim arrancar = Sub()
+                           GetType(D_TPV.My.MyApplication).GetMethod("MyApplication_Startup", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance) _
+                               .Invoke(D_TPV.My.Application, {Nothing, New ApplicationServices.StartupEventArgs(New ObjectModel.ReadOnlyCollection(Of String)({}))})
+                           RemoveHandler Application.Idle, CType([Delegate].CreateDelegate(GetType(EventHandler), D_TPV.My.Application, "reactivar_ventanas"), EventHandler)
+                       End Sub
+        Dim s = D_TPV.My.Settings
+        arrancar()
+        s.Save()
+        s.Reload()
+        Assert.Equal("GRACIAS POR SU VISITA", s.tp1.Trim())
+        ' Configuración > Opciones: "Pie de ticket, línea 1" emptied and saved, then a restart.
+        s.tp1 = ""
+        s.Save()
+        s.Reload()
+        arrancar()
+        Assert.Equal("", s.tp1)
     End Sub
 
     <Fact>

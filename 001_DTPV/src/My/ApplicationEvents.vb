@@ -10,12 +10,10 @@ Namespace My
         ''' </summary>
         Private Sub MyApplication_Startup(sender As Object, e As ApplicationServices.StartupEventArgs) Handles Me.Startup
             AddHandler System.Windows.Forms.Application.Idle, AddressOf reactivar_ventanas
-            ' Mono's first save writes every text setting never read as empty: those get their
-            ' default back, as Windows keeps it.
+            ' Mono's save writes every setting never assigned as empty: each is assigned what it
+            ' holds (its default if never set), so a save keeps it and a cleared one stays cleared.
             For Each p As System.Configuration.SettingsProperty In My.Settings.Properties
-                If p.PropertyType Is GetType(String) AndAlso CStr(My.Settings(p.Name)) = "" AndAlso CStr(p.DefaultValue) <> "" Then
-                    My.Settings(p.Name) = CStr(p.DefaultValue)
-                End If
+                My.Settings(p.Name) = My.Settings(p.Name)
             Next
         End Sub
 
