@@ -156,8 +156,9 @@ Public Class ArticulosTests
     End Sub
 
     ''' <summary>
-    ''' Stock by barcode adds a quantity with decimals to the article's ingredient and an unknown code says so; the stock
-    ''' query finds it by name and by barcode; a price rise by VAT type raises those articles only.
+    ''' Stock by barcode adds a quantity with decimals to the article's ingredient and an unknown
+    ''' code says so; the stock query finds it by name and by barcode; a price rise by VAT type
+    ''' raises those articles only.
     ''' </summary>
     <Fact>
     Public Sub Stock_por_codigo_de_barras_consulta_e_incremento_de_precio()
