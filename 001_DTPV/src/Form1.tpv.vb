@@ -106,7 +106,10 @@ Partial Class Form1
                   "@l", Nlocal.Text, "@t", tpv, "@f", Format(Now, "yyyy/MM/dd"), "@h", Format(Now, "HH:mm:ss"), "@v", ID_Usuario)
         tiene_sesion_Abierta(tpv)
         anot_ini.TextBox1.Text = "0"
-        If My.Settings.no_mos_anot_ini <> "1" Then anot_ini.ShowDialog()
+        If My.Settings.no_mos_anot_ini <> "1" AndAlso anot_ini.ShowDialog() = DialogResult.OK Then
+            My.Forms.tpv.Nsesion.Text = n_d_sesion
+            My.Forms.tpv.ESTABLECER_saldo_a_caja(anot_ini.TextBox1.Text, "Saldo inicial", anot_ini.TextBox1.Text)
+        End If
     End Sub
 
     ''' <summary>
@@ -183,14 +186,11 @@ Partial Class Form1
         valor_sql("UPDATE clientes SET puntos = puntos + @p WHERE id = @id", "@p", Int(CDbl(total) / e), "@id", cliente)
     End Sub
 
-    ' The identified client goes to the till's ntc box, as a card read does.
+    ' The client the fingerprint was enrolled under (by its code, not a card number) goes to the till
+    ' as a card read does; nobody found, or no print read, ends a balance check as well.
     Function UserIdentify(ByVal huella As String) As String
         Dim id As String = NSDK.NDSK_IdentifyUser(huella, 5)
-        If id <> "" Then
-            tpv.ntc.Text = id
-        ElseIf huella <> "" Then
-            MsgBox("Cliente no encontrado", MsgBoxStyle.Exclamation)
-        End If
+        tpv.poner_cliente(id, False)
         Return id
     End Function
 

@@ -1,5 +1,6 @@
 ''' <summary>
-''' The session's opening note: the money in the drawer, which becomes the drawer's balance.
+''' The money in the drawer: typed as the session's opening note (Form1.abrir_sesion writes it as
+''' the drawer's balance) or shown by "Ver Saldo Caja", where Aceptar writes nothing.
 ''' </summary>
 Public Class anot_ini
 
@@ -9,7 +10,5 @@ Public Class anot_ini
             Exit Sub
         End If
         Hide() : DialogResult = DialogResult.OK
-        tpv.Nsesion.Text = Form1.n_d_sesion
-        tpv.ESTABLECER_saldo_a_caja(TextBox1.Text, "Saldo inicial", TextBox1.Text)
     End Sub
 End Class

@@ -87,14 +87,15 @@ Partial Public Class dise_tarj2
 
     Private datos_tarjeta As New Dictionary(Of Control, String)
 
-    ' Prints the card of client id (empty: a test card) with the current layout.
+    ' Prints the card of client id, with the company (Datos de Empresa) and this shop, or with no id a
+    ' test card of the fields' sample texts, in the current layout.
     Public Sub imprimir_tarjeta(ByVal id As String)
         datos_tarjeta.Clear()
         For Each c As Object() In campos()
             datos_tarjeta(c(0)) = c(0).Text
         Next
         If id <> "" Then
-            Dim dt As DataTable = Form1.tabla_sql("SELECT c.*, IFNULL(t.descripcion,'') AS tipo FROM clientes c LEFT JOIN tipo_cliente t ON t.id = c.tipo_cliente WHERE c.id = @id", "@id", Val(id))
+            Dim dt As DataTable = Form1.tabla_sql("SELECT c.*, IFNULL(t.descripcion,'') AS tipo, (SELECT empresa FROM empresa WHERE id = 1) AS n_empresa, (SELECT descripcion FROM locales WHERE id = @l) AS n_local FROM clientes c LEFT JOIN tipo_cliente t ON t.id = c.tipo_cliente WHERE c.id = @id", "@id", Val(id), "@l", Val(Form1.Nlocal.Text))
             If dt.Rows.Count = 0 Then Exit Sub
             Dim r As DataRow = dt.Rows(0)
             datos_tarjeta(Nombre) = r("nombre").ToString
@@ -105,6 +106,8 @@ Partial Public Class dise_tarj2
             datos_tarjeta(email) = r("email").ToString
             datos_tarjeta(telefono) = r("telefono").ToString
             datos_tarjeta(t_cliente) = r("tipo").ToString
+            datos_tarjeta(empresa) = r("n_empresa").ToString
+            datos_tarjeta(establecimiento) = r("n_local").ToString
         End If
         Dim prt As New Printing.PrintDocument()
         If My.Settings.impresora <> "" And My.Settings.impresora <> "Ninguna" Then prt.PrinterSettings.PrinterName = My.Settings.impresora

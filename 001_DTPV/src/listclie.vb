@@ -69,11 +69,13 @@ Public Class listclie
         Me.Hide()
     End Sub
 
-    ' Reads a fingerprint and enrols it under the client's code, replacing any it had.
+    ' Reads a fingerprint and enrols it under the client's code, replacing any it had. The client's
+    ' print is removed only when the new one is no other client's: one NSDK_AddFIR refuses keeps it.
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
         Dim firma As String = NSDK.NSDK_GetUserFIR()
         If firma <> "" Then
-            NSDK.NSDK_DelUser(Val(ncod.Text))
+            Dim de As String = NSDK.NDSK_IdentifyUser(firma, 5)
+            If de = "" Or de = CStr(Val(ncod.Text)) Then NSDK.NSDK_DelUser(Val(ncod.Text))
             If NSDK.NSDK_AddFIR(firma, Val(ncod.Text)) = 0 Then
                 Huella_FIR = firma
             End If

@@ -196,20 +196,29 @@ Partial Public Class tpv
     End Sub
 
     ''' <summary>
-    ''' The client typed or read from the card (ntc: card number or code) goes to the ticket; in a
-    ''' balance check (versaldo) only the balance is shown.
+    ''' The client typed or read from the card (ntc: card number or code) goes to the ticket.
     ''' </summary>
     Private Sub ntc_TextChanged(sender As Object, e As EventArgs) Handles ntc.TextChanged
         If ntc.Text = "" Then Exit Sub
-        Dim t = Form1.tabla_sql("SELECT id, nombre, apellidos, dni, direccion, telefono, saldo, saldo_regalo, puntos, tipo_cliente FROM clientes WHERE (N_Tarjeta = @n OR id = @n) AND activo = '1' LIMIT 1", "@n", ntc.Text)
+        Dim n As String = ntc.Text
         ntc.Text = ""
+        poner_cliente(n, True)
+    End Sub
+
+    ''' <summary>
+    ''' The client with code n, or card number n (por_tarjeta), goes to the ticket; in a balance check
+    ''' (versaldo) only the balance is shown. A balance check ends here, found or not.
+    ''' </summary>
+    Sub poner_cliente(ByVal n As String, ByVal por_tarjeta As Boolean)
+        Dim t = Form1.tabla_sql("SELECT id, nombre, apellidos, dni, direccion, telefono, saldo, saldo_regalo, puntos, tipo_cliente FROM clientes WHERE " & If(por_tarjeta, "(N_Tarjeta = @n OR id = @n)", "id = @n") & " AND activo = '1' LIMIT 1", "@n", n)
+        Dim comprobacion As Boolean = tipooperacion.Text = "Comprobacion"
+        If comprobacion Then tipooperacion.Text = "Venta" : formapago.Text = ""
         If t.Rows.Count = 0 Then
             MsgBox("Cliente no encontrado", MsgBoxStyle.Exclamation)
             Exit Sub
         End If
         Dim c = t.Rows(0)
-        If tipooperacion.Text = "Comprobacion" Then
-            tipooperacion.Text = "Venta" : formapago.Text = ""
+        If comprobacion Then
             MsgBox(c("nombre") & " " & c("apellidos") & vbCrLf & "Saldo: " & Form1.poner_ceros_importes(c("saldo")) & " + " & Form1.poner_ceros_importes(c("saldo_regalo")) & " " & Form1.simbolo_moneda.Text, MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -453,12 +462,12 @@ Partial Public Class tpv
 
     Private Sub Button12_Click(sender As Object, e As EventArgs) Handles Button12.Click
         entrdat.Label1.Text = "Descuento (%) de la siguiente linea"
-        entrdat.entdatos(d_temp, Me, 0)
+        entrdat.entdatos(d_temp, Me, 1)
     End Sub
 
     Private Sub Button31_Click(sender As Object, e As EventArgs) Handles Button31.Click
         entrdat.Label1.Text = "Descuento (%) del ticket"
-        entrdat.entdatos(ndto, Me, 0)
+        entrdat.entdatos(ndto, Me, 1)
     End Sub
 
     Private Sub ndto_TextChanged_(sender As Object, e As EventArgs) Handles ndto.TextChanged

@@ -266,6 +266,10 @@ Public Class ClientesTests
         Forms.Form1.iniciar_lector()
         Assert.Equal("3", identificado("15,10,0 45,12,30 30,50,90 65,60,180 20,80,270"))
         Assert.Equal("4", identificado("100,5,10 130,90,200 160,40,300 120,60,90"))
+        ' Client 4's finger read for client 3 is refused and client 3's print stays enrolled.
+        l.ncod.Text = "3"
+        Assert.Contains("Huella ya registrada", String.Join("|", Modal(Sub() Pulsar(l.Button4))))
+        Assert.Equal("3", identificado("15,10,0 45,12,30 30,50,90 65,60,180 20,80,270"))
         IO.File.Delete(captura)
         f.Hide() : l.Hide()
     End Sub
@@ -349,18 +353,28 @@ Public Class ClientesTests
         NuevaBD("saldo")
         Dim v = Forms.versaldo
         ' versaldo hands the card to the till, whose keypad (entrdat) takes it.
+        ' A check that finds nobody ends too: the next card read (Ana's code) puts the client on the ticket.
+        Dim al_ticket = Function()
+                            Forms.tpv.codcli.Text = "0"
+                            Modal(Sub() Forms.tpv.ntc.Text = "1")
+                            Return Forms.tpv.codcli.Text
+                        End Function
         Dim avisos = Modal(Sub() Pulsar(v.Button2), Teclear("1001"))
         Assert.Contains("Saldo: 20,00 + 0,00", String.Join("|", avisos))
         avisos = Modal(Sub() Pulsar(v.Button2), Teclear("9999"))
         Assert.Contains("Cliente no encontrado", String.Join("|", avisos))
-        ' By fingerprint: Ana's enrolled finger shows her balance; another finger nobody's.
+        Assert.Equal("1", al_ticket())
+        ' By fingerprint: Luis' enrolled finger shows his balance, though Ana's card number is his
+        ' code; another finger nobody's.
+        Forms.Form1.valor_sql("UPDATE clientes SET N_Tarjeta = '2' WHERE id = 1")
         Dim captura = IO.Path.Combine(IO.Path.GetTempPath(), "huella_" & Guid.NewGuid().ToString("N") & ".txt")
         Environment.SetEnvironmentVariable("DTPV_HUELLA", captura)
         IO.File.WriteAllText(captura, "5,5,0 50,8,60 30,70,120 80,40,240 10,90,300")
-        NSDK.NSDK_AddFIR(NSDK.NDSK_GetHuella(), 1)
-        Assert.Contains("Saldo: 20,00 + 0,00", String.Join("|", Modal(Sub() Pulsar(v.Button1))))
+        NSDK.NSDK_AddFIR(NSDK.NDSK_GetHuella(), 2)
+        Assert.Matches("Luis Gil\s+Saldo: 5,00 \+ 0,00", String.Join("|", Modal(Sub() Pulsar(v.Button1))))
         IO.File.WriteAllText(captura, "200,5,10 230,90,200 260,40,300")
         Assert.Contains("Cliente no encontrado", String.Join("|", Modal(Sub() Pulsar(v.Button1))))
+        Assert.Equal("1", al_ticket())
         IO.File.Delete(captura)
     End Sub
 
@@ -434,6 +448,7 @@ Public Class ClientesTests
     <Fact>
     Public Sub Diseno_de_tarjeta_se_guarda_y_se_imprime()
         Dim bd = NuevaBD("tarj")
+        Forms.Form1.valor_sql("UPDATE empresa SET empresa = 'Comercial Sur' WHERE id = 1")
         D_TPV.My.Settings.impresora = ""
         Dim d = Forms.dise_tarj2
         d.Show()
@@ -445,8 +460,8 @@ Public Class ClientesTests
         d.Nombre.Left = 57
         d.GuardarDiseñoDeTarjetaToolStripMenuItem.PerformClick()
         Assert.Contains("Nombre;57;", CStr(Valor(bd, "SELECT datos FROM disenos_tarjeta WHERE nombre='Socios'")))
-        ' Name, surname and card number shown on the card (menu ticks, kept in the settings).
-        For Each m In {d.ToolStripMenuItem2, d.ToolStripMenuItem1, d.ToolStripMenuItem4}
+        ' Name, surname, card number, company and shop shown on the card (menu ticks, kept in the settings).
+        For Each m In {d.ToolStripMenuItem2, d.ToolStripMenuItem1, d.ToolStripMenuItem4, d.ToolStripMenuItem23, d.ToolStripMenuItem10}
             If Not m.Checked Then m.PerformClick()
         Next
         d.Hide()
@@ -455,6 +470,7 @@ Public Class ClientesTests
         l.ncod.Text = "2"
         Dim texto = Impreso(Sub() Pulsar(l.Button6)).Replace(" ", "")
         Assert.Contains("Luis", texto) : Assert.Contains("Gil", texto) : Assert.Contains("1002", texto)
+        Assert.Contains("ComercialSur", texto) : Assert.Contains("TiendaCentro", texto)
         ' Saved positions, a font size and the barcode tick: after a restart the designer opens
         ' with them (building it saves nothing) and the card prints the member number's barcode.
         d.Show()

@@ -155,8 +155,15 @@ Public Class TpvTests
     Public Sub Descuentos_cambio_de_linea_y_borrado()
         Dim bd = Caja("tpvdto")
         Dim t = Forms.tpv
+        ' Both discount keypads offer digits only: a letter ("1O") ended the program at the next article.
+        Dim letras As Integer = 0
+        Dim descuento = Sub(boton As Button, texto As String) Modal(Sub() boton.PerformClick(),
+              Sub(f)
+                  letras += Forms.entrdat.teclado.Controls.Cast(Of Control).Count(Function(b) b.Visible AndAlso Not IsNumeric(b.Text))
+                  Teclear(texto)(f)
+              End Sub)
         t.fam1.PerformClick()
-        Modal(Sub() t.Button12.PerformClick(), Teclear("10"))
+        descuento(t.Button12, "10")
         t.cantidad.Text = "10"
         t.art2.PerformClick()
         Assert.Equal("18,00", t.total.Text)
@@ -174,7 +181,8 @@ Public Class TpvTests
                   If f Is Forms.mod_lin Then Forms.mod_lin.cant.Text = "2" : Forms.mod_lin.importe.Text = "2" : Pulsar(Forms.mod_lin.Button1)
               End Sub)
         Assert.Equal("20,00", t.total.Text)
-        Modal(Sub() t.Button31.PerformClick(), Teclear("50"))
+        descuento(t.Button31, "50")
+        Assert.Equal(0, letras)
         CobrarEnMetalico("10")
         Assert.Equal({"10"}, Importes(bd))
         Assert.Equal(0, Lineas())
@@ -343,7 +351,7 @@ Public Class TpvTests
         D_TPV.My.Settings.no_imp_ano_caja = "1"
         Dim t = Forms.tpv
         t.TabControl1.SelectedTab = t.TabPage2
-        ' The opening note of the session: 50 in the drawer.
+        ' "Ver Saldo Caja" shows the drawer's balance: 50 typed there and Aceptar write nothing.
         Modal(Sub() t.Button25.PerformClick(),
               Sub(f)
                   If f Is Forms.anot_ini Then Forms.anot_ini.TextBox1.Text = "50" : Pulsar(Forms.anot_ini.Button1)
@@ -358,13 +366,13 @@ Public Class TpvTests
               Sub(f)
                   If f Is Forms.descontar_saldo_caja Then Forms.descontar_saldo_caja.TextBox1.Text = "5,5" : Forms.descontar_saldo_caja.TextBox2.Text = "Proveedor" : Pulsar(Forms.descontar_saldo_caja.Button1)
               End Sub)
-        Assert.Equal({"50", "70", "64,5"}, Consulta(bd, "SELECT saldo_caja FROM anotaciones_de_caja ORDER BY id").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString).ToArray())
+        Assert.Equal({"20", "14,5"}, Consulta(bd, "SELECT saldo_caja FROM anotaciones_de_caja ORDER BY id").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString).ToArray())
         Dim l = Forms.list_anot_caja
         l.Show()
         ' Only "hasta" picked: the list starts from the first day.
         l.fechalistados1.Text = "" : l.fechalistados2.Text = Format(Now, "yyyy-MM-dd")
         l.Button1.PerformClick()
-        Assert.Equal("Proveedor", l.DataGrid4.Rows(2).Cells("descripcion").Value.ToString)
+        Assert.Equal("Proveedor", l.DataGrid4.Rows(1).Cells("descripcion").Value.ToString)
     End Sub
 
     <Fact>
