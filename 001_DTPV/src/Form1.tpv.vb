@@ -186,11 +186,15 @@ Partial Class Form1
         valor_sql("UPDATE clientes SET puntos = puntos + @p WHERE id = @id", "@p", Int(CDbl(total) / e), "@id", cliente)
     End Sub
 
-    ' The client the fingerprint was enrolled under (by its code, not a card number) goes to the till
-    ' as a card read does; nobody found, or no print read, ends a balance check as well.
+    ' The client the fingerprint was enrolled under goes to the till as a card read does, by its code
+    ' only (a card number equal to that code is another client's).
     Function UserIdentify(ByVal huella As String) As String
         Dim id As String = NSDK.NDSK_IdentifyUser(huella, 5)
-        tpv.poner_cliente(id, False)
+        If id <> "" Then
+            tpv.poner_cliente(id, False)
+        ElseIf huella <> "" Then
+            MsgBox("Cliente no encontrado", MsgBoxStyle.Exclamation)
+        End If
         Return id
     End Function
 

@@ -207,18 +207,16 @@ Partial Public Class tpv
 
     ''' <summary>
     ''' The client with code n, or card number n (por_tarjeta), goes to the ticket; in a balance check
-    ''' (versaldo) only the balance is shown. A balance check ends here, found or not.
+    ''' (versaldo) only the balance is shown.
     ''' </summary>
     Sub poner_cliente(ByVal n As String, ByVal por_tarjeta As Boolean)
         Dim t = Form1.tabla_sql("SELECT id, nombre, apellidos, dni, direccion, telefono, saldo, saldo_regalo, puntos, tipo_cliente FROM clientes WHERE " & If(por_tarjeta, "(N_Tarjeta = @n OR id = @n)", "id = @n") & " AND activo = '1' LIMIT 1", "@n", n)
-        Dim comprobacion As Boolean = tipooperacion.Text = "Comprobacion"
-        If comprobacion Then tipooperacion.Text = "Venta" : formapago.Text = ""
         If t.Rows.Count = 0 Then
             MsgBox("Cliente no encontrado", MsgBoxStyle.Exclamation)
             Exit Sub
         End If
         Dim c = t.Rows(0)
-        If comprobacion Then
+        If tipooperacion.Text = "Comprobacion" Then
             MsgBox(c("nombre") & " " & c("apellidos") & vbCrLf & "Saldo: " & Form1.poner_ceros_importes(c("saldo")) & " + " & Form1.poner_ceros_importes(c("saldo_regalo")) & " " & Form1.simbolo_moneda.Text, MsgBoxStyle.Information)
             Exit Sub
         End If

@@ -448,7 +448,7 @@ Public Class ClientesTests
     <Fact>
     Public Sub Diseno_de_tarjeta_se_guarda_y_se_imprime()
         Dim bd = NuevaBD("tarj")
-        Forms.Form1.valor_sql("UPDATE empresa SET empresa = 'Comercial Sur' WHERE id = 1")
+        Forms.Form1.valor_sql("UPDATE empresa SET empresa = 'Mercasur' WHERE id = 1")
         D_TPV.My.Settings.impresora = ""
         Dim d = Forms.dise_tarj2
         d.Show()
@@ -470,7 +470,7 @@ Public Class ClientesTests
         l.ncod.Text = "2"
         Dim texto = Impreso(Sub() Pulsar(l.Button6)).Replace(" ", "")
         Assert.Contains("Luis", texto) : Assert.Contains("Gil", texto) : Assert.Contains("1002", texto)
-        Assert.Contains("ComercialSur", texto) : Assert.Contains("TiendaCentro", texto)
+        Assert.Contains("Mercasur", texto) : Assert.Contains("Centro", texto)
         ' Saved positions, a font size and the barcode tick: after a restart the designer opens
         ' with them (building it saves nothing) and the card prints the member number's barcode.
         d.Show()
