@@ -219,7 +219,7 @@ Partial Class Form1
             nombres &= ", ps" & i & ", pc" & i & ", stock" & n & ", stock_minimo" & n
             valores &= ", @ps" & i & ", @pc" & i & ", @stock" & i & ", @stockm" & i
             campos.AddRange({"@ps" & i, a.Controls.Find("ps" & i, True)(0).Text, "@pc" & i, a.Controls.Find("pc" & i, True)(0).Text,
-                             "@stock" & i, Val(a.Controls.Find("stock" & n, True)(0).Text), "@stockm" & i, Val(a.Controls.Find("stockm" & n, True)(0).Text)})
+                             "@stock" & i, num_p1(a.Controls.Find("stock" & n, True)(0).Text), "@stockm" & i, num_p1(a.Controls.Find("stockm" & n, True)(0).Text)})
         Next
         valor_sql("REPLACE INTO ingredientes (" & nombres & ") VALUES (" & valores & ")", campos.ToArray())
     End Sub

@@ -49,8 +49,8 @@ Partial Class Form1
         If Not tiene_sesion_Abierta(ntpv.Text) Then abrir_sesion(ntpv.Text)
         t.Nsesion.Text = n_d_sesion
         t.Nticket.Text = ultticket()
-        For Each f As DataRow In tabla_sql("SELECT empresa, nif, direccion, telefono FROM empresa WHERE id = 1").Rows
-            t.nempresa.Text = f(0).ToString : t.nif.Text = f(1).ToString : t.direccion.Text = f(2).ToString : t.telefono.Text = f(3).ToString
+        For Each f As DataRow In tabla_sql("SELECT empresa, nif, direccion, telefono, ciudad FROM empresa WHERE id = 1").Rows
+            t.nempresa.Text = f(0).ToString : t.nif.Text = f(1).ToString : t.direccion.Text = f(2).ToString : t.telefono.Text = f(3).ToString : t.ciudad.Text = f(4).ToString
         Next
         t.dto.Text = "0"
         Dim serv_bolsa As Boolean = False

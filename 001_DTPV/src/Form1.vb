@@ -86,6 +86,11 @@ Public Class Form1
             Try
                 dbCon.Open()
                 dbCon.Close()
+                ' The printouts head with this shop's name (Nlocal's in locales), once the tables are there.
+                Try
+                    Local.Text = Convert.ToString(valor_sql("SELECT descripcion FROM locales WHERE id = @id", "@id", Val(Nlocal.Text)))
+                Catch
+                End Try
                 estado.Text = "Conectado a " & nbd.Text & " (" & If(c = "1", server.Text, server2.Text) & ")"
                 Return True
             Catch ex As Exception

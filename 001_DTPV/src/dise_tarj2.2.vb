@@ -227,9 +227,10 @@ Partial Public Class dise_tarj2
             Me.establecimiento.Font = New Font(My.Settings.t_fuen_esta, My.Settings.tama_fuen_esta)
         Catch ex As Exception
         End Try
-        ' The size lists show the sizes loaded.
+        ' The font and size lists show each field's loaded font and size.
         For Each c As Object() In campos()
             c(3).Text = CStr(c(0).Font.Size)
+            c(2).Text = c(0).Font.Name
         Next
         Try
             '------------- impresora de facturas

@@ -502,6 +502,13 @@ Public Class ClientesTests
         Assert.Equal("10,5", d.ToolStripComboBox1.Text)
         d.ToolStripComboBox2.SelectedIndex = 1
         Assert.Equal({fuentes(1), "10,5"}, {d.Nombre.Font.Name, CStr(d.Nombre.Font.Size)})
+        ' After a restart the font list shows the saved font, and a size chosen keeps it.
+        Forms.dise_tarj2 = Nothing
+        d = Forms.dise_tarj2
+        d.Show()
+        Assert.Equal(fuentes(1), d.ToolStripComboBox2.Text)
+        d.ToolStripComboBox1.Text = "16"
+        Assert.Equal({fuentes(1), "16"}, {D_TPV.My.Settings.t_fuen_nom, CStr(D_TPV.My.Settings.tama_fuen_nom)})
         D_TPV.My.Settings.t_fuen_nom = antes(0) : D_TPV.My.Settings.tama_fuen_nom = antes(1)
         Forms.dise_tarj2 = Nothing
     End Sub

@@ -225,6 +225,16 @@ Public Class DocumentosTests
                   fb.Button1.PerformClick()
               End Sub)
         Assert.Equal({"104"}, t.DataGrid4.Rows.Cast(Of DataGridViewRow).Select(Function(x) CStr(x.Cells(1).Value)))
+        ' A ticket with no client keeps its name when only the payment method is changed.
+        Modal(Sub()
+                  t.Enabled = True
+                  GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(t.DataGrid4, {New DataGridViewCellEventArgs(1, 0)})
+              End Sub,
+              Sub(f)
+                  m.fpago.Text = "Tarjeta"
+                  m.Button1.PerformClick()
+              End Sub)
+        Assert.Equal("Bar Playa|Tarjeta", Valor(bd, "SELECT CONCAT(nombre_cliente,'|',f_pago) FROM tickets WHERE N_ticket='104'"))
     End Sub
 
     <Fact>

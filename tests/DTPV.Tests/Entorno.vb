@@ -80,7 +80,8 @@ Friend Module Entorno
             For Each pdf In IO.Directory.GetFiles(dir, "*.pdf").Except(vistos).ToList()
                 Threading.Thread.Sleep(300)
                 Dim p = Process.Start(New ProcessStartInfo("pdftotext", "-layout """ & pdf & """ -") With {.RedirectStandardOutput = True, .RedirectStandardError = True, .UseShellExecute = False})
-                Dim texto = p.StandardOutput.ReadToEnd()
+                ' pdftotext gives "ff" as its ligature, as in a database name such as "tpv_1ff0...".
+                Dim texto = p.StandardOutput.ReadToEnd().Replace(ChrW(&HFB00), "ff")
                 p.StandardError.ReadToEnd()
                 p.WaitForExit()
                 ' A PDF still being written can't be read yet: it is read again on the next look.

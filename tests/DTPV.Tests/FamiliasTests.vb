@@ -334,7 +334,7 @@ Public Class PlatosTests
         f1.FamiliasMenu.DropDownItems.Cast(Of ToolStripItem).First(Function(i) i.Text = "Ingredientes").PerformClick()
         Dim a = Forms.altaingredientes
         Assert.Equal("1", a.cod.Text)
-        a.desc.Text = "Pan" : a.ps1.Text = "0,5" : a.stock.Text = "10" : a.Button2.PerformClick()
+        a.desc.Text = "Pan" : a.ps1.Text = "0,5" : a.stock.Text = "2,5" : a.stockm.Text = "1,5" : a.Button2.PerformClick()
         Assert.Equal("2", a.cod.Text)
         ' Prices typed with the decimal comma: 2,50 with VAT at 10 % is 2,27 without; 1,5 without is 1,65 with.
         Dim validar = Sub(caja As String) a.GetType().GetMethod(caja & "_Validated", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(a, {a, EventArgs.Empty})
@@ -342,7 +342,8 @@ Public Class PlatosTests
         Assert.Equal({"2,27", "1,65"}, {a.ps1.Text, a.pc2.Text})
         a.Button2.PerformClick()
         Assert.Equal("2,27|2,50", Valor(bd, "SELECT CONCAT(ps1,'|',pc1) FROM ingredientes WHERE id = 2"))
-        Assert.Equal("Pan|10,Queso|0", Valor(bd, "SELECT GROUP_CONCAT(CONCAT(descripcion,'|',stock) ORDER BY id) FROM ingredientes"))
+        ' Stock typed with the decimal comma keeps its fraction.
+        Assert.Equal("Pan|2.5|1.5,Queso|0|0", Valor(bd, "SELECT GROUP_CONCAT(CONCAT(descripcion,'|',stock,'|',stock_minimo) ORDER BY id) FROM ingredientes"))
         a.Hide()
         f1.FamiliasMenu.DropDownItems.Cast(Of ToolStripItem).First(Function(i) i.Text = "Platos").PerformClick()
         Dim p = Forms.altaPlatos

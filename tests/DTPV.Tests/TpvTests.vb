@@ -54,7 +54,7 @@ Public Class TpvTests
         Consulta(bd, "INSERT INTO familias (id, descripcion, pagina, posicion, grupo, iva) VALUES (3, 'Bebidas', '1', '1', '1', '1')")
         Consulta(bd, "UPDATE articulos SET familia = 3, pagina = 1, posicion = id, pc1 = IF(id = 1, 1.10, 2.00)")
         ' The company name heads every printed page: it tells this test's PDFs from other runs'.
-        Consulta(bd, "UPDATE empresa SET empresa = '" & bd & "'")
+        Consulta(bd, "UPDATE empresa SET empresa = '" & bd & "', direccion = 'Calle Mayor 7', ciudad = 'Teruel'")
         Forms.Form1.ID_Usuario = "1" : Forms.Form1.N_usuario = "Encargado"
         Forms.Form1.abrir_tpv()
         Forms.tpv.TabControl1.SelectedTab = Forms.tpv.TabPage1
@@ -289,6 +289,7 @@ Public Class TpvTests
         Dim texto = Impreso(Sub() CobrarEnMetalico("2"), bd)
         Assert.Contains("Cafe solo", texto)
         Assert.Matches("IMPORTE ENTREGADO:\s+2,00", texto)
+        Assert.Matches("Calle Mayor 7\s+Teruel", texto)
         t.Button29.PerformClick()
         t.art2.PerformClick()
         Assert.Equal("", Impreso(Sub() CobrarEnMetalico("2"), bd, 6))
@@ -328,6 +329,31 @@ Public Class TpvTests
         Assert.Equal("1", r(0)("n_factura"))
         Assert.Equal(t.total.Text, total)
         Assert.Equal(total, r(0)("importe"))
+    End Sub
+
+    ''' <summary>
+    ''' With the invoice layout a new install has, the till's invoice prints the company, this
+    ''' shop's name, the client and the lines.
+    ''' </summary>
+    <Fact>
+    Public Sub Factura_impresa_como_se_instala_con_local_cliente_y_lineas()
+        D_TPV.My.Settings("tipo_impr_fact") = D_TPV.My.Settings.Properties("tipo_impr_fact").DefaultValue
+        D_TPV.My.Settings.impresora_facturas = "PDF"
+        Dim bd = Caja("tpvfacimp")
+        Dim t = Forms.tpv
+        Dim f = Forms.alta_facturas_A_clientes_tpv
+        Modal(Sub() t.Button22.PerformClick(), Teclear("1001"))
+        t.fam1.PerformClick()
+        t.art1.PerformClick()
+        Dim texto = Impreso(Sub() Modal(Sub() t.Button6.PerformClick(),
+                                        Sub(d)
+                                            If d IsNot f Then Exit Sub
+                                            f.Button10.PerformClick()
+                                            Pulsar(f.Button8)
+                                        End Sub), bd)
+        Assert.Contains("Tienda Centro - Tpv", texto)
+        Assert.Contains("Ana Ruiz", texto)
+        Assert.Contains("Cafe solo", texto)
     End Sub
 
     <Fact>

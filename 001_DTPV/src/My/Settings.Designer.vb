@@ -465,7 +465,7 @@ Namespace My
         
         <Global.System.Configuration.UserScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.Configuration.DefaultSettingValueAttribute("")>  _
+         Global.System.Configuration.DefaultSettingValueAttribute("1")>  _
         Public Property tipo_impr_fact() As String
             Get
                 Return CType(Me("tipo_impr_fact"),String)
