@@ -95,7 +95,7 @@ Partial Public Class dise_tarj2
             datos_tarjeta(c(0)) = c(0).Text
         Next
         If id <> "" Then
-            Dim dt As DataTable = Form1.tabla_sql("SELECT c.*, IFNULL(t.descripcion,'') AS tipo, (SELECT empresa FROM empresa WHERE id = 1) AS n_empresa, (SELECT descripcion FROM locales WHERE id = @l) AS n_local FROM clientes c LEFT JOIN tipo_cliente t ON t.id = c.tipo_cliente WHERE c.id = @id", "@id", Val(id), "@l", Val(Form1.Nlocal.Text))
+            Dim dt As DataTable = Form1.tabla_sql("SELECT c.*, IFNULL(t.descripcion,'') AS tipo, (SELECT empresa FROM empresa WHERE id = 1) AS n_empresa FROM clientes c LEFT JOIN tipo_cliente t ON t.id = c.tipo_cliente WHERE c.id = @id", "@id", Val(id))
             If dt.Rows.Count = 0 Then Exit Sub
             Dim r As DataRow = dt.Rows(0)
             datos_tarjeta(Nombre) = r("nombre").ToString
@@ -107,7 +107,7 @@ Partial Public Class dise_tarj2
             datos_tarjeta(telefono) = r("telefono").ToString
             datos_tarjeta(t_cliente) = r("tipo").ToString
             datos_tarjeta(empresa) = r("n_empresa").ToString
-            datos_tarjeta(establecimiento) = r("n_local").ToString
+            datos_tarjeta(establecimiento) = Form1.Local.Text
         End If
         Dim prt As New Printing.PrintDocument()
         If My.Settings.impresora <> "" And My.Settings.impresora <> "Ninguna" Then prt.PrinterSettings.PrinterName = My.Settings.impresora
