@@ -9,8 +9,14 @@ runner=$(ls ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net472/xunit.cons
 # Each test class runs in a process of its own, so no class sees windows another one left behind.
 dir=$(mktemp -d)
 set +e
+# A class whose process dies before writing its result file runs once more; if it still writes
+# none, the run fails and names it.
+missing=
 for c in $(grep -ho "^Public Class [A-Za-z_]*Tests" "$here"/tests/DTPV.Tests/*.vb | awk '{print $3}'); do
-  timeout 600 mono "$runner" "$here/tests/DTPV.Tests/bin/Debug/net48/DTPV.Tests.dll" -class "DTPV.Tests.$c" -parallel none -noappdomain -verbose -xml "$dir/$c.xml"
+  for n in 1 2; do
+    [ -f "$dir/$c.xml" ] || timeout 600 mono "$runner" "$here/tests/DTPV.Tests/bin/Debug/net48/DTPV.Tests.dll" -class "DTPV.Tests.$c" -parallel none -noappdomain -verbose -xml "$dir/$c.xml"
+  done
+  [ -f "$dir/$c.xml" ] || missing="$missing $c"
 done
 # The verdict is the runner's own result files: under Mono, finalizing leftover forms after a run
 # can crash the process once every result is written.
@@ -26,3 +32,6 @@ for f in sorted(glob.glob(sys.argv[1] + "/*.xml")):
 print(f"{t['passed']} passed, {t['failed']} failed, {t['skipped']} skipped")
 sys.exit(0 if t["failed"] == 0 and t["total"] > 0 else 1)
 PY
+r=$?
+[ -z "$missing" ] || { echo "no result file from:$missing"; exit 1; }
+exit $r

@@ -256,7 +256,7 @@ Partial Class Form1
         Tickets_ventas_de_clientes.DataGrid4.DataSource = tabla_sql(sql_tickets & " WHERE sesion = @s ORDER BY ID", "@s", sesion)
     End Sub
 
-    ' Modtick saved ticket n: the list's rows of that ticket show it as saved.
+    ' Modtick saved ticket n: the list's rows of that ticket show it as saved, and the footer's totals are summed again.
     Sub refrescar_ticket(ByVal n As String)
         Dim lista = TryCast(Tickets_ventas_de_clientes.DataGrid4.DataSource, DataTable)
         If lista Is Nothing Then Exit Sub
@@ -265,6 +265,7 @@ Partial Class Form1
                 fila.ItemArray = r.ItemArray
             Next
         Next
+        Tickets_ventas_de_clientes.sacar_totales()
     End Sub
 
     Sub llenartodos_clientes()

@@ -214,12 +214,13 @@ Partial Class Form1
         Dim campos As New List(Of Object) From {"@id", cod, "@codigo", a.Ncod.Text, "@descripcion", a.desc.Text, "@avisar", If(a.avisar.Checked, "1", "0"), "@iva", CStr(a.iva.SelectedIndex), "@filename", ruta_imagen, "@imagen", imagen}
         Dim nombres = "id, codigo, descripcion, avisar, iva, filename, imagen"
         Dim valores = "@id, @codigo, @descripcion, @avisar, @iva, @filename, @imagen"
+        Dim cantidad = Function(c As String) If(IsNumeric(c), num_p1(c), 0.0)
         For i As Integer = 1 To 9
             Dim n = If(i = 1, "", CStr(i))
             nombres &= ", ps" & i & ", pc" & i & ", stock" & n & ", stock_minimo" & n
             valores &= ", @ps" & i & ", @pc" & i & ", @stock" & i & ", @stockm" & i
             campos.AddRange({"@ps" & i, a.Controls.Find("ps" & i, True)(0).Text, "@pc" & i, a.Controls.Find("pc" & i, True)(0).Text,
-                             "@stock" & i, num_p1(a.Controls.Find("stock" & n, True)(0).Text), "@stockm" & i, num_p1(a.Controls.Find("stockm" & n, True)(0).Text)})
+                             "@stock" & i, cantidad(a.Controls.Find("stock" & n, True)(0).Text), "@stockm" & i, cantidad(a.Controls.Find("stockm" & n, True)(0).Text)})
         Next
         valor_sql("REPLACE INTO ingredientes (" & nombres & ") VALUES (" & valores & ")", campos.ToArray())
     End Sub

@@ -57,7 +57,7 @@ Public Class Modtick
         End If
         If Not Form1.dbCon2 Is Nothing Then Form1.dbCon2.Close()
         Form1.dbCon2.Open()
-        Dim cmd As New MySqlCommand("UPDATE tickets SET local=@local, tpv=@tpv, sesion=@sesion, vendedor=@vendedor, cliente=@cliente, nombre_cliente=IFNULL(@nombre, nombre_cliente), f_pago=@f_pago, fecha=@fecha, hora=@hora, importe_entregado_fp1=@entregado, importe_devuelto=@devuelto, importe_total=@total, tipo=@tipo WHERE N_ticket=@n", Form1.dbCon2)
+        Dim cmd As New MySqlCommand("UPDATE tickets SET nombre_cliente=IFNULL(@nombre, IF(cliente > 0, 'Contado ', nombre_cliente)), local=@local, tpv=@tpv, sesion=@sesion, vendedor=@vendedor, cliente=@cliente, f_pago=@f_pago, fecha=@fecha, hora=@hora, importe_entregado_fp1=@entregado, importe_devuelto=@devuelto, importe_total=@total, tipo=@tipo WHERE N_ticket=@n", Form1.dbCon2)
         With cmd.Parameters
             .AddWithValue("@local", CStr(local.SelectedIndex))
             .AddWithValue("@tpv", CStr(tpv.SelectedIndex))

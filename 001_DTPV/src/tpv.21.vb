@@ -352,7 +352,7 @@ LEER_LINEA:
         ' open reader at a time.
         rdr_ticket.Close()
 
-        If consultar_temporal = False Then
+        If consultar_temporal = False And tipo_consulta = "1" Then
             GoTo LEER_LINEA
         End If
         ' Leaves a blank row between the item rows and the totals.

@@ -217,24 +217,32 @@ Public Class DocumentosTests
         Assert.Equal({"Ana Ruiz", "28,00"}, {CStr(t.DataGrid4.Rows(0).Cells("Cliente").Value), CStr(t.DataGrid4.Rows(0).Cells("Importe").Value)})
         ' Shop 5 with its till 3 (the second entry of each list): the filter lists that till's tickets.
         Ejecutar(bd, "INSERT INTO locales (id, descripcion) VALUES (5, 'Playa'); INSERT INTO tpv (id, n_local, descripcion) VALUES (3, '5', 'Caja playa'); " &
-                     "INSERT INTO tickets (nombre_cliente, N_ticket, local, tpv, sesion, vendedor, cliente, f_pago, fecha, hora, importe_total, tipo) VALUES ('Bar Playa','104','5','3','9','0','0','Metalico','2024/03/02','09:00:00','4,00','Venta')")
+                     "INSERT INTO tickets (nombre_cliente, N_ticket, local, tpv, sesion, vendedor, cliente, f_pago, fecha, hora, importe_entregado_fp1, importe_total, tipo) VALUES " &
+                     "('Bar Playa','104','5','3','9','0','0','Contado','2024/03/02','09:00:00','4,00','4,00','Venta'), ('Luis Gil','105','5','3','9','0','2','Contado','2024/03/02','09:30:00','3,00','3,00','Venta')")
         Modal(Sub() Pulsar(t.Button5),
               Sub(f)
                   fb.cliente.SelectedIndex = 0
                   fb.ComboBox1.SelectedIndex = 2 : fb.usuarioslistados.SelectedIndex = 1
                   fb.Button1.PerformClick()
               End Sub)
-        Assert.Equal({"104"}, t.DataGrid4.Rows.Cast(Of DataGridViewRow).Select(Function(x) CStr(x.Cells(1).Value)))
-        ' A ticket with no client keeps its name when only the payment method is changed.
-        Modal(Sub()
-                  t.Enabled = True
-                  GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(t.DataGrid4, {New DataGridViewCellEventArgs(1, 0)})
-              End Sub,
-              Sub(f)
-                  m.fpago.Text = "Tarjeta"
-                  m.Button1.PerformClick()
-              End Sub)
+        Assert.Equal({"104", "105"}, t.DataGrid4.Rows.Cast(Of DataGridViewRow).Select(Function(x) CStr(x.Cells(1).Value)))
+        Dim editar = Sub(fila As Integer, cambio As Action)
+                         Modal(Sub()
+                                   t.Enabled = True
+                                   GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(t.DataGrid4, {New DataGridViewCellEventArgs(1, fila)})
+                               End Sub,
+                               Sub(f)
+                                   cambio()
+                                   m.Button1.PerformClick()
+                               End Sub)
+                     End Sub
+        ' A ticket with no client keeps its name when only the payment method is changed, and the footer's totals follow.
+        editar(0, Sub() m.fpago.Text = "Tarjeta")
         Assert.Equal("Bar Playa|Tarjeta", Valor(bd, "SELECT CONCAT(nombre_cliente,'|',f_pago) FROM tickets WHERE N_ticket='104'"))
+        Assert.Equal({"3", "4"}, {t.totvc.Text, t.totvt.Text})
+        ' A client's ticket set back to client 0 becomes a cash ticket, under the name the till gives one.
+        editar(1, Sub() m.cliente.SelectedIndex = 0)
+        Assert.Equal("0|Contado ", Valor(bd, "SELECT CONCAT(cliente,'|',nombre_cliente) FROM tickets WHERE N_ticket='105'"))
     End Sub
 
     <Fact>

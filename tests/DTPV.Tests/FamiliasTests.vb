@@ -338,12 +338,13 @@ Public Class PlatosTests
         Assert.Equal("2", a.cod.Text)
         ' Prices typed with the decimal comma: 2,50 with VAT at 10 % is 2,27 without; 1,5 without is 1,65 with.
         Dim validar = Sub(caja As String) a.GetType().GetMethod(caja & "_Validated", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(a, {a, EventArgs.Empty})
-        a.desc.Text = "Queso" : a.iva.SelectedIndex = 1 : a.pc1.Text = "2,50" : validar("pc1") : a.ps2.Text = "1,5" : validar("ps2")
+        a.desc.Text = "Queso" : a.iva.SelectedIndex = 1 : a.pc1.Text = "2,50" : validar("pc1") : a.ps2.Text = "1,5" : validar("ps2") : a.stock2.Text = "" : a.stockm3.Text = "x"
         Assert.Equal({"2,27", "1,65"}, {a.ps1.Text, a.pc2.Text})
         a.Button2.PerformClick()
         Assert.Equal("2,27|2,50", Valor(bd, "SELECT CONCAT(ps1,'|',pc1) FROM ingredientes WHERE id = 2"))
         ' Stock typed with the decimal comma keeps its fraction.
         Assert.Equal("Pan|2.5|1.5,Queso|0|0", Valor(bd, "SELECT GROUP_CONCAT(CONCAT(descripcion,'|',stock,'|',stock_minimo) ORDER BY id) FROM ingredientes"))
+        Assert.Equal("0|0", Valor(bd, "SELECT CONCAT(stock2,'|',stock_minimo3) FROM ingredientes WHERE id = 2")) ' an empty box or a letter is 0
         a.Hide()
         f1.FamiliasMenu.DropDownItems.Cast(Of ToolStripItem).First(Function(i) i.Text = "Platos").PerformClick()
         Dim p = Forms.altaPlatos

@@ -335,22 +335,28 @@ Public Class TpvTests
     ''' With the invoice layout a new install has, the till's invoice prints the company, this
     ''' shop's name, the client and the lines.
     ''' </summary>
-    <Fact>
-    Public Sub Factura_impresa_como_se_instala_con_local_cliente_y_lineas()
+    <Theory, InlineData(False), InlineData(True)>
+    Public Sub Factura_impresa_como_se_instala_con_local_cliente_y_lineas(vacia As Boolean)
         D_TPV.My.Settings("tipo_impr_fact") = D_TPV.My.Settings.Properties("tipo_impr_fact").DefaultValue
         D_TPV.My.Settings.impresora_facturas = "PDF"
         Dim bd = Caja("tpvfacimp")
         Dim t = Forms.tpv
         Dim f = Forms.alta_facturas_A_clientes_tpv
         Modal(Sub() t.Button22.PerformClick(), Teclear("1001"))
+        Dim imprimir = Function() Impreso(Sub() Modal(Sub() t.Button6.PerformClick(),
+                                                      Sub(d)
+                                                          If d IsNot f Then Exit Sub
+                                                          f.Button10.PerformClick()
+                                                          Pulsar(f.Button8)
+                                                      End Sub), bd)
+        If vacia Then
+            ' With no line, the invoice still prints to its end.
+            Assert.Contains("TOTAL IMPORTE: 0,00", imprimir())
+            Exit Sub
+        End If
         t.fam1.PerformClick()
         t.art1.PerformClick()
-        Dim texto = Impreso(Sub() Modal(Sub() t.Button6.PerformClick(),
-                                        Sub(d)
-                                            If d IsNot f Then Exit Sub
-                                            f.Button10.PerformClick()
-                                            Pulsar(f.Button8)
-                                        End Sub), bd)
+        Dim texto = imprimir()
         Assert.Contains("Tienda Centro - Tpv", texto)
         Assert.Contains("Ana Ruiz", texto)
         Assert.Contains("Cafe solo", texto)
