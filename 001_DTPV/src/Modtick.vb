@@ -57,7 +57,8 @@ Public Class Modtick
         End If
         If Not Form1.dbCon2 Is Nothing Then Form1.dbCon2.Close()
         Form1.dbCon2.Open()
-        Dim cmd As New MySqlCommand("UPDATE tickets SET nombre_cliente=IFNULL(@nombre, IF(cliente > 0, 'Contado ', nombre_cliente)), local=@local, tpv=@tpv, sesion=@sesion, vendedor=@vendedor, cliente=@cliente, f_pago=@f_pago, fecha=@fecha, hora=@hora, importe_entregado_fp1=@entregado, importe_devuelto=@devuelto, importe_total=@total, tipo=@tipo WHERE N_ticket=@n", Form1.dbCon2)
+        ' nombre_cliente is set first, so it reads the ticket's client as it was before this change.
+        Dim cmd As New MySqlCommand("UPDATE tickets SET nombre_cliente=IFNULL(@nombre, IF(cliente > 0, @contado, nombre_cliente)), local=@local, tpv=@tpv, sesion=@sesion, vendedor=@vendedor, cliente=@cliente, f_pago=@f_pago, fecha=@fecha, hora=@hora, importe_entregado_fp1=@entregado, importe_devuelto=@devuelto, importe_total=@total, tipo=@tipo WHERE N_ticket=@n", Form1.dbCon2)
         With cmd.Parameters
             .AddWithValue("@local", CStr(local.SelectedIndex))
             .AddWithValue("@tpv", CStr(tpv.SelectedIndex))
@@ -65,6 +66,7 @@ Public Class Modtick
             .AddWithValue("@vendedor", CStr(vendedor.SelectedIndex))
             .AddWithValue("@cliente", CStr(cliente.SelectedIndex))
             .AddWithValue("@nombre", If(cliente.SelectedIndex > 0, cliente.Text, CObj(DBNull.Value)))
+            .AddWithValue("@contado", "Contado ") ' the name the till gives a sale with no client
             .AddWithValue("@f_pago", fpago.Text)
             .AddWithValue("@fecha", Format(CDate(fecha.Text), "yyyy/MM/dd"))
             .AddWithValue("@hora", hora.Text)
