@@ -2,7 +2,6 @@ namespace NBioBSPCOMLib {
     using System;
     using System.Runtime.InteropServices;
     using System.Runtime.CompilerServices;
-    using System.Threading;
     
     
     /// <summary>
@@ -92,50 +91,6 @@ namespace NBioBSPCOMLib {
         void add_OnCaptureEvent(_INBioBSPEvents_OnCaptureEventEventHandler value);
         
         void remove_OnCaptureEvent(_INBioBSPEvents_OnCaptureEventEventHandler value);
-    }
-    
-    internal sealed partial class _INBioBSPEvents_EventProvider {
-        
-        /// <summary>
-        /// Dispose calls this. It unadvises every sink that is still attached and releases the
-        /// connection point, so a later add runs Init again. It is an ordinary method, not a
-        /// destructor, so the garbage collector never calls it; sinks that were never removed
-        /// stay advised until Dispose runs or the COM object goes away.
-        /// </summary>
-#pragma warning disable 465 // A method named Finalize is intended here: Dispose calls this.Finalize().
-        void Finalize()
-#pragma warning restore 465
-        {
-            Monitor.Enter(this);
-            try
-            {
-                if (m_ConnectionPoint != null)
-                {
-                    foreach (_INBioBSPEvents_SinkHelper tmp in m_aEventSinkHelpers)
-                    {
-                        try
-                        {
-                            m_ConnectionPoint.Unadvise(tmp.m_dwCookie);
-                        }
-                        catch (COMException)
-                        {
-                            // The source may already be gone. The remaining sinks are still
-                            // unadvised and the connection point is still released.
-                        }
-                        catch (InvalidComObjectException)
-                        {
-                        }
-                    }
-                    Marshal.ReleaseComObject(m_ConnectionPoint);
-                }
-            }
-            finally
-            {
-                m_ConnectionPoint = null;
-                m_aEventSinkHelpers = null;
-                Monitor.Exit(this);
-            }
-        }
     }
     
     /// <summary>

@@ -240,7 +240,25 @@ namespace NBioBSPCOMLib
         }
         public void Dispose()
         {
-            this.Finalize();
+            try
+            {
+                Monitor.Enter(this);
+
+                if (m_ConnectionPoint != null)
+                {
+                    for (int i = 0; i < m_aEventSinkHelpers.Count; i++)
+                    {
+                        this.m_ConnectionPoint.Unadvise(((_INBioBSPEvents_SinkHelper)m_aEventSinkHelpers[i]).m_dwCookie);
+                    }
+                    Marshal.ReleaseComObject(m_ConnectionPoint);
+                    m_ConnectionPoint = null;
+                    m_aEventSinkHelpers = null;
+                }
+            }
+            finally
+            {
+                Monitor.Exit(this);
+            }
             System.GC.SuppressFinalize(this);
         }
     }
