@@ -7,7 +7,7 @@ Imports System.IO
 ''' </summary>
 Partial Class Form1
 
-    Private Sub menu_parte1()
+    Private Sub menu_articulos()
         ArticulosMenu.DropDownItems.Add("Alta de Articulos", Nothing, Sub() abrir_alta_articulo())
         ArticulosMenu.DropDownItems.Add("Listado / Modificar Articulos", Nothing, Sub() abrir_listart())
         ArticulosMenu.DropDownItems.Add("Modificar por Codigo de Barras", Nothing, Sub() abrir_mod_Art_cod_bar(InputBox("Codigo de Barras", "Modificar Articulo")))

@@ -2,11 +2,11 @@ Partial Class Form1
     ' Members of Form1 for clients and loyalty.
     Public ofertas_vip As New DataTable
 
-    Private Sub menu_parte3()
+    Private Sub menu_clientes()
         Dim items() As String = {"Clientes", "Identificar Cliente", "Canjeo de Puntos", "Ver Saldo", "Recargas Gratuitas", "Asistencias", "Diseño de Tarjeta de Cliente", "Correo a Clientes", "Buscar Cliente MelroTro"}
         For Each t As String In items
             Dim it As New ToolStripMenuItem(t)
-            AddHandler it.Click, AddressOf menu_parte3_Click
+            AddHandler it.Click, AddressOf menu_clientes_Click
             ClientesMenu.DropDownItems.Add(it)
         Next
         iniciar_lector()
@@ -22,7 +22,7 @@ Partial Class Form1
         End Try
     End Sub
 
-    Private Sub menu_parte3_Click(sender As Object, e As EventArgs)
+    Private Sub menu_clientes_Click(sender As Object, e As EventArgs)
         Select Case CType(sender, ToolStripMenuItem).Text
             Case "Clientes"
                 llenarclientes_nuevo()

@@ -2,12 +2,12 @@ Imports MySql.Data.MySqlClient
 Imports System.IO
 
 ''' <summary>
-''' Part 6: settings and administration (company, tills, shops, countries, currencies, payment
+''' Settings and administration (company, tills, shops, countries, currencies, payment
 ''' methods, load from the main server, sales chart, exchange-style pricing screen).
 ''' </summary>
 Partial Class Form1
 
-    Private Sub menu_parte6()
+    Private Sub menu_configuracion()
         Dim items As New List(Of ToolStripItem)
         For Each par In New (String, Action)() {
             ("Empresa", AddressOf abrir_empresa),

@@ -5,7 +5,7 @@
 Partial Class Form1
     Public modo_rellenar_dat_fact As Boolean = False
 
-    Private Sub menu_parte4()
+    Private Sub menu_documentos()
         ' The default instance is looked up on each click, so a window closed with its X opens
         ' again; the order and delivery note lists are filled by their opener, the invoice list's
         ' shops by llenarlocales.

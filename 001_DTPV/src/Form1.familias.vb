@@ -1,5 +1,5 @@
 ''' <summary>
-''' Part 2 of the main window: families, groups, tax types, offers, labels, ingredients and dishes.
+''' Families, groups, tax types, offers, labels, ingredients and dishes.
 ''' </summary>
 Partial Class Form1
     ''' <summary>Index (in the tax lists) of the default tax type, from the settings.</summary>
@@ -17,7 +17,7 @@ Partial Class Form1
         End Get
     End Property
 
-    Private Sub menu_parte2()
+    Private Sub menu_familias()
         Dim m As ToolStripMenuItem = FamiliasMenu
         m.DropDownItems.Add("Familias", Nothing, Sub()
                                                      llenarfamilias()
@@ -129,7 +129,7 @@ Partial Class Form1
         Return If(t.Rows.Count = 0, "0", CStr(t.Rows(0)(0)))
     End Function
 
-    ''' <summary>Fills the tax lists of this part's windows (rates in ID order).</summary>
+    ''' <summary>Fills the tax lists of these windows (rates in ID order).</summary>
     Sub llenar_ivas_ventanas()
         Dim t = tabla_sql("SELECT tipo FROM tipos_de_iva ORDER BY ID")
         For Each combo As ComboBox In {altafamilia.iva, listfam.iva, alta_Oferta.iva, mod_oferta.iva, altaingredientes.iva}

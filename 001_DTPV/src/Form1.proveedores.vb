@@ -7,7 +7,7 @@ Partial Class Form1
     Private lista_pedidos_prove As Form
     Private grid_pedidos_prove As DataGridView
 
-    Private Sub menu_parte5()
+    Private Sub menu_proveedores()
         Dim pedidos As New ToolStripMenuItem("Pedidos a proveedores")
         AddHandler pedidos.Click, AddressOf abrir_pedidos_a_proveedores
         Dim albaranes As New ToolStripMenuItem("Albaranes de proveedores")
@@ -81,7 +81,7 @@ Partial Class Form1
     End Sub
 
     ''' <summary>
-    ''' No screen of the first commit modifies a stored supplier order; the line dialogs name
+    ''' No screen modifies a stored supplier order; the line dialogs name
     ''' "Modificar" as their caller and the order screen's grid is the one showing the order.
     ''' </summary>
     Sub llenar_lineas_mod_pedido_A_PROVEEDORES(ByVal pedido As String)

@@ -1,4 +1,4 @@
-' Members of Form1 that the restaurant (part 8) uses: dining rooms (configmesas), a table's diners
+' Members of Form1 that the restaurant uses: dining rooms (configmesas), a table's diners
 ' (tpv_mesas_2), the virtual menu and the identified client (CodeSearch), and its menu.
 Partial Class Form1
     ''' <summary>
@@ -6,7 +6,7 @@ Partial Class Form1
     ''' </summary>
     Public modo_Carta As Boolean
 
-    Private Sub menu_parte8()
+    Private Sub menu_restaurante()
         RestauranteMenu.DropDownItems.AddRange(New ToolStripItem() {
             New ToolStripMenuItem("Configuración de comedores", Nothing, Sub() abrir_configmesas()),
             New ToolStripMenuItem("Carta virtual", Nothing, Sub() abrir_carta_virtual())})

@@ -1,7 +1,7 @@
 Imports System.IO.Ports
 
-' Members of Form1 that the sales screen (part 7) uses: sessions, ticket numbers, voucher and
-' invoice, customer display, cash notes and drawer openings, tags and the part's menu.
+' Members of Form1 that the sales screen uses: sessions, ticket numbers, voucher and
+' invoice, customer display, cash notes and drawer openings, tags and the sales screen's menu.
 Partial Class Form1
     Public CERRANDO_TICKET As Boolean
     Public MODO_TPV As Boolean
@@ -24,7 +24,7 @@ Partial Class Form1
         End Get
     End Property
 
-    Private Sub menu_parte7()
+    Private Sub menu_tpv()
         Dim items As New List(Of ToolStripMenuItem) From {
             New ToolStripMenuItem("Pantalla de venta", Nothing, Sub() abrir_tpv()),
             New ToolStripMenuItem("Anotaciones de caja", Nothing, Sub() list_anot_caja.Show()),

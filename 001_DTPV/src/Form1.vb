@@ -13,35 +13,35 @@ Public Class Form1
     Public es_gestion As String = "1"
 
     ' Each part adds its menu items in its own partial file.
-    Partial Private Sub menu_parte1()
+    Partial Private Sub menu_articulos()
     End Sub
-    Partial Private Sub menu_parte2()
+    Partial Private Sub menu_familias()
     End Sub
-    Partial Private Sub menu_parte3()
+    Partial Private Sub menu_clientes()
     End Sub
-    Partial Private Sub menu_parte4()
+    Partial Private Sub menu_documentos()
     End Sub
-    Partial Private Sub menu_parte5()
+    Partial Private Sub menu_proveedores()
     End Sub
-    Partial Private Sub menu_parte6()
+    Partial Private Sub menu_configuracion()
     End Sub
-    Partial Private Sub menu_parte7()
+    Partial Private Sub menu_tpv()
     End Sub
-    Partial Private Sub menu_parte8()
+    Partial Private Sub menu_restaurante()
     End Sub
     Partial Private Sub menu_comunes()
     End Sub
 
     Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         menu_comunes()
-        menu_parte1()
-        menu_parte2()
-        menu_parte3()
-        menu_parte4()
-        menu_parte5()
-        menu_parte6()
-        menu_parte7()
-        menu_parte8()
+        menu_articulos()
+        menu_familias()
+        menu_clientes()
+        menu_documentos()
+        menu_proveedores()
+        menu_configuracion()
+        menu_tpv()
+        menu_restaurante()
     End Sub
 
     Private Sub Form1_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed

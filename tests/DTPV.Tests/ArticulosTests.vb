@@ -1,7 +1,7 @@
 Imports D_TPV
 
 ''' <summary>
-''' Part 1: articles and stock.
+''' Articles and stock.
 ''' </summary>
 Public Class ArticulosTests
 

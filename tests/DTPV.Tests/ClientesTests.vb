@@ -1,7 +1,7 @@
 Imports D_TPV
 
 ''' <summary>
-''' Part 3: clients, identification (card and fingerprint through the reader stand-in), points,
+''' Clients, identification (card and fingerprint through the reader stand-in), points,
 ''' balance, recharges, attendance, client cards, mail (SMTP sink on 127.0.0.1:2525) and the
 ''' loyalty service (its stand-in on 127.0.0.1:8089, started by scripts/services.sh).
 ''' </summary>

@@ -1,7 +1,7 @@
 Imports D_TPV
 
 ''' <summary>
-''' Part 6: settings and administration (tills, shops, countries, currencies).
+''' Settings and administration (tills, shops, countries, currencies).
 ''' </summary>
 Public Class ConfiguracionTests
 

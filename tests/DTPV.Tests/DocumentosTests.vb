@@ -1,7 +1,7 @@
 Imports D_TPV
 
 ''' <summary>
-''' Part 4: client orders, delivery notes, invoices (list and layout design) and tickets.
+''' Client orders, delivery notes, invoices (list and layout design) and tickets.
 ''' </summary>
 Public Class DocumentosTests
     Implements IDisposable

@@ -1,7 +1,7 @@
 Imports D_TPV
 
 ''' <summary>
-''' Part 2: families, groups, tax types, offers, labels (EAN-13 and Code 128), ingredients and dishes,
+''' Families, groups, tax types, offers, labels (EAN-13 and Code 128), ingredients and dishes,
 ''' driven through their screens as the main window opens them.
 ''' </summary>
 Public Class FamiliasTests

@@ -1,7 +1,7 @@
 Imports D_TPV
 
 ''' <summary>
-''' Part 0: the start, the connection settings (datcon) and creating the database (CrearBD).
+''' The start, the connection settings (datcon) and creating the database (CrearBD).
 ''' </summary>
 Public Class InicioTests
 

@@ -1,7 +1,7 @@
 Imports D_TPV
 
 ''' <summary>
-''' Part 5: supplier orders and delivery notes, driven through the screens from the main menu.
+''' Supplier orders and delivery notes, driven through the screens from the main menu.
 ''' A timer answers the modal windows: each message box (its text is kept, Yes/OK pressed) and
 ''' each dialog the test gives an action for; a dialog still open after its action, or open with
 ''' no action for 20 seconds, is hidden, so a test never hangs. The program runs with Spanish
@@ -78,10 +78,10 @@ Public Class ProveedoresTests
         Using con As New MySqlConnection(Cadena(bd))
             con.Open()
             For Each s In {"INSERT INTO proveedores (id, nombre) VALUES (91, 'Suministros Norte'), (92, 'Bebidas Sur')",
-                           "INSERT INTO divisas (id, descripcion, simbolo) VALUES (91, 'Euro P5', 'EUR')",
-                           "INSERT INTO formas_de_pago (id, descripcion) VALUES (91, 'Contado P5')",
-                           "INSERT INTO locales (id, descripcion) VALUES (91, 'Tienda P5')",
-                           "INSERT INTO articulos (id, referencia, descripcion, pcp, iva) VALUES (91, 'AG1P5', 'Agua', '0.50', '0'), (92, 'VI2P5', 'Vino', '4.00', '1')"}
+                           "INSERT INTO divisas (id, descripcion, simbolo) VALUES (91, 'Euro proveedores', 'EUR')",
+                           "INSERT INTO formas_de_pago (id, descripcion) VALUES (91, 'Contado proveedores')",
+                           "INSERT INTO locales (id, descripcion) VALUES (91, 'Tienda proveedores')",
+                           "INSERT INTO articulos (id, referencia, descripcion, pcp, iva) VALUES (91, 'AG1', 'Agua', '0.50', '0'), (92, 'VI2', 'Vino', '4.00', '1')"}
                 Call New MySqlCommand(s, con).ExecuteNonQuery()
             Next
         End Using

@@ -1,7 +1,7 @@
 Imports D_TPV
 
 ''' <summary>
-''' Part 8: the restaurant — dining rooms (configmesas), tables and diners (tpv_mesas_2), the
+''' The restaurant — dining rooms (configmesas), tables and diners (tpv_mesas_2), the
 ''' virtual menu (Carta_Virtual) whose orders the till (tpv) charges, the virtual dining room.
 ''' </summary>
 Public Class RestauranteTests

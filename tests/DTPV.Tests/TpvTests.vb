@@ -1,7 +1,7 @@
 Imports D_TPV
 
 ''' <summary>
-''' Part 7: the sales screen (tpv) and its dialogs, driven as a user would from the main window.
+''' The sales screen (tpv) and its dialogs, driven as a user would from the main window.
 ''' </summary>
 Public Class TpvTests
 

@@ -3,7 +3,7 @@
 -- section are sample data, skipped when CrearBD's "No incluir datos de muestra" is checked.
 -- One section per part of the program.
 
--- == Part 0: start, connection, notifications ==
+-- == Start, connection, notifications ==
 CREATE TABLE IF NOT EXISTS configuracion (
   id VARCHAR(100) NOT NULL,
   valor TEXT,
@@ -16,7 +16,7 @@ CREATE TABLE IF NOT EXISTS notificaciones (
   texto TEXT,
   PRIMARY KEY (id)
 ) DEFAULT CHARSET=utf8;
--- == End of part 0 ==
+-- == End of start, connection, notifications ==
 
 -- == Shared dialogs ==
 -- articulos: the article file. Read by name everywhere (SELECT * ... reader("col")); the
@@ -237,7 +237,7 @@ INSERT IGNORE INTO proveedores (id, nombre, cif, poblacion, telefono) VALUES (1,
 INSERT IGNORE INTO articulos (id, codigo, descripcion, codigo_de_barras, referencia, ps1, pc1, psp, pcp, iva) VALUES (1, '1', 'Cafe solo', '8400000000017', 'CAF-01', 1.00, 1.10, 0.30, 0.33, 1), (2, '2', 'Agua 50cl', '8400000000024', 'AGU-50', 0.91, 1.00, 0.20, 0.22, 1);
 -- == End of shared dialogs ==
 
--- == Part 1: articles and stock ==
+-- == Articles and stock ==
 -- mod_Art_cod_bar reads familia..familia10 as text (reader("familia") <> "").
 ALTER TABLE articulos MODIFY COLUMN familia VARCHAR(20) NOT NULL DEFAULT '0';
 ALTER TABLE articulos MODIFY COLUMN familia2 VARCHAR(20) NOT NULL DEFAULT '0';
@@ -310,9 +310,9 @@ CREATE TABLE IF NOT EXISTS articulos_bolsa (
   cr VARCHAR(20),
   PRIMARY KEY (id)
 ) DEFAULT CHARSET=utf8;
--- == End of part 1 ==
+-- == End of articles and stock ==
 
--- == Part 2: families, VAT, offers, labels, kitchen ==
+-- == Families, VAT, offers, labels, kitchen ==
 CREATE TABLE IF NOT EXISTS familias (
   id INT NOT NULL,
   descripcion VARCHAR(100),
@@ -399,9 +399,9 @@ INSERT IGNORE INTO tipos_de_iva (ID, tipo) VALUES (1, '21'), (2, '10'), (3, '4')
 -- DATOS DE MUESTRA
 INSERT IGNORE INTO grupo (ID, descripcion) VALUES (1, 'Bebidas'), (2, 'Comidas');
 INSERT IGNORE INTO familias (id, descripcion, grupo) VALUES (1, 'Refrescos', '1'), (2, 'Bocadillos', '2');
--- == End of part 2 ==
+-- == End of families, VAT, offers, labels, kitchen ==
 
--- == Part 3: clients and loyalty ==
+-- == Clients and loyalty ==
 CREATE TABLE IF NOT EXISTS clientes (
   id INT NOT NULL AUTO_INCREMENT,
   nombre VARCHAR(100) NOT NULL DEFAULT '',
@@ -493,9 +493,9 @@ CREATE TABLE IF NOT EXISTS disenos_tarjeta (
 -- DATOS DE MUESTRA
 INSERT IGNORE INTO tipo_cliente (id, descripcion) VALUES (1, 'General'), (2, 'Socio');
 INSERT IGNORE INTO clientes (id, nombre, apellidos, telefono, email, fechaalta, tipo_cliente, N_Tarjeta, saldo, puntos) VALUES (1, 'Ana', 'Ruiz', '600000001', 'ana@example.com', '2024-01-10', 1, '1001', 20, 150), (2, 'Luis', 'Gil', '600000002', 'luis@example.com', '2024-02-11', 2, '1002', 5, 40);
--- == End of part 3 ==
+-- == End of clients and loyalty ==
 
--- == Part 4: client orders, delivery notes, invoices and tickets ==
+-- == Client orders, delivery notes, invoices and tickets ==
 -- Client orders: header (number and series) and lines (codigo_pedido, serie_pedido).
 CREATE TABLE IF NOT EXISTS pedidos_de_clientes (
   ID INT NOT NULL AUTO_INCREMENT,
@@ -722,9 +722,9 @@ CREATE TABLE IF NOT EXISTS d_tar (
   PRIMARY KEY (ID)
 ) DEFAULT CHARSET=utf8;
 
--- == End of part 4 ==
+-- == End of client orders, delivery notes, invoices and tickets ==
 
--- == Part 5: suppliers ==
+-- == Suppliers ==
 -- Supplier orders: the header id is the number the order screen shows (cod_pedido); its
 -- lines are written as they are added, under codigo_pedido, before the header exists.
 CREATE TABLE IF NOT EXISTS pedidos_a_proveedores (
@@ -809,9 +809,9 @@ CREATE TABLE IF NOT EXISTS lineas_albaranes_a_proveedores (
   KEY codigo_albaran (codigo_albaran)
 ) DEFAULT CHARSET=utf8;
 
--- == End of part 5 ==
+-- == End of suppliers ==
 
--- == Part 6: settings and administration ==
+-- == Settings and administration ==
 CREATE TABLE IF NOT EXISTS empresa (
   id INT NOT NULL,
   empresa VARCHAR(200) DEFAULT '',
@@ -882,9 +882,9 @@ ALTER TABLE articulos ADD COLUMN IF NOT EXISTS pb_grupo INT NOT NULL DEFAULT 0, 
 INSERT IGNORE INTO divisas (id, descripcion, simbolo) VALUES (1, 'Euro', '€'), (2, 'Dolar', '$');
 INSERT IGNORE INTO paises (id, descripcion) VALUES (1, 'España'), (2, 'Francia');
 INSERT IGNORE INTO locales (id, descripcion) VALUES (1, 'Tienda Centro');
--- == End of part 6 ==
+-- == End of settings and administration ==
 
--- == Part 7: sales screen ==
+-- == Sales screen ==
 CREATE TABLE IF NOT EXISTS sesiones (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, local VARCHAR(10), tpv VARCHAR(10), fecha_apertura VARCHAR(10), hora_apertura VARCHAR(8), fecha_cierre VARCHAR(10), hora_cierre VARCHAR(8), vendedor VARCHAR(20), abierta VARCHAR(1) NOT NULL DEFAULT '1');
 CREATE TABLE IF NOT EXISTS tickets (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, nombre_cliente VARCHAR(120), comedor VARCHAR(10) DEFAULT '0', mesa VARCHAR(10) DEFAULT '0', N_ticket VARCHAR(20), local VARCHAR(10), tpv VARCHAR(10), sesion VARCHAR(20), vendedor VARCHAR(20), cliente VARCHAR(20), f_pago VARCHAR(60), f_pago_2 VARCHAR(60), fecha VARCHAR(10), hora VARCHAR(8), importe_entregado_fp1 VARCHAR(20) DEFAULT '0', importe_entregado_fp2 VARCHAR(20) DEFAULT '0', importe_devuelto VARCHAR(20) DEFAULT '0', importe_total VARCHAR(20) DEFAULT '0', tipo VARCHAR(20), saldo_regalo VARCHAR(20) DEFAULT '0', mr VARCHAR(20) DEFAULT '0', anulado VARCHAR(1) NOT NULL DEFAULT '0');
 CREATE TABLE IF NOT EXISTS tickets_temp LIKE tickets;
@@ -900,9 +900,9 @@ CREATE TABLE IF NOT EXISTS promo_importe (id INT NOT NULL AUTO_INCREMENT PRIMARY
 CREATE TABLE IF NOT EXISTS tags_numeros (ID INT NOT NULL AUTO_INCREMENT PRIMARY KEY, ID_articulo VARCHAR(20), N_TAG_Serie VARCHAR(100), Vendido VARCHAR(5) NOT NULL DEFAULT '0');
 CREATE TABLE IF NOT EXISTS camareros (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, nombre VARCHAR(60) DEFAULT '', apellidos VARCHAR(100) DEFAULT '', telefono VARCHAR(30) DEFAULT '', EMAIL VARCHAR(100) DEFAULT '', fechaalta DATE, usuario VARCHAR(60) DEFAULT '', password VARCHAR(60) DEFAULT '', n_tarjeta VARCHAR(60) DEFAULT '', filename VARCHAR(250) DEFAULT '---', activo VARCHAR(1) DEFAULT '1', encargado VARCHAR(1) DEFAULT '0', gestion VARCHAR(1) DEFAULT '0', imagen LONGBLOB);
 INSERT IGNORE INTO camareros (id, nombre, n_tarjeta, fechaalta, encargado) VALUES (1, 'Encargado', '1', '2024-01-01', '1');
--- == End of part 7 ==
+-- == End of sales screen ==
 
--- == Part 8: restaurant ==
+-- == Restaurant ==
 -- comedores: the dining rooms (configmesas); tpv_mesas_2 shows ids 1 to 9. COPIA_SEGURIDAD copies
 -- id, descripcion.
 CREATE TABLE IF NOT EXISTS comedores (
@@ -934,4 +934,4 @@ INSERT IGNORE INTO comedores (id, descripcion) VALUES (1, 'Salon'), (2, 'Terraza
 INSERT IGNORE INTO mesas (id, n_comedor, n_mesa, descripcion, n_comensales) VALUES
   (1, 1, 1, 'Mesa 1', '4'), (2, 1, 2, 'Mesa 2', '2'), (3, 1, 3, 'Mesa 3', '6'),
   (4, 2, 4, 'Terraza 4', '4'), (5, 2, 5, 'Terraza 5', '2');
--- == End of part 8 ==
+-- == End of restaurant ==
