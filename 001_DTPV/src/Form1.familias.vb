@@ -214,7 +214,7 @@ Partial Class Form1
         Dim campos As New List(Of Object) From {"@id", cod, "@codigo", a.Ncod.Text, "@descripcion", a.desc.Text, "@avisar", If(a.avisar.Checked, "1", "0"), "@iva", CStr(a.iva.SelectedIndex), "@filename", ruta_imagen, "@imagen", imagen}
         Dim nombres = "id, codigo, descripcion, avisar, iva, filename, imagen"
         Dim valores = "@id, @codigo, @descripcion, @avisar, @iva, @filename, @imagen"
-        Dim cantidad = Function(c As String) If(IsNumeric(c), num_p1(c), 0.0)
+        Dim cantidad = Function(c As String) If(IsNumeric(c), importe_a_numero(c), 0.0)
         For i As Integer = 1 To 9
             Dim n = If(i = 1, "", CStr(i))
             nombres &= ", ps" & i & ", pc" & i & ", stock" & n & ", stock_minimo" & n

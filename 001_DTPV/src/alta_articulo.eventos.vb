@@ -52,7 +52,7 @@ Partial Public Class alta_articulo
     Private Sub pc_Validated(sender As Object, e As EventArgs) Handles pc2.Validated, pc3.Validated, pc4.Validated, pc5.Validated, pc6.Validated, pc7.Validated, _
             pc8.Validated, pc9.Validated
         Dim pc As TextBox = sender
-        sin_iva(pc, Form1.control_p1(Me, "ps" & Mid(pc.Name, 3)))
+        sin_iva(pc, Form1.control_por_nombre(Me, "ps" & Mid(pc.Name, 3)))
     End Sub
 
     ''' <summary>
@@ -84,7 +84,7 @@ Partial Public Class alta_articulo
         con_iva(psp, pcp)
         For n = 1 To 9
             For Each par In {({"ps", "pc"}), ({"tps", "tpc"}), ({"cps", "cpc"})}
-                con_iva(Form1.control_p1(Me, par(0) & n), Form1.control_p1(Me, par(1) & n))
+                con_iva(Form1.control_por_nombre(Me, par(0) & n), Form1.control_por_nombre(Me, par(1) & n))
             Next
         Next
     End Sub

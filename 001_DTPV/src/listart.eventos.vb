@@ -32,18 +32,18 @@ Partial Public Class listart
         PAG.Text = fila("pagina").ToString
         POS.Text = fila("posicion").ToString
         For n = 2 To 10
-            Form1.control_p1(Me, "fam" & n).Text = fila("familia" & n) & " "
-            Form1.control_p1(Me, "pag" & n).Text = fila("pagina" & n).ToString
-            Form1.control_p1(Me, "pos" & n).Text = fila("posicion" & n).ToString
+            Form1.control_por_nombre(Me, "fam" & n).Text = fila("familia" & n) & " "
+            Form1.control_por_nombre(Me, "pag" & n).Text = fila("pagina" & n).ToString
+            Form1.control_por_nombre(Me, "pos" & n).Text = fila("posicion" & n).ToString
         Next
         For n = 1 To 9
             For Each campo In {"ps", "pc", "tps", "tpc", "cps", "cpc"}
-                Form1.control_p1(Me, campo & n).Text = Form1.poner_ceros_importes(fila(campo & n).ToString)
+                Form1.control_por_nombre(Me, campo & n).Text = Form1.poner_ceros_importes(fila(campo & n).ToString)
             Next
             Dim sufijo As String = If(n = 1, "", "_" & n)
-            Dim ingre As ComboBox = Form1.control_p1(Me, "ingre_" & n)
+            Dim ingre As ComboBox = Form1.control_por_nombre(Me, "ingre_" & n)
             If Val(fila("ingrediente" & sufijo).ToString) < ingre.Items.Count Then ingre.SelectedIndex = Val(fila("ingrediente" & sufijo).ToString)
-            Form1.control_p1(Me, "cant_ingre" & sufijo).Text = fila("cant_ingrediente" & sufijo).ToString
+            Form1.control_por_nombre(Me, "cant_ingre" & sufijo).Text = fila("cant_ingrediente" & sufijo).ToString
         Next
         CheckBox5.Checked = fila("imprimir_cocina").ToString = "1"
         mostrar_carta.Checked = fila("mostrar_carta").ToString = "1"
