@@ -141,9 +141,9 @@ Partial Public Class etiquetas
                                                        -1, 2, 10, 250, False, "System", 4)
 
                                 Dim ax As Single
-                                Dim pos_y_1 As Integer = 32
+                                Dim alto_barra As Integer = 32
 
-                                Dim AltoBarra As Object = 1
+                                Dim ancho_barra As Object = 1
 
                                 Dim pos_y_2 As Integer = pos_y
                                 ax = pos_x
@@ -161,12 +161,12 @@ Partial Public Class etiquetas
 
                                     For py = 1 To Val(Mid(tomate, px, 1))
                                         If (px Mod 2 = 0) Then
-                                            e.Graphics.DrawLine(myPen, ax, pos_y_2, ax, pos_y_2 + pos_y_1)
+                                            e.Graphics.DrawLine(myPen, ax, pos_y_2, ax, pos_y_2 + alto_barra)
                                         Else
-                                            e.Graphics.DrawLine(myPen_, ax, pos_y_2, ax, pos_y_2 + pos_y_1)
+                                            e.Graphics.DrawLine(myPen_, ax, pos_y_2, ax, pos_y_2 + alto_barra)
                                         End If
 
-                                        ax = ax + AltoBarra
+                                        ax = ax + ancho_barra
                                     Next
 
                                 Next
@@ -204,9 +204,9 @@ Partial Public Class etiquetas
                                                             -1, 2, 10, 250, False, "System", 4)
 
                                 Dim ax As Single
-                                Dim pos_y_1 As Integer = 32
+                                Dim alto_barra As Integer = 32
 
-                                Dim AltoBarra As Object = 1
+                                Dim ancho_barra As Object = 1
 
                                 Dim pos_y_2 As Integer = pos_y2
                                 ax = pos_x2
@@ -219,12 +219,12 @@ Partial Public Class etiquetas
                                     Dim py As Short
                                     For py = 1 To Val(Mid(tomate, px, 1))
                                         If (px Mod 2 = 0) Then
-                                            e.Graphics.DrawLine(myPen, ax, pos_y_2, ax, pos_y_2 + pos_y_1)
+                                            e.Graphics.DrawLine(myPen, ax, pos_y_2, ax, pos_y_2 + alto_barra)
                                         Else
-                                            e.Graphics.DrawLine(myPen_, ax, pos_y_2, ax, pos_y_2 + pos_y_1)
+                                            e.Graphics.DrawLine(myPen_, ax, pos_y_2, ax, pos_y_2 + alto_barra)
                                         End If
 
-                                        ax = ax + AltoBarra
+                                        ax = ax + ancho_barra
                                     Next
                                 Next
 
@@ -259,9 +259,9 @@ Partial Public Class etiquetas
                                                            -1, 2, 10, 250, False, "System", 4)
 
                                 Dim ax As Single
-                                Dim pos_y_1 As Integer = 32
+                                Dim alto_barra As Integer = 32
 
-                                Dim AltoBarra As Object = 1
+                                Dim ancho_barra As Object = 1
 
                                 Dim pos_y_2 As Integer = pos_y3
                                 ax = pos_x3
@@ -275,11 +275,11 @@ Partial Public Class etiquetas
                                     Dim py As Short
                                     For py = 1 To Val(Mid(tomate, px, 1))
                                         If (px Mod 2 = 0) Then
-                                            e.Graphics.DrawLine(myPen, ax, pos_y_2, ax, pos_y_2 + pos_y_1)
+                                            e.Graphics.DrawLine(myPen, ax, pos_y_2, ax, pos_y_2 + alto_barra)
                                         Else
-                                            e.Graphics.DrawLine(myPen_, ax, pos_y_2, ax, pos_y_2 + pos_y_1)
+                                            e.Graphics.DrawLine(myPen_, ax, pos_y_2, ax, pos_y_2 + alto_barra)
                                         End If
-                                        ax = ax + AltoBarra
+                                        ax = ax + ancho_barra
                                     Next
                                 Next
 
@@ -316,9 +316,9 @@ Partial Public Class etiquetas
                                                             -1, 2, 10, 250, False, "System", 4)
 
                                 Dim ax As Single
-                                Dim pos_y_1 As Integer = 32
+                                Dim alto_barra As Integer = 32
 
-                                Dim AltoBarra As Object = 1
+                                Dim ancho_barra As Object = 1
 
                                 Dim pos_y_2 As Integer = pos_y4
                                 ax = pos_x4
@@ -332,11 +332,11 @@ Partial Public Class etiquetas
                                     Dim py As Short
                                     For py = 1 To Val(Mid(tomate, px, 1))
                                         If (px Mod 2 = 0) Then
-                                            e.Graphics.DrawLine(myPen, ax, pos_y_2, ax, pos_y_2 + pos_y_1)
+                                            e.Graphics.DrawLine(myPen, ax, pos_y_2, ax, pos_y_2 + alto_barra)
                                         Else
-                                            e.Graphics.DrawLine(myPen_, ax, pos_y_2, ax, pos_y_2 + pos_y_1)
+                                            e.Graphics.DrawLine(myPen_, ax, pos_y_2, ax, pos_y_2 + alto_barra)
                                         End If
-                                        ax = ax + AltoBarra
+                                        ax = ax + ancho_barra
                                     Next
 
                                 Next

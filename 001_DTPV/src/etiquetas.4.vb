@@ -19,14 +19,14 @@ Partial Public Class etiquetas
         Dim sufont As New Font("Arial", 6, FontStyle.Regular)
         Dim tinyfont As New Font("Arial", 9, FontStyle.Bold)
         Dim smallfont As New Font("Arial", 10, FontStyle.Bold)
-        Dim quote As New Font("Arial", 16, FontStyle.Bold)
+        Dim fuente_precio As New Font("Arial", 16, FontStyle.Bold)
         Dim codebar As New Font("ean-13", 24, FontStyle.Regular)
-        Dim derecha As Integer
+        Dim izquierda As Integer
         Dim superior As Integer
 
 
         ' Int drops any decimals, so a margin of "5,7" draws at 5.
-        derecha = CInt(Int(m_izq.Text))
+        izquierda = CInt(Int(m_izq.Text))
         superior = CInt(Int(M_sup.Text))
 
         Dim hay_etiqueta As Boolean
@@ -44,15 +44,15 @@ Partial Public Class etiquetas
             End If
             form1.dbCon.Open()
             Dim tabla As String
-            Dim del_com As String
+            Dim consulta As String
             Dim reader As IDataReader
             Dim command As New MySqlCommand
             Dim comand As New MySqlCommand
             tabla = "Articulos"
             Try
-                del_com = "SELECT * FROM " & tabla & " where id = @id;"
+                consulta = "SELECT * FROM " & tabla & " where id = @id;"
                 command.Connection = form1.dbCon
-                command.CommandText = del_com
+                command.CommandText = consulta
                 command.Parameters.AddWithValue("@id", valor(id_valor))
                 command.CommandType = CommandType.Text
             Catch myerror As MySqlException
@@ -61,7 +61,7 @@ Partial Public Class etiquetas
             End Try
             reader = command.ExecuteReader
             While reader.Read
-                e.Graphics.DrawString(Mid(reader.Item("descripcion"), 1, 30), smallfont, Brushes.Black, derecha, superior)
+                e.Graphics.DrawString(Mid(reader.Item("descripcion"), 1, 30), smallfont, Brushes.Black, izquierda, superior)
                 ' Codes longer than 13 characters draw no bars, and the price below moves down by
                 ' the label spacing.
                 If Len(reader.Item("codigo_de_barras")) > 13 Then
@@ -71,9 +71,9 @@ Partial Public Class etiquetas
 
                     generador.GenerarBarrasImpresora(reader.Item("codigo_de_barras"), tipo_codigo, -1, 2, 10, 250, False, "System", 4)
                     Dim altura_barcode As Integer = 32
-                    Dim other As Object = 1
+                    Dim ancho_barra As Object = 1
                     Dim inicio_y As Integer = superior + 35
-                    Dim posicion_x As Single = derecha + 30
+                    Dim posicion_x As Single = izquierda + 30
                     Dim pluma_blanca As New Pen(Color.White, 1)
                     Dim pluma_negra As New Pen(Color.Black, 1)
                     'dibujamos el código de barras debajo del nombre del producto
@@ -85,18 +85,18 @@ Partial Public Class etiquetas
                             Else
                                 e.Graphics.DrawLine(pluma_negra, posicion_x, inicio_y, posicion_x, inicio_y + altura_barcode)
                             End If
-                            posicion_x = posicion_x + other
+                            posicion_x = posicion_x + ancho_barra
                         Next
                     Next
 
-                    e.Graphics.DrawString(reader.Item("codigo_de_barras"), sufont, Brushes.Black, derecha + 35, superior + 70)
+                    e.Graphics.DrawString(reader.Item("codigo_de_barras"), sufont, Brushes.Black, izquierda + 35, superior + 70)
                 Else
 
 
                     ' Codes of exactly 13 characters are drawn as EAN-13.
                     Me.CreateEan13(reader.Item("codigo_de_barras"))
                     Me.ean13.Scale = Convert.ToSingle(Convert.ToDecimal("1"))
-                    ean13.DrawEan13Barcode(e.Graphics, New Point(derecha + 45, superior + 20))
+                    ean13.DrawEan13Barcode(e.Graphics, New Point(izquierda + 45, superior + 20))
                 End If
                 Dim tomate_precio As String
                 ' A price in valor_P_o at the same index overrides pc1. If that entry is missing,
@@ -161,7 +161,7 @@ Partial Public Class etiquetas
                         x = 70
                 End Select
 
-                e.Graphics.DrawString(tomate_precio & " " & form1.simbolo_moneda.Text, quote, Brushes.Black, x, superior + 90)
+                e.Graphics.DrawString(tomate_precio & " " & form1.simbolo_moneda.Text, fuente_precio, Brushes.Black, x, superior + 90)
                 superior = superior + Int(Me.seo_entr_eti.Text)
                 superior = superior + 15
             End While

@@ -162,9 +162,9 @@ Partial Public Class etiquetas
                     imagen_barcode.GenerarBarrasImpresora(miTablaArt("codigo_de_barras"), BarCode128.eTipoDeCódigo128.CodABC, -1, 2, 10, 250, False, "System", 4) 'ancho modifcado
 
 
-                    Dim ProperAbierta As Integer = 18
-                    Dim MuestraAltSPlato2 As Object = 1
-                    Dim P2_nx As Integer = py3 + 10
+                    Dim alto_barra As Integer = 18
+                    Dim ancho_barra As Object = 1
+                    Dim y_barras As Integer = py3 + 10
                     Dim px As Single = px3
                     ' The 2-wide pens move only 1 unit per line, so neighbouring lines overlap and
                     ' a run leaves no gaps.
@@ -178,8 +178,8 @@ Partial Public Class etiquetas
                     ' white. A non-digit gives Val 0 and draws nothing.
                     For J = 1 To Len(tomate)
                         For K = 1 To Val(Mid(tomate, J, 1))
-                            If J Mod 2 = 0 Then e.Graphics.DrawLine(m1pen, px, P2_nx, px, P2_nx + ProperAbierta) Else e.Graphics.DrawLine(Pen_Negro, px, P2_nx, px, P2_nx + ProperAbierta)
-                            px = px + MuestraAltSPlato2
+                            If J Mod 2 = 0 Then e.Graphics.DrawLine(m1pen, px, y_barras, px, y_barras + alto_barra) Else e.Graphics.DrawLine(Pen_Negro, px, y_barras, px, y_barras + alto_barra)
+                            px = px + ancho_barra
                         Next K
                     Next J
 
@@ -291,9 +291,9 @@ Partial Public Class etiquetas
                     imagen_barcode.GenerarBarrasImpresora(miTablaArt("codigo_de_barras"), BarCode128.eTipoDeCódigo128.CodABC, -1, 2, 10, 250, False, "System", 4) 'ancho modifcado
 
 
-                    Dim ProperAbierta As Integer = 18
-                    Dim MuestraAltSPlato2 As Object = 1
-                    Dim P2_nx As Integer = m_izq1pp + 10
+                    Dim alto_barra As Integer = 18
+                    Dim ancho_barra As Object = 1
+                    Dim y_barras As Integer = m_izq1pp + 10
                     Dim px As Single = m_izq1
                     Dim m1pen As New Pen(System.Drawing.Color.White, 2)
                     Dim Pen_Negro As New Pen(System.Drawing.Color.Black, 2)
@@ -302,8 +302,8 @@ Partial Public Class etiquetas
 
                     For J = 1 To Len(tomate)
                         For K = 1 To Val(Mid(tomate, J, 1))
-                            If J Mod 2 = 0 Then e.Graphics.DrawLine(m1pen, px, P2_nx, px, P2_nx + ProperAbierta) Else e.Graphics.DrawLine(Pen_Negro, px, P2_nx, px, P2_nx + ProperAbierta)
-                            px = px + MuestraAltSPlato2
+                            If J Mod 2 = 0 Then e.Graphics.DrawLine(m1pen, px, y_barras, px, y_barras + alto_barra) Else e.Graphics.DrawLine(Pen_Negro, px, y_barras, px, y_barras + alto_barra)
+                            px = px + ancho_barra
                         Next K
                     Next J
 

@@ -240,18 +240,18 @@ Public Class familias
                         Catch myerror As MySqlException
                             MsgBox(myerror.Message.ToString) ' se caso não consiga abrir, exibe a mensagem de erro
                         End Try
-                        Dim muestras As String
-                        Dim cmdMuestras As MySqlCommand
-                        muestras = "DELETE FROM Familias WHERE id = @id;"
-                        cmdMuestras = New MySqlCommand
-                        cmdMuestras.CommandText = muestras
+                        Dim sql_borrar As String
+                        Dim cmdBorrar As MySqlCommand
+                        sql_borrar = "DELETE FROM Familias WHERE id = @id;"
+                        cmdBorrar = New MySqlCommand
+                        cmdBorrar.CommandText = sql_borrar
                         ' The id goes in as a parameter, not as part of the SQL text.
-                        cmdMuestras.Parameters.AddWithValue("@id", a_modificar)
-                        cmdMuestras.CommandType = CommandType.Text
-                        cmdMuestras.Connection = Form1.dbCon
+                        cmdBorrar.Parameters.AddWithValue("@id", a_modificar)
+                        cmdBorrar.CommandType = CommandType.Text
+                        cmdBorrar.Connection = Form1.dbCon
                         ' The affected-row count is ignored, so the message below appears even
                         ' when no row matched.
-                        cmdMuestras.ExecuteNonQuery()
+                        cmdBorrar.ExecuteNonQuery()
                         MsgBox("Datos Borrados.")
                         Form1.dbCon.Close()
 
@@ -269,15 +269,15 @@ Public Class familias
                         Catch myerror As MySqlException
                             MsgBox(myerror.Message.ToString) ' se caso não consiga abrir, exibe a mensagem de erro
                         End Try
-                        Dim muestras As String
-                        Dim cmdMuestras As MySqlCommand
-                        muestras = "DELETE FROM Familias WHERE id = @id;"
-                        cmdMuestras = New MySqlCommand
-                        cmdMuestras.CommandText = muestras
-                        cmdMuestras.Parameters.AddWithValue("@id", a_modificar)
-                        cmdMuestras.CommandType = CommandType.Text
-                        cmdMuestras.Connection = Form1.dbCon
-                        cmdMuestras.ExecuteNonQuery()
+                        Dim sql_borrar As String
+                        Dim cmdBorrar As MySqlCommand
+                        sql_borrar = "DELETE FROM Familias WHERE id = @id;"
+                        cmdBorrar = New MySqlCommand
+                        cmdBorrar.CommandText = sql_borrar
+                        cmdBorrar.Parameters.AddWithValue("@id", a_modificar)
+                        cmdBorrar.CommandType = CommandType.Text
+                        cmdBorrar.Connection = Form1.dbCon
+                        cmdBorrar.ExecuteNonQuery()
                         MsgBox("Supprimé des données.")
                         Form1.dbCon.Close()
 
@@ -294,15 +294,15 @@ Public Class familias
                         Catch myerror As MySqlException
                             MsgBox(myerror.Message.ToString) ' se caso não consiga abrir, exibe a mensagem de erro
                         End Try
-                        Dim muestras As String
-                        Dim cmdMuestras As MySqlCommand
-                        muestras = "DELETE FROM familias WHERE id = @id;"
-                        cmdMuestras = New MySqlCommand
-                        cmdMuestras.CommandText = muestras
-                        cmdMuestras.Parameters.AddWithValue("@id", a_modificar)
-                        cmdMuestras.CommandType = CommandType.Text
-                        cmdMuestras.Connection = Form1.dbCon
-                        cmdMuestras.ExecuteNonQuery()
+                        Dim sql_borrar As String
+                        Dim cmdBorrar As MySqlCommand
+                        sql_borrar = "DELETE FROM familias WHERE id = @id;"
+                        cmdBorrar = New MySqlCommand
+                        cmdBorrar.CommandText = sql_borrar
+                        cmdBorrar.Parameters.AddWithValue("@id", a_modificar)
+                        cmdBorrar.CommandType = CommandType.Text
+                        cmdBorrar.Connection = Form1.dbCon
+                        cmdBorrar.ExecuteNonQuery()
                         MsgBox("deleted data.")
                         Form1.dbCon.Close()
                     Else
@@ -318,15 +318,15 @@ Public Class familias
                         Catch myerror As MySqlException
                             MsgBox(myerror.Message.ToString) ' se caso não consiga abrir, exibe a mensagem de erro
                         End Try
-                        Dim muestras As String
-                        Dim cmdMuestras As MySqlCommand
-                        muestras = "DELETE FROM Familias WHERE id = @id;"
-                        cmdMuestras = New MySqlCommand
-                        cmdMuestras.CommandText = muestras
-                        cmdMuestras.Parameters.AddWithValue("@id", a_modificar)
-                        cmdMuestras.CommandType = CommandType.Text
-                        cmdMuestras.Connection = Form1.dbCon
-                        cmdMuestras.ExecuteNonQuery()
+                        Dim sql_borrar As String
+                        Dim cmdBorrar As MySqlCommand
+                        sql_borrar = "DELETE FROM Familias WHERE id = @id;"
+                        cmdBorrar = New MySqlCommand
+                        cmdBorrar.CommandText = sql_borrar
+                        cmdBorrar.Parameters.AddWithValue("@id", a_modificar)
+                        cmdBorrar.CommandType = CommandType.Text
+                        cmdBorrar.Connection = Form1.dbCon
+                        cmdBorrar.ExecuteNonQuery()
                         MsgBox("Datos Borrados.")
                         Form1.dbCon.Close()
 
@@ -481,15 +481,15 @@ Public Class familias
                         Catch myerror As MySqlException
                             MsgBox(myerror.Message.ToString) ' se caso não consiga abrir, exibe a mensagem de erro
                         End Try
-                        Dim muestras As String
-                        Dim cmdMuestras As MySqlCommand
-                        muestras = "DELETE FROM Familias WHERE id = @id;"
-                        cmdMuestras = New MySqlCommand
-                        cmdMuestras.CommandText = muestras
-                        cmdMuestras.Parameters.AddWithValue("@id", a_modificar)
-                        cmdMuestras.CommandType = CommandType.Text
-                        cmdMuestras.Connection = Form1.dbCon
-                        cmdMuestras.ExecuteNonQuery()
+                        Dim sql_borrar As String
+                        Dim cmdBorrar As MySqlCommand
+                        sql_borrar = "DELETE FROM Familias WHERE id = @id;"
+                        cmdBorrar = New MySqlCommand
+                        cmdBorrar.CommandText = sql_borrar
+                        cmdBorrar.Parameters.AddWithValue("@id", a_modificar)
+                        cmdBorrar.CommandType = CommandType.Text
+                        cmdBorrar.Connection = Form1.dbCon
+                        cmdBorrar.ExecuteNonQuery()
                         MsgBox("Datos Borrados.")
                         Form1.dbCon.Close()
 
@@ -506,15 +506,15 @@ Public Class familias
                         Catch myerror As MySqlException
                             MsgBox(myerror.Message.ToString) ' se caso não consiga abrir, exibe a mensagem de erro
                         End Try
-                        Dim muestras As String
-                        Dim cmdMuestras As MySqlCommand
-                        muestras = "DELETE FROM Familias WHERE id = @id;"
-                        cmdMuestras = New MySqlCommand
-                        cmdMuestras.CommandText = muestras
-                        cmdMuestras.Parameters.AddWithValue("@id", a_modificar)
-                        cmdMuestras.CommandType = CommandType.Text
-                        cmdMuestras.Connection = Form1.dbCon
-                        cmdMuestras.ExecuteNonQuery()
+                        Dim sql_borrar As String
+                        Dim cmdBorrar As MySqlCommand
+                        sql_borrar = "DELETE FROM Familias WHERE id = @id;"
+                        cmdBorrar = New MySqlCommand
+                        cmdBorrar.CommandText = sql_borrar
+                        cmdBorrar.Parameters.AddWithValue("@id", a_modificar)
+                        cmdBorrar.CommandType = CommandType.Text
+                        cmdBorrar.Connection = Form1.dbCon
+                        cmdBorrar.ExecuteNonQuery()
                         MsgBox("Supprimé des données.")
                         Form1.dbCon.Close()
 
@@ -531,15 +531,15 @@ Public Class familias
                         Catch myerror As MySqlException
                             MsgBox(myerror.Message.ToString) ' se caso não consiga abrir, exibe a mensagem de erro
                         End Try
-                        Dim muestras As String
-                        Dim cmdMuestras As MySqlCommand
-                        muestras = "DELETE FROM familias WHERE id = @id;"
-                        cmdMuestras = New MySqlCommand
-                        cmdMuestras.CommandText = muestras
-                        cmdMuestras.Parameters.AddWithValue("@id", a_modificar)
-                        cmdMuestras.CommandType = CommandType.Text
-                        cmdMuestras.Connection = Form1.dbCon
-                        cmdMuestras.ExecuteNonQuery()
+                        Dim sql_borrar As String
+                        Dim cmdBorrar As MySqlCommand
+                        sql_borrar = "DELETE FROM familias WHERE id = @id;"
+                        cmdBorrar = New MySqlCommand
+                        cmdBorrar.CommandText = sql_borrar
+                        cmdBorrar.Parameters.AddWithValue("@id", a_modificar)
+                        cmdBorrar.CommandType = CommandType.Text
+                        cmdBorrar.Connection = Form1.dbCon
+                        cmdBorrar.ExecuteNonQuery()
                         MsgBox("deleted data.")
                         Form1.dbCon.Close()
                     Else
@@ -555,15 +555,15 @@ Public Class familias
                         Catch myerror As MySqlException
                             MsgBox(myerror.Message.ToString) ' se caso não consiga abrir, exibe a mensagem de erro
                         End Try
-                        Dim muestras As String
-                        Dim cmdMuestras As MySqlCommand
-                        muestras = "DELETE FROM Familias WHERE id = @id;"
-                        cmdMuestras = New MySqlCommand
-                        cmdMuestras.CommandText = muestras
-                        cmdMuestras.Parameters.AddWithValue("@id", a_modificar)
-                        cmdMuestras.CommandType = CommandType.Text
-                        cmdMuestras.Connection = Form1.dbCon
-                        cmdMuestras.ExecuteNonQuery()
+                        Dim sql_borrar As String
+                        Dim cmdBorrar As MySqlCommand
+                        sql_borrar = "DELETE FROM Familias WHERE id = @id;"
+                        cmdBorrar = New MySqlCommand
+                        cmdBorrar.CommandText = sql_borrar
+                        cmdBorrar.Parameters.AddWithValue("@id", a_modificar)
+                        cmdBorrar.CommandType = CommandType.Text
+                        cmdBorrar.Connection = Form1.dbCon
+                        cmdBorrar.ExecuteNonQuery()
                         MsgBox("Datos Borrados.")
                         Form1.dbCon.Close()
 

@@ -140,7 +140,7 @@ Public Class linea_de_Albaran_a_proveedores
     End Sub
 
     Private Sub Button9_Click(sender As Object, e As EventArgs) Handles Button9.Click
-        Dim _articuloref As String
+        Dim descripcion_articulo As String
         If articulo.Text = "" And articulo_pers.Text = "" Then
             MsgBox("Por favor escoja un Articulo.")
             Exit Sub
@@ -161,10 +161,10 @@ Public Class linea_de_Albaran_a_proveedores
         ' The free-text description is used only when the catalogue combo is empty. The checkbox
         ' does not decide which one is used.
         If articulo.Text = "" Then
-            _articuloref = articulo_pers.Text
+            descripcion_articulo = articulo_pers.Text
 
         Else
-            _articuloref = articulo.Text
+            descripcion_articulo = articulo.Text
 
         End If
 
@@ -197,7 +197,7 @@ Public Class linea_de_Albaran_a_proveedores
         command.Parameters.AddWithValue("@codigo_articulo", id.Text)
         command.Parameters.AddWithValue("@referencia", referencia_articulo.Text)
         command.Parameters.AddWithValue("@referencia_proveedor", referencia_articulo.Text)
-        command.Parameters.AddWithValue("@descripcion_articulo", _articuloref)
+        command.Parameters.AddWithValue("@descripcion_articulo", descripcion_articulo)
         ' tipo_iva is stored as the position in the iva list, not the rate itself, so reordering
         ' or inserting items in iva changes the meaning of rows already saved.
         command.Parameters.AddWithValue("@tipo_iva", CStr(iva.SelectedIndex))

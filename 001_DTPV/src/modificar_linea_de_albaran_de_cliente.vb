@@ -172,11 +172,11 @@ Public Class modificar_linea_de_albaran_de_Cliente
     Private Sub calculo_precio()
 
 
-        Dim precio_sin_descuento As String
-        precio_sin_descuento = Round(CDbl(precio_unidad.Text) - CDbl(precio_unidad.Text) * CDbl(descuento_linea.Text) / 100, 2)
+        Dim precio_con_descuento As String
+        precio_con_descuento = Round(CDbl(precio_unidad.Text) - CDbl(precio_unidad.Text) * CDbl(descuento_linea.Text) / 100, 2)
 
 
-        importe_linea.Text = Round(CDbl(cantidad.Text) * CDbl(precio_sin_descuento), 2)
+        importe_linea.Text = Round(CDbl(cantidad.Text) * CDbl(precio_con_descuento), 2)
 
         importe_linea.Text = Form1.poner_ceros_importes(importe_linea.Text)
         descuento_linea.Text = Form1.poner_ceros_importes(descuento_linea.Text)
@@ -253,15 +253,15 @@ Public Class modificar_linea_de_albaran_de_Cliente
             Form1.dbCon.Open()
 
 
-            Dim ref_articulo As String
+            Dim descripcion_articulo As String
 
             If articulo.Text = "" Then
 
-                ref_articulo = articulo_pers.Text
+                descripcion_articulo = articulo_pers.Text
 
             Else
 
-                ref_articulo = articulo.Text
+                descripcion_articulo = articulo.Text
 
             End If
 
