@@ -303,11 +303,10 @@ Partial Class Form1
         Dim v As New List(Of Object)
         For i As Integer = 0 To campos_diseno.Length - 1
             Dim a = ajustes_diseno(i)
-            Dim px As String = If(a = "nom_cli", "nombre_cli", a)
             v.Add(My.Settings("visi_" & a).ToString)
             v.Add(My.Settings("t_fuen_" & a).ToString)
             v.Add(My.Settings("tama_fuen_" & a).ToString)
-            v.Add(My.Settings(px & "_x"))
+            v.Add(My.Settings(If(a = "nom_cli", "nombre_cli", a) & "_x"))
             v.Add(My.Settings(If(a = "nom_cli", "Nombre_cli", a) & "_y"))
         Next
         Return v

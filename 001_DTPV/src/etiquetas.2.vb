@@ -177,7 +177,7 @@ Partial Public Class etiquetas
                                 e.Graphics.DrawString(reader.Item("codigo_de_barras"), printFont_1, Brushes.Black, pos_x, pos_y - 10)
                             Else
                                 CreateEan13(reader.Item("codigo_de_barras"))
-                                ean13.Scale = Convert.ToDecimal("1")
+                                ean13.Scale = 1
                                 ean13.DrawEan13Barcode_estrecho(e.Graphics, New System.Drawing.Point(pos_x, pos_y))
                                 pos_y = pos_y + Int(seo_entr_eti.Text)
                             End If
@@ -232,7 +232,7 @@ Partial Public Class etiquetas
                                 e.Graphics.DrawString(reader.Item("codigo_de_barras"), printFont_1, Brushes.Black, pos_x2, pos_y2 - 10)
                             Else
                                 CreateEan13(reader.Item("codigo_de_barras"))
-                                ean13.Scale = Convert.ToDecimal("1")
+                                ean13.Scale = 1
                                 ean13.DrawEan13Barcode_estrecho(e.Graphics, New System.Drawing.Point(pos_x2, pos_y2))
                                 pos_y2 = pos_y2 + Int(seo_entr_eti.Text)
                             End If
@@ -287,7 +287,7 @@ Partial Public Class etiquetas
                                 e.Graphics.DrawString(reader.Item("codigo_de_barras"), printFont_1, Brushes.Black, pos_x3, pos_y3 - 10)
                             Else
                                 CreateEan13(reader.Item("codigo_de_barras"))
-                                ean13.Scale = Convert.ToDecimal("1")
+                                ean13.Scale = 1
                                 ean13.DrawEan13Barcode_estrecho(e.Graphics, New System.Drawing.Point(pos_x3, pos_y3))
                                 pos_y3 = pos_y3 + Int(seo_entr_eti.Text)
                             End If
@@ -345,7 +345,7 @@ Partial Public Class etiquetas
                                 e.Graphics.DrawString(reader.Item("codigo_de_barras"), printFont_1, Brushes.Black, pos_x4, pos_y4 - 10)
                             Else
                                 CreateEan13(reader.Item("codigo_de_barras"))
-                                ean13.Scale = Convert.ToDecimal("1")
+                                ean13.Scale = 1
                                 ean13.DrawEan13Barcode_estrecho(e.Graphics, New System.Drawing.Point(pos_x4, pos_y4))
                                 pos_y4 = pos_y4 + Int(seo_entr_eti.Text)
                             End If

@@ -129,7 +129,7 @@ Partial Public Class etiquetas
 
                         ' A code of exactly 13 characters is taken as EAN-13.
                         CreateEan13(datareader!codigo_de_barras)
-                        Me.ean13.Scale = Convert.ToSingle((Convert.ToDecimal("1")))
+                        Me.ean13.Scale = Convert.ToSingle((1))
 
                         Me.ean13.DrawEan13Barcode_estrecho_espaciado(e.Graphics, New Point(pri_izquierda - 10, pri_superior))
 
@@ -350,7 +350,7 @@ Partial Public Class etiquetas
                 Else
 
                     CreateEan13(datareader!codigo_de_barras)
-                    Me.ean13.Scale = Convert.ToSingle((Convert.ToDecimal("1")))
+                    Me.ean13.Scale = Convert.ToSingle((1))
 
                     Me.ean13.DrawEan13Barcode_estrecho(e.Graphics, New Point(pri_izquierda, pri_superior + 15))
 

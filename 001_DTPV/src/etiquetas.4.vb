@@ -95,7 +95,7 @@ Partial Public Class etiquetas
 
                     ' Codes of exactly 13 characters are drawn as EAN-13.
                     Me.CreateEan13(reader.Item("codigo_de_barras"))
-                    Me.ean13.Scale = Convert.ToSingle(Convert.ToDecimal("1"))
+                    Me.ean13.Scale = 1
                     ean13.DrawEan13Barcode(e.Graphics, New Point(izquierda + 45, superior + 20))
                 End If
                 Dim tomate_precio As String

@@ -159,7 +159,7 @@ Partial Public Class etiquetas
                                     CreateEan13(da.Item("codigo_de_barras"))
                                     ' Scale is set for every label before drawing at the column's
                                     ' current position.
-                                    Me.ean13.Scale = Convert.ToDecimal("1")
+                                    Me.ean13.Scale = 1
                                     Me.ean13.DrawEan13Barcode_estrecho(e.Graphics, New Point(x_fila_1, y_fila_1))
                                     y_fila_1 = y_fila_1 + Int(seo_entr_eti.Text)
                                 End If
@@ -220,7 +220,7 @@ Partial Public Class etiquetas
                                     'si la longitud es igual a 13 tengo que pasar ha dibujar el ean13
                                     '24/09/2014
                                     CreateEan13(da.Item("codigo_de_barras"))
-                                    Me.ean13.Scale = Convert.ToDecimal("1")
+                                    Me.ean13.Scale = 1
                                     Me.ean13.DrawEan13Barcode_estrecho(e.Graphics, New Point(x_fila_2, y_fila_2))
                                     y_fila_2 = y_fila_2 + Int(seo_entr_eti.Text)
                                 End If
@@ -276,7 +276,7 @@ Partial Public Class etiquetas
                                     'si la longitud es igual a 13 tengo que pasar ha dibujar el ean13
                                     '24/09/2014
                                     CreateEan13(da.Item("codigo_de_barras"))
-                                    Me.ean13.Scale = Convert.ToDecimal("1")
+                                    Me.ean13.Scale = 1
                                     Me.ean13.DrawEan13Barcode_estrecho(e.Graphics, New Point(x_fila_3, y_fila_3))
                                     y_fila_3 = y_fila_3 + Int(seo_entr_eti.Text)
                                 End If
@@ -332,7 +332,7 @@ Partial Public Class etiquetas
                                     'si la longitud es igual a 13 tengo que pasar ha dibujar el ean13
                                     '24/09/2014
                                     CreateEan13(da.Item("codigo_de_barras"))
-                                    Me.ean13.Scale = Convert.ToDecimal("1")
+                                    Me.ean13.Scale = 1
                                     Me.ean13.DrawEan13Barcode_estrecho(e.Graphics, New Point(x_fila_4, y_fila_4))
                                     y_fila_4 = y_fila_4 + Int(seo_entr_eti.Text)
                                 End If
@@ -389,7 +389,7 @@ Partial Public Class etiquetas
                                     'si la longitud es igual a 13 tengo que pasar ha dibujar el ean13
                                     '24/09/2014
                                     CreateEan13(da.Item("codigo_de_barras"))
-                                    Me.ean13.Scale = Convert.ToDecimal("1")
+                                    Me.ean13.Scale = 1
                                     Me.ean13.DrawEan13Barcode_estrecho(e.Graphics, New Point(x_fila_5, y_fila_5))
                                     y_fila_5 = y_fila_5 + Int(seo_entr_eti.Text)
                                 End If

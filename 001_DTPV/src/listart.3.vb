@@ -287,7 +287,7 @@ Partial Public Class listart
         ' is handed.
         Dim keyascii As Short = CShort(Asc(e.KeyChar))
 
-        keyascii = CShort(Modsolonumeros.SoloNumeros(keyascii))
+        keyascii = Modsolonumeros.SoloNumeros(keyascii)
 
         ' SoloNumeros returning 0 means the key is rejected. Setting Handled stops the character
         ' from reaching the box. Text pasted from the context menu or set in code does not pass
@@ -309,7 +309,7 @@ Partial Public Class listart
 
         Dim keyascii As Short = CShort(Asc(e.KeyChar))
 
-        keyascii = CShort(Modsolonumeros.SoloNumeros(keyascii))
+        keyascii = Modsolonumeros.SoloNumeros(keyascii)
 
         If keyascii = 0 Then
 
@@ -321,7 +321,7 @@ Partial Public Class listart
     Private Sub tpc3_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles tpc3.KeyPress
         Dim keyascii As Short = CShort(Asc(e.KeyChar))
 
-        keyascii = CShort(Modsolonumeros.SoloNumeros(keyascii))
+        keyascii = Modsolonumeros.SoloNumeros(keyascii)
 
         If keyascii = 0 Then
 
@@ -333,7 +333,7 @@ Partial Public Class listart
     Private Sub tpc4_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles tpc4.KeyPress
         Dim keyascii As Short = CShort(Asc(e.KeyChar))
 
-        keyascii = CShort(Modsolonumeros.SoloNumeros(keyascii))
+        keyascii = Modsolonumeros.SoloNumeros(keyascii)
 
         If keyascii = 0 Then
 
@@ -345,7 +345,7 @@ Partial Public Class listart
     Private Sub tpc5_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles tpc5.KeyPress
         Dim keyascii As Short = CShort(Asc(e.KeyChar))
 
-        keyascii = CShort(Modsolonumeros.SoloNumeros(keyascii))
+        keyascii = Modsolonumeros.SoloNumeros(keyascii)
 
         If keyascii = 0 Then
 
@@ -357,7 +357,7 @@ Partial Public Class listart
     Private Sub tpc6_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles tpc6.KeyPress
         Dim keyascii As Short = CShort(Asc(e.KeyChar))
 
-        keyascii = CShort(Modsolonumeros.SoloNumeros(keyascii))
+        keyascii = Modsolonumeros.SoloNumeros(keyascii)
 
         If keyascii = 0 Then
 
@@ -369,7 +369,7 @@ Partial Public Class listart
     Private Sub tpc7_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles tpc7.KeyPress
         Dim keyascii As Short = CShort(Asc(e.KeyChar))
 
-        keyascii = CShort(Modsolonumeros.SoloNumeros(keyascii))
+        keyascii = Modsolonumeros.SoloNumeros(keyascii)
 
         If keyascii = 0 Then
 
@@ -381,7 +381,7 @@ Partial Public Class listart
     Private Sub tpc8_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles tpc8.KeyPress
         Dim keyascii As Short = CShort(Asc(e.KeyChar))
 
-        keyascii = CShort(Modsolonumeros.SoloNumeros(keyascii))
+        keyascii = Modsolonumeros.SoloNumeros(keyascii)
 
         If keyascii = 0 Then
 
@@ -393,7 +393,7 @@ Partial Public Class listart
     Private Sub tpc9_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles tpc9.KeyPress
         Dim keyascii As Short = CShort(Asc(e.KeyChar))
 
-        keyascii = CShort(Modsolonumeros.SoloNumeros(keyascii))
+        keyascii = Modsolonumeros.SoloNumeros(keyascii)
 
         If keyascii = 0 Then
 
@@ -405,7 +405,7 @@ Partial Public Class listart
     Private Sub tps3_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles tps3.KeyPress
         Dim keyascii As Short = CShort(Asc(e.KeyChar))
 
-        keyascii = CShort(Modsolonumeros.SoloNumeros(keyascii))
+        keyascii = Modsolonumeros.SoloNumeros(keyascii)
 
         If keyascii = 0 Then
 
@@ -417,7 +417,7 @@ Partial Public Class listart
     Private Sub tps4_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles tps4.KeyPress
         Dim keyascii As Short = CShort(Asc(e.KeyChar))
 
-        keyascii = CShort(Modsolonumeros.SoloNumeros(keyascii))
+        keyascii = Modsolonumeros.SoloNumeros(keyascii)
 
         If keyascii = 0 Then
 
@@ -429,7 +429,7 @@ Partial Public Class listart
     Private Sub tps5_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles tps5.KeyPress
         Dim keyascii As Short = CShort(Asc(e.KeyChar))
 
-        keyascii = CShort(Modsolonumeros.SoloNumeros(keyascii))
+        keyascii = Modsolonumeros.SoloNumeros(keyascii)
 
         If keyascii = 0 Then
 
@@ -441,7 +441,7 @@ Partial Public Class listart
     Private Sub tps6_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles tps6.KeyPress
         Dim keyascii As Short = CShort(Asc(e.KeyChar))
 
-        keyascii = CShort(Modsolonumeros.SoloNumeros(keyascii))
+        keyascii = Modsolonumeros.SoloNumeros(keyascii)
 
         If keyascii = 0 Then
 
@@ -453,7 +453,7 @@ Partial Public Class listart
     Private Sub tps7_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles tps7.KeyPress
         Dim keyascii As Short = CShort(Asc(e.KeyChar))
 
-        keyascii = CShort(Modsolonumeros.SoloNumeros(keyascii))
+        keyascii = Modsolonumeros.SoloNumeros(keyascii)
 
         If keyascii = 0 Then
 
@@ -465,7 +465,7 @@ Partial Public Class listart
     Private Sub tps8_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles tps8.KeyPress
         Dim keyascii As Short = CShort(Asc(e.KeyChar))
 
-        keyascii = CShort(Modsolonumeros.SoloNumeros(keyascii))
+        keyascii = Modsolonumeros.SoloNumeros(keyascii)
 
         If keyascii = 0 Then
 
@@ -477,7 +477,7 @@ Partial Public Class listart
     Private Sub tps9_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles tps9.KeyPress
         Dim keyascii As Short = CShort(Asc(e.KeyChar))
 
-        keyascii = CShort(Modsolonumeros.SoloNumeros(keyascii))
+        keyascii = Modsolonumeros.SoloNumeros(keyascii)
 
         If keyascii = 0 Then
 
@@ -489,7 +489,7 @@ Partial Public Class listart
     Private Sub tpc1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles tpc1.KeyPress
         Dim keyascii As Short = CShort(Asc(e.KeyChar))
 
-        keyascii = CShort(Modsolonumeros.SoloNumeros(keyascii))
+        keyascii = Modsolonumeros.SoloNumeros(keyascii)
 
         If keyascii = 0 Then
 
@@ -500,7 +500,7 @@ Partial Public Class listart
     Private Sub tpc2_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles tpc2.KeyPress
         Dim keyascii As Short = CShort(Asc(e.KeyChar))
 
-        keyascii = CShort(Modsolonumeros.SoloNumeros(keyascii))
+        keyascii = Modsolonumeros.SoloNumeros(keyascii)
 
         If keyascii = 0 Then
 
@@ -514,7 +514,7 @@ Partial Public Class listart
 
         Dim keyascii As Short = CShort(Asc(e.KeyChar))
 
-        keyascii = CShort(Modsolonumeros.SoloNumeros(keyascii))
+        keyascii = Modsolonumeros.SoloNumeros(keyascii)
 
         If keyascii = 0 Then
 
@@ -531,7 +531,7 @@ Partial Public Class listart
 
         Dim keyascii As Short = CShort(Asc(e.KeyChar))
 
-        keyascii = CShort(Modsolonumeros.SoloNumeros(keyascii))
+        keyascii = Modsolonumeros.SoloNumeros(keyascii)
 
         If keyascii = 0 Then
 
@@ -544,7 +544,7 @@ Partial Public Class listart
 
         Dim keyascii As Short = CShort(Asc(e.KeyChar))
 
-        keyascii = CShort(Modsolonumeros.SoloNumeros(keyascii))
+        keyascii = Modsolonumeros.SoloNumeros(keyascii)
 
         If keyascii = 0 Then
 
@@ -557,7 +557,7 @@ Partial Public Class listart
 
         Dim keyascii As Short = CShort(Asc(e.KeyChar))
 
-        keyascii = CShort(Modsolonumeros.SoloNumeros(keyascii))
+        keyascii = Modsolonumeros.SoloNumeros(keyascii)
 
         If keyascii = 0 Then
 
@@ -570,7 +570,7 @@ Partial Public Class listart
 
         Dim keyascii As Short = CShort(Asc(e.KeyChar))
 
-        keyascii = CShort(Modsolonumeros.SoloNumeros(keyascii))
+        keyascii = Modsolonumeros.SoloNumeros(keyascii)
 
         If keyascii = 0 Then
 
@@ -583,7 +583,7 @@ Partial Public Class listart
 
         Dim keyascii As Short = CShort(Asc(e.KeyChar))
 
-        keyascii = CShort(Modsolonumeros.SoloNumeros(keyascii))
+        keyascii = Modsolonumeros.SoloNumeros(keyascii)
 
         If keyascii = 0 Then
 
@@ -596,7 +596,7 @@ Partial Public Class listart
 
         Dim keyascii As Short = CShort(Asc(e.KeyChar))
 
-        keyascii = CShort(Modsolonumeros.SoloNumeros(keyascii))
+        keyascii = Modsolonumeros.SoloNumeros(keyascii)
 
         If keyascii = 0 Then
 
@@ -609,7 +609,7 @@ Partial Public Class listart
 
         Dim keyascii As Short = CShort(Asc(e.KeyChar))
 
-        keyascii = CShort(Modsolonumeros.SoloNumeros(keyascii))
+        keyascii = Modsolonumeros.SoloNumeros(keyascii)
 
         If keyascii = 0 Then
 
@@ -622,7 +622,7 @@ Partial Public Class listart
 
         Dim keyascii As Short = CShort(Asc(e.KeyChar))
 
-        keyascii = CShort(Modsolonumeros.SoloNumeros(keyascii))
+        keyascii = Modsolonumeros.SoloNumeros(keyascii)
 
         If keyascii = 0 Then
 
@@ -635,7 +635,7 @@ Partial Public Class listart
 
         Dim keyascii As Short = CShort(Asc(e.KeyChar))
 
-        keyascii = CShort(Modsolonumeros.SoloNumeros(keyascii))
+        keyascii = Modsolonumeros.SoloNumeros(keyascii)
 
         If keyascii = 0 Then
 
@@ -653,7 +653,7 @@ Partial Public Class listart
 
         Dim keyascii As Short = CShort(Asc(e.KeyChar))
 
-        keyascii = CShort(Modsolonumeros.SoloNumeros(keyascii))
+        keyascii = Modsolonumeros.SoloNumeros(keyascii)
 
         If keyascii = 0 Then
 
@@ -666,7 +666,7 @@ Partial Public Class listart
 
         Dim keyascii As Short = CShort(Asc(e.KeyChar))
 
-        keyascii = CShort(Modsolonumeros.SoloNumeros(keyascii))
+        keyascii = Modsolonumeros.SoloNumeros(keyascii)
 
         If keyascii = 0 Then
 
@@ -679,7 +679,7 @@ Partial Public Class listart
 
         Dim keyascii As Short = CShort(Asc(e.KeyChar))
 
-        keyascii = CShort(Modsolonumeros.SoloNumeros(keyascii))
+        keyascii = Modsolonumeros.SoloNumeros(keyascii)
 
         If keyascii = 0 Then
 
@@ -692,7 +692,7 @@ Partial Public Class listart
 
         Dim keyascii As Short = CShort(Asc(e.KeyChar))
 
-        keyascii = CShort(Modsolonumeros.SoloNumeros(keyascii))
+        keyascii = Modsolonumeros.SoloNumeros(keyascii)
 
         If keyascii = 0 Then
 
@@ -705,7 +705,7 @@ Partial Public Class listart
 
         Dim keyascii As Short = CShort(Asc(e.KeyChar))
 
-        keyascii = CShort(Modsolonumeros.SoloNumeros(keyascii))
+        keyascii = Modsolonumeros.SoloNumeros(keyascii)
 
         If keyascii = 0 Then
 
@@ -718,7 +718,7 @@ Partial Public Class listart
 
         Dim keyascii As Short = CShort(Asc(e.KeyChar))
 
-        keyascii = CShort(Modsolonumeros.SoloNumeros(keyascii))
+        keyascii = Modsolonumeros.SoloNumeros(keyascii)
 
         If keyascii = 0 Then
 
@@ -731,7 +731,7 @@ Partial Public Class listart
 
         Dim keyascii As Short = CShort(Asc(e.KeyChar))
 
-        keyascii = CShort(Modsolonumeros.SoloNumeros(keyascii))
+        keyascii = Modsolonumeros.SoloNumeros(keyascii)
 
         If keyascii = 0 Then
 
@@ -744,7 +744,7 @@ Partial Public Class listart
 
         Dim keyascii As Short = CShort(Asc(e.KeyChar))
 
-        keyascii = CShort(Modsolonumeros.SoloNumeros(keyascii))
+        keyascii = Modsolonumeros.SoloNumeros(keyascii)
 
         If keyascii = 0 Then
 

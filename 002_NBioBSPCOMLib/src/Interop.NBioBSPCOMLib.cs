@@ -67,12 +67,10 @@ namespace NBioBSPCOMLib
         /// </summary>
         void Init()
         {
-            System.Runtime.InteropServices.ComTypes.IConnectionPoint cp = null;
-            Guid tmp = new Guid(new byte[] { 155, 0x11, 0xe0, 0xe9, 0, 0xab, 0xce, 0x41, 0xb1, 0x76, 0xf3, 130, 0xdf, 0x81, 0xa0, 0x52 });
+            Guid iid = typeof(_INBioBSPEvents).GUID;
             // Looks up the outgoing event interface identified by the GUID above on the container
             // passed to the constructor.
-            this.m_ConnectionPointContainer.FindConnectionPoint(ref tmp, out cp);
-            m_ConnectionPoint = (System.Runtime.InteropServices.ComTypes.IConnectionPoint)cp;
+            this.m_ConnectionPointContainer.FindConnectionPoint(ref iid, out m_ConnectionPoint);
             
             m_aEventSinkHelpers = new ArrayList();
         }

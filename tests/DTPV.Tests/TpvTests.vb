@@ -39,8 +39,8 @@ Public Class TpvTests
         Return textos
     End Function
 
-    Private Shared Sub Pulsar(b As Control)
-        b.FindForm().BeginInvoke(Sub() CType(b, Button).PerformClick())
+    Private Shared Sub Pulsar(b As Button)
+        b.FindForm().BeginInvoke(Sub() b.PerformClick())
     End Sub
 
     ''' <summary>A fresh database with a family on page 1 holding two articles, and the till opened from the menu.</summary>
