@@ -89,7 +89,7 @@ Partial Public Class Asistencias
         Me.a_D2 = New System.Windows.Forms.Label()
         Me.a_d1 = New System.Windows.Forms.Label()
         Me.Label17 = New System.Windows.Forms.Label()
-        Me.lmnn = New System.Windows.Forms.Label()
+        Me.Label_domingo = New System.Windows.Forms.Label()
         Me.Label9 = New System.Windows.Forms.Label()
         Me.Label8 = New System.Windows.Forms.Label()
         Me.Label7 = New System.Windows.Forms.Label()
@@ -665,7 +665,7 @@ Partial Public Class Asistencias
         Me.GroupBox1.Controls.Add(Me.a_D2)
         Me.GroupBox1.Controls.Add(Me.a_d1)
         Me.GroupBox1.Controls.Add(Me.Label17)
-        Me.GroupBox1.Controls.Add(Me.lmnn)
+        Me.GroupBox1.Controls.Add(Me.Label_domingo)
         Me.GroupBox1.Controls.Add(Me.Label9)
         Me.GroupBox1.Controls.Add(Me.Label8)
         Me.GroupBox1.Controls.Add(Me.Label7)
@@ -980,17 +980,17 @@ Partial Public Class Asistencias
         Me.Label17.Text = "Asistencia"
         Me.Label17.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
-        'lmnn
+        'Label_domingo
         '
-        Me.lmnn.BackColor = System.Drawing.Color.White
-        Me.lmnn.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.lmnn.Font = New System.Drawing.Font("Arial", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lmnn.Location = New System.Drawing.Point(641, 247)
-        Me.lmnn.Name = "lmnn"
-        Me.lmnn.Size = New System.Drawing.Size(223, 30)
-        Me.lmnn.TabIndex = 145
-        Me.lmnn.Text = "Domingo"
-        Me.lmnn.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.Label_domingo.BackColor = System.Drawing.Color.White
+        Me.Label_domingo.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Label_domingo.Font = New System.Drawing.Font("Arial", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label_domingo.Location = New System.Drawing.Point(641, 247)
+        Me.Label_domingo.Name = "Label_domingo"
+        Me.Label_domingo.Size = New System.Drawing.Size(223, 30)
+        Me.Label_domingo.TabIndex = 145
+        Me.Label_domingo.Text = "Domingo"
+        Me.Label_domingo.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
         'Label9
         '

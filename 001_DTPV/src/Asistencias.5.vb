@@ -28,7 +28,7 @@ Partial Public Class Asistencias
         Dim num As Single
         Dim b As Object
         Dim byIntCount, Columna As Short
-        Dim viernes_linea_codigo As Integer
+        Dim y_codigo As Integer
 
         Dim dife_Ima_Y As Integer
 
@@ -122,11 +122,10 @@ Partial Public Class Asistencias
 
             num_menos_espacio = 25
             b = 1
-            viernes_linea_codigo = posicion_DE_Y + 5
+            y_codigo = posicion_DE_Y + 5
 
             num = 10
-            num = CSng(num)
-            Dim pene_blanco As New System.Drawing.Pen(System.Drawing.Color.White, 2)
+            Dim pen_blanco As New System.Drawing.Pen(System.Drawing.Color.White, 2)
             Dim pen_negro As New System.Drawing.Pen(System.Drawing.Color.Black, 2)
             ' Each character of tomate is a width in columns. Odd positions are black and even
             ' positions are white. Every column is a 2-wide line, 1 unit right of the previous
@@ -137,9 +136,9 @@ Partial Public Class Asistencias
                 For Columna = 1 To Val(Mid(etiquetas.tomate, byIntCount, 1))
 
                     If byIntCount Mod 2 = 0 Then
-                        e.Graphics.DrawLine(pene_blanco, num, viernes_linea_codigo, num, viernes_linea_codigo + num_menos_espacio)
+                        e.Graphics.DrawLine(pen_blanco, num, y_codigo, num, y_codigo + num_menos_espacio)
                     Else
-                        e.Graphics.DrawLine(pen_negro, num, viernes_linea_codigo, num, viernes_linea_codigo + num_menos_espacio)
+                        e.Graphics.DrawLine(pen_negro, num, y_codigo, num, y_codigo + num_menos_espacio)
                     End If
 
                     num = num + b

@@ -65,7 +65,7 @@ Partial Class Asistencias
     Friend WithEvents a_D2 As System.Windows.Forms.Label
     Friend WithEvents a_d1 As System.Windows.Forms.Label
     Friend WithEvents Label17 As System.Windows.Forms.Label
-    Friend WithEvents lmnn As System.Windows.Forms.Label
+    Friend WithEvents Label_domingo As System.Windows.Forms.Label
     Friend WithEvents Label9 As System.Windows.Forms.Label
     Friend WithEvents Label8 As System.Windows.Forms.Label
     Friend WithEvents Label7 As System.Windows.Forms.Label

@@ -73,8 +73,8 @@ Public Class Con_stock_mr
 
     Private Sub prt_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs)
 
-        Dim x As Single = e.MarginBounds.Top
-        Dim y As Single = e.MarginBounds.Left
+        Dim yPos As Single = e.MarginBounds.Top
+        Dim leftMargin As Single = e.MarginBounds.Left
 
         Dim points As PointF = New PointF
 
@@ -104,39 +104,39 @@ Public Class Con_stock_mr
 
         e.Graphics.DrawString("D-TPV - Stock de M.R.", Font, Brushes.Black, 130, 120)
 
-        x += Font.GetHeight(e.Graphics)
-        x += h
+        yPos += Font.GetHeight(e.Graphics)
+        yPos += h
 
         Font = New System.Drawing.Font("Arial", 8, System.Drawing.FontStyle.Regular)
 
 
         e.Graphics.DrawString(empresa.nempresa.Text, Font, System.Drawing.Brushes.Black, 500, 35)
-        x += Font.GetHeight(e.Graphics)
-        x += h
+        yPos += Font.GetHeight(e.Graphics)
+        yPos += h
 
         e.Graphics.DrawString(empresa.nif.Text, Font, System.Drawing.Brushes.Black, 500, 50)
-        x += Font.GetHeight(e.Graphics)
-        x += h
+        yPos += Font.GetHeight(e.Graphics)
+        yPos += h
 
         e.Graphics.DrawString(empresa.direccion.Text, Font, System.Drawing.Brushes.Black, 500, 65)
-        x += Font.GetHeight(e.Graphics)
-        x += h
+        yPos += Font.GetHeight(e.Graphics)
+        yPos += h
 
         e.Graphics.DrawString(empresa.telefono.Text, Font, System.Drawing.Brushes.Black, 500, 80)
-        x += Font.GetHeight(e.Graphics)
-        x += h
+        yPos += Font.GetHeight(e.Graphics)
+        yPos += h
 
 
         Dim contador As Integer = 0
         Dim medy As Integer = 175
-        ' x is the vertical position here, and the column headers always start at 175.
-        x = 175
+        ' The column headers always start at 175.
+        yPos = 175
         Dim medx As Integer = 10
 
         ' Each column index has its own fixed width, and columns after 12 get 60. For example,
         ' columns 0 to 4 start at x positions 10, 30, 80, 130 and 270.
         For c = 0 To Columnas - 1
-            e.Graphics.DrawString(datgr.Columns(c).Name, Font_title, System.Drawing.Brushes.Black, medx, x)
+            e.Graphics.DrawString(datgr.Columns(c).Name, Font_title, System.Drawing.Brushes.Black, medx, yPos)
 
             If c = 0 Then
                 medx += 20
@@ -170,16 +170,16 @@ Public Class Con_stock_mr
 
         Next c
 
-        x += Font.GetHeight(e.Graphics)
+        yPos += Font.GetHeight(e.Graphics)
         medy += 15
         medx = 10
         campos = Nothing
         ' Pages end at a vertical position of 730. Row index f is not reset per page, so the next
         ' PrintPage call continues from the first row that did not fit.
-        Do While (f < Filas) And (x < 730)
+        Do While (f < Filas) And (yPos < 730)
             For c = 0 To Columnas - 1
                 Try
-                    e.Graphics.DrawString(datgr.Item(c, f).Value, Font, System.Drawing.Brushes.Black, medx, x)
+                    e.Graphics.DrawString(datgr.Item(c, f).Value, Font, System.Drawing.Brushes.Black, medx, yPos)
                     If c = 0 Then
                         medx += 20
                     ElseIf c = 1 Then
@@ -212,7 +212,7 @@ Public Class Con_stock_mr
                 Catch
                 End Try
             Next c
-            x += Font.GetHeight(e.Graphics)
+            yPos += Font.GetHeight(e.Graphics)
             contador += 1
             medy += 15
             campos = Nothing
@@ -222,8 +222,8 @@ Public Class Con_stock_mr
 
         ' The footer is drawn at the same fixed position on every page.
         e.Graphics.DrawString("Informe Generado por D-TPV el dia: " + Now.ToString + " - Pag. " & pagina, Font, Brushes.Black, 10, 1125)
-        x += Font.GetHeight(e.Graphics)
-        x += h
+        yPos += Font.GetHeight(e.Graphics)
+        yPos += h
 
         ' PrintPage runs again while rows remain, and the page number advances for the footer.
         If f < Filas Then

@@ -60,23 +60,23 @@ Public Class alta_pedido_a_proveedores
         ' Acts only on a full six-character code other than "000000". A shorter code or the
         ' unselected value resets the supplier combo to its placeholder and disables Panel1.
         If Len(cod_prove.Text) = 6 And cod_prove.Text <> "000000" Then
-            Dim postcode = cod_prove.Text
+            Dim codigo = cod_prove.Text
 
             ' Removes leading zeros one at a time before the lookup. For example, "000042" becomes
             ' "42" and "123456" stays unchanged. Mid compares its one-character result with 0
             ' numerically, because Option Strict is Off.
-            If (Mid(postcode, 1, 1) = 0) Then
-                postcode = Mid(postcode, 2, 5)
-                If (Mid(postcode, 1, 1) = 0) Then
-                    postcode = Mid(postcode, 2, 4)
-                    If (Mid(postcode, 1, 1) = 0) Then
-                        postcode = Mid(postcode, 2, 3)
-                        If (Mid(postcode, 1, 1) = 0) Then
-                            If (Mid(postcode, 1, 1) = 0) Then
-                                postcode = Mid(postcode, 2, 2)
-                                If (Mid(postcode, 1, 1) = 0) Then
-                                    postcode = Mid(postcode, 2, 1)
-                                    If (Mid(postcode, 1, 1) = 0) Then
+            If (Mid(codigo, 1, 1) = 0) Then
+                codigo = Mid(codigo, 2, 5)
+                If (Mid(codigo, 1, 1) = 0) Then
+                    codigo = Mid(codigo, 2, 4)
+                    If (Mid(codigo, 1, 1) = 0) Then
+                        codigo = Mid(codigo, 2, 3)
+                        If (Mid(codigo, 1, 1) = 0) Then
+                            If (Mid(codigo, 1, 1) = 0) Then
+                                codigo = Mid(codigo, 2, 2)
+                                If (Mid(codigo, 1, 1) = 0) Then
+                                    codigo = Mid(codigo, 2, 1)
+                                    If (Mid(codigo, 1, 1) = 0) Then
                                         Select Case My.Settings.idioma
                                             Case "1"
                                                 MsgBox("Introduzca un codigo de Proveedor valido")
@@ -98,7 +98,7 @@ Public Class alta_pedido_a_proveedores
             ' Panel1 holds the add, modify and delete line buttons. Lines can only be edited while
             ' a supplier code is set.
             Panel1.Enabled = True
-            Form1.busqu_provee_alta_pedido_prove(postcode)
+            Form1.busqu_provee_alta_pedido_prove(codigo)
 
 
         Else
@@ -220,15 +220,15 @@ Public Class alta_pedido_a_proveedores
         ' Four-digit counterpart of the supplier check: "0012" becomes "12" before the lookup.
         ' Unlike the supplier code, a short or zero code here changes nothing else on the form.
         If Len(COD_DIV.Text) = 4 And COD_DIV.Text <> "0000" Then
-            Dim postcode = COD_DIV.Text
+            Dim codigo = COD_DIV.Text
 
-            If (Mid(postcode, 1, 1) = 0) Then
-                postcode = Mid(postcode, 2, 3)
-                If (Mid(postcode, 1, 1) = 0) Then
-                    postcode = Mid(postcode, 2, 2)
-                    If (Mid(postcode, 1, 1) = 0) Then
-                        postcode = Mid(postcode, 2, 1)
-                        If (Mid(postcode, 1, 1) = 0) Then
+            If (Mid(codigo, 1, 1) = 0) Then
+                codigo = Mid(codigo, 2, 3)
+                If (Mid(codigo, 1, 1) = 0) Then
+                    codigo = Mid(codigo, 2, 2)
+                    If (Mid(codigo, 1, 1) = 0) Then
+                        codigo = Mid(codigo, 2, 1)
+                        If (Mid(codigo, 1, 1) = 0) Then
                             Select Case My.Settings.idioma
                                 Case "1"
                                     MsgBox("Introduzca un codigo de divisa valido")
@@ -245,7 +245,7 @@ Public Class alta_pedido_a_proveedores
                 End If
             End If
 
-            Form1.busqu_div_pedido_prove(postcode)
+            Form1.busqu_div_pedido_prove(codigo)
 
 
         End If
@@ -299,15 +299,15 @@ Public Class alta_pedido_a_proveedores
     Private Sub COD_F_PAGO_TextChanged(sender As Object, e As EventArgs) Handles COD_F_PAGO.TextChanged
 
         If Len(COD_F_PAGO.Text) = 4 And COD_F_PAGO.Text <> "0000" Then
-            Dim postcode = COD_F_PAGO.Text
+            Dim codigo = COD_F_PAGO.Text
 
-            If (Mid(postcode, 1, 1) = 0) Then
-                postcode = Mid(postcode, 2, 3)
-                If (Mid(postcode, 1, 1) = 0) Then
-                    postcode = Mid(postcode, 2, 2)
-                    If (Mid(postcode, 1, 1) = 0) Then
-                        postcode = Mid(postcode, 2, 1)
-                        If (Mid(postcode, 1, 1) = 0) Then
+            If (Mid(codigo, 1, 1) = 0) Then
+                codigo = Mid(codigo, 2, 3)
+                If (Mid(codigo, 1, 1) = 0) Then
+                    codigo = Mid(codigo, 2, 2)
+                    If (Mid(codigo, 1, 1) = 0) Then
+                        codigo = Mid(codigo, 2, 1)
+                        If (Mid(codigo, 1, 1) = 0) Then
                             Select Case My.Settings.idioma
                                 Case "1"
                                     MsgBox("Introduzca un codigo de Forma de Pago Valido.")
@@ -324,7 +324,7 @@ Public Class alta_pedido_a_proveedores
                 End If
             End If
 
-            Form1.busqu_f_p_pedido_provee(postcode)
+            Form1.busqu_f_p_pedido_provee(codigo)
 
 
         End If
@@ -466,15 +466,15 @@ Public Class alta_pedido_a_proveedores
     Private Sub cod_loc_TextChanged(sender As Object, e As EventArgs) Handles cod_loc.TextChanged
 
         If Len(cod_loc.Text) = 4 And cod_loc.Text <> "0000" Then
-            Dim postcode = cod_loc.Text
+            Dim codigo = cod_loc.Text
 
-            If (Mid(postcode, 1, 1) = 0) Then
-                postcode = Mid(postcode, 2, 3)
-                If (Mid(postcode, 1, 1) = 0) Then
-                    postcode = Mid(postcode, 2, 2)
-                    If (Mid(postcode, 1, 1) = 0) Then
-                        postcode = Mid(postcode, 2, 1)
-                        If (Mid(postcode, 1, 1) = 0) Then
+            If (Mid(codigo, 1, 1) = 0) Then
+                codigo = Mid(codigo, 2, 3)
+                If (Mid(codigo, 1, 1) = 0) Then
+                    codigo = Mid(codigo, 2, 2)
+                    If (Mid(codigo, 1, 1) = 0) Then
+                        codigo = Mid(codigo, 2, 1)
+                        If (Mid(codigo, 1, 1) = 0) Then
                             Select Case My.Settings.idioma
                                 Case "1"
                                     MsgBox("Introduzca un codigo de Local valido")
@@ -492,7 +492,7 @@ Public Class alta_pedido_a_proveedores
                 End If
             End If
 
-            Form1.busqu_local_pedido_prove(postcode)
+            Form1.busqu_local_pedido_prove(codigo)
 
 
         End If

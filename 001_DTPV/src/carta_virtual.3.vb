@@ -186,7 +186,7 @@ Partial Public Class Carta_Virtual
         comm.CommandType = CommandType.Text
         carta_virtual_familias = comm.ExecuteReader
         While carta_virtual_familias.Read
-            Dim Hostess_map As Byte()
+            Dim arraybytes As Byte()
             ' posicion picks the slot. Values other than "1" to "9" match no Case and are ignored.
             ' If two rows share a position, the later row overwrites the earlier one.
             Dim posicion As String = carta_virtual_familias.Item("posicion")
@@ -197,8 +197,8 @@ Partial Public Class Carta_Virtual
                         ' PictureBox1 is used as a scratch target for decoding; its image is then
                         ' copied onto the button. If imagen is not a byte array, for example a
                         ' NULL, the cast throws and the button's image is left unchanged.
-                        Hostess_map = DirectCast(carta_virtual_familias.Item("imagen"), Byte())
-                        Form1.Bytes_imagen(Hostess_map, carta_virtual_familias.Item("filename"), Me.PictureBox1)
+                        arraybytes = DirectCast(carta_virtual_familias.Item("imagen"), Byte())
+                        Form1.Bytes_imagen(arraybytes, carta_virtual_familias.Item("filename"), Me.PictureBox1)
                         fam1.Image = PictureBox1.Image
                     Catch
 
@@ -224,8 +224,8 @@ Partial Public Class Carta_Virtual
                 Case "2"
                     fam2.Text = carta_virtual_familias.Item("descripcion")
                     Try
-                        Hostess_map = DirectCast(carta_virtual_familias.Item("imagen"), Byte())
-                        Form1.Bytes_imagen(Hostess_map, carta_virtual_familias.Item("filename"), Me.PictureBox1)
+                        arraybytes = DirectCast(carta_virtual_familias.Item("imagen"), Byte())
+                        Form1.Bytes_imagen(arraybytes, carta_virtual_familias.Item("filename"), Me.PictureBox1)
                         fam2.Image = PictureBox1.Image
                     Catch
 
@@ -245,8 +245,8 @@ Partial Public Class Carta_Virtual
                 Case "3"
                     fam3.Text = carta_virtual_familias.Item("descripcion")
                     Try
-                        Hostess_map = DirectCast(carta_virtual_familias.Item("imagen"), Byte())
-                        Form1.Bytes_imagen(Hostess_map, carta_virtual_familias.Item("filename"), Me.PictureBox1)
+                        arraybytes = DirectCast(carta_virtual_familias.Item("imagen"), Byte())
+                        Form1.Bytes_imagen(arraybytes, carta_virtual_familias.Item("filename"), Me.PictureBox1)
                         fam3.Image = PictureBox1.Image
                     Catch
 
@@ -266,8 +266,8 @@ Partial Public Class Carta_Virtual
                 Case "4"
                     fam4.Text = carta_virtual_familias.Item("descripcion")
                     Try
-                        Hostess_map = DirectCast(carta_virtual_familias.Item("imagen"), Byte())
-                        Form1.Bytes_imagen(Hostess_map, carta_virtual_familias.Item("filename"), Me.PictureBox1)
+                        arraybytes = DirectCast(carta_virtual_familias.Item("imagen"), Byte())
+                        Form1.Bytes_imagen(arraybytes, carta_virtual_familias.Item("filename"), Me.PictureBox1)
                         fam4.Image = PictureBox1.Image
                     Catch
 
@@ -287,8 +287,8 @@ Partial Public Class Carta_Virtual
                 Case "5"
                     fam5.Text = carta_virtual_familias.Item("descripcion")
                     Try
-                        Hostess_map = DirectCast(carta_virtual_familias.Item("imagen"), Byte())
-                        Form1.Bytes_imagen(Hostess_map, carta_virtual_familias.Item("filename"), Me.PictureBox1)
+                        arraybytes = DirectCast(carta_virtual_familias.Item("imagen"), Byte())
+                        Form1.Bytes_imagen(arraybytes, carta_virtual_familias.Item("filename"), Me.PictureBox1)
                         fam5.Image = PictureBox1.Image
                     Catch
 
@@ -308,8 +308,8 @@ Partial Public Class Carta_Virtual
                 Case "6"
                     fam6.Text = carta_virtual_familias.Item("descripcion")
                     Try
-                        Hostess_map = DirectCast(carta_virtual_familias.Item("imagen"), Byte())
-                        Form1.Bytes_imagen(Hostess_map, carta_virtual_familias.Item("filename"), Me.PictureBox1)
+                        arraybytes = DirectCast(carta_virtual_familias.Item("imagen"), Byte())
+                        Form1.Bytes_imagen(arraybytes, carta_virtual_familias.Item("filename"), Me.PictureBox1)
                         fam6.Image = PictureBox1.Image
                     Catch
 
@@ -329,8 +329,8 @@ Partial Public Class Carta_Virtual
                 Case "7"
                     fam7.Text = carta_virtual_familias.Item("descripcion")
                     Try
-                        Hostess_map = DirectCast(carta_virtual_familias.Item("imagen"), Byte())
-                        Form1.Bytes_imagen(Hostess_map, carta_virtual_familias.Item("filename"), Me.PictureBox1)
+                        arraybytes = DirectCast(carta_virtual_familias.Item("imagen"), Byte())
+                        Form1.Bytes_imagen(arraybytes, carta_virtual_familias.Item("filename"), Me.PictureBox1)
                         fam7.Image = PictureBox1.Image
                     Catch
 
@@ -350,8 +350,8 @@ Partial Public Class Carta_Virtual
                 Case "8"
                     fam8.Text = carta_virtual_familias.Item("descripcion")
                     Try
-                        Hostess_map = DirectCast(carta_virtual_familias.Item("imagen"), Byte())
-                        Form1.Bytes_imagen(Hostess_map, carta_virtual_familias.Item("filename"), Me.PictureBox1)
+                        arraybytes = DirectCast(carta_virtual_familias.Item("imagen"), Byte())
+                        Form1.Bytes_imagen(arraybytes, carta_virtual_familias.Item("filename"), Me.PictureBox1)
                         fam8.Image = PictureBox1.Image
                     Catch
 
@@ -371,8 +371,8 @@ Partial Public Class Carta_Virtual
                 Case "9"
                     fam9.Text = carta_virtual_familias.Item("descripcion")
                     Try
-                        Hostess_map = DirectCast(carta_virtual_familias.Item("imagen"), Byte())
-                        Form1.Bytes_imagen(Hostess_map, carta_virtual_familias.Item("filename"), Me.PictureBox1)
+                        arraybytes = DirectCast(carta_virtual_familias.Item("imagen"), Byte())
+                        Form1.Bytes_imagen(arraybytes, carta_virtual_familias.Item("filename"), Me.PictureBox1)
                         fam9.Image = PictureBox1.Image
                     Catch
 

@@ -42,10 +42,10 @@ Public Class configmesas
             Exit Sub
         End If
 
-        Dim registrosactualizados As Object
+        Dim id As Object
         Dim bandera As Boolean
 
-        registrosactualizados = DataGrid2.Rows(e.RowIndex).Cells(0).Value
+        id = DataGrid2.Rows(e.RowIndex).Cells(0).Value
         bandera = True
         ' The connection is shared with Form1 and may still be open from another handler, so it is
         ' closed before opening again.
@@ -64,7 +64,7 @@ Public Class configmesas
         readerInsert.Connection = Form1.dbCon
         readerInsert.CommandText = "SELECT * FROM `comedores` WHERE `ID`=@id;"
         ' Str puts a leading space before non-negative numbers, so ID 7 is sent as the text " 7".
-        readerInsert.Parameters.AddWithValue("@id", Str(registrosactualizados))
+        readerInsert.Parameters.AddWithValue("@id", Str(id))
         readerInsert.CommandType = CommandType.Text
         Dim reader As System.Data.IDataReader = readerInsert.ExecuteReader()
         ' If no row matches, the edit fields keep their previous contents.
@@ -100,10 +100,10 @@ Public Class configmesas
             Exit Sub
         End If
 
-        Dim registrosactualizados As Object
+        Dim id As Object
         Dim bandera As Boolean
 
-        registrosactualizados = DataGrid2.Rows(e.RowIndex).Cells(0).Value
+        id = DataGrid2.Rows(e.RowIndex).Cells(0).Value
         bandera = True
         If Form1.dbCon IsNot Nothing Then
             Form1.dbCon.Close()
@@ -119,7 +119,7 @@ Public Class configmesas
         readerInsert = New MySql.Data.MySqlClient.MySqlCommand
         readerInsert.Connection = Form1.dbCon
         readerInsert.CommandText = "SELECT * FROM `comedores` WHERE `ID`=@id;"
-        readerInsert.Parameters.AddWithValue("@id", Str(registrosactualizados))
+        readerInsert.Parameters.AddWithValue("@id", Str(id))
         readerInsert.CommandType = CommandType.Text
         Dim reader As System.Data.IDataReader = readerInsert.ExecuteReader()
         While (reader.Read())
@@ -169,10 +169,10 @@ Public Class configmesas
             Exit Sub
         End If
 
-        Dim registrosactualizados As Object
+        Dim id As Object
         Dim bandera As Boolean
 
-        registrosactualizados = DataGrid2.Rows(e.RowIndex).Cells(0).Value
+        id = DataGrid2.Rows(e.RowIndex).Cells(0).Value
         bandera = True
         If Form1.dbCon IsNot Nothing Then
             Form1.dbCon.Close()
@@ -188,7 +188,7 @@ Public Class configmesas
         readerInsert = New MySql.Data.MySqlClient.MySqlCommand
         readerInsert.Connection = Form1.dbCon
         readerInsert.CommandText = "SELECT * FROM `comedores` WHERE `ID`=@id;"
-        readerInsert.Parameters.AddWithValue("@id", Str(registrosactualizados))
+        readerInsert.Parameters.AddWithValue("@id", Str(id))
         readerInsert.CommandType = CommandType.Text
         Dim reader As System.Data.IDataReader = readerInsert.ExecuteReader()
         While (reader.Read())
@@ -219,10 +219,10 @@ Public Class configmesas
             Exit Sub
         End If
 
-        Dim registrosactualizados As Object
+        Dim id As Object
         Dim bandera As Boolean
 
-        registrosactualizados = DataGrid2.Rows(e.RowIndex).Cells(0).Value
+        id = DataGrid2.Rows(e.RowIndex).Cells(0).Value
         bandera = True
         If Form1.dbCon IsNot Nothing Then
             Form1.dbCon.Close()
@@ -238,7 +238,7 @@ Public Class configmesas
         readerInsert = New MySql.Data.MySqlClient.MySqlCommand
         readerInsert.Connection = Form1.dbCon
         readerInsert.CommandText = "SELECT * FROM `comedores` WHERE `ID`=@id;"
-        readerInsert.Parameters.AddWithValue("@id", Str(registrosactualizados))
+        readerInsert.Parameters.AddWithValue("@id", Str(id))
         readerInsert.CommandType = CommandType.Text
         Dim reader As System.Data.IDataReader = readerInsert.ExecuteReader()
         While (reader.Read())

@@ -276,9 +276,9 @@ Public Class divisas
                         MsgBox(ex.Message.ToString)
                     End Try
 
-                    Dim queryDeleteArticulo As String = "DELETE FROM divisas WHERE id = @id;"
+                    Dim queryDeleteDivisa As String = "DELETE FROM divisas WHERE id = @id;"
                     Dim command2 As New MySqlCommand()
-                    command2.CommandText = queryDeleteArticulo
+                    command2.CommandText = queryDeleteDivisa
                     command2.Parameters.AddWithValue("@id", a_modificar)
                     command2.CommandType = CommandType.Text
                     command2.Connection = Form1.dbCon
@@ -302,9 +302,9 @@ Public Class divisas
                         MsgBox(ex.Message.ToString)
                     End Try
 
-                    Dim queryDeleteArticulo As String = "DELETE FROM divisas WHERE id = @id;"
+                    Dim queryDeleteDivisa As String = "DELETE FROM divisas WHERE id = @id;"
                     Dim command2 As New MySqlCommand()
-                    command2.CommandText = queryDeleteArticulo
+                    command2.CommandText = queryDeleteDivisa
                     command2.Parameters.AddWithValue("@id", a_modificar)
                     command2.CommandType = CommandType.Text
                     command2.Connection = Form1.dbCon
@@ -328,9 +328,9 @@ Public Class divisas
                         MsgBox(ex.Message.ToString)
                     End Try
 
-                    Dim queryDeleteArticulo As String = "DELETE FROM divisas WHERE id = @id;"
+                    Dim queryDeleteDivisa As String = "DELETE FROM divisas WHERE id = @id;"
                     Dim command2 As New MySqlCommand()
-                    command2.CommandText = queryDeleteArticulo
+                    command2.CommandText = queryDeleteDivisa
                     command2.Parameters.AddWithValue("@id", a_modificar)
                     command2.CommandType = CommandType.Text
                     command2.Connection = Form1.dbCon
@@ -355,9 +355,9 @@ Public Class divisas
                         MsgBox(ex.Message.ToString)
                     End Try
 
-                    Dim queryDeleteArticulo As String = "DELETE FROM divisas WHERE id = @id;"
+                    Dim queryDeleteDivisa As String = "DELETE FROM divisas WHERE id = @id;"
                     Dim command2 As New MySqlCommand()
-                    command2.CommandText = queryDeleteArticulo
+                    command2.CommandText = queryDeleteDivisa
                     command2.Parameters.AddWithValue("@id", a_modificar)
                     command2.CommandType = CommandType.Text
                     command2.Connection = Form1.dbCon
