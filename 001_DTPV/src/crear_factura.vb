@@ -123,7 +123,7 @@ Public Class crear_factura
 
         ' vbOKCancel (1) plus vbAbortRetryIgnore (2) add up to 3, the value of vbYesNoCancel, so
         ' the box shows Yes, No and Cancel with No as default. Only Yes (6) closes the invoice.
-        If boton = 6 Then
+        If boton = vbYes Then
             Form1.cerrar_Factura(n_fact.Text)
         Else
             Exit Sub

@@ -69,7 +69,7 @@ Partial Public Class dise_tarj
             SetWindowLong(aControl.Handle.ToInt32, GWL_STYLE, Estilo)
             ' SetWindowLong alone does not redraw the frame, so the window position is refreshed
             ' to make the new border show.
-            SetWindowPos(aControl.Handle.ToInt32, Me.Handle.ToInt32, 0, 0, 0, 0, 39)
+            SetWindowPos(aControl.Handle.ToInt32, Me.Handle.ToInt32, 0, 0, 0, 0, SWP_DRAWFRAME Or SWP_NOMOVE Or SWP_NOSIZE Or SWP_NOZORDER)
 
 
         Catch

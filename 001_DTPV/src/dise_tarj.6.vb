@@ -22,7 +22,7 @@ Partial Public Class dise_tarj
             If c(1) Is sender Then
                 c(1).Checked = Not c(1).Checked
                 c(0).Visible = c(1).Checked
-                My.Settings("visi_" & c(4)) = CBool(c(1).Checked)
+                My.Settings("visi_" & c(4)) = c(1).Checked
             End If
         Next
         My.Settings.Save()

@@ -55,7 +55,7 @@ Partial Public Class dise_tarj2
             SetWindowLong(aControl.Handle.ToInt32, GWL_STYLE, lEstilo)
             ' The style change alone does not redraw the frame; this call after SetWindowLong
             ' makes it take effect. Any failure leaves the control unchanged.
-            SetWindowPos(aControl.Handle.ToInt32, Me.Handle.ToInt32, 0, 0, 0, 0, 39)
+            SetWindowPos(aControl.Handle.ToInt32, Me.Handle.ToInt32, 0, 0, 0, 0, SWP_DRAWFRAME Or SWP_NOMOVE Or SWP_NOSIZE Or SWP_NOZORDER)
         Catch
 
         End Try
