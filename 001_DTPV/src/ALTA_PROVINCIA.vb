@@ -12,13 +12,13 @@ Public Class ALTA_PROVINCIA
 
             ' Strips leading zeros one at a time, so "0034" becomes "34" and "0007" becomes "7",
             ' while "1200" is kept as is.
-            If Mid(codd, 1, 1) = 0 Then
+            If Mid(codd, 1, 1) = "0" Then
                 codd = Mid(codd, 2, 3)
-                If Mid(codd, 1, 1) = 0 Then
+                If Mid(codd, 1, 1) = "0" Then
                     codd = Mid(codd, 2, 2)
-                    If Mid(codd, 1, 1) = 0 Then
+                    If Mid(codd, 1, 1) = "0" Then
                         codd = Mid(codd, 2, 1)
-                        If Mid(codd, 1, 1) = 0 Then
+                        If Mid(codd, 1, 1) = "0" Then
 
                             ' idioma "1" is Spanish, "2" French and "3" English. Any other value
                             ' falls back to Spanish.
@@ -124,7 +124,8 @@ Public Class ALTA_PROVINCIA
             End Select
             Exit Sub
         End If
-        If cod_pais.Text = "0000" Then
+        ' A code that is empty, all zeros or holds a non-digit names no country either.
+        If Val(cod_pais.Text) = 0 Or cod_pais.Text Like "*[!0-9]*" Then
             Select Case My.Settings.idioma
                 Case "1"
                     MsgBox("Por favor Seleccione un pais.")
@@ -144,13 +145,13 @@ Public Class ALTA_PROVINCIA
         codd = cod_pais.Text
 
         ' The country code is saved without leading zeros, so "0034" is stored as "34".
-        If Mid(codd, 1, 1) = 0 Then
+        If Mid(codd, 1, 1) = "0" Then
             codd = Mid(codd, 2, 3)
-            If Mid(codd, 1, 1) = 0 Then
+            If Mid(codd, 1, 1) = "0" Then
                 codd = Mid(codd, 2, 2)
-                If Mid(codd, 1, 1) = 0 Then
+                If Mid(codd, 1, 1) = "0" Then
                     codd = Mid(codd, 2, 1)
-                    If Mid(codd, 1, 1) = 0 Then
+                    If Mid(codd, 1, 1) = "0" Then
                         Select Case My.Settings.idioma
                             Case "1"
 

@@ -42,18 +42,18 @@ Public Class alta_albaran_a_proveedores
             aa = cod_prove.Text
             ' Leading zeros are stripped one at a time before the lookup, e.g. "000123" becomes
             ' "123" and "000001" becomes "1".
-            If Mid(aa, 1, 1) = 0 Then
+            If Mid(aa, 1, 1) = "0" Then
                 aa = Mid(aa, 2, 5)
-                If Mid(aa, 1, 1) = 0 Then
+                If Mid(aa, 1, 1) = "0" Then
                     aa = Mid(aa, 2, 4)
-                    If Mid(aa, 1, 1) = 0 Then
+                    If Mid(aa, 1, 1) = "0" Then
                         aa = Mid(aa, 2, 3)
-                        If Mid(aa, 1, 1) = 0 Then
-                            If Mid(aa, 1, 1) = 0 Then
+                        If Mid(aa, 1, 1) = "0" Then
+                            If Mid(aa, 1, 1) = "0" Then
                                 aa = Mid(aa, 2, 2)
-                                If Mid(aa, 1, 1) = 0 Then
+                                If Mid(aa, 1, 1) = "0" Then
                                     aa = Mid(aa, 2, 1)
-                                    If Mid(aa, 1, 1) = 0 Then
+                                    If Mid(aa, 1, 1) = "0" Then
                                         MsgBox("Introduzca un codigo de Proveedor valido")
                                         Panel1.Enabled = False
                                         Exit Sub
@@ -133,13 +133,13 @@ Public Class alta_albaran_a_proveedores
         ' Same rule as the provider code, but with four digits, e.g. "0042" is looked up as "42".
         If Len(COD_DIV.Text) = 4 And COD_DIV.Text <> "0000" Then
             aa = COD_DIV.Text
-            If Mid(aa, 1, 1) = 0 Then
+            If Mid(aa, 1, 1) = "0" Then
                 aa = Mid(aa, 2, 3)
-                If Mid(aa, 1, 1) = 0 Then
+                If Mid(aa, 1, 1) = "0" Then
                     aa = Mid(aa, 2, 2)
-                    If Mid(aa, 1, 1) = 0 Then
+                    If Mid(aa, 1, 1) = "0" Then
                         aa = Mid(aa, 2, 1)
-                        If Mid(aa, 1, 1) = 0 Then
+                        If Mid(aa, 1, 1) = "0" Then
                             MsgBox("Introduzca un codigo de divisa valido")
                             Exit Sub
                         End If
@@ -179,13 +179,13 @@ Public Class alta_albaran_a_proveedores
         ' Four-digit code with leading zeros stripped before the lookup, e.g. "0007" becomes "7".
         If Len(COD_F_PAGO.Text) = 4 And COD_F_PAGO.Text <> "0000" Then
             aa = COD_F_PAGO.Text
-            If Mid(aa, 1, 1) = 0 Then
+            If Mid(aa, 1, 1) = "0" Then
                 aa = Mid(aa, 2, 3)
-                If Mid(aa, 1, 1) = 0 Then
+                If Mid(aa, 1, 1) = "0" Then
                     aa = Mid(aa, 2, 2)
-                    If Mid(aa, 1, 1) = 0 Then
+                    If Mid(aa, 1, 1) = "0" Then
                         aa = Mid(aa, 2, 1)
-                        If Mid(aa, 1, 1) = 0 Then
+                        If Mid(aa, 1, 1) = "0" Then
                             MsgBox("Introduzca un codigo de Forma de Pago Valido.")
                             Exit Sub
                         End If
@@ -254,13 +254,13 @@ Public Class alta_albaran_a_proveedores
         ' "10".
         If Len(cod_loc.Text) = 4 And cod_loc.Text <> "0000" Then
             aa = cod_loc.Text
-            If Mid(aa, 1, 1) = 0 Then
+            If Mid(aa, 1, 1) = "0" Then
                 aa = Mid(aa, 2, 3)
-                If Mid(aa, 1, 1) = 0 Then
+                If Mid(aa, 1, 1) = "0" Then
                     aa = Mid(aa, 2, 2)
-                    If Mid(aa, 1, 1) = 0 Then
+                    If Mid(aa, 1, 1) = "0" Then
                         aa = Mid(aa, 2, 1)
-                        If Mid(aa, 1, 1) = 0 Then
+                        If Mid(aa, 1, 1) = "0" Then
                             MsgBox("Introduzca un codigo de Local valido")
                             Exit Sub
                         End If
@@ -399,13 +399,13 @@ Public Class alta_albaran_a_proveedores
             Dim aa As String = cod_prove.Text
             ' Codes are saved without leading zeros, e.g. "000120" is saved as "120" and "0042" as
             ' "42". A code that is all zeros after stripping is saved as "0".
-            If Mid(aa, 1, 1) = 0 Then
+            If Mid(aa, 1, 1) = "0" Then
                 aa = Mid(aa, 2, 5)
-                If Mid(aa, 1, 1) = 0 Then
+                If Mid(aa, 1, 1) = "0" Then
                     aa = Mid(aa, 2, 4)
-                    If Mid(aa, 1, 1) = 0 Then
+                    If Mid(aa, 1, 1) = "0" Then
                         aa = Mid(aa, 2, 3)
-                        If Mid(aa, 1, 1) = 0 Then
+                        If Mid(aa, 1, 1) = "0" Then
                             aa = Mid(aa, 2, 2)
                             Try
                                 If Mid(aa, 1, 1) = 0 Then
@@ -427,13 +427,13 @@ Public Class alta_albaran_a_proveedores
 
 
             Dim bb As String = COD_DIV.Text
-            If Mid(bb, 1, 1) = 0 Then
+            If Mid(bb, 1, 1) = "0" Then
                 bb = Mid(bb, 2, 3)
-                If Mid(bb, 1, 1) = 0 Then
+                If Mid(bb, 1, 1) = "0" Then
                     bb = Mid(bb, 2, 2)
-                    If Mid(bb, 1, 1) = 0 Then
+                    If Mid(bb, 1, 1) = "0" Then
                         bb = Mid(bb, 2, 1)
-                        If Mid(bb, 1, 1) = 0 Then
+                        If Mid(bb, 1, 1) = "0" Then
                             bb = "0"
                         End If
                     End If
@@ -442,13 +442,13 @@ Public Class alta_albaran_a_proveedores
             End If
 
             Dim cc As String = COD_F_PAGO.Text
-            If Mid(cc, 1, 1) = 0 Then
+            If Mid(cc, 1, 1) = "0" Then
                 cc = Mid(cc, 2, 3)
-                If Mid(cc, 1, 1) = 0 Then
+                If Mid(cc, 1, 1) = "0" Then
                     cc = Mid(cc, 2, 2)
-                    If Mid(cc, 1, 1) = 0 Then
+                    If Mid(cc, 1, 1) = "0" Then
                         cc = Mid(cc, 2, 1)
-                        If Mid(cc, 1, 1) = 0 Then
+                        If Mid(cc, 1, 1) = "0" Then
                             cc = "0"
                         End If
                     End If
@@ -457,13 +457,13 @@ Public Class alta_albaran_a_proveedores
             End If
 
             Dim dd As String = cod_loc.Text
-            If Mid(dd, 1, 1) = 0 Then
+            If Mid(dd, 1, 1) = "0" Then
                 dd = Mid(dd, 2, 3)
-                If Mid(dd, 1, 1) = 0 Then
+                If Mid(dd, 1, 1) = "0" Then
                     dd = Mid(dd, 2, 2)
-                    If Mid(dd, 1, 1) = 0 Then
+                    If Mid(dd, 1, 1) = "0" Then
                         dd = Mid(dd, 2, 1)
-                        If Mid(dd, 1, 1) = 0 Then
+                        If Mid(dd, 1, 1) = "0" Then
                             dd = "0"
                         End If
                     End If
