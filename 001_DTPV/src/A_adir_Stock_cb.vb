@@ -258,13 +258,13 @@ Public Class Añadir_Stock_cb
             If Form1.dbCon IsNot Nothing Then
                 Form1.dbCon.Close()
             End If
-            Form1.dbCon.Open()
-
             Try
+                Form1.dbCon.Open()
             Catch myerror As MySql.Data.MySqlClient.MySqlException
                 MsgBox(myerror.Message.ToString)
                 Form1.gestion_de_error(myerror.Message.ToString)
                 pasar = False
+                Exit Sub
             End Try
             comando = New MySqlCommand
             comando.Connection = Form1.dbCon
@@ -317,11 +317,12 @@ Public Class Añadir_Stock_cb
         If Form1.dbCon IsNot Nothing Then
             Form1.dbCon.Close()
         End If
-        Form1.dbCon.Open()
         Try
+            Form1.dbCon.Open()
         Catch myerror As MySql.Data.MySqlClient.MySqlException
             MsgBox(myerror.Message.ToString)
             pasar = False
+            Return id
         End Try
         comando = New MySqlCommand
         comando.Connection = Form1.dbCon
@@ -332,6 +333,8 @@ Public Class Añadir_Stock_cb
         While reader.Read()
             id = reader("id")
         End While
+        reader.Close()
+        Form1.dbCon.Close()
 
         Return id
     End Function
@@ -348,11 +351,12 @@ Public Class Añadir_Stock_cb
         If Form1.dbCon IsNot Nothing Then
             Form1.dbCon.Close()
         End If
-        Form1.dbCon.Open()
         Try
+            Form1.dbCon.Open()
         Catch myerror As MySql.Data.MySqlClient.MySqlException
             MsgBox(myerror.Message.ToString)
             pasar = False
+            Return id
         End Try
         ' Both fields are cleared first, so a miss leaves them empty instead of holding the
         ' previous scan's family.
@@ -369,6 +373,8 @@ Public Class Añadir_Stock_cb
             descripcion_fam = reader("descripcion")
             grupo_fam = reader("grupo")
         End While
+        reader.Close()
+        Form1.dbCon.Close()
 
         Return id
     End Function
@@ -385,11 +391,12 @@ Public Class Añadir_Stock_cb
         If Form1.dbCon IsNot Nothing Then
             Form1.dbCon.Close()
         End If
-        Form1.dbCon.Open()
         Try
+            Form1.dbCon.Open()
         Catch myerror As MySql.Data.MySqlClient.MySqlException
             MsgBox(myerror.Message.ToString)
             pasar = False
+            Return id
         End Try
         descripcion_fam = ""
         grupo_fam = ""
@@ -403,6 +410,8 @@ Public Class Añadir_Stock_cb
             id = reader("id")
             descripcion_fam = reader("descripcion")
         End While
+        reader.Close()
+        Form1.dbCon.Close()
 
         Return id
     End Function
@@ -507,7 +516,9 @@ Public Class Añadir_Stock_cb
     ''' empty quantity becomes "-", which Button2 treats as minus one.
     ''' </summary>
     Private Sub Button7_Click(sender As Object, e As EventArgs) Handles Button7.Click
-        If cantidad.Text <> "" Then
+        If cantidad.Text = "-" Then
+            cantidad.Text = ""
+        ElseIf cantidad.Text <> "" AndAlso cantidad.Text <> "," Then
             cantidad.Text = -CDbl(cantidad.Text)
         Else
             cantidad.Text = "-"
