@@ -47,7 +47,7 @@ Public Class Albaranes_a_proveedores
 
         Dim cod As Object = DataGrid4.Rows(e.RowIndex).Cells(0).Value
         ' Clicking a row whose first cell is empty leaves the previous selection unchanged.
-        If (cod.ToString = "") Then
+        If (cod Is Nothing OrElse cod.ToString = "") Then
             Exit Sub
         End If
         Dim a_modificar1 As Object = DataGrid4.Rows(e.RowIndex).Cells(0).Value
@@ -69,7 +69,7 @@ Public Class Albaranes_a_proveedores
         End If
 
         Dim cod As Object = DataGrid4.Rows(e.RowIndex).Cells(0).Value
-        If (cod.ToString = "") Then
+        If (cod Is Nothing OrElse cod.ToString = "") Then
             Exit Sub
         End If
         Dim a_modificar1 As Object = DataGrid4.Rows(e.RowIndex).Cells(0).Value
@@ -117,13 +117,10 @@ Public Class Albaranes_a_proveedores
 
             Form1.dbCon.Open()
 
-
+            Dim trans As MySqlTransaction = Nothing
             Try
+                trans = Form1.dbCon.BeginTransaction()
 
-
-            Catch myerror As MySqlException
-                MsgBox(myerror.Message.ToString)
-            End Try
             ' Lines are deleted by codigo_albaran and then the note by id, both using the same
             ' value. Column 0 of the grid must therefore hold the note id.
             Dim sql As String = "DELETE FROM lineas_albaranes_a_proveedores WHERE codigo_albaran= @cod;"
@@ -149,11 +146,17 @@ Public Class Albaranes_a_proveedores
 
             dbcomand.ExecuteNonQuery()
 
+            trans.Commit()
             MsgBox("Datos eliminados")
             ' The selection is cleared because the deleted id no longer exists, so edit and delete
             ' ask for a new selection.
             a_modificar = ""
-            Form1.dbCon.Close()
+            Catch myerror As MySqlException
+                If trans IsNot Nothing AndAlso Form1.dbCon.State = ConnectionState.Open Then trans.Rollback()
+                MsgBox(myerror.Message.ToString)
+            Finally
+                Form1.dbCon.Close()
+            End Try
 
             ' The grid is reloaded from the database so the deleted note disappears.
             Form1.llenar_albaranes_A_PROVEEDORES()
@@ -201,13 +204,9 @@ Public Class Albaranes_a_proveedores
 
             Form1.dbCon.Open()
 
-
+            Dim trans As MySqlTransaction = Nothing
             Try
-
-
-            Catch myerror As MySqlException
-                MsgBox(myerror.Message.ToString)
-            End Try
+                trans = Form1.dbCon.BeginTransaction()
             Dim sql As String = "DELETE FROM lineas_albaranes_a_proveedores WHERE codigo_albaran= @cod;"
 
             Dim dbcomand As MySqlCommand = New MySqlCommand()
@@ -231,9 +230,15 @@ Public Class Albaranes_a_proveedores
 
             dbcomand.ExecuteNonQuery()
 
+            trans.Commit()
             MsgBox("Datos eliminados")
             a_modificar = ""
-            Form1.dbCon.Close()
+            Catch myerror As MySqlException
+                If trans IsNot Nothing AndAlso Form1.dbCon.State = ConnectionState.Open Then trans.Rollback()
+                MsgBox(myerror.Message.ToString)
+            Finally
+                Form1.dbCon.Close()
+            End Try
 
             Form1.llenar_albaranes_A_PROVEEDORES()
 
@@ -276,13 +281,9 @@ Public Class Albaranes_a_proveedores
 
             Form1.dbCon.Open()
 
-
+            Dim trans As MySqlTransaction = Nothing
             Try
-
-
-            Catch myerror As MySqlException
-                MsgBox(myerror.Message.ToString)
-            End Try
+                trans = Form1.dbCon.BeginTransaction()
             Dim sql As String = "DELETE FROM lineas_albaranes_a_proveedores WHERE codigo_albaran= @cod;"
 
             Dim dbcomand As MySqlCommand = New MySqlCommand()
@@ -306,9 +307,15 @@ Public Class Albaranes_a_proveedores
 
             dbcomand.ExecuteNonQuery()
 
+            trans.Commit()
             MsgBox("Datos eliminados")
             a_modificar = ""
-            Form1.dbCon.Close()
+            Catch myerror As MySqlException
+                If trans IsNot Nothing AndAlso Form1.dbCon.State = ConnectionState.Open Then trans.Rollback()
+                MsgBox(myerror.Message.ToString)
+            Finally
+                Form1.dbCon.Close()
+            End Try
 
             Form1.llenar_albaranes_A_PROVEEDORES()
 
