@@ -2476,11 +2476,10 @@ Partial Public Class Asistencias
         ' The string becomes a date using the current culture before Weekday runs. If that fails,
         ' for example for "31/2/2014", this line throws after the year, month and day controls
         ' have already been recoloured, and dia_Semana keeps its previous text.
-        dia_sema = Weekday(cadena, FirstDayOfWeek.System)
+        dia_sema = Weekday(cadena, FirstDayOfWeek.Monday)
 
-        ' The names below assume the system week starts on Monday (1 = Lunes through 7 = Domingo).
-        ' If it starts on Sunday, every number moves by one. The Wednesday above would then give 4
-        ' and show "Jueves".
+        ' The names below number the week from Monday (1 = Lunes through 7 = Domingo). Weekday is
+        ' given Monday as the first day, so the numbers do not depend on the system setting.
         Select Case dia_sema
 
             Case "0"
