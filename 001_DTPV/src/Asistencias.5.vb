@@ -40,22 +40,21 @@ Partial Public Class Asistencias
             alto_ima = tpv.PictureBox3.Image.Height
 
             If tpv.impri_image_200.Text <> "1" Then
-                ' Centres on a 270-wide strip using the image's own pixel width. For example, a
-                ' width of 70 gives an x of (270 - 70) / 2 = 100.
-                Dim dife_1 As Integer = ((270 - ancho_ima) / 2)
+                ' Centres on a 270-wide strip using the 100-unit drawn width, which gives an x of
+                ' (270 - 100) / 2 = 85.
+                Dim dife_1 As Integer = ((270 - 100) / 2)
 
                 e.Graphics.DrawImage(tpv.PictureBox3.Image, dife_1, 5 + 5, 100, 100)
 
             Else
 
-                dife_Ima_Y = ((270 - ancho_ima) / 2)
+                dife_Ima_Y = ((270 - 200) / 2)
 
                 e.Graphics.DrawImage(tpv.PictureBox3.Image, dife_Ima_Y, 5 + 5, 200, 100)
             End If
 
-            ' Text starts 20 below the image's native height, not below the 100-unit height it is
-            ' drawn at.
-            posicion_DE_Y = alto_ima + 20
+            ' Text starts 20 below the 100-unit height the image is drawn at.
+            posicion_DE_Y = 100 + 20
 
 
         Else
@@ -145,6 +144,8 @@ Partial Public Class Asistencias
 
                 Next
             Next
+            pen_blanco.Dispose()
+            pen_negro.Dispose()
             ' The bars run from 5 to 30 below the old Y, so the time text starts just under them.
             posicion_DE_Y = posicion_DE_Y + 30
 
@@ -152,6 +153,10 @@ Partial Public Class Asistencias
         End If
 
         posicion_DE_Y = posicion_DE_Y + 10
+
+        tipo.Dispose()
+        tipo2.Dispose()
+        tipo3.Dispose()
 
         e.HasMorePages = False
 
