@@ -22,6 +22,6 @@ Public Class Ayuda
     End Sub
 
     Private Sub Ayuda_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-
+        explicacion.ReadOnly = True
     End Sub
 End Class
