@@ -40,6 +40,7 @@ Class BarCode128
         Else
             CX2 = X
         End If
+        TextoH = CX2
 
         ' Leaves a blank margin of ten times Densidad before the first bar. With the default of 15
         ' the first bar starts 150 units to the right of the start point.
@@ -78,7 +79,7 @@ Class BarCode128
             DC.Font.Size = Tamaño
             ' The caption goes just under the bars and is centred on the drawn width.
             DC.CurrentY = Y + Alto
-            DC.CurrentX = TextoH + 10 * Densidad + ((CX2 - TextoH) - DC.TextWidth(Texto)) / 2
+            DC.CurrentX = TextoH + ((CX2 - TextoH) - DC.TextWidth(Texto)) / 2
             DC.Print(Texto)
         End If
     End Function
@@ -101,9 +102,9 @@ Class BarCode128
     ''' </summary>
     Public Function Barras(ByRef Texto As String, Optional ByRef Codificación As eTipoDeCódigo128 = eTipoDeCódigo128.cC128_B) As String
         Dim Barra As String, Valor As Integer
-        ' Every call encodes in set A whatever set is passed in. Because the argument is ByRef,
-        ' the caller's variable is also set to A.
-        Codificación = eTipoDeCódigo128.cC128_A
+        ' Set B is kept; any other set (C, Auto, CodABC or none) is encoded in set A. Because the
+        ' argument is ByRef, the caller's variable is then also set to A.
+        If Codificación <> eTipoDeCódigo128.cC128_B Then Codificación = eTipoDeCódigo128.cC128_A
         Select Case Codificación
             Case eTipoDeCódigo128.cC128_A
                 ' Start patterns sit at positions 104 to 106, and the starting sum is that entry's
@@ -136,13 +137,13 @@ Class BarCode128
                     End If
                 Next j
 
-                ' Set A control characters are matched by character code against positions 0 to
-                ' 31, not by Código.
+                ' Set A control characters are matched by character code 0 to 31, not by Código,
+                ' and take positions 65 to 96.
                 If Codificación = eTipoDeCódigo128.cC128_A Then
                     For j = 0 To 31 Step 1
                         If j = Asc(Mid(Texto, i, 1)) Then
-                            Barra = Barra & mvarTabla.Item(j).Patrón
-                            Valor = Valor + mvarTabla.Item(j).Valor * i
+                            Barra = Barra & mvarTabla.Item(j + 65).Patrón
+                            Valor = Valor + mvarTabla.Item(j + 65).Valor * i
                             Exit For
                         End If
                     Next j
@@ -248,18 +249,19 @@ Class BarCode128
             Case eTipoDeCódigo128.cC128_C
                 Valor = 205
         End Select
-        ' The start character is Chr of 203 to 205, and the check sum also starts from that same
-        ' number.
+        ' The start character is Chr of 203 to 205, and the check sum starts from that number
+        ' less 100.
         Etiqueta = Chr(Valor)
+        Valor = Valor - 100
         If Clase = eTipoDeCódigo128.cC128_C Then
             For Millar = 1 To Len(Frase) Step 2
 
-                ' Set C reads the text two digits at a time, and Val turns each pair into the
-                ' table position. With an odd length the last pair is a single digit. The weight
-                ' is Millar, so it goes 1, 3, 5, and so on.
+                ' Set C reads the text two digits at a time, and Val turns each pair into its
+                ' value, at table position value + 1. With an odd length the last pair is a single
+                ' digit. The weight is the pair's number, so it goes 1, 2, 3, and so on.
                 ValorCódigo = Val(Mid(Frase, Millar, 2))
-                Etiqueta = Etiqueta & mvarTabla.Item(ValorCódigo).Código
-                Valor = Valor + ValorCódigo * Millar
+                Etiqueta = Etiqueta & mvarTabla.Item(ValorCódigo + 1).Código
+                Valor = Valor + ValorCódigo * ((Millar + 1) \ 2)
             Next Millar
         Else
             For Millar = 1 To Len(Frase) Step 1
@@ -278,10 +280,10 @@ Class BarCode128
                 Valor = Valor + ValorCódigo * Millar
             Next Millar
         End If
-        ' The check value is the sum Mod 103, and Chr of that value is appended as the check
-        ' character.
+        ' The check value is the sum Mod 103, mapped to a character as the data and start
+        ' characters are, and appended as the check character.
         Código = Valor Mod 103
-        Etiqueta = Etiqueta & Chr(Código)
+        Etiqueta = Etiqueta & Chr(If(Código < 95, Código + 32, Código + 100))
         Etiqueta = Etiqueta & "j"
 
         Return Etiqueta
@@ -291,7 +293,7 @@ Class BarCode128
 
     ''' <summary>
     ''' Returns the pattern of the first entry whose Código equals Texto, or "" if there is none.
-    ''' Since "'" appears twice in the table, it always resolves to the entry with Valor 7.
+    ''' For example, "'" resolves to the entry with Valor 7.
     ''' </summary>
     Private Function Patrón(ByRef Texto As String) As String
 
@@ -643,7 +645,7 @@ Class BarCode128
 
         elemento = mvarTabla.Add("A65", "")
         elemento.Valor = 64
-        elemento.Código = "'"
+        elemento.Código = "`"
         elemento.Patrón = "111422"
 
         elemento = mvarTabla.Add("A66", "")
