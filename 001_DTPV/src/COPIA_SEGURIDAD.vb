@@ -322,6 +322,8 @@ Public Class COPIA_SEGURIDAD
             rdr = cmd2.ExecuteReader
         Catch
             MsgBox("Error " & Err.Description)
+            dbCon.Close()
+            dbCon2.Close()
             Exit Sub
         End Try
         Do While rdr.Read
@@ -331,15 +333,16 @@ Public Class COPIA_SEGURIDAD
 
             sql = "INSERT INTO " & _
             "camareros(id,nombre,apellidos,telefono,EMAIL,fechaalta,usuario,password,n_tarjeta,filename,activo,encargado,gestion) " & _
-            "values( '" & rdr.Item("id") & "','" & rdr.Item("nombre") & "','" & rdr.Item("apellidos") & "','" & _
-            rdr.Item("telefono") & "','" & rdr.Item("email") & "','" & fechaalta & "','" & _
-            rdr.Item("usuario") & "','" & rdr.Item("password") & "','" & rdr.Item("n_tarjeta") & "','" & _
-            rdr.Item("filename") & "','" & rdr.Item("activo") & "','" & rdr.Item("encargado") & "','" & rdr.Item("gestion") & "' )"
+            "values( ?id,?nombre,?apellidos,?telefono,?email,?fechaalta,?usuario,?password,?n_tarjeta,?filename,?activo,?encargado,?gestion )"
             Dim cmd0 As MySqlCommand = New MySqlCommand
 
             cmd0.CommandText = sql
             cmd0.CommandType = CommandType.Text
             cmd0.Connection = dbCon2
+            For Each campo As String In New String() {"id", "nombre", "apellidos", "telefono", "email", "usuario", "password", "n_tarjeta", "filename", "activo", "encargado", "gestion"}
+                cmd0.Parameters.AddWithValue("?" & campo, rdr.Item(campo).ToString)
+            Next
+            cmd0.Parameters.AddWithValue("?fechaalta", fechaalta)
 
             cmd0.ExecuteNonQuery()
 
@@ -394,18 +397,22 @@ e1:
             rdr2 = cmd2.ExecuteReader
         Catch
             MsgBox("Error " & Err.Description)
+            dbCon.Close()
+            dbCon2.Close()
             Exit Sub
         End Try
 
         Do While rdr2.Read
             Dim sql_ins As String = "INSERT INTO " & _
           "FAMILIAS(id,Cod_Barr_especial,grupo,cobro_unico, precio_c_IVA,precio_s_IVA,codigo,DESCRIPCION,pagina,posicion,filename) " & _
-          "values( '" & rdr2.Item("id") & "','" & rdr2.Item("cod_barr_Especial") & "','" & rdr2.Item("grupo") & "','" & rdr2.Item("cobro_unico") & "','" & rdr2.Item("precio_c_IVA") & "','" & rdr2.Item("precio_s_IVA") & "','" & _
-            rdr2.Item("codigo") & "','" & rdr2.Item("descripcion") & "','" & rdr2.Item("pagina") & "','" & rdr2.Item("posicion") & "','" & rdr2.Item("filename") & "')"
+          "values( ?id,?cod_barr_Especial,?grupo,?cobro_unico,?precio_c_IVA,?precio_s_IVA,?codigo,?descripcion,?pagina,?posicion,?filename)"
             cmdins = New MySqlCommand
             cmdins.CommandText = sql_ins
             cmdins.CommandType = CommandType.Text
             cmdins.Connection = dbCon2
+            For Each campo As String In New String() {"id", "cod_barr_Especial", "grupo", "cobro_unico", "precio_c_IVA", "precio_s_IVA", "codigo", "descripcion", "pagina", "posicion", "filename"}
+                cmdins.Parameters.AddWithValue("?" & campo, rdr2.Item(campo).ToString)
+            Next
             cmdins.ExecuteNonQuery()
             Try
                 nombreimagen = "IMAGEN_fam_" & rdr2.Item("id") & ".JPG"
@@ -452,6 +459,9 @@ e4:
             rdr3 = cmd2.ExecuteReader
         Catch
             MsgBox("Error " & Err.Description)
+            dbCon.Close()
+            dbCon2.Close()
+            Exit Sub
         End Try
         Do While rdr3.Read
 
@@ -487,16 +497,21 @@ e4:
             rdr4 = cmd2.ExecuteReader
         Catch
             MsgBox("Error " & Err.Description)
+            dbCon.Close()
+            dbCon2.Close()
+            Exit Sub
         End Try
         Do While rdr4.Read
             Dim sql_ins As String = "INSERT INTO " & _
           "ingredientes(id,stock_minimo,avisar,codigo,DESCRIPCION,ps1,ps2,ps3,ps4,ps5,ps6,ps7,ps8,ps9,pc1,pc2,pc3,pc4,pc5,pc6,pc7,pc8,pc9,stock,filename) " & _
-          "values( '" & rdr4.Item("id") & "','" & rdr4.Item("stock_minimo") & "','" & rdr4.Item("avisar") & "','" & _
-            rdr4.Item("codigo") & "','" & rdr4.Item("descripcion") & "','" & rdr4.Item("ps1") & "','" & rdr4.Item("ps2") & "','" & rdr4.Item("ps3") & "','" & rdr4.Item("ps4") & "','" & rdr4.Item("ps5") & "','" & rdr4.Item("ps6") & "','" & rdr4.Item("ps7") & "','" & rdr4.Item("ps8") & "','" & rdr4.Item("ps9") & "','" & rdr4.Item("pc1") & "','" & rdr4.Item("pc2") & "','" & rdr4.Item("pc3") & "','" & rdr4.Item("pc4") & "','" & rdr4.Item("pc5") & "','" & rdr4.Item("pc6") & "','" & rdr4.Item("pc7") & "','" & rdr4.Item("pc8") & "','" & rdr4.Item("pc9") & "','" & rdr4.Item("stock") & "','" & rdr4.Item("filename") & "' )"
+          "values( ?id,?stock_minimo,?avisar,?codigo,?descripcion,?ps1,?ps2,?ps3,?ps4,?ps5,?ps6,?ps7,?ps8,?ps9,?pc1,?pc2,?pc3,?pc4,?pc5,?pc6,?pc7,?pc8,?pc9,?stock,?filename )"
             cmdins = New MySqlCommand
             cmdins.CommandText = sql_ins
             cmdins.CommandType = CommandType.Text
             cmdins.Connection = dbCon2
+            For Each campo As String In New String() {"id", "stock_minimo", "avisar", "codigo", "descripcion", "ps1", "ps2", "ps3", "ps4", "ps5", "ps6", "ps7", "ps8", "ps9", "pc1", "pc2", "pc3", "pc4", "pc5", "pc6", "pc7", "pc8", "pc9", "stock", "filename"}
+                cmdins.Parameters.AddWithValue("?" & campo, rdr4.Item(campo).ToString)
+            Next
             cmdins.ExecuteNonQuery()
 
             Try
@@ -547,6 +562,9 @@ e5:
             rdr5 = cmd2.ExecuteReader
         Catch
             MsgBox("Error " & Err.Description)
+            dbCon.Close()
+            dbCon2.Close()
+            Exit Sub
         End Try
         Do While rdr5.Read
             Try
@@ -792,15 +810,21 @@ e6:
             rdr6 = cmd2.ExecuteReader
         Catch
             MsgBox("Error " & Err.Description)
+            dbCon.Close()
+            dbCon2.Close()
+            Exit Sub
         End Try
         Do While rdr6.Read
             Dim ins_sql As String = "INSERT INTO " & _
               "tpv (id,n_local, descripcion) " & _
-              "values('" & rdr6.Item("id") & "','" & rdr6.Item("n_local") & "','" & rdr6.Item("descripcion") & "')"
+              "values(?id,?n_local,?descripcion)"
             cmdins = New MySqlCommand
             cmdins.CommandText = ins_sql
             cmdins.CommandType = CommandType.Text
             cmdins.Connection = dbCon2
+            For Each campo As String In New String() {"id", "n_local", "descripcion"}
+                cmdins.Parameters.AddWithValue("?" & campo, rdr6.Item(campo).ToString)
+            Next
             cmdins.ExecuteNonQuery()
         Loop
         rdr6 = Nothing
@@ -820,15 +844,21 @@ e6:
             rdr7 = cmd2.ExecuteReader
         Catch
             MsgBox("Error " & Err.Description)
+            dbCon.Close()
+            dbCon2.Close()
+            Exit Sub
         End Try
         Do While rdr7.Read
             Dim uimg_ As String = "INSERT INTO " & _
                 "locales (id,descripcion) " & _
-                "values('" & rdr7.Item("id") & "','" & rdr7.Item("descripcion") & "')"
+                "values(?id,?descripcion)"
             cmdins = New MySqlCommand
             cmdins.CommandText = uimg_
             cmdins.CommandType = CommandType.Text
             cmdins.Connection = dbCon2
+            For Each campo As String In New String() {"id", "descripcion"}
+                cmdins.Parameters.AddWithValue("?" & campo, rdr7.Item(campo).ToString)
+            Next
             cmdins.ExecuteNonQuery()
         Loop
         rdr7 = Nothing
@@ -850,6 +880,9 @@ e6:
             rdr10 = cmd2.ExecuteReader
         Catch
             MsgBox("Error " & Err.Description)
+            dbCon.Close()
+            dbCon2.Close()
+            Exit Sub
         End Try
         Do While rdr10.Read
             Dim tbntpv As String
@@ -926,6 +959,11 @@ e6:
                 rdr11 = cmd.ExecuteReader
             Catch
                 MsgBox("Error " & Err.Description)
+                dbCon3.Close()
+                dbCon4.Close()
+                dbCon.Close()
+                dbCon2.Close()
+                Exit Sub
             End Try
             Do While rdr11.Read
                 sql = "INSERT INTO " & _
@@ -966,16 +1004,21 @@ e6:
             rdr8 = cmd2.ExecuteReader
         Catch
             MsgBox("Error " & Err.Description)
+            dbCon.Close()
+            dbCon2.Close()
             Exit Sub
         End Try
         Do While rdr8.Read
             Dim uimg_ As String = "INSERT INTO " & _
                                 "comedores (id,descripcion) " & _
-                                "values('" & rdr8.Item("id") & "','" & rdr8.Item("descripcion") & "')"
+                                "values(?id,?descripcion)"
             cmdins = New MySqlCommand
             cmdins.CommandText = uimg_
             cmdins.CommandType = CommandType.Text
             cmdins.Connection = dbCon2
+            For Each campo As String In New String() {"id", "descripcion"}
+                cmdins.Parameters.AddWithValue("?" & campo, rdr8.Item(campo).ToString)
+            Next
             cmdins.ExecuteNonQuery()
         Loop
         rdr8 = Nothing
@@ -996,15 +1039,21 @@ e6:
             rdr2 = cmd2.ExecuteReader
         Catch
             MsgBox("Error " & Err.Description)
+            dbCon.Close()
+            dbCon2.Close()
+            Exit Sub
         End Try
         Do While rdr2.Read
             Dim ins_ As String = "INSERT INTO " & _
                                 "mesas (id,n_comedor, n_mesa,descripcion,n_comensales) " & _
-                                "values('" & rdr2.Item("id") & "','" & rdr2.Item("n_comedor") & "','" & rdr2.Item("n_mesa") & "','" & rdr2.Item("descripcion") & "','" & rdr2.Item("n_comensales") & "')"
+                                "values(?id,?n_comedor,?n_mesa,?descripcion,?n_comensales)"
             cmdins = New MySqlCommand
             cmdins.CommandText = ins_
             cmdins.CommandType = CommandType.Text
             cmdins.Connection = dbCon2
+            For Each campo As String In New String() {"id", "n_comedor", "n_mesa", "descripcion", "n_comensales"}
+                cmdins.Parameters.AddWithValue("?" & campo, rdr2.Item(campo).ToString)
+            Next
             cmdins.ExecuteNonQuery()
         Loop
         rdr2 = Nothing
@@ -1025,17 +1074,21 @@ e6:
             rdr9 = cmd2.ExecuteReader
         Catch
             MsgBox("Error " & Err.Description)
+            dbCon.Close()
+            dbCon2.Close()
+            Exit Sub
         End Try
         Do While rdr9.Read
             Dim sql_ins As String = "INSERT INTO " & _
           "CONFIGURACION(id,VALOR) " & _
-          "values( '" & _
-            rdr9.Item("id") & "','" & _
-            rdr9.Item("valor") & "')"
+          "values( ?id,?valor)"
             cmdins = New MySqlCommand
             cmdins.CommandText = sql_ins
             cmdins.CommandType = CommandType.Text
             cmdins.Connection = dbCon2
+            For Each campo As String In New String() {"id", "valor"}
+                cmdins.Parameters.AddWithValue("?" & campo, rdr9.Item(campo).ToString)
+            Next
             cmdins.ExecuteNonQuery()
 
 
@@ -1087,6 +1140,9 @@ e6:
             rdr30 = cmd2.ExecuteReader
         Catch
             MsgBox("Error " & Err.Description)
+            dbCon.Close()
+            dbCon2.Close()
+            Exit Sub
 
         End Try
         Do While rdr30.Read
@@ -1111,12 +1167,14 @@ e6:
 
                     Dim sql_ins As String = "INSERT INTO " & _
                   "empresa (id,empresa,nif,direccion,telefono,email) " & _
-                  "values( '" & rdr30.Item("id") & "','" & rdr30.Item("empresa") & "','" & rdr30.Item("nif") & "','" & _
-                  rdr30.Item("direccion") & "','" & rdr30.Item("telefono") & "','" & rdr30.Item("email") & "')"
+                  "values( ?id,?empresa,?nif,?direccion,?telefono,?email)"
                     cmdins = New MySqlCommand
                     cmdins.CommandText = sql_ins
                     cmdins.CommandType = CommandType.Text
                     cmdins.Connection = dbCon2
+                    For Each campo As String In New String() {"id", "empresa", "nif", "direccion", "telefono", "email"}
+                        cmdins.Parameters.AddWithValue("?" & campo, rdr30.Item(campo).ToString)
+                    Next
                     cmdins.ExecuteNonQuery()
 
                 Catch
@@ -1143,6 +1201,9 @@ e6:
             rdr31 = cmd2.ExecuteReader
         Catch
             MsgBox("Error " & Err.Description)
+            dbCon.Close()
+            dbCon2.Close()
+            Exit Sub
 
         End Try
         Do While rdr31.Read
@@ -1152,20 +1213,21 @@ e6:
 
             Dim sql_ins As String = "INSERT INTO " & _
            "reservas(id,local,cod_cliente,nombre_cliente,apellidos_cliente,telefono_cliente,comedor,mesa,comensales,fecha,hora,comentarios) " & _
-           "values( '" & rdr31.Item("id") & "','" & _
-           rdr31.Item("local") & "','" & rdr31.Item("cod_cliente") & "','" & rdr31.Item("nombre_cliente") & "','" & rdr31.Item("apellidos_cliente") & "','" & rdr31.Item("telefono_cliente") & "','" & _
-           rdr31.Item("comedor") & "','" & rdr31.Item("mesa") & "','" & rdr31.Item("comensales") & "','" & fecha & "','" & _
-           rdr31.Item("hora") & "','" & rdr31.Item("comentarios") & "' )"
+           "values( ?id,?local,?cod_cliente,?nombre_cliente,?apellidos_cliente,?telefono_cliente,?comedor,?mesa,?comensales,?fecha,?hora,?comentarios )"
             Try
                 Dim cmdtgr As MySqlCommand
                 cmdtgr = New MySqlCommand
                 cmdtgr.CommandText = sql_ins
                 cmdtgr.CommandType = CommandType.Text
                 cmdtgr.Connection = dbCon2
+                For Each campo As String In New String() {"id", "local", "cod_cliente", "nombre_cliente", "apellidos_cliente", "telefono_cliente", "comedor", "mesa", "comensales", "hora", "comentarios"}
+                    cmdtgr.Parameters.AddWithValue("?" & campo, rdr31.Item(campo).ToString)
+                Next
+                cmdtgr.Parameters.AddWithValue("?fecha", fecha)
                 cmdtgr.ExecuteNonQuery()
 
-            Catch
-
+            Catch ex As Exception
+                Form1.insertar_notificacion("Error importando reserva id " & rdr31.Item("id") & " Desc. error: " & ex.ToString)
             End Try
         Loop
         rdr31 = Nothing
@@ -1186,6 +1248,9 @@ e6:
             rdr32 = cmd2.ExecuteReader
         Catch
             MsgBox("Error " & Err.Description)
+            dbCon.Close()
+            dbCon2.Close()
+            Exit Sub
 
         End Try
         Do While rdr32.Read
@@ -1197,20 +1262,22 @@ e6:
 
             Dim sql_ins As String = "INSERT INTO " & _
            "Ofertas(ID,art,ID_art,fecha_desde,fecha_hasta,precio_oferta,precio_oferta_C) " & _
-           "values( '" & rdr32.Item("id") & "','" & _
-           rdr32.Item("art") & "','" & rdr32.Item("id_art") & "','" & _
-           fecha_desde & "','" & fecha_hasta & "','" & _
-           rdr32.Item("precio_oferta") & "','" & rdr32.Item("precio_oferta_c") & "' )"
+           "values( ?id,?art,?id_art,?fecha_desde,?fecha_hasta,?precio_oferta,?precio_oferta_c )"
             Try
                 Dim cmdtgr As MySqlCommand
                 cmdtgr = New MySqlCommand
                 cmdtgr.CommandText = sql_ins
                 cmdtgr.CommandType = CommandType.Text
                 cmdtgr.Connection = dbCon2
+                For Each campo As String In New String() {"id", "art", "id_art", "precio_oferta", "precio_oferta_c"}
+                    cmdtgr.Parameters.AddWithValue("?" & campo, rdr32.Item(campo).ToString)
+                Next
+                cmdtgr.Parameters.AddWithValue("?fecha_desde", fecha_desde)
+                cmdtgr.Parameters.AddWithValue("?fecha_hasta", fecha_hasta)
                 cmdtgr.ExecuteNonQuery()
 
-            Catch
-
+            Catch ex As Exception
+                Form1.insertar_notificacion("Error importando oferta id " & rdr32.Item("id") & " Desc. error: " & ex.ToString)
             End Try
         Loop
 
@@ -1236,6 +1303,7 @@ e6:
             Return cmd.ExecuteNonQuery.ToString
 
         Catch ex As Exception
+            Form1.insertar_notificacion("Error actualizando imagen Desc. error: " & ex.ToString)
             Return ex.Message
 
         Finally
@@ -1249,7 +1317,7 @@ e6:
         Dim FILE_NAME As String = Path
         Try
             Dim LStreamReader As IO.FileStream = New IO.FileStream(FILE_NAME, System.IO.FileMode.Open, IO.FileAccess.Read)
-            Dim LBinaryReader(LStreamReader.Length) As Byte
+            Dim LBinaryReader(LStreamReader.Length - 1) As Byte
             LStreamReader.Read(LBinaryReader, 0, LStreamReader.Length)
             LStreamReader.Close()
             Return LBinaryReader
@@ -1272,7 +1340,7 @@ e6:
             LStreamWriter = Nothing
             picture.Load(FILE_NAME)
 
-            F.Close()
+            If F IsNot Nothing Then F.Close()
         Catch
 
         End Try
