@@ -192,6 +192,7 @@ Partial Public Class Carta_Virtual
         Dim y As Boolean
         Dim m2 As String
         Dim t2 As Integer
+        Dim encontrado As Boolean = False
 
         Dim nom_tab_lineas As String = "temp_linea_" & Ntpv.Text & "_" & Nsesion.Text & "_" & Nticket.Text
 
@@ -214,13 +215,14 @@ Partial Public Class Carta_Virtual
             c = lector("cant")
             Importe = lector("importe")
             id = lector("id")
+            encontrado = True
         End While
         lector.Close()
         lector = Nothing
 
 
-        ' An empty c means no line with this code was found.
-        If Not (c = "") Then
+        ' encontrado stays False when no line with this code was found.
+        If encontrado Then
             If Not Form1.dbCon2 Is Nothing Then
                 Form1.dbCon2.Close()
             End If
@@ -257,6 +259,9 @@ Partial Public Class Carta_Virtual
             ' An empty quantity counts as one unit.
             If cant_Art = "" Then
                 cant_Art = "1"
+            End If
+            If c = "" Then
+                c = "1"
             End If
             ' The new quantity is the old one plus the added one, rounded to two decimals. For
             ' example, 2 + 1 gives 3.
