@@ -23,19 +23,21 @@ Partial Public Class Carta_Virtual
             If Not Form1.dbCon Is Nothing Then
                 Form1.dbCon.Close()
             End If
-            Form1.dbCon.Open()
             Try
+                Form1.dbCon.Open()
             Catch ex As MySqlException
                 MsgBox(ex.Message.ToString)
                 Form1.gestion_de_error(ex.Message.ToString)
                 resultado = False
             End Try
+            If Not resultado Then Exit Sub
             Dim dbcmd As MySqlCommand = New MySqlCommand()
             dbcmd.Connection = Form1.dbCon
             dbcmd.CommandText = "SELECT * FROM `articulos` WHERE `ID`=@id;"
             dbcmd.Parameters.AddWithValue("@id", id)
             dbcmd.CommandType = CommandType.Text
             reader = dbcmd.ExecuteReader()
+            Try
             ' If no row matches, datosarttemp and the price boxes keep the previous product's
             ' values.
             While reader.Read
@@ -224,6 +226,10 @@ Partial Public Class Carta_Virtual
                 End Try
 
             End While
+            Finally
+                reader.Close()
+                Form1.dbCon.Close()
+            End Try
         End With
         Form1.dbCon.Close()
 
@@ -235,12 +241,13 @@ Partial Public Class Carta_Virtual
             If Not Form1.dbCon Is Nothing Then
                 Form1.dbCon.Close()
             End If
-            Form1.dbCon.Open()
             Try
+                Form1.dbCon.Open()
             Catch ex As MySqlException
                 MsgBox(ex.Message.ToString)
                 Form1.gestion_de_error(ex.Message.ToString)
             End Try
+            If Form1.dbCon.State = ConnectionState.Open Then
             Dim dbcm As MySqlCommand = New MySqlCommand()
             dbcm.Connection = Form1.dbCon
             dbcm.CommandText = "SELECT * FROM Ofertas where ((Fecha_desde <= @fe) and (fecha_hasta >= @fe)) and id_art = @id;"
@@ -257,6 +264,7 @@ Partial Public Class Carta_Virtual
                 Exit While
             End While
             Form1.dbCon.Close()
+            End If
         End If
 
         ' This runs after the offer check, so an invitation always leaves pc at zero even when an
