@@ -9,7 +9,7 @@ Partial Public Class Carta_Virtual
             Pu.Visible = True
             ' Adding 0 makes VB convert the text to a number instead of joining strings. The parse
             ' follows the current culture, so "2,50" becomes 2.5 on a comma-decimal system.
-            añadir_linea("fcu" & idfam3.Text, fam3.Text, "1", 1 * (imp_pu3.Text + 0), grupo.Text)
+            añadir_linea("fcu" & idfam3.Text, fam3.Text, "1", 1 * (imp_pu3.Text + 0), grupo_f3.Text)
         Else
             Pu.Visible = False
         End If
@@ -25,7 +25,7 @@ Partial Public Class Carta_Virtual
     Private Sub fam4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles fam4.Click
         If t_pu4.Text = "1" Then
             Pu.Visible = True
-            añadir_linea("fcu" & idfam4.Text, fam4.Text, "1", 1 * (imp_pu4.Text + 0), grupo.Text)
+            añadir_linea("fcu" & idfam4.Text, fam4.Text, "1", 1 * (imp_pu4.Text + 0), grupo_f4.Text)
         Else
             Pu.Visible = False
         End If
@@ -39,7 +39,7 @@ Partial Public Class Carta_Virtual
     Private Sub fam5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles fam5.Click
         If t_pu5.Text = "1" Then
             Pu.Visible = True
-            añadir_linea("fcu" & idfam5.Text, fam5.Text, "1", 1 * (imp_pu5.Text + 0), grupo.Text)
+            añadir_linea("fcu" & idfam5.Text, fam5.Text, "1", 1 * (imp_pu5.Text + 0), grupo_f5.Text)
         Else
             Pu.Visible = False
         End If
@@ -53,7 +53,7 @@ Partial Public Class Carta_Virtual
     Private Sub fam6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles fam6.Click
         If t_pu6.Text = "1" Then
             Pu.Visible = True
-            añadir_linea("fcu" & idfam6.Text, fam6.Text, "1", 1 * (imp_pu6.Text + 0), grupo.Text)
+            añadir_linea("fcu" & idfam6.Text, fam6.Text, "1", 1 * (imp_pu6.Text + 0), grupo_f6.Text)
         Else
             Pu.Visible = False
         End If
@@ -67,7 +67,7 @@ Partial Public Class Carta_Virtual
     Private Sub fam7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles fam7.Click
         If t_pu7.Text = "1" Then
             Pu.Visible = True
-            añadir_linea("fcu" & idfam7.Text, fam7.Text, "1", 1 * (imp_pu7.Text + 0), grupo.Text)
+            añadir_linea("fcu" & idfam7.Text, fam7.Text, "1", 1 * (imp_pu7.Text + 0), grupo_f7.Text)
         Else
             Pu.Visible = False
         End If
@@ -81,7 +81,7 @@ Partial Public Class Carta_Virtual
     Private Sub fam8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles fam8.Click
         If t_pu8.Text = "1" Then
             Pu.Visible = True
-            añadir_linea("fcu" & idfam8.Text, fam8.Text, "1", 1 * (imp_pu8.Text + 0), grupo.Text)
+            añadir_linea("fcu" & idfam8.Text, fam8.Text, "1", 1 * (imp_pu8.Text + 0), grupo_f8.Text)
         Else
             Pu.Visible = False
         End If
@@ -95,7 +95,7 @@ Partial Public Class Carta_Virtual
     Private Sub fam9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles fam9.Click
         If t_pu9.Text = "1" Then
             Pu.Visible = True
-            añadir_linea("fcu" & idfam9.Text, fam9.Text, "1", 1 * (imp_pu9.Text + 0), grupo.Text)
+            añadir_linea("fcu" & idfam9.Text, fam9.Text, "1", 1 * (imp_pu9.Text + 0), grupo_f9.Text)
         Else
             Pu.Visible = False
         End If
@@ -368,7 +368,7 @@ Partial Public Class Carta_Virtual
                 formapago.Text = ""
                 ' The lines must move to the parked store before cerrar_ticket_apar changes
                 ' Nticket. After that, actualizar_ticket shows the new, empty ticket.
-                pasar_lineas_temporales_A_aparcado()
+                If Not pasar_lineas_temporales_A_aparcado() Then Exit Sub
                 cerrar_ticket_apar()
                 actualizar_ticket()
             End If
@@ -416,11 +416,11 @@ Partial Public Class Carta_Virtual
         End Select
 
 
-        horact = Now().Hour.ToString
+        horact = fecha.Hour.ToString
 
-        min = Now().Minute.ToString
+        min = fecha.Minute.ToString
 
-        sg = Now.Second.ToString
+        sg = fecha.Second.ToString
 
         ' Pads each part to two digits, so 9:5:3 becomes "09:05:03".
         If Len(horact) = 1 Then horact = "0" & horact

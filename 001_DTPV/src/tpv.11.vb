@@ -68,9 +68,10 @@ Partial Public Class tpv
         End Select
 
         '*****************************
-        hora = Now.Hour.ToString
-        Dim minutos As String = Now.Minute.ToString
-        Dim segundos As String = Now.Second.ToString
+        Dim ahora As DateTime = Now
+        hora = ahora.Hour.ToString
+        Dim minutos As String = ahora.Minute.ToString
+        Dim segundos As String = ahora.Second.ToString
 
         ' Each part is padded to two digits, so 9:05:03 becomes "09:05:03".
         If Len(hora) = 1 Then

@@ -93,11 +93,11 @@ Partial Public Class tpv
             If cantidad.Text = "" Or cantidad.Text = "0" Then
                 ' The code is "fcu" followed by the family ID. The amount is quantity × imp_pu3,
                 ' for example 1 × 2.5 = 2.5. The same amount is passed twice.
-                añadir_linea("fcu" + idfam3.Text, fam3.Text, "1", (1 * (CDbl(imp_pu3.Text) + 0)), grupo.Text, iv_f3.Text, "0", "0", (1 * (CDbl(imp_pu3.Text) + 0)), "0", "0", "0", "0")
+                añadir_linea("fcu" + idfam3.Text, fam3.Text, "1", (1 * (CDbl(imp_pu3.Text) + 0)), grupo_f3.Text, iv_f3.Text, "0", "0", (1 * (CDbl(imp_pu3.Text) + 0)), "0", "0", "0", "0")
             Else
                 ' CDbl parses with the current culture and throws on non-numeric text. For
                 ' example, cantidad "3" and imp_pu3 "2.5" give 7.5.
-                añadir_linea("fcu" + idfam3.Text, fam3.Text, cantidad.Text, (CDbl(cantidad.Text) * (CDbl(imp_pu3.Text) + 0)), grupo.Text, iv_f3.Text, "0", "0", (CDbl(cantidad.Text) * (CDbl(imp_pu3.Text) + 0)), "0", "0", "0", "0")
+                añadir_linea("fcu" + idfam3.Text, fam3.Text, cantidad.Text, (CDbl(cantidad.Text) * (CDbl(imp_pu3.Text) + 0)), grupo_f3.Text, iv_f3.Text, "0", "0", (CDbl(cantidad.Text) * (CDbl(imp_pu3.Text) + 0)), "0", "0", "0", "0")
             End If
 
         Else
@@ -108,8 +108,8 @@ Partial Public Class tpv
         ' Selecting a family always restarts article paging at page 1. The check below therefore
         ' always disables "previous", and "next" is always re-enabled.
         Npagart.Text = "1"
-        ' grupo takes this family's sales group only here, after the optional family line has been
-        ' added.
+        ' grupo takes this family's sales group here; the optional family line above takes it
+        ' from grupo_f3 directly.
         grupo.Text = grupo_f3.Text
         If Npagart.Text = "1" Then
             antart.Enabled = False
@@ -126,9 +126,9 @@ Partial Public Class tpv
         If t_pu4.Text = "1" Then
             Pu.Visible = True
             If cantidad.Text = "" Or cantidad.Text = "0" Then
-                añadir_linea("fcu" + idfam4.Text, fam4.Text, "1", (1 * (CDbl(imp_pu4.Text) + 0)), grupo.Text, iv_f4.Text, "0", "0", (1 * (CDbl(imp_pu4.Text) + 0)), "0", "0", "0", "0")
+                añadir_linea("fcu" + idfam4.Text, fam4.Text, "1", (1 * (CDbl(imp_pu4.Text) + 0)), grupo_f4.Text, iv_f4.Text, "0", "0", (1 * (CDbl(imp_pu4.Text) + 0)), "0", "0", "0", "0")
             Else
-                añadir_linea("fcu" + idfam4.Text, fam4.Text, cantidad.Text, (CDbl(cantidad.Text) * (CDbl(imp_pu4.Text) + 0)), grupo.Text, iv_f4.Text, "0", "0", (CDbl(cantidad.Text) * (CDbl(imp_pu4.Text) + 0)), "0", "0", "0", "0")
+                añadir_linea("fcu" + idfam4.Text, fam4.Text, cantidad.Text, (CDbl(cantidad.Text) * (CDbl(imp_pu4.Text) + 0)), grupo_f4.Text, iv_f4.Text, "0", "0", (CDbl(cantidad.Text) * (CDbl(imp_pu4.Text) + 0)), "0", "0", "0", "0")
             End If
 
         Else
@@ -153,9 +153,9 @@ Partial Public Class tpv
         If t_pu5.Text = "1" Then
             Pu.Visible = True
             If cantidad.Text = "" Or cantidad.Text = "0" Then
-                añadir_linea("fcu" + idfam5.Text, fam5.Text, "1", (1 * (CDbl(imp_pu5.Text) + 0)), grupo.Text, iv_f5.Text, "0", "0", (1 * (CDbl(imp_pu5.Text) + 0)), "0", "0", "0", "0")
+                añadir_linea("fcu" + idfam5.Text, fam5.Text, "1", (1 * (CDbl(imp_pu5.Text) + 0)), grupo_f5.Text, iv_f5.Text, "0", "0", (1 * (CDbl(imp_pu5.Text) + 0)), "0", "0", "0", "0")
             Else
-                añadir_linea("fcu" + idfam5.Text, fam5.Text, cantidad.Text, (CDbl(cantidad.Text) * (CDbl(imp_pu5.Text) + 0)), grupo.Text, iv_f5.Text, "0", "0", (CDbl(cantidad.Text) * (CDbl(imp_pu5.Text) + 0)), "0", "0", "0", "0")
+                añadir_linea("fcu" + idfam5.Text, fam5.Text, cantidad.Text, (CDbl(cantidad.Text) * (CDbl(imp_pu5.Text) + 0)), grupo_f5.Text, iv_f5.Text, "0", "0", (CDbl(cantidad.Text) * (CDbl(imp_pu5.Text) + 0)), "0", "0", "0", "0")
             End If
 
         Else
@@ -180,9 +180,9 @@ Partial Public Class tpv
         If t_pu6.Text = "1" Then
             Pu.Visible = True
             If cantidad.Text = "" Or cantidad.Text = "0" Then
-                añadir_linea("fcu" + idfam6.Text, fam6.Text, "1", (1 * (CDbl(imp_pu6.Text) + 0)), grupo.Text, iv_f6.Text, "0", "0", (1 * (CDbl(imp_pu6.Text) + 0)), "0", "0", "0", "0")
+                añadir_linea("fcu" + idfam6.Text, fam6.Text, "1", (1 * (CDbl(imp_pu6.Text) + 0)), grupo_f6.Text, iv_f6.Text, "0", "0", (1 * (CDbl(imp_pu6.Text) + 0)), "0", "0", "0", "0")
             Else
-                añadir_linea("fcu" + idfam6.Text, fam6.Text, cantidad.Text, (CDbl(cantidad.Text) * (CDbl(imp_pu6.Text) + 0)), grupo.Text, iv_f6.Text, "0", "0", (CDbl(cantidad.Text) * (CDbl(imp_pu6.Text) + 0)), "0", "0", "0", "0")
+                añadir_linea("fcu" + idfam6.Text, fam6.Text, cantidad.Text, (CDbl(cantidad.Text) * (CDbl(imp_pu6.Text) + 0)), grupo_f6.Text, iv_f6.Text, "0", "0", (CDbl(cantidad.Text) * (CDbl(imp_pu6.Text) + 0)), "0", "0", "0", "0")
             End If
 
         Else
@@ -207,9 +207,9 @@ Partial Public Class tpv
         If t_pu7.Text = "1" Then
             Pu.Visible = True
             If cantidad.Text = "" Or cantidad.Text = "0" Then
-                añadir_linea("fcu" + idfam7.Text, fam7.Text, "1", (1 * (CDbl(imp_pu7.Text) + 0)), grupo.Text, iv_f7.Text, "0", "0", (1 * (CDbl(imp_pu7.Text) + 0)), "0", "0", "0", "0")
+                añadir_linea("fcu" + idfam7.Text, fam7.Text, "1", (1 * (CDbl(imp_pu7.Text) + 0)), grupo_f7.Text, iv_f7.Text, "0", "0", (1 * (CDbl(imp_pu7.Text) + 0)), "0", "0", "0", "0")
             Else
-                añadir_linea("fcu" + idfam7.Text, fam7.Text, cantidad.Text, (CDbl(cantidad.Text) * (CDbl(imp_pu7.Text) + 0)), grupo.Text, iv_f7.Text, "0", "0", (CDbl(cantidad.Text) * (CDbl(imp_pu7.Text) + 0)), "0", "0", "0", "0")
+                añadir_linea("fcu" + idfam7.Text, fam7.Text, cantidad.Text, (CDbl(cantidad.Text) * (CDbl(imp_pu7.Text) + 0)), grupo_f7.Text, iv_f7.Text, "0", "0", (CDbl(cantidad.Text) * (CDbl(imp_pu7.Text) + 0)), "0", "0", "0", "0")
             End If
 
         Else
@@ -235,9 +235,9 @@ Partial Public Class tpv
             Pu.Visible = True
 
             If cantidad.Text = "" Or cantidad.Text = "0" Then
-                añadir_linea("fcu" + idfam8.Text, fam8.Text, "1", (1 * (CDbl(imp_pu8.Text) + 0)), grupo.Text, iv_f8.Text, "0", "0", (1 * (CDbl(imp_pu8.Text) + 0)), "0", "0", "0", "0")
+                añadir_linea("fcu" + idfam8.Text, fam8.Text, "1", (1 * (CDbl(imp_pu8.Text) + 0)), grupo_f8.Text, iv_f8.Text, "0", "0", (1 * (CDbl(imp_pu8.Text) + 0)), "0", "0", "0", "0")
             Else
-                añadir_linea("fcu" + idfam8.Text, fam8.Text, cantidad.Text, (CDbl(cantidad.Text) * (CDbl(imp_pu8.Text) + 0)), grupo.Text, iv_f8.Text, "0", "0", (CDbl(cantidad.Text) * (CDbl(imp_pu8.Text) + 0)), "0", "0", "0", "0")
+                añadir_linea("fcu" + idfam8.Text, fam8.Text, cantidad.Text, (CDbl(cantidad.Text) * (CDbl(imp_pu8.Text) + 0)), grupo_f8.Text, iv_f8.Text, "0", "0", (CDbl(cantidad.Text) * (CDbl(imp_pu8.Text) + 0)), "0", "0", "0", "0")
             End If
 
         Else
@@ -262,9 +262,9 @@ Partial Public Class tpv
         If t_pu9.Text = "1" Then
             Pu.Visible = True
             If cantidad.Text = "" Or cantidad.Text = "0" Then
-                añadir_linea("fcu" + idfam9.Text, fam9.Text, "1", (1 * (CDbl(imp_pu9.Text) + 0)), grupo.Text, iv_f9.Text, "0", "0", (1 * (CDbl(imp_pu9.Text) + 0)), "0", "0", "0", "0")
+                añadir_linea("fcu" + idfam9.Text, fam9.Text, "1", (1 * (CDbl(imp_pu9.Text) + 0)), grupo_f9.Text, iv_f9.Text, "0", "0", (1 * (CDbl(imp_pu9.Text) + 0)), "0", "0", "0", "0")
             Else
-                añadir_linea("fcu" + idfam9.Text, fam9.Text, cantidad.Text, (CDbl(cantidad.Text) * (CDbl(imp_pu9.Text) + 0)), grupo.Text, iv_f9.Text, "0", "0", (CDbl(cantidad.Text) * (CDbl(imp_pu9.Text) + 0)), "0", "0", "0", "0")
+                añadir_linea("fcu" + idfam9.Text, fam9.Text, cantidad.Text, (CDbl(cantidad.Text) * (CDbl(imp_pu9.Text) + 0)), grupo_f9.Text, iv_f9.Text, "0", "0", (CDbl(cantidad.Text) * (CDbl(imp_pu9.Text) + 0)), "0", "0", "0", "0")
             End If
         Else
             Pu.Visible = False
