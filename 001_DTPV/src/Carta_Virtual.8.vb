@@ -3,7 +3,7 @@ Partial Public Class Carta_Virtual
     Inherits System.Windows.Forms.Form
 
 
-    Sub pasar_lineas_temporales_A_aparcado()
+    Function pasar_lineas_temporales_A_aparcado() As Boolean
 
 
         Dim tabla_cabeceras As String
@@ -34,9 +34,10 @@ Partial Public Class Carta_Virtual
         Dim Ho As String
         Dim mi As String
         Dim se As String
-        Ho = Now.Hour.ToString
-        mi = Now.Minute.ToString
-        se = Now.Second.ToString
+        Dim ahora As DateTime = Now
+        Ho = ahora.Hour.ToString
+        mi = ahora.Minute.ToString
+        se = ahora.Second.ToString
 
 
         ' Each part is padded to two digits, so 9:5:7 becomes "09:05:07". Every line of one ticket
@@ -47,14 +48,16 @@ Partial Public Class Carta_Virtual
         hora = Ho + ":" + mi + ":" + se
 
         If Not Form1.dbCon Is Nothing Then Form1.dbCon.Close()
-        Form1.dbCon.Open()
 
         Try
+            Form1.dbCon.Open()
+            correcto = True
         Catch myerror As MySqlException
             MsgBox(myerror.Message.ToString)
             Form1.gestion_de_error(myerror.Message.ToString)
             correcto = False
         End Try
+        If Not correcto Then Return False
 
 
         ' The temporary table name joins terminal, session and ticket, so terminal 3, session 12,
@@ -71,15 +74,18 @@ Partial Public Class Carta_Virtual
         mysqlcom.CommandType = CommandType.Text
 
         If Not Form1.dbCon2 Is Nothing Then Form1.dbCon2.Close()
-        Form1.dbCon2.Open()
 
         If Not Form1.dbCon3 Is Nothing Then Form1.dbCon3.Close()
-        Form1.dbCon3.Open()
 
         Try
+            Form1.dbCon2.Open()
+            Form1.dbCon3.Open()
         Catch myerror As MySqlException
             MsgBox(myerror.Message.ToString)
             Form1.gestion_de_error(myerror.Message.ToString)
+            Form1.dbCon.Close()
+            Form1.dbCon2.Close()
+            Return False
         End Try
 
 
@@ -102,13 +108,19 @@ Partial Public Class Carta_Virtual
         Catch ex As Exception
             MsgBox(ex.ToString)
             Form1.gestion_de_error(ex.ToString)
+            Form1.dbCon.Close()
+            Form1.dbCon2.Close()
+            Form1.dbCon3.Close()
+            Return False
         End Try
 
 
         ' The reader keeps dbCon busy until it is closed, so the inserts run on dbCon2 and the
         ' delete on dbCon3. A Connector/NET connection cannot run another command while a data
         ' reader is open on it.
-        Dim Reader As IDataReader = mysqlcom.ExecuteReader()
+        Dim Reader As IDataReader = Nothing
+        Try
+        Reader = mysqlcom.ExecuteReader()
 
 
         While (Reader.Read())
@@ -162,12 +174,15 @@ Partial Public Class Carta_Virtual
 
 
 
-        Form1.dbCon.Close()
-        Form1.dbCon2.Close()
-        Form1.dbCon3.Close()
+        Finally
+            If Reader IsNot Nothing Then Reader.Close()
+            Form1.dbCon.Close()
+            Form1.dbCon2.Close()
+            Form1.dbCon3.Close()
+        End Try
+        Return True
 
-
-    End Sub
+    End Function
 
 
     Private Sub Button14_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button14.Click

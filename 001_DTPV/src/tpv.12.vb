@@ -48,7 +48,8 @@ Partial Public Class tpv
         End Select
 
 
-        dia = Format(Now.Date, "yyyy/MM/dd")
+        Dim ahora As DateTime = Now
+        dia = Format(ahora.Date, "yyyy/MM/dd")
         ' A setting of "1" writes to tickets and "2" writes to tickets_temp.
         Select Case Form1.conn.Text
             Case "1"
@@ -57,10 +58,10 @@ Partial Public Class tpv
                 tabla = "tickets_temp"
         End Select
 
-        hora = Now.Hour
+        hora = ahora.Hour
         Hora2 = hora.ToString
-        minutos = Now.Minute
-        segundos = Now.Second
+        minutos = ahora.Minute
+        segundos = ahora.Second
         minutos = minutos.ToString
 
         segundos = segundos.ToString
@@ -309,12 +310,13 @@ Partial Public Class tpv
         Dim dbComand As New MySqlCommand
         ' The date and time use the same formats as the ticket rows: yyyy/MM/dd and zero-padded
         ' HH:mm:ss.
-        Dim dia As String = Format(Now.Date, "yyyy/MM/dd")
+        Dim ahora As DateTime = Now
+        Dim dia As String = Format(ahora.Date, "yyyy/MM/dd")
 
-        Dim hora As String = Now.Hour
+        Dim hora As String = ahora.Hour
         Dim Hora2 As String = hora.ToString
-        Dim minutos As String = Now.Minute
-        Dim segundos As String = Now.Second
+        Dim minutos As String = ahora.Minute
+        Dim segundos As String = ahora.Second
 
         minutos = minutos.ToString
 

@@ -22,13 +22,14 @@ Partial Public Class tpv
 
         ' The "/" in this pattern is the current culture's date separator, so the stored text may
         ' use another character.
-        Dim fecha As String = Format(Now.Date, "yyyy/MM/dd")
+        Dim ahora As DateTime = Now
+        Dim fecha As String = Format(ahora.Date, "yyyy/MM/dd")
 
         Dim hora As String
         Dim tabla As String = "Facturas"
-        Dim hora_S As String = Now.Hour.ToString
-        Dim minutos As String = Now.Minute.ToString
-        Dim segundos As String = Now.Second.ToString
+        Dim hora_S As String = ahora.Hour.ToString
+        Dim minutos As String = ahora.Minute.ToString
+        Dim segundos As String = ahora.Second.ToString
         Dim sSql2 As String
         Dim ticket As String = ""
         Dim nombre_cli As String = ""
@@ -191,13 +192,14 @@ Partial Public Class tpv
     Dim sSql As MySql.Data.MySqlClient.MySqlCommand = New MySql.Data.MySqlClient.MySqlCommand
 
 
-    Dim fecha As String = Format(Now.Date, "yyyy/MM/dd")
+    Dim ahora As DateTime = Now
+    Dim fecha As String = Format(ahora.Date, "yyyy/MM/dd")
 
     Dim hora As String
     Dim tabla As String = "Facturas"
-    Dim hora_S As String = Now.Hour.ToString
-    Dim minutos As String = Now.Minute.ToString
-    Dim segundos As String = Now.Second.ToString
+    Dim hora_S As String = ahora.Hour.ToString
+    Dim minutos As String = ahora.Minute.ToString
+    Dim segundos As String = ahora.Second.ToString
     Dim sSql2 As String
     Dim ticket As String = ""
     Dim nombre_cli As String = ""

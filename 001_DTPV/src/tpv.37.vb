@@ -218,10 +218,11 @@ Partial Public Class tpv
         Dim comando As MySqlCommand
 
         ' The date is stored as yyyy/MM/dd, unlike the yyyy-MM-dd used for invoices.
-        fecha = Format(Now.Date, "yyyy/MM/dd")
-        hora = Now.Hour.ToString
-        minuto = Now.Minute.ToString
-        segundo = Now.Second.ToString
+        Dim ahora As DateTime = Now
+        fecha = Format(ahora.Date, "yyyy/MM/dd")
+        hora = ahora.Hour.ToString
+        minuto = ahora.Minute.ToString
+        segundo = ahora.Second.ToString
         ' Zero-padding gives fixed-width times, e.g. 9:05:07 becomes "09:05:07".
         If Len(hora) = 1 Then hora = "0" + hora
         If Len(minuto) = 1 Then minuto = "0" + minuto

@@ -555,17 +555,18 @@ Partial Public Class tpv
 
 
         'fecha
-        fecha_tabla = Format(Now.Date, "yyyy/MM/dd")
+        Dim ahora As DateTime = Now
+        fecha_tabla = Format(ahora.Date, "yyyy/MM/dd")
 
         '*************************************************************
 
         'hora
 
-        Hora = Now.Hour.ToString
+        Hora = ahora.Hour.ToString
 
-        minu = Now.Minute.ToString
+        minu = ahora.Minute.ToString
 
-        segun = Now.Second.ToString
+        segun = ahora.Second.ToString
 
         '*************************************************************
 
@@ -668,17 +669,18 @@ Partial Public Class tpv
 
 
         'fecha
-        fecha_tabla = Format(Now.Date, "yyyy/MM/dd")
+        Dim ahora As DateTime = Now
+        fecha_tabla = Format(ahora.Date, "yyyy/MM/dd")
 
         '*************************************************************
 
         'hora
 
-        Hora = Now.Hour.ToString
+        Hora = ahora.Hour.ToString
 
-        minu = Now.Minute.ToString
+        minu = ahora.Minute.ToString
 
-        segun = Now.Second.ToString
+        segun = ahora.Second.ToString
 
         '*************************************************************
 

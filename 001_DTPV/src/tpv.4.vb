@@ -652,11 +652,12 @@ Partial Public Class tpv
                 If datosarttemp.tari_minutos.Checked = True Then
                     Dim minutos_art As String
                     Dim horas_art As String
-                    minutos_art = System.DateTime.Now.Minute
+                    Dim ahora As DateTime = Now
+                    minutos_art = ahora.Minute
                     If Len(minutos_art) = 1 Then
                         minutos_art = "0" & minutos_art
                     End If
-                    horas_art = System.DateTime.Now.Hour
+                    horas_art = ahora.Hour
                     If Len(horas_art) = 1 Then
                         horas_art = "0" & horas_art
                     End If

@@ -137,11 +137,11 @@ Partial Public Class tpv
             mitabla_tickets = "L_tickets_temp"
         End If
 
-        horaActual = Now.Hour 'obtener hora actual
+        horaActual = fecha_albaran.Hour 'obtener hora actual
         horaa = horaActual.ToString
-        minutoActual = Now.Minute 'obtener minutos
+        minutoActual = fecha_albaran.Minute 'obtener minutos
         minuto = minutoActual.ToString
-        segundoActual = Now.Second 'obtener segundos
+        segundoActual = fecha_albaran.Second 'obtener segundos
         segundo = segundoActual.ToString
 
         ' Pads each part to two digits, so hour 9, minute 5, second 3 becomes "09:05:03".

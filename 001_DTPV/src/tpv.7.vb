@@ -58,9 +58,10 @@ inicio:
                 Dim precio_corto As String = Math.Round(CDbl(dataReader.Item("importe")) / CDbl(dataReader.Item("cant")), 2)
                 Dim horas As String = sacar_h_desde(nombre_corto)
                 Dim hora_ahora As String
-                Dim min As String = Now.Minute
+                Dim ahora As DateTime = Now
+                Dim min As String = ahora.Minute
                 If Len(min) = 1 Then min = "0" & min
-                Dim hora As String = Now.Hour
+                Dim hora As String = ahora.Hour
                 If Len(hora) = 1 Then hora = "0" & hora
                 hora_ahora = hora & ":" & min
                 ' This is the number of minutes from the start time to now, both as "HH:mm".
