@@ -39,7 +39,7 @@ Public Class Clientes
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As EventArgs) Handles Button1.Click
         Select Case My.Settings.idioma
             Case "1"
-                If My.Settings.impresora <> "" Or My.Settings.impresora <> "Ninguna" Then
+                If My.Settings.impresora <> "" And My.Settings.impresora <> "Ninguna" Then
                     altacliente.Button5.Enabled = True
                 End If
 
@@ -63,7 +63,7 @@ Public Class Clientes
                 End If
 
             Case "2"
-                If My.Settings.impresora <> "" Or My.Settings.impresora <> "Aucun" Then
+                If My.Settings.impresora <> "" And My.Settings.impresora <> "Aucun" Then
                     altacliente.Button5.Enabled = True
                 End If
                 Form1.llenartipo_cliente()
@@ -79,7 +79,7 @@ Public Class Clientes
                 Else
                 End If
             Case "3"
-                If My.Settings.impresora <> "" Or My.Settings.impresora <> "None" Then
+                If My.Settings.impresora <> "" And My.Settings.impresora <> "None" Then
                     altacliente.Button5.Enabled = True
                 End If
                 Form1.llenartipo_cliente()
@@ -95,7 +95,7 @@ Public Class Clientes
                 Else
                 End If
             Case Else
-                If My.Settings.impresora <> "" Or My.Settings.impresora <> "Ninguna" Then
+                If My.Settings.impresora <> "" And My.Settings.impresora <> "Ninguna" Then
                     altacliente.Button5.Enabled = True
                 End If
                 Form1.llenartipo_cliente()
@@ -191,6 +191,7 @@ Public Class Clientes
             dbcmd7.Parameters.AddWithValue("@id", id)
             dbcmd7.CommandType = CommandType.Text
             Dim reader7 As IDataReader = dbcmd7.ExecuteReader()
+            Try
 
             ' If no row matches, listclie keeps the reset values. If several rows match, the last
             ' one read wins.
@@ -317,6 +318,10 @@ Public Class Clientes
                 Catch
                 End Try
             End While
+            Finally
+                reader7.Close()
+                Form1.dbCon7.Close()
+            End Try
         End With
         Form1.dbCon7.Close()
     End Sub
@@ -538,7 +543,7 @@ Public Class Clientes
     Private Sub ToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem1.Click
         Select Case My.Settings.idioma
             Case "1"
-                If My.Settings.impresora <> "" Or My.Settings.impresora <> "Ninguna" Then
+                If My.Settings.impresora <> "" And My.Settings.impresora <> "Ninguna" Then
                     altacliente.Button5.Enabled = True
                 End If
                 Form1.llenartipo_cliente()
@@ -566,7 +571,7 @@ Public Class Clientes
 
                 altacliente.ShowDialog()
             Case "2"
-                If My.Settings.impresora <> "" Or My.Settings.impresora <> "Aucun" Then
+                If My.Settings.impresora <> "" And My.Settings.impresora <> "Aucun" Then
                     altacliente.Button5.Enabled = True
                 End If
 
@@ -595,7 +600,7 @@ Public Class Clientes
 
                 altacliente.ShowDialog()
             Case "3"
-                If My.Settings.impresora <> "" Or My.Settings.impresora <> "None" Then
+                If My.Settings.impresora <> "" And My.Settings.impresora <> "None" Then
                     altacliente.Button5.Enabled = True
                 End If
 
@@ -623,7 +628,7 @@ Public Class Clientes
                 altacliente.ShowDialog()
 
             Case Else
-                If My.Settings.impresora <> "" Or My.Settings.impresora <> "Ninguna" Then
+                If My.Settings.impresora <> "" And My.Settings.impresora <> "Ninguna" Then
                     altacliente.Button5.Enabled = True
                 End If
 
@@ -870,19 +875,19 @@ Public Class Clientes
     Private Sub Añadir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Añadir.Click
         Select Case My.Settings.idioma
             Case "1"
-                If My.Settings.impresora <> "" Or My.Settings.impresora <> "Ninguna" Then
+                If My.Settings.impresora <> "" And My.Settings.impresora <> "Ninguna" Then
                     altacliente.Button5.Enabled = True
                 End If
             Case "2"
-                If My.Settings.impresora <> "" Or My.Settings.impresora <> "Aucun" Then
+                If My.Settings.impresora <> "" And My.Settings.impresora <> "Aucun" Then
                     altacliente.Button5.Enabled = True
                 End If
             Case "3"
-                If My.Settings.impresora <> "" Or My.Settings.impresora <> "None" Then
+                If My.Settings.impresora <> "" And My.Settings.impresora <> "None" Then
                     altacliente.Button5.Enabled = True
                 End If
             Case Else
-                If My.Settings.impresora <> "" Or My.Settings.impresora <> "Ninguna" Then
+                If My.Settings.impresora <> "" And My.Settings.impresora <> "Ninguna" Then
                     altacliente.Button5.Enabled = True
                 End If
         End Select
