@@ -29,7 +29,8 @@ Public Class cons_stock
 
     Private Sub prt_PrintPage(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs)
 
-        Dim pagenumber As Integer = 1
+        Static pagenumber As Integer = 1
+        If f = 0 Then pagenumber = 1
 
         Dim yPos As Single = e.MarginBounds.Top
         Dim leftMargin As Single = e.MarginBounds.Left
@@ -54,6 +55,7 @@ Public Class cons_stock
 
         If imagenLogo IsNot Nothing Then
             e.Graphics.DrawImage(imagenLogo, position)
+            imagenLogo.Dispose()
         End If
 
 
@@ -180,12 +182,16 @@ Public Class cons_stock
         yPos = yPos + (f10.GetHeight(e.Graphics))
         yPos = yPos + topMargin
 
-        If yPos >= 1080 Then
+        If f < Filas Then
             e.HasMorePages = True
             pagenumber = pagenumber + 1
         Else
             e.HasMorePages = False
         End If
+
+        f1.Dispose()
+        f8.Dispose()
+        f10.Dispose()
 
     End Sub
 
