@@ -220,6 +220,7 @@ sigue5:
         ' This is set after IMP_INGRE because changing IMP_INGRE recomputes IMP_PEN from the
         ' total.
         IMP_PEN.Text = "0,00"
+        IMPORTE = 0
     End Sub
     
     Private Sub m_1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles m_1.TextChanged
