@@ -5,6 +5,7 @@ Public Class correo
     Private Attachment As Attachment
     Private Mailmsg As New MailMessage
     Private mensaje As New MailMessage
+    Private configuracion_pedida As Boolean
 
     Sub enviar_emais()
         ProgressBar1.Visible = True
@@ -33,11 +34,12 @@ Public Class correo
 
             If caracter = ";" Then
                 cadena = Mid(txtEmail.Text, inicio, letras)
-                ' Empty pieces (a leading ";" or ";;") and malformed addresses throw here and are
-                ' skipped without notice.
+                ' Empty pieces (a leading ";" or ";;") and malformed addresses throw here. Empty
+                ' pieces are skipped without notice; a malformed address is reported and skipped.
                 Try
                     mensaje.Bcc.Add(cadena)
                 Catch ex As Exception
+                    If cadena.Trim() <> "" Then MsgBox(cadena & ": " & ex.Message)
                 End Try
                 inicio = i + 1
                 letras = 0
@@ -49,6 +51,7 @@ Public Class correo
                     Try
                         mensaje.Bcc.Add(cadena)
                     Catch ex As Exception
+                        If cadena.Trim() <> "" Then MsgBox(cadena & ": " & ex.Message)
                     End Try
                 Else
                     letras = letras + 1
@@ -87,7 +90,21 @@ Public Class correo
                 .IsBodyHtml = False
                 .Priority = System.Net.Mail.MailPriority.Normal
             End With
-            Dim smtp As New System.Net.Mail.SmtpClient()
+            mensaje.CC.Clear()
+            For Each destino As String In cc.Text.Split(";"c)
+                If destino.Trim() <> "" Then mensaje.CC.Add(destino.Trim())
+            Next
+            For Each destino As String In cco.Text.Split(";"c)
+                If destino.Trim() <> "" Then mensaje.Bcc.Add(destino.Trim())
+            Next
+            For Each adjunto As System.Net.Mail.Attachment In mensaje.Attachments
+                adjunto.Dispose()
+            Next
+            mensaje.Attachments.Clear()
+            For Each archivo As ListViewItem In lvArchivos.Items
+                mensaje.Attachments.Add(New System.Net.Mail.Attachment(archivo.Text))
+            Next
+            Using smtp As New System.Net.Mail.SmtpClient()
             smtp.Host = My.Settings.smpt_serv
             smtp.Port = My.Settings.smpt_port
             ' Credentials are attached only when the setting asks for them. Otherwise the client
@@ -96,6 +113,7 @@ Public Class correo
                 smtp.Credentials = New Net.NetworkCredential(My.Settings.smpt_usu, My.Settings.smpt_pass)
             End If
             smtp.Send(mensaje)
+            End Using
             Select Case My.Settings.idioma
                 Case "1"
                     Label8.Text = "Mensaje Enviado satisfactoriamente"
@@ -121,16 +139,18 @@ Public Class correo
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         ' Hide keeps this instance alive, so typed text and fields remain when the window is shown
         ' again.
+        configuracion_pedida = False
         Me.Hide()
     End Sub
 
     Private Sub btnAgregar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAgregar.Click
         Try
             dim f as new OpenFileDialog
-            f.ShowDialog
+            If f.ShowDialog = DialogResult.OK Then
             Dim IT As New ListViewItem
             IT.Text = f.FileName
             lvArchivos.Items.Add(IT)
+            End If
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
@@ -191,7 +211,8 @@ Public Class correo
                 ' parse skips.
                 correos.Text = correos.Text & ";" & Valor
             Else
-                correos.Text = Replace(correos.Text, ";" & Valor, "")
+                Dim resto As String = Replace(correos.Text & ";", ";" & Valor & ";", ";")
+                correos.Text = resto.Substring(0, resto.Length - 1)
             End If
 
     End Sub
@@ -219,7 +240,10 @@ Public Class correo
             ' sending.
             If My.Settings.smpt_serv = "" Then
                 btnEnviar.Enabled = False
-                configuracion_correo.ShowDialog()
+                If Not configuracion_pedida Then
+                    configuracion_pedida = True
+                    configuracion_correo.ShowDialog()
+                End If
             Else
                 btnEnviar.Enabled = True
             End If
