@@ -23,10 +23,12 @@ Public Class WebRequestPostExample
         ' The request stream is closed first. GetResponse throws WebException on an error status
         ' or a failed connection.
         Dim response As WebResponse = request.GetResponse()
+        Dim reader As StreamReader = Nothing
+        Try
 
         Console.WriteLine(CType(response, HttpWebResponse).StatusDescription)
         s = response.GetResponseStream()
-        Dim reader As StreamReader = New StreamReader(s)
+        reader = New StreamReader(s)
 
 
         Dim responseFromServer As String = reader.ReadToEnd()
@@ -37,9 +39,11 @@ Public Class WebRequestPostExample
         respuesta = responseFromServer
 
         MsgBox(respuesta)
-        reader.Close()
-        s.Close()
-        response.Close()
+        Finally
+            If reader IsNot Nothing Then reader.Close()
+            s.Close()
+            response.Close()
+        End Try
     End Sub
 End Class
 End Namespace
