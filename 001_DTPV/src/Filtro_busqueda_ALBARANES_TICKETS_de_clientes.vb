@@ -140,7 +140,7 @@ Public Class Filtro_busqueda_ALBARANES_TICKETS_de_clientes
         Dim clienets As String
         ' Index 0 sends "0". Any other item sends the text before its first space, so "305 Bar
         ' Sol" sends "305".
-        If Me.cliente.SelectedIndex <> 0 Then
+        If Me.cliente.SelectedIndex > 0 Then
             largo = Len(Me.cliente.SelectedItem.ToString)
             For i = 1 To largo
                 cadena2 = Mid(Me.cliente.SelectedItem.ToString, i, 1)
