@@ -18,8 +18,12 @@ Public Class Incremento_de_precio
 
         ' The bar's maximum comes from ultart() minus one. The bar shows the current article id
         ' against that figure, not the number of rows processed.
+        If a_incrementar.Text.Trim() = "" Then
+            Exit Sub
+        End If
         artitot.Text = (Form1.ultart() - 1)
         Panel3.Visible = True
+        ProgressBar2.Visible = True
         ProgressBar2.Maximum = Int(artitot.Text)
         Dim dr As IDataReader
 
