@@ -21,11 +21,12 @@ Public Class LECT_COD_BARRAS
         ' lookup key. If both options hold the same character, the family branch wins because it
         ' is tested first.
         If Mid(TextBox1.Text, 1, 1) = opciones.pde.Text Then
-            ' Arguments are evaluated left to right, so the lookup fills descripcion_fam,
-            ' grupo_fam and iva_fam before they are read.
-            tpv.añadir_linea("fcu" & BUSCAR_CODIGO_BARRAS_Especial(Mid(TextBox1.Text, 2, 6)), descripcion_fam, "1", sacar_importe(TextBox1.Text), grupo_fam, iva_fam, "0", "0", sacar_importe(TextBox1.Text), "0", "0", "0", "0")
+            ' The lookup fills descripcion_fam, grupo_fam and iva_fam before they are read.
+            Dim id_fam As String = BUSCAR_CODIGO_BARRAS_Especial(Mid(TextBox1.Text, 2, 6))
+            If id_fam <> "" Then tpv.añadir_linea("fcu" & id_fam, descripcion_fam, "1", sacar_importe(TextBox1.Text), grupo_fam, iva_fam, "0", "0", sacar_importe(TextBox1.Text), "0", "0", "0", "0")
         ElseIf Mid(TextBox1.Text, 1, 1) = opciones.pdea.Text Then
-            tpv.añadir_linea(BUSCAR_CODIGO_BARRAS_Especial_Articulo(Mid(TextBox1.Text, 2, 6)), descripcion_fam, "1", sacar_importe(TextBox1.Text), "0", iva_fam, "0", "0", sacar_importe(TextBox1.Text), "0", "0", "0", "0")
+            Dim id_art As String = BUSCAR_CODIGO_BARRAS_Especial_Articulo(Mid(TextBox1.Text, 2, 6))
+            If id_art <> "" Then tpv.añadir_linea(id_art, descripcion_fam, "1", sacar_importe(TextBox1.Text), "0", iva_fam, "0", "0", sacar_importe(TextBox1.Text), "0", "0", "0", "0")
         Else
             tpv.cargar_Datos_art(BUSCAR_CODIGO_BARRAS(TextBox1.Text), "tpv")
         End If
@@ -63,14 +64,13 @@ Public Class LECT_COD_BARRAS
             Form1.dbCon.Close()
         End If
 
-        Form1.dbCon.Open()
-
         Try
-
+            Form1.dbCon.Open()
         Catch MyerrorSQL As MySqlException
             MsgBox(MyerrorSQL.Message.ToString)
             v = False
         End Try
+        If Not v Then Return rr
 
         Dim dbCommand As MySqlCommand
         dbCommand = New MySqlCommand
@@ -99,14 +99,13 @@ Public Class LECT_COD_BARRAS
             Form1.dbCon.Close()
         End If
 
-        Form1.dbCon.Open()
-
         Try
-
+            Form1.dbCon.Open()
         Catch MyerrorSQL As MySqlException
             MsgBox(MyerrorSQL.Message.ToString)
             v = False
         End Try
+        If Not v Then Return rr
 
 
         descripcion_fam = ""
@@ -141,14 +140,13 @@ Public Class LECT_COD_BARRAS
             Form1.dbCon.Close()
         End If
 
-        Form1.dbCon.Open()
-
         Try
-
+            Form1.dbCon.Open()
         Catch MyerrorSQL As MySqlException
             MsgBox(MyerrorSQL.Message.ToString)
             v = False
         End Try
+        If Not v Then Return rr
 
 
         descripcion_fam = ""
@@ -263,7 +261,9 @@ Public Class LECT_COD_BARRAS
     End Sub
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
-        If cantidad.Text <> "" Then
+        If cantidad.Text = "-" Then
+            cantidad.Text = ""
+        ElseIf cantidad.Text <> "" Then
 
             ' Converts the text to a number and negates it, so pressing this twice restores the
             ' sign.
