@@ -57,7 +57,7 @@ Public Class Linea_de_Pedido_a_Proveedores
         ' The VAT type travels as a position in the iva list, not as a rate, and the list holds
         ' "21" twice. The reset value "1" selects the second entry.
         iva.SelectedIndex = Int(Articulos.respuesta_tipo_iva)
-        id.Text = Articulos.respuesta_id
+        If Articulos.respuesta_desc <> "Seleccione Articulo" Then id.Text = Articulos.respuesta_id
 
         cantidad.Text = "1,00"
         descuento_linea.Text = "0,00"
@@ -106,7 +106,11 @@ Public Class Linea_de_Pedido_a_Proveedores
 
     End Sub
     Private Sub cantidad_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles cantidad.Validated
-        calculo_precio()
+        Try
+            calculo_precio()
+        Catch ex As InvalidCastException
+            MsgBox("Por favor introduzca un valor numérico.")
+        End Try
     End Sub
     Private Sub cantidad_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles cantidad.Validating
 
@@ -114,12 +118,20 @@ Public Class Linea_de_Pedido_a_Proveedores
     Private Sub precio_unidad_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles precio_unidad.TextChanged
     End Sub
     Private Sub precio_unidad_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles precio_unidad.Validated
-        calculo_precio()
+        Try
+            calculo_precio()
+        Catch ex As InvalidCastException
+            MsgBox("Por favor introduzca un valor numérico.")
+        End Try
     End Sub
     Private Sub descuento_linea_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles descuento_linea.TextChanged
     End Sub
     Private Sub descuento_linea_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles descuento_linea.Validated
-        calculo_precio()
+        Try
+            calculo_precio()
+        Catch ex As InvalidCastException
+            MsgBox("Por favor introduzca un valor numérico.")
+        End Try
     End Sub
     Private Sub importe_linea_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles importe_linea.KeyPress
         e.KeyChar = ""
@@ -134,12 +146,14 @@ Public Class Linea_de_Pedido_a_Proveedores
     End Sub
     Private Sub Button9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button9.Click
         Dim articulo_f As String
-        If articulo.Text = "" And articulo_pers.Text = "" Then
+        If (articulo.Text = "" Or articulo.Text = "Seleccione Articulo") And articulo_pers.Text = "" Then
             MsgBox("Por favor escoja un Articulo.")
         Else
             ' Only these two exact texts count as zero here.
             If cantidad.Text = "0" Or cantidad.Text = "0,00" Then
                 MsgBox("Por favor introduzca una cantidad.")
+            ElseIf Not IsNumeric(cantidad.Text) Or Not IsNumeric(precio_unidad.Text) Or Not IsNumeric(descuento_linea.Text) Then
+                MsgBox("Por favor introduzca un valor numérico.")
             Else
                 ' Recomputes here because Validated may not have fired for the box still being
                 ' edited when Guardar was clicked.
@@ -151,8 +165,8 @@ Public Class Linea_de_Pedido_a_Proveedores
                 Form1.dbCon.Open()
 
                 ' A catalogue description wins; the free text is used only when the combo is
-                ' empty.
-                If articulo.Text = "" Then
+                ' empty or shows the placeholder.
+                If articulo.Text = "" Or articulo.Text = "Seleccione Articulo" Then
                     articulo_f = articulo_pers.Text
                 Else
                     articulo_f = articulo.Text
