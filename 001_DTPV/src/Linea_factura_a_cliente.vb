@@ -158,6 +158,7 @@ Public Class Linea_factura_a_cliente
         ' before being multiplied by the quantity. For example, a price of 10,00 with a 15
         ' discount gives 8,50, and a quantity of 3 gives 25,50. CDbl parses using the current
         ' culture, and the defaults written in this form use a comma as the decimal separator.
+        If Not IsNumeric(precio_unidad.Text) OrElse Not IsNumeric(descuento_linea.Text) OrElse Not IsNumeric(cantidad.Text) Then Exit Sub
         Dim pre_desc As String = Math.Round(CDbl(precio_unidad.Text) - (CDbl(precio_unidad.Text) * CDbl(descuento_linea.Text) / 100), 2)
         importe_linea.Text = Math.Round(CDbl(cantidad.Text) * CDbl(pre_desc), 2)
         ' The amount is computed from the raw texts before the inputs are reformatted below.
