@@ -68,18 +68,18 @@ Public Class modificar_formas_De_pago
             ' Strips up to three leading zeros from the four-character code so the ID has none,
             ' e.g. "0042" becomes "042", then "42"; "0105" stops at "105" because its first
             ' character is not zero.
-            If Mid(var, 1, 1) = 0 Then
+            If Mid(var, 1, 1) = "0" Then
                 var = Mid(var, 2, 3)
 
-                If Mid(var, 1, 1) = 0 Then
+                If Mid(var, 1, 1) = "0" Then
                     var = Mid(var, 2, 2)
 
-                    If Mid(var, 1, 1) = 0 Then
+                    If Mid(var, 1, 1) = "0" Then
                         var = Mid(var, 2, 1)
 
                         ' Only an all-zero code such as "0000" gets here; it shows an error and
                         ' nothing is saved.
-                        If Mid(var, 1, 1) = 0 Then
+                        If Mid(var, 1, 1) = "0" Then
 
                             Select Case My.Settings.idioma
                                 Case "1"
@@ -129,6 +129,7 @@ Public Class modificar_formas_De_pago
             End If
             Form1.dbCon.Open()
             Dim cmd1 As New MySql.Data.MySqlClient.MySqlCommand
+            Try
             cmd1.CommandText = "update Formas_De_pago set descripcion= @descripcion, tipo_de_aplazamiento = @tipo_de_aplazamiento, recibos_por_defecto = @recibos_por_defecto, dias_aplazados = @dias_aplazados,  plazos = @plazos" & _
                             ", importe_Aplazado = @importe_Aplazado, pagado_al_vencimiento = @pagado_al_vencimiento, pago_metalico = @pago_metalico Where ID = @ID"
             cmd1.Parameters.AddWithValue("@descripcion", fp.Text)
@@ -144,7 +145,10 @@ Public Class modificar_formas_De_pago
             cmd1.CommandType = CommandType.Text
             cmd1.Connection = Form1.dbCon
             cmd1.ExecuteNonQuery()
-            Form1.dbCon.Close()
+            Finally
+                cmd1.Dispose()
+                Form1.dbCon.Close()
+            End Try
 
             Select Case My.Settings.idioma
                 Case "1"
