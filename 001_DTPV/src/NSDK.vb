@@ -114,10 +114,11 @@ Module NSDK
     'Identificar usuario por huella
     Public Function NDSK_IdentifyUser(ByVal sUserFIR As String, ByVal iSecurity As String) As String
         Dim UsedID As String = ""
-        ' bio is only set by a successful conversion and nothing here clears it, so from then on
-        ' every identify uses fimuser2.
+        ' bio is only set by a successful conversion and is cleared here, so only the next
+        ' identify uses fimuser2.
         If bio = True Then
             sUserFIR = fimuser2
+            bio = False
         End If
 
 
@@ -220,7 +221,7 @@ Module NSDK
         Return sUserFIR
     End Function
     'Obtener huella en formato verifinger
-    Public Function NDSK_GetHuellaHV(ByVal vMinutiae1 As Object, ByVal vMinutiae2 As Object) As Byte
+    Public Function NDSK_GetHuellaHV(ByRef vMinutiae1 As Object, ByRef vMinutiae2 As Object) As Byte
         Dim err As Byte = 0
         Dim stFingerChange As String
         Dim sFingerPos As String
