@@ -33,9 +33,9 @@ Public Class Ofertas_vip
         iva = Form1.tipo_iva_indice(CInt(My.Settings.iva_defecto) + 1)
         Dim desc As String
 
-        ' When the symbol is not "%", this stores the offer price as a percentage of the normal
-        ' price. For example, 7,50 against 10,00 gives 75.
-        If simbolo.Text = "%" Then desc = descuento.Text Else desc = (100 * CDbl(precio_oferta.Text)) / (CDbl(precio_normal.Text))
+        ' When the symbol is not "%", this stores the percentage taken off the normal
+        ' price. For example, 7,50 against 10,00 gives 25.
+        If simbolo.Text = "%" Then desc = descuento.Text Else desc = 100 - (100 * CDbl(precio_oferta.Text)) / (CDbl(precio_normal.Text))
 
         tpv.L_vipis.Text = Int(tpv.L_vipis.Text) + Int(vipisV)
         tpv.l_cardis.Text = Int(tpv.l_cardis.Text) + Int(cardisV)
