@@ -47,33 +47,33 @@ Partial Public Class pago_fraccionado
                 ' throws InvalidCastException here. The rounded Double is then turned back into
                 ' text in that same culture.
                 TextBox1.Text = Math.Round(tot_compra.Text / 2, 2)
-                TextBox2.Text = Math.Round(tot_compra.Text / 2, 2)
+                TextBox2.Text = Math.Round(tot_compra.Text - Math.Round(tot_compra.Text / 2, 2) * 1, 2)
             Case "3"
-                ' Every instalment gets the same rounded share, so the shares need not add back to
-                ' the total. For example, 100 split in 3 gives 33.33 three times, which is 99.99,
-                ' one cent short. A total of 100.02 split in 3 gives 33.34 three times, which is
+                ' Every instalment but the last gets the same rounded share, and the last takes what
+                ' remains, so the shares add back to the total. For example, 100 split in 3 gives
+                ' 33.33, 33.33 and 33.34. A total of 100.02 split in 3 gives 33.34 three times, which is
                 ' 100.02 and matches.
                 TextBox1.Text = Math.Round(tot_compra.Text / 3, 2)
                 TextBox2.Text = Math.Round(tot_compra.Text / 3, 2)
-                TextBox3.Text = Math.Round(tot_compra.Text / 3, 2)
+                TextBox3.Text = Math.Round(tot_compra.Text - Math.Round(tot_compra.Text / 3, 2) * 2, 2)
             Case "4"
                 TextBox1.Text = Math.Round(tot_compra.Text / 4, 2)
                 TextBox2.Text = Math.Round(tot_compra.Text / 4, 2)
                 TextBox3.Text = Math.Round(tot_compra.Text / 4, 2)
-                TextBox4.Text = Math.Round(tot_compra.Text / 4, 2)
+                TextBox4.Text = Math.Round(tot_compra.Text - Math.Round(tot_compra.Text / 4, 2) * 3, 2)
             Case "5"
                 TextBox1.Text = Math.Round(tot_compra.Text / 5, 2)
                 TextBox2.Text = Math.Round(tot_compra.Text / 5, 2)
                 TextBox3.Text = Math.Round(tot_compra.Text / 5, 2)
                 TextBox4.Text = Math.Round(tot_compra.Text / 5, 2)
-                TextBox5.Text = Math.Round(tot_compra.Text / 5, 2)
+                TextBox5.Text = Math.Round(tot_compra.Text - Math.Round(tot_compra.Text / 5, 2) * 4, 2)
             Case "6"
                 TextBox1.Text = Math.Round(tot_compra.Text / 6, 2)
                 TextBox2.Text = Math.Round(tot_compra.Text / 6, 2)
                 TextBox3.Text = Math.Round(tot_compra.Text / 6, 2)
                 TextBox4.Text = Math.Round(tot_compra.Text / 6, 2)
                 TextBox5.Text = Math.Round(tot_compra.Text / 6, 2)
-                TextBox6.Text = Math.Round(tot_compra.Text / 6, 2)
+                TextBox6.Text = Math.Round(tot_compra.Text - Math.Round(tot_compra.Text / 6, 2) * 5, 2)
             Case "7"
                 TextBox1.Text = Math.Round(tot_compra.Text / 7, 2)
                 TextBox2.Text = Math.Round(tot_compra.Text / 7, 2)
@@ -81,7 +81,7 @@ Partial Public Class pago_fraccionado
                 TextBox4.Text = Math.Round(tot_compra.Text / 7, 2)
                 TextBox5.Text = Math.Round(tot_compra.Text / 7, 2)
                 TextBox6.Text = Math.Round(tot_compra.Text / 7, 2)
-                TextBox7.Text = Math.Round(tot_compra.Text / 7, 2)
+                TextBox7.Text = Math.Round(tot_compra.Text - Math.Round(tot_compra.Text / 7, 2) * 6, 2)
             Case "8"
                 TextBox1.Text = Math.Round(tot_compra.Text / 8, 2)
                 TextBox2.Text = Math.Round(tot_compra.Text / 8, 2)
@@ -90,7 +90,7 @@ Partial Public Class pago_fraccionado
                 TextBox5.Text = Math.Round(tot_compra.Text / 8, 2)
                 TextBox6.Text = Math.Round(tot_compra.Text / 8, 2)
                 TextBox7.Text = Math.Round(tot_compra.Text / 8, 2)
-                TextBox8.Text = Math.Round(tot_compra.Text / 8, 2)
+                TextBox8.Text = Math.Round(tot_compra.Text - Math.Round(tot_compra.Text / 8, 2) * 7, 2)
             Case "9"
                 TextBox1.Text = Math.Round(tot_compra.Text / 9, 2)
                 TextBox2.Text = Math.Round(tot_compra.Text / 9, 2)
@@ -100,7 +100,7 @@ Partial Public Class pago_fraccionado
                 TextBox6.Text = Math.Round(tot_compra.Text / 9, 2)
                 TextBox7.Text = Math.Round(tot_compra.Text / 9, 2)
                 TextBox8.Text = Math.Round(tot_compra.Text / 9, 2)
-                TextBox9.Text = Math.Round(tot_compra.Text / 9, 2)
+                TextBox9.Text = Math.Round(tot_compra.Text - Math.Round(tot_compra.Text / 9, 2) * 8, 2)
             Case "10"
                 TextBox1.Text = Math.Round(tot_compra.Text / 10, 2)
                 TextBox2.Text = Math.Round(tot_compra.Text / 10, 2)
@@ -111,7 +111,7 @@ Partial Public Class pago_fraccionado
                 TextBox7.Text = Math.Round(tot_compra.Text / 10, 2)
                 TextBox8.Text = Math.Round(tot_compra.Text / 10, 2)
                 TextBox9.Text = Math.Round(tot_compra.Text / 10, 2)
-                TextBox10.Text = Math.Round(tot_compra.Text / 10, 2)
+                TextBox10.Text = Math.Round(tot_compra.Text - Math.Round(tot_compra.Text / 10, 2) * 9, 2)
 
             Case "11"
                 TextBox1.Text = Math.Round(tot_compra.Text / 11, 2)
@@ -124,7 +124,7 @@ Partial Public Class pago_fraccionado
                 TextBox8.Text = Math.Round(tot_compra.Text / 11, 2)
                 TextBox9.Text = Math.Round(tot_compra.Text / 11, 2)
                 TextBox10.Text = Math.Round(tot_compra.Text / 11, 2)
-                TextBox11.Text = Math.Round(tot_compra.Text / 11, 2)
+                TextBox11.Text = Math.Round(tot_compra.Text - Math.Round(tot_compra.Text / 11, 2) * 10, 2)
             Case "12"
                 TextBox1.Text = Math.Round(tot_compra.Text / 12, 2)
                 TextBox2.Text = Math.Round(tot_compra.Text / 12, 2)
@@ -137,7 +137,7 @@ Partial Public Class pago_fraccionado
                 TextBox9.Text = Math.Round(tot_compra.Text / 12, 2)
                 TextBox10.Text = Math.Round(tot_compra.Text / 12, 2)
                 TextBox11.Text = Math.Round(tot_compra.Text / 12, 2)
-                TextBox12.Text = Math.Round(tot_compra.Text / 12, 2)
+                TextBox12.Text = Math.Round(tot_compra.Text - Math.Round(tot_compra.Text / 12, 2) * 11, 2)
             Case "13"
                 TextBox1.Text = Math.Round(tot_compra.Text / 13, 2)
                 TextBox2.Text = Math.Round(tot_compra.Text / 13, 2)
@@ -151,7 +151,7 @@ Partial Public Class pago_fraccionado
                 TextBox10.Text = Math.Round(tot_compra.Text / 13, 2)
                 TextBox11.Text = Math.Round(tot_compra.Text / 13, 2)
                 TextBox12.Text = Math.Round(tot_compra.Text / 13, 2)
-                TextBox13.Text = Math.Round(tot_compra.Text / 13, 2)
+                TextBox13.Text = Math.Round(tot_compra.Text - Math.Round(tot_compra.Text / 13, 2) * 12, 2)
             Case "14"
                 TextBox1.Text = Math.Round(tot_compra.Text / 14, 2)
                 TextBox2.Text = Math.Round(tot_compra.Text / 14, 2)
@@ -166,7 +166,7 @@ Partial Public Class pago_fraccionado
                 TextBox11.Text = Math.Round(tot_compra.Text / 14, 2)
                 TextBox12.Text = Math.Round(tot_compra.Text / 14, 2)
                 TextBox13.Text = Math.Round(tot_compra.Text / 14, 2)
-                TextBox14.Text = Math.Round(tot_compra.Text / 14, 2)
+                TextBox14.Text = Math.Round(tot_compra.Text - Math.Round(tot_compra.Text / 14, 2) * 13, 2)
             Case "15"
                 TextBox1.Text = Math.Round(tot_compra.Text / 15, 2)
                 TextBox2.Text = Math.Round(tot_compra.Text / 15, 2)
@@ -182,7 +182,7 @@ Partial Public Class pago_fraccionado
                 TextBox12.Text = Math.Round(tot_compra.Text / 15, 2)
                 TextBox13.Text = Math.Round(tot_compra.Text / 15, 2)
                 TextBox14.Text = Math.Round(tot_compra.Text / 15, 2)
-                TextBox15.Text = Math.Round(tot_compra.Text / 15, 2)
+                TextBox15.Text = Math.Round(tot_compra.Text - Math.Round(tot_compra.Text / 15, 2) * 14, 2)
         End Select
     End Sub
 
