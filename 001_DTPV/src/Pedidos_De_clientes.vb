@@ -113,11 +113,11 @@ Public Class Pedidos_De_clientes
                 If Not Form1.dbCon Is Nothing Then
                     Form1.dbCon.Close()
                 End If
-                Form1.dbCon.Open()
                 Try
-
+                    Form1.dbCon.Open()
                 Catch ex As MySqlException
                     MsgBox(ex.Message.ToString, 0 + 0)
+                    Exit Sub
 
                 End Try
 
@@ -326,12 +326,18 @@ Public Class Pedidos_De_clientes
 
     ''' <summary>
     ''' Same editor setup as in Button2_Click, including the order of assignments before the lines
-    ''' are loaded. This entry opens the editor without reading the three status fields.
+    ''' are loaded. The three status fields are checked the same way before the editor opens.
     ''' </summary>
     Private Sub ToolStripMenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem2.Click
         'modificacion del pedido
         If num_ped_a_modificar = "" Then
             MsgBox("Seleccione Pedido a Modificar", 0 + 0)
+        ElseIf factura_pedido = "Si" Then
+            MsgBox("El Pedido Nª " & num_ped_a_modificar & " serie " & serie_a_modificar & " tiene una Factura creada, no se puede modificar.", 0 + 0)
+        ElseIf albaran_pedido = "Si" Then
+            MsgBox("El Pedido Nª " & num_ped_a_modificar & " serie " & serie_a_modificar & " tiene un Albaran creado, no se puede modificar.", 0 + 0)
+        ElseIf enviado_pedido = "Si" Then
+            MsgBox("El Pedido Nª " & num_ped_a_modificar & " serie " & serie_a_modificar & " fue enviado, no se puede modificar.", 0 + 0)
         Else
 
 
@@ -372,11 +378,11 @@ Public Class Pedidos_De_clientes
                 If Not Form1.dbCon Is Nothing Then
                     Form1.dbCon.Close()
                 End If
-                Form1.dbCon.Open()
                 Try
-
+                    Form1.dbCon.Open()
                 Catch ex As MySqlException
                     MsgBox(ex.Message.ToString, 0 + 0)
+                    Exit Sub
 
                 End Try
 
@@ -683,7 +689,7 @@ Public Class Pedidos_De_clientes
                         Form1.dbCon.Close()
                     End If
                     ' The connection is opened before the already-shipped check. When a row is
-                    ' skipped, it stays open until the next close-then-open.
+                    ' skipped, it is closed again in the skip branch.
                     Form1.dbCon.Open() 'abrimos base de datos para su uso
 
                     Dim num_pedido As String
@@ -693,6 +699,7 @@ Public Class Pedidos_De_clientes
                     'comprobamos si el pedido figura ya como enviado
                     If DataGrid4.Item(5, VK).Value = "Si" Then
                         MsgBox("El Pedido Nª " & num_pedido & " serie " & serie_fra & " ya figuraba como enviado.", 0 + 0)
+                        Form1.dbCon.Close()
                     Else
 
                         ' The header is marked first and its lines second, as two separate

@@ -586,6 +586,7 @@ Public Class albaranes_De_clientes
 
                     If DataGrid4.Item(5, f).Value = "Si" Then
                         MsgBox("El Pedido Nª " & numped & " serie " & codigo_serie & " ya figuraba como enviado.")
+                        Form1.dbCon.Close()
                     Else
 
                         cmd.CommandText = "update pedidos_de_Clientes set fecha_envio=@fecha, enviado ='Si' where (serie_pedido = @serie) and (numero_pedido = @numero)"
