@@ -118,7 +118,7 @@ Partial Public Class tpv
                 Case "3"
                     If ncli.Text = "None" Then
                     Else
-                        e.Graphics.DrawString(.N_CLI.Text & """" & .APE_CLI.Text, pFont, Brushes.Black, 300, 95)
+                        e.Graphics.DrawString(.N_CLI.Text & " " & .APE_CLI.Text, pFont, Brushes.Black, 300, 95)
                         ypos += lineheight
                         e.Graphics.DrawString(.DNI_CLI.Text, pFont, Brushes.Black, 300, 110)
                         ypos += lineheight
@@ -369,7 +369,7 @@ Partial Public Class tpv
                                 ' The unit price is the line amount divided by the quantity.
                                 ' Example: amount "12" and quantity "3" give "4", padded to
                                 ' "4,00".
-                                mul = imp / CDbl(lector_linea("cant"))
+                                mul = Math.Round(imp / CDbl(lector_linea("cant")), 2)
 
                                 Dim es As Integer
                                 Dim ce As String
@@ -383,7 +383,7 @@ Partial Public Class tpv
                                 numm = 0
                                 abr = False
                                 cen_mul = ""
-                                conm = Len(Int(mul))
+                                conm = Len(mul)
                                 For es = 1 To conm
                                     ce = Mid$(mul, es, 1)
 
@@ -490,7 +490,7 @@ Partial Public Class tpv
 
                             If num_art_l <> "" Then
                                 Dim mul As String
-                                mul = imp / CDbl(lector_linea("Num_art"))
+                                mul = Math.Round(imp / CDbl(lector_linea("Num_art")), 2)
 
                                 Dim es As Integer
                                 Dim ce As String
@@ -504,7 +504,7 @@ Partial Public Class tpv
                                 numm = 0
                                 abr = False
                                 cen_mul = ""
-                                conm = Len(Int(mul))
+                                conm = Len(mul)
                                 For es = 1 To conm
                                     ce = Mid$(mul, es, 1)
 
@@ -798,6 +798,10 @@ Partial Public Class tpv
             ' The whole invoice fits on one page. No further pages are requested.
             e.HasMorePages = False
             Form1.dbCon2.Close()
+            pFont.Dispose()
+            pFont_s.Dispose()
+            pFont_t.Dispose()
+            pFont_derechos.Dispose()
         End With
     End Sub
 

@@ -346,7 +346,7 @@ Partial Public Class tpv
                                 ' The unit price is the padded line amount divided by the
                                 ' quantity. For example, "25,50" over 3 gives 8,5, which pads
                                 ' to "8,50".
-                                z_muestra3 = CDbl(z_muestra2) / CDbl(data.Item("cant"))
+                                z_muestra3 = Math.Round(CDbl(z_muestra2) / CDbl(data.Item("cant")), 2)
                                 pos3 = 0
                                 miCaracter = ""
                                 r = 0
@@ -436,7 +436,7 @@ Partial Public Class tpv
                             t = Len(Int(z_muestra4))
                             temp = (data.Item("num_art"))
                             If temp <> "" Then
-                                z_muestra5 = CDbl(z_muestra4) / CDbl(data.Item("Num_art"))
+                                z_muestra5 = Math.Round(CDbl(z_muestra4) / CDbl(data.Item("Num_art")), 2)
                                 pos5 = 0
                                 miCaracter = ""
                                 r = 0

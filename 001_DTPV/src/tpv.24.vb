@@ -576,7 +576,7 @@ Partial Public Class tpv
                                 ' with both strings converted implicitly. For an amount of
                                 ' "9,00" and a quantity of "3" the result is "3", which the
                                 ' padding below turns into "3,00".
-                                Lpos_unita = Lpos / CDbl(reader2.Item("cant"))
+                                Lpos_unita = Math.Round(Lpos / CDbl(reader2.Item("cant")), 2)
 
                                 Dim lOne_unita, lposit_unita, lThree_unita As Int32
                                 Dim lTW_unita, lDot_unita As String
@@ -695,7 +695,7 @@ Partial Public Class tpv
 
                                 Dim Lpos_unita As String
 
-                                Lpos_unita = Lpos / CDbl(reader2.Item("num_art"))
+                                Lpos_unita = Math.Round(Lpos / CDbl(reader2.Item("num_art")), 2)
 
                                 Dim lOne_unita, lposit_unita, lThree_unita As Int32
                                 Dim lTW_unita, lDot_unita As String

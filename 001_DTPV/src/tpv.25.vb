@@ -591,7 +591,7 @@ Partial Public Class tpv
                             ' The division result is stored in a String in the current culture's
                             ' format. The padding below looks for a comma, so it assumes a comma
                             ' decimal separator. cant must convert to a number here.
-                            prec_unit = prec_t / CDbl(reader4("cant"))
+                            prec_unit = Math.Round(prec_t / CDbl(reader4("cant")), 2)
 
                             '////////////////////////////////////////////////////////////////////////////////////////////
                             Dim IntPos2 As Integer = 0
@@ -717,7 +717,7 @@ Partial Public Class tpv
                         If num_art <> "" Then
                             ' Unit price is line total divided by quantity, e.g. 12,00 for 3 units
                             ' gives 4.
-                            prec_unit = prec_t2 / CDbl(reader4("num_art"))
+                            prec_unit = Math.Round(prec_t2 / CDbl(reader4("num_art")), 2)
 
                             '////////////////////////////////////////////////////////////////////////////////////////////
                             Dim IntPos2 As Integer = 0
