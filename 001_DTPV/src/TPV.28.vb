@@ -150,6 +150,8 @@ Partial Public Class tpv
         Catch
             ' If the query fails, no voucher is issued.
             MsgBox("Error")
+            comando.Dispose()
+            Form1.dbCon.Close()
             Exit Sub
         End Try
 
