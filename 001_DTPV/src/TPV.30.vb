@@ -62,21 +62,20 @@ Partial Public Class tpv
             anchonom = PictureBox3.Image.Width
             altonom = PictureBox3.Image.Height
             If Not impri_image_200.Text = "1" Then
-                ' Centres by the image's own width inside 270 units. For example, a 150-wide
-                ' image starts at x 60.
-                Dim Xcentrada As Integer = CInt(((270 - anchonom)) / 2)
+                ' Centres by the drawn width inside 270 units. For example, the 100-wide
+                ' drawing starts at x 85.
+                Dim Xcentrada As Integer = CInt(((270 - 100)) / 2)
                 e.Graphics.DrawImage(PictureBox3.Image, Xcentrada, 10, 100, 100)
             Else
 
-                Dim Xcentrada As Integer = CInt(((270 - anchonom)) / 2)
+                Dim Xcentrada As Integer = CInt(((270 - 200)) / 2)
                 e.Graphics.DrawImage(PictureBox3.Image, Xcentrada, 10, 200, 100)
 
 
             End If
 
-            ' Text starts 20 below the image's own height. For example, an image 80 high puts
-            ' the first row at 100.
-            bandera = altonom + 20
+            ' Text starts 20 below the drawn height of 100, which puts the first row at 120.
+            bandera = 100 + 20
         Else
             bandera = 10
         End If
@@ -350,10 +349,13 @@ Partial Public Class tpv
 
                 End If
 
-            Catch
+            Catch EXc As Exception
 
                 ' Every failure to open ends up here. The outer handler sees only a
                 ' MySqlException raised from inside Conexion.
+                MsgBox(EXc.Message.ToString)
+                Form1.insertar_notificacion(" Error " + EXc.Message.ToString)
+                Form1.gestion_de_error(EXc.Message.ToString)
                 Form1.Conexion()
 
             End Try
@@ -365,6 +367,12 @@ Partial Public Class tpv
 
         End Try
 
+        If cmd.Connection Is Nothing Then
+            liberar_recursos_ticket(fuente8, fuente6, fuente4, fuCab)
+            e.Cancel = True
+            Exit Sub
+        End If
+
         ' For example, tpv 3, session 12 and ticket 45 read table temp_linea_3_12_45.
         nombre_tabla = "temp_linea_" + "" + Ntpv.Text + "_" + Nsesion.Text + "_" + Nticket.Text
 
@@ -374,15 +382,16 @@ Partial Public Class tpv
 
 
         Try
-
+            dato = cmd.ExecuteReader()
         Catch EX As MySqlException
             MsgBox(EX.Message.ToString)
             Form1.insertar_notificacion(" Error " + EX.Message.ToString)
             Form1.gestion_de_error(EX.Message.ToString)
-
+            cmd.Connection.Close()
+            liberar_recursos_ticket(fuente8, fuente6, fuente4, fuCab)
+            e.Cancel = True
+            Exit Sub
         End Try
-
-        dato = cmd.ExecuteReader()
 
         Dim largo As Integer
         Dim descuento As Integer
@@ -568,8 +577,8 @@ Partial Public Class tpv
             End Select
 
             ' The strings are converted to numbers using the current culture. The result is
-            ' total minus imp_sdto, so it is negative when total is below imp_sdto.
-            nuevo3 = total.Text - imp_sdto.Text
+            ' imp_sdto minus total, the amount saved by the discount.
+            nuevo3 = imp_sdto.Text - total.Text
             con_dec3 = 0
             ' The decimal check looks for "," as the separator. It counts that comma and what
             ' follows within the scanned length of the integer part.
@@ -1269,6 +1278,7 @@ Partial Public Class tpv
                     Next
 
                 Next
+                liberar_recursos_ticket(Cuad1, Cuad2)
                 'fin cuadrados
 
                 bandera += 40
@@ -1284,6 +1294,14 @@ Partial Public Class tpv
         ' this single page is clipped, so a very long ticket is cut off.
         e.HasMorePages = False
 
+        liberar_recursos_ticket(fuente8, fuente6, fuente4, fuCab)
+
+    End Sub
+
+    Private Shared Sub liberar_recursos_ticket(ByVal ParamArray objetos() As IDisposable)
+        For Each obj As IDisposable In objetos
+            If obj IsNot Nothing Then obj.Dispose()
+        Next
     End Sub
 
 
