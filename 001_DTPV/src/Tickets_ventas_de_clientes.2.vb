@@ -39,7 +39,9 @@ Partial Public Class Tickets_ventas_de_clientes
 
         letra.X = 15
         letra.Y = 15
-        e.Graphics.DrawImage(imagReporte, letra)
+        If Not imagReporte Is Nothing Then
+            e.Graphics.DrawImage(imagReporte, letra)
+        End If
 
         'dibujamos el titulo del informe
         Select Case My.Settings.idioma
@@ -119,7 +121,7 @@ Partial Public Class Tickets_ventas_de_clientes
             ElseIf c = 11 Then
                 mLeft = mLeft + 135
             ElseIf c = 12 Then
-                mLeft = mLeft + 90
+                mLeft = mLeft + 95
             Else
                 mLeft = mLeft + 60
             End If
@@ -142,7 +144,7 @@ Partial Public Class Tickets_ventas_de_clientes
                 ' A cell that fails to draw is skipped, and the rest of the row still prints.
                 Try
 
-                    e.Graphics.DrawString(datgr.Item(c, f).Value, fuente, Brushes.Black, mLeft, mTop)
+                    e.Graphics.DrawString(Convert.ToString(datgr.Item(c, f).Value), fuente, Brushes.Black, mLeft, mTop)
 
                     If c = 0 Then
                         mLeft = mLeft + 30
@@ -223,13 +225,20 @@ Partial Public Class Tickets_ventas_de_clientes
         mTop = mTop + altura_fila
 
 
-        ' Another page is requested once the row area reaches the bottom limit. f keeps the next
+        ' Another page is requested while grid rows remain. f keeps the next
         ' row for that page.
-        If mTop >= 730 Then
+        If f < Filas Then
             e.HasMorePages = True
             pagina = pagina + 1
         Else
             e.HasMorePages = False
+        End If
+
+        fuente.Dispose()
+        fuente2.Dispose()
+        fuente3.Dispose()
+        If Not imagReporte Is Nothing Then
+            imagReporte.Dispose()
         End If
 
     End Sub
@@ -278,15 +287,15 @@ Partial Public Class Tickets_ventas_de_clientes
             If Not Form1.dbCon Is Nothing Then
                 Form1.dbCon.Close()
             End If
-            Form1.dbCon.Open()
-
-
             Try
-
+                Form1.dbCon.Open()
             Catch ex As MySqlException
                 MsgBox(ex.Message.ToString)
                 conectar = False
             End Try
+            If Not conectar Then
+                Exit Sub
+            End If
             miconsulta = New MySqlCommand()
             miconsulta.Connection = Form1.dbCon
             miconsulta.CommandText = "SELECT * FROM `tickets` WHERE `ID`=@id;"
