@@ -146,15 +146,15 @@ Partial Public Class Tickets_ventas_de_clientes
                     Form1.dbCon.Close()
 
                 End If
-                Form1.dbCon.Open()
 
                 Try
-
+                    Form1.dbCon.Open()
                 Catch myerror As MySql.Data.MySqlClient.MySqlException
                     MsgBox(myerror.Message.ToString)
                     dataOK = False
 
                 End Try
+                If Not dataOK Then Exit Sub
 
                 commandDatabase = New MySql.Data.MySqlClient.MySqlCommand
 
@@ -166,6 +166,7 @@ Partial Public Class Tickets_ventas_de_clientes
 
                 reader = commandDatabase.ExecuteReader()
 
+                Try
                 With Modtick
                     ' If several rows match, the last one wins. If none match, the dialog keeps
                     ' whatever values it already held.
@@ -190,6 +191,11 @@ Partial Public Class Tickets_ventas_de_clientes
                         .tipo.Text = reader("tipo")
                     Loop
                 End With
+                Catch
+                    reader.Close()
+                    Form1.dbCon.Close()
+                    Throw
+                End Try
                 ' The reader is closed before the dialog loads its lines, because a
                 ' MySqlConnection allows only one open reader at a time.
                 reader.Close()
@@ -227,15 +233,15 @@ Partial Public Class Tickets_ventas_de_clientes
                     Form1.dbCon.Close()
 
                 End If
-                Form1.dbCon.Open()
 
                 Try
-
+                    Form1.dbCon.Open()
                 Catch myerror As MySql.Data.MySqlClient.MySqlException
                     MsgBox(myerror.Message.ToString)
                     dataOK = False
 
                 End Try
+                If Not dataOK Then Exit Sub
 
                 commandDatabase = New MySql.Data.MySqlClient.MySqlCommand
 
@@ -246,6 +252,7 @@ Partial Public Class Tickets_ventas_de_clientes
 
                 reader = commandDatabase.ExecuteReader()
 
+                Try
                 With Modtick
                     Do While reader.Read
 
@@ -266,6 +273,11 @@ Partial Public Class Tickets_ventas_de_clientes
                         .tipo.Text = reader("tipo")
                     Loop
                 End With
+                Catch
+                    reader.Close()
+                    Form1.dbCon.Close()
+                    Throw
+                End Try
                 reader.Close()
                 reader = Nothing
                 Modtick.llenar_ltickect()
@@ -284,7 +296,11 @@ Partial Public Class Tickets_ventas_de_clientes
         If DataGrid4.RowCount > 0 Then
             Dim prt As New System.Drawing.Printing.PrintDocument
             AddHandler prt.PrintPage, AddressOf Me.prt_PrintPage_ivas
-            prt.Print()
+            Try
+                prt.Print()
+            Catch ex As System.Exception
+                MsgBox(ex.ToString)
+            End Try
         Else
 
         End If

@@ -25,7 +25,11 @@ Partial Public Class Tickets_ventas_de_clientes
             AddHandler printDoc.PrintPage, AddressOf prt_PrintPage_ivas
             ' The handler must be attached before Print, which sends the job straight to the
             ' default printer without showing a dialog.
-            printDoc.Print()
+            Try
+                printDoc.Print()
+            Catch ex As System.Exception
+                MsgBox(ex.ToString)
+            End Try
         Else
 
         End If
