@@ -111,15 +111,18 @@ Partial Public Class Tickets_ventas_de_clientes
             Form1.dbCon.Close()
         End If
 
-        Form1.dbCon.Open()
-
         Try
-
+            Form1.dbCon.Open()
         Catch myerror As MySql.Data.MySqlClient.MySqlException
             MsgBox(myerror.Message.ToString)
             Form1.insertar_notificacion(" Error " & myerror.Message.ToString)
             Form1.gestion_de_error(myerror.Message.ToString)
             ok2 = False   'si hemos encontrado el valor
+            my_font.Dispose()
+            my_font1.Dispose()
+            formato3.Dispose()
+            cabecera_empresa_letra.Dispose()
+            Exit Sub
         End Try
 
         ' C O N S U L T A     P A R A   V A L O R E S
@@ -140,7 +143,7 @@ Partial Public Class Tickets_ventas_de_clientes
 
             ' The client code is the text before the first space of the selected item. An item
             ' with no space leaves valor1 unset.
-            If .cliente.SelectedIndex <> 0 Then
+            If .cliente.SelectedIndex > 0 Then
                 FilaCabecera = Len(.cliente.SelectedItem.ToString())
                 For z As Integer = 1 To FilaCabecera
                     tip = Mid(.cliente.SelectedItem.ToString, z, 1)
@@ -208,9 +211,9 @@ Partial Public Class Tickets_ventas_de_clientes
             End If
 
 
-            ' When a seller is chosen with no shop and no client, this replaces whatever the first
+            ' When a seller is chosen with no client, this replaces whatever the first
             ' block set.
-            If sel_local = "0" And valor_filtro_vend <> "0" And valor_filtro = "0" Then
+            If valor_filtro_vend <> "0" And valor_filtro = "0" Then
 
                 If estado_check = True Then
 
@@ -273,17 +276,19 @@ Partial Public Class Tickets_ventas_de_clientes
             miComando.Connection = Form1.dbCon
             miComando.CommandType = CommandType.Text
 
+            Dim miDR As IDataReader
             Try
-
+                miDR = miComando.ExecuteReader()
             Catch myerror As MySql.Data.MySqlClient.MySqlException
                 MsgBox(myerror.Message.ToString)
                 Form1.insertar_notificacion(" Error " & myerror.Message.ToString)
                 Form1.gestion_de_error(myerror.Message.ToString)
+                my_font.Dispose()
+                my_font1.Dispose()
+                formato3.Dispose()
+                cabecera_empresa_letra.Dispose()
+                Exit Sub
             End Try
-
-
-            Dim miDR As IDataReader
-            miDR = miComando.ExecuteReader()
 
 
             While miDR.Read
@@ -493,9 +498,9 @@ Partial Public Class Tickets_ventas_de_clientes
                 Else
                     x = tipo_iv
                 End If
-                ' The rate becomes the text "1,<rate>", and that text is divided into a Double. VB
-                ' converts it with the current culture, so it only yields 1 plus the rate where
-                ' the decimal separator is a comma. Example: rate "21" gives "1,21", and 121.00 /
+                ' The rate becomes the text "1,<rate>", and that text is divided into a Double. It
+                ' is read with the comma as the decimal separator whatever the current culture, so
+                ' it yields 1 plus the rate. Example: rate "21" gives "1,21", and 121.00 /
                 ' 1.21 = 100.00 as the taxable base.
                 cadena_iva = "1" & "," & x
 
@@ -503,7 +508,7 @@ Partial Public Class Tickets_ventas_de_clientes
                 Dim cadena_final1 As String
                 ' Math.Round rounds exact halves to even by default, so 0.125 becomes 0.12, not
                 ' 0.13.
-                cadena_final1 = Form1.poner_ceros_importes(Math.Round(v_base_im / cadena_iva, 2))
+                cadena_final1 = Form1.poner_ceros_importes(Math.Round(v_base_im / Double.Parse(cadena_iva.Replace(",", "."), System.Globalization.CultureInfo.InvariantCulture), 2))
 
                 Dim dicern6 As String
                 dicern6 = My.Settings.idioma
@@ -558,7 +563,7 @@ Partial Public Class Tickets_ventas_de_clientes
                 cadena_iva = "1" & "," & x
 
                 Dim cadena_final1 As String
-                cadena_final1 = Form1.poner_ceros_importes(Math.Round(v_iva / cadena_iva, 2))
+                cadena_final1 = Form1.poner_ceros_importes(Math.Round(v_iva / Double.Parse(cadena_iva.Replace(",", "."), System.Globalization.CultureInfo.InvariantCulture), 2))
 
 
                 Dim dicern8 As String
@@ -610,7 +615,7 @@ Partial Public Class Tickets_ventas_de_clientes
                 cadena_iva = "1" & "," & x
 
                 Dim cadena_final1 As String
-                cadena_final1 = Form1.poner_ceros_importes(Math.Round(v_iva3 / cadena_iva, 2))
+                cadena_final1 = Form1.poner_ceros_importes(Math.Round(v_iva3 / Double.Parse(cadena_iva.Replace(",", "."), System.Globalization.CultureInfo.InvariantCulture), 2))
 
 
                 Dim dicern10 As String
@@ -662,7 +667,7 @@ Partial Public Class Tickets_ventas_de_clientes
                 cadena_iva = "1" & "," & x
 
                 Dim cadena_final1 As String
-                cadena_final1 = Form1.poner_ceros_importes(Math.Round(v_iva5 / cadena_iva, 2))
+                cadena_final1 = Form1.poner_ceros_importes(Math.Round(v_iva5 / Double.Parse(cadena_iva.Replace(",", "."), System.Globalization.CultureInfo.InvariantCulture), 2))
 
                 Dim dicern12 As String
                 dicern12 = My.Settings.idioma
@@ -713,7 +718,7 @@ Partial Public Class Tickets_ventas_de_clientes
 
 
                 Dim cadena_final1 As String
-                cadena_final1 = Form1.poner_ceros_importes(Math.Round(v_iva6 / cadena_iva, 2))
+                cadena_final1 = Form1.poner_ceros_importes(Math.Round(v_iva6 / Double.Parse(cadena_iva.Replace(",", "."), System.Globalization.CultureInfo.InvariantCulture), 2))
 
                 Dim dicern14 As String
                 dicern14 = My.Settings.idioma
@@ -860,6 +865,11 @@ Partial Public Class Tickets_ventas_de_clientes
             e.HasMorePages = False
 
         End With
+
+        my_font.Dispose()
+        my_font1.Dispose()
+        formato3.Dispose()
+        cabecera_empresa_letra.Dispose()
 
 
     End Sub
