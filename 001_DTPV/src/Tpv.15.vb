@@ -111,6 +111,9 @@ Partial Public Class tpv
 
                 MsgBox("Error " & ex.ToString)
                 ''aqui capturo la excepcion!
+                Form1.dbCon3.Close()
+                dataReader2.Close()
+                Form1.dbCon2.Close()
                 Exit Sub
             End Try
 
@@ -148,6 +151,11 @@ Partial Public Class tpv
 
                     MsgBox("Error")
                     ''aqui capturo la excepcion!
+                    Form1.dbCon.Close()
+                    dataReader3.Close()
+                    Form1.dbCon3.Close()
+                    dataReader2.Close()
+                    Form1.dbCon2.Close()
                     Exit Sub
                 End Try
 
@@ -171,7 +179,7 @@ Partial Public Class tpv
 
                 Form1.dbCon.Close()
 
-                If art_cant > 0 Then
+                If acum_cant > 0 Then
                     linea = New ListViewItem(nom_art)
                     linea.SubItems.Add(nombre_art)
                     linea.SubItems.Add(acum_cant)
@@ -184,7 +192,7 @@ Partial Public Class tpv
                 End If
 
                 ' art_cant is cleared so the value read for one article does not carry into the
-                ' check for the next article.
+                ' next article.
                 nom_art = ""
                 art_cant = 0
                 art_precio = 0
@@ -459,13 +467,16 @@ Partial Public Class tpv
 
                 End Try
 
-                Me.ntarifa.Text = dataReader9.Item("tarifa")
-                Me.nfamilia.Text = dataReader9.Item("familia")
+                Dim v_tarifa As String = dataReader9.Item("tarifa")
+                Dim v_familia As String = dataReader9.Item("familia")
+                Me.ntarifa.Text = v_tarifa
+                Me.nfamilia.Text = v_familia
 
 
             End While
 
-        Catch
+        Catch ex As Exception
+            Form1.insertar_notificacion(" Error " & ex.Message)
         End Try
 
         dataReader9.Close()
@@ -567,12 +578,16 @@ Partial Public Class tpv
 
                 ' An empty or "0" quantity adds one unit.
                 If cantidad.Text = "" Or cantidad.Text = "0" Then
-                    añadir_linea("fcu" & idfam1.Text, fam1.Text, "1", 1 * (imp_pu1.Text + 0), grupo.Text, iv_f1.Text, "0", "0", 1 * (imp_pu1.Text + 0), "0", "0", "0", "0")
+                    añadir_linea("fcu" & idfam1.Text, fam1.Text, "1", 1 * (imp_pu1.Text + 0), grupo_f1.Text, iv_f1.Text, "0", "0", 1 * (imp_pu1.Text + 0), "0", "0", "0", "0")
                 Else
                     ' The line amount is quantity times the family unit price. "+ 0" makes the
                     ' price text be read as a number. For example, quantity 3 and price 2.5 give
                     ' 7.5.
-                    añadir_linea("fcu" & idfam1.Text, fam1.Text, cantidad.Text, cantidad.Text * (imp_pu1.Text + 0), grupo.Text, iv_f1.Text, "0", "0", cantidad.Text * (imp_pu1.Text + 0), "0", "0", "0", "0")
+                    Try
+                        añadir_linea("fcu" & idfam1.Text, fam1.Text, cantidad.Text, cantidad.Text * (imp_pu1.Text + 0), grupo_f1.Text, iv_f1.Text, "0", "0", cantidad.Text * (imp_pu1.Text + 0), "0", "0", "0", "0")
+                    Catch ex As Exception
+                        MsgBox("Error " & ex.Message)
+                    End Try
                 End If
 
             Else
@@ -583,8 +598,8 @@ Partial Public Class tpv
             ' "next" is enabled.
             Npagart.Text = "1"
 
-            ' grupo changes only after the line is added, so that line carries the group value
-            ' held before this click.
+            ' grupo takes this family's sales group here; the optional family line above takes it
+            ' from grupo_f1 directly.
             grupo.Text = grupo_f1.Text
 
 
@@ -608,10 +623,10 @@ Partial Public Class tpv
             End If
 
             If cantidad.Text = "" Or cantidad.Text = "0" Then
-                añadir_linea("fcu" & idfam2.Text, fam2.Text, "1", 1 * (imp_pu2.Text + 0), grupo.Text, iv_f2.Text, "0", "0", 1 * (imp_pu2.Text + 0), "0", "0", "0", "0")
+                añadir_linea("fcu" & idfam2.Text, fam2.Text, "1", 1 * (imp_pu2.Text + 0), grupo_f2.Text, iv_f2.Text, "0", "0", 1 * (imp_pu2.Text + 0), "0", "0", "0", "0")
 
             Else
-                añadir_linea("fcu" & idfam2.Text, fam2.Text, cantidad.Text, cantidad.Text * (imp_pu2.Text + 0), grupo.Text, iv_f2.Text, "0", "0", cantidad.Text * (imp_pu2.Text + 0), "0", "0", "0", "0")
+                añadir_linea("fcu" & idfam2.Text, fam2.Text, cantidad.Text, cantidad.Text * (imp_pu2.Text + 0), grupo_f2.Text, iv_f2.Text, "0", "0", cantidad.Text * (imp_pu2.Text + 0), "0", "0", "0", "0")
             End If
 
         Else
