@@ -647,6 +647,7 @@ Partial Public Class alta_articulo
             CheckBox7.Checked = False
             mostrar_carta.Checked = False
             PictureBox1.Image = Nothing
+            OpenFileDialog1.FileName = ""
 
 
 
