@@ -90,17 +90,13 @@ Public Class alta_Oferta
         Dim iv As String
         Dim convertida As String
 
-        ' The divisor is built as text, so one-digit rates are padded. Examples: "4" gives "1,04"
-        ' and "21" gives "1,21".
         If Len(iva.Text) = 1 Then
             convertida = "0" + iva.Text
         Else
             convertida = iva.Text
         End If
 
-        ' The comma is the decimal separator, so CDbl reads this as 1.21 only under a culture that
-        ' uses a comma for decimals.
-        iv = "1," + convertida
+        iv = 1 + CDbl(iva.Text) / 100
 
         ' Gross to net: 12,10 / 1,21 gives 10. A rate of 0 gives divisor 1,00 and leaves the price
         ' unchanged.
@@ -139,8 +135,8 @@ Public Class alta_Oferta
             convertida = iva.Text
         End If
 
-        ' Same padded "1,rr" divisor as pc1. It relies on the same comma-decimal culture.
-        iv = "1," + convertida
+        ' Same divisor as pc1.
+        iv = 1 + CDbl(iva.Text) / 100
 
         pso1.Text = Math.Round(CDbl(pco1.Text) / CDbl(iv), 2)
     End Sub

@@ -350,80 +350,80 @@ Partial Public Class alta_articulo
     Private Sub tps1_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles tps1.Validated
         ' Adds the rate as a percentage: tps1 = 10 with iva "21" gives 10 + 0.1 * 21 = 12.1. The
         ' result is not rounded, unlike the reverse direction, so CStr may show more than two
-        ' decimals. If tps1 or iva is empty or not a number, CDbl throws and tpc1 keeps its old
-        ' text.
-        tpc1.Text = CStr(CDbl(tps1.Text) + ((CDbl(tps1.Text) / 100) * CDbl(iva.Text)))
+        ' decimals. If tps1 or iva is empty or not a number, nothing is computed and tpc1 keeps
+        ' its old text.
+        If IsNumeric(tps1.Text) AndAlso IsNumeric(iva.Text) Then tpc1.Text = CStr(CDbl(tps1.Text) + ((CDbl(tps1.Text) / 100) * CDbl(iva.Text)))
     End Sub
 
     Private Sub tps2_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles tps2.Validated
-        tpc2.Text = CStr(CDbl(tps2.Text) + ((CDbl(tps2.Text) / 100) * CDbl(iva.Text)))
+        If IsNumeric(tps2.Text) AndAlso IsNumeric(iva.Text) Then tpc2.Text = CStr(CDbl(tps2.Text) + ((CDbl(tps2.Text) / 100) * CDbl(iva.Text)))
     End Sub
 
     Private Sub tps3_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles tps3.Validated
-        tpc3.Text = CStr(CDbl(tps3.Text) + ((CDbl(tps3.Text) / 100) * CDbl(iva.Text)))
+        If IsNumeric(tps3.Text) AndAlso IsNumeric(iva.Text) Then tpc3.Text = CStr(CDbl(tps3.Text) + ((CDbl(tps3.Text) / 100) * CDbl(iva.Text)))
     End Sub
 
     Private Sub tps4_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles tps4.Validated
-        tpc4.Text = CStr(CDbl(tps4.Text) + ((CDbl(tps4.Text) / 100) * CDbl(iva.Text)))
+        If IsNumeric(tps4.Text) AndAlso IsNumeric(iva.Text) Then tpc4.Text = CStr(CDbl(tps4.Text) + ((CDbl(tps4.Text) / 100) * CDbl(iva.Text)))
     End Sub
 
     Private Sub tps5_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles tps5.Validated
-        tpc5.Text = CStr(CDbl(tps5.Text) + ((CDbl(tps5.Text) / 100) * CDbl(iva.Text)))
+        If IsNumeric(tps5.Text) AndAlso IsNumeric(iva.Text) Then tpc5.Text = CStr(CDbl(tps5.Text) + ((CDbl(tps5.Text) / 100) * CDbl(iva.Text)))
     End Sub
 
     Private Sub tps6_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles tps6.Validated
-        tpc6.Text = CStr(CDbl(tps6.Text) + ((CDbl(tps6.Text) / 100) * CDbl(iva.Text)))
+        If IsNumeric(tps6.Text) AndAlso IsNumeric(iva.Text) Then tpc6.Text = CStr(CDbl(tps6.Text) + ((CDbl(tps6.Text) / 100) * CDbl(iva.Text)))
     End Sub
 
     Private Sub tps7_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles tps7.Validated
-        tpc7.Text = CStr(CDbl(tps7.Text) + ((CDbl(tps7.Text) / 100) * CDbl(iva.Text)))
+        If IsNumeric(tps7.Text) AndAlso IsNumeric(iva.Text) Then tpc7.Text = CStr(CDbl(tps7.Text) + ((CDbl(tps7.Text) / 100) * CDbl(iva.Text)))
     End Sub
 
     Private Sub tps8_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles tps8.Validated
-        tpc8.Text = CStr(CDbl(tps8.Text) + ((CDbl(tps8.Text) / 100) * CDbl(iva.Text)))
+        If IsNumeric(tps8.Text) AndAlso IsNumeric(iva.Text) Then tpc8.Text = CStr(CDbl(tps8.Text) + ((CDbl(tps8.Text) / 100) * CDbl(iva.Text)))
     End Sub
 
     Private Sub tps9_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles tps9.Validated
-        tpc9.Text = CStr(CDbl(tps9.Text) + ((CDbl(tps9.Text) / 100) * CDbl(iva.Text)))
+        If IsNumeric(tps9.Text) AndAlso IsNumeric(iva.Text) Then tpc9.Text = CStr(CDbl(tps9.Text) + ((CDbl(tps9.Text) / 100) * CDbl(iva.Text)))
     End Sub
 
     ''' <summary>
     ''' This uses the same formula as the tps handlers, applied to the cps/cpc pair.
     ''' </summary>
     Private Sub cps1_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles cps1.Validated
-        cpc1.Text = CStr(CDbl(cps1.Text) + ((CDbl(cps1.Text) / 100) * CDbl(iva.Text)))
+        If IsNumeric(cps1.Text) AndAlso IsNumeric(iva.Text) Then cpc1.Text = CStr(CDbl(cps1.Text) + ((CDbl(cps1.Text) / 100) * CDbl(iva.Text)))
     End Sub
 
     Private Sub cps2_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles cps2.Validated
-        cpc2.Text = CStr(CDbl(cps2.Text) + ((CDbl(cps2.Text) / 100) * CDbl(iva.Text)))
+        If IsNumeric(cps2.Text) AndAlso IsNumeric(iva.Text) Then cpc2.Text = CStr(CDbl(cps2.Text) + ((CDbl(cps2.Text) / 100) * CDbl(iva.Text)))
     End Sub
 
     Private Sub cps3_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles cps3.Validated
-        cpc3.Text = CStr(CDbl(cps3.Text) + ((CDbl(cps3.Text) / 100) * CDbl(iva.Text)))
+        If IsNumeric(cps3.Text) AndAlso IsNumeric(iva.Text) Then cpc3.Text = CStr(CDbl(cps3.Text) + ((CDbl(cps3.Text) / 100) * CDbl(iva.Text)))
     End Sub
 
     Private Sub cps4_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles cps4.Validated
-        cpc4.Text = CStr(CDbl(cps4.Text) + ((CDbl(cps4.Text) / 100) * CDbl(iva.Text)))
+        If IsNumeric(cps4.Text) AndAlso IsNumeric(iva.Text) Then cpc4.Text = CStr(CDbl(cps4.Text) + ((CDbl(cps4.Text) / 100) * CDbl(iva.Text)))
     End Sub
 
     Private Sub cps5_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles cps5.Validated
-        cpc5.Text = CStr(CDbl(cps5.Text) + ((CDbl(cps5.Text) / 100) * CDbl(iva.Text)))
+        If IsNumeric(cps5.Text) AndAlso IsNumeric(iva.Text) Then cpc5.Text = CStr(CDbl(cps5.Text) + ((CDbl(cps5.Text) / 100) * CDbl(iva.Text)))
     End Sub
 
     Private Sub cps6_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles cps6.Validated
-        cpc6.Text = CStr(CDbl(cps6.Text) + ((CDbl(cps6.Text) / 100) * CDbl(iva.Text)))
+        If IsNumeric(cps6.Text) AndAlso IsNumeric(iva.Text) Then cpc6.Text = CStr(CDbl(cps6.Text) + ((CDbl(cps6.Text) / 100) * CDbl(iva.Text)))
     End Sub
 
     Private Sub cps7_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles cps7.Validated
-        cpc7.Text = CStr(CDbl(cps7.Text) + ((CDbl(cps7.Text) / 100) * CDbl(iva.Text)))
+        If IsNumeric(cps7.Text) AndAlso IsNumeric(iva.Text) Then cpc7.Text = CStr(CDbl(cps7.Text) + ((CDbl(cps7.Text) / 100) * CDbl(iva.Text)))
     End Sub
 
     Private Sub cps8_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles cps8.Validated
-        cpc8.Text = CStr(CDbl(cps8.Text) + ((CDbl(cps8.Text) / 100) * CDbl(iva.Text)))
+        If IsNumeric(cps8.Text) AndAlso IsNumeric(iva.Text) Then cpc8.Text = CStr(CDbl(cps8.Text) + ((CDbl(cps8.Text) / 100) * CDbl(iva.Text)))
     End Sub
 
     Private Sub cps9_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles cps9.Validated
-        cpc9.Text = CStr(CDbl(cps9.Text) + ((CDbl(cps9.Text) / 100) * CDbl(iva.Text)))
+        If IsNumeric(cps9.Text) AndAlso IsNumeric(iva.Text) Then cpc9.Text = CStr(CDbl(cps9.Text) + ((CDbl(cps9.Text) / 100) * CDbl(iva.Text)))
     End Sub
 
     Private Sub tpc1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tpc1.TextChanged
@@ -443,15 +443,14 @@ Partial Public Class alta_articulo
         Else
             valor2 = iva.Text
         End If
-        ' The divisor is built as text and parsed by CDbl under the current culture, so it is 1
-        ' plus the rate only where the comma is the decimal separator. It also holds only for one-
-        ' or two-digit whole rates, such as "21" becoming "1,21".
+        ' The divisor is computed as 1 plus the rate divided by 100, so it holds under any culture
+        ' and for any rate, such as "21" giving 1.21.
         valor = "1," + valor2
         ' Rounded to two decimals with Math.Round's default midpoint rule, which rounds a tie to
         ' the even digit, so 0.125 becomes 0.12. For example, tpc1 = 121 with iva "21" gives 121 /
         ' 1.21 = 100. Because of the rounding, values don't always convert back exactly: tpc1 = 10
         ' gives tps1 = 8.26, and 8.26 sent forward gives 9.9946.
-        tps1.Text = CStr(Math.Round(CDbl(tpc1.Text) / CDbl(valor), 2))
+        If IsNumeric(tpc1.Text) AndAlso IsNumeric(iva.Text) Then tps1.Text = CStr(Math.Round(CDbl(tpc1.Text) / (1 + CDbl(iva.Text) / 100), 2))
     End Sub
 
     Private Sub tpc2_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles tpc2.Validated
@@ -461,7 +460,7 @@ Partial Public Class alta_articulo
             valor2 = iva.Text
         End If
         valor = "1," + valor2
-        tps2.Text = CStr(Math.Round(CDbl(tpc2.Text) / CDbl(valor), 2))
+        If IsNumeric(tpc2.Text) AndAlso IsNumeric(iva.Text) Then tps2.Text = CStr(Math.Round(CDbl(tpc2.Text) / (1 + CDbl(iva.Text) / 100), 2))
     End Sub
 
     Private Sub tpc3_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles tpc3.Validated
@@ -471,7 +470,7 @@ Partial Public Class alta_articulo
             valor2 = iva.Text
         End If
         valor = "1," + valor2
-        tps3.Text = CStr(Math.Round(CDbl(tpc3.Text) / CDbl(valor), 2))
+        If IsNumeric(tpc3.Text) AndAlso IsNumeric(iva.Text) Then tps3.Text = CStr(Math.Round(CDbl(tpc3.Text) / (1 + CDbl(iva.Text) / 100), 2))
     End Sub
 
     Private Sub tpc4_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles tpc4.Validated
@@ -481,7 +480,7 @@ Partial Public Class alta_articulo
             valor2 = iva.Text
         End If
         valor = "1," + valor2
-        tps4.Text = CStr(Math.Round(CDbl(tpc4.Text) / CDbl(valor), 2))
+        If IsNumeric(tpc4.Text) AndAlso IsNumeric(iva.Text) Then tps4.Text = CStr(Math.Round(CDbl(tpc4.Text) / (1 + CDbl(iva.Text) / 100), 2))
     End Sub
 
     Private Sub tpc5_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles tpc5.Validated
@@ -491,7 +490,7 @@ Partial Public Class alta_articulo
             valor2 = iva.Text
         End If
         valor = "1," + valor2
-        tps5.Text = CStr(Math.Round(CDbl(tpc5.Text) / CDbl(valor), 2))
+        If IsNumeric(tpc5.Text) AndAlso IsNumeric(iva.Text) Then tps5.Text = CStr(Math.Round(CDbl(tpc5.Text) / (1 + CDbl(iva.Text) / 100), 2))
     End Sub
 
 
@@ -502,7 +501,7 @@ Partial Public Class alta_articulo
             valor2 = iva.Text
         End If
         valor = "1," + valor2
-        tps6.Text = CStr(Math.Round(CDbl(tpc6.Text) / CDbl(valor), 2))
+        If IsNumeric(tpc6.Text) AndAlso IsNumeric(iva.Text) Then tps6.Text = CStr(Math.Round(CDbl(tpc6.Text) / (1 + CDbl(iva.Text) / 100), 2))
     End Sub
 
 
@@ -513,7 +512,7 @@ Partial Public Class alta_articulo
             valor2 = iva.Text
         End If
         valor = "1," + valor2
-        tps7.Text = CStr(Math.Round(CDbl(tpc7.Text) / CDbl(valor), 2))
+        If IsNumeric(tpc7.Text) AndAlso IsNumeric(iva.Text) Then tps7.Text = CStr(Math.Round(CDbl(tpc7.Text) / (1 + CDbl(iva.Text) / 100), 2))
     End Sub
 
 
@@ -524,7 +523,7 @@ Partial Public Class alta_articulo
             valor2 = iva.Text
         End If
         valor = "1," + valor2
-        tps8.Text = CStr(Math.Round(CDbl(tpc8.Text) / CDbl(valor), 2))
+        If IsNumeric(tpc8.Text) AndAlso IsNumeric(iva.Text) Then tps8.Text = CStr(Math.Round(CDbl(tpc8.Text) / (1 + CDbl(iva.Text) / 100), 2))
     End Sub
 
 
@@ -536,13 +535,13 @@ Partial Public Class alta_articulo
             valor2 = iva.Text
         End If
         valor = "1," + valor2
-        tps9.Text = CStr(Math.Round(CDbl(tpc9.Text) / CDbl(valor), 2))
+        If IsNumeric(tpc9.Text) AndAlso IsNumeric(iva.Text) Then tps9.Text = CStr(Math.Round(CDbl(tpc9.Text) / (1 + CDbl(iva.Text) / 100), 2))
     End Sub
 
 
     ''' <summary>
     ''' This is the same tax removal as the tpc handlers, applied to the cpc/cps pair, with the same
-    ''' culture and rate-length rules.
+    ''' divisor.
     ''' </summary>
     Private Sub cpc1_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles cpc1.Validated
 
@@ -552,7 +551,7 @@ Partial Public Class alta_articulo
             valor2 = iva.Text
         End If
         valor = "1," + valor2
-        cps1.Text = CStr(Math.Round(CDbl(cpc1.Text) / CDbl(valor), 2))
+        If IsNumeric(cpc1.Text) AndAlso IsNumeric(iva.Text) Then cps1.Text = CStr(Math.Round(CDbl(cpc1.Text) / (1 + CDbl(iva.Text) / 100), 2))
     End Sub
 
     Private Sub cpc2_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles cpc2.Validated
@@ -562,7 +561,7 @@ Partial Public Class alta_articulo
             valor2 = iva.Text
         End If
         valor = "1," + valor2
-        cps2.Text = CStr(Math.Round(CDbl(cpc2.Text) / CDbl(valor), 2))
+        If IsNumeric(cpc2.Text) AndAlso IsNumeric(iva.Text) Then cps2.Text = CStr(Math.Round(CDbl(cpc2.Text) / (1 + CDbl(iva.Text) / 100), 2))
     End Sub
 
 
@@ -573,7 +572,7 @@ Partial Public Class alta_articulo
             valor2 = iva.Text
         End If
         valor = "1," + valor2
-        cps3.Text = CStr(Math.Round(CDbl(cpc3.Text) / CDbl(valor), 2))
+        If IsNumeric(cpc3.Text) AndAlso IsNumeric(iva.Text) Then cps3.Text = CStr(Math.Round(CDbl(cpc3.Text) / (1 + CDbl(iva.Text) / 100), 2))
     End Sub
 
 
@@ -584,7 +583,7 @@ Partial Public Class alta_articulo
             valor2 = iva.Text
         End If
         valor = "1," + valor2
-        cps4.Text = CStr(Math.Round(CDbl(cpc4.Text) / CDbl(valor), 2))
+        If IsNumeric(cpc4.Text) AndAlso IsNumeric(iva.Text) Then cps4.Text = CStr(Math.Round(CDbl(cpc4.Text) / (1 + CDbl(iva.Text) / 100), 2))
     End Sub
 
 
@@ -595,7 +594,7 @@ Partial Public Class alta_articulo
             valor2 = iva.Text
         End If
         valor = "1," + valor2
-        cps5.Text = CStr(Math.Round(CDbl(cpc5.Text) / CDbl(valor), 2))
+        If IsNumeric(cpc5.Text) AndAlso IsNumeric(iva.Text) Then cps5.Text = CStr(Math.Round(CDbl(cpc5.Text) / (1 + CDbl(iva.Text) / 100), 2))
     End Sub
 
 
@@ -607,7 +606,7 @@ Partial Public Class alta_articulo
             valor2 = iva.Text
         End If
         valor = "1," + valor2
-        cps6.Text = CStr(Math.Round(CDbl(cpc6.Text) / CDbl(valor), 2))
+        If IsNumeric(cpc6.Text) AndAlso IsNumeric(iva.Text) Then cps6.Text = CStr(Math.Round(CDbl(cpc6.Text) / (1 + CDbl(iva.Text) / 100), 2))
     End Sub
 
 
@@ -618,7 +617,7 @@ Partial Public Class alta_articulo
             valor2 = iva.Text
         End If
         valor = "1," + valor2
-        cps7.Text = CStr(Math.Round(CDbl(cpc7.Text) / CDbl(valor), 2))
+        If IsNumeric(cpc7.Text) AndAlso IsNumeric(iva.Text) Then cps7.Text = CStr(Math.Round(CDbl(cpc7.Text) / (1 + CDbl(iva.Text) / 100), 2))
     End Sub
 
 
@@ -629,7 +628,7 @@ Partial Public Class alta_articulo
             valor2 = iva.Text
         End If
         valor = "1," + valor2
-        cps8.Text = CStr(Math.Round(CDbl(cpc8.Text) / CDbl(valor), 2))
+        If IsNumeric(cpc8.Text) AndAlso IsNumeric(iva.Text) Then cps8.Text = CStr(Math.Round(CDbl(cpc8.Text) / (1 + CDbl(iva.Text) / 100), 2))
     End Sub
 
 
@@ -640,7 +639,7 @@ Partial Public Class alta_articulo
             valor2 = iva.Text
         End If
         valor = "1," + valor2
-        cps9.Text = CStr(Math.Round(CDbl(cpc9.Text) / CDbl(valor), 2))
+        If IsNumeric(cpc9.Text) AndAlso IsNumeric(iva.Text) Then cps9.Text = CStr(Math.Round(CDbl(cpc9.Text) / (1 + CDbl(iva.Text) / 100), 2))
 
     End Sub
 

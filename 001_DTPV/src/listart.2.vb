@@ -289,17 +289,16 @@ Partial Public Class listart
         If pc1.Text = "" Then
             pc1.Text = "0"
         End If
-        ' The padding covers one- and two-digit rates only, so the VAT field must hold a whole
-        ' number from 0 to 99.
+        ' A one-digit rate is padded to two digits in valor2. The multiplier below does not use
+        ' this text.
         If Len(iva.Text) = 1 Then
             valor2 = "0" & iva.Text
         Else
             valor2 = iva.Text
         End If
-        ' The multiplier is built as text, "1," plus two VAT digits, so it only converts to a
-        ' number under a culture whose decimal separator is a comma. For example, VAT 21 gives
-        ' "1,21" and VAT 4 is padded to "1,04".
-        valor = "1," & valor2
+        ' The multiplier is 1 plus the VAT rate over 100, taken from the rate as a number, so VAT
+        ' 21 gives 1.21 and VAT 4 gives 1.04.
+        valor = 1 + CDbl(iva.Text) / 100
         ' Gross to net, for example 121 / 1,21 = 100. Math.Round rounds halves to even by default,
         ' so 0.125 becomes 0.12, not 0.13.
         ps1.Text = Math.Round(pc1.Text / valor, 2)
@@ -331,7 +330,7 @@ Partial Public Class listart
         Else
             valor2 = iva.Text
         End If
-        valor = "1," & valor2
+        valor = 1 + CDbl(iva.Text) / 100
         ps2.Text = Math.Round(pc2.Text / valor, 2)
 
 
@@ -349,7 +348,7 @@ Partial Public Class listart
         Else
             valor2 = iva.Text
         End If
-        valor = "1," & valor2
+        valor = 1 + CDbl(iva.Text) / 100
         ps3.Text = Math.Round(pc3.Text / valor, 2)
     End Sub
 End Class

@@ -960,10 +960,8 @@ Partial Public Class tpv
             End If
 
 
-            ' The divisor is built as text: a one-digit rate is padded, so "4" becomes "1,04" and
-            ' "21" becomes "1,21". Dividing a Double by this string relies on the comma being the
-            ' culture's decimal separator. The rate must be a whole number below 100.
-            IVA = "1," & desp_iva
+            ' The divisor is 1 plus the rate over 100, so "4" gives 1.04 and "21" gives 1.21.
+            IVA = 1 + CDbl(iva_indice) / 100
             ' The base is the gross amount divided by 1,rate, e.g. 121 / 1,21 = 100,00.
             mate_total_sin_iva = Form1.poner_ceros_importes(Math.Round(imp_pro_iva0 / IVA, 2))
             Dim idi68 As String = My.Settings.idioma
@@ -1004,7 +1002,7 @@ Partial Public Class tpv
             Else
                 desp_iva = iva_indice
             End If
-            IVA = "1," & desp_iva
+            IVA = 1 + CDbl(iva_indice) / 100
             mate_total_sin_iva = Form1.poner_ceros_importes(Math.Round(imp_pro_iva1 / IVA, 2))
 
             Dim idi69 As String = My.Settings.idioma
@@ -1046,7 +1044,7 @@ Partial Public Class tpv
             End If
 
 
-            IVA = "1," & desp_iva
+            IVA = 1 + CDbl(iva_indice) / 100
             mate_total_sin_iva = Form1.poner_ceros_importes(Math.Round(imp_pro_iva2 / IVA, 2))
             Dim idi70 As String = My.Settings.idioma
             If idi70 = "1" Then
@@ -1086,7 +1084,7 @@ Partial Public Class tpv
             Else
                 desp_iva = iva_indice
             End If
-            IVA = "1," & desp_iva
+            IVA = 1 + CDbl(iva_indice) / 100
             mate_total_sin_iva = Form1.poner_ceros_importes(Math.Round(imp_pro_iva3 / IVA, 2))
             Dim idi71 As String = My.Settings.idioma
             If idi71 = "1" Then
@@ -1127,7 +1125,7 @@ Partial Public Class tpv
             End If
 
 
-            IVA = "1," & desp_iva
+            IVA = 1 + CDbl(iva_indice) / 100
             mate_total_sin_iva = Form1.poner_ceros_importes(Math.Round(imp_pro_iva4 / IVA, 2))
             Dim idi72 As String = My.Settings.idioma
             If idi72 = "1" Then
