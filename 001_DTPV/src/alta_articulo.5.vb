@@ -16,7 +16,7 @@ Partial Public Class alta_articulo
                 DataGrid4.Rows(e.RowIndex).Cells(0).Value
             ' A row with an empty first cell has no batch id, so the current selection is left as
             ' it is.
-            If tempvale.ToString = "" Then
+            If tempvale Is Nothing OrElse tempvale.ToString = "" Then
                 Exit Sub
             End If
             id_lote.Text = DataGrid4.Rows(e.RowIndex).Cells(0).Value
@@ -37,7 +37,7 @@ Partial Public Class alta_articulo
         Else
             Dim tempvale As Object = _
                 DataGrid4.Rows(e.RowIndex).Cells(0).Value
-            If tempvale.ToString = "" Then
+            If tempvale Is Nothing OrElse tempvale.ToString = "" Then
                 Exit Sub
             End If
             id_lote.Text = DataGrid4.Rows(e.RowIndex).Cells(0).Value
@@ -73,10 +73,11 @@ Partial Public Class alta_articulo
                 If Form1.dbCon IsNot Nothing Then
                     Form1.dbCon.Close()
                 End If
-                Form1.dbCon.Open()
                 Try
+                    Form1.dbCon.Open()
                 Catch ex As MySqlException
                     MsgBox(ex.Message.ToString)
+                    Exit Sub
                 End Try
                 Dim SqlQuery As String = "update lotes set cant_articulo_lote=@cant where id = @id;"
                 Dim myCommand As New MySqlCommand
@@ -87,8 +88,12 @@ Partial Public Class alta_articulo
                 myCommand.Parameters.AddWithValue("@id", id)
                 myCommand.CommandType = CommandType.Text
                 myCommand.Connection = Form1.dbCon
-                myCommand.ExecuteNonQuery()
-                Form1.dbCon.Close()
+                Try
+                    myCommand.ExecuteNonQuery()
+                Finally
+                    Form1.dbCon.Close()
+                    myCommand.Dispose()
+                End Try
                 ' The grid is reloaded for the current article code before the selection is
                 ' cleared, so it shows the new quantity.
                 Form1.showgrid_lote_alta_art(cod.Text)
