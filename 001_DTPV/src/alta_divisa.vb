@@ -38,15 +38,19 @@ Public Class alta_divisa
                     Form1.dbCon.Close()
                 End If
                 Form1.dbCon.Open()
-                Dim myCommand As New MySqlCommand
+                Try
+                    Using myCommand As New MySqlCommand
 
-                myCommand.CommandText = "INSERT INTO divisas (descripcion,simbolo) values(@descripcion,@simbolo)"
-                myCommand.Parameters.AddWithValue("@descripcion", div.Text)
-                myCommand.Parameters.AddWithValue("@simbolo", simbolo_divisa.Text)
-                myCommand.CommandType = CommandType.Text
-                myCommand.Connection = Form1.dbCon
-                myCommand.ExecuteNonQuery()
-                Form1.dbCon.Close()
+                        myCommand.CommandText = "INSERT INTO divisas (descripcion,simbolo) values(@descripcion,@simbolo)"
+                        myCommand.Parameters.AddWithValue("@descripcion", div.Text)
+                        myCommand.Parameters.AddWithValue("@simbolo", simbolo_divisa.Text)
+                        myCommand.CommandType = CommandType.Text
+                        myCommand.Connection = Form1.dbCon
+                        myCommand.ExecuteNonQuery()
+                    End Using
+                Finally
+                    Form1.dbCon.Close()
+                End Try
 
                 Select Case My.Settings.idioma
                     Case "1"
