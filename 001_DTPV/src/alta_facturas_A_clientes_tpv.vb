@@ -213,13 +213,13 @@ Public Class alta_facturas_A_clientes_tpv
                 End If
             Next i
             If dec - esp > 2 Then
-                ' pos takes every digit after the second decimal, not just the third. With
-                ' "8,12678", esp = 2 and pos = 678.
-                pos = Mid(total_s, esp + 3)
+                ' pos takes only the third decimal. With
+                ' "8,12678", esp = 2 and pos = 6.
+                pos = Mid(total_s, esp + 3, 1)
                 ' Adding 0,01 and then cutting to two decimals turns "8,12678" into "8,13".
-                If pos > 5 Then
+                If pos >= 5 Then
                     total.Text = CStr(CDbl(total.Text) + CDbl("0,01"))
-                    total.Text = Mid(total.Text, 1, esp + 2)
+                    total.Text = Mid(total.Text, 1, InStr(total.Text, ",") + 2)
                 ElseIf esp = 0 Then
                     'no hay coma no redondeo
                 Else
@@ -259,10 +259,10 @@ Public Class alta_facturas_A_clientes_tpv
                 End If
             Next i
             If dec - esp > 2 Then
-                pos = Mid(total_s, esp + 3)
-                If pos > 5 Then
+                pos = Mid(total_s, esp + 3, 1)
+                If pos >= 5 Then
                     total.Text = CStr(CDbl(total.Text) + CDbl("0,01"))
-                    total.Text = Mid(total.Text, 1, esp + 2)
+                    total.Text = Mid(total.Text, 1, InStr(total.Text, ",") + 2)
                 ElseIf esp = 0 Then
                     'no hay coma no redondeo
                 Else
