@@ -115,6 +115,7 @@ Public Class alta_forma_De_pago
             Form1.dbCon.Close()
         End If
 
+        Try
         Form1.dbCon.Open()
         myCommand = New MySqlCommand
 
@@ -131,7 +132,15 @@ Public Class alta_forma_De_pago
         myCommand.CommandType = CommandType.Text
         myCommand.Connection = Form1.dbCon
         myCommand.ExecuteNonQuery()
-        Form1.dbCon.Close()
+        Catch ex As Exception
+            MsgBox(ex.Message)
+            Exit Sub
+        Finally
+            Form1.dbCon.Close()
+            If myCommand IsNot Nothing Then
+                myCommand.Dispose()
+            End If
+        End Try
 
         Select Case My.Settings.idioma
             Case "1"
