@@ -71,6 +71,7 @@ Public Class alta_pais
             Form1.dbCon.Open()
 
             Dim sqlCmd As New MySqlCommand
+            Try
 
             ' Only the name is written; the code is never stored.
             sqlCmd.CommandText = "INSERT INTO paises (descripcion) values(@descripcion)"
@@ -78,7 +79,10 @@ Public Class alta_pais
             sqlCmd.CommandType = CommandType.Text
             sqlCmd.Connection = Form1.dbCon
             sqlCmd.ExecuteNonQuery()
-            Form1.dbCon.Close()
+            Finally
+                Form1.dbCon.Close()
+                sqlCmd.Dispose()
+            End Try
             Select Case My.Settings.idioma
                 Case "1"
                     MsgBox("Datos Guardados")
