@@ -65,18 +65,18 @@ Public Class alta_pedido_a_proveedores
             ' Removes leading zeros one at a time before the lookup. For example, "000042" becomes
             ' "42" and "123456" stays unchanged. Mid compares its one-character result with 0
             ' numerically, because Option Strict is Off.
-            If (Mid(codigo, 1, 1) = 0) Then
+            If (Mid(codigo, 1, 1) = "0") Then
                 codigo = Mid(codigo, 2, 5)
-                If (Mid(codigo, 1, 1) = 0) Then
+                If (Mid(codigo, 1, 1) = "0") Then
                     codigo = Mid(codigo, 2, 4)
-                    If (Mid(codigo, 1, 1) = 0) Then
+                    If (Mid(codigo, 1, 1) = "0") Then
                         codigo = Mid(codigo, 2, 3)
-                        If (Mid(codigo, 1, 1) = 0) Then
-                            If (Mid(codigo, 1, 1) = 0) Then
+                        If (Mid(codigo, 1, 1) = "0") Then
+                            If (Mid(codigo, 1, 1) = "0") Then
                                 codigo = Mid(codigo, 2, 2)
-                                If (Mid(codigo, 1, 1) = 0) Then
+                                If (Mid(codigo, 1, 1) = "0") Then
                                     codigo = Mid(codigo, 2, 1)
-                                    If (Mid(codigo, 1, 1) = 0) Then
+                                    If (Mid(codigo, 1, 1) = "0") Then
                                         Select Case My.Settings.idioma
                                             Case "1"
                                                 MsgBox("Introduzca un codigo de Proveedor valido")
@@ -222,13 +222,13 @@ Public Class alta_pedido_a_proveedores
         If Len(COD_DIV.Text) = 4 And COD_DIV.Text <> "0000" Then
             Dim codigo = COD_DIV.Text
 
-            If (Mid(codigo, 1, 1) = 0) Then
+            If (Mid(codigo, 1, 1) = "0") Then
                 codigo = Mid(codigo, 2, 3)
-                If (Mid(codigo, 1, 1) = 0) Then
+                If (Mid(codigo, 1, 1) = "0") Then
                     codigo = Mid(codigo, 2, 2)
-                    If (Mid(codigo, 1, 1) = 0) Then
+                    If (Mid(codigo, 1, 1) = "0") Then
                         codigo = Mid(codigo, 2, 1)
-                        If (Mid(codigo, 1, 1) = 0) Then
+                        If (Mid(codigo, 1, 1) = "0") Then
                             Select Case My.Settings.idioma
                                 Case "1"
                                     MsgBox("Introduzca un codigo de divisa valido")
@@ -301,13 +301,13 @@ Public Class alta_pedido_a_proveedores
         If Len(COD_F_PAGO.Text) = 4 And COD_F_PAGO.Text <> "0000" Then
             Dim codigo = COD_F_PAGO.Text
 
-            If (Mid(codigo, 1, 1) = 0) Then
+            If (Mid(codigo, 1, 1) = "0") Then
                 codigo = Mid(codigo, 2, 3)
-                If (Mid(codigo, 1, 1) = 0) Then
+                If (Mid(codigo, 1, 1) = "0") Then
                     codigo = Mid(codigo, 2, 2)
-                    If (Mid(codigo, 1, 1) = 0) Then
+                    If (Mid(codigo, 1, 1) = "0") Then
                         codigo = Mid(codigo, 2, 1)
-                        If (Mid(codigo, 1, 1) = 0) Then
+                        If (Mid(codigo, 1, 1) = "0") Then
                             Select Case My.Settings.idioma
                                 Case "1"
                                     MsgBox("Introduzca un codigo de Forma de Pago Valido.")
@@ -468,13 +468,13 @@ Public Class alta_pedido_a_proveedores
         If Len(cod_loc.Text) = 4 And cod_loc.Text <> "0000" Then
             Dim codigo = cod_loc.Text
 
-            If (Mid(codigo, 1, 1) = 0) Then
+            If (Mid(codigo, 1, 1) = "0") Then
                 codigo = Mid(codigo, 2, 3)
-                If (Mid(codigo, 1, 1) = 0) Then
+                If (Mid(codigo, 1, 1) = "0") Then
                     codigo = Mid(codigo, 2, 2)
-                    If (Mid(codigo, 1, 1) = 0) Then
+                    If (Mid(codigo, 1, 1) = "0") Then
                         codigo = Mid(codigo, 2, 1)
-                        If (Mid(codigo, 1, 1) = 0) Then
+                        If (Mid(codigo, 1, 1) = "0") Then
                             Select Case My.Settings.idioma
                                 Case "1"
                                     MsgBox("Introduzca un codigo de Local valido")
@@ -546,7 +546,7 @@ Public Class alta_pedido_a_proveedores
             Return
         End If
 
-        If DataGrid4.Rows(e.RowIndex).Cells(0).Value.ToString = "" Then
+        If DataGrid4.Rows(e.RowIndex).Cells(0).Value Is Nothing OrElse DataGrid4.Rows(e.RowIndex).Cells(0).Value.ToString = "" Then
             Return
         End If
 
@@ -571,7 +571,7 @@ Public Class alta_pedido_a_proveedores
             Return
         End If
 
-        If DataGrid4.Rows(e.RowIndex).Cells(0).Value.ToString = "" Then
+        If DataGrid4.Rows(e.RowIndex).Cells(0).Value Is Nothing OrElse DataGrid4.Rows(e.RowIndex).Cells(0).Value.ToString = "" Then
             Return
         End If
 
@@ -810,13 +810,13 @@ Public Class alta_pedido_a_proveedores
             ' "000042" becomes "42". The Catch and the final "0" cover a code that is all zeros.
             cod_prove_totaldos = cod_prove.Text
 
-            If (Mid(cod_prove_totaldos, 1, 1) = 0) Then
+            If (Mid(cod_prove_totaldos, 1, 1) = "0") Then
                 cod_prove_totaldos = Mid(cod_prove_totaldos, 2, 5)
-                If (Mid(cod_prove_totaldos, 1, 1) = 0) Then
+                If (Mid(cod_prove_totaldos, 1, 1) = "0") Then
                     cod_prove_totaldos = Mid(cod_prove_totaldos, 2, 4)
-                    If (Mid(cod_prove_totaldos, 1, 1) = 0) Then
+                    If (Mid(cod_prove_totaldos, 1, 1) = "0") Then
                         cod_prove_totaldos = Mid(cod_prove_totaldos, 2, 3)
-                        If (Mid(cod_prove_totaldos, 1, 1) = 0) Then
+                        If (Mid(cod_prove_totaldos, 1, 1) = "0") Then
                             cod_prove_totaldos = Mid(cod_prove_totaldos, 2, 2)
                             Try
                                 If (Mid(cod_prove_totaldos, 1, 1) = 0) Then
@@ -838,13 +838,13 @@ Public Class alta_pedido_a_proveedores
             ' which only the unchecked store code can reach.
             Dim cod_divisa As String = COD_DIV.Text
 
-            If (Mid(cod_divisa, 1, 1) = 0) Then
+            If (Mid(cod_divisa, 1, 1) = "0") Then
                 cod_divisa = Mid(cod_divisa, 2, 3)
-                If (Mid(cod_divisa, 1, 1) = 0) Then
+                If (Mid(cod_divisa, 1, 1) = "0") Then
                     cod_divisa = Mid(cod_divisa, 2, 2)
-                    If (Mid(cod_divisa, 1, 1) = 0) Then
+                    If (Mid(cod_divisa, 1, 1) = "0") Then
                         cod_divisa = Mid(cod_divisa, 2, 1)
-                        If (Mid(cod_divisa, 1, 1) = 0) Then
+                        If (Mid(cod_divisa, 1, 1) = "0") Then
                             cod_divisa = "0"
                         End If
                     End If
@@ -854,13 +854,13 @@ Public Class alta_pedido_a_proveedores
 
             Dim cod_pago As String = COD_F_PAGO.Text
 
-            If (Mid(cod_pago, 1, 1) = 0) Then
+            If (Mid(cod_pago, 1, 1) = "0") Then
                 cod_pago = Mid(cod_pago, 2, 3)
-                If (Mid(cod_pago, 1, 1) = 0) Then
+                If (Mid(cod_pago, 1, 1) = "0") Then
                     cod_pago = Mid(cod_pago, 2, 2)
-                    If (Mid(cod_pago, 1, 1) = 0) Then
+                    If (Mid(cod_pago, 1, 1) = "0") Then
                         cod_pago = Mid(cod_pago, 2, 1)
-                        If (Mid(cod_pago, 1, 1) = 0) Then
+                        If (Mid(cod_pago, 1, 1) = "0") Then
                             cod_pago = "0"
                         End If
                     End If
@@ -870,13 +870,13 @@ Public Class alta_pedido_a_proveedores
 
             Dim cod_local As String = cod_loc.Text
 
-            If (Mid(cod_local, 1, 1) = 0) Then
+            If (Mid(cod_local, 1, 1) = "0") Then
                 cod_local = Mid(cod_local, 2, 3)
-                If (Mid(cod_local, 1, 1) = 0) Then
+                If (Mid(cod_local, 1, 1) = "0") Then
                     cod_local = Mid(cod_local, 2, 2)
-                    If (Mid(cod_local, 1, 1) = 0) Then
+                    If (Mid(cod_local, 1, 1) = "0") Then
                         cod_local = Mid(cod_local, 2, 1)
-                        If (Mid(cod_local, 1, 1) = 0) Then
+                        If (Mid(cod_local, 1, 1) = "0") Then
                             cod_local = "0"
                         End If
                     End If
