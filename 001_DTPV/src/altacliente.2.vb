@@ -307,12 +307,14 @@ Partial Public Class altacliente
         F_NACIMIENTO.Text = "1900/01/01"
         ' When fingerprints are in use, saving stays disabled for the next customer until Button4
         ' reads one or CheckBox2 is ticked.
-        If My.Settings.no_usa_huella <> "1" Then
-            Button1.Enabled = False
-        End If
-
         CheckBox2.Enabled = True
         CheckBox2.Checked = False
+        If My.Settings.no_usa_huella <> "1" Then
+            Button1.Enabled = False
+        Else
+            Button1.Enabled = True
+        End If
+
         Form1.cmdSaveDB_Click()
         PictureBox1.Image = Nothing
         ' The next customer code is fetched only after cmdSaveDB_Click, so the new customer is
