@@ -7,16 +7,15 @@ Partial Public Class altacliente
             Case "1"
                 OpenFileDialog1.Filter = "Archivos Jpg|*.jpg|Archivos Bmp|*.bmp|Archivos Gif|*.gif|Archivos de íconos|*.ico"
             Case "2"
-                OpenFileDialog1.Filter = "fichiers JPG | JPG | * | *. Bmp Bmp. | Fichiers GIF | * | Gif. Icône des fichiers | *. Ico"
+                OpenFileDialog1.Filter = "Fichiers JPG|*.jpg|Fichiers BMP|*.bmp|Fichiers GIF|*.gif|Fichiers d'icônes|*.ico"
             Case "3"
-                OpenFileDialog1.Filter = "Jpg Files | *. Jpg | bmp | *. Bmp | gif files | *. Gif | icon files | *. Ico"
+                OpenFileDialog1.Filter = "Jpg Files|*.jpg|Bmp Files|*.bmp|Gif Files|*.gif|Icon Files|*.ico"
             Case Else
                 OpenFileDialog1.Filter = "Archivos Jpg|*.jpg|Archivos Bmp|*.bmp|Archivos Gif|*.gif|Archivos de íconos|*.ico"
         End Select
 
-        ' The result of the dialog is not checked. If it is cancelled, FileName keeps whatever it
-        ' held before.
-        OpenFileDialog1.ShowDialog()
+        ' If the dialog is cancelled, nothing is loaded and the earlier path is kept.
+        If OpenFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
         ' A failure in loading, resizing or saving the image only shows the message. Part of the
         ' work may already be done by then.
         Try
@@ -363,9 +362,15 @@ Partial Public Class altacliente
             ' The card number is printed 30 units below the top of the barcode, starting at the
             ' same x.
             e.Graphics.DrawString(ntarjeta.Text, font_n_soc, Brushes.Black, CSng(My.Settings.c_b_ns_x), CDbl(My.Settings.c_b_ns_y) + 30)
+            lapiz_b.Dispose()
+            lapiz_n.Dispose()
 
         Else
         End If
+
+        For Each f As Font In New Font() {font_nom, font_ap, objFont_cod, font_n_soc, font_f_alta, font_email, font_tele, font_tipo, font_empre, font_esta}
+            If f IsNot Nothing Then f.Dispose()
+        Next
 
         ' The card is always a single page.
         e.HasMorePages = False
@@ -392,16 +397,16 @@ Partial Public Class altacliente
         If Len(cod_pais.Text) = 4 And cod_pais.Text <> "0000" Then
             ss = cod_pais.Text
 
-            If Mid(ss, 1, 1) = 0 Then
+            If Mid(ss, 1, 1) = "0" Then
                 ss = Mid(ss, 2, 3)
 
-                If Mid(ss, 1, 1) = 0 Then
+                If Mid(ss, 1, 1) = "0" Then
                     ss = Mid(ss, 2, 2)
 
-                    If Mid(ss, 1, 1) = 0 Then
+                    If Mid(ss, 1, 1) = "0" Then
                         ss = Mid(ss, 2, 1)
 
-                        If Mid(ss, 1, 1) = 0 Then
+                        If Mid(ss, 1, 1) = "0" Then
 
                             Select Case My.Settings.idioma
                                 Case "1"
@@ -478,7 +483,7 @@ Partial Public Class altacliente
                     End If
                 Case "2"
 
-                    If pais.Text <> "Sélectionnez Pays" Then
+                    If pais.Text <> "Sélectionnez pays" Then
                         Form1.busqu_pais_clie_nombre(pais.Text)
                     Else
                         cod_pais.Text = "0000"
