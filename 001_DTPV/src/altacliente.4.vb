@@ -18,20 +18,20 @@ Partial Public Class altacliente
 
             cadena = cod_prov.Text
 
-            If Mid(cadena, 1, 1) = 0 Then
+            If Mid(cadena, 1, 1) = "0" Then
                 cadena = Mid(cadena, 2, 3)
 
 
-                If Mid(cadena, 1, 1) = 0 Then
+                If Mid(cadena, 1, 1) = "0" Then
                     cadena = Mid(cadena, 2, 2)
 
-                    If Mid(cadena, 1, 1) = 0 Then
+                    If Mid(cadena, 1, 1) = "0" Then
                         cadena = Mid(cadena, 2, 1)
 
                         ' This branch is for a code whose fourth character is still zero after
                         ' three stripped zeros. It shows the message in the configured language
                         ' and leaves without calling the lookup.
-                        If Mid(cadena, 1, 1) = 0 Then
+                        If Mid(cadena, 1, 1) = "0" Then
 
                             respuesta = My.Settings.idioma
                             If respuesta = "1" Then
@@ -173,16 +173,16 @@ Partial Public Class altacliente
 
         If Len(cod_fp.Text) = 4 And cod_fp.Text <> "0000" Then
             cadena = cod_fp.Text
-            If Mid(cadena, 1, 1) = 0 Then
+            If Mid(cadena, 1, 1) = "0" Then
                 cadena = Mid(cadena, 2, 3)
-                If Mid(cadena, 1, 1) = 0 Then
+                If Mid(cadena, 1, 1) = "0" Then
                     cadena = Mid(cadena, 2, 2)
-                    If Mid(cadena, 1, 1) = 0 Then
+                    If Mid(cadena, 1, 1) = "0" Then
                         cadena = Mid(cadena, 2, 1)
                         ' This branch is for a code whose fourth character is still zero after
                         ' three stripped zeros. It shows the message in the configured language
                         ' and returns before the lookup.
-                        If Mid(cadena, 1, 1) = 0 Then
+                        If Mid(cadena, 1, 1) = "0" Then
 
                             respuesta = My.Settings.idioma
                             If respuesta = "1" Then
