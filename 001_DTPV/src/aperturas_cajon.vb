@@ -39,6 +39,8 @@ Public Class aperturas_cajon
             reader = consulta.ExecuteReader()
         Catch
             MsgBox("Error " & Err.Description)
+            consulta.Dispose()
+            Form1.dbCon.Close()
             Exit Sub
         End Try
         While reader.Read
