@@ -536,9 +536,9 @@ Public Class altaingredientes
             Case "1"
                 OpenFileDialog1.Filter = "Archivos Jpg|*.jpg|Archivos Bmp|*.bmp|Archivos Gif|*.gif|Archivos de íconos|*.ico|Archivos de PNG|*.png"
             Case "2"
-                OpenFileDialog1.Filter = "fichiers JPG | JPG | * | *. Bmp Bmp. | Fichiers GIF | * | Gif. Icône des fichiers | *. Ico"
+                OpenFileDialog1.Filter = "Fichiers JPG|*.jpg|Fichiers BMP|*.bmp|Fichiers GIF|*.gif|Fichiers d'icônes|*.ico|Fichiers PNG|*.png"
             Case "3"
-                OpenFileDialog1.Filter = "Jpg Files | *. Jpg | bmp | *. Bmp | gif files | *. Gif | icon files | *. Ico"
+                OpenFileDialog1.Filter = "Jpg Files|*.jpg|Bmp Files|*.bmp|Gif Files|*.gif|Icon Files|*.ico|PNG Files|*.png"
             Case Else
                 OpenFileDialog1.Filter = "Archivos Jpg|*.jpg|Archivos Bmp|*.bmp|Archivos Gif|*.gif|Archivos de íconos|*.ico|Archivos de PNG|*.png"
         End Select
@@ -546,9 +546,8 @@ Public Class altaingredientes
         ' The dialog opens in the Resources\Imagenes folder under the program's start-up path.
         OpenFileDialog1.InitialDirectory = Application.StartupPath + "\Resources\Imagenes\"
 
-        ' Cancel leaves FileName as it was. The code below then runs with the earlier path, or
-        ' with the designer's "OpenFileDialog1", and a failed load ends in the catch.
-        OpenFileDialog1.ShowDialog()
+        ' Cancel leaves the picture and its path as they were.
+        If OpenFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
         Try
             PictureBox1.Load(OpenFileDialog1.FileName())
             PictureBox1.Width = 45
@@ -729,6 +728,7 @@ Public Class altaingredientes
 
         Label1.Text = "---"
         PictureBox1.Image = Nothing
+        OpenFileDialog1.FileName = ""
 
         ' cod is refilled from Form1.ulting after each save.
         cod.Text = Form1.ulting

@@ -286,14 +286,14 @@ Public Class art_catalogo
         If ididioma = "1" Then
             OpenFileDialog1.Filter = "Archivos Jpg|*.jpg|Archivos Bmp|*.bmp|Archivos Gif|*.gif|Archivos de íconos|*.ico"
         ElseIf ididioma = "2" Then
-            OpenFileDialog1.Filter = "fichiers JPG | JPG | * | *. Bmp Bmp. | Fichiers GIF | * | Gif. Icône des fichiers | *. Ico"
+            OpenFileDialog1.Filter = "Fichiers JPG|*.jpg|Fichiers BMP|*.bmp|Fichiers GIF|*.gif|Fichiers d'icônes|*.ico"
         ElseIf ididioma = "3" Then
-            OpenFileDialog1.Filter = "Jpg Files | *. Jpg | bmp | *. Bmp | gif files | *. Gif | icon files | *. Ico"
+            OpenFileDialog1.Filter = "Jpg Files|*.jpg|Bmp Files|*.bmp|Gif Files|*.gif|Icon Files|*.ico"
         Else
             OpenFileDialog1.Filter = "Archivos Jpg|*.jpg|Archivos Bmp|*.bmp|Archivos Gif|*.gif|Archivos de íconos|*.ico"
         End If
 
-        OpenFileDialog1.ShowDialog()
+        If OpenFileDialog1.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
         Try
             PictureBox2.Load(OpenFileDialog1.FileName)
             ' The size is put back to the designer's 200 by 200 after Load.
@@ -356,6 +356,7 @@ Public Class art_catalogo
         Else
             Form1.guardarARTICULOS(CInt(codseccionn.Text), OpenFileDialog1.FileName, "Si")
         End If
+        OpenFileDialog1.FileName = ""
 
         Form1.showgridART_PUNTOS()
     End Sub
