@@ -9,6 +9,7 @@ Public Class art_vend
     Dim Filas As Object
     Dim Columnas As Object
     Dim datgr As DataGridView
+    Dim paginas As Integer = 1
 
     Private Sub ComboBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox1.SelectedIndexChanged
         ' Index 0 is the "all shops" entry. Any other index is passed to Form1.llenartpv_art_vend,
@@ -183,6 +184,7 @@ Public Class art_vend
         ' Print returns only after the last page, so f is reset here to start the next printout
         ' from the first row, even after a failed print.
         f = 0
+        paginas = 1
 
     End Sub
 
@@ -191,7 +193,6 @@ Public Class art_vend
         Dim TopMargin As Single = e.MarginBounds.Top
         Dim LeftMargin As Single = e.MarginBounds.Left
         Dim h As Single
-        Dim paginas = 1
         Dim pg As System.Drawing.Image
 
         Dim coords As New System.Drawing.PointF
@@ -214,6 +215,7 @@ Public Class art_vend
         coords.X = 15
         coords.Y = 15
         If pg IsNot Nothing Then e.Graphics.DrawImage(pg, coords)
+        If pg IsNot Nothing Then pg.Dispose()
 
         Select Case My.Settings.idioma
             Case "1"
