@@ -25,15 +25,13 @@ Partial Public Class tpv_mesas_2
 
             End If
 
-            ' This Open is outside both Try blocks, so a connection failure is not handled in this
-            ' method and goes back to the click handler that called it.
-            Form1.dbCon.Open()
             Try
-
+                Form1.dbCon.Open()
             Catch ex As MySqlException
                 MsgBox(ex.Message.ToString)
                 Form1.gestion_de_error(ex.Message.ToString)
                 ok = False
+                Exit Sub
             End Try
 
             Try

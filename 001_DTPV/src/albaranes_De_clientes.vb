@@ -108,12 +108,12 @@ Public Class albaranes_De_clientes
                 If Form1.dbCon Is Nothing = False Then
                     Form1.dbCon.Close()
                 End If
-                Form1.dbCon.Open()
 
                 Try
-
+                    Form1.dbCon.Open()
                 Catch ex As MySqlException
                     MsgBox(ex.Message.ToString())
+                    Exit Sub
                 End Try
 
                 Dim tSQL As String
@@ -308,12 +308,12 @@ Public Class albaranes_De_clientes
                 If Form1.dbCon Is Nothing = False Then
                     Form1.dbCon.Close()
                 End If
-                Form1.dbCon.Open()
 
                 Try
-
+                    Form1.dbCon.Open()
                 Catch ex As MySqlException
                     MsgBox(ex.Message.ToString())
+                    Exit Sub
                 End Try
 
                 Dim tSQL As String

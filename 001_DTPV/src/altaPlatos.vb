@@ -176,13 +176,12 @@ Public Class altaPlatos
                 Form1.dbCon.Close()
             End If
 
-            Form1.dbCon.Open()
-
             Try
-
+                Form1.dbCon.Open()
             Catch myerror As MySql.Data.MySqlClient.MySqlException
                 MsgBox(myerror.Message.ToString)
                 Form1.gestion_de_error(myerror.Message.ToString)
+                Exit Sub
             End Try
 
             ' Removes one row of ingredientes_platos, using the id taken from the first grid

@@ -192,13 +192,13 @@ Public Class alta_Oferta
         ' The shared connection is closed and reopened, so a reader left open elsewhere on it does
         ' not block this query.
         If Not (Form1.dbCon Is Nothing) Then Form1.dbCon.Close()
-        Form1.dbCon.Open()
         Try
-
+            Form1.dbCon.Open()
         Catch ex As MySql.Data.MySqlClient.MySqlException
             MsgBox(ex.Message.ToString)
             Form1.gestion_de_error(ex.Message.ToString)
             exito = False
+            Exit Sub
         End Try
 
         ' The edit form is cleared first, so an ID with no row shows placeholders instead of the
@@ -318,13 +318,13 @@ Public Class alta_Oferta
         Dim exito As Boolean = True
 
         If Not (Form1.dbCon Is Nothing) Then Form1.dbCon.Close()
-        Form1.dbCon.Open()
         Try
-
+            Form1.dbCon.Open()
         Catch ex As MySql.Data.MySqlClient.MySqlException
             MsgBox(ex.Message.ToString)
             Form1.gestion_de_error(ex.Message.ToString)
             exito = False
+            Exit Sub
         End Try
 
         With mod_oferta
@@ -430,13 +430,13 @@ Public Class alta_Oferta
         Dim exito As Boolean = True
 
         If Not (Form1.dbCon Is Nothing) Then Form1.dbCon.Close()
-        Form1.dbCon.Open()
         Try
-
+            Form1.dbCon.Open()
         Catch ex As MySql.Data.MySqlClient.MySqlException
             MsgBox(ex.Message.ToString)
             Form1.gestion_de_error(ex.Message.ToString)
             exito = False
+            Exit Sub
         End Try
 
         With mod_oferta
@@ -540,13 +540,13 @@ Public Class alta_Oferta
         Dim exito As Boolean = True
 
         If Not (Form1.dbCon Is Nothing) Then Form1.dbCon.Close()
-        Form1.dbCon.Open()
         Try
-
+            Form1.dbCon.Open()
         Catch ex As MySql.Data.MySqlClient.MySqlException
             MsgBox(ex.Message.ToString)
             Form1.gestion_de_error(ex.Message.ToString)
             exito = False
+            Exit Sub
         End Try
 
         With mod_oferta

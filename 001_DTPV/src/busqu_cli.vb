@@ -31,7 +31,7 @@ Public Class busqu_cli
 
         ' Column 0 of the grid must hold the client ID. A blank first cell ends the lookup before
         ' any database work.
-        If selection.ToString = "" Then
+        If selection Is Nothing OrElse selection.ToString = "" Then
             Exit Sub
         End If
         Dim determinar = Me.DataGrid1.Rows(e.RowIndex).Cells(0).Value
@@ -46,14 +46,16 @@ Public Class busqu_cli
             ' connection that is already open, while Close on a closed connection does nothing.
             Form1.dbCon.Close()
         End If
-        Form1.dbCon.Open()
 
         Try
-
+            Form1.dbCon.Open()
         Catch myerror As MySql.Data.MySqlClient.MySqlException
             MsgBox(myerror.Message.ToString)
             isConOpen = False
         End Try
+        If Not isConOpen Then
+            Exit Sub
+        End If
 
         selectCommand = New MySql.Data.MySqlClient.MySqlCommand
         selectCommand.Connection = Form1.dbCon
@@ -63,19 +65,23 @@ Public Class busqu_cli
         selectCommand.CommandType = CommandType.Text
         results = selectCommand.ExecuteReader
 
-        ' With an ID match at most one row is expected. If several came back, the last one would
-        ' be what stays in the text boxes.
-        While results.Read
-            Me.cod.Text = results("id")
-            Me.nombre.Text = results("nombre")
-            Me.apellidos.Text = results("apellidos")
-            Me.telefono.Text = results("telefono")
+        Try
+            ' With an ID match at most one row is expected. If several came back, the last one would
+            ' be what stays in the text boxes.
+            While results.Read
+                Me.cod.Text = results("id")
+                Me.nombre.Text = results("nombre")
+                Me.apellidos.Text = results("apellidos")
+                Me.telefono.Text = results("telefono")
 
-        End While
-
-        ' Closing here returns the shared connection to the closed state that the next handler
-        ' expects.
-        Form1.dbCon.Close()
+            End While
+        Finally
+            results.Close()
+            selectCommand.Dispose()
+            ' Closing here returns the shared connection to the closed state that the next handler
+            ' expects.
+            Form1.dbCon.Close()
+        End Try
 
     End Sub
     Private Sub DataGrid1_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGrid1.CellContentClick
@@ -87,7 +93,7 @@ Public Class busqu_cli
         ' get the client id from the selected row
         Dim selection = Me.DataGrid1.Rows(e.RowIndex).Cells(0).Value
 
-        If selection.ToString = "" Then
+        If selection Is Nothing OrElse selection.ToString = "" Then
             Exit Sub
         End If
         Dim determinar = Me.DataGrid1.Rows(e.RowIndex).Cells(0).Value
@@ -99,14 +105,16 @@ Public Class busqu_cli
         If Not Form1.dbCon Is Nothing Then
             Form1.dbCon.Close()
         End If
-        Form1.dbCon.Open()
 
         Try
-
+            Form1.dbCon.Open()
         Catch myerror As MySql.Data.MySqlClient.MySqlException
             MsgBox(myerror.Message.ToString)
             isConOpen = False
         End Try
+        If Not isConOpen Then
+            Exit Sub
+        End If
 
         selectCommand = New MySql.Data.MySqlClient.MySqlCommand
         selectCommand.Connection = Form1.dbCon
@@ -115,15 +123,19 @@ Public Class busqu_cli
         selectCommand.CommandType = CommandType.Text
         results = selectCommand.ExecuteReader
 
-        While results.Read
-            Me.cod.Text = results("id")
-            Me.nombre.Text = results("nombre")
-            Me.apellidos.Text = results("apellidos")
-            Me.telefono.Text = results("telefono")
+        Try
+            While results.Read
+                Me.cod.Text = results("id")
+                Me.nombre.Text = results("nombre")
+                Me.apellidos.Text = results("apellidos")
+                Me.telefono.Text = results("telefono")
 
-        End While
-
-        Form1.dbCon.Close()
+            End While
+        Finally
+            results.Close()
+            selectCommand.Dispose()
+            Form1.dbCon.Close()
+        End Try
     End Sub
 
     Private Sub DataGrid1_CellContentDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGrid1.CellContentDoubleClick
@@ -135,7 +147,7 @@ Public Class busqu_cli
         ' get the client id from the selected row
         Dim selection = Me.DataGrid1.Rows(e.RowIndex).Cells(0).Value
 
-        If selection.ToString = "" Then
+        If selection Is Nothing OrElse selection.ToString = "" Then
             Exit Sub
         End If
         Dim determinar = Me.DataGrid1.Rows(e.RowIndex).Cells(0).Value
@@ -148,14 +160,16 @@ Public Class busqu_cli
         If Not Form1.dbCon Is Nothing Then
             Form1.dbCon.Close()
         End If
-        Form1.dbCon.Open()
 
         Try
-
+            Form1.dbCon.Open()
         Catch myerror As MySql.Data.MySqlClient.MySqlException
             MsgBox(myerror.Message.ToString)
             isConOpen = False
         End Try
+        If Not isConOpen Then
+            Exit Sub
+        End If
 
         selectCommand = New MySql.Data.MySqlClient.MySqlCommand
         selectCommand.Connection = Form1.dbCon
@@ -164,15 +178,19 @@ Public Class busqu_cli
         selectCommand.CommandType = CommandType.Text
         results = selectCommand.ExecuteReader
 
-        While results.Read
-            Me.cod.Text = results("id")
-            Me.nombre.Text = results("nombre")
-            Me.apellidos.Text = results("apellidos")
-            Me.telefono.Text = results("telefono")
+        Try
+            While results.Read
+                Me.cod.Text = results("id")
+                Me.nombre.Text = results("nombre")
+                Me.apellidos.Text = results("apellidos")
+                Me.telefono.Text = results("telefono")
 
-        End While
-
-        Form1.dbCon.Close()
+            End While
+        Finally
+            results.Close()
+            selectCommand.Dispose()
+            Form1.dbCon.Close()
+        End Try
     End Sub
 
     Private Sub DataGrid1_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGrid1.CellDoubleClick
@@ -184,7 +202,7 @@ Public Class busqu_cli
         ' get the client id from the selected row
         Dim selection = Me.DataGrid1.Rows(e.RowIndex).Cells(0).Value
 
-        If selection.ToString = "" Then
+        If selection Is Nothing OrElse selection.ToString = "" Then
             Exit Sub
         End If
         Dim determinar = Me.DataGrid1.Rows(e.RowIndex).Cells(0).Value
@@ -197,14 +215,16 @@ Public Class busqu_cli
         If Not Form1.dbCon Is Nothing Then
             Form1.dbCon.Close()
         End If
-        Form1.dbCon.Open()
 
         Try
-
+            Form1.dbCon.Open()
         Catch myerror As MySql.Data.MySqlClient.MySqlException
             MsgBox(myerror.Message.ToString)
             isConOpen = False
         End Try
+        If Not isConOpen Then
+            Exit Sub
+        End If
 
         selectCommand = New MySql.Data.MySqlClient.MySqlCommand
         selectCommand.Connection = Form1.dbCon
@@ -213,20 +233,24 @@ Public Class busqu_cli
         selectCommand.CommandType = CommandType.Text
         results = selectCommand.ExecuteReader
 
-        While results.Read
-            Me.cod.Text = results("id")
-            Me.nombre.Text = results("nombre")
-            Me.apellidos.Text = results("apellidos")
-            Me.telefono.Text = results("telefono")
+        Try
+            While results.Read
+                Me.cod.Text = results("id")
+                Me.nombre.Text = results("nombre")
+                Me.apellidos.Text = results("apellidos")
+                Me.telefono.Text = results("telefono")
 
-        End While
-
-        Form1.dbCon.Close()
+            End While
+        Finally
+            results.Close()
+            selectCommand.Dispose()
+            Form1.dbCon.Close()
+        End Try
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        ' A non-empty code is taken as a chosen customer.
-        If Me.cod.Text <> "" Then
+        ' A code that is neither empty nor the reset value "0" is taken as a chosen customer.
+        If Me.cod.Text <> "" AndAlso Me.cod.Text <> "0" Then
 
             ' The display name is name and surname joined by one space, e.g. "Ana" and "Ruiz" give
             ' "Ana Ruiz". The code is passed both first and last.

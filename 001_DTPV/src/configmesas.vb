@@ -53,11 +53,12 @@ Public Class configmesas
             Form1.dbCon.Close()
         End If
 
-        Form1.dbCon.Open()
         Try
+            Form1.dbCon.Open()
         Catch ex As MySql.Data.MySqlClient.MySqlException
             MsgBox(ex.Message.ToString())
             bandera = False
+            Exit Sub
         End Try
         Dim readerInsert As MySql.Data.MySqlClient.MySqlCommand
         readerInsert = New MySql.Data.MySqlClient.MySqlCommand
@@ -109,11 +110,12 @@ Public Class configmesas
             Form1.dbCon.Close()
         End If
 
-        Form1.dbCon.Open()
         Try
+            Form1.dbCon.Open()
         Catch ex As MySql.Data.MySqlClient.MySqlException
             MsgBox(ex.Message.ToString())
             bandera = False
+            Exit Sub
         End Try
         Dim readerInsert As MySql.Data.MySqlClient.MySqlCommand
         readerInsert = New MySql.Data.MySqlClient.MySqlCommand
@@ -178,11 +180,12 @@ Public Class configmesas
             Form1.dbCon.Close()
         End If
 
-        Form1.dbCon.Open()
         Try
+            Form1.dbCon.Open()
         Catch ex As MySql.Data.MySqlClient.MySqlException
             MsgBox(ex.Message.ToString())
             bandera = False
+            Exit Sub
         End Try
         Dim readerInsert As MySql.Data.MySqlClient.MySqlCommand
         readerInsert = New MySql.Data.MySqlClient.MySqlCommand
@@ -228,11 +231,12 @@ Public Class configmesas
             Form1.dbCon.Close()
         End If
 
-        Form1.dbCon.Open()
         Try
+            Form1.dbCon.Open()
         Catch ex As MySql.Data.MySqlClient.MySqlException
             MsgBox(ex.Message.ToString())
             bandera = False
+            Exit Sub
         End Try
         Dim readerInsert As MySql.Data.MySqlClient.MySqlCommand
         readerInsert = New MySql.Data.MySqlClient.MySqlCommand

@@ -268,12 +268,11 @@ Public Class divisas
                         Form1.dbCon.Close()
                     End If
 
-                    Form1.dbCon.Open()
-
                     Try
-
+                        Form1.dbCon.Open()
                     Catch ex As MySql.Data.MySqlClient.MySqlException
                         MsgBox(ex.Message.ToString)
+                        Exit Sub
                     End Try
 
                     Dim queryDeleteDivisa As String = "DELETE FROM divisas WHERE id = @id;"
@@ -294,12 +293,11 @@ Public Class divisas
                         Form1.dbCon.Close()
                     End If
 
-                    Form1.dbCon.Open()
-
                     Try
-
+                        Form1.dbCon.Open()
                     Catch ex As MySql.Data.MySqlClient.MySqlException
                         MsgBox(ex.Message.ToString)
+                        Exit Sub
                     End Try
 
                     Dim queryDeleteDivisa As String = "DELETE FROM divisas WHERE id = @id;"
@@ -320,12 +318,11 @@ Public Class divisas
                         Form1.dbCon.Close()
                     End If
 
-                    Form1.dbCon.Open()
-
                     Try
-
+                        Form1.dbCon.Open()
                     Catch ex As MySql.Data.MySqlClient.MySqlException
                         MsgBox(ex.Message.ToString)
+                        Exit Sub
                     End Try
 
                     Dim queryDeleteDivisa As String = "DELETE FROM divisas WHERE id = @id;"
@@ -347,12 +344,11 @@ Public Class divisas
                         Form1.dbCon.Close()
                     End If
 
-                    Form1.dbCon.Open()
-
                     Try
-
+                        Form1.dbCon.Open()
                     Catch ex As MySql.Data.MySqlClient.MySqlException
                         MsgBox(ex.Message.ToString)
+                        Exit Sub
                     End Try
 
                     Dim queryDeleteDivisa As String = "DELETE FROM divisas WHERE id = @id;"

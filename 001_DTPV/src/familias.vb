@@ -235,10 +235,11 @@ Public Class familias
                             ' connection does nothing.
                             Form1.dbCon.Close()
                         End If
-                        Form1.dbCon.Open()
                         Try
+                            Form1.dbCon.Open()
                         Catch myerror As MySqlException
                             MsgBox(myerror.Message.ToString) ' se caso não consiga abrir, exibe a mensagem de erro
+                            Exit Sub
                         End Try
                         Dim sql_borrar As String
                         Dim cmdBorrar As MySqlCommand
@@ -264,10 +265,11 @@ Public Class familias
                         If Not Form1.dbCon Is Nothing Then
                             Form1.dbCon.Close()
                         End If
-                        Form1.dbCon.Open()
                         Try
+                            Form1.dbCon.Open()
                         Catch myerror As MySqlException
                             MsgBox(myerror.Message.ToString) ' se caso não consiga abrir, exibe a mensagem de erro
+                            Exit Sub
                         End Try
                         Dim sql_borrar As String
                         Dim cmdBorrar As MySqlCommand
@@ -289,10 +291,11 @@ Public Class familias
                         If Not Form1.dbCon Is Nothing Then
                             Form1.dbCon.Close()
                         End If
-                        Form1.dbCon.Open()
                         Try
+                            Form1.dbCon.Open()
                         Catch myerror As MySqlException
                             MsgBox(myerror.Message.ToString) ' se caso não consiga abrir, exibe a mensagem de erro
+                            Exit Sub
                         End Try
                         Dim sql_borrar As String
                         Dim cmdBorrar As MySqlCommand
@@ -313,10 +316,11 @@ Public Class familias
                         If Not Form1.dbCon Is Nothing Then
                             Form1.dbCon.Close()
                         End If
-                        Form1.dbCon.Open()
                         Try
+                            Form1.dbCon.Open()
                         Catch myerror As MySqlException
                             MsgBox(myerror.Message.ToString) ' se caso não consiga abrir, exibe a mensagem de erro
+                            Exit Sub
                         End Try
                         Dim sql_borrar As String
                         Dim cmdBorrar As MySqlCommand
@@ -476,10 +480,11 @@ Public Class familias
                         If Not Form1.dbCon Is Nothing Then
                             Form1.dbCon.Close()
                         End If
-                        Form1.dbCon.Open()
                         Try
+                            Form1.dbCon.Open()
                         Catch myerror As MySqlException
                             MsgBox(myerror.Message.ToString) ' se caso não consiga abrir, exibe a mensagem de erro
+                            Exit Sub
                         End Try
                         Dim sql_borrar As String
                         Dim cmdBorrar As MySqlCommand
@@ -501,10 +506,11 @@ Public Class familias
                         If Not Form1.dbCon Is Nothing Then
                             Form1.dbCon.Close()
                         End If
-                        Form1.dbCon.Open()
                         Try
+                            Form1.dbCon.Open()
                         Catch myerror As MySqlException
                             MsgBox(myerror.Message.ToString) ' se caso não consiga abrir, exibe a mensagem de erro
+                            Exit Sub
                         End Try
                         Dim sql_borrar As String
                         Dim cmdBorrar As MySqlCommand
@@ -526,10 +532,11 @@ Public Class familias
                         If Not Form1.dbCon Is Nothing Then
                             Form1.dbCon.Close()
                         End If
-                        Form1.dbCon.Open()
                         Try
+                            Form1.dbCon.Open()
                         Catch myerror As MySqlException
                             MsgBox(myerror.Message.ToString) ' se caso não consiga abrir, exibe a mensagem de erro
+                            Exit Sub
                         End Try
                         Dim sql_borrar As String
                         Dim cmdBorrar As MySqlCommand
@@ -550,10 +557,11 @@ Public Class familias
                         If Not Form1.dbCon Is Nothing Then
                             Form1.dbCon.Close()
                         End If
-                        Form1.dbCon.Open()
                         Try
+                            Form1.dbCon.Open()
                         Catch myerror As MySqlException
                             MsgBox(myerror.Message.ToString) ' se caso não consiga abrir, exibe a mensagem de erro
+                            Exit Sub
                         End Try
                         Dim sql_borrar As String
                         Dim cmdBorrar As MySqlCommand

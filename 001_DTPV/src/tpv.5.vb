@@ -31,12 +31,13 @@ Partial Public Class tpv
             If Form1.dbCon IsNot Nothing Then
                 Form1.dbCon.Close()
             End If
-            Form1.dbCon.Open()
             Try
+                Form1.dbCon.Open()
             Catch myerror As MySqlException
                 MsgBox(myerror.Message.ToString)
                 Form1.gestion_de_error(myerror.Message.ToString)
                 MySql_open = False
+                Exit Sub
             End Try
             Dim comando As New MySqlCommand
             comando.Connection = Form1.dbCon

@@ -10,8 +10,8 @@ Partial Public Class tpv
 
     ''' <summary>
     ''' Applies every row of this ticket's temp table to ingredient stock for the shop location in
-    ''' Nlocal, then drops the temp table. An exception at any step ends the procedure with no
-    ''' message, so rows after it stay unapplied and the table is not dropped.
+    ''' Nlocal, then drops the temp table. A failed connection shows its message and ends the
+    ''' procedure, so rows after it stay unapplied and the table is not dropped.
     ''' </summary>
     Sub pasar_scan_temporales_Afinales()
         Try
@@ -62,15 +62,15 @@ Partial Public Class tpv
                 Form1.dbCon2.Close()
             End If
 
-            Form1.dbCon2.Open()
-
             Try
-
+                Form1.dbCon2.Open()
             Catch myerror As MySqlException
                 MsgBox(myerror.Message.ToString)
 
                 Form1.insertar_notificacion(" Error " + myerror.Message.ToString)
                 Form1.gestion_de_error(myerror.Message.ToString)
+                Form1.dbCon.Close()
+                Exit Sub
 
 
             End Try
@@ -89,15 +89,16 @@ Partial Public Class tpv
 
                 ' Reopening per row means dbcmd3 starts on a connection with no reader left over
                 ' from the previous row.
-                Form1.dbCon3.Open()
-
                 Try
-
+                    Form1.dbCon3.Open()
                 Catch myerror As MySqlException
                     MsgBox(myerror.Message.ToString)
 
                     Form1.insertar_notificacion(" Error " + myerror.Message.ToString)
                     Form1.gestion_de_error(myerror.Message.ToString)
+                    Form1.dbCon.Close()
+                    Form1.dbCon2.Close()
+                    Exit Sub
 
                 End Try
 
@@ -350,15 +351,15 @@ Partial Public Class tpv
             Form1.dbCon2.Close()
         End If
 
-        Form1.dbCon2.Open()
-
         Try
-
+            Form1.dbCon2.Open()
         Catch myerror As MySqlException
             MsgBox(myerror.Message.ToString)
 
             Form1.insertar_notificacion(" Error " + myerror.Message.ToString)
             Form1.gestion_de_error(myerror.Message.ToString)
+            Form1.dbCon.Close()
+            Exit Sub
 
 
         End Try
@@ -459,15 +460,15 @@ Partial Public Class tpv
             Form1.dbCon2.Close()
         End If
 
-        Form1.dbCon2.Open()
-
         Try
-
+            Form1.dbCon2.Open()
         Catch myerror As MySqlException
             MsgBox(myerror.Message.ToString)
 
             Form1.insertar_notificacion(" Error " + myerror.Message.ToString)
             Form1.gestion_de_error(myerror.Message.ToString)
+            Form1.dbCon.Close()
+            Exit Sub
 
 
         End Try

@@ -30,12 +30,13 @@ Partial Public Class tpv_mesas_2
         If Form1.dbCon IsNot Nothing Then
             Form1.dbCon.Close()
         End If
-        Form1.dbCon.Open()
         Try
+            Form1.dbCon.Open()
         Catch myerror As MySqlException
             MsgBox(myerror.Message.ToString())
             Form1.gestion_de_error(myerror.Message.ToString)
             todo_correcto = False
+            Exit Sub
         End Try
         Dim command As New MySqlCommand
         command.Connection = Form1.dbCon
@@ -114,13 +115,12 @@ Partial Public Class tpv_mesas_2
             Form1.dbCon.Close()
         End If
 
-        Form1.dbCon.Open()
-
         Try
-
+            Form1.dbCon.Open()
         Catch myerror As MySqlException
             MsgBox(myerror.Message.ToString())
             todo_correcto = False
+            Exit Sub
         End Try
 
         Dim command As New MySqlCommand

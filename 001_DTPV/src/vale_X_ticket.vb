@@ -125,12 +125,13 @@ Public Class vale_X_ticket
         If Form1.dbCon IsNot Nothing Then
             Form1.dbCon.Close()
         End If
-        Form1.dbCon.Open()
 
         Try
+            Form1.dbCon.Open()
         Catch myerror As MySqlException
             MsgBox(myerror.Message.ToString)
             ok = False
+            Exit Sub
         End Try
 
         Dim cmd As New MySqlCommand
@@ -191,17 +192,18 @@ Public Class vale_X_ticket
         If Form1.dbCon3 IsNot Nothing Then
             Form1.dbCon3.Close()
         End If
-        Form1.dbCon3.Open()
 
         If Form1.dbCon2 IsNot Nothing Then
             Form1.dbCon2.Close()
         End If
-        Form1.dbCon2.Open()
 
         Try
+            Form1.dbCon3.Open()
+            Form1.dbCon2.Open()
         Catch myerror As MySqlException
             MsgBox(myerror.Message.ToString)
             Form1.gestion_de_error(myerror.Message.ToString)
+            Exit Sub
         End Try
         cmd6.Connection = Form1.dbCon3
         cmd6.CommandText = "SELECT * FROM ingredientes where id = @id;"

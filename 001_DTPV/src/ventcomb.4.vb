@@ -230,11 +230,12 @@ Partial Public Class ventcomb
             If Form1.dbCon IsNot Nothing Then
                 Form1.dbCon.Close()
             End If
-            Form1.dbCon.Open()
             Try
+                Form1.dbCon.Open()
             Catch myerror As MySqlException
                 MsgBox(myerror.Message.ToString)
                 conexionOK = False
+                Exit Sub
 
             End Try
             Dim dbComando As New MySqlCommand
