@@ -173,7 +173,9 @@ Public Class canjeO_puntos
             ' including keypad edits.
             tcp.Text = Int(cpart.Text) * Int(nart.Text)
             pr.Text = Int(pd.Text) - Int(tcp.Text)
+            pr_TextChanged(pr, EventArgs.Empty)
         Catch
+            Button16.Enabled = False
         End Try
       
     End Sub
@@ -276,11 +278,19 @@ Public Class canjeO_puntos
 
                 Catch ex As Exception
                     MessageBox.Show(ex.Message)
+                    Reader.Close()
+                    Form1.dbCon.Close()
                     Exit Sub
                 End Try
 
             End While
-        Catch
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
+            cart.Text = ""
+            dart.Text = ""
+            rart.Text = ""
+            cpart.Text = ""
+            Button16.Enabled = False
         End Try
 
         Form1.dbCon.Close()
