@@ -103,6 +103,7 @@ Partial Public Class Carta_Virtual
                 comm.ExecuteNonQuery()
             Catch
             End Try
+            Form1.dbCon.Close()
 
         End If
     End Sub
@@ -116,7 +117,7 @@ Partial Public Class Carta_Virtual
             ' The line code is "fcu" plus the family id, e.g. id 7 gives "fcu7", with quantity
             ' "1". Adding 0 forces the price text to a number before the multiply, so "3.5"
             ' becomes 3.5.
-            añadir_linea("fcu" & idfam1.Text, fam1.Text, "1", "1" * (imp_pu1.Text + 0), grupo.Text)
+            añadir_linea("fcu" & idfam1.Text, fam1.Text, "1", "1" * (imp_pu1.Text + 0), grupo_f1.Text)
         Else
             Pu.Visible = False
         End If
@@ -140,9 +141,9 @@ Partial Public Class Carta_Virtual
     Private Sub fam2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles fam2.Click
         If t_pu2.Text = "1" Then
             Pu.Visible = True
-            ' The charge line is added before grupo.Text is set from grupo_f2, so it is written
-            ' with whatever group was in grupo.Text at that moment.
-            añadir_linea("fcu" & idfam2.Text, fam2.Text, "1", "1" * (imp_pu2.Text + 0), grupo.Text)
+            ' The charge line is added before grupo.Text is set from grupo_f2, so it takes its
+            ' group directly from grupo_f2.
+            añadir_linea("fcu" & idfam2.Text, fam2.Text, "1", "1" * (imp_pu2.Text + 0), grupo_f2.Text)
         Else
             Pu.Visible = False
         End If
