@@ -128,7 +128,7 @@ Partial Public Class dise_tarj
         End Try
         Try
             nom_apel_cli.Visible = My.Settings.visi_nom_cli
-            ToolStripMenuItem1c.Checked = My.Settings.visi_nom_cli
+            ToolStripMenuItem2c.Checked = My.Settings.visi_nom_cli
         Catch
 
         End Try
@@ -155,7 +155,7 @@ Partial Public Class dise_tarj
         End Try
         Try
             Fecha_hora.Visible = My.Settings.visi_fecha_hora
-            ToolStripMenuItem1f.Checked = My.Settings.visi_fecha_hora
+            ToolStripMenuItem2f.Checked = My.Settings.visi_fecha_hora
         Catch
 
         End Try
