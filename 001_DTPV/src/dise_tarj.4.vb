@@ -86,6 +86,11 @@ Partial Public Class dise_tarj
 
         End If
     End Sub
+    Private Sub liberar_Fuentes(ByVal ParamArray fuentes() As Font)
+        For Each f As Font In fuentes
+            If f IsNot Nothing Then f.Dispose()
+        Next
+    End Sub
     Private Sub ToolStripButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
     End Sub
@@ -106,24 +111,26 @@ Partial Public Class dise_tarj
 
         ' A size setting that is empty, non-numeric or not above zero throws here and ends the
         ' print page.
-        Dim fontempresa As New Font(My.Settings.t_fuen_empre, CSng(My.Settings.tama_fuen_empre))
-        Dim fontcif_empre As New Font(My.Settings.t_fuen_cif_empre, CSng(My.Settings.tama_fuen_cif_empre))
-        Dim fonttelefono_empre As New Font(My.Settings.t_fuen_telefono_empre, CSng(My.Settings.tama_fuen_telefono_empre))
-        Dim fontdirecc_empre As New Font(My.Settings.t_fuen_direcc_empre, CSng(My.Settings.tama_fuen_direcc_empre))
+        Dim fontempresa, fontcif_empre, fonttelefono_empre, fontdirecc_empre, fontnom_cli, fontcif_cli, fonttelefono_cli, fontdirecc_cli, fontfecha_hora, fontn_fact, fontloc, fontmesa, fontn_comen As Font
+        Try
+        fontempresa = New Font(My.Settings.t_fuen_empre, CSng(My.Settings.tama_fuen_empre))
+        fontcif_empre = New Font(My.Settings.t_fuen_cif_empre, CSng(My.Settings.tama_fuen_cif_empre))
+        fonttelefono_empre = New Font(My.Settings.t_fuen_telefono_empre, CSng(My.Settings.tama_fuen_telefono_empre))
+        fontdirecc_empre = New Font(My.Settings.t_fuen_direcc_empre, CSng(My.Settings.tama_fuen_direcc_empre))
 
 
-        Dim fontnom_cli As New Font(My.Settings.t_fuen_nom_cli, CSng(My.Settings.tama_fuen_nom_cli))
-        Dim fontcif_cli As New Font(My.Settings.t_fuen_cif_clie, CSng(My.Settings.tama_fuen_cif_clie))
-        Dim fonttelefono_cli As New Font(My.Settings.t_fuen_telefono_cli, CSng(My.Settings.tama_fuen_nom_cli))
-        Dim fontdirecc_cli As New Font(My.Settings.t_fuen_direcc_cli, CSng(My.Settings.tama_fuen_direcc_cli))
+        fontnom_cli = New Font(My.Settings.t_fuen_nom_cli, CSng(My.Settings.tama_fuen_nom_cli))
+        fontcif_cli = New Font(My.Settings.t_fuen_cif_clie, CSng(My.Settings.tama_fuen_cif_clie))
+        fonttelefono_cli = New Font(My.Settings.t_fuen_telefono_cli, CSng(My.Settings.tama_fuen_nom_cli))
+        fontdirecc_cli = New Font(My.Settings.t_fuen_direcc_cli, CSng(My.Settings.tama_fuen_direcc_cli))
 
 
-        Dim fontfecha_hora As New Font(My.Settings.t_fuen_fecha_hora, CSng(My.Settings.tama_fuen_fecha_hora))
+        fontfecha_hora = New Font(My.Settings.t_fuen_fecha_hora, CSng(My.Settings.tama_fuen_fecha_hora))
 
-        Dim fontn_fact As New Font(My.Settings.t_fuen_n_fact, CSng(My.Settings.tama_fuen_n_fact))
-        Dim fontloc As New Font(My.Settings.t_fuen_loc, CSng(My.Settings.tama_fuen_loc))
-        Dim fontmesa As New Font(My.Settings.t_fuen_mesa, CSng(My.Settings.tama_fuen_mesa))
-        Dim fontn_comen As New Font(My.Settings.t_fuen_n_comen, CSng(My.Settings.tama_fuen_n_comen))
+        fontn_fact = New Font(My.Settings.t_fuen_n_fact, CSng(My.Settings.tama_fuen_n_fact))
+        fontloc = New Font(My.Settings.t_fuen_loc, CSng(My.Settings.tama_fuen_loc))
+        fontmesa = New Font(My.Settings.t_fuen_mesa, CSng(My.Settings.tama_fuen_mesa))
+        fontn_comen = New Font(My.Settings.t_fuen_n_comen, CSng(My.Settings.tama_fuen_n_comen))
 
 
         ' A hidden field is neither drawn nor counted in verticalOffset.
@@ -220,6 +227,9 @@ Partial Public Class dise_tarj
 
         ' Printing always stops after this page.
         e.HasMorePages = False
+        Finally
+            liberar_Fuentes(fontempresa, fontcif_empre, fonttelefono_empre, fontdirecc_empre, fontnom_cli, fontcif_cli, fonttelefono_cli, fontdirecc_cli, fontfecha_hora, fontn_fact, fontloc, fontmesa, fontn_comen)
+        End Try
 
     End Sub
     ''' <summary>
