@@ -18,15 +18,19 @@ Partial Public Class dise_tarj
         End If
 
 
-        Form1.dbCon.Open()
-
         Try
 
+            Form1.dbCon.Open()
 
         Catch myerror As MySqlException
             MsgBox(myerror.Message.ToString)
             conex = False
+        Catch ex As Exception
+            MsgBox(ex.Message.ToString)
+            conex = False
         End Try
+
+        If conex = False Then Exit Sub
 
 
         Dim dbCmd As New MySqlCommand
@@ -87,7 +91,7 @@ Partial Public Class dise_tarj
                     '-----------------------------------------------------------
 
                     My.Settings.visi_direcc_empre = reader.Item("VISI_direcc_Empre")
-                    My.Settings.tama_fuen_direcc_empre = reader.Item("T_FUEN_direcc_empre")
+                    My.Settings.t_fuen_direcc_empre = reader.Item("T_FUEN_direcc_empre")
                     My.Settings.tama_fuen_direcc_empre = Val(reader.Item("TAMA_FUEN_direcc_empre"))
                     My.Settings.direcc_empre_x = reader.Item("direcc_empre_X")
                     My.Settings.direcc_empre_y = reader.Item("direcc_empre_Y")
@@ -174,12 +178,15 @@ Partial Public Class dise_tarj
 
                 Catch ex As Exception
                     MessageBox.Show(ex.Message)
+                    reader.Close()
+                    Form1.dbCon.Close()
                     Exit Sub
                 End Try
 
             End While
 
-        Catch
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
 
 
