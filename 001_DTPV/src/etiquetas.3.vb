@@ -48,15 +48,16 @@ Partial Public Class etiquetas
             ' The connection is closed first because opening one that is already open fails. dbCon
             ' must exist, or Open throws.
             If Not Form1.dbCon Is Nothing Then Form1.dbCon.Close()
-            Form1.dbCon.Open()
             Dim result As Boolean
 
             Try
+                Form1.dbCon.Open()
             Catch myerror As MySql.Data.MySqlClient.MySqlException
 
                 MsgBox(myerror.Message.ToString)
                 Form1.gestion_de_error(myerror.Message.ToString)
                 result = False
+                Exit Sub
             End Try
             Dim tablita As String = "Articulos"
             Dim myAdapter As New MySql.Data.MySqlClient.MySqlCommand
@@ -66,15 +67,17 @@ Partial Public Class etiquetas
             ' The id goes in as a parameter; only the fixed table name is concatenated.
             myAdapter.Parameters.AddWithValue("@id", valor(id_valor))
             myAdapter.CommandType = CommandType.Text
+            Dim datareader As System.Data.IDataReader
+            'Executo el comndo, que es un datareader
             Try
+                datareader = myAdapter.ExecuteReader
             Catch myerror As MySql.Data.MySqlClient.MySqlException
                 MsgBox(myerror.Message.ToString)
                 Form1.gestion_de_error(myerror.Message.ToString)
+                Form1.dbCon.Close()
+                Exit Sub
             End Try
-            Dim datareader As System.Data.IDataReader
-            'Executo el comndo, que es un datareader
 
-            datareader = myAdapter.ExecuteReader
             ' Every row with this id is drawn and moves the position down, so a duplicated id
             ' gives extra labels.
             While datareader.Read()
@@ -123,6 +126,8 @@ Partial Public Class etiquetas
                             Next k
 
                         Next j
+                        lapizB.Dispose()
+                        lapizN.Dispose()
                         e.Graphics.DrawString(datareader!codigo_de_barras, font6, Brushes.Black, pri_izquierda, pri_superior + 40)
 
                     Else
@@ -234,6 +239,11 @@ Partial Public Class etiquetas
             Exit Try
         End Try
 
+        font6.Dispose()
+        font9.Dispose()
+        font12.Dispose()
+        font40.Dispose()
+        ventasFont.Dispose()
 
     End Sub
 
@@ -273,16 +283,16 @@ Partial Public Class etiquetas
         End Try
 
         If Not Form1.dbCon Is Nothing Then Form1.dbCon.Close()
-        Form1.dbCon.Open()
         Dim result As Boolean
 
         Try
-
+            Form1.dbCon.Open()
         Catch myerror As MySql.Data.MySqlClient.MySqlException
 
             MsgBox(myerror.Message.ToString)
             Form1.gestion_de_error(myerror.Message.ToString)
             result = False
+            Exit Sub
         End Try
         Dim tablita As String = "Articulos"
         Dim myAdapter As New MySql.Data.MySqlClient.MySqlCommand
@@ -291,17 +301,18 @@ Partial Public Class etiquetas
         myAdapter.CommandText = "SELECT * FROM " & tablita & " where id = @id;"
         myAdapter.Parameters.AddWithValue("@id", valor(id_valor))
         myAdapter.CommandType = CommandType.Text
+        Dim datareader As System.Data.IDataReader
+        'Executo el comndo, que es un datareader
         Try
-
+            datareader = myAdapter.ExecuteReader
         Catch myerror As MySql.Data.MySqlClient.MySqlException
 
             MsgBox(myerror.Message.ToString)
             Form1.gestion_de_error(myerror.Message.ToString)
+            Form1.dbCon.Close()
+            Exit Sub
 
         End Try
-        Dim datareader As System.Data.IDataReader
-        'Executo el comndo, que es un datareader
-        datareader = myAdapter.ExecuteReader
         While datareader.Read()
             ' The description sits at the top-left corner of the label in the small bold font, cut
             ' to 30 characters.
@@ -345,6 +356,8 @@ Partial Public Class etiquetas
                         Next k
 
                     Next j
+                    lapizB.Dispose()
+                    lapizN.Dispose()
                     e.Graphics.DrawString(datareader!codigo_de_barras, font6, Brushes.Black, pri_izquierda, pri_superior + 45)
 
                 Else
@@ -455,6 +468,12 @@ otro_sitio:
             e.HasMorePages = False
             Exit Try
         End Try
+
+        font6.Dispose()
+        font9.Dispose()
+        font6b.Dispose()
+        font9b.Dispose()
+        ventasFont.Dispose()
 
     End Sub
 
