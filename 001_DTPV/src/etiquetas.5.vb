@@ -79,8 +79,9 @@ Partial Public Class etiquetas
             End If
 
 
-            Form1.dbCon.Open()
             Try     'aki he quitado el control de tablas. lo pongo pa reescribirlo y enterarme de na.
+                Form1.dbCon.Open()
+                conexion_ok = True
             Catch ex As MySqlException
                 MsgBox(ex.Message.ToString)
                 Form1.gestion_de_error(ex.Message.ToString)
@@ -96,15 +97,16 @@ Partial Public Class etiquetas
             ' Only the id is a parameter. The table name is fixed in the query text.
             sQuery.Parameters.AddWithValue("@id", valor(id_valor))
             sQuery.CommandType = CommandType.Text
+            Dim miTablaArt As IDataReader = Nothing
             Try 'lo pongo as+ tb pa reescribirlo y enterarme de na
+                If conexion_ok Then miTablaArt = sQuery.ExecuteReader()
             Catch ex As MySqlException
                 MsgBox(ex.Message.ToString)
                 Form1.gestion_de_error(ex.Message.ToString)
             End Try
-            Dim miTablaArt As IDataReader = sQuery.ExecuteReader()
 
 
-            While miTablaArt.Read()
+            While miTablaArt IsNot Nothing AndAlso miTablaArt.Read()
                 Dim unidad_m_a = "la Unidad a "
                 Dim Pc_final_a_mostrar As Double
 
@@ -182,6 +184,8 @@ Partial Public Class etiquetas
                             px = px + ancho_barra
                         Next K
                     Next J
+                    m1pen.Dispose()
+                    Pen_Negro.Dispose()
 
                     py3 = py3 + 25
                     e.Graphics.DrawString(miTablaArt("codigo_de_barras"), print_font_7, System.Drawing.Brushes.Black, px3, py3)
@@ -306,6 +310,8 @@ Partial Public Class etiquetas
                             px = px + ancho_barra
                         Next K
                     Next J
+                    m1pen.Dispose()
+                    Pen_Negro.Dispose()
 
                     m_izq1pp = m_izq1pp + 25
                     e.Graphics.DrawString(miTablaArt("codigo_de_barras"), print_font_7, System.Drawing.Brushes.Black, m_izq1, m_izq1pp)
@@ -379,7 +385,7 @@ Partial Public Class etiquetas
 
 
             ' The reader is closed before the connection so the next label can run its own query.
-            miTablaArt.Close()
+            If miTablaArt IsNot Nothing Then miTablaArt.Close()
             Form1.dbCon.Close()
 
 
@@ -399,6 +405,11 @@ Partial Public Class etiquetas
             e.HasMorePages = False
         End Try
 
+        print_font_7.Dispose()
+        print_font_8.Dispose()
+        print_font_9.Dispose()
+        print_font_9n.Dispose()
+        print_font_ean.Dispose()
 
     End Sub
 
@@ -410,8 +421,8 @@ Partial Public Class etiquetas
         ean13.CountryCode = Mid$(cod, 1, Len(cod) - 1)
         ean13.ManufacturerCode = ""
         ean13.ProductCode = ""
-        If Len(Mid$(cod, Len(cod) - 1, 1)) > 0 Then
-            ean13.ChecksumDigit = Mid$(cod, Len(cod) - 1, 1)
+        If Len(Mid$(cod, Len(cod), 1)) > 0 Then
+            ean13.ChecksumDigit = Mid$(cod, Len(cod), 1)
         End If
     End Sub
 
