@@ -78,13 +78,15 @@ Partial Public Class etiquetas
 
             ' Closing first keeps Open from failing if the connection was left open.
             If Form1.dbCon Is Nothing = False Then Form1.dbCon.Close()
-            Form1.dbCon.Open()
             Dim resultado As Boolean
             Try
+                Form1.dbCon.Open()
             Catch myerror As MySqlException
                 MsgBox(myerror.Message.ToString)
                 Form1.gestion_de_error(myerror.Message.ToString)
                 resultado = False
+                e.Cancel = True
+                Exit For
             End Try
 
             Dim sSQL As String
@@ -102,11 +104,14 @@ Partial Public Class etiquetas
             comando.CommandType = CommandType.Text
 
             Try
+                reader = comando.ExecuteReader
             Catch myerror As MySqlException
                 MsgBox(myerror.Message.ToString)
                 Form1.gestion_de_error(myerror.Message.ToString)
+                Form1.dbCon.Close()
+                e.Cancel = True
+                Exit For
             End Try
-            reader = comando.ExecuteReader
             ' Every row returned takes the next column slot.
             Do While reader.Read
 
@@ -170,6 +175,8 @@ Partial Public Class etiquetas
                                     Next
 
                                 Next
+                                myPen.Dispose()
+                                myPen_.Dispose()
 
                                 pos_y = pos_y + Int(seo_entr_eti.Text)
                                 ' The readable code goes 10 units above the advanced y, so where
@@ -227,6 +234,8 @@ Partial Public Class etiquetas
                                         ax = ax + ancho_barra
                                     Next
                                 Next
+                                myPen.Dispose()
+                                myPen_.Dispose()
 
                                 pos_y2 = pos_y2 + Int(seo_entr_eti.Text)
                                 e.Graphics.DrawString(reader.Item("codigo_de_barras"), printFont_1, Brushes.Black, pos_x2, pos_y2 - 10)
@@ -282,6 +291,8 @@ Partial Public Class etiquetas
                                         ax = ax + ancho_barra
                                     Next
                                 Next
+                                myPen.Dispose()
+                                myPen_.Dispose()
 
                                 pos_y3 = pos_y3 + Int(seo_entr_eti.Text)
                                 e.Graphics.DrawString(reader.Item("codigo_de_barras"), printFont_1, Brushes.Black, pos_x3, pos_y3 - 10)
@@ -340,6 +351,8 @@ Partial Public Class etiquetas
                                     Next
 
                                 Next
+                                myPen.Dispose()
+                                myPen_.Dispose()
 
                                 pos_y4 = pos_y4 + Int(seo_entr_eti.Text)
                                 e.Graphics.DrawString(reader.Item("codigo_de_barras"), printFont_1, Brushes.Black, pos_x4, pos_y4 - 10)
@@ -375,6 +388,11 @@ Partial Public Class etiquetas
         Catch
             e.HasMorePages = False
         End Try
+
+        printFont_1.Dispose()
+        printFont_2.Dispose()
+        printFont_3.Dispose()
+        printFont_4.Dispose()
 
     End Sub
 

@@ -42,7 +42,14 @@ Partial Public Class etiquetas
             If form1.dbCon IsNot Nothing Then
                 form1.dbCon.Close()
             End If
-            form1.dbCon.Open()
+            Try
+                form1.dbCon.Open()
+            Catch myerror As MySqlException
+                MsgBox(myerror.Message.ToString)
+                form1.gestion_de_error(myerror.Message.ToString)
+                e.Cancel = True
+                Exit Sub
+            End Try
             Dim tabla As String
             Dim consulta As String
             Dim reader As IDataReader
@@ -55,11 +62,14 @@ Partial Public Class etiquetas
                 command.CommandText = consulta
                 command.Parameters.AddWithValue("@id", valor(id_valor))
                 command.CommandType = CommandType.Text
+                reader = command.ExecuteReader
             Catch myerror As MySqlException
                 MsgBox(myerror.Message.ToString)
                 form1.gestion_de_error(myerror.Message.ToString)
+                form1.dbCon.Close()
+                e.Cancel = True
+                Exit Sub
             End Try
-            reader = command.ExecuteReader
             While reader.Read
                 e.Graphics.DrawString(Mid(reader.Item("descripcion"), 1, 30), smallfont, Brushes.Black, izquierda, superior)
                 ' Codes longer than 13 characters draw no bars, and the price below moves down by
@@ -88,6 +98,8 @@ Partial Public Class etiquetas
                             posicion_x = posicion_x + ancho_barra
                         Next
                     Next
+                    pluma_blanca.Dispose()
+                    pluma_negra.Dispose()
 
                     e.Graphics.DrawString(reader.Item("codigo_de_barras"), sufont, Brushes.Black, izquierda + 35, superior + 70)
                 Else
@@ -183,6 +195,12 @@ Partial Public Class etiquetas
         Catch ex As Exception
             e.HasMorePages = False
         End Try
+
+        sufont.Dispose()
+        tinyfont.Dispose()
+        smallfont.Dispose()
+        fuente_precio.Dispose()
+        codebar.Dispose()
 
     End Sub
 End Class

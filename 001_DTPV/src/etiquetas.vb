@@ -57,16 +57,15 @@ Partial Public Class etiquetas
                 Form1.dbCon.Close()
             End If
 
-            Form1.dbCon.Open()
-
             Try
-
+                Form1.dbCon.Open()
             Catch myerror As MySql.Data.MySqlClient.MySqlException
 
                 MsgBox(myerror.Message.ToString)
                 Form1.gestion_de_error(myerror.Message.ToString)
                 resultado = False
-
+                e.Cancel = True
+                Exit For
             End Try
 
             Dim tabla As String = "Articulos"
@@ -78,13 +77,16 @@ Partial Public Class etiquetas
             micon.CommandText = "SELECT * FROM " & tabla & " where id" & " = " & "@id" & ";"
             micon.Parameters.AddWithValue("@id", valor(id_valor))
             micon.CommandType = CommandType.Text
+            Dim da As IDataReader = Nothing
             Try
-
+                da = micon.ExecuteReader()
             Catch myerror As MySql.Data.MySqlClient.MySqlException
                 MsgBox(myerror.Message.ToString)
                 Form1.gestion_de_error(myerror.Message.ToString)
+                Form1.dbCon.Close()
+                e.Cancel = True
+                Exit For
             End Try
-            Dim da As IDataReader = micon.ExecuteReader()
 
             ' Every row returned takes the next slot. An id that matches several rows prints
             ' several labels, and one that matches none leaves no gap.
@@ -153,6 +155,8 @@ Partial Public Class etiquetas
                                     ' barcode area.
                                     y_fila_1 = y_fila_1 + Int(seo_entr_eti.Text)
                                     e.Graphics.DrawString(da.Item("codigo_de_barras"), Fuente6, Brushes.Black, x_fila_1, y_fila_1 - 10)
+                                    blanco1.Dispose()
+                                    negro1.Dispose()
                                 Else
                                     'si la longitud es igual a 13 tengo que pasar ha dibujar el ean13
                                     '24/09/2014
@@ -216,6 +220,8 @@ Partial Public Class etiquetas
                                     Next
                                     y_fila_2 = y_fila_2 + Int(seo_entr_eti.Text)
                                     e.Graphics.DrawString(da.Item("codigo_de_barras"), Fuente6, Brushes.Black, x_fila_2, y_fila_2 - 10)
+                                    blanco1.Dispose()
+                                    negro1.Dispose()
                                 Else
                                     'si la longitud es igual a 13 tengo que pasar ha dibujar el ean13
                                     '24/09/2014
@@ -272,6 +278,8 @@ Partial Public Class etiquetas
                                     Next
                                     y_fila_3 = y_fila_3 + Int(seo_entr_eti.Text)
                                     e.Graphics.DrawString(da.Item("codigo_de_barras"), Fuente6, Brushes.Black, x_fila_3, y_fila_3 - 10)
+                                    blanco1.Dispose()
+                                    negro1.Dispose()
                                 Else
                                     'si la longitud es igual a 13 tengo que pasar ha dibujar el ean13
                                     '24/09/2014
@@ -328,6 +336,8 @@ Partial Public Class etiquetas
                                     Next
                                     y_fila_4 = y_fila_4 + Int(seo_entr_eti.Text)
                                     e.Graphics.DrawString(da.Item("codigo_de_barras"), Fuente6, Brushes.Black, x_fila_4, y_fila_4 - 10)
+                                    blanco1.Dispose()
+                                    negro1.Dispose()
                                 Else
                                     'si la longitud es igual a 13 tengo que pasar ha dibujar el ean13
                                     '24/09/2014
@@ -385,6 +395,8 @@ Partial Public Class etiquetas
                                     Next
                                     y_fila_5 = y_fila_5 + Int(seo_entr_eti.Text)
                                     e.Graphics.DrawString(da.Item("codigo_de_barras"), Fuente6, Brushes.Black, x_fila_5, y_fila_5 - 10)
+                                    blanco1.Dispose()
+                                    negro1.Dispose()
                                 Else
                                     'si la longitud es igual a 13 tengo que pasar ha dibujar el ean13
                                     '24/09/2014
@@ -422,6 +434,11 @@ Partial Public Class etiquetas
             e.HasMorePages = False
 
         End Try
+
+        Fuente6.Dispose()
+        Fuente9.Dispose()
+        Fuente6_bold.Dispose()
+        Fuente18.Dispose()
 
     End Sub
 
