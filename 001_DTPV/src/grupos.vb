@@ -44,14 +44,16 @@ Public Class grupos
             Form1.dbCon.Close()
         End If
 
-        Form1.dbCon.Open()
+
 
 
         Try
+            Form1.dbCon.Open()
         Catch myerror As MySql.Data.MySqlClient.MySqlException
             MsgBox(myerror.Message.ToString)
             proceso = False
         End Try
+        If Not proceso Then Exit Sub
 
         Dim datosGRUPOSt As New MySql.Data.MySqlClient.MySqlCommand()
 
@@ -83,14 +85,16 @@ Public Class grupos
 
                 Catch myerror As Exception
                     MessageBox.Show(myerror.Message)
+                    lector2.Close()
+                    Form1.dbCon.Close()
                     Exit Sub
                 End Try
 
 
             End While
 
-        Catch
-
+        Catch myerror As Exception
+            MessageBox.Show(myerror.Message)
         End Try
 
 
@@ -115,14 +119,16 @@ Public Class grupos
             Form1.dbCon.Close()
         End If
 
-        Form1.dbCon.Open()
+
 
 
         Try
+            Form1.dbCon.Open()
         Catch myerror As MySql.Data.MySqlClient.MySqlException
             MsgBox(myerror.Message.ToString)
             proceso = False
         End Try
+        If Not proceso Then Exit Sub
 
         Dim datosGRUPOSt As New MySql.Data.MySqlClient.MySqlCommand()
 
@@ -148,14 +154,16 @@ Public Class grupos
 
                 Catch myerror As Exception
                     MessageBox.Show(myerror.Message)
+                    lector2.Close()
+                    Form1.dbCon.Close()
                     Exit Sub
                 End Try
 
 
             End While
 
-        Catch
-
+        Catch myerror As Exception
+            MessageBox.Show(myerror.Message)
         End Try
 
 
@@ -179,14 +187,16 @@ Public Class grupos
             Form1.dbCon.Close()
         End If
 
-        Form1.dbCon.Open()
+
 
 
         Try
+            Form1.dbCon.Open()
         Catch myerror As MySql.Data.MySqlClient.MySqlException
             MsgBox(myerror.Message.ToString)
             proceso = False
         End Try
+        If Not proceso Then Exit Sub
 
         Dim datosGRUPOSt As New MySql.Data.MySqlClient.MySqlCommand()
 
@@ -212,14 +222,16 @@ Public Class grupos
 
                 Catch myerror As Exception
                     MessageBox.Show(myerror.Message)
+                    lector2.Close()
+                    Form1.dbCon.Close()
                     Exit Sub
                 End Try
 
 
             End While
 
-        Catch
-
+        Catch myerror As Exception
+            MessageBox.Show(myerror.Message)
         End Try
 
 
@@ -243,14 +255,16 @@ Public Class grupos
             Form1.dbCon.Close()
         End If
 
-        Form1.dbCon.Open()
+
 
 
         Try
+            Form1.dbCon.Open()
         Catch myerror As MySql.Data.MySqlClient.MySqlException
             MsgBox(myerror.Message.ToString)
             proceso = False
         End Try
+        If Not proceso Then Exit Sub
 
         Dim datosGRUPOSt As New MySql.Data.MySqlClient.MySqlCommand()
 
@@ -276,14 +290,16 @@ Public Class grupos
 
                 Catch myerror As Exception
                     MessageBox.Show(myerror.Message)
+                    lector2.Close()
+                    Form1.dbCon.Close()
                     Exit Sub
                 End Try
 
 
             End While
 
-        Catch
-
+        Catch myerror As Exception
+            MessageBox.Show(myerror.Message)
         End Try
 
 
