@@ -8,10 +8,12 @@ Public Class ini
         End If
         Me.Hide()
 
-        ' Exceptions from Form1.iniciar_todo stop here, so Load always completes.
+        ' An exception from Form1.iniciar_todo is shown and the application closes.
         Try
             Form1.iniciar_todo()
         Catch ex As Exception
+            MsgBox(ex.ToString(), MsgBoxStyle.Critical, "Error al iniciar la aplicación")
+            Application.Exit()
         End Try
 
 
