@@ -35,6 +35,7 @@ Public Class Modificar_linea_de_albaran_a_proveedores
 
     Private Sub calculo_precio()
         Dim base As String
+        If Not IsNumeric(precio_unidad.Text) Or Not IsNumeric(descuento_linea.Text) Or Not IsNumeric(cantidad.Text) Then Exit Sub
         base = Math.Round(precio_unidad.Text - precio_unidad.Text * descuento_linea.Text / 100, 2)
         importe_linea.Text = Math.Round(cantidad.Text * base, 2)
         importe_linea.Text = Form1.poner_ceros_importes(importe_linea.Text)
@@ -60,6 +61,10 @@ Public Class Modificar_linea_de_albaran_a_proveedores
     Private Sub Button9_Click(sender As Object, e As EventArgs) Handles Button9.Click
         If cantidad.Text = "0" Or cantidad.Text = "0,00" Or cantidad.Text = "0.00" Then
             MsgBox("Por favor introduzca una cantidad.")
+            Exit Sub
+        End If
+        If Not IsNumeric(cantidad.Text) Or Not IsNumeric(precio_unidad.Text) Or Not IsNumeric(descuento_linea.Text) Then
+            MsgBox("Por favor introduzca un valor numérico.")
             Exit Sub
         End If
         calculo_precio()

@@ -61,7 +61,7 @@ Public Class linea_de_Albaran_a_proveedores
         ' respuesta_tipo_iva is read as a list position, matching what is stored in tipo_iva; "1"
         ' (the reset value) selects the second item.
         iva.SelectedIndex = CInt(Int(Articulos.respuesta_tipo_iva))
-        id.Text = Articulos.respuesta_id
+        If Articulos.respuesta_desc <> "Seleccione Articulo" Then id.Text = Articulos.respuesta_id
         cantidad.Text = "1,00"
         descuento_linea.Text = "0,00"
         importe_linea.Text = "0,00"
@@ -101,6 +101,7 @@ Public Class linea_de_Albaran_a_proveedores
         ' The discount is a percentage applied to the unit price before multiplying by quantity.
         ' For example, price 10,00 with discount 15 gives 8,50, and quantity 3 gives 25,50. Both
         ' steps round to 2 decimals.
+        If Not IsNumeric(precio_unidad.Text) Or Not IsNumeric(descuento_linea.Text) Or Not IsNumeric(cantidad.Text) Then Exit Sub
         temp_calculado = Math.Round(CDbl(precio_unidad.Text) - (CDbl(precio_unidad.Text) * CDbl(descuento_linea.Text) / 100), 2)
         temp = Math.Round(CDbl(cantidad.Text) * CDbl(temp_calculado), 2)
         importe_linea.Text = temp
@@ -141,12 +142,16 @@ Public Class linea_de_Albaran_a_proveedores
 
     Private Sub Button9_Click(sender As Object, e As EventArgs) Handles Button9.Click
         Dim descripcion_articulo As String
-        If articulo.Text = "" And articulo_pers.Text = "" Then
+        If (articulo.Text = "" Or articulo.Text = "Seleccione Articulo") And articulo_pers.Text = "" Then
             MsgBox("Por favor escoja un Articulo.")
             Exit Sub
         End If
         If cantidad.Text = "0" Or cantidad.Text = "0,00" Then
             MsgBox("Por favor introduzca una cantidad.")
+            Exit Sub
+        End If
+        If Not IsNumeric(cantidad.Text) Or Not IsNumeric(precio_unidad.Text) Or Not IsNumeric(descuento_linea.Text) Then
+            MsgBox("Por favor introduzca un valor numérico.")
             Exit Sub
         End If
         ' Recalculates so the stored total and the formatted fields match the current inputs.
@@ -157,10 +162,11 @@ Public Class linea_de_Albaran_a_proveedores
             Form1.dbCon.Close()
         End If
         Form1.dbCon.Open()
+        Try
 
-        ' The free-text description is used only when the catalogue combo is empty. The checkbox
-        ' does not decide which one is used.
-        If articulo.Text = "" Then
+        ' The free-text description is used only when the catalogue combo is empty or shows the
+        ' placeholder. The checkbox does not decide which one is used.
+        If articulo.Text = "" Or articulo.Text = "Seleccione Articulo" Then
             descripcion_articulo = articulo_pers.Text
 
         Else
@@ -168,7 +174,7 @@ Public Class linea_de_Albaran_a_proveedores
 
         End If
 
-        Dim command As New MySql.Data.MySqlClient.MySqlCommand()
+        Using command As New MySql.Data.MySqlClient.MySqlCommand()
         command.CommandText = "INSERT INTO lineas_albaranes_a_proveedores (codigo_albaran," +
             "codigo_Articulo, " +
             "referencia," +
@@ -211,7 +217,10 @@ Public Class linea_de_Albaran_a_proveedores
         command.CommandType = CommandType.Text
         command.Connection = Form1.dbCon
         command.ExecuteNonQuery()
+        End Using
+        Finally
         Form1.dbCon.Close()
+        End Try
         MsgBox("Datos Guardados")
         Me.Hide()
         Articulos.respuesta_desc = "Seleccione Articulo"
