@@ -82,7 +82,7 @@ Public Class linea_de_pedido_de_clientes
         ' The VAT type is handled as an index into the iva list, not as a rate. The list holds
         ' "21" at both index 0 and index 3, so the index is what tells them apart.
         iva.SelectedIndex = Int(Articulos.respuesta_tipo_iva)
-        id.Text = Articulos.respuesta_id
+        If Articulos.respuesta_desc <> "Seleccione Articulo" Then id.Text = Articulos.respuesta_id
         cantidad.Text = "1,00"
         descuento_linea.Text = "0,00"
         importe_linea.Text = "0,00"
@@ -112,6 +112,7 @@ Public Class linea_de_pedido_de_clientes
 
     Private Sub calculo_precio()
         Dim precio_con_descuento As String
+        If Not IsNumeric(precio_unidad.Text) Or Not IsNumeric(descuento_linea.Text) Or Not IsNumeric(cantidad.Text) Then Exit Sub
         ' Fields are parsed as numbers under the current culture. For example, price 10,00 with
         ' discount 15 gives 8,50, and quantity 3 then gives 25,50.
         precio_con_descuento = Math.Round(precio_unidad.Text - (precio_unidad.Text * descuento_linea.Text / 100), 2)
@@ -168,7 +169,7 @@ Public Class linea_de_pedido_de_clientes
     End Sub
 
     Private Sub Button9_Click(sender As Object, e As EventArgs) Handles Button9.Click
-        If articulo.Text = "" And articulo_pers.Text = "" Then
+        If (articulo.Text = "" Or articulo.Text = "Seleccione Articulo") And articulo_pers.Text = "" Then
             MsgBox("Por favor escoja un Articulo.")
             Exit Sub
         End If
@@ -179,6 +180,10 @@ Public Class linea_de_pedido_de_clientes
             MsgBox("Por favor introduzca una cantidad.")
             Exit Sub
         End If
+        If Not IsNumeric(cantidad.Text) Or Not IsNumeric(precio_unidad.Text) Or Not IsNumeric(descuento_linea.Text) Then
+            MsgBox("Por favor introduzca un valor numérico.")
+            Exit Sub
+        End If
         ' Recomputed so the total_linea that is saved matches the current field values.
         calculo_precio()
 
@@ -186,10 +191,11 @@ Public Class linea_de_pedido_de_clientes
         If Form1.dbCon Is Nothing = False Then
             Form1.dbCon.Close()
         End If
+        Try
         Form1.dbCon.Open()
         Dim texto As String
         ' The free-text description is used only when no catalogue article is shown.
-        If articulo.Text = "" Then
+        If articulo.Text = "" Or articulo.Text = "Seleccione Articulo" Then
             texto = articulo_pers.Text
         Else
             texto = articulo.Text
@@ -231,7 +237,9 @@ Public Class linea_de_pedido_de_clientes
         cmd.CommandType = CommandType.Text
         cmd.Connection = Form1.dbCon
         cmd.ExecuteNonQuery()
-        Form1.dbCon.Close()
+        Finally
+            Form1.dbCon.Close()
+        End Try
         MsgBox("Datos Guardados")
 
         Me.Hide()

@@ -62,6 +62,8 @@ Public Class modificar_linea_de_albaran_de_Cliente
             ' in that list, so only the index tells the entries apart.
             iva.SelectedIndex = Int(lector("tipo_iva"))
         End While
+        lector.Close()
+        Form1.dbCon.Close()
 
     End Sub
 
@@ -167,12 +169,13 @@ Public Class modificar_linea_de_albaran_de_Cliente
     ''' <summary>
     ''' Discounted unit price is rounded to two decimals before multiplying by quantity; e.g. price
     ''' 10,00, discount 15 gives 8,50, and quantity 3 gives 25,50. CDbl parses with the current
-    ''' culture, and empty or non-numeric text throws.
+    ''' culture; empty or non-numeric text leaves the fields as they are.
     ''' </summary>
     Private Sub calculo_precio()
 
 
         Dim precio_con_descuento As String
+        If Not IsNumeric(precio_unidad.Text) Or Not IsNumeric(descuento_linea.Text) Or Not IsNumeric(cantidad.Text) Then Exit Sub
         precio_con_descuento = Round(CDbl(precio_unidad.Text) - CDbl(precio_unidad.Text) * CDbl(descuento_linea.Text) / 100, 2)
 
 
@@ -238,6 +241,8 @@ Public Class modificar_linea_de_albaran_de_Cliente
             MsgBox("Por favor escoja un Articulo.")
         ElseIf cantidad.Text = "0" Or cantidad.Text = "0,00" Then
             MsgBox("Por favor introduzca una cantidad.")
+        ElseIf Not IsNumeric(cantidad.Text) Or Not IsNumeric(precio_unidad.Text) Or Not IsNumeric(descuento_linea.Text) Then
+            MsgBox("Por favor introduzca un valor numérico.")
         Else
 
             ' Recalculating before saving keeps the stored total consistent with the fields even
