@@ -188,6 +188,7 @@ Public Class list_fact
             vendedores = com.ExecuteReader()
         Catch
             MsgBox("Error " & Err.Description)
+            Form1.dbCon.Close()
             Exit Sub
         End Try
 
@@ -265,19 +266,17 @@ Public Class list_fact
             End If
             ' Abre la conexión con la Base de Datos
 
-            Form1.dbCon.Open()
-
-
             ' Crear el objeto Comando para ejecutar sentencias SQL
 
 
             Try
-
+                Form1.dbCon.Open()
             Catch ex As MySqlException
                 ' Si se produce un error, mostrar mensaje
                 MsgBox(ex.Message.ToString())
 
                 valido = False
+                Exit Sub
             End Try
 
             Dim com As New MySqlCommand
