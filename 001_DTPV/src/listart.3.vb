@@ -21,10 +21,9 @@ Partial Public Class listart
         Else
             valor2 = iva.Text
         End If
-        ' valor is the divisor built as text: iva 21 gives "1,21" and iva 4 gives "1,04". It is
-        ' converted to a number when divided, using the current culture. So it means 1.21 only
-        ' where the comma is the decimal separator.
-        valor = "1," + valor2
+        ' valor is the divisor, 1 plus the rate over 100: iva 21 gives 1.21 and iva 4 gives 1.04,
+        ' under any culture and for a rate with decimals.
+        valor = 1 + CDbl(iva.Text) / 100
         ' Example: pc4 121 with iva 21 gives 121 / 1.21 = 100. Math.Round with no mode rounds
         ' exact halves to the even digit.
         ps4.Text = Math.Round(CDbl(pc4.Text) / valor, 2)
@@ -43,7 +42,7 @@ Partial Public Class listart
         Else
             valor2 = iva.Text
         End If
-        valor = "1," + valor2
+        valor = 1 + CDbl(iva.Text) / 100
         ps5.Text = Math.Round(CDbl(pc5.Text) / valor, 2)
     End Sub
 
@@ -59,7 +58,7 @@ Partial Public Class listart
         Else
             valor2 = iva.Text
         End If
-        valor = "1," + valor2
+        valor = 1 + CDbl(iva.Text) / 100
         ps6.Text = Math.Round(CDbl(pc6.Text) / valor, 2)
 
     End Sub
@@ -76,7 +75,7 @@ Partial Public Class listart
         Else
             valor2 = iva.Text
         End If
-        valor = "1," + valor2
+        valor = 1 + CDbl(iva.Text) / 100
         ps7.Text = Math.Round(CDbl(pc7.Text) / valor, 2)
 
     End Sub
@@ -93,7 +92,7 @@ Partial Public Class listart
         Else
             valor2 = iva.Text
         End If
-        valor = "1," + valor2
+        valor = 1 + CDbl(iva.Text) / 100
         ps8.Text = Math.Round(CDbl(pc8.Text) / valor, 2)
     End Sub
 
@@ -109,7 +108,7 @@ Partial Public Class listart
         Else
             valor2 = iva.Text
         End If
-        valor = "1," + valor2
+        valor = 1 + CDbl(iva.Text) / 100
         ps9.Text = Math.Round(CDbl(pc9.Text) / valor, 2)
     End Sub
 
@@ -758,81 +757,135 @@ Partial Public Class listart
     ''' pair.
     ''' </summary>
     Private Sub tps1_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles tps1.Validated
-        ' Unlike ps2 to ps9, a blank tps1 is not turned into 0 first. CDbl of an empty string
-        ' raises InvalidCastException.
+        ' As with ps2 to ps9, a blank tps1 is turned into 0 first, so CDbl has a number to
+        ' convert.
+        If tps1.Text = "" Then
+            tps1.Text = "0"
+        End If
         tpc1.Text = Math.Round((CDbl(tps1.Text)) + ((CDbl(tps1.Text) / 100) * CDbl(iva.Text)), 2)
 
     End Sub
     Private Sub tps2_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles tps2.Validated
+        If tps2.Text = "" Then
+            tps2.Text = "0"
+        End If
         tpc2.Text = Math.Round((CDbl(tps2.Text)) + ((CDbl(tps2.Text) / 100) * CDbl(iva.Text)), 2)
     End Sub
     Private Sub tps3_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles tps3.Validated
+        If tps3.Text = "" Then
+            tps3.Text = "0"
+        End If
         tpc3.Text = Math.Round((CDbl(tps3.Text)) + ((CDbl(tps3.Text) / 100) * CDbl(iva.Text)), 2)
 
     End Sub
     Private Sub tps4_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles tps4.Validated
+        If tps4.Text = "" Then
+            tps4.Text = "0"
+        End If
         tpc4.Text = Math.Round((CDbl(tps4.Text)) + ((CDbl(tps4.Text) / 100) * CDbl(iva.Text)), 2)
     End Sub
     Private Sub tps5_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles tps5.Validated
+        If tps5.Text = "" Then
+            tps5.Text = "0"
+        End If
         tpc5.Text = Math.Round((CDbl(tps5.Text)) + ((CDbl(tps5.Text) / 100) * CDbl(iva.Text)), 2)
 
     End Sub
     Private Sub tps6_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles tps6.Validated
+        If tps6.Text = "" Then
+            tps6.Text = "0"
+        End If
         tpc6.Text = Math.Round((CDbl(tps6.Text)) + ((CDbl(tps6.Text) / 100) * CDbl(iva.Text)), 2)
 
     End Sub
     Private Sub tps7_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles tps7.Validated
+        If tps7.Text = "" Then
+            tps7.Text = "0"
+        End If
         tpc7.Text = Math.Round((CDbl(tps7.Text)) + ((CDbl(tps7.Text) / 100) * CDbl(iva.Text)), 2)
 
     End Sub
     Private Sub tps8_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles tps8.Validated
+        If tps8.Text = "" Then
+            tps8.Text = "0"
+        End If
         tpc8.Text = Math.Round((CDbl(tps8.Text)) + ((CDbl(tps8.Text) / 100) * CDbl(iva.Text)), 2)
 
     End Sub
     Private Sub tps9_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles tps9.Validated
+        If tps9.Text = "" Then
+            tps9.Text = "0"
+        End If
         tpc9.Text = Math.Round((CDbl(tps9.Text)) + ((CDbl(tps9.Text) / 100) * CDbl(iva.Text)), 2)
 
     End Sub
 
     ''' <summary>
-    ''' Net price cps1 to tax-inclusive cpc1, with the same formula and the same lack of a
+    ''' Net price cps1 to tax-inclusive cpc1, with the same formula and the same
     ''' blank-to-zero step. cps2 to cps9 follow.
     ''' </summary>
     Private Sub cps1_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles cps1.Validated
+        If cps1.Text = "" Then
+            cps1.Text = "0"
+        End If
         cpc1.Text = Math.Round((CDbl(cps1.Text)) + ((CDbl(cps1.Text) / 100) * CDbl(iva.Text)), 2)
 
     End Sub
     Private Sub cps2_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles cps2.Validated
 
+        If cps2.Text = "" Then
+            cps2.Text = "0"
+        End If
         cpc2.Text = Math.Round((CDbl(cps2.Text)) + ((CDbl(cps2.Text) / 100) * CDbl(iva.Text)), 2)
 
     End Sub
     Private Sub cps3_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles cps3.Validated
+        If cps3.Text = "" Then
+            cps3.Text = "0"
+        End If
         cpc3.Text = Math.Round((CDbl(cps3.Text)) + ((CDbl(cps3.Text) / 100) * CDbl(iva.Text)), 2)
 
     End Sub
     Private Sub cps4_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles cps4.Validated
+        If cps4.Text = "" Then
+            cps4.Text = "0"
+        End If
         cpc4.Text = Math.Round((CDbl(cps4.Text)) + ((CDbl(cps4.Text) / 100) * CDbl(iva.Text)), 2)
 
     End Sub
     Private Sub cps5_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles cps5.Validated
 
+        If cps5.Text = "" Then
+            cps5.Text = "0"
+        End If
         cpc5.Text = Math.Round((CDbl(cps5.Text)) + ((CDbl(cps5.Text) / 100) * CDbl(iva.Text)), 2)
 
     End Sub
     Private Sub cps6_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles cps6.Validated
+        If cps6.Text = "" Then
+            cps6.Text = "0"
+        End If
         cpc6.Text = Math.Round((CDbl(cps6.Text)) + ((CDbl(cps6.Text) / 100) * CDbl(iva.Text)), 2)
 
     End Sub
     Private Sub cps7_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles cps7.Validated
+        If cps7.Text = "" Then
+            cps7.Text = "0"
+        End If
         cpc7.Text = Math.Round((CDbl(cps7.Text)) + ((CDbl(cps7.Text) / 100) * CDbl(iva.Text)), 2)
 
     End Sub
     Private Sub cps8_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles cps8.Validated
+        If cps8.Text = "" Then
+            cps8.Text = "0"
+        End If
         cpc8.Text = Math.Round((CDbl(cps8.Text)) + ((CDbl(cps8.Text) / 100) * CDbl(iva.Text)), 2)
 
     End Sub
     Private Sub cps9_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles cps9.Validated
+        If cps9.Text = "" Then
+            cps9.Text = "0"
+        End If
         cpc9.Text = Math.Round((CDbl(cps9.Text)) + ((CDbl(cps9.Text) / 100) * CDbl(iva.Text)), 2)
 
 
@@ -843,8 +896,7 @@ Partial Public Class listart
     End Sub
 
     ''' <summary>
-    ''' Tax-inclusive tpc1 back to net tps1, with the same "1," divisor as pc4 and the same 0 to 99
-    ''' rate range.
+    ''' Tax-inclusive tpc1 back to net tps1, with the same divisor as pc4.
     ''' </summary>
     Private Sub tpc1_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles tpc1.Validated
         If Len(iva.Text) = 1 Then
@@ -852,9 +904,11 @@ Partial Public Class listart
         Else
             valor2 = iva.Text
         End If
-        valor = "1," + valor2
-        ' tpc1 is not checked for blank here, so an empty box makes CDbl raise
-        ' InvalidCastException.
+        valor = 1 + CDbl(iva.Text) / 100
+        ' A blank tpc1 is written back as 0, so CDbl has a number to convert.
+        If tpc1.Text = "" Then
+            tpc1.Text = "0"
+        End If
         tps1.Text = Math.Round(CDbl(tpc1.Text) / valor, 2)
     End Sub
 
@@ -867,7 +921,10 @@ Partial Public Class listart
         Else
             valor2 = iva.Text
         End If
-        valor = "1," + valor2
+        valor = 1 + CDbl(iva.Text) / 100
+        If tpc2.Text = "" Then
+            tpc2.Text = "0"
+        End If
         tps2.Text = Math.Round(CDbl(tpc2.Text) / valor, 2)
     End Sub
 
