@@ -516,7 +516,7 @@ Partial Class listart
         Me.Label87.Name = "Label87"
         Me.Label87.Size = New System.Drawing.Size(19, 13)
         Me.Label87.TabIndex = 60
-        Me.Label87.Text = "18"
+        Me.Label87.Text = "16"
         Me.TextBox20.Location = New System.Drawing.Point(602, 195)
         Me.TextBox20.Name = "TextBox20"
         Me.TextBox20.Size = New System.Drawing.Size(36, 20)
