@@ -1181,7 +1181,7 @@ Partial Class listart
         Me.Label159.Name = "Label159"
         Me.Label159.Size = New System.Drawing.Size(19, 13)
         Me.Label159.TabIndex = 60
-        Me.Label159.Text = "18"
+        Me.Label159.Text = "16"
         '
         'TextBox95
         '
