@@ -66,17 +66,14 @@ Partial Public Class listart
         If pcp.Text = "" Then
             pcp.Text = "0,00"
         End If
-        ' A one-digit rate is padded so that 4 becomes "1,04" and not "1,4"; without this, a 4%
-        ' rate would divide by 1.4.
         If Len(iva.Text) = 1 Then
             valor2 = "0" & iva.Text
         Else
             valor2 = iva.Text
         End If
-        valor = "1," & valor2
-        ' Undoes the tax on the cost price by dividing by "1," plus the rate as two digits. For
-        ' example, iva 21 gives "1,21" and pcp 121,00 gives psp 100,00. This only works for whole
-        ' rates of one or two digits and a culture whose decimal separator is a comma.
+        valor = 1 + CDbl(iva.Text) / 100
+        ' Undoes the tax on the cost price by dividing by 1 plus the rate over 100. For example,
+        ' iva 21 gives 1.21 and pcp 121,00 gives psp 100,00.
         psp.Text = Math.Round(CDbl(pcp.Text) / CDbl(valor), 2)
         psp.Text = Form1.poner_ceros_importes(psp.Text)
 
@@ -206,15 +203,14 @@ Partial Public Class listart
         If Not Form1.dbCon Is Nothing Then
             Form1.dbCon.Close()
         End If
-        Form1.dbCon.Open()
 
         Try
-
+            Form1.dbCon.Open()
         Catch ex As MySqlException
 
             MsgBox(ex.Message.ToString)
             open_db = False
-
+            Exit Sub
         End Try
 
         Dim cmd As New MySqlCommand
@@ -251,7 +247,9 @@ Partial Public Class listart
                 End Try
             End While
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
+            id_tag_m.Text = "---"
+            tag_n_m.Text = ""
         End Try
         Form1.dbCon.Close()
 
@@ -271,15 +269,14 @@ Partial Public Class listart
         If Not Form1.dbCon Is Nothing Then
             Form1.dbCon.Close()
         End If
-        Form1.dbCon.Open()
 
         Try
-
+            Form1.dbCon.Open()
         Catch ex As MySqlException
 
             MsgBox(ex.Message.ToString)
             open_db = False
-
+            Exit Sub
         End Try
 
         Dim cmd As New MySqlCommand
@@ -314,7 +311,9 @@ Partial Public Class listart
                 End Try
             End While
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
+            id_tag_m.Text = "---"
+            tag_n_m.Text = ""
         End Try
         Form1.dbCon.Close()
 
@@ -333,15 +332,14 @@ Partial Public Class listart
         If Not Form1.dbCon Is Nothing Then
             Form1.dbCon.Close()
         End If
-        Form1.dbCon.Open()
 
         Try
-
+            Form1.dbCon.Open()
         Catch ex As MySqlException
 
             MsgBox(ex.Message.ToString)
             open_db = False
-
+            Exit Sub
         End Try
 
         Dim cmd As New MySqlCommand
@@ -396,15 +394,14 @@ Partial Public Class listart
         If Not Form1.dbCon Is Nothing Then
             Form1.dbCon.Close()
         End If
-        Form1.dbCon.Open()
 
         Try
-
+            Form1.dbCon.Open()
         Catch ex As MySqlException
 
             MsgBox(ex.Message.ToString)
             open_db = False
-
+            Exit Sub
         End Try
 
         Dim cmd As New MySqlCommand
@@ -505,13 +502,13 @@ Partial Public Class listart
             If Not Form1.dbCon Is Nothing Then
                 Form1.dbCon.Close()
             End If
-            Form1.dbCon.Open()
             Try
-
+                Form1.dbCon.Open()
             Catch ex As MySqlException
 
                 MsgBox(ex.Message.ToString)
                 Form1.gestion_de_error(ex.Message.ToString)
+                Exit Sub
             End Try
             sql_m = "DELETE FROM TAGS_Numeros WHERE id = @id;"
             cmd = New MySqlCommand
