@@ -217,11 +217,11 @@ Partial Public Class listart
                 If Not Form1.dbCon Is Nothing Then
                     Form1.dbCon.Close()
                 End If
-                Form1.dbCon.Open()
                 Try
-
+                    Form1.dbCon.Open()
                 Catch ex As MySqlException
                     MsgBox(ex.Message.ToString())
+                    Exit Sub
                 End Try
                 Dim del As String = "DELETE FROM lotes WHERE id = @id;"
                 Dim cmd_del As New MySqlCommand
@@ -231,12 +231,16 @@ Partial Public Class listart
                 ' The id is bound as @id. A row that no longer exists leaves zero rows affected,
                 ' and the count returned by ExecuteNonQuery is not checked.
                 cmd_del.Parameters.AddWithValue("@id", id)
-                cmd_del.ExecuteNonQuery()
-                ' The connection is closed right after the command, so each action opens its own
-                ' short session on the shared connection.
-                Form1.dbCon.Close()
+                Try
+                    cmd_del.ExecuteNonQuery()
+                Finally
+                    ' The connection is closed right after the command, so each action opens its own
+                    ' short session on the shared connection.
+                    Form1.dbCon.Close()
+                    cmd_del.Dispose()
+                End Try
                 MsgBox("Datos Borrados.")
-                Form1.showgrid_lote_alta_art(cod.Text)
+                Form1.showgrid_lote_list_art(cod.Text)
                 ' Putting the labels back to "-" makes the next Delete or Modify click ask for a
                 ' new selection instead of reusing this id.
                 id_lote.Text = "-"
@@ -270,11 +274,11 @@ Partial Public Class listart
                 If Not Form1.dbCon Is Nothing Then
                     Form1.dbCon.Close()
                 End If
-                Form1.dbCon.Open()
                 Try
-
+                    Form1.dbCon.Open()
                 Catch ex As MySqlException
                     MsgBox(ex.Message.ToString())
+                    Exit Sub
                 End Try
                 Dim sql_articulos As String = "update lotes set cant_articulo_lote=@cant where id = @id;"
 
@@ -286,8 +290,12 @@ Partial Public Class listart
                 ' batch id taken from the selected grid line.
                 cmd_art.Parameters.AddWithValue("@cant", cant_Art.Text)
                 cmd_art.Parameters.AddWithValue("@id", id)
-                cmd_art.ExecuteNonQuery()
-                Form1.dbCon.Close()
+                Try
+                    cmd_art.ExecuteNonQuery()
+                Finally
+                    Form1.dbCon.Close()
+                    cmd_art.Dispose()
+                End Try
 
                 ' The grid is reloaded before the selection is cleared, so it shows the quantity
                 ' now stored in the database.
