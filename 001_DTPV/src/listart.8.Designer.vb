@@ -351,7 +351,7 @@ Partial Class listart
         Me.Label232.Name = "Label232"
         Me.Label232.Size = New System.Drawing.Size(19, 13)
         Me.Label232.TabIndex = 60
-        Me.Label232.Text = "18"
+        Me.Label232.Text = "16"
         '
         'TextBox173
         '
