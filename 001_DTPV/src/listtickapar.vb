@@ -43,7 +43,7 @@ Public Class listtickapar
 
 
         ' Eliminar is disabled only when solo_encargado_eliminar is "1" and the role label does
-        ' not match the manager word for the language. The word is "Manager" for idioma "2" and
+        ' not match the manager word for the language. The word is "Manager" for idioma "2" or "3" and
         ' "Encargado" otherwise. In every other case it is enabled.
         Select Case My.Settings.idioma
             Case "1"
@@ -60,7 +60,7 @@ Public Class listtickapar
                         Button3.Enabled = True
                     End If
                 End If
-            Case "2"
+            Case "2", "3"
                 If tpv.cama_encar.Text = "Manager" Then
                     If My.Settings.solo_encargado_eliminar = "1" Then
                         Button3.Enabled = True
@@ -119,7 +119,7 @@ Public Class listtickapar
 
         Button1.Enabled = True
 
-        ' Same rule as in CellClick, except that idioma "3" here also expects "Manager".
+        ' Same rule as in CellClick.
         Select Case My.Settings.idioma
             Case "1"
                 If tpv.cama_encar.Text = "Encargado" Then
@@ -367,14 +367,13 @@ Public Class listtickapar
         If Form1.dbCon4 IsNot Nothing Then
             Form1.dbCon4.Close()
         End If
-        Form1.dbCon4.Open()
-
         Try
-
+            Form1.dbCon4.Open()
         Catch myerror As MySql.Data.MySqlClient.MySqlException
             MsgBox(myerror.Message.ToString)
             recupero = False
         End Try
+        If Not recupero Then Exit Sub
 
 
         Dim cmd4 As New MySql.Data.MySqlClient.MySqlCommand
@@ -459,6 +458,8 @@ Public Class listtickapar
 
         'Actualizar el numero de facturas tambien
         Form1.anular_Factura(Form1.sacar_numero_Factura(id_t.Text))
+        id_t.Text = ""
+        Button1.Enabled = False
 
 
         ' Runs last, after every update has been made.
