@@ -54,18 +54,17 @@ Partial Public Class mod_Art_cod_bar
         End If
 
 
-        ' A one-digit rate is padded to two digits so it lands in the hundredths place. A rate of
-        ' 4 gives "04" and a divisor of 1.04; without the padding it would become "1,4", which is
-        ' 1.4.
+        ' A one-digit rate is padded to two digits in valor2, so 4 gives "04". The divisor below
+        ' does not use this text.
         If Len(ComboBox1.Text) = 1 Then
 
             valor2 = "0" + ComboBox1.Text
         Else
             valor2 = ComboBox1.Text
         End If
-        ' The divisor is built as text, "1," plus the rate, and then read by CDbl. CDbl reads the
-        ' current culture, so "1,21" means 1.21 only where the decimal separator is a comma.
-        valor = "1," + valor2
+        ' The divisor is 1 plus the rate over 100, taken from the rate as a number as
+        ' ps1_Validated does, so a rate of 21 gives 1.21.
+        valor = 1 + CDbl(ComboBox1.Text) / 100
         ' Mid keeps at most the first 20 characters of the quotient's text. This cuts the text
         ' rather than rounding it; for example, 10 / 1.21 = 8.2644628099173... is shown cut to 20
         ' characters.
@@ -106,7 +105,7 @@ Partial Public Class mod_Art_cod_bar
         Else
             valor2 = ComboBox1.Text
         End If
-        valor = "1," + valor2
+        valor = 1 + CDbl(ComboBox1.Text) / 100
         ps2.Text = Mid(CDbl(pc2.Text) / CDbl(valor), 1, 20)
 
     End Sub
@@ -126,7 +125,7 @@ Partial Public Class mod_Art_cod_bar
         Else
             valor2 = ComboBox1.Text
         End If
-        valor = "1," + valor2
+        valor = 1 + CDbl(ComboBox1.Text) / 100
         ps3.Text = Mid(CDbl(pc3.Text) / CDbl(valor), 1, 20)
 
     End Sub
@@ -146,7 +145,7 @@ Partial Public Class mod_Art_cod_bar
         Else
             valor2 = ComboBox1.Text
         End If
-        valor = "1," + valor2
+        valor = 1 + CDbl(ComboBox1.Text) / 100
         ps4.Text = Mid(CDbl(pc4.Text) / CDbl(valor), 1, 20)
 
     End Sub
@@ -166,7 +165,7 @@ Partial Public Class mod_Art_cod_bar
         Else
             valor2 = ComboBox1.Text
         End If
-        valor = "1," + valor2
+        valor = 1 + CDbl(ComboBox1.Text) / 100
         ps5.Text = Mid(CDbl(pc5.Text) / CDbl(valor), 1, 20)
 
 
@@ -187,7 +186,7 @@ Partial Public Class mod_Art_cod_bar
         Else
             valor2 = ComboBox1.Text
         End If
-        valor = "1," + valor2
+        valor = 1 + CDbl(ComboBox1.Text) / 100
         ps6.Text = Mid(CDbl(pc6.Text) / CDbl(valor), 1, 20)
 
     End Sub
@@ -206,7 +205,7 @@ Partial Public Class mod_Art_cod_bar
         Else
             valor2 = ComboBox1.Text
         End If
-        valor = "1," + valor2
+        valor = 1 + CDbl(ComboBox1.Text) / 100
         ps7.Text = Mid(CDbl(pc7.Text) / CDbl(valor), 1, 20)
 
     End Sub
@@ -226,7 +225,7 @@ Partial Public Class mod_Art_cod_bar
         Else
             valor2 = ComboBox1.Text
         End If
-        valor = "1," + valor2
+        valor = 1 + CDbl(ComboBox1.Text) / 100
         ps8.Text = Mid(CDbl(pc8.Text) / CDbl(valor), 1, 20)
 
     End Sub
@@ -245,7 +244,7 @@ Partial Public Class mod_Art_cod_bar
         Else
             valor2 = ComboBox1.Text
         End If
-        valor = "1," + valor2
+        valor = 1 + CDbl(ComboBox1.Text) / 100
         ps9.Text = Mid(CDbl(pc9.Text) / CDbl(valor), 1, 20)
 
     End Sub

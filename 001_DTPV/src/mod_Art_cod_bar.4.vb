@@ -5,30 +5,36 @@ Partial Public Class mod_Art_cod_bar
 
     'CONTABILIZAR CON IGIC
     Private Sub cps4_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles cps4.Validated
+        If Not IsNumeric(cps4.Text) OrElse Not IsNumeric(Me.ComboBox1.Text) Then Exit Sub
         ' Division and multiplication run left to right, so this is net + (net / 100) * rate. Net
-        ' 100 at rate 7 gives 107. The rate text converts implicitly, so an empty or non-numeric
-        ' rate or net value throws. Writing cpc4.Text does not raise cpc4's Validated, which
+        ' 100 at rate 7 gives 107. An empty or non-numeric rate or net value computes nothing and
+        ' cpc4 keeps its text. Writing cpc4.Text does not raise cpc4's Validated, which
         ' follows only a focus change, so the pair does not recompute back and forth.
         cpc4.Text = CDbl(cps4.Text) + CDbl(cps4.Text) / 100 * Me.ComboBox1.Text
     End Sub
 
     Private Sub cps5_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles cps5.Validated
+        If Not IsNumeric(cps5.Text) OrElse Not IsNumeric(Me.ComboBox1.Text) Then Exit Sub
         cpc5.Text = CDbl(cps5.Text) + CDbl(cps5.Text) / 100 * Me.ComboBox1.Text
     End Sub
 
     Private Sub cps6_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles cps6.Validated
+        If Not IsNumeric(cps6.Text) OrElse Not IsNumeric(Me.ComboBox1.Text) Then Exit Sub
         cpc6.Text = CDbl(cps6.Text) + CDbl(cps6.Text) / 100 * Me.ComboBox1.Text
     End Sub
 
     Private Sub cps7_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles cps7.Validated
+        If Not IsNumeric(cps7.Text) OrElse Not IsNumeric(Me.ComboBox1.Text) Then Exit Sub
         cpc7.Text = CDbl(cps7.Text) + CDbl(cps7.Text) / 100 * Me.ComboBox1.Text
     End Sub
 
     Private Sub cps8_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles cps8.Validated
+        If Not IsNumeric(cps8.Text) OrElse Not IsNumeric(Me.ComboBox1.Text) Then Exit Sub
         cpc8.Text = CDbl(cps8.Text) + CDbl(cps8.Text) / 100 * Me.ComboBox1.Text
     End Sub
 
     Private Sub cps9_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles cps9.Validated
+        If Not IsNumeric(cps9.Text) OrElse Not IsNumeric(Me.ComboBox1.Text) Then Exit Sub
         cpc9.Text = CDbl(cps9.Text) + CDbl(cps9.Text) / 100 * Me.ComboBox1.Text
     End Sub
 
@@ -39,101 +45,108 @@ Partial Public Class mod_Art_cod_bar
     End Sub
 
     Private Sub tpc1_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles tpc1.Validated
-        ' A one-digit rate is padded so that 7 gives "1,07" and not "1,7". This holds only for
-        ' whole rates from 0 to 99. A rate of 100 gives "1,100", read as 1.1, and a rate with
-        ' decimals yields text that does not convert.
+        If Not IsNumeric(tpc1.Text) OrElse Not IsNumeric(Me.ComboBox1.Text) Then Exit Sub
+        ' A one-digit rate is padded to two digits in valor2, so 7 gives "07". The divisor below
+        ' does not use this text.
         If Len(Me.ComboBox1.Text) = 1 Then
             valor2 = "0" & Me.ComboBox1.Text
         Else
             valor2 = Me.ComboBox1.Text
         End If
-        ' The divisor is built as text and converted by the division, so "1,07" becomes 1.07 only
-        ' under a culture whose decimal separator is the comma. The forward formulas use the rate
-        ' as a number, and the two directions agree only then. At rate 7, 107 / 1.07 gives back
+        ' The divisor is 1 plus the rate over 100, taken from the rate as a number just as the
+        ' forward formulas do, so the two directions agree. At rate 7, 107 / 1.07 gives back
         ' 100, the net value the forward step turned into 107.
-        valor = "1," & valor2
+        valor = 1 + CDbl(Me.ComboBox1.Text) / 100
         ' Mid keeps at most the first 20 characters of the quotient's text, cutting it and never
-        ' rounding. Text that is not a number in tpc1 throws here.
+        ' rounding.
         tps1.Text = Mid(tpc1.Text / valor, 1, 20)
     End Sub
 
     Private Sub tpc2_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles tpc2.Validated
+        If Not IsNumeric(tpc2.Text) OrElse Not IsNumeric(Me.ComboBox1.Text) Then Exit Sub
         If Len(Me.ComboBox1.Text) = 1 Then
             valor2 = "0" & Me.ComboBox1.Text
         Else
             valor2 = Me.ComboBox1.Text
         End If
-        valor = "1," & valor2
+        valor = 1 + CDbl(Me.ComboBox1.Text) / 100
         tps2.Text = Mid(tpc2.Text / valor, 1, 20)
     End Sub
 
     Private Sub tpc3_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles tpc3.Validated
+        If Not IsNumeric(tpc3.Text) OrElse Not IsNumeric(Me.ComboBox1.Text) Then Exit Sub
         If Len(Me.ComboBox1.Text) = 1 Then
             valor2 = "0" & Me.ComboBox1.Text
         Else
             valor2 = Me.ComboBox1.Text
         End If
-        valor = "1," & valor2
+        valor = 1 + CDbl(Me.ComboBox1.Text) / 100
         tps3.Text = Mid(tpc3.Text / valor, 1, 20)
     End Sub
 
     Private Sub tpc4_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles tpc4.Validated
+        If Not IsNumeric(tpc4.Text) OrElse Not IsNumeric(Me.ComboBox1.Text) Then Exit Sub
         If Len(Me.ComboBox1.Text) = 1 Then
             valor2 = "0" & Me.ComboBox1.Text
         Else
             valor2 = Me.ComboBox1.Text
         End If
-        valor = "1," & valor2
+        valor = 1 + CDbl(Me.ComboBox1.Text) / 100
         tps4.Text = Mid(tpc4.Text / valor, 1, 20)
     End Sub
 
     Private Sub tpc5_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles tpc5.Validated
+        If Not IsNumeric(tpc5.Text) OrElse Not IsNumeric(Me.ComboBox1.Text) Then Exit Sub
         If Len(Me.ComboBox1.Text) = 1 Then
             valor2 = "0" & Me.ComboBox1.Text
         Else
             valor2 = Me.ComboBox1.Text
         End If
-        valor = "1," & valor2
+        valor = 1 + CDbl(Me.ComboBox1.Text) / 100
         tps5.Text = Mid(tpc5.Text / valor, 1, 20)
     End Sub
 
     Private Sub tpc6_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles tpc6.Validated
+        If Not IsNumeric(tpc6.Text) OrElse Not IsNumeric(Me.ComboBox1.Text) Then Exit Sub
         If Len(Me.ComboBox1.Text) = 1 Then
             valor2 = "0" & Me.ComboBox1.Text
         Else
             valor2 = Me.ComboBox1.Text
         End If
-        valor = "1," & valor2
+        valor = 1 + CDbl(Me.ComboBox1.Text) / 100
         tps6.Text = Mid(tpc6.Text / valor, 1, 20)
     End Sub
 
     Private Sub tpc7_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles tpc7.Validated
+        If Not IsNumeric(tpc7.Text) OrElse Not IsNumeric(Me.ComboBox1.Text) Then Exit Sub
         If Len(Me.ComboBox1.Text) = 1 Then
             valor2 = "0" & Me.ComboBox1.Text
         Else
             valor2 = Me.ComboBox1.Text
         End If
-        valor = "1," & valor2
+        valor = 1 + CDbl(Me.ComboBox1.Text) / 100
         tps7.Text = Mid(tpc7.Text / valor, 1, 20)
     End Sub
 
     Private Sub tpc8_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles tpc8.Validated
+        If Not IsNumeric(tpc8.Text) OrElse Not IsNumeric(Me.ComboBox1.Text) Then Exit Sub
         If Len(Me.ComboBox1.Text) = 1 Then
             valor2 = "0" & Me.ComboBox1.Text
         Else
             valor2 = Me.ComboBox1.Text
         End If
-        valor = "1," & valor2
+        valor = 1 + CDbl(Me.ComboBox1.Text) / 100
         tps8.Text = Mid(tpc8.Text / valor, 1, 20)
     End Sub
 
     Private Sub tpc9_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles tpc9.Validated
+        If Not IsNumeric(tpc9.Text) OrElse Not IsNumeric(Me.ComboBox1.Text) Then Exit Sub
         If Len(Me.ComboBox1.Text) = 1 Then
             valor2 = "0" & Me.ComboBox1.Text
         Else
             valor2 = Me.ComboBox1.Text
         End If
-        valor = "1," & valor2
+        valor = 1 + CDbl(Me.ComboBox1.Text) / 100
         tps9.Text = Mid(tpc9.Text / valor, 1, 20)
     End Sub
 
@@ -142,92 +155,101 @@ Partial Public Class mod_Art_cod_bar
     ''' cps1 receives cpc1 with the tax taken out.
     ''' </summary>
     Private Sub cpc1_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles cpc1.Validated
+        If Not IsNumeric(cpc1.Text) OrElse Not IsNumeric(Me.ComboBox1.Text) Then Exit Sub
         If Len(Me.ComboBox1.Text) = 1 Then
             valor2 = "0" & Me.ComboBox1.Text
         Else
             valor2 = Me.ComboBox1.Text
         End If
-        valor = "1," & valor2
+        valor = 1 + CDbl(Me.ComboBox1.Text) / 100
         cps1.Text = Mid(cpc1.Text / valor, 1, 20)
     End Sub
 
     Private Sub cpc2_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles cpc2.Validated
+        If Not IsNumeric(cpc2.Text) OrElse Not IsNumeric(Me.ComboBox1.Text) Then Exit Sub
         If Len(Me.ComboBox1.Text) = 1 Then
             valor2 = "0" & Me.ComboBox1.Text
         Else
             valor2 = Me.ComboBox1.Text
         End If
-        valor = "1," & valor2
+        valor = 1 + CDbl(Me.ComboBox1.Text) / 100
         cps2.Text = Mid(cpc2.Text / valor, 1, 20)
     End Sub
 
     Private Sub cpc3_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles cpc3.Validated
+        If Not IsNumeric(cpc3.Text) OrElse Not IsNumeric(Me.ComboBox1.Text) Then Exit Sub
         If Len(Me.ComboBox1.Text) = 1 Then
             valor2 = "0" & Me.ComboBox1.Text
         Else
             valor2 = Me.ComboBox1.Text
         End If
-        valor = "1," & valor2
+        valor = 1 + CDbl(Me.ComboBox1.Text) / 100
         cps3.Text = Mid(cpc3.Text / valor, 1, 20)
     End Sub
 
     Private Sub cpc4_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles cpc4.Validated
+        If Not IsNumeric(cpc4.Text) OrElse Not IsNumeric(Me.ComboBox1.Text) Then Exit Sub
         If Len(Me.ComboBox1.Text) = 1 Then
             valor2 = "0" & Me.ComboBox1.Text
         Else
             valor2 = Me.ComboBox1.Text
         End If
-        valor = "1," & valor2
+        valor = 1 + CDbl(Me.ComboBox1.Text) / 100
         cps4.Text = Mid(cpc4.Text / valor, 1, 20)
     End Sub
 
     Private Sub cpc5_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles cpc5.Validated
+        If Not IsNumeric(cpc5.Text) OrElse Not IsNumeric(Me.ComboBox1.Text) Then Exit Sub
         If Len(Me.ComboBox1.Text) = 1 Then
             valor2 = "0" & Me.ComboBox1.Text
         Else
             valor2 = Me.ComboBox1.Text
         End If
-        valor = "1," & valor2
+        valor = 1 + CDbl(Me.ComboBox1.Text) / 100
         cps5.Text = Mid(cpc5.Text / valor, 1, 20)
     End Sub
 
     Private Sub cpc6_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles cpc6.Validated
+        If Not IsNumeric(cpc6.Text) OrElse Not IsNumeric(Me.ComboBox1.Text) Then Exit Sub
         If Len(Me.ComboBox1.Text) = 1 Then
             valor2 = "0" & Me.ComboBox1.Text
         Else
             valor2 = Me.ComboBox1.Text
         End If
-        valor = "1," & valor2
+        valor = 1 + CDbl(Me.ComboBox1.Text) / 100
         cps6.Text = Mid(cpc6.Text / valor, 1, 20)
     End Sub
 
     Private Sub cpc7_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles cpc7.Validated
+        If Not IsNumeric(cpc7.Text) OrElse Not IsNumeric(Me.ComboBox1.Text) Then Exit Sub
         If Len(Me.ComboBox1.Text) = 1 Then
             valor2 = "0" & Me.ComboBox1.Text
         Else
             valor2 = Me.ComboBox1.Text
         End If
-        valor = "1," & valor2
+        valor = 1 + CDbl(Me.ComboBox1.Text) / 100
         cps7.Text = Mid(cpc7.Text / valor, 1, 20)
     End Sub
 
     Private Sub cpc8_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles cpc8.Validated
+        If Not IsNumeric(cpc8.Text) OrElse Not IsNumeric(Me.ComboBox1.Text) Then Exit Sub
         If Len(Me.ComboBox1.Text) = 1 Then
             valor2 = "0" & Me.ComboBox1.Text
         Else
             valor2 = Me.ComboBox1.Text
         End If
-        valor = "1," & valor2
+        valor = 1 + CDbl(Me.ComboBox1.Text) / 100
         cps8.Text = Mid(cpc8.Text / valor, 1, 20)
     End Sub
 
     Private Sub cpc9_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles cpc9.Validated
+        If Not IsNumeric(cpc9.Text) OrElse Not IsNumeric(Me.ComboBox1.Text) Then Exit Sub
         If Len(Me.ComboBox1.Text) = 1 Then
             valor2 = "0" & Me.ComboBox1.Text
         Else
             valor2 = Me.ComboBox1.Text
         End If
-        valor = "1," & valor2
+        valor = 1 + CDbl(Me.ComboBox1.Text) / 100
         cps9.Text = Mid(cpc9.Text / valor, 1, 20)
     End Sub
 
