@@ -17,13 +17,14 @@ Partial Public Class mod_Art_cod_bar
         ' throws.
         If Not Form1.dbCon Is Nothing Then Form1.dbCon.Close()
 
-        Form1.dbCon.Open()
         Try
-        Catch err As MySqlException
+            Form1.dbCon.Open()
+        Catch err As System.Exception
             MsgBox(err.Message.ToString)
             Form1.gestion_de_error(err.Message.ToString)
             tabla = False
         End Try
+        If Not tabla Then Exit Sub
 
 
         ' These fields are reset before the query, so a barcode with no row leaves blank positions
@@ -92,6 +93,7 @@ Partial Public Class mod_Art_cod_bar
         command.Parameters.AddWithValue("@cb", If(cb, ""))
         command.CommandType = CommandType.Text
         Dim reader As IDataReader = command.ExecuteReader()
+        Try
 
 
         Dim activo As String
@@ -368,6 +370,11 @@ Partial Public Class mod_Art_cod_bar
             End Try
 
         End While
+        Finally
+            reader.Close()
+            command.Dispose()
+            Form1.dbCon.Close()
+        End Try
         ' A tab is hidden by detaching it from Precio and shown by reattaching it. Reattaching
         ' adds it at the end, so the order of these three blocks fixes the tab order.
         If CheckBox2.Checked = True Then
