@@ -1057,7 +1057,7 @@ Partial Class mod_Art_cod_bar
         Me.Label44.Name = "Label44"
         Me.Label44.Size = New System.Drawing.Size(19, 13)
         Me.Label44.TabIndex = 60
-        Me.Label44.Text = "18"
+        Me.Label44.Text = "16"
         '
         'c16
         '
