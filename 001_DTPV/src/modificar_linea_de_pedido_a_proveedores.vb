@@ -96,9 +96,10 @@ Public Class modificar_linea_de_pedido_a_proveedores
     Private Sub calculo_precio()
         Dim base As String
         ' The text boxes are converted to numbers implicitly using the current culture, so "0,00"
-        ' style input is expected. Empty or non-numeric text raises an exception here. For
+        ' style input is expected; empty or non-numeric text leaves the total as it is. For
         ' example, price 10,00 with discount 15 gives base 8,50, and quantity 3 gives a line total
         ' of 25,50.
+        If Not IsNumeric(precio_unidad.Text) Or Not IsNumeric(descuento_linea.Text) Or Not IsNumeric(cantidad.Text) Then Exit Sub
         base = Math.Round(precio_unidad.Text - precio_unidad.Text * descuento_linea.Text / 100, 2)
         importe_linea.Text = Math.Round(cantidad.Text * base, 2)
         importe_linea.Text = Form1.poner_ceros_importes(importe_linea.Text)
@@ -159,6 +160,8 @@ Public Class modificar_linea_de_pedido_a_proveedores
             ' Only the exact texts "0" and "0,00" count as a missing quantity.
             If cantidad.Text = "0" Or cantidad.Text = "0,00" Then
                 MsgBox("Por favor introduzca una cantidad.")
+            ElseIf Not IsNumeric(cantidad.Text) Or Not IsNumeric(precio_unidad.Text) Or Not IsNumeric(descuento_linea.Text) Then
+                MsgBox("Por favor introduzca un valor numérico.")
             Else
                 ' The total is recalculated so the saved total agrees with the quantity, price and
                 ' discount as currently shown.
@@ -267,6 +270,8 @@ Public Class modificar_linea_de_pedido_a_proveedores
             ' The stored tipo_iva is also a list position, not a percentage.
             iva.SelectedIndex = Int(dr("tipo_iva"))
         Loop
+        dr.Close()
+        Form1.dbCon.Close()
     End Sub
 
     Private Sub articulo_pers_TextChanged(sender As System.Object, e As System.EventArgs) Handles articulo_pers.TextChanged
