@@ -56,6 +56,8 @@ Public Class modificar_linea_de_pedido_de_Cliente
             ' the stored values.
             iva.SelectedIndex = Int(readerf.Item("tipo_iva"))
         End While
+        readerf.Close()
+        Form1.dbCon.Close()
     End Sub
 
     ''' <summary>
@@ -161,6 +163,7 @@ Public Class modificar_linea_de_pedido_de_Cliente
     ''' </summary>
     Private Sub calculo_precio()
         Dim unidad_descuento As String
+        If Not IsNumeric(precio_unidad.Text) Or Not IsNumeric(descuento_linea.Text) Or Not IsNumeric(cantidad.Text) Then Exit Sub
         unidad_descuento = Math.Round(precio_unidad.Text - precio_unidad.Text * descuento_linea.Text / 100, 2)
         importe_linea.Text = Math.Round(cantidad.Text * unidad_descuento, 2)
         importe_linea.Text = Form1.poner_ceros_importes(importe_linea.Text)
@@ -226,6 +229,8 @@ Public Class modificar_linea_de_pedido_de_Cliente
             ' Only the exact texts "0" and "0,00" count as an empty quantity.
             If cantidad.Text = "0" Or cantidad.Text = "0,00" Then
                 MsgBox("Por favor introduzca una cantidad.")
+            ElseIf Not IsNumeric(cantidad.Text) Or Not IsNumeric(precio_unidad.Text) Or Not IsNumeric(descuento_linea.Text) Then
+                MsgBox("Por favor introduzca un valor numérico.")
             Else
                 ' Recomputing here makes the saved total agree with the quantity, price and
                 ' discount as shown, even if the last edit was never validated.
