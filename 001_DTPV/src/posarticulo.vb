@@ -332,14 +332,15 @@ Public Class posarticulo
         Dim posiciontemp As String
         ' Closing first lets Open succeed even when the shared connection was left open elsewhere.
         ' Close on an already closed connection does nothing.
-        If Form1.dbCon IsNot Nothing Then Form1.dbCon.Close()
-        Form1.dbCon.Open()
         Try
-        Catch sqlExcept As MySql.Data.MySqlClient.MySqlException
+            If Form1.dbCon IsNot Nothing Then Form1.dbCon.Close()
+            Form1.dbCon.Open()
+        Catch sqlExcept As Exception
             MsgBox(sqlExcept.Message.ToString)
             'Si tenemos algún error en la conexión
             bln_DBConn = False
         End Try
+        If Not bln_DBConn Then Exit Sub
         Dim sqlComm = New MySql.Data.MySqlClient.MySqlCommand
         sqlComm.Connection = Form1.dbCon
         Dim trozo As String = alta_articulo.nfam.Text

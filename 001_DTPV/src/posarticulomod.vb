@@ -324,14 +324,14 @@ Public Class posarticulomod
         Dim conectado As Boolean = True
         ' Closing first means Open is never called on a connection that is already open. The
         ' connection is shared through Form1.dbCon.
-        If Not Form1.dbCon Is Nothing Then Form1.dbCon.Close()
-        Form1.dbCon.Open()
         Try
-
-        Catch myerror As MySqlException
+            If Not Form1.dbCon Is Nothing Then Form1.dbCon.Close()
+            Form1.dbCon.Open()
+        Catch myerror As Exception
             MsgBox(myerror.Message.ToString)
             conectado = False
         End Try
+        If Not conectado Then Exit Sub
         ' Built fresh on each load so parameters from an earlier page do not pile up on one
         ' command.
         Dim cmd2 = New MySqlCommand
