@@ -112,16 +112,26 @@ Public Class posventcomb
         ingpos16.Text = alta_articulo.ComboBox14.SelectedIndex
         ingpos17.Text = alta_articulo.ComboBox13.SelectedIndex
 
+        ' Every button starts again as designed ("Posicion N", no picture), so a slot with no
+        ' matching row shows no ingredient from an earlier fill.
+        Dim n As Integer = 0
+        For Each boton As Button In New Button() {art1, art2, art3, art4, art5, art6, art7, art8, art9, art10, art11, art12, art13, art14, art15, art16, art17}
+            n += 1
+            boton.Text = "Posicion " & n
+            boton.Image = Nothing
+        Next
+
         Dim conectado As Boolean = True
         ' Closing first means Open works whether or not the shared connection was left open
         ' elsewhere, since Open on an already open MySqlConnection throws.
         If Form1.dbCon IsNot Nothing Then Form1.dbCon.Close()
-        Form1.dbCon.Open()
         Try
+            Form1.dbCon.Open()
         Catch myerror As MySqlException
             MsgBox(myerror.Message.ToString)
             conectado = False
         End Try
+        If Not conectado Then Exit Sub
         Dim instruccion_sql As New MySqlCommand
         instruccion_sql.Connection = Form1.dbCon
 
@@ -135,14 +145,14 @@ Public Class posventcomb
             instruccion_sql.CommandType = CommandType.Text
             Dim datos As IDataReader
             datos = instruccion_sql.ExecuteReader
-            ' With no row for the id the loop body never runs, and the button keeps whatever text
-            ' and image it had. With several rows the last one wins.
+            ' With no row for the id the loop body never runs, and the button keeps the
+            ' "Posicion N" text set above. With several rows the last one wins.
             While (datos.Read())
 
                 art1.Text = datos("descripcion")
                 Try
                     ' A NULL imagen comes back as DBNull, which cannot be cast to Byte(). The
-                    ' empty Catch then leaves the button with its earlier picture but the new
+                    ' empty Catch then leaves the button with no picture but the new
                     ' description.
                     Dim img As Byte() = DirectCast(datos("imagen"), Byte())
                     ' Bytes_imagen is given the shared hidden PictureBox1, and the button takes
