@@ -13,11 +13,11 @@ Public Class posventcommod
     End Sub
 
     ''' <summary>
-    ''' art34 is the Cancelar button. It only hides the form and leaves pos as it is, so the last
-    ''' position clicked is still there afterwards.
+    ''' art34 is the Cancelar button. It clears pos and hides the form, so no position clicked
+    ''' before it is returned.
     ''' </summary>
     Private Sub art34_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles art34.Click
-
+        Me.pos.Text = ""
         Me.Hide()
     End Sub
 
@@ -96,7 +96,7 @@ Public Class posventcommod
     End Sub
 
     ''' <summary>
-    ''' Button1 is Aceptar. Like Cancelar, it only hides the form.
+    ''' Button1 is Aceptar. It only hides the form.
     ''' </summary>
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Me.Hide()
@@ -111,7 +111,7 @@ Public Class posventcommod
     ''' <summary>
     ''' Fills the 17 position buttons from listart's combi1..combi17 boxes, one query per position,
     ''' all on the shared Form1.dbCon. The connection is reopened at the start and closed at the
-    ''' end. Buttons are only ever shown here, never hidden, and nothing is reset before the
+    ''' end. Every button is set back to its "Posicion N" text with no picture before the
     ''' lookups.
     ''' </summary>
     Sub actualizar_ventcomb()
@@ -139,26 +139,32 @@ Public Class posventcommod
         ingpos17.Text = listart.combi17.SelectedIndex
         err = True
 
+        Dim n As Integer = 0
+        For Each boton As Button In New Button() {art1, art2, art3, art4, art5, art6, art7, art8, art9, art10, art11, art12, art13, art14, art15, art16, art17}
+            n += 1
+            boton.Text = "Posicion " & n
+            boton.Image = Nothing
+        Next
+
         ' Closing first lets Open run without error when the connection was left open. The Nothing
         ' check guards only Close; Open below still needs dbCon to exist.
         If Not Form1.dbCon Is Nothing Then
             Form1.dbCon.Close()
         End If
-        ' A failure to open propagates to the caller; nothing in this method catches it.
-        Form1.dbCon.Open()
-
         Try
+            Form1.dbCon.Open()
         Catch myerror As MySqlException
             MsgBox(myerror.Message.ToString)
             err = False
         End Try
+        If Not err Then Exit Sub
 
         Dim fg As MySqlCommand
         fg = New MySqlCommand()
         fg.Connection = Form1.dbCon
         Dim red As IDataReader
         ' The index taken from listart is what is sent as @id. When no row matches, the loop body
-        ' never runs, so art1 keeps the text, image and visibility it had before this call.
+        ' never runs, so art1 keeps the "Posicion 1" text and no picture set above.
         If ingpos1.Text <> "" Then
             fg.CommandText = "SELECT * FROM `ingredientes` WHERE id = @id;"
             ' The command is reused for all 17 lookups. Without clearing, a second @id would be
@@ -174,7 +180,7 @@ Public Class posventcommod
                 art1.Text = red("descripcion")
                 Try
                     ' A NULL imagen fails this cast and the empty Catch drops the error. The
-                    ' button then shows the description without a new picture, but is still made
+                    ' button then shows the description without a picture, but is still made
                     ' visible.
                     bytes_bin = red("imagen")
                     ' PictureBox1 is hidden and serves only as the place Bytes_imagen writes to.
