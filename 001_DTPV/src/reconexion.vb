@@ -5,7 +5,7 @@ Public Class reconexion
         Dim numci As Integer
         Dim reply As PingReply
         Dim ipa As System.Net.IPAddress
-        Dim ping As New System.Net.NetworkInformation.Ping
+        Using ping As New System.Net.NetworkInformation.Ping
         ' Parse throws on anything but a literal IP address, including host names.
         ipa = System.Net.IPAddress.Parse(ip_a_testear)
         numci = 1
@@ -23,6 +23,7 @@ Public Class reconexion
 
 
         End If
+        End Using
     End Function
     
     Private Sub reconexion_Load(sender As Object, e As EventArgs) Handles Me.Load
