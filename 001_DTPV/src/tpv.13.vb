@@ -55,11 +55,11 @@ Partial Public Class tpv
         End Select
 
         ' Each part is padded to two digits, so 9:05:03 is stored as "09:05:03".
-        horas = Now.Hour
+        horas = fecha.Hour
         hora = horas.ToString
-        minutos = Now.Minute
+        minutos = fecha.Minute
         fech = minutos.ToString
-        segundos = Now.Second
+        segundos = fecha.Second
         Dim fech1 = segundos.ToString
         If Len(hora) = 1 Then hora = "0" & hora
         If Len(fech) = 1 Then fech = "0" & fech
@@ -125,6 +125,7 @@ Partial Public Class tpv
             Catch
             End Try
         End If
+        Dim ant_cli As String = ncli.Text
         Select Case My.Settings.idioma
             Case "1"
                 ncli.Text = "Ninguno"
@@ -150,7 +151,7 @@ Partial Public Class tpv
         scli_reg.Text = "0,00"
         atotal.Text = total.Text
         total.Text = "0,00"
-        ancli.Text = ncli.Text
+        ancli.Text = ant_cli
         andto.Text = ndto.Text
         nmesa.Text = "0"
         comedor.Text = "0"
