@@ -76,6 +76,26 @@ Public Class ArticulosTests
         a.Hide()
     End Sub
 
+    ''' <summary>A picture chosen for one new article is not saved again with the next one, saved without picture.</summary>
+    <Fact>
+    Public Sub Alta_de_articulo_sin_imagen_tras_otro_con_imagen()
+        Dim bd = NuevaBD("altaimg")
+        D_TPV.My.Settings.alta_Stock_Alta = "0" : D_TPV.My.Settings.automatizar_crear_ingrediente = "0"
+        Dim foto = IO.Path.Combine(IO.Path.GetTempPath(), "dtpv_" & bd & ".jpg")
+        IO.File.WriteAllBytes(foto, {1, 2, 3})
+        Menu("Alta de Articulos")
+        Dim a = Forms.alta_articulo
+        a.desc.Text = "Con foto" : a.OpenFileDialog1.FileName = foto
+        a.Button2.PerformClick()
+        a.desc.Text = "Sin foto"
+        a.Button2.PerformClick()
+        IO.File.Delete(foto)
+        Assert.Equal(IO.Path.GetFileName(foto), Valor(bd, "SELECT filename FROM articulos WHERE id = 3"))
+        Dim r = Consulta(bd, "SELECT filename, imagen FROM articulos WHERE id = 4").Rows(0)
+        Assert.Equal("---", r("filename")) : Assert.True(IsDBNull(r("imagen")))
+        a.Hide()
+    End Sub
+
     ''' <summary>
     ''' The list screen loads the article typed in cod, saves an edit, and another code pages to
     ''' another article; a reference another article has is told. Modify by barcode loads and saves.
@@ -121,6 +141,72 @@ Public Class ArticulosTests
     End Sub
 
     ''' <summary>
+    ''' The list screen: a tariff net or gross price box left empty counts as 0 instead of failing;
+    ''' a lot line deleted (answered Yes) is gone from this screen's lot grid.
+    ''' </summary>
+    <Fact>
+    Public Sub Lista_precio_de_tarifa_vacio_y_borrar_linea_del_lote()
+        Dim bd = NuevaBD("lstlote")
+        Consulta(bd, "UPDATE articulos SET lote = '1' WHERE id = 1")
+        Consulta(bd, "INSERT INTO lotes (id, id_lote, id_articulo, descripcion, cant_articulo_lote) VALUES (7, '1', '2', 'Agua 50cl', '2')")
+        Menu("Listado / Modificar Articulos")
+        Dim l = Forms.listart
+        l.cod.Text = "1"
+        l.tps1.Text = "" : Lanzar(l, "tps1_Validated")
+        Assert.Equal("0", l.tpc1.Text)
+        l.tpc2.Text = "" : Lanzar(l, "tpc2_Validated")
+        Assert.Equal("0", l.tps2.Text)
+        Forms.Form1.showgrid_lote_list_art("1")
+        Dim lineas = Function() l.DataGrid4.Rows.Cast(Of DataGridViewRow).Count(Function(r) Convert.ToString(r.Cells(0).Value) <> "")
+        Assert.Equal(1, lineas())
+        l.GetType().GetMethod("DataGrid4_CellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(l, {l.DataGrid4, New DataGridViewCellEventArgs(0, 0)})
+        Assert.Equal("7", l.id_lote.Text)
+        ' The question is answered Yes, the "deleted" note closed.
+        Dim t As New Timer With {.Interval = 150}
+        AddHandler t.Tick, Sub()
+                               For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                   If f.GetType().Name <> "MessageBoxForm" Then Continue For
+                                   Dim si = f.Controls.OfType(Of Button).FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Yes")
+                                   If si IsNot Nothing Then si.PerformClick() Else f.Close()
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            Lanzar(l, "Button33_Click")
+        Finally
+            t.Stop() : t.Dispose()
+        End Try
+        Assert.Equal(0L, CLng(Valor(bd, "SELECT COUNT(*) FROM lotes")))
+        Assert.Equal(0, lineas())
+        l.Hide()
+    End Sub
+
+    ''' <summary>
+    ''' A price box left empty computes nothing; a rate with decimals (IGIC 6,5) typed in the
+    ''' modify-by-barcode screen turns a gross price back into its net price.
+    ''' </summary>
+    <Fact>
+    Public Sub Precios_con_casilla_vacia_o_tipo_con_decimales()
+        NuevaBD("precios")
+        Menu("Alta de Articulos")
+        Dim a = Forms.alta_articulo
+        a.tps1.Text = "" : a.tpc1.Text = "5,00"
+        Lanzar(a, "tps1_Validated")
+        Assert.Equal("5,00", a.tpc1.Text)
+        a.tpc2.Text = "" : a.tps2.Text = "4,00"
+        Lanzar(a, "tpc2_Validated")
+        Assert.Equal("4,00", a.tps2.Text)
+        a.tps1.Text = "0,00" : a.tpc2.Text = "0,00"
+        a.Hide()
+        Forms.Form1.abrir_mod_Art_cod_bar("8400000000024")
+        Dim m = Forms.mod_Art_cod_bar
+        m.ComboBox1.Text = "6,5" : m.tpc1.Text = "106,5"
+        Lanzar(m, "tpc1_Validated")
+        Assert.Equal(100.0, CDbl(m.tps1.Text), 6)
+        m.Hide()
+    End Sub
+
+    ''' <summary>
     ''' A position picked for the article's family lands on that button of the sales screen; its
     ''' combination (combined ingredient and quantity) is saved and shown by the combination window.
     ''' </summary>
@@ -152,6 +238,23 @@ Public Class ArticulosTests
         t.Npagart.Text = "1"
         t.actualizar_articulos("5")
         Assert.Equal("", t.art7.Text)
+        a.Hide()
+    End Sub
+
+    <Fact>
+    Public Sub Combinacion_sin_ingrediente_en_una_posicion_no_muestra_el_anterior()
+        Dim bd = NuevaBD("poscomb")
+        Consulta(bd, "INSERT INTO ingredientes (id, descripcion) VALUES (1, 'Hielo')")
+        Menu("Alta de Articulos")
+        Dim a = Forms.alta_articulo
+        Dim v = Forms.posventcomb
+        a.ComboBox3.SelectedIndex = 1
+        v.actualizar_ventcomb()
+        Assert.Equal("Hielo", v.art1.Text)
+        ' The ingredient taken off position 1: the button is an empty position again.
+        a.ComboBox3.SelectedIndex = -1
+        v.actualizar_ventcomb()
+        Assert.Equal("Posicion 1", v.art1.Text)
         a.Hide()
     End Sub
 
@@ -200,6 +303,50 @@ Public Class ArticulosTests
         Assert.Equal(1.1, CDbl(Valor(bd, "SELECT ps1 FROM articulos WHERE id = 1")), 2)
         Assert.Equal(2.0, CDbl(Valor(bd, "SELECT ps1 FROM articulos WHERE id = 3")), 2)
         i.Hide()
+    End Sub
+
+    ''' <summary>
+    ''' The sign key pressed twice on an empty quantity clears it again (stock by barcode and the
+    ''' till's barcode reader); a price rise with the percentage left empty changes nothing.
+    ''' </summary>
+    <Fact>
+    Public Sub Signo_dos_veces_y_incremento_sin_porcentaje()
+        Dim bd = NuevaBD("signo")
+        Menu("Añadir Stock por Codigo de Barras")
+        Dim s = Forms.Añadir_Stock_cb
+        s.cantidad.Text = ""
+        s.Button7.PerformClick() : s.Button7.PerformClick()
+        Assert.Equal("", s.cantidad.Text)
+        s.Hide()
+        Dim l = Forms.LECT_COD_BARRAS
+        l.Show()
+        l.cantidad.Text = ""
+        l.Button3.PerformClick() : l.Button3.PerformClick()
+        Assert.Equal("", l.cantidad.Text)
+        l.Hide()
+        Dim i = Forms.Incremento_de_precio
+        i.Show()
+        i.RadioButton1.Checked = True : i.RadioButton3.Checked = True : i.ComboBox1.SelectedIndex = 1
+        i.a_incrementar.Text = ""
+        ConMensajes(Sub() i.Button1.PerformClick())
+        Assert.Equal(1.0, CDbl(Valor(bd, "SELECT ps1 FROM articulos WHERE id = 1")), 2)
+        i.Hide()
+    End Sub
+
+    ''' <summary>A stock printout longer than one page goes on to a second page with the rows left.</summary>
+    <Fact>
+    Public Sub Consulta_de_stock_impresa_en_dos_paginas()
+        Dim bd = NuevaBD("stkprn")
+        D_TPV.My.Settings.impresora_facturas = "PDF"
+        Dim marca = "Stk" & bd.Substring(bd.Length - 8)
+        Consulta(bd, "INSERT INTO ingredientes (id, descripcion, stock) VALUES " & String.Join(", ", Enumerable.Range(101, 90).Select(Function(n) "(" & n & ", '" & marca & "_" & n & "', '1')")))
+        Dim c = Forms.cons_stock
+        c.Show()
+        c.que.Text = marca : c.Button22.PerformClick()
+        Assert.Equal(90, CType(c.DataGrid5.DataSource, DataTable).Rows.Count)
+        Dim texto = Impreso(Sub() c.Button2.PerformClick(), marca & "_190")
+        Assert.Contains(marca & "_190", texto)
+        c.Hide()
     End Sub
 
     ''' <summary>

@@ -198,6 +198,21 @@ Public Class ClientesTests
     End Sub
 
     <Fact>
+    Public Sub Codigos_de_pais_provincia_y_forma_de_pago_con_letra_no_rompen_el_alta()
+        NuevaBD("altacod")
+        Dim a = Forms.altacliente
+        ' A code typed with a letter is looked up as text (nothing found), it does not throw.
+        a.cod_pais.Text = "A034"
+        a.cod_prov.Text = "0A01"
+        a.cod_fp.Text = "X001"
+        Assert.Equal({"", "", ""}, {a.pais.Text, a.prov.Text, a.f_pago.Text})
+        ' Codes with leading zeros are still found.
+        a.cod_fp.Text = "0001"
+        Assert.NotEqual("", a.f_pago.Text)
+        a.Hide()
+    End Sub
+
+    <Fact>
     Public Sub Importar_clientes_desde_una_hoja_de_calculo()
         Dim bd = NuevaBD("excel")
         ' Header, Eva (new), Juan (card 1001 is Ana's: skipped), a row without name (skipped), Rosa.
@@ -305,6 +320,25 @@ Public Class ClientesTests
     End Sub
 
     <Fact>
+    Public Sub Busqueda_de_cliente_aceptar_sin_elegir_no_cambia_el_cliente_del_ticket()
+        NuevaBD("busqcli")
+        Dim b = Forms.busqu_cli
+        b.Show()
+        b.RadioButton1.Checked = True
+        b.que.Text = "Gil"
+        b.Button4.PerformClick()
+        b.GetType().GetMethod("DataGrid1_CellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(b, {b.DataGrid1, New DataGridViewCellEventArgs(0, 0)})
+        Pulsar(b.Button1)
+        Assert.Equal("2", Forms.tpv.codcli.Text)
+        ' Opened again and accepted with no client picked: it asks for one, the ticket keeps client 2.
+        b.Show()
+        Dim avisos = Modal(Sub() Pulsar(b.Button1))
+        Assert.Contains("Seleccione usuario", String.Join("|", avisos))
+        Assert.Equal("2", Forms.tpv.codcli.Text)
+        b.Hide()
+    End Sub
+
+    <Fact>
     Public Sub Canjear_puntos_descuenta_el_coste_del_articulo()
         Dim bd = NuevaBD("canjeo")
         Forms.Form1.valor_sql("INSERT INTO articulos_puntos (ID, REFERENCIA, DESCRIPCION, COSTE_PUNTOS) VALUES (1, 'TZ', 'Taza', '50'), (2, 'CM', 'Camiseta', '200')")
@@ -334,6 +368,23 @@ Public Class ClientesTests
         c.Button16.PerformClick()
         Assert.Equal(50.0, CDbl(Valor(bd, "SELECT puntos FROM clientes WHERE id=1")))
         Assert.Equal("Taza", Valor(bd, "SELECT descripcion FROM canjeos WHERE id_cliente=1 AND cantidad=2 AND puntos=100"))
+    End Sub
+
+    <Fact>
+    Public Sub Canjear_puntos_sin_unidades_no_deja_canjear()
+        Dim bd = NuevaBD("canjeo0")
+        Forms.Form1.valor_sql("INSERT INTO articulos_puntos (ID, REFERENCIA, DESCRIPCION, COSTE_PUNTOS) VALUES (1, 'TZ', 'Taza', '50')")
+        Dim c = Forms.canjeO_puntos
+        Forms.Form1.showgridart_Canjeo()
+        c.Show()
+        c.puntos.Text = "150"
+        GetType(canjeO_puntos).GetMethod("DataGrid3_CellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {c.DataGrid3, New DataGridViewCellEventArgs(0, 0)})
+        c.nart.Text = "2"
+        Assert.True(c.Button16.Enabled)
+        ' The units cleared with backspace: 100 points no longer match any count.
+        c.nart.Text = ""
+        Assert.False(c.Button16.Enabled)
+        c.Button1.PerformClick()
     End Sub
 
     '''<summary>The keypad (entrdat) answered with the card number.</summary>
@@ -556,6 +607,29 @@ Public Class ClientesTests
         Assert.NotNull(guardado)
         Assert.Contains("ana@example.com", guardado) : Assert.Contains("luis@example.com", guardado)
         c.Hide()
+    End Sub
+
+    <Fact>
+    Public Sub Correo_a_clientes_avisa_de_una_direccion_mal_escrita()
+        NuevaBD("correomal")
+        Dim c = Forms.correo
+        With D_TPV.My.Settings
+            .smpt_serv = "127.0.0.1" : .smpt_port = "2525" : .necesita_credencial = False
+        End With
+        c.Show()
+        c.correo_desde.Text = "tienda@example.com"
+        c.txtSubject.Text = "Aviso " & Guid.NewGuid().ToString("N") : c.txtBody.Text = "Cerrado el lunes"
+        c.txtEmail.Text = "ana@example.com;luis.example.com;eva@example.com"
+        Try
+            ' The address that can't be used is named; the mail goes to the others.
+            Dim avisos = Modal(Sub() c.btnEnviar.PerformClick())
+            Assert.Single(avisos)
+            Assert.Contains("luis.example.com", avisos(0))
+            Assert.Equal("Mensaje Enviado satisfactoriamente", c.Label8.Text)
+        Finally
+            c.txtEmail.Text = ""
+            c.Hide()
+        End Try
     End Sub
 
     <Fact>

@@ -243,6 +243,20 @@ Public Class ConfiguracionTests
     End Sub
 
     <Fact>
+    Public Sub Alta_de_provincia_con_codigo_de_pais_que_no_es_un_numero()
+        Dim bd = NuevaBD("provletra")
+        Dim a = Forms.ALTA_PROVINCIA
+        a.prov.Text = "Soria"
+        ' Typed in the code box: no country is found, nothing breaks; saving asks for a country.
+        a.cod_pais.Text = "A123"
+        Assert.Contains("Seleccione un pais", Modal(Sub() Pulsar(a.Button5))(0))
+        a.cod_pais.Text = "00"
+        Assert.Contains("Seleccione un pais", Modal(Sub() Pulsar(a.Button5))(0))
+        Assert.Equal(0L, CLng(Valor(bd, "SELECT COUNT(*) FROM provincias WHERE descripcion = 'Soria'")))
+        a.Hide()
+    End Sub
+
+    <Fact>
     Public Sub Alta_y_modificacion_de_formas_de_pago()
         Dim bd = NuevaBD("fpago")
         Dim l = Forms.FORMAS_DE_PAGO
@@ -333,6 +347,43 @@ Public Class ConfiguracionTests
             Assert.Equal("Central SL", Valor(bd, "SELECT empresa FROM empresa WHERE id = 1"))
             Assert.Equal("2", Valor(bd, "SELECT tarifa FROM excepciones").ToString)
             Assert.Equal("3", Valor(bd, "SELECT tarifa FROM t_tarifas_1 WHERE tramo_horario = '9'"))
+            cs.Button3.PerformClick()
+        Finally
+            D_TPV.My.Settings.ip_servidor_principal = Servidor
+            Forms.Form1.iniciar_todo()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Names and texts with an apostrophe on the main server are copied as they are.
+    ''' </summary>
+    <Fact>
+    Public Sub Carga_desde_el_servidor_principal_de_textos_con_apostrofo()
+        Dim bd = NuevaBD("copiaap")
+        Dim c = Forms.CrearBD
+        c.serv.Text = "127.0.0.2" : c.nbd.Text = bd
+        c.crear(False)
+        D_TPV.My.Settings.ip_servidor_principal = "127.0.0.2"
+        Try
+            Forms.Form1.iniciar_todo()
+            Forms.Form1.ntpv.Text = "1"
+            Using con As New MySqlConnection(Forms.Form1.cadena_conexion("127.0.0.2", Usuario, Clave, bd))
+                con.Open()
+                For Each s In {"INSERT INTO camareros (id, nombre, fechaalta) VALUES (5, 'O''Brien', '2024-01-02')",
+                               "INSERT INTO familias (id, descripcion) VALUES (3, 'Vins d''Alsace')",
+                               "INSERT INTO reservas (id, nombre_cliente, fecha, comentarios) VALUES (1, 'Ana', '2024-05-01', 'Junto a l''entrada')"}
+                    Call New MySqlCommand(s, con).ExecuteNonQuery()
+                Next
+            End Using
+            ' A new window, as after a restart: the one of a copy already made shows its end panel.
+            Forms.COPIA_SEGURIDAD = Nothing
+            Dim cs = Forms.COPIA_SEGURIDAD
+            cs.Show()
+            Assert.Empty(Modal(Sub() cs.Button1.PerformClick()))
+            Assert.True(cs.Panel3.Visible)
+            Assert.Equal("O'Brien", Valor(bd, "SELECT nombre FROM camareros WHERE id = 5"))
+            Assert.Equal("Vins d'Alsace", Valor(bd, "SELECT descripcion FROM familias WHERE id = 3"))
+            Assert.Equal("Junto a l'entrada", Valor(bd, "SELECT comentarios FROM reservas WHERE id = 1"))
             cs.Button3.PerformClick()
         Finally
             D_TPV.My.Settings.ip_servidor_principal = Servidor

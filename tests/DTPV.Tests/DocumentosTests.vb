@@ -169,6 +169,23 @@ Public Class DocumentosTests
     End Sub
 
     <Fact>
+    Public Sub Pedido_facturado_no_se_abre_para_modificar_desde_el_menu()
+        Dim bd = NuevaBD("pedfact")
+        Ejecutar(bd, "INSERT INTO pedidos_de_clientes (numero_pedido, serie_pedido, codigo_cliente, cliente, Fecha, Enviado, Albaran, Factura) VALUES ('6','0','1','Ana Ruiz','2024-01-10','Si','Si','Si')")
+        Dim p = Forms.Pedidos_De_clientes
+        p.Show()
+        Forms.Form1.llenar_pedidos_de_clientes()
+        Clic_fila(p.DataGrid4, 0)
+        Dim abierto = False
+        Dim avisos = Modal(Sub() p.ToolStripMenuItem2.PerformClick(), Sub(f)
+                                                                              abierto = True
+                                                                              f.Hide()
+                                                                          End Sub)
+        Assert.Contains(avisos, Function(x) x.Contains("tiene una Factura creada"))
+        Assert.False(abierto)
+    End Sub
+
+    <Fact>
     Public Sub Tickets_de_clientes_se_listan_filtran_y_se_editan()
         Dim bd = NuevaBD("tickets")
         Ejecutar(bd, "INSERT INTO tickets (nombre_cliente, N_ticket, local, tpv, sesion, vendedor, cliente, f_pago, fecha, hora, importe_total, tipo) VALUES " &
@@ -245,6 +262,54 @@ Public Class DocumentosTests
         Assert.Equal("0|Contado ", Valor(bd, "SELECT CONCAT(cliente,'|',nombre_cliente) FROM tickets WHERE N_ticket='105'"))
     End Sub
 
+    ''' <summary>The VAT breakdown prints before any filter is chosen, and for a shop and a seller it counts only that seller's tickets, as the list does.</summary>
+    <Fact>
+    Public Sub Desglose_de_ivas_de_una_tienda_y_un_vendedor()
+        Dim bd = NuevaBD("ivasvend")
+        Ejecutar(bd, "INSERT INTO camareros (id, nombre, fechaalta) VALUES (2, 'Marta', '2024-01-01')")
+        Ejecutar(bd, "INSERT INTO tickets (nombre_cliente, N_ticket, local, tpv, sesion, vendedor, cliente, f_pago, fecha, hora, importe_entregado_fp1, importe_total, tipo) VALUES " &
+                     "('Ana Ruiz','201','1','0','7','1','1','Contado','2024/03/01','10:00:00','13,31','13,31','Venta'), ('Luis Gil','202','1','0','7','2','2','Contado','2024/03/01','11:00:00','26,62','26,62','Venta')")
+        ' VAT code 1 is the second rate (10 %).
+        Ejecutar(bd, "INSERT INTO l_tickets (n_ticket, cod_art, desc_art, num_art, Precio_CIVA, total_importe, iva_art) VALUES ('201','5','Pan','1','13,31','13,31','1'), ('202','5','Pan','2','26,62','26,62','1')")
+        Dim t = Forms.Tickets_ventas_de_clientes
+        t.Show()
+        Dim imprimir As Action = Sub() t.GetType().GetMethod("ImprimirPorTiposDeIVAImprTicketsToolStripMenuItem_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(t, {Nothing, EventArgs.Empty})
+        ' Printed before the filter has been opened (no client chosen in it): it prints, with no error.
+        Dim avisos As New List(Of String)
+        Assert.Contains("39,93", Impreso(Sub() avisos = Modal(imprimir), "39,93"))
+        Assert.Empty(avisos)
+        Dim fb = Forms.Filtro_busqueda_ALBARANES_TICKETS_de_clientes
+        Modal(Sub() Pulsar(t.Button5),
+              Sub(f)
+                  fb.fechalistados1.Text = "2024/03/01" : fb.fechalistados2.Text = "2024/03/31"
+                  fb.ComboBox1.SelectedIndex = 1 : fb.vendedor.SelectedIndex = 1
+                  fb.Button1.PerformClick()
+              End Sub)
+        Assert.Equal({"201"}, t.DataGrid4.Rows.Cast(Of DataGridViewRow).Select(Function(x) CStr(x.Cells(1).Value)))
+        ' The seller's cash total (13,31) heads the page; its base at 10 % is 12,10, not the shop's 36,30.
+        Dim texto = Impreso(imprimir, "13,31")
+        Assert.Contains("10 % = 12,10", texto)
+        Assert.DoesNotContain("36,30", texto)
+        t.Hide()
+    End Sub
+
+    ''' <summary>The printed list of tickets: a ticket with an empty (NULL) session keeps the columns after it in place.</summary>
+    <Fact>
+    Public Sub Listado_impreso_de_tickets_deja_cada_dato_en_su_columna()
+        Dim bd = NuevaBD("listick")
+        D_TPV.My.Settings.impresora_facturas = "PDF" : D_TPV.My.Settings.idioma = "1"
+        Ejecutar(bd, "INSERT INTO tickets (nombre_cliente, N_ticket, local, tpv, sesion, vendedor, cliente, f_pago, fecha, hora, importe_total, tipo) VALUES " &
+                     "('" & bd & "','7301','1','1',NULL,'1','1','Tarjeta','2024/03/01','10:00:00','1,00','Venta'), ('" & bd & "','7302','1','1','7','1','1','Contado','2024/03/01','10:00:00','1,00','Venta')")
+        Dim t = Forms.Tickets_ventas_de_clientes
+        t.Show()
+        Dim texto = Impreso(Sub() t.GetType().GetMethod("ImprimirEnImpresoraDeFacturasToolStripMenuItem_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(t, {Nothing, EventArgs.Empty}), bd)
+        ' The client name (the database's name here) starts at the same column on both rows.
+        Dim nombres = texto.Split(ChrW(10)).Where(Function(l) l.Contains(bd)).Select(Function(l) l.IndexOf(bd)).ToList()
+        Assert.Equal(2, nombres.Count)
+        Assert.InRange(nombres(0), nombres(1) - 1, nombres(1) + 1)
+        t.Hide()
+    End Sub
+
     <Fact>
     Public Sub Diseno_de_factura_se_crea_lista_y_guarda()
         Dim bd = NuevaBD("diseno")
@@ -269,6 +334,29 @@ Public Class DocumentosTests
         Dim f1 = Forms.Form1
         Assert.Empty({f1.DocumentosMenu, f1.RestauranteMenu, f1.TPVMenu}.SelectMany(Function(m) m.DropDownItems.Cast(Of ToolStripItem)).Select(Function(i) i.Text) _
                      .Intersect({"Facturas de Clientes", "Alta Factura Cliente Gestion", "Crear Factura", "Comedor virtual", "Prueba de TPV"}))
+        d.Hide()
+    End Sub
+
+    ''' <summary>
+    ''' A saved layout with the client's name shown but its tax ID hidden, the date shown but the
+    ''' invoice number hidden and its own font for the company address: loading it checks each
+    ''' item as its field shows and takes that font.
+    ''' </summary>
+    <Fact>
+    Public Sub Diseno_de_factura_cargado_marca_sus_campos_y_fuentes()
+        Dim bd = NuevaBD("disenocarga")
+        Ejecutar(bd, "INSERT INTO d_tar (NOMBRE, VISI_nom_cli, VISI_cif_cli, VISI_fecha, VISI_n_fact, T_FUEN_direcc_empre) VALUES ('Ticket', 'True', 'False', 'True', 'False', 'Courier New')")
+        D_TPV.My.Settings.t_fuen_direcc_empre = "Arial"
+        Dim d = Forms.dise_tarj
+        d.Show()
+        Forms.Form1.llenardiseños()
+        d.disenos.SelectedIndex = 1
+        d.CargarToolStripMenuItem.PerformClick()
+        Assert.Equal({True, False, True, False}, {d.ToolStripMenuItem2c.Checked, d.ToolStripMenuItem1c.Checked, d.ToolStripMenuItem2f.Checked, d.ToolStripMenuItem1f.Checked})
+        Assert.Equal("Courier New", D_TPV.My.Settings.t_fuen_direcc_empre)
+        With D_TPV.My.Settings
+            .visi_cif_clie = True : .visi_n_fact = True : .t_fuen_direcc_empre = "Arial" : .Save()
+        End With
         d.Hide()
     End Sub
 

@@ -252,9 +252,9 @@ Public Class FamiliasTests
             Assert.Equal("1", o.cantidad.Text)
             Assert.False(o.antart.Enabled)
         Next
-        ' With "%" the discount is the offer's; otherwise the offer price as a % of the normal one. VAT: that of row iva_defecto + 1
+        ' With "%" the discount is the offer's; otherwise the % taken off the normal price (9,00 of 12,00: 25). VAT: that of row iva_defecto + 1
         Dim tabla = "temp_linea_" & t.Ntpv.Text & "_" & t.Nsesion.Text & "_" & t.Nticket.Text
-        Assert.Equal("VOC-1|Cafe y tostada|2|5.6|10|20|7,VOC-2|Menu del dia|2|18|10|75|24", Valor(bd, "SELECT GROUP_CONCAT(CONCAT(Cod_Articulo,'|',Articulo,'|',Cant,'|',REPLACE(Importe,',','.')+0,'|',iva,'|',dto_linea,'|',REPLACE(imp_sin_dto,',','.')+0) ORDER BY id) FROM " & tabla))
+        Assert.Equal("VOC-1|Cafe y tostada|2|5.6|10|20|7,VOC-2|Menu del dia|2|18|10|25|24", Valor(bd, "SELECT GROUP_CONCAT(CONCAT(Cod_Articulo,'|',Articulo,'|',Cant,'|',REPLACE(Importe,',','.')+0,'|',iva,'|',dto_linea,'|',REPLACE(imp_sin_dto,',','.')+0) ORDER BY id) FROM " & tabla))
         Assert.Equal("30|6", t.L_vipis.Text & "|" & t.l_cardis.Text)
         Assert.Equal("Marta Soler|120|3", t.l_Nombre_Apellidos_VIPIS.Text & "|" & t.l_ant_vipis.Text & "|" & t.l_ant_cardis.Text)
         Assert.Contains("<id_oferta>2</id_oferta> <cantidad>2</cantidad>", t.l_ofertas_Cantidades.Text)
@@ -287,6 +287,15 @@ Public Class FamiliasTests
         Assert.Equal("211412" & "111323" & "111323" & "2331112", b.Barras("A", BarCode128.eTipoDeCódigo128.Auto))
         b.GenerarBarrasImpresora("AB")
         Assert.Equal(6 * 4 + 7, Forms.etiquetas.tomate.Length)
+    End Sub
+
+    <Fact>
+    Public Sub Code128_minusculas_en_juego_B_y_control_en_juego_A()
+        Dim b As New BarCode128
+        ' Set B: start 211214, "a" (value 65) 121124, check (104 + 65) mod 103 = 66 -> 121421, stop
+        Assert.Equal("211214" & "121124" & "121421" & "2331112", b.Barras("a", BarCode128.eTipoDeCódigo128.cC128_B))
+        ' Set A: a tab is value 64 + 9 = 73 (142112), check (103 + 73) mod 103 = 73 again, stop
+        Assert.Equal("211412" & "142112" & "142112" & "2331112", b.Barras(Chr(9), BarCode128.eTipoDeCódigo128.cC128_A))
     End Sub
 
     <Fact>

@@ -282,4 +282,58 @@ Public Class ProveedoresTests
             r.T.Stop()
         End Try
     End Sub
+
+    <Fact>
+    Public Sub Linea_de_pedido_con_la_lista_cerrada_sin_elegir_guarda_el_texto_libre()
+        Dim bd = Datos("prove_libre")
+        Dim r As New Robot
+        r.T.Start()
+        Try
+            Dim l = Forms.Linea_de_Pedido_a_Proveedores
+            Dim a = Forms.Articulos
+            l.n_pedido.Text = "5"
+            l.Show()
+            ' Water picked from the article list; then the list opened again and closed with no choice.
+            r.Cuando(Function(f) f Is a, Sub(f)
+                                             a.DataGrid4.CurrentCell = a.DataGrid4.Rows.Cast(Of DataGridViewRow).First(Function(x) CStr(x.Cells(2).Value) = "Agua").Cells(0)
+                                             a.Button3.PerformClick()
+                                         End Sub)
+            l.Button1.PerformClick() : Reactivar(l)
+            Assert.Equal("91", l.id.Text)
+            r.Cuando(Function(f) f Is a, Sub(f) a.Button4.PerformClick())
+            l.Button1.PerformClick() : Reactivar(l)
+            ' A free-text article instead.
+            l.CheckBox1.Checked = True : l.articulo_pers.Text = "Portes"
+            l.Button9.PerformClick()
+            r.T.Stop()
+            Assert.DoesNotContain(r.Mensajes, Function(x) x.StartsWith("ERROR") OrElse x.StartsWith("SIN RESPUESTA"))
+            Assert.Equal({"-", "Portes"}, Consulta(bd, "SELECT codigo_Articulo, descripcion_articulo FROM lineas_pedidos_a_proveedores WHERE codigo_pedido = 5").Rows(0).ItemArray.Select(Function(x) CStr(x)).ToArray())
+            Cerrar(l, a)
+        Finally
+            r.T.Stop()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Linea_de_albaran_con_la_cantidad_borrada_no_falla_y_no_se_guarda()
+        Dim bd = Datos("prove_cant")
+        Dim r As New Robot
+        r.T.Start()
+        Try
+            Dim l = Forms.linea_de_Albaran_a_proveedores
+            l.n_albaran.Text = "3"
+            l.Show()
+            l.articulo.Text = "Agua"
+            ' The quantity cleared and left, then Guardar.
+            l.cantidad.Text = ""
+            GetType(linea_de_Albaran_a_proveedores).GetMethod("cantidad_Validated", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(l, {l.cantidad, EventArgs.Empty})
+            l.Button9.PerformClick()
+            r.T.Stop()
+            Assert.Contains(r.Mensajes, Function(x) x.Contains("valor numérico"))
+            Assert.Equal(0L, Valor(bd, "SELECT COUNT(*) FROM lineas_albaranes_a_proveedores"))
+            Cerrar(l)
+        Finally
+            r.T.Stop()
+        End Try
+    End Sub
 End Class

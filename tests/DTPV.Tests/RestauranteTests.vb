@@ -86,6 +86,29 @@ Public Class RestauranteTests
     End Sub
 
     ''' <summary>
+    ''' A family charged as a whole (one price for the family), pressed on the virtual menu after a
+    ''' family of another group: its line takes its own family's group.
+    ''' </summary>
+    <Fact>
+    Public Sub Carta_virtual_cobro_de_familia_lleva_su_grupo()
+        Dim bd = NuevaBD("cartagrupo")
+        D_TPV.My.Settings.no_mos_anot_ini = "1"
+        Consulta(bd, "INSERT INTO familias (id, descripcion, pagina, posicion, grupo) VALUES (5, 'Platos', '1', '1', '2')")
+        Consulta(bd, "INSERT INTO familias (id, descripcion, pagina, posicion, grupo, cobro_unico, precio_c_iva) VALUES (6, 'Menu', '1', '3', '1', '1', '9,50')")
+        Modal(Sub() Forms.Form1.RestauranteMenu.DropDownItems(1).PerformClick(), Teclado("1"))
+        Dim c = Forms.Carta_Virtual
+        c.fam1.PerformClick() : c.fam3.PerformClick()
+        Dim lineas = "temp_linea_" & c.Ntpv.Text & "_" & c.Nsesion.Text & "_" & c.Nticket.Text
+        Assert.Equal("Menu|9,5|1", CStr(Valor(bd, "SELECT CONCAT(articulo,'|',importe,'|',grupo) FROM " & lineas)))
+        ' The ticket emptied, the waiter leaves the virtual menu.
+        Consulta(bd, "DELETE FROM " & lineas)
+        c.actualizar_ticket()
+        c.Button1.PerformClick()
+        c.Close()
+        Reactivar()
+    End Sub
+
+    ''' <summary>
     ''' A waiter opens the virtual menu, orders two dishes (one twice), unlocks the table button
     ''' (a wrong password first), picks room 1 table 2 with 6 diners and ends the order; the till
     ''' recalls it with its room, table, lines and total.

@@ -204,6 +204,19 @@ Public Class TpvTests
         Assert.Equal("1", CStr(Valor(bd, "SELECT cliente FROM tickets")))
     End Sub
 
+    ''' <summary>A family with one price for all adds its line under its own sales group, not that of the family pressed before.</summary>
+    <Fact>
+    Public Sub Cobro_de_familia_lleva_su_grupo()
+        Dim bd = Caja("tpvgrupo")
+        Consulta(bd, "INSERT INTO familias (id, descripcion, pagina, posicion, grupo, cobro_unico, precio_c_iva) VALUES (4, 'Menu', '1', '2', '2', '1', '9,50')")
+        Dim t = Forms.tpv
+        GetType(tpv).GetMethod("actualizar_familias", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(t, Nothing)
+        t.fam1.PerformClick() : t.fam2.PerformClick()
+        Dim lineas = "temp_linea_" & t.Ntpv.Text & "_" & t.Nsesion.Text & "_" & t.Nticket.Text
+        Assert.Equal("Menu|9,5|2", CStr(Valor(bd, "SELECT CONCAT(articulo,'|',importe,'|',grupo) FROM " & lineas)))
+        CobrarEnMetalico("10")
+    End Sub
+
     <Fact>
     Public Sub Aparcar_y_recuperar_un_ticket()
         Dim bd = Caja("tpvapar")
@@ -229,6 +242,26 @@ Public Class TpvTests
         Assert.Equal({"4"}, Importes(bd))
         Assert.Equal("Ana Ruiz", CStr(Valor(bd, "SELECT nombre_cliente FROM tickets")))
         Assert.Equal("1", CStr(Valor(bd, "SELECT anulado FROM tickets_apar")))
+    End Sub
+
+    <Fact>
+    Public Sub Ticket_aparcado_eliminado_no_se_vuelve_a_abrir()
+        Dim bd = Caja("tpvapanul")
+        Dim t = Forms.tpv
+        t.fam1.PerformClick()
+        t.art2.PerformClick()
+        Dim aparcado = t.Nticket.Text
+        t.boton_apar_ticket.PerformClick()
+        t.Button17.PerformClick()
+        Dim l = Forms.listtickapar
+        ClicCelda(l, "DataGrid4_CellContentClick", l.DataGrid4, 0)
+        ' Eliminar voids the selected parked ticket: Abrir then has no ticket to reopen for sale.
+        l.Button3.PerformClick()
+        Assert.Equal("1", CStr(Valor(bd, "SELECT anulado FROM tickets_apar")))
+        l.Button1.PerformClick()
+        Assert.NotEqual(aparcado, t.Nticket.Text)
+        Assert.Equal(0, Lineas())
+        l.Hide()
     End Sub
 
     <Fact>
@@ -260,6 +293,25 @@ Public Class TpvTests
     End Sub
 
     <Fact>
+    Public Sub Cash_cube_cobra_dos_tickets_seguidos_con_el_mismo_billete()
+        Dim bd = Caja("tpvcc2")
+        D_TPV.My.Settings.ip_cash_cube = "127.0.0.1" : D_TPV.My.Settings.puerto_cash_cube = "5800"
+        Dim t = Forms.tpv
+        t.fam1.PerformClick()
+        ' Two tickets of 2,00, each paid with a 5 euro note: the second note counts as the first did.
+        For n = 1 To 2
+            t.art2.PerformClick()
+            t.Button68.PerformClick()
+            t.Enviar_comando_con_respuesta_cas_cube("INSERT;500")
+            Dim fin = Now.AddSeconds(15)
+            While Now < fin AndAlso CLng(Valor(bd, "SELECT COUNT(*) FROM tickets")) < n
+                Application.DoEvents() : Threading.Thread.Sleep(50)
+            End While
+            Assert.Equal("3", t.vueltas.Text)
+        Next
+    End Sub
+
+    <Fact>
     Public Sub Pago_fraccionado_reparte_el_total_en_partes_e_imprime_cada_una()
         Dim bd = Caja("tpvfrac")
         Dim p = Forms.pago_fraccionado
@@ -274,6 +326,19 @@ Public Class TpvTests
         Assert.True(p.Button7.Enabled)
         p.n_partes.Text = "1"
         Assert.Contains("4", Impreso(Sub() p.Button7.PerformClick(), bd))
+        p.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Pago_fraccionado_en_partes_iguales_suma_el_total()
+        Dim bd = Caja("tpvfrac3")
+        Dim p = Forms.pago_fraccionado
+        p.Show()
+        ' 100 in three: the last part takes the cent the rounding leaves over.
+        p.tot_compra.Text = "100"
+        p.n_partes.Text = "3"
+        p.CheckBox1.Checked = Not p.CheckBox1.Checked
+        Assert.Equal({"33,33", "33,33", "33,34"}, {p.TextBox1.Text, p.TextBox2.Text, p.TextBox3.Text})
         p.Close()
     End Sub
 
@@ -302,6 +367,21 @@ Public Class TpvTests
         Assert.Contains("Cafe solo", Impreso(Sub() u.Button1.PerformClick(), bd))
         ' "Imprimir en Otra": the last ticket again, on the printer picked in the print dialog.
         Assert.Contains("Cafe solo", Impreso(Sub() Modal(Sub() t.Button20.PerformClick(), Sub(d) d.BeginInvoke(Sub() d.AcceptButton.PerformClick())), bd))
+    End Sub
+
+    <Fact>
+    Public Sub Ticket_con_descuento_imprime_lo_ahorrado()
+        Dim bd = Caja("tpvahorro")
+        D_TPV.My.Settings.impr_ticket_auto = "1"
+        Dim t = Forms.tpv
+        t.imprimir_Ticket_Aut.Text = "1"
+        t.fam1.PerformClick()
+        t.art2.PerformClick()
+        ' 50 % off the ticket: 2,00 becomes 1,00, so 1 is saved.
+        Modal(Sub() t.Button31.PerformClick(), Teclear("50"))
+        Dim texto = Impreso(Sub() CobrarEnMetalico("1"), bd)
+        Assert.Matches("Importe sin Descuento:\s+2,00", texto)
+        Assert.Matches("Importe Ahorrado:\s+1\s", texto)
     End Sub
 
     <Fact>
