@@ -88,13 +88,7 @@ Public Class alta_Oferta
         End If
 
         Dim iv As String
-        Dim convertida As String
 
-        If Len(iva.Text) = 1 Then
-            convertida = "0" + iva.Text
-        Else
-            convertida = iva.Text
-        End If
 
         iv = 1 + CDbl(iva.Text) / 100
 
@@ -127,13 +121,7 @@ Public Class alta_Oferta
         End If
 
         Dim iv As String
-        Dim convertida As String
 
-        If Len(iva.Text) = 1 Then
-            convertida = "0" + iva.Text
-        Else
-            convertida = iva.Text
-        End If
 
         ' Same divisor as pc1.
         iv = 1 + CDbl(iva.Text) / 100

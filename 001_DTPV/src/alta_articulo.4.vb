@@ -436,16 +436,8 @@ Partial Public Class alta_articulo
     ''' pair.
     ''' </summary>
     Private Sub tpc1_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles tpc1.Validated
-        ' A one-digit rate is padded so "4" becomes "1,04", which is 1.04. Without the "0", it
-        ' would become "1,4", which is 1.4.
-        If Len(iva.Text) = 1 Then
-            valor2 = "0" + iva.Text
-        Else
-            valor2 = iva.Text
-        End If
         ' The divisor is computed as 1 plus the rate divided by 100, so it holds under any culture
         ' and for any rate, such as "21" giving 1.21.
-        valor = "1," + valor2
         ' Rounded to two decimals with Math.Round's default midpoint rule, which rounds a tie to
         ' the even digit, so 0.125 becomes 0.12. For example, tpc1 = 121 with iva "21" gives 121 /
         ' 1.21 = 100. Because of the rounding, values don't always convert back exactly: tpc1 = 10
@@ -454,87 +446,39 @@ Partial Public Class alta_articulo
     End Sub
 
     Private Sub tpc2_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles tpc2.Validated
-        If Len(iva.Text) = 1 Then
-            valor2 = "0" + iva.Text
-        Else
-            valor2 = iva.Text
-        End If
-        valor = "1," + valor2
         If IsNumeric(tpc2.Text) AndAlso IsNumeric(iva.Text) Then tps2.Text = CStr(Math.Round(CDbl(tpc2.Text) / (1 + CDbl(iva.Text) / 100), 2))
     End Sub
 
     Private Sub tpc3_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles tpc3.Validated
-        If Len(iva.Text) = 1 Then
-            valor2 = "0" + iva.Text
-        Else
-            valor2 = iva.Text
-        End If
-        valor = "1," + valor2
         If IsNumeric(tpc3.Text) AndAlso IsNumeric(iva.Text) Then tps3.Text = CStr(Math.Round(CDbl(tpc3.Text) / (1 + CDbl(iva.Text) / 100), 2))
     End Sub
 
     Private Sub tpc4_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles tpc4.Validated
-        If Len(iva.Text) = 1 Then
-            valor2 = "0" + iva.Text
-        Else
-            valor2 = iva.Text
-        End If
-        valor = "1," + valor2
         If IsNumeric(tpc4.Text) AndAlso IsNumeric(iva.Text) Then tps4.Text = CStr(Math.Round(CDbl(tpc4.Text) / (1 + CDbl(iva.Text) / 100), 2))
     End Sub
 
     Private Sub tpc5_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles tpc5.Validated
-        If Len(iva.Text) = 1 Then
-            valor2 = "0" + iva.Text
-        Else
-            valor2 = iva.Text
-        End If
-        valor = "1," + valor2
         If IsNumeric(tpc5.Text) AndAlso IsNumeric(iva.Text) Then tps5.Text = CStr(Math.Round(CDbl(tpc5.Text) / (1 + CDbl(iva.Text) / 100), 2))
     End Sub
 
 
     Private Sub tpc6_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles tpc6.Validated
-        If Len(iva.Text) = 1 Then
-            valor2 = "0" + iva.Text
-        Else
-            valor2 = iva.Text
-        End If
-        valor = "1," + valor2
         If IsNumeric(tpc6.Text) AndAlso IsNumeric(iva.Text) Then tps6.Text = CStr(Math.Round(CDbl(tpc6.Text) / (1 + CDbl(iva.Text) / 100), 2))
     End Sub
 
 
     Private Sub tpc7_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles tpc7.Validated
-        If Len(iva.Text) = 1 Then
-            valor2 = "0" + iva.Text
-        Else
-            valor2 = iva.Text
-        End If
-        valor = "1," + valor2
         If IsNumeric(tpc7.Text) AndAlso IsNumeric(iva.Text) Then tps7.Text = CStr(Math.Round(CDbl(tpc7.Text) / (1 + CDbl(iva.Text) / 100), 2))
     End Sub
 
 
     Private Sub tpc8_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles tpc8.Validated
-        If Len(iva.Text) = 1 Then
-            valor2 = "0" + iva.Text
-        Else
-            valor2 = iva.Text
-        End If
-        valor = "1," + valor2
         If IsNumeric(tpc8.Text) AndAlso IsNumeric(iva.Text) Then tps8.Text = CStr(Math.Round(CDbl(tpc8.Text) / (1 + CDbl(iva.Text) / 100), 2))
     End Sub
 
 
     Private Sub tpc9_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles tpc9.Validated
 
-        If Len(iva.Text) = 1 Then
-            valor2 = "0" + iva.Text
-        Else
-            valor2 = iva.Text
-        End If
-        valor = "1," + valor2
         If IsNumeric(tpc9.Text) AndAlso IsNumeric(iva.Text) Then tps9.Text = CStr(Math.Round(CDbl(tpc9.Text) / (1 + CDbl(iva.Text) / 100), 2))
     End Sub
 
@@ -545,100 +489,46 @@ Partial Public Class alta_articulo
     ''' </summary>
     Private Sub cpc1_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles cpc1.Validated
 
-        If Len(iva.Text) = 1 Then
-            valor2 = "0" + iva.Text
-        Else
-            valor2 = iva.Text
-        End If
-        valor = "1," + valor2
         If IsNumeric(cpc1.Text) AndAlso IsNumeric(iva.Text) Then cps1.Text = CStr(Math.Round(CDbl(cpc1.Text) / (1 + CDbl(iva.Text) / 100), 2))
     End Sub
 
     Private Sub cpc2_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles cpc2.Validated
-        If Len(iva.Text) = 1 Then
-            valor2 = "0" + iva.Text
-        Else
-            valor2 = iva.Text
-        End If
-        valor = "1," + valor2
         If IsNumeric(cpc2.Text) AndAlso IsNumeric(iva.Text) Then cps2.Text = CStr(Math.Round(CDbl(cpc2.Text) / (1 + CDbl(iva.Text) / 100), 2))
     End Sub
 
 
     Private Sub cpc3_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles cpc3.Validated
-        If Len(iva.Text) = 1 Then
-            valor2 = "0" + iva.Text
-        Else
-            valor2 = iva.Text
-        End If
-        valor = "1," + valor2
         If IsNumeric(cpc3.Text) AndAlso IsNumeric(iva.Text) Then cps3.Text = CStr(Math.Round(CDbl(cpc3.Text) / (1 + CDbl(iva.Text) / 100), 2))
     End Sub
 
 
     Private Sub cpc4_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles cpc4.Validated
-        If Len(iva.Text) = 1 Then
-            valor2 = "0" + iva.Text
-        Else
-            valor2 = iva.Text
-        End If
-        valor = "1," + valor2
         If IsNumeric(cpc4.Text) AndAlso IsNumeric(iva.Text) Then cps4.Text = CStr(Math.Round(CDbl(cpc4.Text) / (1 + CDbl(iva.Text) / 100), 2))
     End Sub
 
 
     Private Sub cpc5_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles cpc5.Validated
-        If Len(iva.Text) = 1 Then
-            valor2 = "0" + iva.Text
-        Else
-            valor2 = iva.Text
-        End If
-        valor = "1," + valor2
         If IsNumeric(cpc5.Text) AndAlso IsNumeric(iva.Text) Then cps5.Text = CStr(Math.Round(CDbl(cpc5.Text) / (1 + CDbl(iva.Text) / 100), 2))
     End Sub
 
 
     Private Sub cpc6_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles cpc6.Validated
 
-        If Len(iva.Text) = 1 Then
-            valor2 = "0" + iva.Text
-        Else
-            valor2 = iva.Text
-        End If
-        valor = "1," + valor2
         If IsNumeric(cpc6.Text) AndAlso IsNumeric(iva.Text) Then cps6.Text = CStr(Math.Round(CDbl(cpc6.Text) / (1 + CDbl(iva.Text) / 100), 2))
     End Sub
 
 
     Private Sub cpc7_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles cpc7.Validated
-        If Len(iva.Text) = 1 Then
-            valor2 = "0" + iva.Text
-        Else
-            valor2 = iva.Text
-        End If
-        valor = "1," + valor2
         If IsNumeric(cpc7.Text) AndAlso IsNumeric(iva.Text) Then cps7.Text = CStr(Math.Round(CDbl(cpc7.Text) / (1 + CDbl(iva.Text) / 100), 2))
     End Sub
 
 
     Private Sub cpc8_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles cpc8.Validated
-        If Len(iva.Text) = 1 Then
-            valor2 = "0" + iva.Text
-        Else
-            valor2 = iva.Text
-        End If
-        valor = "1," + valor2
         If IsNumeric(cpc8.Text) AndAlso IsNumeric(iva.Text) Then cps8.Text = CStr(Math.Round(CDbl(cpc8.Text) / (1 + CDbl(iva.Text) / 100), 2))
     End Sub
 
 
     Private Sub cpc9_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles cpc9.Validated
-        If Len(iva.Text) = 1 Then
-            valor2 = "0" + iva.Text
-        Else
-            valor2 = iva.Text
-        End If
-        valor = "1," + valor2
         If IsNumeric(cpc9.Text) AndAlso IsNumeric(iva.Text) Then cps9.Text = CStr(Math.Round(CDbl(cpc9.Text) / (1 + CDbl(iva.Text) / 100), 2))
 
     End Sub

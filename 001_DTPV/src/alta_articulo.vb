@@ -174,12 +174,6 @@ Partial Class alta_articulo
     Friend WithEvents Label345 As System.Windows.Forms.Label
 
     ''' <summary>
-    ''' At class level, Dim declares a Private field, so valor and valor2 can only be reached from
-    ''' inside this class. Both start as Nothing.
-    ''' </summary>
-    Dim valor2 As String
-    Dim valor As String
-    ''' <summary>
     ''' n_familia is Public, so it can be read or set from outside the form. It is Nothing until
     ''' something assigns it, and calling a String method on it before then throws.
     ''' </summary>

@@ -289,13 +289,6 @@ Partial Public Class listart
         If pc1.Text = "" Then
             pc1.Text = "0"
         End If
-        ' A one-digit rate is padded to two digits in valor2. The multiplier below does not use
-        ' this text.
-        If Len(iva.Text) = 1 Then
-            valor2 = "0" & iva.Text
-        Else
-            valor2 = iva.Text
-        End If
         ' The multiplier is 1 plus the VAT rate over 100, taken from the rate as a number, so VAT
         ' 21 gives 1.21 and VAT 4 gives 1.04.
         valor = 1 + CDbl(iva.Text) / 100
@@ -325,11 +318,6 @@ Partial Public Class listart
         If pc2.Text = "" Then
             pc2.Text = "0"
         End If
-        If Len(iva.Text) = 1 Then
-            valor2 = "0" & iva.Text
-        Else
-            valor2 = iva.Text
-        End If
         valor = 1 + CDbl(iva.Text) / 100
         ps2.Text = Math.Round(pc2.Text / valor, 2)
 
@@ -342,11 +330,6 @@ Partial Public Class listart
     Private Sub TextBox3_Validated(sender As Object, e As EventArgs) Handles pc3.Validated
         If pc3.Text = "" Then
             pc3.Text = "0"
-        End If
-        If Len(iva.Text) = 1 Then
-            valor2 = "0" & iva.Text
-        Else
-            valor2 = iva.Text
         End If
         valor = 1 + CDbl(iva.Text) / 100
         ps3.Text = Math.Round(pc3.Text / valor, 2)

@@ -14,13 +14,6 @@ Partial Public Class listart
         If pc4.Text = "" Then
             pc4.Text = "0"
         End If
-        ' The rate is padded to two digits so it can sit after "1," as the decimal part. This only
-        ' holds for rates 0 to 99; for example, 4 becomes 04.
-        If Len(iva.Text) = 1 Then
-            valor2 = "0" + iva.Text
-        Else
-            valor2 = iva.Text
-        End If
         ' valor is the divisor, 1 plus the rate over 100: iva 21 gives 1.21 and iva 4 gives 1.04,
         ' under any culture and for a rate with decimals.
         valor = 1 + CDbl(iva.Text) / 100
@@ -37,11 +30,6 @@ Partial Public Class listart
         If pc5.Text = "" Then
             pc5.Text = "0"
         End If
-        If Len(iva.Text) = 1 Then
-            valor2 = "0" + iva.Text
-        Else
-            valor2 = iva.Text
-        End If
         valor = 1 + CDbl(iva.Text) / 100
         ps5.Text = Math.Round(CDbl(pc5.Text) / valor, 2)
     End Sub
@@ -52,11 +40,6 @@ Partial Public Class listart
     Private Sub TextBox9_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles pc6.Validated
         If pc6.Text = "" Then
             pc6.Text = "0"
-        End If
-        If Len(iva.Text) = 1 Then
-            valor2 = "0" + iva.Text
-        Else
-            valor2 = iva.Text
         End If
         valor = 1 + CDbl(iva.Text) / 100
         ps6.Text = Math.Round(CDbl(pc6.Text) / valor, 2)
@@ -70,11 +53,6 @@ Partial Public Class listart
         If pc7.Text = "" Then
             pc7.Text = "0"
         End If
-        If Len(iva.Text) = 1 Then
-            valor2 = "0" + iva.Text
-        Else
-            valor2 = iva.Text
-        End If
         valor = 1 + CDbl(iva.Text) / 100
         ps7.Text = Math.Round(CDbl(pc7.Text) / valor, 2)
 
@@ -87,11 +65,6 @@ Partial Public Class listart
         If pc8.Text = "" Then
             pc8.Text = "0"
         End If
-        If Len(iva.Text) = 1 Then
-            valor2 = "0" + iva.Text
-        Else
-            valor2 = iva.Text
-        End If
         valor = 1 + CDbl(iva.Text) / 100
         ps8.Text = Math.Round(CDbl(pc8.Text) / valor, 2)
     End Sub
@@ -102,11 +75,6 @@ Partial Public Class listart
     Private Sub TextBox15_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles pc9.Validated
         If pc9.Text = "" Then
             pc9.Text = "0"
-        End If
-        If Len(iva.Text) = 1 Then
-            valor2 = "0" + iva.Text
-        Else
-            valor2 = iva.Text
         End If
         valor = 1 + CDbl(iva.Text) / 100
         ps9.Text = Math.Round(CDbl(pc9.Text) / valor, 2)
@@ -899,11 +867,6 @@ Partial Public Class listart
     ''' Tax-inclusive tpc1 back to net tps1, with the same divisor as pc4.
     ''' </summary>
     Private Sub tpc1_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles tpc1.Validated
-        If Len(iva.Text) = 1 Then
-            valor2 = "0" + iva.Text
-        Else
-            valor2 = iva.Text
-        End If
         valor = 1 + CDbl(iva.Text) / 100
         ' A blank tpc1 is written back as 0, so CDbl has a number to convert.
         If tpc1.Text = "" Then
@@ -916,11 +879,6 @@ Partial Public Class listart
     ''' Same as tpc1, from tpc2 into tps2.
     ''' </summary>
     Private Sub tpc2_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles tpc2.Validated
-        If Len(iva.Text) = 1 Then
-            valor2 = "0" + iva.Text
-        Else
-            valor2 = iva.Text
-        End If
         valor = 1 + CDbl(iva.Text) / 100
         If tpc2.Text = "" Then
             tpc2.Text = "0"

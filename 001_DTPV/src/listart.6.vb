@@ -66,11 +66,6 @@ Partial Public Class listart
         If pcp.Text = "" Then
             pcp.Text = "0,00"
         End If
-        If Len(iva.Text) = 1 Then
-            valor2 = "0" & iva.Text
-        Else
-            valor2 = iva.Text
-        End If
         valor = 1 + CDbl(iva.Text) / 100
         ' Undoes the tax on the cost price by dividing by 1 plus the rate over 100. For example,
         ' iva 21 gives 1.21 and pcp 121,00 gives psp 100,00.

@@ -359,7 +359,7 @@ Partial Public Class listart
     ''' string. The comparison valor = "" is True for Nothing in Visual Basic, but valor.Length
     ''' throws NullReferenceException.
     ''' </summary>
-    Dim valor2 As String, valor As String
+    Dim valor As String
     ''' <summary>
     ''' n_familia is Public on a Public form, so any code holding a reference to this form can set
     ''' it. It is not Shared, so each form instance keeps its own copy, and it starts as Nothing.

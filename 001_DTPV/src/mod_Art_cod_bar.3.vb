@@ -54,14 +54,6 @@ Partial Public Class mod_Art_cod_bar
         End If
 
 
-        ' A one-digit rate is padded to two digits in valor2, so 4 gives "04". The divisor below
-        ' does not use this text.
-        If Len(ComboBox1.Text) = 1 Then
-
-            valor2 = "0" + ComboBox1.Text
-        Else
-            valor2 = ComboBox1.Text
-        End If
         ' The divisor is 1 plus the rate over 100, taken from the rate as a number as
         ' ps1_Validated does, so a rate of 21 gives 1.21.
         valor = 1 + CDbl(ComboBox1.Text) / 100
@@ -99,12 +91,6 @@ Partial Public Class mod_Art_cod_bar
         End If
 
 
-        If Len(ComboBox1.Text) = 1 Then
-
-            valor2 = "0" + ComboBox1.Text
-        Else
-            valor2 = ComboBox1.Text
-        End If
         valor = 1 + CDbl(ComboBox1.Text) / 100
         ps2.Text = Mid(CDbl(pc2.Text) / CDbl(valor), 1, 20)
 
@@ -119,12 +105,6 @@ Partial Public Class mod_Art_cod_bar
         End If
 
 
-        If Len(ComboBox1.Text) = 1 Then
-
-            valor2 = "0" + ComboBox1.Text
-        Else
-            valor2 = ComboBox1.Text
-        End If
         valor = 1 + CDbl(ComboBox1.Text) / 100
         ps3.Text = Mid(CDbl(pc3.Text) / CDbl(valor), 1, 20)
 
@@ -139,12 +119,6 @@ Partial Public Class mod_Art_cod_bar
         End If
 
 
-        If Len(ComboBox1.Text) = 1 Then
-
-            valor2 = "0" + ComboBox1.Text
-        Else
-            valor2 = ComboBox1.Text
-        End If
         valor = 1 + CDbl(ComboBox1.Text) / 100
         ps4.Text = Mid(CDbl(pc4.Text) / CDbl(valor), 1, 20)
 
@@ -159,12 +133,6 @@ Partial Public Class mod_Art_cod_bar
         End If
 
 
-        If Len(ComboBox1.Text) = 1 Then
-
-            valor2 = "0" + ComboBox1.Text
-        Else
-            valor2 = ComboBox1.Text
-        End If
         valor = 1 + CDbl(ComboBox1.Text) / 100
         ps5.Text = Mid(CDbl(pc5.Text) / CDbl(valor), 1, 20)
 
@@ -180,12 +148,6 @@ Partial Public Class mod_Art_cod_bar
         End If
 
 
-        If Len(ComboBox1.Text) = 1 Then
-
-            valor2 = "0" + ComboBox1.Text
-        Else
-            valor2 = ComboBox1.Text
-        End If
         valor = 1 + CDbl(ComboBox1.Text) / 100
         ps6.Text = Mid(CDbl(pc6.Text) / CDbl(valor), 1, 20)
 
@@ -199,12 +161,6 @@ Partial Public Class mod_Art_cod_bar
             pc7.Text = "0"
         End If
 
-        If Len(ComboBox1.Text) = 1 Then
-
-            valor2 = "0" + ComboBox1.Text
-        Else
-            valor2 = ComboBox1.Text
-        End If
         valor = 1 + CDbl(ComboBox1.Text) / 100
         ps7.Text = Mid(CDbl(pc7.Text) / CDbl(valor), 1, 20)
 
@@ -219,12 +175,6 @@ Partial Public Class mod_Art_cod_bar
         End If
 
 
-        If Len(ComboBox1.Text) = 1 Then
-
-            valor2 = "0" + ComboBox1.Text
-        Else
-            valor2 = ComboBox1.Text
-        End If
         valor = 1 + CDbl(ComboBox1.Text) / 100
         ps8.Text = Mid(CDbl(pc8.Text) / CDbl(valor), 1, 20)
 
@@ -238,12 +188,6 @@ Partial Public Class mod_Art_cod_bar
             pc9.Text = "0"
         End If
 
-        If Len(ComboBox1.Text) = 1 Then
-
-            valor2 = "0" + ComboBox1.Text
-        Else
-            valor2 = ComboBox1.Text
-        End If
         valor = 1 + CDbl(ComboBox1.Text) / 100
         ps9.Text = Mid(CDbl(pc9.Text) / CDbl(valor), 1, 20)
 
