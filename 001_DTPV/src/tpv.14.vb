@@ -138,9 +138,9 @@ Partial Public Class tpv
             Case "1"
                 If Not alta_facturas_A_clientes_tpv.N_CLI.Text = "Contado" Then
 
-                    ' This method puts the customer id in the form caption, while
-                    ' guardar_Factura_nuevo puts it in codcli.
-                    Me.Text = alta_facturas_A_clientes_tpv.ID_CLI.Text
+                    ' This method puts the customer id in codcli, as
+                    ' guardar_Factura_nuevo does.
+                    codcli.Text = alta_facturas_A_clientes_tpv.ID_CLI.Text
                     APEL_CLI.Text = alta_facturas_A_clientes_tpv.APE_CLI.Text
                     DNI_CLI.Text = alta_facturas_A_clientes_tpv.DNI_CLI.Text
                     DIRECC_CLI.Text = alta_facturas_A_clientes_tpv.DIRECC_CLI.Text
@@ -151,7 +151,7 @@ Partial Public Class tpv
             Case "2"
                 If Not alta_facturas_A_clientes_tpv.N_CLI.Text = "Cash" Then
 
-                    Me.Text = alta_facturas_A_clientes_tpv.ID_CLI.Text
+                    codcli.Text = alta_facturas_A_clientes_tpv.ID_CLI.Text
                     APEL_CLI.Text = alta_facturas_A_clientes_tpv.APE_CLI.Text
                     DNI_CLI.Text = alta_facturas_A_clientes_tpv.DNI_CLI.Text
                     DIRECC_CLI.Text = alta_facturas_A_clientes_tpv.DIRECC_CLI.Text
@@ -162,7 +162,7 @@ Partial Public Class tpv
             Case "3"
                 If Not alta_facturas_A_clientes_tpv.N_CLI.Text = "Cash" Then
 
-                    Me.Text = alta_facturas_A_clientes_tpv.ID_CLI.Text
+                    codcli.Text = alta_facturas_A_clientes_tpv.ID_CLI.Text
                     APEL_CLI.Text = alta_facturas_A_clientes_tpv.APE_CLI.Text
                     DNI_CLI.Text = alta_facturas_A_clientes_tpv.DNI_CLI.Text
                     DIRECC_CLI.Text = alta_facturas_A_clientes_tpv.DIRECC_CLI.Text
@@ -173,7 +173,7 @@ Partial Public Class tpv
             Case Else
                 If Not alta_facturas_A_clientes_tpv.N_CLI.Text = "Contado" Then
 
-                    Me.Text = alta_facturas_A_clientes_tpv.ID_CLI.Text
+                    codcli.Text = alta_facturas_A_clientes_tpv.ID_CLI.Text
                     APEL_CLI.Text = alta_facturas_A_clientes_tpv.APE_CLI.Text
                     DNI_CLI.Text = alta_facturas_A_clientes_tpv.DNI_CLI.Text
                     DIRECC_CLI.Text = alta_facturas_A_clientes_tpv.DIRECC_CLI.Text
