@@ -44,6 +44,7 @@ Partial Public Class tpv
         cmdDB.CommandType = CommandType.Text
         ' This call is outside any Try, so a connection that could not be opened throws here.
         reader = cmdDB.ExecuteReader()
+        Try
         While reader.Read()
             Dim arraybytes As Byte() = Nothing
 
@@ -77,7 +78,7 @@ Partial Public Class tpv
                     End Try
 
                     ' Unlike grupo, a NULL iva or id is not caught here. The exception leaves the
-                    ' method before the reader and connection are closed.
+                    ' method, and the Finally below still closes the reader and connection.
                     iv_f1.Text = reader("iva")
                     idfam1.Text = reader("id")
                     ' The button is shown only after its id and VAT rate are set. If either read
@@ -362,11 +363,13 @@ Partial Public Class tpv
             
             End Select
         End While
+        Finally
         ' The reader is closed before the connection. The connection is closed last so that the
         ' next call starts from a closed connection.
         reader.Close()
         reader = Nothing
         Form1.dbCon.Close()
+        End Try
 
     End Sub
 
