@@ -68,6 +68,14 @@ Partial Public Class tpv
 
                 Form1.Conexion()
 
+                If Form1.server.Text <> "Localhost" And Form1.server.Text <> "localhost" And Form1.server.Text <> "LOCALHOST" And My.Settings.op_line = "1" And Form1.server2.Text <> "" Then
+                    dbComand.Connection = Form1.dbCon6
+                Else
+                    dbComand.Connection = Form1.dbCon
+                End If
+                ' Conexion makes new, closed connections: the chosen one is opened here.
+                dbComand.Connection.Open()
+
             End Try
 
         Catch ex As Exception
@@ -296,12 +304,14 @@ Partial Public Class tpv
         Else
         End If
 
-        ' Closes whichever connection the earlier test chose to open.
+        ' Closes whichever connection the earlier test chose to open, and dbCon, which the scan
+        ' table may have opened.
         Try
 
             If Form1.server.Text <> "Localhost" And Form1.server.Text <> "localhost" And Form1.server.Text <> "LOCALHOST" And My.Settings.op_line = "1" And Form1.server2.Text <> "" Then
 
                 Form1.dbCon6.Close()
+                Form1.dbCon.Close()
 
             Else
 
