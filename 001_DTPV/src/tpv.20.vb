@@ -223,15 +223,16 @@ Partial Public Class tpv
         ' impr_coci = '1' reach the slip.
         da.CommandText = "SELECT * FROM `" & temporal_linea_impresion.Replace("`", "``") & "` where impr_coci ='1'"
         da.CommandType = CommandType.Text
+        Dim cargadatagrid As MySqlDataReader = Nothing
         Try
-
-        Catch myerror As MySqlException
+            cargadatagrid = da.ExecuteReader
+        Catch myerror As Exception
             MsgBox(myerror.Message.ToString)
             Form1.insertar_notificacion(" Error " & myerror.Message.ToString)
             Form1.gestion_de_error(myerror.Message.ToString)
         End Try
-        Dim cargadatagrid As MySqlDataReader
-        cargadatagrid = da.ExecuteReader
+        If cargadatagrid IsNot Nothing Then
+        Try
         While cargadatagrid.Read
             ' Rows with an empty CANT print with a "-> " prefix cut to 26 characters in total,
             ' leaving 23 for the article. Other rows show up to 29 characters. Mid returns shorter
@@ -251,7 +252,10 @@ Partial Public Class tpv
             ' Each item row takes 15 units whatever its text length.
             lineasiguientes = lineasiguientes + 15
         End While
-        cargadatagrid.Close()
+        Finally
+            cargadatagrid.Close()
+        End Try
+        End If
 
         lineasiguientes = lineasiguientes + 15
         If My.Settings.impr_ticket_enri = False Then
@@ -284,6 +288,10 @@ Partial Public Class tpv
         lineasiguientes = lineasiguientes + 10
         ' Rows that run past the page bottom are not carried onto a second page.
         e.HasMorePages = False
+        Font.Dispose()
+        Font2.Dispose()
+        fnegrita.Dispose()
+        Font3.Dispose()
 
     End Sub
 #End Region
