@@ -31,7 +31,7 @@ Partial Public Class tpv
             Dim fuente_direccion_empre As System.Drawing.Font = New System.Drawing.Font(My.Settings.t_fuen_direcc_empre, My.Settings.tama_fuen_direcc_empre)
             Dim fuente_cabecera As System.Drawing.Font = New System.Drawing.Font(My.Settings.t_fuen_nom_cli, My.Settings.tama_fuen_nom_cli)
             Dim fuente_cif_cabecera As System.Drawing.Font = New System.Drawing.Font(My.Settings.t_fuen_cif_clie, My.Settings.tama_fuen_cif_clie)
-            Dim fuente_telefono_cabecera As System.Drawing.Font = New System.Drawing.Font(My.Settings.t_fuen_telefono_cli, My.Settings.tama_fuen_nom_cli)
+            Dim fuente_telefono_cabecera As System.Drawing.Font = New System.Drawing.Font(My.Settings.t_fuen_telefono_cli, My.Settings.tama_fuen_telefono_cli)
             Dim fuente_direccion As System.Drawing.Font = New System.Drawing.Font(My.Settings.t_fuen_direcc_cli, My.Settings.tama_fuen_direcc_cli)
             Dim fuente_fecha As System.Drawing.Font = New System.Drawing.Font(My.Settings.t_fuen_fecha_hora, My.Settings.tama_fuen_fecha_hora)
             Dim fuente_fact As System.Drawing.Font = New System.Drawing.Font(My.Settings.t_fuen_n_fact, My.Settings.tama_fuen_n_fact)
@@ -454,7 +454,7 @@ Partial Public Class tpv
                                 ' quantity, both converted with the current culture. "10,50" with
                                 ' quantity 2 gives 5,25. It is shown only when a quantity is
                                 ' present.
-                                preciou = toti / CDbl(rs_lin("cant"))
+                                preciou = Math.Round(toti / CDbl(rs_lin("cant")), 2)
 
                                 Dim ii As Integer = 0
                                 Dim unidadu As String = ""
@@ -554,7 +554,7 @@ Partial Public Class tpv
                                 ' In the R branch the unit price is computed from the unpadded
                                 ' total_importe. Padding only appends zeros, so the quotient is
                                 ' the same as in the N branch.
-                                preciouu = totiu / CDbl(rs_lin("num_art"))
+                                preciouu = Math.Round(totiu / CDbl(rs_lin("num_art")), 2)
 
                                 Dim iuu As Integer = 0
                                 Dim unidaduu As String = ""
@@ -807,6 +807,23 @@ Partial Public Class tpv
             ' The invoice is always printed as one page, however many groups and lines there are.
             e.HasMorePages = False
             Form1.dbCon2.Close()
+            printFont.Dispose()
+            printFont6.Dispose()
+            fuente_cabecera_empre.Dispose()
+            fuente_cif_empre.Dispose()
+            fuente_telefono_empre.Dispose()
+            fuente_direccion_empre.Dispose()
+            fuente_cabecera.Dispose()
+            fuente_cif_cabecera.Dispose()
+            fuente_telefono_cabecera.Dispose()
+            fuente_direccion.Dispose()
+            fuente_fecha.Dispose()
+            fuente_fact.Dispose()
+            fuente_loc.Dispose()
+            fuente_mesa.Dispose()
+            fuente_comen.Dispose()
+            sub_fact.Dispose()
+            printFont7.Dispose()
         End With
     End Sub
 End Class
