@@ -66,7 +66,7 @@ Partial Class tpv
         Dim fuente_direcc_empre As New Drawing.Font(My.Settings.t_fuen_direcc_empre, My.Settings.tama_fuen_direcc_empre)
         Dim fuente_nom_cli As New Drawing.Font(My.Settings.t_fuen_nom_cli, My.Settings.tama_fuen_nom_cli)
         Dim fuente_cif_cli As New Drawing.Font(My.Settings.t_fuen_cif_clie, My.Settings.tama_fuen_cif_clie)
-        Dim fuente_telefono_cli As New Drawing.Font(My.Settings.t_fuen_telefono_cli, My.Settings.tama_fuen_nom_cli)
+        Dim fuente_telefono_cli As New Drawing.Font(My.Settings.t_fuen_telefono_cli, My.Settings.tama_fuen_telefono_cli)
         Dim fuente_direcc_cli As New Drawing.Font(My.Settings.t_fuen_direcc_cli, My.Settings.tama_fuen_direcc_cli)
         Dim fuente_fecha_hora As New Drawing.Font(My.Settings.t_fuen_fecha_hora, My.Settings.tama_fuen_fecha_hora)
         Dim fuente_n_fact As New Drawing.Font(My.Settings.t_fuen_n_fact, My.Settings.tama_fuen_n_fact)
@@ -188,7 +188,7 @@ Partial Class tpv
                 Else
 
                     If My.Settings.visi_nom_cli = True Then
-                        e.Graphics.DrawString(f.N_CLI.Text + "" + f.APE_CLI.Text, fuente_nom_cli, Brushes.Black, Int(My.Settings.nombre_cli_x) * 1.4, My.Settings.Nombre_cli_y)
+                        e.Graphics.DrawString(f.N_CLI.Text + " " + f.APE_CLI.Text, fuente_nom_cli, Brushes.Black, Int(My.Settings.nombre_cli_x) * 1.4, My.Settings.Nombre_cli_y)
                         altura += fuente_nom_cli.GetHeight(e.Graphics)
                         altura += line
                     End If
@@ -610,7 +610,7 @@ Partial Class tpv
                         If Not NC_num = "" Then
                             ' The unit price is the line amount divided by the quantity. For
                             ' example, 7,50 over 3 gives 2,5 before padding.
-                            numero_num = CDbl(concepto_imp_num) / CDbl(LecturaLinea1("cant"))
+                            numero_num = Math.Round(CDbl(concepto_imp_num) / CDbl(LecturaLinea1("cant")), 2)
                             escribe_uni = 0
                             imprimir_uni = ""
                             total_uni = 0
@@ -737,7 +737,7 @@ Partial Class tpv
                         ' padding comes first.
                         NC_num = LecturaLinea1("num_art")
                         If Not NC_num = "" Then
-                            numero_num = CDbl(concepto_imp_num) / CDbl(LecturaLinea1("num_art"))
+                            numero_num = Math.Round(CDbl(concepto_imp_num) / CDbl(LecturaLinea1("num_art")), 2)
 
                             escribe_uni = 0
                             imprimir_uni = ""
@@ -1091,6 +1091,24 @@ Partial Class tpv
 
         Form1.dbCon2.Close()
         f = Nothing
+
+        fuente2.Dispose()
+        fuente3.Dispose()
+        fuente_empre.Dispose()
+        fuente_cif_empre.Dispose()
+        fuente_telefono_empre.Dispose()
+        fuente_direcc_empre.Dispose()
+        fuente_nom_cli.Dispose()
+        fuente_cif_cli.Dispose()
+        fuente_telefono_cli.Dispose()
+        fuente_direcc_cli.Dispose()
+        fuente_fecha_hora.Dispose()
+        fuente_n_fact.Dispose()
+        fuente_loc.Dispose()
+        fuente_mesa.Dispose()
+        fuente_n_comen.Dispose()
+        fuente_sub.Dispose()
+        fuente_peque.Dispose()
 
     End Sub
 
