@@ -313,10 +313,10 @@ Partial Public Class tpv
 
                 ' Xpro roughly right-aligns the amount by moving left about 6 to 7 px per
                 ' character beyond 4. For example, "12,50" has 5 characters, which is case 1, so
-                ' Xpro is 349. Lengths outside 4 to 8 leave Xpro at its previous value, which is 0
-                ' on the first row.
+                ' Xpro is 349. Lengths under 4 use the 4-character position, and lengths over 8
+                ' leave Xpro at its previous value, which is 0 on the first row.
                 Select Case Len(dr5("total_importe")) - 4
-                    Case 0
+                    Case Is <= 0
                         Xpro = 355
                     Case 1
                         Xpro = 349
@@ -331,7 +331,7 @@ Partial Public Class tpv
             Else
                 If My.Settings.impr_ticket_enri = fin_ticket Then
                     Select Case Len(dr5("total_importe")) - 4
-                        Case 0
+                        Case Is <= 0
                             Xpro = 225
                         Case 1
                             Xpro = 219
@@ -365,7 +365,7 @@ Partial Public Class tpv
             ' which drops trailing zeros. For example, 12.5 gives "12,5", which has 4 characters,
             ' so Xpro is 345.
             Select Case Len(CStr(hor_act)) - 4
-                Case 0
+                Case Is <= 0
                     Xpro = 345
                 Case 1
                     Xpro = 339
@@ -380,7 +380,7 @@ Partial Public Class tpv
         Else
             If My.Settings.impr_ticket_enri = fin_ticket Then
                 Select Case Len(CStr(hor_act)) - 4
-                    Case 0
+                    Case Is <= 0
                         Xpro = 210
                     Case 1
                         Xpro = 204
@@ -444,6 +444,9 @@ Partial Public Class tpv
         ' Everything is drawn on this single page; rows beyond the page bounds are not carried to
         ' another page.
         e.HasMorePages = False
+        Font.Dispose()
+        Font_t.Dispose()
+        Font_final.Dispose()
     End Sub
 
 #End Region
