@@ -105,6 +105,7 @@ Partial Public Class tpv
             Comando.Parameters.AddWithValue("@id", id)
             Comando.CommandType = CommandType.Text
 
+            Try
             Registrosdemto = Comando.ExecuteReader
             ' If no row matches, the form keeps its previous values; if several match, the last
             ' one wins.
@@ -127,19 +128,23 @@ Partial Public Class tpv
                 Else
                     .tari_minutos.Checked = False
                 End If
-                ' On a value that cannot be read, the field keeps its previous text.
+                ' On a value that cannot be read, the field is set to 0, as a new article has.
                 Try
                     .min_min.Text = CType(Registrosdemto.Item("minutos_minimos"), String)
                 Catch ex As Exception
+                    .min_min.Text = "0"
                 End Try
                 Try
                     .min_gratu.Text = CType(Registrosdemto.Item("minutos_gratis"), String) 'minutos_gratis
                 Catch ex As Exception
+                    .min_gratu.Text = "0"
                 End Try
 
             End While
+            Finally
+                If Registrosdemto IsNot Nothing Then Registrosdemto.Close()
+                Form1.dbCon.Close()
+            End Try
         End With
-
-        Form1.dbCon.Close()
     End Sub
 End Class
