@@ -23,17 +23,16 @@ Partial Public Class tpv
             Dim anchura_imagen As Integer = PictureBox3.Image.Width
             Dim altura_imagen As Integer = PictureBox3.Image.Height
             If Me.impri_image_200.Text <> "1" Then ' Imprimir imagenes?
-                ' Centring over a 270-wide area uses the image's own width, not the drawn width.
-                ' An image 150 wide gives PosX = (270 - 150) / 2 = 60.
-                Dim PosX As Integer = (270 - anchura_imagen) / 2
+                ' Centring over a 270-wide area uses the drawn width, so a 100-wide image gives
+                ' PosX = (270 - 100) / 2 = 85.
+                Dim PosX As Integer = (270 - 100) / 2
                 e.Graphics.DrawImage(PictureBox3.Image, PosX, 10, 100, 100)
             Else
-                Dim PosX As Integer = (270 - anchura_imagen) / 2
+                Dim PosX As Integer = (270 - 200) / 2
                 e.Graphics.DrawImage(PictureBox3.Image, PosX, 10, 200, 100)
             End If
-            ' The text starts below the image's own height, not the drawn height of 100. An image
-            ' 300 high puts the shop name at y = 320.
-            posicion_y = altura_imagen + 20
+            ' The text starts below the drawn height of 100, so the shop name is at y = 120.
+            posicion_y = 100 + 20
         Else
             posicion_y = 10
         End If
@@ -100,6 +99,9 @@ Partial Public Class tpv
                 e.Graphics.DrawString(Me.direccion.Text, tipoLetra, Brushes.Black, 10, posicion_y)
                 posicion_y = posicion_y + 15
                 posicion_altura_y += altura
+                e.Graphics.DrawString(Me.ciudad.Text, tipoLetra, Brushes.Black, 10, posicion_y)
+                posicion_y = posicion_y + 15
+                posicion_altura_y += altura
                 e.Graphics.DrawString("Téléphone: " & Me.telefono.Text, tipoLetra, Brushes.Black, 10, posicion_y)
                 posicion_y = posicion_y + 15
                 posicion_altura_y += altura
@@ -125,6 +127,9 @@ Partial Public Class tpv
                 e.Graphics.DrawString(Me.direccion.Text, tipoLetra, Brushes.Black, 10, posicion_y)
                 posicion_y = posicion_y + 15
                 posicion_altura_y += altura
+                e.Graphics.DrawString(Me.ciudad.Text, tipoLetra, Brushes.Black, 10, posicion_y)
+                posicion_y = posicion_y + 15
+                posicion_altura_y += altura
                 e.Graphics.DrawString("Phone:" & Me.telefono.Text, tipoLetra, Brushes.Black, 10, posicion_y)
                 posicion_y = posicion_y + 15
                 posicion_altura_y += altura
@@ -133,7 +138,7 @@ Partial Public Class tpv
                 If Me.ncli.Text = "None" Then
                     e.Graphics.DrawString("Client: Cash", tipoLetra, Brushes.Black, 10, posicion_y)
                 Else
-                    e.Graphics.DrawString("Client:" & Me.ncli.Text & "" & Me.APEL_CLI.Text, tipoLetra, Brushes.Black, 10, posicion_y)
+                    e.Graphics.DrawString("Client:" & Me.ncli.Text & " " & Me.APEL_CLI.Text, tipoLetra, Brushes.Black, 10, posicion_y)
                 End If
             Case Else
 
@@ -149,6 +154,9 @@ Partial Public Class tpv
                 posicion_y = posicion_y + 15
                 posicion_altura_y += altura
                 e.Graphics.DrawString(Me.direccion.Text, tipoLetra, Brushes.Black, 10, posicion_y)
+                posicion_y = posicion_y + 15
+                posicion_altura_y += altura
+                e.Graphics.DrawString(Me.ciudad.Text, tipoLetra, Brushes.Black, 10, posicion_y)
                 posicion_y = posicion_y + 15
                 posicion_altura_y += altura
                 e.Graphics.DrawString("TFNO: " & Me.telefono.Text, tipoLetra, Brushes.Black, 10, posicion_y)
@@ -269,7 +277,8 @@ Partial Public Class tpv
         CommandSQL.CommandText = "SELECT * FROM `" & nombretabla.Replace("`", "``") & "`"
         CommandSQL.CommandType = CommandType.Text
         Try
-        Catch myerror As MySqlException
+            RD = CommandSQL.ExecuteReader
+        Catch myerror As Exception
             MsgBox(myerror.Message.ToString)
 
             Form1.insertar_notificacion(" Error " & myerror.Message.ToString)
@@ -277,8 +286,7 @@ Partial Public Class tpv
         End Try
 
 
-        ' A failure here, such as a missing table, is not caught in this method.
-        RD = CommandSQL.ExecuteReader
+        ' If the ticket's table or the connection is unavailable, no item lines are printed.
         Dim cant As Integer
         Dim desc As Integer
         Dim cod_articulo As String
@@ -286,9 +294,9 @@ Partial Public Class tpv
         Dim imp_producto_trasl As Double
         Dim Nombre_producto As String
         Dim tot_dto As Double
-        Dim Posx_imp As Integer
+        Dim Posx_imp As Integer = If(My.Settings.impr_ticket_enri, 215, 330)
 
-        While RD.Read
+        While RD IsNot Nothing AndAlso RD.Read
             ' CANT is compared as text. Rows with an empty CANT print with a "-> " prefix and are
             ' cut to 26 characters in total. Other rows are cut to 29, so both fit the same column
             ' width.
@@ -304,9 +312,9 @@ Partial Public Class tpv
                 Case True
                     e.Graphics.DrawString(RD.Item("cant"), tipoLetra, Brushes.Black, 195, posicion_y)
             End Select
-            Posx_imp = 215
+            Posx_imp = If(My.Settings.impr_ticket_enri, 215, 330)
             ' A gift receipt hides prices, so every row shows "??????" in the amount column at x
-            ' 215.
+            ' 215, or 330 in the wide layout.
             e.Graphics.DrawString("??????", tipoLetra, Brushes.Black, Posx_imp, posicion_y)
 
             ' dto_linea is compared as text, so only the exact string "0" counts as no discount.
@@ -331,7 +339,7 @@ Partial Public Class tpv
             End If
 
         End While
-        RD.Close()
+        If RD IsNot Nothing Then RD.Close()
 
         posicion_y = posicion_y + 15
         ' ndto is raised to dto only when ndto is already non-zero and dto is larger. A zero ndto
@@ -404,7 +412,7 @@ Partial Public Class tpv
         End If
 
         ' The total line prints the word for "gift" in place of an amount, at Posx_imp. That is
-        ' 215 after any item row, or 0 when the table was empty.
+        ' 215, or 330 in the wide layout.
         Select Case My.Settings.idioma
             Case "1"
                 e.Graphics.DrawString("TOTAL IMPORTE:", Font11bold, Brushes.Black, 10, posicion_y)
@@ -659,6 +667,8 @@ Partial Public Class tpv
                         Ln3 = CSng(Ln3 + Ln4)
                     Next ZZZ
                 Next RRR
+                penBlanco.Dispose()
+                penNegro.Dispose()
 
                 ' The readable code is printed 40 units down, below the bars.
                 posicion_y = posicion_y + 40
@@ -666,6 +676,10 @@ Partial Public Class tpv
         End Select
         posicion_y = posicion_y + 10
 
+        Font9.Dispose()
+        FontPeq.Dispose()
+        Font11bold.Dispose()
+        Font6.Dispose()
         ' The receipt never continues onto a second page, however many lines it has.
         e.HasMorePages = False
     End Sub
