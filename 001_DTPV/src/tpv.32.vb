@@ -30,7 +30,7 @@ Partial Public Class tpv
         Dim imp_real As Double
         Dim imp_dto_total As Double
         Dim imp_dto_total_linea As Double
-        Dim dto_total As Integer
+        Dim dto_total As Double
         Dim imp_pro_iva0 As Double
         Dim imp_pro_iva1 As Double
         Dim imp_pro_iva2 As Double
@@ -59,16 +59,16 @@ Partial Public Class tpv
             Dim al200 As Integer = Me.PictureBox3.Image.Width
             Dim ai200 As Integer = Me.PictureBox3.Image.Height
             If Not impri_image_200.Text = "1" Then
-                ' The left offset centres the image's own width in a 270-wide strip, e.g. width
-                ' 150 gives 60. The image is then drawn at 100 or 200 wide, not at that width.
-                Dim m_ancho As Integer = CInt((270 - al200) / 2)
+                ' The left offset centres the drawn width in a 270-wide strip, e.g. width
+                ' 100 gives 85. The image is drawn at 100 or 200 wide, whatever its own width.
+                Dim m_ancho As Integer = CInt((270 - 100) / 2)
                 e.Graphics.DrawImage(PictureBox3.Image, m_ancho, 10, 100, 100)
             Else
-                Dim m_ancho200 As Integer = CInt((270 - al200) / 2)
+                Dim m_ancho200 As Integer = CInt((270 - 200) / 2)
                 e.Graphics.DrawImage(PictureBox3.Image, m_ancho200, 10, 200, 100)
             End If
-            ' Text starts 20 below the image's own height, not the 100 it is drawn at.
-            at = ai200 + 20 ''suma el alto del logo para empezar a escribir los datos
+            ' Text starts 20 below the 100 the image is drawn at, whatever its own height.
+            at = 100 + 20 ''suma el alto del logo para empezar a escribir los datos
         Else
             at = 10
         End If
@@ -155,6 +155,9 @@ Partial Public Class tpv
                 e.Graphics.DrawString(Me.direccion.Text, fnt_pendiente, Brushes.Black, 10, at)
                 at = at + 15
                 Ypos += fuente_altura
+                e.Graphics.DrawString(Me.ciudad.Text, fnt_pendiente, Brushes.Black, 10, at)
+                at = at + 15
+                Ypos += fuente_altura
                 'telefono
                 e.Graphics.DrawString("Téléphone: " & Me.telefono.Text, fnt_pendiente, Brushes.Black, 10, at)
                 at = at + 15
@@ -193,6 +196,9 @@ Partial Public Class tpv
                     e.Graphics.DrawString(Me.direccion.Text, fnt_pendiente, Brushes.Black, 10, at)
                     at = at + 15
                     Ypos += fuente_altura
+                    e.Graphics.DrawString(Me.ciudad.Text, fnt_pendiente, Brushes.Black, 10, at)
+                    at = at + 15
+                    Ypos += fuente_altura
                     'telefono
                     e.Graphics.DrawString("Phone:" & Me.telefono.Text, fnt_pendiente, Brushes.Black, 10, at)
                     at = at + 15
@@ -203,7 +209,7 @@ Partial Public Class tpv
                     If Me.ncli.Text = "None" Then
                         e.Graphics.DrawString("Client: Cash", fnt_pendiente, Brushes.Black, 10, at)
                     Else
-                        e.Graphics.DrawString("Client:" & ncli.Text & "" & APEL_CLI.Text, fnt_pendiente, Brushes.Black, 10, at)
+                        e.Graphics.DrawString("Client:" & ncli.Text & " " & APEL_CLI.Text, fnt_pendiente, Brushes.Black, 10, at)
                     End If
 
                     at = at + 35
@@ -226,6 +232,9 @@ Partial Public Class tpv
                     at = at + 15
                     Ypos += fuente_altura
                     e.Graphics.DrawString(Me.direccion.Text, fnt_pendiente, Brushes.Black, 10, at)
+                    at = at + 15
+                    Ypos += fuente_altura
+                    e.Graphics.DrawString(Me.ciudad.Text, fnt_pendiente, Brushes.Black, 10, at)
                     at = at + 15
                     Ypos += fuente_altura
                     e.Graphics.DrawString("TFNO: " & Me.telefono.Text, fnt_pendiente, Brushes.Black, 10, at)
@@ -381,7 +390,8 @@ Partial Public Class tpv
         cmd77.CommandText = "SELECT * FROM `" & buscaridventa.Replace("`", "``") & "`"
         cmd77.CommandType = CommandType.Text
         Try
-        Catch MySqlException As MySql.Data.MySqlClient.MySqlException
+            dbReader3 = cmd77.ExecuteReader
+        Catch MySqlException As Exception
             MsgBox(MySqlException.Message.ToString)
             Form1.insertar_notificacion(" Error " & MySqlException.Message.ToString)
             Form1.gestion_de_error(MySqlException.Message.ToString)
@@ -389,11 +399,10 @@ Partial Public Class tpv
 
         End Try
 
-        ' The reader runs outside any Try, so a missing ticket table or a failed connection raises
-        ' out of the print handler.
-        dbReader3 = cmd77.ExecuteReader
+        ' The reader is opened inside the Try above; if the ticket table or the connection is
+        ' unavailable, no sale lines are printed.
         Dim imp_enr_cant As Integer
-        While dbReader3.Read()
+        While dbReader3 IsNot Nothing AndAlso dbReader3.Read()
 
             ' An empty CANT marks a sub-line. It gets a "-> " prefix and is cut to 26 characters,
             ' leaving 23 for the article, against 29 for a normal line.
@@ -443,7 +452,7 @@ Partial Public Class tpv
                 ' 0 and x 355, "12,50" gives 1 and x 349. Each extra digit moves it about 6 to 7
                 ' units left.
                 Select Case Len(dbReader3("Importe")) - 4
-                    Case "0"
+                    Case Is <= 0
                         imp_enr_cant = "355"
                     Case "1"
                         imp_enr_cant = "349"
@@ -460,7 +469,7 @@ Partial Public Class tpv
             Else
                 If impri_enri = True Then
                     Select Case Len(dbReader3("Importe")) - 4
-                        Case "0"
+                        Case Is <= 0
                             imp_enr_cant = "225"
                         Case "1"
                             imp_enr_cant = "219"
@@ -479,10 +488,9 @@ Partial Public Class tpv
             ' Only lines with a line discount feed the savings. The saving is imp_sin_dto minus
             ' importe, e.g. 10 before and 8 after saves 2.
             If Not dbReader3.Item("dto_linea") = "0" Then
-                ' dto_total tracks the highest line discount, truncated by Int, so 12,5 counts as
-                ' 12. A line at 0,5 % adds to the savings but leaves dto_total at 0.
-                If Int(dbReader3.Item("dto_linea")) > dto_total Then
-                    dto_total = Int(dbReader3.Item("dto_linea"))
+                ' dto_total tracks the highest line discount, so a line at 0,5 % counts as 0,5.
+                If CDbl(dbReader3.Item("dto_linea")) > dto_total Then
+                    dto_total = CDbl(dbReader3.Item("dto_linea"))
                 End If
 
                 imp_real = dbReader3.Item("imp_sin_dto") - dbReader3.Item("importe")
@@ -506,7 +514,7 @@ Partial Public Class tpv
         End While
         ' Close the reader before its connection. The server test below must match the one used
         ' when opening, so the same connection is closed.
-        dbReader3.Close()
+        If dbReader3 IsNot Nothing Then dbReader3.Close()
 
         Try
             If Not Form1.server.Text = "Localhost" And Not Form1.server.Text = "localhost" And Not Form1.server.Text = "LOCALHOST" And My.Settings.op_line = "1" And Not Form1.server2.Text = "" Then
@@ -558,8 +566,7 @@ Partial Public Class tpv
             End If
         End If
 
-        ' The savings block prints only when dto_total is non-zero. Savings from lines whose
-        ' discount truncates to 0 are accumulated but not shown.
+        ' The savings block prints only when some line had a discount.
         If Not dto_total = 0 Then '' si ha habido dto por linea pone el total de dto
 
             Dim idi31 As String = My.Settings.idioma
@@ -730,7 +737,7 @@ Partial Public Class tpv
             ' The total uses the same length-based alignment as the line amounts, with offsets 10
             ' further left for the bold 9-point font. "25,90" gives 339 in the wide layout.
             Select Case Len(total.Text) - 4
-                Case "0"
+                Case Is <= 0
                     imp_enr_cant = "345"
                 Case "1"
                     imp_enr_cant = "339"
@@ -745,7 +752,7 @@ Partial Public Class tpv
         Else
             If impri_enri2 = True Then
                 Select Case Len(total.Text) - 4
-                    Case "0"
+                    Case Is <= 0
                         imp_enr_cant = "210"
                     Case "1"
                         imp_enr_cant = "204"
@@ -811,7 +818,7 @@ Partial Public Class tpv
             Dim impri_enri3 As Boolean = My.Settings.impr_ticket_enri
             If impri_enri3 = False Then
                 Select Case Len(cantidad.Text) - 4
-                    Case "0"
+                    Case Is <= 0
                         imp_enr_cant = "345"
                     Case "1"
                         imp_enr_cant = "339"
@@ -826,7 +833,7 @@ Partial Public Class tpv
             Else
                 If impri_enri3 = True Then
                     Select Case Len(cantidad.Text) - 4
-                        Case "0"
+                        Case Is <= 0
                             imp_enr_cant = "210"
                         Case "1"
                             imp_enr_cant = "204"
@@ -895,7 +902,7 @@ Partial Public Class tpv
             Dim impri_enri4 As Boolean = My.Settings.impr_ticket_enri
             If impri_enri4 = False Then
                 Select Case Len(cantidad_dev) - 4
-                    Case "0"
+                    Case Is <= 0
                         imp_enr_cant = "345"
                     Case "1"
                         imp_enr_cant = "339"
@@ -910,7 +917,7 @@ Partial Public Class tpv
             Else
                 If impri_enri4 = True Then
                     Select Case Len(cantidad_dev) - 4
-                        Case "0"
+                        Case Is <= 0
                             imp_enr_cant = "210"
                         Case "1"
                             imp_enr_cant = "204"
@@ -1317,6 +1324,8 @@ Partial Public Class tpv
 
                 Next
 
+                lapiz.Dispose()
+                lapiz2.Dispose()
                 ' The human-readable code is printed 40 below the bar top, clear of the 25-high
                 ' bars drawn from at + 5.
                 at = at + 40
@@ -1326,6 +1335,10 @@ Partial Public Class tpv
         End If
 
         at = at + 10
+        fuente_1.Dispose()
+        fuente_2.Dispose()
+        fnt.Dispose()
+        fntx.Dispose()
         ' The whole receipt is drawn on one page. Anything below the page bottom is not printed on
         ' a second page.
         e.HasMorePages = False
