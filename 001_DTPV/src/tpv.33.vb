@@ -54,6 +54,7 @@ Partial Public Class tpv
         End Select
         ' Only one page is printed, so this handler is not called again for the same job.
         e.HasMorePages = False
+        printFont2.Dispose()
 
 
 
@@ -435,6 +436,9 @@ Partial Public Class tpv
         ycant = ycant + 10
         '----------------------------------------------------
         e.HasMorePages = False
+        printFont8.Dispose()
+        printFont9.Dispose()
+        printFont10.Dispose()
 
 
     End Sub
