@@ -94,8 +94,7 @@ Partial Public Class tpv
                 e.Graphics.DrawString("Telephone: " & telefono.Text, subfuente, Brushes.Black, 10, 110)
                 posicion = posicion + alturasubrayado1
 
-                e.Graphics.DrawString("Saldo", lineitems, Brushes.Black, 170, x)
-                e.Graphics.DrawString("S. Reg.", lineitems, Brushes.Black, 200, x)
+                e.Graphics.DrawString("Réalisé par: " & Nvend.Text, subfuente, Brushes.Black, 10, 125)
                 x = 125
                 x = x + 15
                 e.Graphics.DrawString(Now.ToString, subfuente, Brushes.Black, 10, x)
@@ -205,9 +204,10 @@ Partial Public Class tpv
         mihoja.CommandText = "SELECT id,nombre,apellidos,saldo,saldo_regalo FROM " & tabla & ";"
         mihoja.CommandType = CommandType.Text
 
+        Dim DR1 As IDataReader = Nothing
         Try
-
-        Catch EX1 As MySqlException
+            DR1 = mihoja.ExecuteReader()
+        Catch EX1 As Exception
 
             MsgBox(EX1.Message.ToString)
             Form1.insertar_notificacion(" Error " + EX1.Message.ToString)
@@ -216,10 +216,10 @@ Partial Public Class tpv
         End Try
         ' The reader stays open on Form1.dbCon while the rows are drawn. Nothing else may use that
         ' connection until DR1 is closed.
-        Dim DR1 As IDataReader = mihoja.ExecuteReader()
+        Try
 
         ' Each customer takes 10 points, so 20 customers move x from 170 to 370.
-        While DR1.Read()
+        While DR1 IsNot Nothing AndAlso DR1.Read()
             e.Graphics.DrawString(DR1.Item("id"), lineitems, Brushes.Black, 10, x)
             ' Mid is 1-based, so this keeps at most the first 50 characters of "nombre apellidos".
             ' A longer name is cut, not wrapped. The column starts at 30 and the balance column
@@ -231,10 +231,12 @@ Partial Public Class tpv
             x = x + 10
         End While
 
+        Finally
         ' The reader is closed before the shared connection is closed.
-        DR1.Close()
+        If DR1 IsNot Nothing Then DR1.Close()
 
         Form1.dbCon.Close()
+        End Try
 
         ' uso un final de listado para dar salto en el software de impresion  termial...
 
@@ -250,6 +252,10 @@ Partial Public Class tpv
         x = x + 150
         e.Graphics.DrawString(".", lineitems, Brushes.Black, 10, x)
         x = x + 10
+
+        subfuente.Dispose()
+        negrita.Dispose()
+        lineitems.Dispose()
 
         ' No second page is ever requested.
         e.HasMorePages = False
