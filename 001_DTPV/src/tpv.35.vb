@@ -237,17 +237,16 @@ Partial Public Class tpv
         comando.CommandText = "SELECT * FROM " & tabla7 & " where (sesion = @sesion) and ( anulado <> '1');"
         comando.Parameters.AddWithValue("@sesion", sesion_arqueo.Text)
         comando.CommandType = CommandType.Text
+        ''abrimos el objeto data reader
+        Dim reader As IDataReader = Nothing
         Try
-        Catch myException As MySqlException
+            ''leemos todas las filas obtenidas
+            reader = comando.ExecuteReader()
+        Catch myException As Exception
             MsgBox(myException.Message.ToString)
             Call Form1.insertar_notificacion(" Error " & myException.Message.ToString)
             Call Form1.gestion_de_error(myException.Message.ToString)
         End Try
-        ''abrimos el objeto data reader
-        Dim reader As IDataReader
-
-        ''leemos todas las filas obtenidas
-        reader = comando.ExecuteReader()
         Dim fecha6 As DateTime, hora6 As Integer = 0
         ' 24 amount buckets and 24 count buckets, one pair per hour of the day. Slot n collects
         ' tickets whose hora falls between n:00 and n:59.
@@ -300,15 +299,14 @@ Partial Public Class tpv
         Dim numero_22 As Integer = 0
         Dim numero_23 As Integer = 0
 
-        Do While reader.Read()
+        Do While reader IsNot Nothing AndAlso reader.Read()
             Try
                 ' If hora cannot be converted to DateTime, a message box is shown for that row and
-                ' fecha6 keeps its previous value. That is the hour of the preceding row, or hour
-                ' 0 for the first row, since an unassigned DateTime is midnight. The row's amount
-                ' is still added to that slot.
+                ' the row is left out of every slot.
                 fecha6 = reader("hora")
             Catch ex As Exception
                 MsgBox("Error de configuracion de fecha/hora. " & ex.ToString)
+                Continue Do
             End Try
 
             ' Only the hour of hora is used and the date is ignored, so tickets from different
@@ -395,7 +393,7 @@ Partial Public Class tpv
         Loop
         ' The reader is closed before the connection. Each later section reopens Form1.dbCon on
         ' its own.
-        reader.Close()
+        If reader IsNot Nothing Then reader.Close()
         Form1.dbCon.Close()
 
         'Impresion Tramos Horarios Arqueo
@@ -635,15 +633,15 @@ Partial Public Class tpv
             comando3.CommandText = "SELECT * FROM anotaciones_de_caja where (Sesion = @sesion);"
             comando3.Parameters.AddWithValue("@sesion", sesion_arqueo.Text)
             comando3.CommandType = CommandType.Text
+            Dim reader3 As IDataReader = Nothing
             Try
-            Catch myException As MySqlException
+                reader3 = comando3.ExecuteReader()
+            Catch myException As Exception
                 MsgBox(myException.Message.ToString)
                 Call Form1.insertar_notificacion(" Error " & myException.Message.ToString)
                 Call Form1.gestion_de_error(myException.Message.ToString)
             End Try
-            Dim reader3 As IDataReader
-            reader3 = comando3.ExecuteReader()
-            Do While reader3.Read()
+            Do While reader3 IsNot Nothing AndAlso reader3.Read()
                 e.Graphics.DrawString(reader3("descripcion"), bodyFont, System.Drawing.Brushes.Black, 10, yPos2)
                 ' Entrada amounts get "+" and Salida amounts get "-"; any other movement type is
                 ' printed with no sign. importe is printed as stored, without
@@ -854,11 +852,10 @@ Partial Public Class tpv
             End If
 
             ' Average ticket = total_tramos / totti. For example, 245,5 over 10 tickets gives
-            ' 24,55. "/" is floating-point division, so a ticket count of 0 gives Infinity, or NaN
-            ' when the total is also 0, rather than an exception. Int on an empty or non-numeric
+            ' 24,55. A ticket count of 0 prints an average of 0. Int on an empty or non-numeric
             ' totti text throws. total_tramos inside the parentheses is printed without
             ' formatting.
-            e.Graphics.DrawString("Media Tickets (" & total_tramos & " " & Form1.simbolo_moneda.Text & " / " & totti.Text & " Tickets) = " & Form1.poner_ceros_importes(total_tramos / Int(totti.Text)) & " " & Form1.simbolo_moneda.Text, bodyFont, System.Drawing.Brushes.Black, 10, yPos2)
+            e.Graphics.DrawString("Media Tickets (" & total_tramos & " " & Form1.simbolo_moneda.Text & " / " & totti.Text & " Tickets) = " & Form1.poner_ceros_importes(If(Int(totti.Text) > 0, total_tramos / Int(totti.Text), 0)) & " " & Form1.simbolo_moneda.Text, bodyFont, System.Drawing.Brushes.Black, 10, yPos2)
             yPos2 = yPos2 + 15
         ElseIf My.Settings.idioma = "2" Then
             If Int(n_fact_c.Text) > 0 Then
@@ -885,7 +882,7 @@ Partial Public Class tpv
             Else
             End If
 
-            e.Graphics.DrawString("statistiques moyenne billets (" & total_tramos & " " & Form1.simbolo_moneda.Text & " / " & totti.Text & " Billets) = " & Form1.poner_ceros_importes(total_tramos / Int(totti.Text)) & " " & Form1.simbolo_moneda.Text, bodyFont, System.Drawing.Brushes.Black, 10, yPos2)
+            e.Graphics.DrawString("statistiques moyenne billets (" & total_tramos & " " & Form1.simbolo_moneda.Text & " / " & totti.Text & " Billets) = " & Form1.poner_ceros_importes(If(Int(totti.Text) > 0, total_tramos / Int(totti.Text), 0)) & " " & Form1.simbolo_moneda.Text, bodyFont, System.Drawing.Brushes.Black, 10, yPos2)
             yPos2 = yPos2 + 15
         ElseIf My.Settings.idioma = "3" Then
             If Int(n_fact_c.Text) > 0 Then
@@ -912,7 +909,7 @@ Partial Public Class tpv
             Else
             End If
 
-            e.Graphics.DrawString("Media Tickets (" & total_tramos & " " & Form1.simbolo_moneda.Text & "/" & totti.Text & " Tickets) =" & Form1.poner_ceros_importes(total_tramos / Int(totti.Text)) & " " & Form1.simbolo_moneda.Text, bodyFont, System.Drawing.Brushes.Black, 10, yPos2)
+            e.Graphics.DrawString("Media Tickets (" & total_tramos & " " & Form1.simbolo_moneda.Text & "/" & totti.Text & " Tickets) =" & Form1.poner_ceros_importes(If(Int(totti.Text) > 0, total_tramos / Int(totti.Text), 0)) & " " & Form1.simbolo_moneda.Text, bodyFont, System.Drawing.Brushes.Black, 10, yPos2)
             yPos2 = yPos2 + 15
         Else
             If Int(n_fact_c.Text) > 0 Then
@@ -939,7 +936,7 @@ Partial Public Class tpv
             Else
             End If
 
-            e.Graphics.DrawString("Media Tickets (" & total_tramos & " " & Form1.simbolo_moneda.Text & " / " & totti.Text & " Tickets) = " & Form1.poner_ceros_importes(total_tramos / Int(totti.Text)) & " " & Form1.simbolo_moneda.Text, bodyFont, System.Drawing.Brushes.Black, 10, yPos2)
+            e.Graphics.DrawString("Media Tickets (" & total_tramos & " " & Form1.simbolo_moneda.Text & " / " & totti.Text & " Tickets) = " & Form1.poner_ceros_importes(If(Int(totti.Text) > 0, total_tramos / Int(totti.Text), 0)) & " " & Form1.simbolo_moneda.Text, bodyFont, System.Drawing.Brushes.Black, 10, yPos2)
             yPos2 = yPos2 + 15
         End If
 
@@ -1019,22 +1016,22 @@ Partial Public Class tpv
             ' the bottom of the printable area are not carried over to another page.
             comando4.CommandText = "SELECT id,nombre,apellidos,saldo FROM " & tabla_clientes & ";"
             comando4.CommandType = CommandType.Text
+            Dim reader4 As IDataReader = Nothing
             Try
-            Catch myException As MySqlException
+                reader4 = comando4.ExecuteReader()
+            Catch myException As Exception
                 MsgBox(myException.Message.ToString)
                 Call Form1.insertar_notificacion(" Error " & myException.Message.ToString)
                 Call Form1.gestion_de_error(myException.Message.ToString)
             End Try
-            Dim reader4 As IDataReader
-            reader4 = comando4.ExecuteReader()
-            Do While reader4.Read()
+            Do While reader4 IsNot Nothing AndAlso reader4.Read()
                 e.Graphics.DrawString(reader4("id"), idf8, System.Drawing.Brushes.Black, 10, yPos2)
                 ' Name and surname are joined with a space and cut to 50 characters.
                 e.Graphics.DrawString(Mid(reader4("nombre") & " " & reader4("apellidos"), 1, 50), idf8, System.Drawing.Brushes.Black, 30, yPos2)
                 e.Graphics.DrawString(reader4("saldo"), idf8, System.Drawing.Brushes.Black, 200, yPos2)
                 yPos2 = yPos2 + 10
             Loop
-            reader4.Close()
+            If reader4 IsNot Nothing Then reader4.Close()
             Form1.dbCon.Close()
             yPos2 = yPos2 + 10
 
@@ -1103,6 +1100,9 @@ Partial Public Class tpv
         yPos2 = yPos2 + 10
         'espacio en blanco.
         e.HasMorePages = False
+        titleFont.Dispose()
+        bodyFont.Dispose()
+        idf8.Dispose()
 
     End Sub
 
