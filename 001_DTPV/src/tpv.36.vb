@@ -230,7 +230,6 @@ Partial Public Class tpv
                     ' With a deduction, the percentage comes off the combined sum and is rounded
                     ' once. Example: totvt 30 and totvh 20 at desv 10 give 50 − 5 = 45,00.
                     e.Graphics.DrawString("Total Ventas Fidelizacion: " & Form1.poner_ceros_importes(Round(CDbl(totvt.Text) + CDbl(totvh.Text) - (CDbl(totvt.Text) + CDbl(totvh.Text)) * CDbl(seleccion_impresion_Arqueos.desv.Text) / 100, 2)), font_letragrande, Brushes.Black, 10, 200)
-                    totvc.Text = Form1.poner_ceros_importes(Round(CDbl(totvt.Text) + CDbl(totvh.Text) - (CDbl(totvt.Text) + CDbl(totvh.Text)) * CDbl(seleccion_impresion_Arqueos.desv.Text) / 100, 2))
 
                 End If
 
@@ -266,7 +265,6 @@ Partial Public Class tpv
                     e.Graphics.DrawString("Total des ventes de fidélisation: " & Form1.poner_ceros_importes(CDbl(totvt.Text) + CDbl(totvh.Text)), font_letragrande, Brushes.Black, 10, 200)
                 Else
                     e.Graphics.DrawString("Total des ventes de fidélisation: " & Form1.poner_ceros_importes(Round(CDbl(totvt.Text) + CDbl(totvh.Text) - (CDbl(totvt.Text) + CDbl(totvh.Text)) * CDbl(seleccion_impresion_Arqueos.desv.Text) / 100, 2)), font_letragrande, Brushes.Black, 10, 200)
-                    totvc.Text = Form1.poner_ceros_importes(Round(CDbl(totvt.Text) + CDbl(totvh.Text) - (CDbl(totvt.Text) + CDbl(totvh.Text)) * CDbl(seleccion_impresion_Arqueos.desv.Text) / 100, 2))
                 End If
                 If (seleccion_impresion_Arqueos.desv.Text = "0" Or seleccion_impresion_Arqueos.desv.Text = "") Then
                     totvt.Text = Form1.poner_ceros_importes(totvt.Text)
@@ -295,7 +293,6 @@ Partial Public Class tpv
                     e.Graphics.DrawString("Total Sales Loyalty:" & Form1.poner_ceros_importes(CDbl(totvt.Text) + CDbl(totvh.Text)), font_letragrande, Brushes.Black, 10, 200)
                 Else
                     e.Graphics.DrawString("Total Sales Loyalty:" & Form1.poner_ceros_importes(Round(CDbl(totvt.Text) + CDbl(totvh.Text) - (CDbl(totvt.Text) + CDbl(totvh.Text)) * CDbl(seleccion_impresion_Arqueos.desv.Text) / 100, 2)), font_letragrande, Brushes.Black, 10, 200)
-                    totvc.Text = Form1.poner_ceros_importes(Round(CDbl(totvt.Text) + CDbl(totvh.Text) - (CDbl(totvt.Text) + CDbl(totvh.Text)) * CDbl(seleccion_impresion_Arqueos.desv.Text) / 100, 2))
                 End If
                 If (seleccion_impresion_Arqueos.desv.Text = "0" Or seleccion_impresion_Arqueos.desv.Text = "") Then
                     totvt.Text = Form1.poner_ceros_importes(totvt.Text)
@@ -325,7 +322,6 @@ Partial Public Class tpv
                     e.Graphics.DrawString("Total Ventas Fidelizacion: " & Form1.poner_ceros_importes(CDbl(totvt.Text) + CDbl(totvh.Text)), font_letragrande, Brushes.Black, 10, 200)
                 Else
                     e.Graphics.DrawString("Total Ventas Fidelizacion: " & Form1.poner_ceros_importes(Round(CDbl(totvt.Text) + CDbl(totvh.Text) - (CDbl(totvt.Text) + CDbl(totvh.Text)) * CDbl(seleccion_impresion_Arqueos.desv.Text) / 100, 2)), font_letragrande, Brushes.Black, 10, 200)
-                    totvc.Text = Form1.poner_ceros_importes(Round(CDbl(totvt.Text) + CDbl(totvh.Text) - (CDbl(totvt.Text) + CDbl(totvh.Text)) * CDbl(seleccion_impresion_Arqueos.desv.Text) / 100, 2))
                 End If
                 If (seleccion_impresion_Arqueos.desv.Text = "0" Or seleccion_impresion_Arqueos.desv.Text = "") Then
                     totvt.Text = Form1.poner_ceros_importes(totvt.Text)
@@ -396,17 +392,16 @@ Partial Public Class tpv
         cmd.CommandType = CommandType.Text
 
         Try
+            lector_sesion = cmd.ExecuteReader
 
-
-        Catch myerror As MySql.Data.MySqlClient.MySqlException
+        Catch myerror As Exception
             MsgBox(myerror.Message.ToString)
             Form1.insertar_notificacion(" Error " & myerror.Message.ToString)
             Form1.gestion_de_error(myerror.Message.ToString())
         End Try
         ' The reader holds Form1.dbCon until it is closed below. No other command can run on that
         ' connection while it is open.
-        lector_sesion = cmd.ExecuteReader
-        While lector_sesion.Read
+        While lector_sesion IsNot Nothing AndAlso lector_sesion.Read
             ' Every row's hora must convert to DateTime. A NULL hora raises an
             ' InvalidCastException out of this handler.
             values = lector_sesion.Item("hora")
@@ -590,7 +585,7 @@ Partial Public Class tpv
             End Select
 
         End While
-        lector_sesion.Close()
+        If lector_sesion IsNot Nothing Then lector_sesion.Close()
         ' When CheckBox3 is checked, only the hourly lines are hidden. The buckets are still
         ' accumulated and their sum is still printed below.
         If seleccion_impresion_Arqueos.CheckBox3.Checked = True Then
@@ -873,6 +868,9 @@ Partial Public Class tpv
         ' Everything is drawn on one page. Content past the bottom of the page is not carried over
         ' to another.
         e.HasMorePages = False
+        font2.Dispose()
+        font_cabeceratitulada.Dispose()
+        font_letraespecial.Dispose()
     End Sub
 
 End Class
