@@ -343,18 +343,18 @@ Partial Public Class tpv
             imgHeight = PictureBox3.Image.Height
 
             If impri_image_200.Text <> "1" Then
-                ' The logo is centred on a 270-unit width using the image's own width, e.g. 170
-                ' wide gives (270-170)/2 = 50. It is then drawn at 100x100, or 200x100 when
+                ' The logo is centred on a 270-unit width using its drawn width, e.g. 100
+                ' wide gives (270-100)/2 = 85. It is drawn at 100x100, or 200x100 when
                 ' impri_image_200 is "1".
-                posicionx = (270 - imgWidth) / 2
+                posicionx = (270 - 100) / 2
                 e.Graphics.DrawImage(PictureBox3.Image, posicionx, 10, 100, 100)
 
             Else
-                posicion = (270 - imgWidth) / 2
+                posicion = (270 - 200) / 2
                 e.Graphics.DrawImage(PictureBox3.Image, posicion, 10, 200, 100)
             End If
-            ' Text starts 20 units below the image's own height, not the drawn height of 100.
-            start_i = imgHeight + 20
+            ' Text starts 20 units below the drawn height of 100.
+            start_i = 100 + 20
         Else
             start_i = 10
         End If
@@ -530,6 +530,10 @@ Partial Public Class tpv
         concepto_c = ""
         ' The receipt always fits on a single page.
         e.HasMorePages = False
+
+        font.Dispose()
+        font2.Dispose()
+        fuentepeque.Dispose()
 
     End Sub
 End Class
