@@ -58,21 +58,19 @@ Partial Public Class tpv
             eH = PictureBox3.Image.Height
 
             If impri_image_200.Text <> "1" Then
-                ' The offset centres the image's natural width in 270 units, not the width it is
-                ' drawn at. An image 150 wide gives (270 - 150) / 2 = 60. The result is rounded to
-                ' Integer, and a source wider than 270 gives a negative offset.
-                eX = (270 - eW) / 2
+                ' The offset centres the width the image is drawn at in 270 units, whatever its
+                ' natural width: (270 - 100) / 2 = 85.
+                eX = (270 - 100) / 2
                 e.Graphics.DrawImage(PictureBox3.Image, eX, 10, 100, 100)
             Else
-                eY = (270 - eW) / 2
+                eY = (270 - 200) / 2
                 e.Graphics.DrawImage(PictureBox3.Image, eY, 10, 200, 100)
 
             End If
 
-            ' Text starts 20 below the image's natural height, whatever height it is drawn at. A
-            ' source 300 high puts the first text line at 320 + 15 = 335, although the logo itself
-            ' is drawn 100 high.
-            yPos = eH + 20
+            ' Text starts from the height the image is drawn at, 100, whatever its natural height,
+            ' so the first text line is at 120 + 15 = 135.
+            yPos = 100 + 20
         Else
             yPos = 10
 
@@ -525,6 +523,10 @@ Partial Public Class tpv
         ' The receipt is always a single page. Anything laid out below the printable area of the
         ' page is not printed.
         e.HasMorePages = False
+
+        infont.Dispose()
+        infont_ticket_enri.Dispose()
+        smallfont.Dispose()
 
         '--------------------------------------------------------------
 
