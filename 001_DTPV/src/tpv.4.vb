@@ -44,10 +44,12 @@ Partial Public Class tpv
             cmd.Parameters.AddWithValue("@id", id)
             cmd.CommandType = CommandType.Text
             reader = cmd.ExecuteReader()
-
-            ' If no row matches, the datosarttemp fields and prices keep whatever they held before
-            ' this call.
+            hay = False
+            Try
+            ' If no row matches, hay stays False and the method returns once the reader is
+            ' closed.
             While reader.Read()
+                hay = True
                 datosarttemp.cod.Text = reader("id")
                 datosarttemp.Ncod.Text = reader("codigo")
                 datosarttemp.desc.Text = reader("descripcion")
@@ -62,8 +64,8 @@ Partial Public Class tpv
                     valor_pirotecnia = reader("pirotecnia")
                     If valor_pirotecnia = "1" Then
                         datosarttemp.pirotecnia.Checked = True
-                        ' MR and DR are refreshed only for pyrotechnic articles. The sale line
-                        ' further down multiplies MR.Text by the quantity for every article.
+                        ' MR and DR are read only for pyrotechnic articles; other articles reset
+                        ' them. The sale line further down multiplies MR.Text by the quantity.
                         Try
                             datosarttemp.MR.Text = reader("mr")
                         Catch ex As Exception
@@ -76,6 +78,8 @@ Partial Public Class tpv
                         End Try
                     Else
                         datosarttemp.pirotecnia.Checked = False
+                        datosarttemp.MR.Text = "0"
+                        datosarttemp.DR.SelectedIndex = 0
                     End If
                 Catch ex As Exception
 
@@ -329,46 +333,55 @@ Partial Public Class tpv
                 ' guards their use when the line is added.
                 If My.Settings.controlar_stock = "1" Then
                     Try
+                        datosarttemp.ingre_1.SelectedIndex = 0
                         datosarttemp.ingre_1.SelectedIndex = reader("ingrediente")
                         datosarttemp.cant_ingre.Text = reader("cant_ingrediente")
                     Catch
                     End Try
                     Try
+                        datosarttemp.ingre_2.SelectedIndex = 0
                         datosarttemp.ingre_2.SelectedIndex = reader("ingrediente_2")
                         datosarttemp.cant_ingre_2.Text = reader("cant_ingrediente_2")
                     Catch
                     End Try
                     Try
+                        datosarttemp.ingre_3.SelectedIndex = 0
                         datosarttemp.ingre_3.SelectedIndex = reader("ingrediente_3")
                         datosarttemp.cant_ingre_3.Text = reader("cant_ingrediente_3")
                     Catch
                     End Try
                     Try
+                        datosarttemp.ingre_4.SelectedIndex = 0
                         datosarttemp.ingre_4.SelectedIndex = reader("ingrediente_4")
                         datosarttemp.cant_ingre_4.Text = reader("cant_ingrediente_4")
                     Catch
                     End Try
                     Try
+                        datosarttemp.ingre_5.SelectedIndex = 0
                         datosarttemp.ingre_5.SelectedIndex = reader("ingrediente_5")
                         datosarttemp.cant_ingre_5.Text = reader("cant_ingrediente_5")
                     Catch
                     End Try
                     Try
+                        datosarttemp.ingre_6.SelectedIndex = 0
                         datosarttemp.ingre_6.SelectedIndex = reader("ingrediente_6")
                         datosarttemp.cant_ingre_6.Text = reader("cant_ingrediente_6")
                     Catch
                     End Try
                     Try
+                        datosarttemp.ingre_7.SelectedIndex = 0
                         datosarttemp.ingre_7.SelectedIndex = reader("ingrediente_7")
                         datosarttemp.cant_ingre_7.Text = reader("cant_ingrediente_7")
                     Catch
                     End Try
                     Try
+                        datosarttemp.ingre_8.SelectedIndex = 0
                         datosarttemp.ingre_8.SelectedIndex = reader("ingrediente_8")
                         datosarttemp.cant_ingre_8.Text = reader("cant_ingrediente_8")
                     Catch
                     End Try
                     Try
+                        datosarttemp.ingre_9.SelectedIndex = 0
                         datosarttemp.ingre_9.SelectedIndex = reader("ingrediente_9")
                         datosarttemp.cant_ingre_9.Text = reader("cant_ingrediente_9")
                     Catch
@@ -420,8 +433,12 @@ Partial Public Class tpv
                     End If
                 End If
             End While
-
-            Form1.dbCon.Close()
+            Finally
+                reader.Close()
+                cmd.Dispose()
+                Form1.dbCon.Close()
+            End Try
+            If hay = False Then Exit Sub
             ' A second query needs the connection reopened, since the first reader was closed
             ' together with it.
             If My.Settings.controlar_ofertas = "1" Then
@@ -633,8 +650,8 @@ Partial Public Class tpv
                         Else
                             imp_sdto.Text = precio_linea
                         End If
-                    ' On an invoice line with a zero discount, imp_sdto is not updated and keeps
-                    ' its previous text. Any tipo other than "tpv" or "factura" applies no
+                    ' On an invoice line with a zero discount, imp_sdto takes the undiscounted
+                    ' amount. Any tipo other than "tpv" or "factura" applies no
                     ' discount at all.
                     Case "factura"
                         If Linea_factura_a_cliente.descuento_linea.Text = "0" = False Then
@@ -643,7 +660,7 @@ Partial Public Class tpv
                             precio_linea = Math.Round(CDbl(precio_linea), 2)
                             precio_linea = Form1.poner_ceros_importes(precio_linea)
                         Else
-
+                            imp_sdto.Text = precio_linea
                         End If
                 End Select
 
