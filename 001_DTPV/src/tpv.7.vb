@@ -55,7 +55,7 @@ inicio:
                 Dim nombre_corto As String = dataReader.Item("Articulo")
                 ' The price per minute is recovered from the stored line, because cant holds
                 ' minutes. For example, importe 6,00 with cant 60 gives 0,1.
-                Dim precio_corto As String = Math.Round(CDbl(dataReader.Item("importe")) / CDbl(dataReader.Item("cant")), 2)
+                Dim precio_corto As String = CDbl(dataReader.Item("importe")) / CDbl(dataReader.Item("cant"))
                 Dim horas As String = sacar_h_desde(nombre_corto)
                 Dim hora_ahora As String
                 Dim ahora As DateTime = Now
@@ -67,6 +67,7 @@ inicio:
                 ' This is the number of minutes from the start time to now, both as "HH:mm".
                 ' For example, 10:15 to 11:05 gives 50.
                 Dim minutos As Int32 = DateDiff("n", horas, hora_ahora)
+                If minutos < 0 Then minutos = minutos + 1440
                 solo_sacar_Dat_art(cod_articulo)
                 Dim nitere2 As Int32 = CInt(datosarttemp.min_gratu.Text)
                 Dim tiemp2 As Int32 = CInt(datosarttemp.min_min.Text)
@@ -282,7 +283,7 @@ inicio:
 
         Dim cant As Int32 = alta_facturas_A_clientes_tpv.DataGridView1.RowCount - 1
         For i As Int32 = 0 To cant
-            alta_facturas_A_clientes_tpv.total.Text = CDbl(alta_facturas_A_clientes_tpv.total.Text) + CDbl(DataGridView1(3, i).Value)
+            alta_facturas_A_clientes_tpv.total.Text = CDbl(alta_facturas_A_clientes_tpv.total.Text) + CDbl(alta_facturas_A_clientes_tpv.DataGridView1(3, i).Value)
         Next
 
         If alta_facturas_A_clientes_tpv.total.Text = "" Then alta_facturas_A_clientes_tpv.total.Text = "0"
