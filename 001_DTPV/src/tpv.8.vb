@@ -126,8 +126,9 @@ Partial Public Class tpv
                 dataAdapter4.Fill(ds4)
             Catch ex As Exception
                 MsgBox(ex.ToString)
-                ' Each failure shows the exception and then reruns the query.
-                Continue Do
+                ' A failure shows the exception and then leaves the sub.
+                Form1.dbCon.Close()
+                Exit Sub
             End Try
             alta_facturas_A_clientes_tpv.DataGridView1.DataSource = ds4.Tables(0).DefaultView
             alta_facturas_A_clientes_tpv.DataGridView1.Columns(0).Width = 5
@@ -159,7 +160,9 @@ Partial Public Class tpv
             End If
             num_comp = "1," & num_iva
             alta_facturas_A_clientes_tpv.base_i.Text = Math.Round(alta_facturas_A_clientes_tpv.total.Text / num_comp, 2)
+            alta_facturas_A_clientes_tpv.base_i.Text = Form1.poner_ceros_importes(alta_facturas_A_clientes_tpv.base_i.Text)
             alta_facturas_A_clientes_tpv.imp_iva.Text = Math.Round(alta_facturas_A_clientes_tpv.total.Text - alta_facturas_A_clientes_tpv.base_i.Text, 2)
+            alta_facturas_A_clientes_tpv.imp_iva.Text = Form1.poner_ceros_importes(alta_facturas_A_clientes_tpv.imp_iva.Text)
             Form1.dbCon.Close()
             Exit Do
         Loop
@@ -196,7 +199,8 @@ Partial Public Class tpv
                 dataAdapter4.Fill(ds4)
             Catch ex As Exception
                 MsgBox(ex.ToString)
-                Continue Do
+                Form1.dbCon.Close()
+                Exit Sub
             End Try
             alta_facturas_A_clientes_tpv.DataGridView1.DataSource = ds4.Tables(0).DefaultView
             alta_facturas_A_clientes_tpv.DataGridView1.Columns(0).Width = 5
@@ -228,7 +232,9 @@ Partial Public Class tpv
             End If
             num_comp = "1," & num_iva
             alta_facturas_A_clientes_tpv.base_i.Text = Math.Round(alta_facturas_A_clientes_tpv.total.Text / num_comp, 2)
+            alta_facturas_A_clientes_tpv.base_i.Text = Form1.poner_ceros_importes(alta_facturas_A_clientes_tpv.base_i.Text)
             alta_facturas_A_clientes_tpv.imp_iva.Text = Math.Round(alta_facturas_A_clientes_tpv.total.Text - alta_facturas_A_clientes_tpv.base_i.Text, 2)
+            alta_facturas_A_clientes_tpv.imp_iva.Text = Form1.poner_ceros_importes(alta_facturas_A_clientes_tpv.imp_iva.Text)
             Form1.dbCon.Close()
             Exit Do
         Loop
