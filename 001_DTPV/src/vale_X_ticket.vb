@@ -42,11 +42,13 @@ Public Class vale_X_ticket
             session.Text = Mid(n_cb_ticket.Text, 4, 4)
 
             n_ticket.Text = Mid(n_cb_ticket.Text, 9, 7)
-            ' A code shorter than 9 characters leaves n_ticket empty, and Int raises here. Int
+            ' A code shorter than 9 characters leaves n_ticket empty, and nothing is loaded. Int
             ' drops leading zeros, so ticket 0001234 is looked up as 1234. The header loads before
             ' the lines.
-            cargar_dat_ticket(Int(n_ticket.Text))
-            llenar_ltickect()
+            If n_ticket.Text <> "" Then
+                cargar_dat_ticket(Int(n_ticket.Text))
+                llenar_ltickect()
+            End If
         End If
     End Sub
     ''' <summary>
@@ -178,7 +180,7 @@ Public Class vale_X_ticket
     Private Sub vale_X_ticket_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
     End Sub
     ''' <summary>
-    ''' Reads the stock of ingredient id and writes back stock minus cant. The read runs on dbCon3
+    ''' Reads the stock of ingredient id and writes back stock plus cant. The read runs on dbCon3
     ''' and the update on dbCon2, and the reader is closed before the update runs. If several rows
     ''' match, the last stock value read is the one used.
     ''' </summary>
@@ -220,10 +222,10 @@ Public Class vale_X_ticket
         cmd5.CommandText = sql5
         cmd5.CommandType = CommandType.Text
         cmd5.Connection = Form1.dbCon2
-        cmd5.Parameters.AddWithValue("@stock", CStr(ver_stock - cant))
+        cmd5.Parameters.AddWithValue("@stock", CStr(CDbl(ver_stock) + cant))
         cmd5.Parameters.AddWithValue("@id", id)
         cmd5.ExecuteNonQuery()
-        Form1.dbCon.Close()
+        Form1.dbCon3.Close()
         Form1.dbCon2.Close()
 
     End Sub
@@ -427,7 +429,7 @@ Public Class vale_X_ticket
         ' cuenta_letras decides what is appended to the total: 2 adds "0", 1 adds "00" and 0 adds
         ' ",00". A whole total of 15 gives largo 2, no separator is seen, and the text becomes
         ' 15,00.
-        largo = Len(Int(importetot))
+        largo = Len(CStr(importetot))
         For i = 1 To largo
             letra = Mid(importetot, i, 1)
             If letra = "," Or letra = "." Or punto = True Then
@@ -556,20 +558,20 @@ Public Class vale_X_ticket
         fon_nor = New System.Drawing.Font("Arial", 8, FontStyle.Regular)
         codigo = n_vale.Text
 
-        ' Text starts below the logo's own height plus 20, not below the drawn height of 100. A
-        ' 300-pixel-high image puts the first line at 320.
+        ' Text starts 20 below the drawn height of 100, whatever the logo's own height, and the
+        ' logo is centred by its drawn width.
         If tpv.impri_image.Text = "1" Then
             anchura = tpv.PictureBox3.Image.Width
             altura = tpv.PictureBox3.Image.Height
 
             If tpv.impri_image_200.Text <> "1" Then
-                posx = (270 - anchura) / 2
+                posx = (270 - 100) / 2
                 e.Graphics.DrawImage(tpv.PictureBox3.Image, posx, 10, 100, 100)
             Else
-                posy = (270 - anchura) / 2
+                posy = (270 - 200) / 2
                 e.Graphics.DrawImage(tpv.PictureBox3.Image, posy, 10, 200, 100)
             End If
-            conta = altura + 20
+            conta = 100 + 20
         Else
             conta = 10
         End If
