@@ -60,6 +60,7 @@ Partial Public Class ventcomb
             sentencia2.Connection = Form1.dbCon
             Me.BackColor = Color.White
         End If
+        Try
         If ingpos1.Text <> "" Then
             sentencia2.CommandText = "SELECT * FROM `ingredientes` WHERE id = @id;"
             ' One command object serves all seventeen lookups, so the previous @id has to be
@@ -463,6 +464,8 @@ Partial Public Class ventcomb
         Else
 
         End If
+        Finally
+        If rd2 IsNot Nothing Then rd2.Close()
         ' This test must stay identical to the one that chose the connection, so the connection
         ' closed here is the one that was opened.
         If Form1.server.Text <> "Localhost" And Form1.server.Text <> "localhost" And Form1.server.Text <> "LOCALHOST" And My.Settings.op_vent = "1" And Form1.server2.Text <> "" Then
@@ -470,6 +473,7 @@ Partial Public Class ventcomb
         Else
             Form1.dbCon.Close()
         End If
+        End Try
 
     End Sub
     
