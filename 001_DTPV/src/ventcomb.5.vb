@@ -92,7 +92,7 @@ Partial Public Class ventcomb
         ' of iva.
         tpv.añadir_linea(datosarttemp.cod.Text, datosarttemp.desc.Text, tpv.cantidad.Text, total, tpv.grupo.Text, datosarttemp.iva.SelectedIndex, si_desc, "0", total, "0", "0", "0", "0")
         ' Component line at zero unit price, with its tax taken from tpv.iva_ing.
-        tpv.añadir_linea("I-" & idart3.Text, art3.Text, tpv.cantidad.Text, "0", tpv.grupo.Text, tpv.iva_ing.Text, si_desc, "0", total, "0", "0", "0", "0")
+        tpv.añadir_linea("I-" & idart3.Text, art3.Text, tpv.cantidad.Text, "0", tpv.grupo.Text, tpv.iva_ing.Text, si_desc, "0", "0", "0", "0", "0", "0")
     End Sub
     ''' <summary>
     ''' These are the same steps as art3_Click_1, using c4 and idart4.
