@@ -31,7 +31,7 @@ if ! lpstat -p PDF >/dev/null 2>&1; then
   lpadmin -p PDF -v cups-pdf:/ -E -m lsb/usr/cups-pdf/CUPS-PDF_opt.ppd && lpadmin -d PDF
 fi
 if ! pgrep -f "aiosmtpd.*2525" >/dev/null; then
-  mkdir -p /tmp/dtpv-correo
+  mkdir -p /tmp/dtpv-correo/cur /tmp/dtpv-correo/new /tmp/dtpv-correo/tmp
   (setsid /usr/bin/python3 -m aiosmtpd -n -l 127.0.0.1:2525 -c aiosmtpd.handlers.Mailbox /tmp/dtpv-correo >/dev/null 2>&1 &)
 fi
 # The folder for the fingerprint reader's database (datcon's "Ruta Compartida BD Huellas").
