@@ -46,16 +46,20 @@ Partial Public Class tpv
             comando.Parameters.AddWithValue("@id", id)
             Dim reader As IDataReader
             reader = comando.ExecuteReader
-            ' ID is the filter, so at most one row is expected. If several rows come back, the
-            ' last one read wins.
-            While reader.Read
-                id_ing = reader("ingrediente")
-                cant_ing = reader("cant_ingrediente")
-                mr_Art_lot = reader("mr")
-                dr_Art_lot = reader("dr")
-            End While
+            Try
+                ' ID is the filter, so at most one row is expected. If several rows come back, the
+                ' last one read wins.
+                While reader.Read
+                    id_ing = reader("ingrediente")
+                    cant_ing = reader("cant_ingrediente")
+                    mr_Art_lot = reader("mr")
+                    dr_Art_lot = reader("dr")
+                End While
+            Finally
+                reader.Close()
+                Form1.dbCon.Close()
+            End Try
             reader = Nothing
-            Form1.dbCon.Close()
 
         End If
 
@@ -252,6 +256,7 @@ Partial Public Class tpv
             Form1.gestion_de_error(ex.ToString)
         End Try
 
+        Dim lineas_con_error As Boolean = False
         While reader_lineas.Read
             Try
                 Dim comando_insert_lineas As String
@@ -333,6 +338,7 @@ Partial Public Class tpv
             Catch ex As Exception
 
                 Form1.gestion_de_error(ex.ToString)
+                lineas_con_error = True
 
             End Try
         End While
@@ -376,6 +382,13 @@ Partial Public Class tpv
         l_Nombre_Apellidos_VIPIS.Text = ""
         l_ant_cardis.Text = ""
         l_ant_vipis.Text = ""
+        ' A line that could not be saved keeps the temporary table, so it is not lost.
+        If lineas_con_error Then
+            leer_lineas.Connection.Close()
+            Form1.dbCon2.Close()
+            Form1.dbCon3.Close()
+            Exit Sub
+        End If
         Dim comando_delete_linea_selecionada As New MySqlCommand
 
         Try
@@ -401,7 +414,10 @@ Partial Public Class tpv
             End If
 
         Catch
+            Form1.dbCon2.Close()
+            Form1.dbCon3.Close()
             Form1.Conexion()
+            Exit Sub
 
         End Try
 
