@@ -10,8 +10,8 @@ Partial Public Class tpv
 
     ''' <summary>
     ''' Applies every row of this ticket's temp table to ingredient stock for the shop location in
-    ''' Nlocal, then drops the temp table. A failed connection shows its message and ends the
-    ''' procedure, so rows after it stay unapplied and the table is not dropped.
+    ''' Nlocal, then drops the temp table. A failed connection or any other error shows its message
+    ''' and ends the procedure, so rows after it stay unapplied and the table is not dropped.
     ''' </summary>
     Sub pasar_scan_temporales_Afinales()
         Try
@@ -135,7 +135,7 @@ Partial Public Class tpv
 
                         ' With stock 10 and cant 3, the column is written as '7'. A ticket
                         ' quantity larger than the stock leaves a negative value.
-                        sql_principal = "update ingredientes set stock = '" & dato - CDbl(dataread("cant")) & "' where id = @id;"
+                        sql_principal = "update ingredientes set stock = '" & (CDbl(dato) - CDbl(dataread("cant"))).ToString(System.Globalization.CultureInfo.InvariantCulture) & "' where id = @id;"
 
                     Case "2"
                         While dataread2.Read
@@ -150,7 +150,7 @@ Partial Public Class tpv
                         dataread2.Close()
 
 
-                        sql_principal = "update ingredientes set stock2 = '" & dato - CDbl(dataread("cant")) & "' where id = @id;"
+                        sql_principal = "update ingredientes set stock2 = '" & (CDbl(dato) - CDbl(dataread("cant"))).ToString(System.Globalization.CultureInfo.InvariantCulture) & "' where id = @id;"
 
                     Case "3"
                         While dataread2.Read
@@ -165,7 +165,7 @@ Partial Public Class tpv
                         dataread2.Close()
 
 
-                        sql_principal = "update ingredientes set stock3 = '" & dato - CDbl(dataread("cant")) & "' where id = @id;"
+                        sql_principal = "update ingredientes set stock3 = '" & (CDbl(dato) - CDbl(dataread("cant"))).ToString(System.Globalization.CultureInfo.InvariantCulture) & "' where id = @id;"
 
                     Case "4"
                         While dataread2.Read
@@ -180,7 +180,7 @@ Partial Public Class tpv
                         dataread2.Close()
 
 
-                        sql_principal = "update ingredientes set stock4 = '" & dato - CDbl(dataread("cant")) & "' where id = @id;"
+                        sql_principal = "update ingredientes set stock4 = '" & (CDbl(dato) - CDbl(dataread("cant"))).ToString(System.Globalization.CultureInfo.InvariantCulture) & "' where id = @id;"
 
 
                     Case "5"
@@ -196,7 +196,7 @@ Partial Public Class tpv
                         dataread2.Close()
 
 
-                        sql_principal = "update ingredientes set stock5 = '" & dato - CDbl(dataread("cant")) & "' where id = @id;"
+                        sql_principal = "update ingredientes set stock5 = '" & (CDbl(dato) - CDbl(dataread("cant"))).ToString(System.Globalization.CultureInfo.InvariantCulture) & "' where id = @id;"
 
 
                     Case "6"
@@ -212,7 +212,7 @@ Partial Public Class tpv
                         dataread2.Close()
 
 
-                        sql_principal = "update ingredientes set stock6 = '" & dato - CDbl(dataread("cant")) & "' where id = @id;"
+                        sql_principal = "update ingredientes set stock6 = '" & (CDbl(dato) - CDbl(dataread("cant"))).ToString(System.Globalization.CultureInfo.InvariantCulture) & "' where id = @id;"
 
 
                     Case "7"
@@ -228,7 +228,7 @@ Partial Public Class tpv
                         dataread2.Close()
 
 
-                        sql_principal = "update ingredientes set stock7 = '" & dato - CDbl(dataread("cant")) & "' where id = @id;"
+                        sql_principal = "update ingredientes set stock7 = '" & (CDbl(dato) - CDbl(dataread("cant"))).ToString(System.Globalization.CultureInfo.InvariantCulture) & "' where id = @id;"
 
                     Case "8"
                         While dataread2.Read
@@ -243,7 +243,7 @@ Partial Public Class tpv
                         dataread2.Close()
 
 
-                        sql_principal = "update ingredientes set stock8 = '" & dato - CDbl(dataread("cant")) & "' where id = @id;"
+                        sql_principal = "update ingredientes set stock8 = '" & (CDbl(dato) - CDbl(dataread("cant"))).ToString(System.Globalization.CultureInfo.InvariantCulture) & "' where id = @id;"
 
                     Case "9"
                         While dataread2.Read
@@ -258,7 +258,7 @@ Partial Public Class tpv
                         dataread2.Close()
 
 
-                        sql_principal = "update ingredientes set stock9 = '" & dato - CDbl(dataread("cant")) & "' where id = @id;"
+                        sql_principal = "update ingredientes set stock9 = '" & (CDbl(dato) - CDbl(dataread("cant"))).ToString(System.Globalization.CultureInfo.InvariantCulture) & "' where id = @id;"
 
                 End Select
 
@@ -295,8 +295,11 @@ Partial Public Class tpv
 
             Form1.dbCon2.Close()
 
-        Catch
-            'nada
+        Catch myerror As Exception
+            MsgBox(myerror.Message.ToString)
+
+            Form1.insertar_notificacion(" Error " + myerror.Message.ToString)
+            Form1.gestion_de_error(myerror.Message.ToString)
 
         End Try
 
