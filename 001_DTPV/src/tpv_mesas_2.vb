@@ -44,6 +44,7 @@ Partial Public Class tpv_mesas_2
         command.CommandType = CommandType.Text
         Dim reader As IDataReader
         reader = command.ExecuteReader()
+        Try
         While reader.Read() = True
             Dim id_comedor As String
             id_comedor = CStr(reader("id"))
@@ -74,11 +75,13 @@ Partial Public Class tpv_mesas_2
 
         End While
 
+        Finally
         ' The reader is closed before the connection, since the connection cannot run another
         ' command while a reader is open on it.
         reader.Close()
         reader = Nothing
         Form1.dbCon.Close()
+        End Try
 
     End Sub
 #End Region
@@ -148,10 +151,13 @@ Partial Public Class tpv_mesas_2
                     mesa.Text = reader("n_mesa")
                 Catch ex As Exception
                     MessageBox.Show([ex].Message)
+                    reader.Close()
+                    Form1.dbCon.Close()
                     Exit Sub
                 End Try
             End While
-        Catch
+        Catch myerror As Exception
+            MessageBox.Show(myerror.Message)
         End Try
 
         Form1.dbCon.Close()
