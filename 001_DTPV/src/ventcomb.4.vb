@@ -207,9 +207,8 @@ Partial Public Class ventcomb
         End If
 
         D_TPV.tpv.añadir_linea(datosarttemp.cod.Text, datosarttemp.desc.Text, D_TPV.tpv.cantidad.Text, total, D_TPV.tpv.grupo.Text, datosarttemp.iva.SelectedIndex, es_modi, "0", total, "0", "0", "0", "0")
-        ' Here the ingredient line always passes "0" for es_modi, while the main line uses the
-        ' checkbox.
-        D_TPV.tpv.añadir_linea("I-" + idart1.Text, art1.Text, D_TPV.tpv.cantidad.Text, "0", D_TPV.tpv.grupo.Text, D_TPV.tpv.iva_ing.Text, "0", "0", "0", "0", "0", "0", "0")
+        ' The ingredient line takes es_modi from the checkbox, as the main line does.
+        D_TPV.tpv.añadir_linea("I-" + idart1.Text, art1.Text, D_TPV.tpv.cantidad.Text, "0", D_TPV.tpv.grupo.Text, D_TPV.tpv.iva_ing.Text, es_modi, "0", "0", "0", "0", "0", "0")
 
 
     End Sub
