@@ -191,7 +191,7 @@ Partial Public Class tpv
                     e.Graphics.DrawString("Client: Cash", fuente, Brushes.Black, 10, bandera)
 
                 Else
-                    e.Graphics.DrawString("Client:" + ncli.Text + "" + APEL_CLI.Text, fuente, Brushes.Black, 10, bandera)
+                    e.Graphics.DrawString("Client:" + ncli.Text + " " + APEL_CLI.Text, fuente, Brushes.Black, 10, bandera)
 
                 End If
 
@@ -394,7 +394,7 @@ Partial Public Class tpv
         End Try
 
         Dim largo As Integer
-        Dim descuento As Integer
+        Dim descuento As Double
 
         Dim j As Integer
         Dim ax As String
@@ -451,10 +451,10 @@ Partial Public Class tpv
                 Case Is = False
 
                     ' Right-aligns the amount by its length. For example, "1,50" (length 4)
-                    ' goes to x 355, and "12,50" goes to 349. A length outside 4 to 8 matches
-                    ' no case and keeps the previous x, which is 0 on the first row.
+                    ' goes to x 355, and "12,50" goes to 349. A shorter length takes 355; a length
+                    ' over 8 matches no case and keeps the previous x, which is 0 on the first row.
                     Select Case Len(dato("Importe")) - 4
-                        Case 0
+                        Case Is <= 0
                             cada_pun = 355
                         Case 1
                             cada_pun = 349
@@ -470,7 +470,7 @@ Partial Public Class tpv
                 Case Is = True
 
                     Select Case Len(dato("Importe")) - 4
-                        Case 0
+                        Case Is <= 0
                             cada_pun = 225
                         Case 1
                             cada_pun = 219
@@ -489,10 +489,10 @@ Partial Public Class tpv
             e.Graphics.DrawString(dato("Importe"), fuente, Brushes.Black, cada_pun, bandera) '''''''''importe de la linea
 
             ' Only lines whose dto_linea text is not exactly "0" count as discounted.
-            ' descuento keeps the largest integer part seen. For example, 12,5 counts as 12.
+            ' descuento keeps the largest discount seen, so a line at 0,5 % counts as 0,5.
             If dato("dto_linea") <> "0" Then
-                If Int(dato("dto_linea")) > descuento Then
-                    descuento = Int(dato("dto_linea"))
+                If CDbl(dato("dto_linea")) > descuento Then
+                    descuento = CDbl(dato("dto_linea"))
 
                 End If
 
@@ -647,8 +647,7 @@ Partial Public Class tpv
         End If
 
 
-        ' A line discount below 1 % leaves descuento at 0. This block then stays hidden, even
-        ' though that line's saving was added to total_ahorrado.
+        ' The block shows when some line had a discount, however small.
         If descuento <> 0 Then
 
             Select Case My.Settings.idioma
