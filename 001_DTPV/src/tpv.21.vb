@@ -134,7 +134,7 @@ Partial Public Class tpv
             If ncli.Text = "None" Then
                 e.Graphics.DrawString("Cash", F7, System.Drawing.Brushes.Black, 10, 185)
             Else
-                e.Graphics.DrawString(alta_facturas_A_clientes_tpv.N_CLI.Text & "" & alta_facturas_A_clientes_tpv.APE_CLI.Text, F7, System.Drawing.Brushes.Black, 10, 185)
+                e.Graphics.DrawString(alta_facturas_A_clientes_tpv.N_CLI.Text & " " & alta_facturas_A_clientes_tpv.APE_CLI.Text, F7, System.Drawing.Brushes.Black, 10, 185)
                 IT = IT + Lh
                 e.Graphics.DrawString(alta_facturas_A_clientes_tpv.DNI_CLI.Text, F7, System.Drawing.Brushes.Black, 10, 200)
                 IT = IT + Lh
@@ -270,18 +270,16 @@ LEER_LINEA:
 
 
         cmd_datos_tr.CommandType = CommandType.Text
+        rdr_ticket = Nothing
         Try
-
-
-        Catch myerror As MySqlException
+            rdr_ticket = cmd_datos_tr.ExecuteReader
+        Catch myerror As Exception
             MsgBox(myerror.Message.ToString)
             Form1.insertar_notificacion(" Error " & myerror.Message.ToString)
             Form1.gestion_de_error(myerror.Message.ToString)
         End Try
 
-        rdr_ticket = cmd_datos_tr.ExecuteReader
-
-        While rdr_ticket.Read
+        While rdr_ticket IsNot Nothing AndAlso rdr_ticket.Read
 
             ' Any row read marks the lines as found, which stops the jump below from running
             ' again.
@@ -300,10 +298,10 @@ LEER_LINEA:
 
                     ' This roughly right-aligns the amount by moving its x left as the text gets
                     ' longer. "12.50" (length 5, case 1) goes at 219 and "1234.50" (length 7, case
-                    ' 3) at 205. Lengths outside 4 to 8 match no case, so the previous row's x is
-                    ' kept, or 0 before any row has set it.
+                    ' 3) at 205. Lengths under 4 take the 4-character x; lengths over 8 match no case,
+                    ' so the previous row's x is kept, or 0 before any row has set it.
                     Select Case Len(rdr_ticket("Importe")) - 4
-                        Case 0
+                        Case Is <= 0
                             va_importe_articulo = 225
                         Case 1
                             va_importe_articulo = 219
@@ -328,7 +326,7 @@ LEER_LINEA:
 
 
                     Select Case Len(rdr_ticket("total_Importe")) - 4
-                        Case 0
+                        Case Is <= 0
                             va_importe_articulo1 = 225
                         Case 1
                             va_importe_articulo1 = 219
@@ -350,7 +348,7 @@ LEER_LINEA:
         End While
         ' The reader must be closed before the jump, because a MySQL connection allows only one
         ' open reader at a time.
-        rdr_ticket.Close()
+        If rdr_ticket IsNot Nothing Then rdr_ticket.Close()
 
         If consultar_temporal = False And tipo_consulta = "1" Then
             GoTo LEER_LINEA
