@@ -186,6 +186,7 @@ Partial Public Class Carta_Virtual
         comm.Parameters.AddWithValue("@pagina", Npagfam.Text)
         comm.CommandType = CommandType.Text
         carta_virtual_familias = comm.ExecuteReader
+        Try
         While carta_virtual_familias.Read
             Dim arraybytes As Byte()
             ' posicion picks the slot. Values other than "1" to "9" match no Case and are ignored.
@@ -393,10 +394,13 @@ Partial Public Class Carta_Virtual
             End Select
 
         End While
-        ' The reader is closed before the connection. Closing the connection while the reader is
-        ' still open would leave the reader pointing at a closed connection.
+        Finally
+        ' The reader is closed before the connection, also when a row throws. Closing the
+        ' connection while the reader is still open would leave the reader pointing at a closed
+        ' connection.
         carta_virtual_familias.Close()
         carta_virtual_familias = Nothing
         Form1.dbCon.Close()
+        End Try
     End Sub
 End Class
