@@ -12,6 +12,7 @@ Partial Public Class Carta_Virtual
         Dim cadena As String
         Dim texto_final As String
         Dim reader As IDataReader
+        Dim hay As Boolean = False
         Dim text_con As String
         If id = "" Then
             Exit Sub
@@ -38,9 +39,9 @@ Partial Public Class Carta_Virtual
             dbcmd.CommandType = CommandType.Text
             reader = dbcmd.ExecuteReader()
             Try
-            ' If no row matches, datosarttemp and the price boxes keep the previous product's
-            ' values.
+            ' If no row matches, hay stays False and no line is added.
             While reader.Read
+                hay = True
                 .cod.Text = reader("id")
                 .Ncod.Text = reader("codigo")
                 .desc.Text = reader("descripcion")
@@ -232,6 +233,7 @@ Partial Public Class Carta_Virtual
             End Try
         End With
         Form1.dbCon.Close()
+        If Not hay Then Exit Sub
 
         '********************************************COMPROBAR OFERTAS*************************************
         If My.Settings.controlar_ofertas = "1" Then
