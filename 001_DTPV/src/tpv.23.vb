@@ -717,6 +717,10 @@ Partial Public Class tpv
 
             ' Only the item-line connection is closed here. dbCon is left open.
             Form1.dbCon2.Close()
+            fn.Dispose()
+            fcab.Dispose()
+            ffcab.Dispose()
+            fuente2.Dispose()
         End With
 
     End Sub
