@@ -53,7 +53,7 @@ Partial Public Class tpv
             'cliente
             Dim textfontNombreCli As Font = New Font(My.Settings.t_fuen_nom_cli, CType(My.Settings.tama_fuen_nom_cli, Single))
             Dim textfontCifCli As Font = New Font(My.Settings.t_fuen_cif_clie, CType(My.Settings.tama_fuen_cif_clie, Single))
-            Dim textfontTelefonoCli As Font = New Font(My.Settings.t_fuen_telefono_cli, CType(My.Settings.tama_fuen_nom_cli, Single))
+            Dim textfontTelefonoCli As Font = New Font(My.Settings.t_fuen_telefono_cli, CType(My.Settings.tama_fuen_telefono_cli, Single))
             Dim textfontDirecCli As Font = New Font(My.Settings.t_fuen_direcc_cli, CType(My.Settings.tama_fuen_direcc_cli, Single))
             Dim textFontgFechaHora As Font = New Font(My.Settings.t_fuen_fecha_hora, CType(My.Settings.tama_fuen_fecha_hora, Single))
             Dim textFontNfact As Font = New Font(My.Settings.t_fuen_n_fact, CType(My.Settings.tama_fuen_n_fact, Single))
@@ -169,7 +169,7 @@ Partial Public Class tpv
                     Else
 
                         If My.Settings.visi_nom_cli = True Then
-                            e.Graphics.DrawString(.N_CLI.Text + "" + .APE_CLI.Text, textfontNombreCli, Brushes.Black, My.Settings.nombre_cli_x, My.Settings.Nombre_cli_y)
+                            e.Graphics.DrawString(.N_CLI.Text + " " + .APE_CLI.Text, textfontNombreCli, Brushes.Black, My.Settings.nombre_cli_x, My.Settings.Nombre_cli_y)
 
                             yPos = yPos + textfontNombreCli.GetHeight(e.Graphics)
                             yPos = yPos + lines
@@ -402,6 +402,7 @@ Partial Public Class tpv
 
             reader = cmd.ExecuteReader
 
+            Try
             While reader.Read = True
                 Select Case My.Settings.idioma
                     Case "1"
@@ -493,6 +494,7 @@ Partial Public Class tpv
                 cmdd.CommandType = CommandType.Text
 
                 reader2 = cmdd.ExecuteReader
+                Try
                 While reader2.Read = True
 
                     Select Case alta_facturas_A_clientes_tpv.tipo.Text
@@ -799,7 +801,9 @@ Partial Public Class tpv
 
                 ' The line reader must be closed before the next group, because dbCon2 is
                 ' reused for the next group's query.
-                reader2.Close()
+                Finally
+                    reader2.Close()
+                End Try
                 reader2 = Nothing
 
                 Dim Lpos_sub As String
@@ -853,7 +857,9 @@ Partial Public Class tpv
 
             End While
 
-            reader.Close()
+            Finally
+                reader.Close()
+            End Try
             ' The totals block always starts at 735, whatever y the item list reached. Nothing
             ' here moves it down or starts a second page.
             numLinea = 720
@@ -987,7 +993,15 @@ Partial Public Class tpv
 
             ' Only dbCon2, used for the line queries, is closed here. dbCon is left open.
             Form1.dbCon2.Close()
+            liberar_fuentes_A5_per(textfontNombreEmpre, textfontCifEmpre, textfontTelefonoEmpre, textfontDirec, textfontNombreCli, textfontCifCli, textfontTelefonoCli, textfontDirecCli,
+                                   textFontgFechaHora, textFontNfact, textFontLocal, textFontMesa, textFontnComen, textFont0, bfont, font2, ffont2)
         End With
+    End Sub
+
+    Private Sub liberar_fuentes_A5_per(ByVal ParamArray fuentes As Font())
+        For Each f As Font In fuentes
+            f.Dispose()
+        Next
     End Sub
 
 End Class
