@@ -72,7 +72,7 @@ Partial Public Class tpv
         FuenteDireco_empre = New Font(My.Settings.t_fuen_direcc_empre, CSng(My.Settings.tama_fuen_direcc_empre))
         FuenteNCli = New Font(My.Settings.t_fuen_nom_cli, CSng(My.Settings.tama_fuen_nom_cli))
         FuenteCif_cli = New Font(My.Settings.t_fuen_cif_clie, CSng(My.Settings.tama_fuen_cif_clie))
-        Fuente_telefono_cli = New Font(My.Settings.t_fuen_telefono_cli, CSng(My.Settings.tama_fuen_nom_cli))
+        Fuente_telefono_cli = New Font(My.Settings.t_fuen_telefono_cli, CSng(My.Settings.tama_fuen_telefono_cli))
         FuenteDireco_cli = New Font(My.Settings.t_fuen_direcc_cli, CSng(My.Settings.tama_fuen_direcc_cli))
         FuenteFecha_hora = New Font(My.Settings.t_fuen_fecha_hora, CSng(My.Settings.tama_fuen_fecha_hora))
         FuenteN_Fact = New Font(My.Settings.t_fuen_n_fact, CSng(My.Settings.tama_fuen_n_fact))
@@ -168,7 +168,7 @@ Partial Public Class tpv
                 If ncli.Text = "None" Then
                 Else
                     If My.Settings.visi_nom_cli = True Then
-                        e.Graphics.DrawString(.N_CLI.Text & "" & .APE_CLI.Text, FuenteNCli, Brushes.Black, CSng(My.Settings.nombre_cli_x), CSng(My.Settings.Nombre_cli_y))
+                        e.Graphics.DrawString(.N_CLI.Text & " " & .APE_CLI.Text, FuenteNCli, Brushes.Black, CSng(My.Settings.nombre_cli_x), CSng(My.Settings.Nombre_cli_y))
                         posY += FuenteNCli.GetHeight(e.Graphics)
                         posY += alto
                     End If
