@@ -121,7 +121,7 @@ Partial Public Class dise_tarj
 
         fontnom_cli = New Font(My.Settings.t_fuen_nom_cli, CSng(My.Settings.tama_fuen_nom_cli))
         fontcif_cli = New Font(My.Settings.t_fuen_cif_clie, CSng(My.Settings.tama_fuen_cif_clie))
-        fonttelefono_cli = New Font(My.Settings.t_fuen_telefono_cli, CSng(My.Settings.tama_fuen_nom_cli))
+        fonttelefono_cli = New Font(My.Settings.t_fuen_telefono_cli, CSng(My.Settings.tama_fuen_telefono_cli))
         fontdirecc_cli = New Font(My.Settings.t_fuen_direcc_cli, CSng(My.Settings.tama_fuen_direcc_cli))
 
 
