@@ -642,4 +642,249 @@ Public Class TpvTests
         Assert.Contains("Total Tickets", Impreso(Sub() s.Button1.PerformClick(), bd))
         s.Hide()
     End Sub
+
+    ' An invoice printed for a client picked in it gives the till that client's code, so the ticket is stored under it.
+    <Fact>
+    Public Sub Factura_impresa_para_otro_cliente_lo_deja_en_el_ticket()
+        D_TPV.My.Settings("tipo_impr_fact") = D_TPV.My.Settings.Properties("tipo_impr_fact").DefaultValue
+        D_TPV.My.Settings.impresora_facturas = "PDF"
+        Dim bd = Caja("tpvfaccli")
+        Dim t = Forms.tpv
+        Dim f = Forms.alta_facturas_A_clientes_tpv
+        t.fam1.PerformClick()
+        t.art1.PerformClick()
+        Modal(Sub() t.Button6.PerformClick(),
+              Sub(d)
+                  If d IsNot f Then Exit Sub
+                  f.ID_CLI.Text = "2" : f.N_CLI.Text = "Luis" : f.APE_CLI.Text = "Gil"
+                  f.Button10.PerformClick()
+                  Pulsar(f.Button8)
+              End Sub)
+        t.Enabled = True
+        CobrarEnMetalico("2")
+        Assert.Equal("2", CStr(Valor(bd, "SELECT cliente FROM tickets")))
+    End Sub
+
+    ' The gift receipt in English prints the shop's city, the client's name apart from the surname, and "??????" under the amount heading.
+    <Fact>
+    Public Sub Ticket_regalo_en_ingles_con_ciudad_y_cliente()
+        Dim bd = Caja("tpvregalo")
+        D_TPV.My.Settings.idioma = "3"
+        Try
+            Dim t = Forms.tpv
+            Modal(Sub() t.Button22.PerformClick(), Teclear("1001"))
+            t.fam1.PerformClick()
+            t.art2.PerformClick()
+            Dim texto = Impreso(Sub() t.Button62.PerformClick(), bd)
+            Assert.Contains("Teruel", texto)
+            Assert.Contains("Client:Ana Ruiz", texto)
+            Assert.Matches("Agua 50cl\s+1\s+\?{6}", texto)
+        Finally
+            D_TPV.My.Settings.idioma = "1"
+        End Try
+    End Sub
+
+    ' The receipt by VAT rates in English prints the city, the client's name apart from the surname, and a line discount below 1 %.
+    <Fact>
+    Public Sub Ticket_por_ivas_en_ingles_con_ciudad_cliente_y_descuento_de_linea()
+        Dim bd = Caja("tpvivas")
+        D_TPV.My.Settings.idioma = "3" : D_TPV.My.Settings.impr_ticket_auto = "1" : D_TPV.My.Settings.ticket_ivas = True
+        Try
+            Dim t = Forms.tpv
+            t.imprimir_Ticket_Aut.Text = "1"
+            Modal(Sub() t.Button22.PerformClick(), Teclear("1001"))
+            t.fam1.PerformClick()
+            Modal(Sub() t.Button12.PerformClick(), Teclear("0,5"))
+            t.cantidad.Text = "10"
+            t.art2.PerformClick()
+            Dim texto = Impreso(Sub() CobrarEnMetalico("20"), bd)
+            Assert.Contains("Teruel", texto)
+            Assert.Contains("Client:Ana Ruiz", texto)
+            Assert.Contains("Maximum Discount: 0,5 %", texto)
+            Assert.Contains("Amount saved in Discount of lines:0,1", texto)
+        Finally
+            D_TPV.My.Settings.idioma = "1" : D_TPV.My.Settings.ticket_ivas = False
+        End Try
+    End Sub
+
+    ' A session's cash count with no tickets prints an average ticket of 0,00, not NaN.
+    <Fact>
+    Public Sub Arqueo_sin_tickets_imprime_media_cero()
+        Dim bd = Caja("tpvarq0")
+        Dim t = Forms.tpv
+        t.TabControl1.SelectedTab = t.TabPage2
+        Assert.Matches("Media Tickets .*Tickets\) = 0,00", Impreso(Sub() t.Button66.PerformClick(), bd))
+    End Sub
+
+    ' The French customer list prints its operator row and its column headings once, under it.
+    <Fact>
+    Public Sub Listado_de_clientes_en_frances_con_su_vendedor()
+        Dim bd = Caja("tpvlcf")
+        Dim t = Forms.tpv
+        t.TabControl1.SelectedTab = t.TabPage3
+        D_TPV.My.Settings.idioma = "2"
+        Dim texto = Impreso(Sub() t.Button32.PerformClick(), bd)
+        D_TPV.My.Settings.idioma = "1"
+        Assert.Contains("Réalisé par: Encargado", texto)
+        Assert.Equal(1, Text.RegularExpressions.Regex.Matches(texto, "S\. Reg\.").Count)
+    End Sub
+
+    ' Guards cargar_Datos_art: an article after a pyrotechnic one gets no stale M.R./D.R., and a deleted article adds no line.
+    <Fact>
+    Public Sub Articulo_tras_uno_pirotecnico_y_articulo_borrado()
+        Dim bd = Caja("tpvmr")
+        Consulta(bd, "UPDATE articulos SET pirotecnia = '1', mr = 0.5, dr = 3 WHERE id = 1")
+        Dim t = Forms.tpv
+        t.fam1.PerformClick()
+        t.art1.PerformClick()
+        t.art2.PerformClick()
+        Dim tabla = "temp_linea_" & t.Ntpv.Text & "_" & t.Nsesion.Text & "_" & t.Nticket.Text
+        Assert.Equal("0,5|3 0|0", CStr(Valor(bd, "SELECT GROUP_CONCAT(CONCAT(mr,'|',dr) ORDER BY id SEPARATOR ' ') FROM " & tabla)))
+        ' Deleted while its button still shows it: no line, not one of the article sold before.
+        Consulta(bd, "DELETE FROM articulos WHERE id = 1")
+        t.art1.PerformClick()
+        Assert.Equal(2, Lineas())
+        CobrarEnMetalico("5")
+    End Sub
+
+    ' Guards the stock a sale takes: an article whose ingredient is gone takes none, and 0,5 is taken as 0,5.
+    <Fact>
+    Public Sub Stock_de_ingredientes_al_cobrar_con_saldo()
+        Dim antes = D_TPV.My.Settings.controlar_stock
+        D_TPV.My.Settings.controlar_stock = "1"
+        Try
+            ' No ticket yet, as at a start: opening the till makes the ticket's scan table.
+            Forms.tpv.Nticket.Text = "---"
+            Dim bd = Caja("tpvstock")
+            Consulta(bd, "INSERT INTO ingredientes (id, descripcion, stock) VALUES (1, 'Cafe en grano', 10)")
+            Consulta(bd, "UPDATE articulos SET ingrediente = IF(id = 1, 1, 7), cant_ingrediente = IF(id = 1, 0.5, 1)")
+            Consulta(bd, "UPDATE clientes SET saldo = 50 WHERE id = 1")
+            ' The article window's ingredient list, as a start with this database fills it.
+            Forms.Form1.llenar_listas_art(Forms.datosarttemp)
+            Dim t = Forms.tpv
+            Modal(Sub() t.Button22.PerformClick(), Teclear("1001"))
+            t.fam1.PerformClick()
+            t.art1.PerformClick()
+            t.cantidad.Text = "2"
+            t.art2.PerformClick()
+            Assert.Empty(Modal(Sub() t.cerrar_Ticket.PerformClick(), Sub(f) If f Is Forms.fpago Then Pulsar(Forms.fpago.Button3)))
+            Assert.Equal(9.5, CDbl(Valor(bd, "SELECT stock FROM ingredientes WHERE id = 1")))
+        Finally
+            D_TPV.My.Settings.controlar_stock = antes
+        End Try
+    End Sub
+
+    ' Guards actualizar_ticket: a time-billed line keeps its exact price per minute and counts the minutes past midnight.
+    <Fact>
+    Public Sub Linea_por_minutos_pasada_la_medianoche()
+        Dim bd = Caja("tpvmin")
+        Consulta(bd, "UPDATE articulos SET tarificacion_minutos = '1', minutos_minimos = 1, minutos_gratis = 0 WHERE id = 1")
+        Dim t = Forms.tpv
+        t.fam1.PerformClick()
+        t.art1.PerformClick()
+        ' The line as 5,00 for its first hour, begun ten minutes after this time of day: yesterday.
+        ClicFila(0)
+        Modal(Sub() t.Button24.PerformClick(),
+              Sub(f)
+                  If f Is Forms.mod_lin Then Forms.mod_lin.Desc.Text = "[" & Now.AddMinutes(10).ToString("HH:mm") & "] Cafe solo" : Forms.mod_lin.cant.Text = "60" : Forms.mod_lin.importe.Text = "5" : Pulsar(Forms.mod_lin.Button1)
+              End Sub)
+        Dim tabla = "temp_linea_" & t.Ntpv.Text & "_" & t.Nsesion.Text & "_" & t.Nticket.Text
+        Dim r = Consulta(bd, "SELECT cant, importe FROM " & tabla).Rows(0)
+        Assert.InRange(CInt(r("cant")), 1429, 1431)
+        Assert.Equal((CInt(r("cant")) * 5 / 60).ToString("0.00"), r("importe"))
+    End Sub
+
+    ' Voucher for a ticket: a short code loads nothing (no crash) and the returned goods go back to stock.
+    <Fact>
+    Public Sub Vale_por_ticket_con_codigo_corto_y_reposicion_de_stock()
+        Dim bd = Caja("tpvvxt")
+        Dim t = Forms.tpv
+        t.fam1.PerformClick()
+        t.cantidad.Text = "3"
+        t.art2.PerformClick()
+        Dim tk = t.Nticket.Text
+        CobrarEnMetalico("6")
+        Consulta(bd, "INSERT INTO ingredientes (id, descripcion, stock) VALUES (2, 'Agua', 10)")
+        t.Button30.PerformClick()
+        Forms.vales.Button2.PerformClick()
+        Dim x = Forms.vale_X_ticket
+        x.n_cb_ticket.Text = "1010001"
+        x.n_cb_ticket.Text = "101" & t.Nsesion.Text.PadLeft(4, "0"c) & "0" & tk.PadLeft(7, "0"c)
+        x.DataGrid4.Rows(0).Cells("Seleccion").Value = True
+        x.fechalistados2.Text = Format(Now.AddDays(30), "yyyy-MM-dd")
+        x.Button3.PerformClick()
+        Assert.Equal(13.0, CDbl(Valor(bd, "SELECT stock FROM ingredientes WHERE id = 2")))
+    End Sub
+
+    ' A combo's component line: it goes to the kitchen as its article does (first component) and carries no amount of its own (third).
+    <Fact>
+    Public Sub Combinado_linea_del_componente()
+        Dim bd = Caja("tpvcomb")
+        Consulta(bd, "INSERT INTO ingredientes (id, descripcion, pc1) VALUES (1, 'Hielo', '0'), (2, 'Limon', '0,5')")
+        Consulta(bd, "UPDATE articulos SET combinable = '1', imprimir_cocina = '1', ingpos1 = 1, ingcant1 = 1, ingpos3 = 2, ingcant3 = 1 WHERE id = 2")
+        Forms.Form1.llenar_listas_art(Forms.datosarttemp)
+        Dim t = Forms.tpv
+        t.fam1.PerformClick()
+        For Each b In {Forms.ventcomb.art1, Forms.ventcomb.art3}
+            Modal(Sub() t.art2.PerformClick(), Sub(f)
+                                                   If f Is Forms.ventcomb Then Pulsar(b)
+                                               End Sub)
+            reactivar_ventanas()
+        Next
+        Dim lineas = "temp_linea_" & t.Ntpv.Text & "_" & t.Nsesion.Text & "_" & t.Nticket.Text
+        Assert.Equal("I-1|1,I-2|1", CStr(Valor(bd, "SELECT GROUP_CONCAT(cod_articulo, '|', impr_coci ORDER BY id) FROM " & lineas & " WHERE cod_articulo LIKE 'I-%'")))
+        CobrarEnMetalico("10")
+        Assert.Equal("2,00|0|2,50|0", CStr(Valor(bd, "SELECT GROUP_CONCAT(TOTAL_IMPORTE_SDTO ORDER BY id SEPARATOR '|') FROM l_tickets")))
+    End Sub
+
+    ' The designed A4 invoice in English: name and surname apart, ten over three as a unit price rounded to 3,33.
+    <Fact>
+    Public Sub Factura_A4_disenada_en_ingles_con_nombre_y_precio_unitario()
+        Dim bd = Caja("tpvfaca4")
+        Consulta(bd, "INSERT INTO d_tar (NOMBRE, empre_Y, nom_cli_X, nom_cli_Y) VALUES ('A4', '20', '60', '160')")
+        Dim dt = Forms.dise_tarj
+        dt.Show() : Forms.Form1.llenardiseños() : dt.disenos.SelectedIndex = 1 : dt.CargarToolStripMenuItem.PerformClick() : dt.Hide()
+        ' Set after the layout is loaded (which saves the settings), so no later run inherits them.
+        D_TPV.My.Settings.dise_per = "1" : D_TPV.My.Settings.idioma = "3"
+        Dim t = Forms.tpv
+        t.impresora_facturas.Text = "PDF" : t.tipo_impresora_facturas.Text = "3"
+        Dim f = Forms.alta_facturas_A_clientes_tpv
+        Modal(Sub() t.Button22.PerformClick(), Teclear("1001"))
+        t.fam1.PerformClick()
+        t.art1.PerformClick()
+        ClicFila(0)
+        Modal(Sub() t.Button24.PerformClick(),
+              Sub(d)
+                  If d Is Forms.mod_lin Then Forms.mod_lin.cant.Text = "3" : Forms.mod_lin.importe.Text = "10" : Pulsar(Forms.mod_lin.Button1)
+              End Sub)
+        Dim texto = Impreso(Sub() Modal(Sub() t.Button6.PerformClick(),
+                                        Sub(d)
+                                            If d IsNot f Then Exit Sub
+                                            f.Button10.PerformClick()
+                                            Pulsar(f.Button8)
+                                        End Sub), bd)
+        ' Back to the settings the other tests take, and to a ticket with no client.
+        D_TPV.My.Settings.dise_per = "" : D_TPV.My.Settings.idioma = "1"
+        t.Button21.PerformClick()
+        Assert.Contains("Ana Ruiz", texto)
+        ' The unit price column falls off the page under Mono (README); unrounded, it was printed at x 0.
+        Assert.Contains("Cafe solo", texto)
+        Assert.DoesNotContain("3,333", texto)
+    End Sub
+
+    ' The duplicate ticket prints a short amount ("2", as the line editor stores it) in its column, not over the description.
+    <Fact>
+    Public Sub Duplicado_del_ticket_con_importe_corto_en_su_columna()
+        Dim bd = Caja("tpvdup")
+        Dim t = Forms.tpv
+        t.fam1.PerformClick()
+        t.art1.PerformClick()
+        ClicFila(0)
+        Modal(Sub() t.Button24.PerformClick(),
+              Sub(d)
+                  If d Is Forms.mod_lin Then Forms.mod_lin.importe.Text = "2" : Pulsar(Forms.mod_lin.Button1)
+              End Sub)
+        CobrarEnMetalico("2")
+        Assert.Matches("Cafe solo\s+1\s+2\s", Impreso(Sub() t.Button4.PerformClick(), bd))
+    End Sub
 End Class
