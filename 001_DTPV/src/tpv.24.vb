@@ -993,15 +993,9 @@ Partial Public Class tpv
 
             ' Only dbCon2, used for the line queries, is closed here. dbCon is left open.
             Form1.dbCon2.Close()
-            liberar_fuentes_A5_per(textfontNombreEmpre, textfontCifEmpre, textfontTelefonoEmpre, textfontDirec, textfontNombreCli, textfontCifCli, textfontTelefonoCli, textfontDirecCli,
+            liberar_recursos_ticket(textfontNombreEmpre, textfontCifEmpre, textfontTelefonoEmpre, textfontDirec, textfontNombreCli, textfontCifCli, textfontTelefonoCli, textfontDirecCli,
                                    textFontgFechaHora, textFontNfact, textFontLocal, textFontMesa, textFontnComen, textFont0, bfont, font2, ffont2)
         End With
-    End Sub
-
-    Private Sub liberar_fuentes_A5_per(ByVal ParamArray fuentes As Font())
-        For Each f As Font In fuentes
-            f.Dispose()
-        Next
     End Sub
 
 End Class

@@ -807,23 +807,8 @@ Partial Public Class tpv
             ' The invoice is always printed as one page, however many groups and lines there are.
             e.HasMorePages = False
             Form1.dbCon2.Close()
-            printFont.Dispose()
-            printFont6.Dispose()
-            fuente_cabecera_empre.Dispose()
-            fuente_cif_empre.Dispose()
-            fuente_telefono_empre.Dispose()
-            fuente_direccion_empre.Dispose()
-            fuente_cabecera.Dispose()
-            fuente_cif_cabecera.Dispose()
-            fuente_telefono_cabecera.Dispose()
-            fuente_direccion.Dispose()
-            fuente_fecha.Dispose()
-            fuente_fact.Dispose()
-            fuente_loc.Dispose()
-            fuente_mesa.Dispose()
-            fuente_comen.Dispose()
-            sub_fact.Dispose()
-            printFont7.Dispose()
+            liberar_recursos_ticket(printFont, printFont6, fuente_cabecera_empre, fuente_cif_empre, fuente_telefono_empre, fuente_direccion_empre, fuente_cabecera, fuente_cif_cabecera, fuente_telefono_cabecera,
+                                    fuente_direccion, fuente_fecha, fuente_fact, fuente_loc, fuente_mesa, fuente_comen, sub_fact, printFont7)
         End With
     End Sub
 End Class

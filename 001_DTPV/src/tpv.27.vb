@@ -1092,23 +1092,8 @@ Partial Class tpv
         Form1.dbCon2.Close()
         f = Nothing
 
-        fuente2.Dispose()
-        fuente3.Dispose()
-        fuente_empre.Dispose()
-        fuente_cif_empre.Dispose()
-        fuente_telefono_empre.Dispose()
-        fuente_direcc_empre.Dispose()
-        fuente_nom_cli.Dispose()
-        fuente_cif_cli.Dispose()
-        fuente_telefono_cli.Dispose()
-        fuente_direcc_cli.Dispose()
-        fuente_fecha_hora.Dispose()
-        fuente_n_fact.Dispose()
-        fuente_loc.Dispose()
-        fuente_mesa.Dispose()
-        fuente_n_comen.Dispose()
-        fuente_sub.Dispose()
-        fuente_peque.Dispose()
+        liberar_recursos_ticket(fuente2, fuente3, fuente_empre, fuente_cif_empre, fuente_telefono_empre, fuente_direcc_empre, fuente_nom_cli, fuente_cif_cli, fuente_telefono_cli,
+                                fuente_direcc_cli, fuente_fecha_hora, fuente_n_fact, fuente_loc, fuente_mesa, fuente_n_comen, fuente_sub, fuente_peque)
 
     End Sub
 
