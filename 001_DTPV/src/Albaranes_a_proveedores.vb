@@ -101,7 +101,7 @@ Public Class Albaranes_a_proveedores
         Modificar_Albaran_a_Proveedores.ShowDialog()
     End Sub
 
-    Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
+    Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click, Eliminar.Click, EliminarToolStripMenuItem.Click
         If (a_modificar = "") Then
             MsgBox("Seleccione Albaran a Eliminar")
             Exit Sub
@@ -187,68 +187,6 @@ Public Class Albaranes_a_proveedores
     End Sub
 
     ''' <summary>
-    ''' This matches Button3_Click and EliminarToolStripMenuItem_Click, so all three delete paths
-    ''' must be changed together.
-    ''' </summary>
-    Private Sub Eliminar_Click(sender As Object, e As EventArgs) Handles Eliminar.Click
-        If (a_modificar = "") Then
-            MsgBox("Seleccione Albaran a Eliminar")
-            Exit Sub
-        End If
-
-        Dim aborrar As String = a_modificar
-        If (MessageBox.Show("¿Esta seguro de que desea eliminar el albaran Nº " & a_modificar & " ?", "D-TPV - Eliminacion de Datos", MessageBoxButtons.YesNo, MessageBoxIcon.Warning) = Windows.Forms.DialogResult.Yes) Then
-            If Not Form1.dbCon Is Nothing Then
-                Form1.dbCon.Close()
-            End If
-
-            Form1.dbCon.Open()
-
-            Dim trans As MySqlTransaction = Nothing
-            Try
-                trans = Form1.dbCon.BeginTransaction()
-            Dim sql As String = "DELETE FROM lineas_albaranes_a_proveedores WHERE codigo_albaran= @cod;"
-
-            Dim dbcomand As MySqlCommand = New MySqlCommand()
-
-            dbcomand.CommandText = sql
-            dbcomand.CommandType = CommandType.Text
-            dbcomand.Connection = Form1.dbCon
-            dbcomand.Parameters.AddWithValue("@cod", a_modificar)
-
-            dbcomand.ExecuteNonQuery()
-
-
-            sql = "DELETE FROM albaranes_a_proveedores WHERE id = @cod;"
-
-            dbcomand = New MySqlCommand()
-
-            dbcomand.CommandText = sql
-            dbcomand.CommandType = CommandType.Text
-            dbcomand.Connection = Form1.dbCon
-            dbcomand.Parameters.AddWithValue("@cod", a_modificar)
-
-            dbcomand.ExecuteNonQuery()
-
-            trans.Commit()
-            MsgBox("Datos eliminados")
-            a_modificar = ""
-            Catch myerror As MySqlException
-                If trans IsNot Nothing AndAlso Form1.dbCon.State = ConnectionState.Open Then trans.Rollback()
-                MsgBox(myerror.Message.ToString)
-            Finally
-                Form1.dbCon.Close()
-            End Try
-
-            Form1.llenar_albaranes_A_PROVEEDORES()
-
-        Else
-
-            Exit Sub
-        End If
-    End Sub
-
-    ''' <summary>
     ''' This matches Button2_Click and must be kept in step with it.
     ''' </summary>
     Private Sub Modificar_Click(sender As Object, e As EventArgs) Handles Modificar.Click
@@ -265,63 +203,5 @@ Public Class Albaranes_a_proveedores
         Form1.llenar_lineas_mod_albaran_A_PROVEEDORES(Modificar_Albaran_a_Proveedores.cod_albaran.Text)
         Modificar_Albaran_a_Proveedores.Timer1.Enabled = True
         Modificar_Albaran_a_Proveedores.ShowDialog()
-    End Sub
-
-    Private Sub EliminarToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles EliminarToolStripMenuItem.Click
-        If (a_modificar = "") Then
-            MsgBox("Seleccione Albaran a Eliminar")
-            Exit Sub
-        End If
-
-        Dim aborrar As String = a_modificar
-        If (MessageBox.Show("¿Esta seguro de que desea eliminar el albaran Nº " & a_modificar & " ?", "D-TPV - Eliminacion de Datos", MessageBoxButtons.YesNo, MessageBoxIcon.Warning) = Windows.Forms.DialogResult.Yes) Then
-            If Not Form1.dbCon Is Nothing Then
-                Form1.dbCon.Close()
-            End If
-
-            Form1.dbCon.Open()
-
-            Dim trans As MySqlTransaction = Nothing
-            Try
-                trans = Form1.dbCon.BeginTransaction()
-            Dim sql As String = "DELETE FROM lineas_albaranes_a_proveedores WHERE codigo_albaran= @cod;"
-
-            Dim dbcomand As MySqlCommand = New MySqlCommand()
-
-            dbcomand.CommandText = sql
-            dbcomand.CommandType = CommandType.Text
-            dbcomand.Connection = Form1.dbCon
-            dbcomand.Parameters.AddWithValue("@cod", a_modificar)
-
-            dbcomand.ExecuteNonQuery()
-
-
-            sql = "DELETE FROM albaranes_a_proveedores WHERE id = @cod;"
-
-            dbcomand = New MySqlCommand()
-
-            dbcomand.CommandText = sql
-            dbcomand.CommandType = CommandType.Text
-            dbcomand.Connection = Form1.dbCon
-            dbcomand.Parameters.AddWithValue("@cod", a_modificar)
-
-            dbcomand.ExecuteNonQuery()
-
-            trans.Commit()
-            MsgBox("Datos eliminados")
-            a_modificar = ""
-            Catch myerror As MySqlException
-                If trans IsNot Nothing AndAlso Form1.dbCon.State = ConnectionState.Open Then trans.Rollback()
-                MsgBox(myerror.Message.ToString)
-            Finally
-                Form1.dbCon.Close()
-            End Try
-
-            Form1.llenar_albaranes_A_PROVEEDORES()
-
-        Else
-
-            Exit Sub
-        End If
     End Sub
 End Class

@@ -14,12 +14,11 @@ Public Class busqu_cli
     End Sub
 
     ''' <summary>
-    ''' Runs the lookup for the clicked row. CellContentClick, CellContentDoubleClick and
-    ''' CellDoubleClick repeat the same steps, so any change here must be copied to all four. A
-    ''' click on cell content raises both this and CellContentClick, so the query runs twice with
-    ''' the same result.
+    ''' Runs the lookup for the clicked row, on a click, a click on cell content and a double
+    ''' click of either. A click on cell content raises both CellClick and CellContentClick, so the
+    ''' query runs twice with the same result.
     ''' </summary>
-    Private Sub DataGrid1_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGrid1.CellClick
+    Private Sub DataGrid1_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGrid1.CellClick, DataGrid1.CellContentClick, DataGrid1.CellContentDoubleClick, DataGrid1.CellDoubleClick
         Dim isConOpen As Boolean
 
         ' Clicks on the column header row arrive with RowIndex -1 and have no data row to read.
@@ -83,169 +82,6 @@ Public Class busqu_cli
             Form1.dbCon.Close()
         End Try
 
-    End Sub
-    Private Sub DataGrid1_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGrid1.CellContentClick
-        Dim isConOpen As Boolean
-
-        If e.RowIndex < 0 Then
-            Exit Sub
-        End If
-        ' get the client id from the selected row
-        Dim selection = Me.DataGrid1.Rows(e.RowIndex).Cells(0).Value
-
-        If selection Is Nothing OrElse selection.ToString = "" Then
-            Exit Sub
-        End If
-        Dim determinar = Me.DataGrid1.Rows(e.RowIndex).Cells(0).Value
-
-        Dim selectCommand As MySql.Data.MySqlClient.MySqlCommand, results As MySql.Data.MySqlClient.MySqlDataReader
-
-        isConOpen = True
-        ' ensure connection is indeed closed
-        If Not Form1.dbCon Is Nothing Then
-            Form1.dbCon.Close()
-        End If
-
-        Try
-            Form1.dbCon.Open()
-        Catch myerror As MySql.Data.MySqlClient.MySqlException
-            MsgBox(myerror.Message.ToString)
-            isConOpen = False
-        End Try
-        If Not isConOpen Then
-            Exit Sub
-        End If
-
-        selectCommand = New MySql.Data.MySqlClient.MySqlCommand
-        selectCommand.Connection = Form1.dbCon
-        selectCommand.CommandText = "SELECT * FROM `clientes` WHERE `ID`=@id;"
-        selectCommand.Parameters.AddWithValue("@id", determinar)
-        selectCommand.CommandType = CommandType.Text
-        results = selectCommand.ExecuteReader
-
-        Try
-            While results.Read
-                Me.cod.Text = results("id")
-                Me.nombre.Text = results("nombre")
-                Me.apellidos.Text = results("apellidos")
-                Me.telefono.Text = results("telefono")
-
-            End While
-        Finally
-            results.Close()
-            selectCommand.Dispose()
-            Form1.dbCon.Close()
-        End Try
-    End Sub
-
-    Private Sub DataGrid1_CellContentDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGrid1.CellContentDoubleClick
-        Dim isConOpen As Boolean
-
-        If e.RowIndex < 0 Then
-            Exit Sub
-        End If
-        ' get the client id from the selected row
-        Dim selection = Me.DataGrid1.Rows(e.RowIndex).Cells(0).Value
-
-        If selection Is Nothing OrElse selection.ToString = "" Then
-            Exit Sub
-        End If
-        Dim determinar = Me.DataGrid1.Rows(e.RowIndex).Cells(0).Value
-
-        Dim selectCommand As MySql.Data.MySqlClient.MySqlCommand, results As MySql.Data.MySqlClient.MySqlDataReader
-
-        isConOpen = True
-
-        ' ensure connection is indeed closed
-        If Not Form1.dbCon Is Nothing Then
-            Form1.dbCon.Close()
-        End If
-
-        Try
-            Form1.dbCon.Open()
-        Catch myerror As MySql.Data.MySqlClient.MySqlException
-            MsgBox(myerror.Message.ToString)
-            isConOpen = False
-        End Try
-        If Not isConOpen Then
-            Exit Sub
-        End If
-
-        selectCommand = New MySql.Data.MySqlClient.MySqlCommand
-        selectCommand.Connection = Form1.dbCon
-        selectCommand.CommandText = "SELECT * FROM `clientes` WHERE `ID`=@id;"
-        selectCommand.Parameters.AddWithValue("@id", determinar)
-        selectCommand.CommandType = CommandType.Text
-        results = selectCommand.ExecuteReader
-
-        Try
-            While results.Read
-                Me.cod.Text = results("id")
-                Me.nombre.Text = results("nombre")
-                Me.apellidos.Text = results("apellidos")
-                Me.telefono.Text = results("telefono")
-
-            End While
-        Finally
-            results.Close()
-            selectCommand.Dispose()
-            Form1.dbCon.Close()
-        End Try
-    End Sub
-
-    Private Sub DataGrid1_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGrid1.CellDoubleClick
-        Dim isConOpen As Boolean
-
-        If e.RowIndex < 0 Then
-            Exit Sub
-        End If
-        ' get the client id from the selected row
-        Dim selection = Me.DataGrid1.Rows(e.RowIndex).Cells(0).Value
-
-        If selection Is Nothing OrElse selection.ToString = "" Then
-            Exit Sub
-        End If
-        Dim determinar = Me.DataGrid1.Rows(e.RowIndex).Cells(0).Value
-
-        Dim selectCommand As MySql.Data.MySqlClient.MySqlCommand, results As MySql.Data.MySqlClient.MySqlDataReader
-
-        isConOpen = True
-
-        ' ensure connection is indeed closed
-        If Not Form1.dbCon Is Nothing Then
-            Form1.dbCon.Close()
-        End If
-
-        Try
-            Form1.dbCon.Open()
-        Catch myerror As MySql.Data.MySqlClient.MySqlException
-            MsgBox(myerror.Message.ToString)
-            isConOpen = False
-        End Try
-        If Not isConOpen Then
-            Exit Sub
-        End If
-
-        selectCommand = New MySql.Data.MySqlClient.MySqlCommand
-        selectCommand.Connection = Form1.dbCon
-        selectCommand.CommandText = "SELECT * FROM `clientes` WHERE `ID`=@id;"
-        selectCommand.Parameters.AddWithValue("@id", determinar)
-        selectCommand.CommandType = CommandType.Text
-        results = selectCommand.ExecuteReader
-
-        Try
-            While results.Read
-                Me.cod.Text = results("id")
-                Me.nombre.Text = results("nombre")
-                Me.apellidos.Text = results("apellidos")
-                Me.telefono.Text = results("telefono")
-
-            End While
-        Finally
-            results.Close()
-            selectCommand.Dispose()
-            Form1.dbCon.Close()
-        End Try
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
