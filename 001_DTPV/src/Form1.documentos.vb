@@ -46,16 +46,14 @@ Partial Class Form1
     End Sub
 
     Private Function siguiente_numero(ByVal tabla As String, ByVal columna As String) As String
-        Dim t = tabla_sql("SELECT IFNULL(MAX(CAST(" & columna & " AS UNSIGNED)),0)+1 FROM " & tabla)
-        Return t.Rows(0)(0).ToString
+        Return tabla_sql("SELECT IFNULL(MAX(CAST(" & columna & " AS UNSIGNED)),0)+1 FROM " & tabla).Rows(0)(0).ToString
     End Function
 
     ' Fills a document's line grid and its totals (base, and with VAT from the line's VAT type).
     Private Sub llenar_lineas_doc(ByVal destino As Form, ByVal tabla As String, ByVal col_cod As String, ByVal col_serie As String, ByVal cod As String, ByVal serie As Integer)
         Dim t = tabla_sql("SELECT ID, referencia, descripcion_articulo, cantidad, precio_compra_unidad, descuento_linea, tipo_iva, total_linea, comentarios_Articulo FROM " & tabla &
                              " WHERE " & col_cod & " = @cod AND " & col_serie & " = @serie ORDER BY ID", "@cod", cod, "@serie", CStr(serie))
-        Dim grid As DataGridView = CType(destino.Controls.Find("DataGrid4", True)(0), DataGridView)
-        grid.DataSource = t
+        CType(destino.Controls.Find("DataGrid4", True)(0), DataGridView).DataSource = t
         Dim sin_iva, con_iva As Double
         For Each r As DataRow In t.Rows
             Dim importe As Double = Val(Replace(r("total_linea").ToString, ",", "."))

@@ -155,8 +155,7 @@ Partial Class Form1
     ''' <summary>The articles of the family picked in alta_Oferta, as "id - descripcion".</summary>
     Sub Llenar_art_fam_oferta()
         alta_Oferta.articulo.Items.Clear()
-        Dim fam = Val(alta_Oferta.familia.Text)
-        For Each r As DataRow In tabla_sql("SELECT id, descripcion FROM articulos WHERE familia = @f ORDER BY id", "@f", fam).Rows
+        For Each r As DataRow In tabla_sql("SELECT id, descripcion FROM articulos WHERE familia = @f ORDER BY id", "@f", Val(alta_Oferta.familia.Text)).Rows
             alta_Oferta.articulo.Items.Add(r("id") & " - " & r("descripcion"))
         Next
     End Sub

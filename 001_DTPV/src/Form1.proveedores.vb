@@ -71,8 +71,7 @@ Partial Class Form1
     End Function
 
     Private Function siguiente_numero(tabla As String, tabla_lineas As String, col_lineas As String) As String
-        Dim t = tabla_sql("SELECT GREATEST(IFNULL((SELECT MAX(id) FROM " & tabla & "),0), IFNULL((SELECT MAX(" & col_lineas & ") FROM " & tabla_lineas & "),0)) + 1")
-        Return CStr(t.Rows(0)(0))
+        Return CStr(tabla_sql("SELECT GREATEST(IFNULL((SELECT MAX(id) FROM " & tabla & "),0), IFNULL((SELECT MAX(" & col_lineas & ") FROM " & tabla_lineas & "),0)) + 1").Rows(0)(0))
     End Function
 
     ' ---- lines: grid, totals without and with VAT ----

@@ -122,8 +122,7 @@ Partial Class Form1
 
 #Region "numeros"
     Function ultticket() As String
-        Dim a = valor_sql("SELECT GREATEST(IFNULL((SELECT MAX(N_ticket + 0) FROM tickets), 0), IFNULL((SELECT MAX(ticket + 0) FROM tickets_apar), 0))")
-        Return CStr(CLng(If(a, 0)) + 1)
+        Return CStr(CLng(If(valor_sql("SELECT GREATEST(IFNULL((SELECT MAX(N_ticket + 0) FROM tickets), 0), IFNULL((SELECT MAX(ticket + 0) FROM tickets_apar), 0))"), 0)) + 1)
     End Function
 
     Function ultvale() As String
