@@ -81,7 +81,7 @@ namespace NBioBSPCOMLib
         /// </summary>
         public void add_OnEnrollEvent(_INBioBSPEvents_OnEnrollEventEventHandler value)
         {
-            _INBioBSPEvents_SinkHelper tmp;
+            _INBioBSPEvents_SinkHelper sink;
             int cookie = 0;
             try
             {
@@ -93,15 +93,15 @@ namespace NBioBSPCOMLib
                 {
                     Init();
                 }
-                tmp = new _INBioBSPEvents_SinkHelper();
+                sink = new _INBioBSPEvents_SinkHelper();
                 cookie = 0;
                 // Advise comes before the delegate and cookie are stored and before the sink is
                 // listed. If Advise throws, nothing is recorded, and the exception passes through
                 // the finally block that releases the lock.
-                this.m_ConnectionPoint.Advise(tmp, out cookie);
-                tmp.m_dwCookie = cookie;
-                tmp.m_OnEnrollEventDelegate = value;
-                m_aEventSinkHelpers.Add(tmp);
+                this.m_ConnectionPoint.Advise(sink, out cookie);
+                sink.m_dwCookie = cookie;
+                sink.m_OnEnrollEventDelegate = value;
+                m_aEventSinkHelpers.Add(sink);
             }
             finally
             {
@@ -117,7 +117,7 @@ namespace NBioBSPCOMLib
         public void remove_OnEnrollEvent(_INBioBSPEvents_OnEnrollEventEventHandler value)
         {
             int i, cnt;
-            _INBioBSPEvents_SinkHelper tmp;
+            _INBioBSPEvents_SinkHelper sink;
             try
             {
                 Monitor.Enter(this);
@@ -128,13 +128,13 @@ namespace NBioBSPCOMLib
                     cnt = m_aEventSinkHelpers.Count;
                     for (i = 0; i < cnt; i++)
                     {
-                        tmp = (_INBioBSPEvents_SinkHelper)m_aEventSinkHelpers[i];
-                        if ((tmp.m_OnEnrollEventDelegate != null) && (tmp.m_OnEnrollEventDelegate.Equals(value) == true))
+                        sink = (_INBioBSPEvents_SinkHelper)m_aEventSinkHelpers[i];
+                        if ((sink.m_OnEnrollEventDelegate != null) && (sink.m_OnEnrollEventDelegate.Equals(value) == true))
                         {
                             m_aEventSinkHelpers.RemoveAt(i);
                             // This uses the stored cookie so that only this sink is detached from
                             // the source.
-                            this.m_ConnectionPoint.Unadvise(tmp.m_dwCookie);
+                            this.m_ConnectionPoint.Unadvise(sink.m_dwCookie);
                             // cnt is the count taken before RemoveAt. A value of 1 means the sink
                             // just removed was the last one. The connection point is then released
                             // and both fields are cleared so that the next add runs Init again.
@@ -164,7 +164,7 @@ namespace NBioBSPCOMLib
         /// </summary>
         public void add_OnCaptureEvent(_INBioBSPEvents_OnCaptureEventEventHandler value)
         {
-            _INBioBSPEvents_SinkHelper tmp;
+            _INBioBSPEvents_SinkHelper sink;
             int cookie = 0;
             try
             {
@@ -174,12 +174,12 @@ namespace NBioBSPCOMLib
                 {
                     Init();
                 }
-                tmp = new _INBioBSPEvents_SinkHelper();
+                sink = new _INBioBSPEvents_SinkHelper();
                 cookie = 0;
-                this.m_ConnectionPoint.Advise(tmp, out cookie);
-                tmp.m_dwCookie = cookie;
-                tmp.m_OnCaptureEventDelegate = value;
-                m_aEventSinkHelpers.Add(tmp);
+                this.m_ConnectionPoint.Advise(sink, out cookie);
+                sink.m_dwCookie = cookie;
+                sink.m_OnCaptureEventDelegate = value;
+                m_aEventSinkHelpers.Add(sink);
             }
             finally
             {
@@ -194,7 +194,7 @@ namespace NBioBSPCOMLib
         public void remove_OnCaptureEvent(_INBioBSPEvents_OnCaptureEventEventHandler value)
         {
             int i, cnt;
-            _INBioBSPEvents_SinkHelper tmp;
+            _INBioBSPEvents_SinkHelper sink;
             try
             {
                 Monitor.Enter(this);
@@ -204,11 +204,11 @@ namespace NBioBSPCOMLib
                     cnt = m_aEventSinkHelpers.Count;
                     for (i = 0; i < cnt; i++)
                     {
-                        tmp = (_INBioBSPEvents_SinkHelper)m_aEventSinkHelpers[i];
-                        if ((tmp.m_OnCaptureEventDelegate != null) && (tmp.m_OnCaptureEventDelegate.Equals(value) == true))
+                        sink = (_INBioBSPEvents_SinkHelper)m_aEventSinkHelpers[i];
+                        if ((sink.m_OnCaptureEventDelegate != null) && (sink.m_OnCaptureEventDelegate.Equals(value) == true))
                         {
                             m_aEventSinkHelpers.RemoveAt(i);
-                            this.m_ConnectionPoint.Unadvise(tmp.m_dwCookie);
+                            this.m_ConnectionPoint.Unadvise(sink.m_dwCookie);
                             if (cnt == 1)
                             {
                                 Marshal.ReleaseComObject(m_ConnectionPoint);
