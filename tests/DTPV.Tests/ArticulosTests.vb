@@ -344,8 +344,7 @@ Public Class ArticulosTests
         c.Show()
         c.que.Text = marca : c.Button22.PerformClick()
         Assert.Equal(90, CType(c.DataGrid5.DataSource, DataTable).Rows.Count)
-        Dim texto = Impreso(Sub() c.Button2.PerformClick(), marca & "_190")
-        Assert.Contains(marca & "_190", texto)
+        Assert.Contains(marca & "_190", Impreso(Sub() c.Button2.PerformClick(), marca & "_190"))
         c.Hide()
     End Sub
 

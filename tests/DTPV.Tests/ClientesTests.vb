@@ -332,8 +332,7 @@ Public Class ClientesTests
         Assert.Equal("2", Forms.tpv.codcli.Text)
         ' Opened again and accepted with no client picked: it asks for one, the ticket keeps client 2.
         b.Show()
-        Dim avisos = Modal(Sub() Pulsar(b.Button1))
-        Assert.Contains("Seleccione usuario", String.Join("|", avisos))
+        Assert.Contains("Seleccione usuario", String.Join("|", Modal(Sub() Pulsar(b.Button1))))
         Assert.Equal("2", Forms.tpv.codcli.Text)
         b.Hide()
     End Sub
@@ -531,8 +530,7 @@ Public Class ClientesTests
         Forms.dise_tarj2 = Nothing
         d = Forms.dise_tarj2
         Assert.Equal({"57", "14", "True"}, {CStr(d.Nombre.Left), CStr(d.Nombre.Font.Size), CStr(d.CodigoDeBarrasDelNºDeSocioToolStripMenuItem.Checked)})
-        Dim barras = Codigos(Sub() Pulsar(l.Button6))
-        Assert.Contains("1002", barras)
+        Assert.Contains("1002", Codigos(Sub() Pulsar(l.Button6)))
         l.Hide()
     End Sub
 

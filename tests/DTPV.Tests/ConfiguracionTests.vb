@@ -336,8 +336,7 @@ Public Class ConfiguracionTests
             Consulta(bd, "INSERT INTO articulos (id, descripcion) VALUES (99, 'Solo local')")
             Dim cs = Forms.COPIA_SEGURIDAD
             cs.Show()
-            Dim avisos = Modal(Sub() cs.Button1.PerformClick())
-            Assert.Empty(avisos)
+            Assert.Empty(Modal(Sub() cs.Button1.PerformClick()))
             Assert.True(cs.Panel3.Visible)
             Assert.Equal("Cafe,Te", String.Join(",", Consulta(bd, "SELECT descripcion FROM articulos ORDER BY id").Rows.Cast(Of DataRow).Select(Function(r) r(0))))
             ' Prices with decimals arrive whole, whatever the regional decimal separator.

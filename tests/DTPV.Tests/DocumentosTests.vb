@@ -610,8 +610,7 @@ Public Class DocumentosTests
         Assert.Contains("Sub Total Bebidas = 3,20", texto)
         ' A closed invoice can only be reprinted: no second invoice for the ticket, not modified.
         u.Button3.Enabled = True
-        Dim avisos = Modal(Sub() Pulsar(u.Button3), Sub(d) f.Button8.PerformClick())
-        Assert.Contains(avisos, Function(x) x.Contains("solo se puede reimprimir"))
+        Assert.Contains(Modal(Sub() Pulsar(u.Button3), Sub(d) f.Button8.PerformClick()), Function(x) x.Contains("solo se puede reimprimir"))
         Forms.Form1.Modificar_Factura("1")
         Assert.Equal("Luis Gil", CStr(Valor(bd, "SELECT cliente FROM facturas")))
         Assert.Equal(1L, CLng(Valor(bd, "SELECT COUNT(*) FROM facturas")))

@@ -110,8 +110,7 @@ Public Class ProveedoresTests
     End Sub
 
     Private Shared Sub Menu(texto As String)
-        Dim m = Forms.Form1.ProveedoresMenu.DropDownItems.Cast(Of ToolStripItem).First(Function(i) i.Text = texto)
-        m.PerformClick()
+        Forms.Form1.ProveedoresMenu.DropDownItems.Cast(Of ToolStripItem).First(Function(i) i.Text = texto).PerformClick()
     End Sub
 
     Private Shared Sub Clic_fila(f As Form, grid As DataGridView, fila As Integer)
@@ -186,8 +185,7 @@ Public Class ProveedoresTests
             ' Totals: 5,00 at 21% (list position 0) and 21,60 at 10% (position 1).
             Assert.Equal("26,60", alta.total_sin.Text)
             Assert.Equal("29,81", alta.total_con.Text)
-            Dim grid = CType(lista.Controls.Find("DataGrid4", False)(0), DataGridView)
-            Assert.Equal(1, grid.Rows.Count)
+            Assert.Equal(1, CType(lista.Controls.Find("DataGrid4", False)(0), DataGridView).Rows.Count)
             lista.Close()
             Cerrar(alta, Forms.Linea_de_Pedido_a_Proveedores, Forms.modificar_linea_de_pedido_a_proveedores)
         Finally
