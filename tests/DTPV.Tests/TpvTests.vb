@@ -155,7 +155,7 @@ Public Class TpvTests
     Public Sub Descuentos_cambio_de_linea_y_borrado()
         Dim bd = Caja("tpvdto")
         Dim t = Forms.tpv
-        ' Both discount keypads offer digits only: a letter ("1O") ended the program at the next article.
+        ' Both discount keypads offer digits only: a letter ("1O") would end the program at the next article.
         Dim letras As Integer = 0
         Dim descuento = Sub(boton As Button, texto As String) Modal(Sub() boton.PerformClick(),
               Sub(f)
@@ -867,7 +867,7 @@ Public Class TpvTests
         D_TPV.My.Settings.dise_per = "" : D_TPV.My.Settings.idioma = "1"
         t.Button21.PerformClick()
         Assert.Contains("Ana Ruiz", texto)
-        ' The unit price column falls off the page under Mono (README); unrounded, it was printed at x 0.
+        ' The unit price column falls off the page under Mono (README); an unrounded price would print at x 0.
         Assert.Contains("Cafe solo", texto)
         Assert.DoesNotContain("3,333", texto)
     End Sub
