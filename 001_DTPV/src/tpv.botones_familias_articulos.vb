@@ -521,8 +521,8 @@ Partial Public Class tpv
         Try
 
         Catch ex As MySqlException
-            MsgBox(ex.Message.ToString)
-            Form1.insertar_notificacion(" Error " & ex.Message.ToString)
+            MsgBox(ex.Message)
+            Form1.insertar_notificacion(" Error " & ex.Message)
             conectar = False
 
 
@@ -579,8 +579,8 @@ Partial Public Class tpv
         Try
 
         Catch ex As MySqlException
-            MsgBox(ex.Message.ToString)
-            Form1.insertar_notificacion(" Error " & ex.Message.ToString)
+            MsgBox(ex.Message)
+            Form1.insertar_notificacion(" Error " & ex.Message)
             conectar = False
 
 
@@ -630,8 +630,8 @@ Partial Public Class tpv
         Try
 
         Catch ex As MySqlException
-            MsgBox(ex.Message.ToString)
-            Form1.insertar_notificacion(" Error " & ex.Message.ToString)
+            MsgBox(ex.Message)
+            Form1.insertar_notificacion(" Error " & ex.Message)
             conectar = False
 
 

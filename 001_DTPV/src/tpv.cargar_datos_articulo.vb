@@ -454,9 +454,9 @@ Partial Public Class tpv
                 Try
 
                 Catch myerror As MySqlException
-                    MsgBox(myerror.Message.ToString)
-                    Form1.insertar_notificacion(" Error " & myerror.Message.ToString)
-                    Form1.gestion_de_error(myerror.Message.ToString)
+                    MsgBox(myerror.Message)
+                    Form1.insertar_notificacion(" Error " & myerror.Message)
+                    Form1.gestion_de_error(myerror.Message)
                 End Try
                 Dim cmd3 As New MySqlCommand
                 cmd3.Connection = Form1.dbCon

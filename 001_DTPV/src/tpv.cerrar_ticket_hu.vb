@@ -17,7 +17,6 @@ Partial Public Class tpv
         Dim dbComand As New MySqlCommand
         Dim dia As String
         Dim hora As String
-        Dim Hora2 As String
         Dim minutos As String
         Dim segundos As String
         Dim tabla As String
@@ -59,15 +58,11 @@ Partial Public Class tpv
         End Select
 
         hora = ahora.Hour
-        Hora2 = hora.ToString
         minutos = ahora.Minute
         segundos = ahora.Second
-        minutos = minutos.ToString
-
-        segundos = segundos.ToString
         ' Pads each part to two digits, so 9:5:7 is stored as "09:05:07".
-        If Len(Hora2) = 1 Then
-            Hora2 = "0" + Hora2
+        If Len(hora) = 1 Then
+            hora = "0" + hora
         End If
         If Len(minutos) = 1 Then
 
@@ -77,7 +72,7 @@ Partial Public Class tpv
 
             segundos = "0" + segundos
         End If
-        Dim hora1 As String = Hora2 + ":" + minutos + ":" + segundos 'hora del apunte
+        Dim hora1 As String = hora + ":" + minutos + ":" + segundos 'hora del apunte
 
         ' Closes the shared connection first, so the Open below starts from a closed state. If
         ' Open throws, Form1.Conexion() is used instead.
@@ -314,15 +309,11 @@ Partial Public Class tpv
         Dim dia As String = Format(ahora.Date, "yyyy/MM/dd")
 
         Dim hora As String = ahora.Hour
-        Dim Hora2 As String = hora.ToString
         Dim minutos As String = ahora.Minute
         Dim segundos As String = ahora.Second
 
-        minutos = minutos.ToString
-
-        segundos = segundos.ToString
-        If Len(Hora2) = 1 Then
-            Hora2 = "0" + Hora2
+        If Len(hora) = 1 Then
+            hora = "0" + hora
         End If
         If Len(minutos) = 1 Then
 
@@ -332,7 +323,7 @@ Partial Public Class tpv
 
             segundos = "0" + segundos
         End If
-        Dim hora1 As String = Hora2 + ":" + minutos + ":" + segundos 'hora del apunte
+        Dim hora1 As String = hora + ":" + minutos + ":" + segundos 'hora del apunte
 
         If Not Form1.dbCon Is Nothing Then
             Form1.dbCon.Close()

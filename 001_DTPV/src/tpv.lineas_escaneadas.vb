@@ -31,10 +31,10 @@ Partial Public Class tpv
             Try
 
             Catch myerror As MySqlException
-                MsgBox(myerror.Message.ToString)
+                MsgBox(myerror.Message)
 
-                Form1.insertar_notificacion(" Error " + myerror.Message.ToString)
-                Form1.gestion_de_error(myerror.Message.ToString)
+                Form1.insertar_notificacion(" Error " + myerror.Message)
+                Form1.gestion_de_error(myerror.Message)
                 conectado = False
 
             End Try
@@ -65,10 +65,10 @@ Partial Public Class tpv
             Try
                 Form1.dbCon2.Open()
             Catch myerror As MySqlException
-                MsgBox(myerror.Message.ToString)
+                MsgBox(myerror.Message)
 
-                Form1.insertar_notificacion(" Error " + myerror.Message.ToString)
-                Form1.gestion_de_error(myerror.Message.ToString)
+                Form1.insertar_notificacion(" Error " + myerror.Message)
+                Form1.gestion_de_error(myerror.Message)
                 Form1.dbCon.Close()
                 Exit Sub
 
@@ -92,10 +92,10 @@ Partial Public Class tpv
                 Try
                     Form1.dbCon3.Open()
                 Catch myerror As MySqlException
-                    MsgBox(myerror.Message.ToString)
+                    MsgBox(myerror.Message)
 
-                    Form1.insertar_notificacion(" Error " + myerror.Message.ToString)
-                    Form1.gestion_de_error(myerror.Message.ToString)
+                    Form1.insertar_notificacion(" Error " + myerror.Message)
+                    Form1.gestion_de_error(myerror.Message)
                     Form1.dbCon.Close()
                     Form1.dbCon2.Close()
                     Exit Sub
@@ -296,10 +296,10 @@ Partial Public Class tpv
             Form1.dbCon2.Close()
 
         Catch myerror As Exception
-            MsgBox(myerror.Message.ToString)
+            MsgBox(myerror.Message)
 
-            Form1.insertar_notificacion(" Error " + myerror.Message.ToString)
-            Form1.gestion_de_error(myerror.Message.ToString)
+            Form1.insertar_notificacion(" Error " + myerror.Message)
+            Form1.gestion_de_error(myerror.Message)
 
         End Try
 
@@ -327,10 +327,10 @@ Partial Public Class tpv
         Try
 
         Catch myerror As MySqlException
-            MsgBox(myerror.Message.ToString)
+            MsgBox(myerror.Message)
 
-            Form1.insertar_notificacion(" Error " + myerror.Message.ToString)
-            Form1.gestion_de_error(myerror.Message.ToString)
+            Form1.insertar_notificacion(" Error " + myerror.Message)
+            Form1.gestion_de_error(myerror.Message)
             conectado = False
         End Try
 
@@ -357,10 +357,10 @@ Partial Public Class tpv
         Try
             Form1.dbCon2.Open()
         Catch myerror As MySqlException
-            MsgBox(myerror.Message.ToString)
+            MsgBox(myerror.Message)
 
-            Form1.insertar_notificacion(" Error " + myerror.Message.ToString)
-            Form1.gestion_de_error(myerror.Message.ToString)
+            Form1.insertar_notificacion(" Error " + myerror.Message)
+            Form1.gestion_de_error(myerror.Message)
             Form1.dbCon.Close()
             Exit Sub
 
@@ -431,10 +431,10 @@ Partial Public Class tpv
         Try
 
         Catch myerror As MySqlException
-            MsgBox(myerror.Message.ToString)
+            MsgBox(myerror.Message)
 
-            Form1.insertar_notificacion(" Error " + myerror.Message.ToString)
-            Form1.gestion_de_error(myerror.Message.ToString)
+            Form1.insertar_notificacion(" Error " + myerror.Message)
+            Form1.gestion_de_error(myerror.Message)
             conectado = False
         End Try
 
@@ -466,10 +466,10 @@ Partial Public Class tpv
         Try
             Form1.dbCon2.Open()
         Catch myerror As MySqlException
-            MsgBox(myerror.Message.ToString)
+            MsgBox(myerror.Message)
 
-            Form1.insertar_notificacion(" Error " + myerror.Message.ToString)
-            Form1.gestion_de_error(myerror.Message.ToString)
+            Form1.insertar_notificacion(" Error " + myerror.Message)
+            Form1.gestion_de_error(myerror.Message)
             Form1.dbCon.Close()
             Exit Sub
 

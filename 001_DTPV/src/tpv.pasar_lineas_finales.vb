@@ -34,8 +34,8 @@ Partial Public Class tpv
             Try
                 Form1.dbCon.Open()
             Catch myerror As MySqlException
-                MsgBox(myerror.Message.ToString)
-                Form1.gestion_de_error(myerror.Message.ToString)
+                MsgBox(myerror.Message)
+                Form1.gestion_de_error(myerror.Message)
                 MySql_open = False
                 Exit Sub
             End Try
@@ -176,9 +176,9 @@ Partial Public Class tpv
 
         Try
         Catch myerror As MySqlException
-            MsgBox(myerror.Message.ToString)
-            Form1.insertar_notificacion(" Error " & myerror.Message.ToString)
-            Form1.gestion_de_error(myerror.Message.ToString)
+            MsgBox(myerror.Message)
+            Form1.insertar_notificacion(" Error " & myerror.Message)
+            Form1.gestion_de_error(myerror.Message)
             MySql_open = False
         End Try
 
