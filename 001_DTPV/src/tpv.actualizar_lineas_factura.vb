@@ -290,7 +290,7 @@ Partial Public Class tpv
     Sub existe_cod_art_en_lineas(ByVal cod_art As String, art As String, cant_Art As String, imp_art As String)
         existia_art_en_lineas = False
         Dim cant_act As String = ""
-        Dim cantidad_ As Integer
+        Dim longitud_importe As Integer
         Dim imp_act As String = ""
         Dim imp_temp As String = ""
         Dim cant_temp As String = ""
@@ -354,13 +354,13 @@ Partial Public Class tpv
             imp_act = Math.Round(CDbl(imp_temp) + CDbl(imp_art), 2)
             Dim cant_comas, x As Integer
             Dim pos, elem As String
-            cantidad_ = Len(imp_act)
+            longitud_importe = Len(imp_act)
             Dim ultim_coma As Boolean
             ' Once the first comma is seen, it and every later non-space character are counted, so
             ' cant_comas is 1 plus the number of decimals. For example "12,5" gives 2 and becomes
             ' "12,50", "12" gives 0 and becomes "12,00", and "12,55" gives 3 and stays as it is.
             ' This relies on a comma decimal separator.
-            For x = 1 To cantidad_
+            For x = 1 To longitud_importe
                 elem = Mid(imp_act, x, 1)
                 If elem = "," Or ultim_coma Then
                     If elem <> "" And elem <> " " Then

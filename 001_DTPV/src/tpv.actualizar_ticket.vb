@@ -69,13 +69,13 @@ inicio:
                 Dim minutos As Int32 = DateDiff("n", horas, hora_ahora)
                 If minutos < 0 Then minutos = minutos + 1440
                 solo_sacar_Dat_art(cod_articulo)
-                Dim nitere2 As Int32 = CInt(datosarttemp.min_gratu.Text)
-                Dim tiemp2 As Int32 = CInt(datosarttemp.min_min.Text)
+                Dim minutos_gratis As Int32 = CInt(datosarttemp.min_gratu.Text)
+                Dim minutos_minimos As Int32 = CInt(datosarttemp.min_min.Text)
                 ' Free minutes are taken off, then any result below min_min, including a
                 ' negative one, is raised to it. For example, with 10 free and a 30 minimum,
                 ' 50 elapsed gives 40 and 25 elapsed gives 30.
-                minutos = minutos - nitere2
-                If minutos < tiemp2 Then minutos = tiemp2
+                minutos = minutos - minutos_gratis
+                If minutos < minutos_minimos Then minutos = minutos_minimos
                 ' For example, 0,1 × 40 gives 4.
                 Dim nuevo_importe As String = precio_corto * minutos
                 nuevo_importe = Form1.poner_ceros_importes(nuevo_importe)
@@ -204,10 +204,10 @@ inicio:
         ' This counts the characters from the decimal comma onward, comma included, then pads
         ' to two decimals. For example, "12,5" becomes "12,50", and both "12" and "12," become
         ' "12,00". It assumes a comma decimal separator.
-        Dim vv As String = total.Text
-        Dim simbol_importe2 As Integer = Len(vv)
-        For jj As Integer = 1 To simbol_importe2
-            Dim simbol As String = Mid(vv, jj, 1)
+        Dim total_texto As String = total.Text
+        Dim longitud_total As Integer = Len(total_texto)
+        For jj As Integer = 1 To longitud_total
+            Dim simbol As String = Mid(total_texto, jj, 1)
             If simbol = "," Or simbol_importe_ok = True Then
                 If simbol <> "" And simbol <> " " Then
                     simbol_importe = simbol_importe + 1
@@ -220,9 +220,9 @@ inicio:
 
             End If
         Next
-        If simbol_importe = 2 Then vv = vv & "0"
-        If simbol_importe = 1 Then vv = vv & "00"
-        If simbol_importe = 0 Then vv = vv & ",00"
+        If simbol_importe = 2 Then total_texto = total_texto & "0"
+        If simbol_importe = 1 Then total_texto = total_texto & "00"
+        If simbol_importe = 0 Then total_texto = total_texto & ",00"
 
         If DataGridView1.Rows.Count > 1 Then
             ' Newest lines, with the highest ID, are shown first.
@@ -231,7 +231,7 @@ inicio:
 
         End If
 
-        total.Text = vv
+        total.Text = total_texto
         GroupBox1.Visible = False
         If Form1.server.Text <> "Localhost" And Form1.server.Text <> "localhost" And Form1.server.Text <> "LOCALHOST" And My.Settings.op_line = "1" And Form1.server2.Text <> "" Then
             Form1.dbCon6.Close()

@@ -8,7 +8,7 @@ Partial Public Class tpv
     ''' table layouts, and retries once after reintento.
     ''' </summary>
     Sub añadir_linea(ByVal cod As String, ByVal articulo As String, ByVal cantidad As String, ByVal importe As String, ByVal grupo As String, ByVal iva As String, ByVal impri_coci As String, ByVal dto_linea As String, ByVal imp_sin_dto As String, Optional ByVal id_tag_serie As String = "0", Optional ByVal tag_serie As String = "0", Optional ByVal MR As String = "0", Optional ByVal DR As String = "0")
-        Dim Err As Boolean = False
+        Dim reintentado As Boolean = False
 
         ' Table names can't be bound as parameters, so the name comes from the status labels. For
         ' example, terminal 1, session 5 and ticket 23 give temp_linea_1_5_23.
@@ -199,11 +199,11 @@ inserto_:
 
 
                             Catch ex4 As Exception
-                                ' Err allows only one reintento and jump back. If every insert
+                                ' reintentado allows only one reintento and jump back. If every insert
                                 ' fails a second time, the method goes on without a line stored.
-                                If Err = False Then
+                                If reintentado = False Then
                                     reintento()
-                                    Err = True
+                                    reintentado = True
                                     GoTo inserto_
                                 End If
 

@@ -606,8 +606,8 @@ Partial Public Class tpv
 
                 Dim ch As Color
                 Dim contador As Integer = 0
-                Dim acomult As Boolean
-                Dim chain As String
+                Dim tras_coma As Boolean
+                Dim caracter As String
                 Dim prelcom As String
 
                 ' cantidad times pc, rounded to two decimals. For example, 3 × 2,35 = 7,05.
@@ -618,12 +618,12 @@ Partial Public Class tpv
                 ' left as is.
                 Dim longitud As Integer = Len(Int(precio_linea))
                 For o As Integer = 1 To longitud
-                    chain = Mid(precio_linea, o, 1)
-                    If chain = "," Or acomult = True Then
-                        If chain = "" = False And chain = " " = False Then
+                    caracter = Mid(precio_linea, o, 1)
+                    If caracter = "," Or tras_coma = True Then
+                        If caracter = "" = False And caracter = " " = False Then
                             decimales = decimales + 1
-                            acomult = True
-                            prelcom = prelcom + chain
+                            tras_coma = True
+                            prelcom = prelcom + caracter
                         Else
                         End If
                     Else
@@ -698,7 +698,7 @@ Partial Public Class tpv
                 Call añadir_linea(datosarttemp.cod.Text, datosarttemp.desc.Text, cantidad.Text, precio_linea, grupo.Text, datosarttemp.iva.SelectedIndex, imprimir_cocina, d_temp.Text, imp_sdto.Text, TAG_numero_de_serie.id_tag.Text, TAG_numero_de_serie.id_tag_m.Text, datosarttemp.MR.Text * cantidad.Text, datosarttemp.DR.SelectedIndex)
                 If datosarttemp.lote.Checked = True Then
                     Dim filas_lote As Integer = datosarttemp.DataGrid4.Rows.Count
-                    Dim precio_linea_lot As String
+                    Dim cantidad_componente As String
 
                     For fila As Integer = 0 To filas_lote - 1
                         ' This is called first for each row. mr_Art_lot, dr_Art_lot, cant_ing and
@@ -706,17 +706,17 @@ Partial Public Class tpv
                         Call cargar_Datos_ing_Art(datosarttemp.DataGrid4.Rows(fila).Cells(1).Value)
                         ' A component's quantity is its per-unit amount from column 3 times the
                         ' sold quantity. For example, 2 × 3 = 6.
-                        precio_linea_lot = CDbl(datosarttemp.DataGrid4.Rows(fila).Cells(3).Value) * CDbl(cantidad_lote)
+                        cantidad_componente = CDbl(datosarttemp.DataGrid4.Rows(fila).Cells(3).Value) * CDbl(cantidad_lote)
                         ' Components are added with price "0,00" and a "(L) " prefix, so only the
                         ' parent line carries the amount.
-                        Call añadir_linea(datosarttemp.DataGrid4.Rows(fila).Cells(1).Value, "(L) " & datosarttemp.DataGrid4.Rows(fila).Cells(2).Value, precio_linea_lot, "0,00", grupo.Text, datosarttemp.iva.SelectedIndex, imprimir_cocina, d_temp.Text, imp_sdto.Text, TAG_numero_de_serie.id_tag.Text, TAG_numero_de_serie.id_tag_m.Text, mr_Art_lot * precio_linea_lot, dr_Art_lot)
+                        Call añadir_linea(datosarttemp.DataGrid4.Rows(fila).Cells(1).Value, "(L) " & datosarttemp.DataGrid4.Rows(fila).Cells(2).Value, cantidad_componente, "0,00", grupo.Text, datosarttemp.iva.SelectedIndex, imprimir_cocina, d_temp.Text, imp_sdto.Text, TAG_numero_de_serie.id_tag.Text, TAG_numero_de_serie.id_tag_m.Text, mr_Art_lot * cantidad_componente, dr_Art_lot)
                         If My.Settings.controlar_stock = "1" Then
                             Try
                                 If datosarttemp.cant_ingre.Text = "" Then datosarttemp.cant_ingre.Text = "1"
                                 ' Stock used per component is per-unit amount × sold quantity ×
                                 ' cant_ing. For example, 2 × 3 × 0,5 = 3.
-                                precio_linea_lot = CDbl(datosarttemp.DataGrid4.Rows(fila).Cells(3).Value) * CDbl(cantidad_lote) * CDbl(cant_ing)
-                                añadir_scan(id_ing, precio_linea_lot)
+                                cantidad_componente = CDbl(datosarttemp.DataGrid4.Rows(fila).Cells(3).Value) * CDbl(cantidad_lote) * CDbl(cant_ing)
+                                añadir_scan(id_ing, cantidad_componente)
                             Catch ex As Exception
                             End Try
                         Else

@@ -12,7 +12,7 @@ Partial Public Class tpv
     Sub cerrar_ticket_me()
         Dim comando As New MySql.Data.MySqlClient.MySqlCommand
         Dim hora As String, minutos, segundos, horas As Integer
-        Dim fech As String
+        Dim minutos_texto As String
         Dim cons_s As String
         Dim imp_fp2, imp_total As String
         ' An empty or "---" customer code is saved as "0" so the cliente column always gets a
@@ -58,13 +58,13 @@ Partial Public Class tpv
         horas = fecha.Hour
         hora = horas.ToString
         minutos = fecha.Minute
-        fech = minutos.ToString
+        minutos_texto = minutos.ToString
         segundos = fecha.Second
-        Dim fech1 = segundos.ToString
+        Dim segundos_texto = segundos.ToString
         If Len(hora) = 1 Then hora = "0" & hora
-        If Len(fech) = 1 Then fech = "0" & fech
-        If Len(fech1) = 1 Then fech1 = "0" & fech1
-        Dim h = hora & ":" & fech & ":" & fech1
+        If Len(minutos_texto) = 1 Then minutos_texto = "0" & minutos_texto
+        If Len(segundos_texto) = 1 Then segundos_texto = "0" & segundos_texto
+        Dim h = hora & ":" & minutos_texto & ":" & segundos_texto
         ' The connection is closed and reopened for this save, and rebuilt through Form1.Conexion
         ' if reopening fails.
         If Form1.dbCon IsNot Nothing Then
