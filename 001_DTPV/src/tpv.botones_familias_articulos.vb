@@ -555,10 +555,10 @@ Partial Public Class tpv
     End Sub
 
     ''' <summary>
-    ''' Despite its name, fam is a table ID in mesas. The n_comensales_temp value is written into
+    ''' mesa is a table ID in mesas. The n_comensales_temp value is written into
     ''' n_comen on alta_facturas_A_clientes_tpv.
     ''' </summary>
-    Private Sub cargar_n_comensales_mesa_temp(ByVal fam As String)
+    Private Sub cargar_n_comensales_mesa_temp(ByVal mesa As String)
 
         Dim conectar As Boolean = True
         ' Close first, because opening an already open connection throws.
@@ -589,7 +589,7 @@ Partial Public Class tpv
         comando = New MySqlCommand
         comando.Connection = Form1.dbCon
         comando.CommandText = "SELECT * FROM `mesas` WHERE `ID`=@id;"
-        comando.Parameters.AddWithValue("@id", fam)
+        comando.Parameters.AddWithValue("@id", mesa)
         comando.CommandType = CommandType.Text
 
         Dim DRD As IDataReader
@@ -612,7 +612,7 @@ Partial Public Class tpv
     ''' <summary>
     ''' Same connection steps, query and target as cargar_n_comensales_mesa_temp.
     ''' </summary>
-    Private Sub cargar_n_comensales_mesa_temp_nuevo(ByVal fam As String)
+    Private Sub cargar_n_comensales_mesa_temp_nuevo(ByVal mesa As String)
 
         Dim conectar As Boolean = True
         If Not Form1.dbCon Is Nothing Then
@@ -640,7 +640,7 @@ Partial Public Class tpv
         comando = New MySqlCommand
         comando.Connection = Form1.dbCon
         comando.CommandText = "SELECT * FROM `mesas` WHERE `ID`=@id;"
-        comando.Parameters.AddWithValue("@id", fam)
+        comando.Parameters.AddWithValue("@id", mesa)
         comando.CommandType = CommandType.Text
 
         Dim DRD As IDataReader

@@ -25,9 +25,9 @@ Partial Public Class tpv
         Dim total_cantidad As Integer
         Dim total_precio As Double
         Dim linea As ListViewItem
-        Dim nom_fam As String
+        Dim cod_familia As String
 
-        Dim nom_art As String
+        Dim cod_articulo As String
 
         Dim art As art_vend = art_vend
         art.listview1.Items.Clear()
@@ -63,7 +63,7 @@ Partial Public Class tpv
 
         Do While dataReader2.Read = True
 
-            nom_fam = dataReader2.Item("id")
+            cod_familia = dataReader2.Item("id")
 
             ' idioma 1, 2 and 3 choose Spanish, French and English; any other value falls back to
             ' Spanish. English reads the description column instead of descripcion.
@@ -79,7 +79,7 @@ Partial Public Class tpv
 
 
             'creamos el ListViewItem que contendr?nuestros datos
-            linea = New ListViewItem(nom_fam)
+            linea = New ListViewItem(cod_familia)
 
 
             'creamos los subitems que necesitemos
@@ -103,7 +103,7 @@ Partial Public Class tpv
             ' An article can sit in up to ten family columns. It is listed, and counted in the
             ' total, under every family it matches.
             command3.CommandText = "SELECT id FROM articulos where (familia = @fam) or (familia2 = @fam) or (familia3 = @fam) or (familia4 = @fam) or (familia5 = @fam) or (familia6 = @fam) or (familia7 = @fam) or (familia8 = @fam) or (familia9 = @fam) or (familia10 = @fam)"
-            command3.Parameters.AddWithValue("@fam", nom_fam)
+            command3.Parameters.AddWithValue("@fam", cod_familia)
 
             Try
                 dataReader3 = command3.ExecuteReader
@@ -124,7 +124,7 @@ Partial Public Class tpv
                 acum_cant = "0"
                 acum_precio = "0"
 
-                nom_art = dataReader3.Item("id")
+                cod_articulo = dataReader3.Item("id")
                 If Form1.dbCon IsNot Nothing Then
                     Form1.dbCon.Close()
                 End If
@@ -144,7 +144,7 @@ Partial Public Class tpv
                 command.CommandText = "SELECT * FROM L_Tickets where (fecha between @fecha1 And @fecha2) and (cod_art = @cod_art)"
                 command.Parameters.AddWithValue("@fecha1", art.fechalistados1.Text)
                 command.Parameters.AddWithValue("@fecha2", art.fechalistados2.Text)
-                command.Parameters.AddWithValue("@cod_art", nom_art)
+                command.Parameters.AddWithValue("@cod_art", cod_articulo)
                 Try
                     dataReader = command.ExecuteReader
                 Catch
@@ -180,7 +180,7 @@ Partial Public Class tpv
                 Form1.dbCon.Close()
 
                 If acum_cant > 0 Then
-                    linea = New ListViewItem(nom_art)
+                    linea = New ListViewItem(cod_articulo)
                     linea.SubItems.Add(nombre_art)
                     linea.SubItems.Add(acum_cant)
                     linea.SubItems.Add(acum_precio)
@@ -193,7 +193,7 @@ Partial Public Class tpv
 
                 ' art_cant is cleared so the value read for one article does not carry into the
                 ' next article.
-                nom_art = ""
+                cod_articulo = ""
                 art_cant = 0
                 art_precio = 0
                 nombre_art = ""

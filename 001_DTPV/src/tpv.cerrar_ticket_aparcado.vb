@@ -11,7 +11,7 @@ Partial Public Class tpv
         Dim cmd_s_t As New MySqlCommand
         Dim fechacobro, hora As String
         Dim actualizar, actualizar_c_res As String
-        Dim lugar_t_reg, conexion_t As String
+        Dim tabla_aparcados, tabla_tickets As String
         Dim imp_fp1, imp_fp2 As String
 
         ' An empty or "---" customer code is saved as "0".
@@ -51,19 +51,19 @@ Partial Public Class tpv
         'Construyo variables para formar el campo tiempo de la tabla tickets
         fechacobro = Format(Now.Date, "yyyy/MM/dd")
         ' The summary row always goes to this table, whichever table the sale row uses.
-        lugar_t_reg = "Tickets_apar"
+        tabla_aparcados = "Tickets_apar"
 
-        ' Only the values "1" and "2" choose a target table; any other value leaves conexion_t
+        ' Only the values "1" and "2" choose a target table; any other value leaves tabla_tickets
         ' unset.
         Select Case Form1.conn.Text
 
             Case "1" '-serv- 
 
-                conexion_t = "tickets"
+                tabla_tickets = "tickets"
 
             Case "2" '-local-
 
-                conexion_t = "tickets_temp"
+                tabla_tickets = "tickets_temp"
 
         End Select
 
@@ -106,13 +106,13 @@ Partial Public Class tpv
         ' 10 and fp2 7, while impfp2 0 gives fp1 12 and fp2 0.
         If metalico.impfp2.Text > 0 Then
 
-            actualizar = "INSERT INTO " & conexion_t & "(nombre_cliente,comedor,mesa,N_ticket,local,tpv,sesion,vendedor,cliente,f_pago,fecha,hora,importe_entregado_fp1,importe_entregado_fp2,importe_devuelto,importe_total,tipo) values(@nombre_cliente,@comedor,@mesa,@N_ticket,@local,@tpv,@sesion,@vendedor,@cliente,@f_pago,@fecha,@hora,@fp1,@fp2,'0',@importe_total,@tipo)"
+            actualizar = "INSERT INTO " & tabla_tickets & "(nombre_cliente,comedor,mesa,N_ticket,local,tpv,sesion,vendedor,cliente,f_pago,fecha,hora,importe_entregado_fp1,importe_entregado_fp2,importe_devuelto,importe_total,tipo) values(@nombre_cliente,@comedor,@mesa,@N_ticket,@local,@tpv,@sesion,@vendedor,@cliente,@f_pago,@fecha,@hora,@fp1,@fp2,'0',@importe_total,@tipo)"
             imp_fp1 = metalico.impfp1.Text
             imp_fp2 = CStr(CDbl(metalico.impfp2.Text) + CDbl(metalico.impp.Text))
 
         Else
 
-            actualizar = "INSERT INTO " & conexion_t & "(nombre_cliente,comedor,mesa,N_ticket,local,tpv,sesion,vendedor,cliente,f_pago,fecha,hora,importe_entregado_fp1,importe_entregado_fp2,importe_devuelto,importe_total,tipo) values(@nombre_cliente,@comedor,@mesa,@N_ticket,@local,@tpv,@sesion,@vendedor,@cliente,@f_pago,@fecha,@hora,@fp1,'0','0',@importe_total,@tipo)"
+            actualizar = "INSERT INTO " & tabla_tickets & "(nombre_cliente,comedor,mesa,N_ticket,local,tpv,sesion,vendedor,cliente,f_pago,fecha,hora,importe_entregado_fp1,importe_entregado_fp2,importe_devuelto,importe_total,tipo) values(@nombre_cliente,@comedor,@mesa,@N_ticket,@local,@tpv,@sesion,@vendedor,@cliente,@f_pago,@fecha,@hora,@fp1,'0','0',@importe_total,@tipo)"
             imp_fp1 = CStr(CDbl(metalico.impfp1.Text) + CDbl(metalico.impp.Text))
             imp_fp2 = "0"
 
@@ -158,7 +158,7 @@ Partial Public Class tpv
         End Try
 
         'actualizo ticket resumen
-        actualizar_c_res = "INSERT INTO " & lugar_t_reg & "(cliente,n_cliente,comedor,mesa,ticket,tpv,sesion,vendedor,hora,importe) values(@cliente,@n_cliente,@comedor,@mesa,@ticket,@tpv,@sesion,@vendedor,@hora,@importe)"
+        actualizar_c_res = "INSERT INTO " & tabla_aparcados & "(cliente,n_cliente,comedor,mesa,ticket,tpv,sesion,vendedor,hora,importe) values(@cliente,@n_cliente,@comedor,@mesa,@ticket,@tpv,@sesion,@vendedor,@hora,@importe)"
 
         Dim cmd_c_res As New MySqlCommand
         cmd_c_res.CommandText = actualizar_c_res

@@ -17,7 +17,7 @@ Partial Public Class tpv
     Sub guardar_Factura()
 
 
-        Dim sSql As MySql.Data.MySqlClient.MySqlCommand = New MySql.Data.MySqlClient.MySqlCommand
+        Dim comando_factura As MySql.Data.MySqlClient.MySqlCommand = New MySql.Data.MySqlClient.MySqlCommand
 
 
         ' The "/" in this pattern is the current culture's date separator, so the stored text may
@@ -30,7 +30,7 @@ Partial Public Class tpv
         Dim hora_S As String = ahora.Hour.ToString
         Dim minutos As String = ahora.Minute.ToString
         Dim segundos As String = ahora.Second.ToString
-        Dim sSql2 As String
+        Dim consulta As String
         Dim ticket As String = ""
         Dim nombre_cli As String = ""
 
@@ -63,29 +63,29 @@ Partial Public Class tpv
         ' Nticket for "N", ultitick.id_t for "R".
         Select Case alta_facturas_A_clientes_tpv.tipo.Text
             Case "N"
-                sSql2 = "INSERT INTO " & tabla & "(estado,comedor,mesa,ticket,local,tpv,sesion,vendedor,cliente,fecha,hora,base_imponible,importe_iva,importe,serie,n_factura,n_cliente,n_vendedor)" &
+                consulta = "INSERT INTO " & tabla & "(estado,comedor,mesa,ticket,local,tpv,sesion,vendedor,cliente,fecha,hora,base_imponible,importe_iva,importe,serie,n_factura,n_cliente,n_vendedor)" &
                     " values( 'Abierta',@comedor,@mesa,@ticket,@local,@tpv,@sesion,@vendedor,@cliente,@fecha,@hora,@base_imponible,@importe_iva,@importe,@serie,@n_factura,@n_cliente,@n_vendedor )"
                 ticket = Nticket.Text
                 nombre_cli = alta_facturas_A_clientes_tpv.N_CLI.Text & " " & alta_facturas_A_clientes_tpv.APE_CLI.Text
 
             Case "R"
-                sSql2 = "INSERT INTO " & tabla & "(estado,comedor,mesa,ticket,local,tpv,sesion,vendedor,cliente,fecha,hora,base_imponible,importe_iva,importe,serie,n_factura,n_cliente,n_vendedor)" &
+                consulta = "INSERT INTO " & tabla & "(estado,comedor,mesa,ticket,local,tpv,sesion,vendedor,cliente,fecha,hora,base_imponible,importe_iva,importe,serie,n_factura,n_cliente,n_vendedor)" &
                     " values( 'Abierta',@comedor,@mesa,@ticket,@local,@tpv,@sesion,@vendedor,@cliente,@fecha,@hora,@base_imponible,@importe_iva,@importe,@serie,@n_factura,@n_cliente,@n_vendedor )"
                 ticket = ultitick.id_t.Text
                 nombre_cli = alta_facturas_A_clientes_tpv.N_CLI.Text & " " & alta_facturas_A_clientes_tpv.APE_CLI.Text
         End Select
 
-        sSql = New MySql.Data.MySqlClient.MySqlCommand
+        comando_factura = New MySql.Data.MySqlClient.MySqlCommand
 
-        sSql.CommandText = sSql2
+        comando_factura.CommandText = consulta
 
-        sSql.CommandType = CommandType.Text
-        sSql.Connection = Form1.dbCon
-        parametros_Factura(sSql, ticket, nombre_cli, fecha, hora)
+        comando_factura.CommandType = CommandType.Text
+        comando_factura.Connection = Form1.dbCon
+        parametros_Factura(comando_factura, ticket, nombre_cli, fecha, hora)
 
 
         Try
-            sSql.ExecuteNonQuery()
+            comando_factura.ExecuteNonQuery()
 
 
         Catch
@@ -96,7 +96,7 @@ Partial Public Class tpv
                 Case "N"
 
 
-                    sSql2 = "INSERT INTO " & tabla & "(estado,comedor,mesa,ticket,local,tpv,sesion,vendedor,cliente,fecha,hora,base_imponible,importe_iva,importe,serie,n_factura,n_cliente,n_vendedor)" & _
+                    consulta = "INSERT INTO " & tabla & "(estado,comedor,mesa,ticket,local,tpv,sesion,vendedor,cliente,fecha,hora,base_imponible,importe_iva,importe,serie,n_factura,n_cliente,n_vendedor)" & _
                         " values( 'Abierta',@comedor,@mesa,@ticket,@local,@tpv,@sesion,@vendedor,@cliente,@fecha,@hora,@base_imponible,@importe_iva,@importe,@serie,@n_factura,@n_cliente,@n_vendedor )"
                     ticket = Nticket.Text
                     nombre_cli = Mid(alta_facturas_A_clientes_tpv.N_CLI.Text & " " & alta_facturas_A_clientes_tpv.APE_CLI.Text, 1, 40)
@@ -105,7 +105,7 @@ Partial Public Class tpv
 
 
                 Case "R"
-                    sSql2 = "INSERT INTO " & tabla & "(estado,comedor,mesa,ticket,local,tpv,sesion,vendedor,cliente,fecha,hora,base_imponible,importe_iva,importe,serie,n_factura,n_cliente,n_vendedor)" &
+                    consulta = "INSERT INTO " & tabla & "(estado,comedor,mesa,ticket,local,tpv,sesion,vendedor,cliente,fecha,hora,base_imponible,importe_iva,importe,serie,n_factura,n_cliente,n_vendedor)" &
                     " values( 'Abierta',@comedor,@mesa,@ticket,@local,@tpv,@sesion,@vendedor,@cliente,@fecha,@hora,@base_imponible,@importe_iva,@importe,@serie,@n_factura,@n_cliente,@n_vendedor )"
                     ticket = ultitick.id_t.Text
                     nombre_cli = Mid(alta_facturas_A_clientes_tpv.N_CLI.Text & " " & alta_facturas_A_clientes_tpv.APE_CLI.Text, 1, 40)
@@ -117,17 +117,17 @@ Partial Public Class tpv
 
             ' A new command is needed because the first one already holds every parameter, and
             ' adding them again would give duplicate names.
-            sSql = New MySql.Data.MySqlClient.MySqlCommand
+            comando_factura = New MySql.Data.MySqlClient.MySqlCommand
 
-            sSql.CommandText = sSql2
+            comando_factura.CommandText = consulta
 
-            sSql.CommandType = CommandType.Text
+            comando_factura.CommandType = CommandType.Text
 
-            sSql.Connection = Form1.dbCon
-            parametros_Factura(sSql, ticket, nombre_cli, fecha, hora)
+            comando_factura.Connection = Form1.dbCon
+            parametros_Factura(comando_factura, ticket, nombre_cli, fecha, hora)
 
 
-            sSql.ExecuteNonQuery()
+            comando_factura.ExecuteNonQuery()
         End Try
 
 
@@ -189,7 +189,7 @@ Partial Public Class tpv
     ''' leaves this method before the screen fields are updated.
     ''' </summary>
     Sub guardar_Factura_nuevo()
-    Dim sSql As MySql.Data.MySqlClient.MySqlCommand = New MySql.Data.MySqlClient.MySqlCommand
+    Dim comando_factura As MySql.Data.MySqlClient.MySqlCommand = New MySql.Data.MySqlClient.MySqlCommand
 
 
     Dim ahora As DateTime = Now
@@ -200,7 +200,7 @@ Partial Public Class tpv
     Dim hora_S As String = ahora.Hour.ToString
     Dim minutos As String = ahora.Minute.ToString
     Dim segundos As String = ahora.Second.ToString
-    Dim sSql2 As String
+    Dim consulta As String
     Dim ticket As String = ""
     Dim nombre_cli As String = ""
 
@@ -228,27 +228,27 @@ Partial Public Class tpv
     End Try
     Select Case alta_facturas_A_clientes_tpv.tipo.Text
             Case "N"
-            sSql2 = "INSERT INTO " & tabla & "(estado,comedor,mesa,ticket,local,tpv,sesion,vendedor,cliente,fecha,hora,base_imponible,importe_iva,importe,serie,n_factura,n_cliente,n_vendedor)" &
+            consulta = "INSERT INTO " & tabla & "(estado,comedor,mesa,ticket,local,tpv,sesion,vendedor,cliente,fecha,hora,base_imponible,importe_iva,importe,serie,n_factura,n_cliente,n_vendedor)" &
                 " values( 'Abierta',@comedor,@mesa,@ticket,@local,@tpv,@sesion,@vendedor,@cliente,@fecha,@hora,@base_imponible,@importe_iva,@importe,@serie,@n_factura,@n_cliente,@n_vendedor )"
             ticket = Nticket.Text
             nombre_cli = alta_facturas_A_clientes_tpv.N_CLI.Text & " " & alta_facturas_A_clientes_tpv.APE_CLI.Text
 
         Case "R"
-            sSql2 = "INSERT INTO " & tabla & "(estado,comedor,mesa,ticket,local,tpv,sesion,vendedor,cliente,fecha,hora,base_imponible,importe_iva,importe,serie,n_factura,n_cliente,n_vendedor)" &
+            consulta = "INSERT INTO " & tabla & "(estado,comedor,mesa,ticket,local,tpv,sesion,vendedor,cliente,fecha,hora,base_imponible,importe_iva,importe,serie,n_factura,n_cliente,n_vendedor)" &
                 " values( 'Abierta',@comedor,@mesa,@ticket,@local,@tpv,@sesion,@vendedor,@cliente,@fecha,@hora,@base_imponible,@importe_iva,@importe,@serie,@n_factura,@n_cliente,@n_vendedor )"
             ticket = ultitick.id_t.Text
             nombre_cli = alta_facturas_A_clientes_tpv.N_CLI.Text & " " & alta_facturas_A_clientes_tpv.APE_CLI.Text
     End Select
-    sSql = New MySql.Data.MySqlClient.MySqlCommand
+    comando_factura = New MySql.Data.MySqlClient.MySqlCommand
 
-    sSql.CommandText = sSql2
+    comando_factura.CommandText = consulta
 
-    sSql.CommandType = CommandType.Text
-    sSql.Connection = Form1.dbCon
-    parametros_Factura(sSql, ticket, nombre_cli, fecha, hora)
+    comando_factura.CommandType = CommandType.Text
+    comando_factura.Connection = Form1.dbCon
+    parametros_Factura(comando_factura, ticket, nombre_cli, fecha, hora)
 
 
-    sSql.ExecuteNonQuery()
+    comando_factura.ExecuteNonQuery()
 
         ' The customer's details are copied only after the insert succeeds. For the language's
         ' cash-sale name they are not copied at all.

@@ -337,7 +337,7 @@ Partial Public Class tpv
         Dim dataread As IDataReader
 
 
-        Dim sql_pricipal As String
+        Dim sql_principal As String
 
         Dim tabla_p As String = "temp_scan_" & Ntpv.Text & "_" & Nsesion.Text & "_" & Nticket.Text
 
@@ -372,12 +372,12 @@ Partial Public Class tpv
 
         Dim dato As String
         While dataread.Read
-            sql_pricipal = "insert into apar_scan (tpv,sesion,ticket,cod,cant) values (@tpv,@sesion,@ticket,@cod,@cant);"
+            sql_principal = "insert into apar_scan (tpv,sesion,ticket,cod,cant) values (@tpv,@sesion,@ticket,@cod,@cant);"
 
 
             Dim dbcmd5 As New MySqlCommand
 
-            dbcmd5.CommandText = sql_pricipal
+            dbcmd5.CommandText = sql_principal
             dbcmd5.Parameters.AddWithValue("@tpv", Ntpv.Text)
             dbcmd5.Parameters.AddWithValue("@sesion", Nsesion.Text)
             dbcmd5.Parameters.AddWithValue("@ticket", Nticket.Text)
@@ -394,11 +394,11 @@ Partial Public Class tpv
         ' Closing the reader frees dbCon for the DROP.
         dataread.Close()
 
-        sql_pricipal = "drop table " & tabla_p
+        sql_principal = "drop table " & tabla_p
 
         Dim dbcmd6 As New MySqlCommand
 
-        dbcmd6.CommandText = sql_pricipal
+        dbcmd6.CommandText = sql_principal
 
         dbcmd6.CommandType = CommandType.Text
 
@@ -441,7 +441,7 @@ Partial Public Class tpv
         Dim dataread As IDataReader
 
 
-        Dim sql_pricipal As String
+        Dim sql_principal As String
 
         ' The target table is named from the current labels, not from id_Tick, so the labels must
         ' already show the ticket being restored.
@@ -480,12 +480,12 @@ Partial Public Class tpv
 
         While dataread.Read
             ' The temp table must already exist, because this only inserts into it.
-            sql_pricipal = "insert into " & tabla_p & " (cod,cant) values (@cod,@cant);"
+            sql_principal = "insert into " & tabla_p & " (cod,cant) values (@cod,@cant);"
 
 
             Dim dbcmd5 As New MySqlCommand
 
-            dbcmd5.CommandText = sql_pricipal
+            dbcmd5.CommandText = sql_principal
             dbcmd5.Parameters.AddWithValue("@cod", CStr(dataread("cod")))
             dbcmd5.Parameters.AddWithValue("@cant", CStr(dataread("cant")))
 
@@ -499,11 +499,11 @@ Partial Public Class tpv
 
         ' The parked rows are deleted only after every insert has run, because an exception
         ' earlier stops the procedure before this point.
-        sql_pricipal = "DELETE FROM apar_scan WHERE ticket = @ticket;"
+        sql_principal = "DELETE FROM apar_scan WHERE ticket = @ticket;"
 
         Dim dbcmd6 As New MySqlCommand
 
-        dbcmd6.CommandText = sql_pricipal
+        dbcmd6.CommandText = sql_principal
         dbcmd6.Parameters.AddWithValue("@ticket", id_Tick)
 
         dbcmd6.CommandType = CommandType.Text

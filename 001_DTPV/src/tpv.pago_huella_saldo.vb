@@ -234,25 +234,25 @@ Partial Public Class tpv
     Sub actualizar_saldo()
 
         Dim comando As New MySql.Data.MySqlClient.MySqlCommand
-        Dim NS As Double
-        Dim NSR As Double
+        Dim nuevo_saldo As Double
+        Dim nuevo_saldo_regalo As Double
         Dim consulta As String
 
         ' Regular balance is spent first. If it covers the total (ties included), the gift balance
         ' stays untouched. Otherwise regular drops to 0 and the gift balance pays the rest.
-        ' Example: regular 30, gift 20, total 40 gives NS 0, NSR 10, regular share 30 and gift
+        ' Example: regular 30, gift 20, total 40 gives nuevo_saldo 0, nuevo_saldo_regalo 10, regular share 30 and gift
         ' share 10.
         If CDbl(scli.Text) >= CDbl(total.Text) Then
 
-            NSR = scli_reg.Text
+            nuevo_saldo_regalo = scli_reg.Text
             Me.saldo_normal_venta = CDbl(total.Text)
             Me.saldo_regalo_venta = CDbl("0")
-            NS = Math.Round(scli.Text - total.Text, 2)
+            nuevo_saldo = Math.Round(scli.Text - total.Text, 2)
 
         Else
-            ' The caller checks the combined balance first, so NSR is not negative on that path.
-            NSR = Math.Round((scli_reg.Text - (total.Text - scli.Text)), 2)
-            NS = CDbl("0")
+            ' The caller checks the combined balance first, so nuevo_saldo_regalo is not negative on that path.
+            nuevo_saldo_regalo = Math.Round((scli_reg.Text - (total.Text - scli.Text)), 2)
+            nuevo_saldo = CDbl("0")
             Me.saldo_normal_venta = CDbl(scli.Text)
             Me.saldo_regalo_venta = CDbl(total.Text - scli.Text)
         End If
@@ -277,15 +277,15 @@ Partial Public Class tpv
         comando.CommandText = consulta
         comando.CommandType = CommandType.Text
         comando.Connection = Form1.dbCon
-        comando.Parameters.AddWithValue("@saldo", NS)
-        comando.Parameters.AddWithValue("@saldo_regalo", NSR)
+        comando.Parameters.AddWithValue("@saldo", nuevo_saldo)
+        comando.Parameters.AddWithValue("@saldo_regalo", nuevo_saldo_regalo)
         comando.Parameters.AddWithValue("@id", codcli.Text)
 
         comando.ExecuteNonQuery()
         ' The labels are updated from the values just saved, so later checks in this form see the
         ' new balances.
-        scli.Text = NS
-        scli_reg.Text = NSR
+        scli.Text = nuevo_saldo
+        scli_reg.Text = nuevo_saldo_regalo
 
         Form1.dbCon.Close()
 
@@ -297,15 +297,15 @@ Partial Public Class tpv
     ''' </summary>
     Sub actualizar_saldo_meta()
         Dim comando As New MySql.Data.MySqlClient.MySqlCommand
-        Dim NS As Double
-        Dim NSR As Double
+        Dim nuevo_saldo As Double
+        Dim nuevo_saldo_regalo As Double
         Dim consulta As String
 
-        NSR = 0
+        nuevo_saldo_regalo = 0
 
         Me.saldo_normal_venta = CDbl(scli.Text)
         Me.saldo_regalo_venta = CDbl(scli_reg.Text)
-        NS = CDbl("0")
+        nuevo_saldo = CDbl("0")
 
         If Not Form1.dbCon Is Nothing Then Form1.dbCon.Close()
 
@@ -324,13 +324,13 @@ Partial Public Class tpv
         comando.CommandText = consulta
         comando.CommandType = CommandType.Text
         comando.Connection = Form1.dbCon
-        comando.Parameters.AddWithValue("@saldo", NS)
-        comando.Parameters.AddWithValue("@saldo_regalo", NSR)
+        comando.Parameters.AddWithValue("@saldo", nuevo_saldo)
+        comando.Parameters.AddWithValue("@saldo_regalo", nuevo_saldo_regalo)
         comando.Parameters.AddWithValue("@id", codcli.Text)
 
         comando.ExecuteNonQuery()
-        scli.Text = NS
-        scli_reg.Text = NSR
+        scli.Text = nuevo_saldo
+        scli_reg.Text = nuevo_saldo_regalo
 
         Form1.dbCon.Close()
 

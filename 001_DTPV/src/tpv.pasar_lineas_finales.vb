@@ -389,7 +389,7 @@ Partial Public Class tpv
             Form1.dbCon3.Close()
             Exit Sub
         End If
-        Dim comando_delete_linea_selecionada As New MySqlCommand
+        Dim comando_borrar_tabla_temporal As New MySqlCommand
 
         Try
             If Form1.server.Text <> "Localhost" And Form1.server.Text <> "localhost" And Form1.server.Text <> "LOCALHOST" And My.Settings.op_line = "1" And Form1.server2.Text <> "" Then
@@ -398,7 +398,7 @@ Partial Public Class tpv
                 End If
                 Form1.dbCon6.Open()
 
-                comando_delete_linea_selecionada.Connection = Form1.dbCon6
+                comando_borrar_tabla_temporal.Connection = Form1.dbCon6
                 TextBox4.BackColor = Color.LightCyan
             Else
 
@@ -408,7 +408,7 @@ Partial Public Class tpv
                 End If
                 Form1.dbCon.Open()
 
-                comando_delete_linea_selecionada.Connection = Form1.dbCon
+                comando_borrar_tabla_temporal.Connection = Form1.dbCon
 
                 TextBox4.BackColor = Color.White
             End If
@@ -425,14 +425,14 @@ Partial Public Class tpv
         ' The temporary table is dropped only after every line has been read and copied. After
         ' this the sale's lines exist only in the ticket table.
         Dim delete_tabla_temporal_linea As String = "drop table " & mi_tabla_temporal_lineas & ";"
-        comando_delete_linea_selecionada.CommandText = delete_tabla_temporal_linea
-        comando_delete_linea_selecionada.CommandType = CommandType.Text
+        comando_borrar_tabla_temporal.CommandText = delete_tabla_temporal_linea
+        comando_borrar_tabla_temporal.CommandType = CommandType.Text
 
         If Form1.server.Text <> "Localhost" And Form1.server.Text <> "localhost" And Form1.server.Text <> "LOCALHOST" And My.Settings.op_line = "1" And Form1.server2.Text <> "" Then
-            comando_delete_linea_selecionada.ExecuteNonQuery()
+            comando_borrar_tabla_temporal.ExecuteNonQuery()
             Form1.dbCon6.Close()
         Else
-            comando_delete_linea_selecionada.ExecuteNonQuery()
+            comando_borrar_tabla_temporal.ExecuteNonQuery()
             Form1.dbCon.Close()
         End If
 
