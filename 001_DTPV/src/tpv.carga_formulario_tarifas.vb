@@ -340,9 +340,7 @@ Partial Public Class tpv
         ToolStripStatusLabel1.Text = Now
 
         Dim day_dia As String
-        Dim tiempo = Now
-
-        Dim day_fecha_act As String = Format(tiempo, "yyyy-MM-dd")
+        Dim day_fecha_act As String = Format(Now, "yyyy-MM-dd")
 
 
         day_dia = Now.DayOfWeek

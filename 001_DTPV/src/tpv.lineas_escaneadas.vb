@@ -526,11 +526,7 @@ Partial Public Class tpv
     ''' </summary>
     Public Function sacar_h_desde(ByVal desc As String)
 
-        Dim a As String
-
-        a = Mid(desc, 2, 5)
-
-        Return a
+        Return Mid(desc, 2, 5)
     End Function
 
 End Class

@@ -55,9 +55,7 @@ Partial Public Class tpv
     Sub ident_huella()
 
         Dim usu As String
-        Dim misdatos As String
-        misdatos = NSDK.NDSK_GetHuella
-        usu = Form1.UserIdentify(misdatos)
+        usu = Form1.UserIdentify(NSDK.NDSK_GetHuella)
 
     End Sub
 

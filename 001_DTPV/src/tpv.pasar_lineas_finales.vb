@@ -424,8 +424,7 @@ Partial Public Class tpv
 
         ' The temporary table is dropped only after every line has been read and copied. After
         ' this the sale's lines exist only in the ticket table.
-        Dim delete_tabla_temporal_linea As String = "drop table " & mi_tabla_temporal_lineas & ";"
-        comando_borrar_tabla_temporal.CommandText = delete_tabla_temporal_linea
+        comando_borrar_tabla_temporal.CommandText = "drop table " & mi_tabla_temporal_lineas & ";"
         comando_borrar_tabla_temporal.CommandType = CommandType.Text
 
         If Form1.server.Text <> "Localhost" And Form1.server.Text <> "localhost" And Form1.server.Text <> "LOCALHOST" And My.Settings.op_line = "1" And Form1.server2.Text <> "" Then
