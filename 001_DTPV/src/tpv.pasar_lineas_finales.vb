@@ -196,7 +196,7 @@ Partial Public Class tpv
 
         ' Lines are read over dbCon6 only when the server is not local (in one of three
         ' spellings), the online option is "1" and a second server is set. The light cyan box
-        ' marks that mode. The same test is repeated at 368 and 399 and must stay identical, so
+        ' marks that mode. The same test is repeated twice further down and must stay identical, so
         ' the drop runs on the connection that was opened.
         If Form1.server.Text <> "Localhost" And Form1.server.Text <> "localhost" And Form1.server.Text <> "LOCALHOST" And My.Settings.op_line = "1" And Form1.server2.Text <> "" Then
             If Form1.dbCon6 IsNot Nothing Then
