@@ -36,7 +36,7 @@ Partial Public Class tpv
 
         Dim cmdDB As New MySqlCommand
         Dim reader As MySqlDataReader
-        Dim postfamilia As String
+        Dim posicion_familia As String
         cmdDB.Connection = Form1.dbCon
         cmdDB.CommandText = "SELECT * FROM `familias` WHERE pagina = @pagina;"
         ' The page is sent as a bound parameter holding the text of Npagfam.
@@ -49,10 +49,10 @@ Partial Public Class tpv
             Dim arraybytes As Byte() = Nothing
 
             ' A NULL posicion cannot be converted to String and throws, ending the load.
-            postfamilia = reader("posicion")
+            posicion_familia = reader("posicion")
             ' Only the exact texts "1" to "9" match a slot. A value such as "10" or "01" is
             ' ignored. If two rows share a position, the one read later overwrites the earlier.
-            Select Case postfamilia
+            Select Case posicion_familia
                 Case "1"
                     fam1.Text = reader("descripcion")
                     Try
