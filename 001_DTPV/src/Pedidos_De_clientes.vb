@@ -97,8 +97,8 @@ Public Class Pedidos_De_clientes
     Private Sub Button3_Click(sender As System.Object, e As System.EventArgs) Handles Button3.Click
         'eliminacion del pedido
         Dim cod As String
-        Dim Qy4 As String
-        Dim Command4 As MySqlCommand
+        Dim sql_borrar As String
+        Dim cmdBorrar As MySqlCommand
         ' In Visual Basic, Nothing compares equal to "". This check also catches the state before
         ' any row has been clicked.
         If num_ped_a_modificar = "" Then
@@ -124,10 +124,10 @@ Public Class Pedidos_De_clientes
                 ' Lines are deleted before the header. A stop between the two statements leaves a
                 ' header without lines rather than lines without a header. The lines table matches
                 ' on codigo_pedido and the header on numero_pedido, and both get the same number.
-                Qy4 = "DELETE FROM lineas_pedidos_de_clientes WHERE codigo_pedido= @codigo_pedido and serie_pedido = @serie_pedido;"
-                Command4 = New MySqlCommand
-                With Command4
-                    .CommandText = Qy4
+                sql_borrar = "DELETE FROM lineas_pedidos_de_clientes WHERE codigo_pedido= @codigo_pedido and serie_pedido = @serie_pedido;"
+                cmdBorrar = New MySqlCommand
+                With cmdBorrar
+                    .CommandText = sql_borrar
                     .CommandType = CommandType.Text
                     .Connection = Form1.dbCon
                     .Parameters.AddWithValue("@codigo_pedido", num_ped_a_modificar)
@@ -137,10 +137,10 @@ Public Class Pedidos_De_clientes
 
                 'me cargo la cabecera de pedidos
 
-                Qy4 = "DELETE FROM pedidos_de_Clientes WHERE numero_pedido = @numero_pedido and serie_pedido=@serie_pedido;"
-                Command4 = New MySqlCommand
-                With Command4
-                    .CommandText = Qy4
+                sql_borrar = "DELETE FROM pedidos_de_Clientes WHERE numero_pedido = @numero_pedido and serie_pedido=@serie_pedido;"
+                cmdBorrar = New MySqlCommand
+                With cmdBorrar
+                    .CommandText = sql_borrar
                     .CommandType = CommandType.Text
                     .Connection = Form1.dbCon
                     .Parameters.AddWithValue("@numero_pedido", num_ped_a_modificar)
@@ -368,8 +368,8 @@ Public Class Pedidos_De_clientes
     ''' </summary>
     Private Sub EliminarToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EliminarToolStripMenuItem.Click
         'eliminacion del pedido
-        Dim Qy4 As String
-        Dim Command4 As MySqlCommand
+        Dim sql_borrar As String
+        Dim cmdBorrar As MySqlCommand
         If num_ped_a_modificar = "" Then
             MsgBox("Seleccione Pedido a Eliminar", 0 + 0)
         Else
@@ -386,10 +386,10 @@ Public Class Pedidos_De_clientes
 
                 End Try
 
-                Qy4 = "DELETE FROM lineas_pedidos_de_clientes WHERE codigo_pedido = @codigo_pedido and serie_pedido=@serie_pedido;"
-                Command4 = New MySqlCommand
-                With Command4
-                    .CommandText = Qy4
+                sql_borrar = "DELETE FROM lineas_pedidos_de_clientes WHERE codigo_pedido = @codigo_pedido and serie_pedido=@serie_pedido;"
+                cmdBorrar = New MySqlCommand
+                With cmdBorrar
+                    .CommandText = sql_borrar
                     .CommandType = CommandType.Text
                     .Connection = Form1.dbCon
                     .Parameters.AddWithValue("@codigo_pedido", num_ped_a_modificar)
@@ -399,10 +399,10 @@ Public Class Pedidos_De_clientes
 
                 'me cargo la cabecera de pedidos
 
-                Qy4 = "DELETE FROM pedidos_de_Clientes WHERE numero_pedido = @numero_pedido and serie_pedido = @serie_pedido;"
-                Command4 = New MySqlCommand
-                With Command4
-                    .CommandText = Qy4
+                sql_borrar = "DELETE FROM pedidos_de_Clientes WHERE numero_pedido = @numero_pedido and serie_pedido = @serie_pedido;"
+                cmdBorrar = New MySqlCommand
+                With cmdBorrar
+                    .CommandText = sql_borrar
                     .CommandType = CommandType.Text
                     .Connection = Form1.dbCon
                     .Parameters.AddWithValue("@numero_pedido", num_ped_a_modificar)
@@ -466,9 +466,9 @@ Public Class Pedidos_De_clientes
 
                         'ahora vamos a coger la cabecera del pedido en cuestion y volcarla
 
-                        Dim Command234 As New MySqlCommand
-                        Command234.Connection = Form1.dbCon2
-                        With Command234
+                        Dim cmd_cabecera As New MySqlCommand
+                        cmd_cabecera.Connection = Form1.dbCon2
+                        With cmd_cabecera
                             .CommandText = "SELECT * FROM `pedidos_de_clientes` WHERE (`numero_pedido`=@numero_pedido) and (serie_pedido = @serie_pedido);"
                             .CommandType = CommandType.Text
                             .Parameters.AddWithValue("@numero_pedido", num_pedido)
@@ -481,16 +481,16 @@ Public Class Pedidos_De_clientes
                         ' header, dbCon for the lines reader and later the flag update, and dbCon4
                         ' for each line insert. Any of these moved onto dbCon2 fails while this
                         ' reader is open.
-                        Dim result_Command4 As MySqlDataReader = Command234.ExecuteReader
+                        Dim lector_cabecera As MySqlDataReader = cmd_cabecera.ExecuteReader
                         ' The select is by number and series, so normally one row comes back. With
                         ' no row, nothing is copied and the order is not flagged. With duplicate
                         ' rows, each one becomes a separate delivery note with its own number.
-                        While result_Command4.Read
+                        While lector_cabecera.Read
 
-                            Dim segunfecha As String
+                            Dim fecha_pedido As String
 
 
-                            Dim command22 As New MySqlCommand
+                            Dim cmd_nueva_cabecera As New MySqlCommand
 
 
                             If Form1.dbCon3 Is Nothing Then
@@ -502,19 +502,19 @@ Public Class Pedidos_De_clientes
 
                             Form1.dbCon3.Open()
 
-                            Dim NumfAC As String
+                            Dim num_documento As String
                             Dim al_albaran As String = serie_fra
                             ' One number is taken per header row. It is used both as
                             ' numero_albaran here and as codigo_albaran on every copied line,
                             ' which is what ties the lines to this header. dbCon3 is already open
                             ' when ult_albaran_cliente runs.
-                            NumfAC = Form1.ult_albaran_cliente
+                            num_documento = Form1.ult_albaran_cliente
                             ' Both dates are rewritten as yyyy-MM-dd text, the form MySQL reads
                             ' for DATE values. The stored value therefore does not depend on the
                             ' machine's regional date format.
-                            segunfecha = Format(result_Command4.Item("fecha"), "yyyy-MM-dd")
-                            Dim fecha As String = Format(result_Command4.Item("fecha_envio"), "yyyy-MM-dd")
-                            With command22
+                            fecha_pedido = Format(lector_cabecera.Item("fecha"), "yyyy-MM-dd")
+                            Dim fecha As String = Format(lector_cabecera.Item("fecha_envio"), "yyyy-MM-dd")
+                            With cmd_nueva_cabecera
                                 ' Factura is fixed to 'No', so a new delivery note always starts
                                 ' uninvoiced. Enviado and Importe are copied from the order as
                                 ' they stand.
@@ -522,33 +522,33 @@ Public Class Pedidos_De_clientes
                                 .CommandType = CommandType.Text
                                 .Connection = Form1.dbCon3
                                 .Parameters.AddWithValue("@pedido", num_pedido)
-                                .Parameters.AddWithValue("@numero_albaran", NumfAC)
+                                .Parameters.AddWithValue("@numero_albaran", num_documento)
                                 ' serie_pedido from the header row equals serie_fra, because the
                                 ' header was selected by it. The line inserts below use serie_fra
                                 ' directly, so header and lines carry the same series.
-                                .Parameters.AddWithValue("@serie_albaran", result_Command4.Item("serie_pedido").ToString)
-                                .Parameters.AddWithValue("@codigo_cliente", result_Command4.Item("codigo_cliente").ToString)
-                                .Parameters.AddWithValue("@cliente", result_Command4.Item("cliente").ToString)
-                                .Parameters.AddWithValue("@codigo_divisa", result_Command4.Item("codigo_divisa").ToString)
-                                .Parameters.AddWithValue("@codigo_forma_de_pago", result_Command4.Item("codigo_forma_de_pago").ToString)
-                                .Parameters.AddWithValue("@codigo_local", result_Command4.Item("codigo_local").ToString)
-                                .Parameters.AddWithValue("@referencia_pedido", result_Command4.Item("referencia_pedido").ToString)
-                                .Parameters.AddWithValue("@expedicion", result_Command4.Item("expedicion").ToString)
-                                .Parameters.AddWithValue("@observaciones", result_Command4.Item("observaciones").ToString)
-                                .Parameters.AddWithValue("@ccondiciones", result_Command4.Item("ccondiciones").ToString)
-                                .Parameters.AddWithValue("@detalles_envio", result_Command4.Item("detalles_envio").ToString)
-                                .Parameters.AddWithValue("@portes", result_Command4.Item("portes").ToString)
+                                .Parameters.AddWithValue("@serie_albaran", lector_cabecera.Item("serie_pedido").ToString)
+                                .Parameters.AddWithValue("@codigo_cliente", lector_cabecera.Item("codigo_cliente").ToString)
+                                .Parameters.AddWithValue("@cliente", lector_cabecera.Item("cliente").ToString)
+                                .Parameters.AddWithValue("@codigo_divisa", lector_cabecera.Item("codigo_divisa").ToString)
+                                .Parameters.AddWithValue("@codigo_forma_de_pago", lector_cabecera.Item("codigo_forma_de_pago").ToString)
+                                .Parameters.AddWithValue("@codigo_local", lector_cabecera.Item("codigo_local").ToString)
+                                .Parameters.AddWithValue("@referencia_pedido", lector_cabecera.Item("referencia_pedido").ToString)
+                                .Parameters.AddWithValue("@expedicion", lector_cabecera.Item("expedicion").ToString)
+                                .Parameters.AddWithValue("@observaciones", lector_cabecera.Item("observaciones").ToString)
+                                .Parameters.AddWithValue("@ccondiciones", lector_cabecera.Item("ccondiciones").ToString)
+                                .Parameters.AddWithValue("@detalles_envio", lector_cabecera.Item("detalles_envio").ToString)
+                                .Parameters.AddWithValue("@portes", lector_cabecera.Item("portes").ToString)
                                 ' The order's value is read from the column albara_valorado and
                                 ' written to albaran_valorado. The reader name must match the
                                 ' pedidos_de_clientes column exactly, or Item throws.
-                                .Parameters.AddWithValue("@albaran_valorado", result_Command4.Item("albara_valorado").ToString)
-                                .Parameters.AddWithValue("@fecha", segunfecha)
+                                .Parameters.AddWithValue("@albaran_valorado", lector_cabecera.Item("albara_valorado").ToString)
+                                .Parameters.AddWithValue("@fecha", fecha_pedido)
                                 .Parameters.AddWithValue("@fecha_envio", fecha)
-                                .Parameters.AddWithValue("@enviado", result_Command4.Item("enviado").ToString)
-                                .Parameters.AddWithValue("@importe", result_Command4.Item("importe").ToString)
+                                .Parameters.AddWithValue("@enviado", lector_cabecera.Item("enviado").ToString)
+                                .Parameters.AddWithValue("@importe", lector_cabecera.Item("importe").ToString)
                             End With
 
-                            command22.ExecuteNonQuery()
+                            cmd_nueva_cabecera.ExecuteNonQuery()
                             Form1.dbCon3.Close()
 
                             'aqui tenemos ya cargada la cabecera del albaran de clientes
@@ -574,11 +574,11 @@ Public Class Pedidos_De_clientes
 
                             End With
 
-                            ' This reader holds dbCon until result_Command5.Close. That is why
+                            ' This reader holds dbCon until lector_lineas.Close. That is why
                             ' each line insert takes dbCon4 and the Albaran update waits until
                             ' after the close.
-                            Dim result_Command5 As MySqlDataReader = comando.ExecuteReader
-                            While result_Command5.Read
+                            Dim lector_lineas As MySqlDataReader = comando.ExecuteReader
+                            While lector_lineas.Read
 
 
                                 If Form1.dbCon4 Is Nothing Then
@@ -588,36 +588,36 @@ Public Class Pedidos_De_clientes
                                     Form1.dbCon4.Close()
                                 End If
                                 Form1.dbCon4.Open()
-                                Dim Command45 As New MySqlCommand
+                                Dim cmd_nueva_linea As New MySqlCommand
                                 ' Every order line becomes one delivery note line with the same
                                 ' article, quantities, prices, discount, total, shipped mark and
                                 ' comments. Only the document number and series come from outside
                                 ' the line.
-                                Command45.CommandText = "INSERT INTO lineas_albaranes_de_clientes (pedido,serie_albaran,codigo_Albaran,codigo_Articulo, referencia,descripcion_articulo,tipo_iva,cantidad,precio_compra_unidad,descuento_linea,total_linea,Articulo_Enviado,comentarios_Articulo) values(@pedido,@serie_albaran,@codigo_albaran,@codigo_articulo,@referencia,@descripcion_articulo,@tipo_iva,@cantidad,@precio_compra_unidad,@descuento_linea,@total_linea,@articulo_enviado,@comentarios_articulo)"
-                                Command45.CommandType = CommandType.Text
-                                Command45.Connection = Form1.dbCon4
-                                Command45.Parameters.AddWithValue("@pedido", num_pedido)
-                                Command45.Parameters.AddWithValue("@serie_albaran", serie_fra)
-                                Command45.Parameters.AddWithValue("@codigo_albaran", NumfAC)
-                                Command45.Parameters.AddWithValue("@codigo_articulo", result_Command5.Item("codigo_articulo").ToString)
-                                Command45.Parameters.AddWithValue("@referencia", result_Command5.Item("referencia").ToString)
-                                Command45.Parameters.AddWithValue("@descripcion_articulo", result_Command5.Item("descripcion_articulo").ToString)
-                                Command45.Parameters.AddWithValue("@tipo_iva", result_Command5.Item("tipo_iva").ToString)
-                                Command45.Parameters.AddWithValue("@cantidad", result_Command5.Item("cantidad").ToString)
-                                Command45.Parameters.AddWithValue("@precio_compra_unidad", result_Command5.Item("precio_compra_unidad").ToString)
-                                Command45.Parameters.AddWithValue("@descuento_linea", result_Command5.Item("descuento_linea").ToString)
-                                Command45.Parameters.AddWithValue("@total_linea", result_Command5.Item("total_linea").ToString)
-                                Command45.Parameters.AddWithValue("@articulo_enviado", result_Command5.Item("articulo_enviado").ToString)
-                                Command45.Parameters.AddWithValue("@comentarios_articulo", result_Command5.Item("comentarios_articulo").ToString)
+                                cmd_nueva_linea.CommandText = "INSERT INTO lineas_albaranes_de_clientes (pedido,serie_albaran,codigo_Albaran,codigo_Articulo, referencia,descripcion_articulo,tipo_iva,cantidad,precio_compra_unidad,descuento_linea,total_linea,Articulo_Enviado,comentarios_Articulo) values(@pedido,@serie_albaran,@codigo_albaran,@codigo_articulo,@referencia,@descripcion_articulo,@tipo_iva,@cantidad,@precio_compra_unidad,@descuento_linea,@total_linea,@articulo_enviado,@comentarios_articulo)"
+                                cmd_nueva_linea.CommandType = CommandType.Text
+                                cmd_nueva_linea.Connection = Form1.dbCon4
+                                cmd_nueva_linea.Parameters.AddWithValue("@pedido", num_pedido)
+                                cmd_nueva_linea.Parameters.AddWithValue("@serie_albaran", serie_fra)
+                                cmd_nueva_linea.Parameters.AddWithValue("@codigo_albaran", num_documento)
+                                cmd_nueva_linea.Parameters.AddWithValue("@codigo_articulo", lector_lineas.Item("codigo_articulo").ToString)
+                                cmd_nueva_linea.Parameters.AddWithValue("@referencia", lector_lineas.Item("referencia").ToString)
+                                cmd_nueva_linea.Parameters.AddWithValue("@descripcion_articulo", lector_lineas.Item("descripcion_articulo").ToString)
+                                cmd_nueva_linea.Parameters.AddWithValue("@tipo_iva", lector_lineas.Item("tipo_iva").ToString)
+                                cmd_nueva_linea.Parameters.AddWithValue("@cantidad", lector_lineas.Item("cantidad").ToString)
+                                cmd_nueva_linea.Parameters.AddWithValue("@precio_compra_unidad", lector_lineas.Item("precio_compra_unidad").ToString)
+                                cmd_nueva_linea.Parameters.AddWithValue("@descuento_linea", lector_lineas.Item("descuento_linea").ToString)
+                                cmd_nueva_linea.Parameters.AddWithValue("@total_linea", lector_lineas.Item("total_linea").ToString)
+                                cmd_nueva_linea.Parameters.AddWithValue("@articulo_enviado", lector_lineas.Item("articulo_enviado").ToString)
+                                cmd_nueva_linea.Parameters.AddWithValue("@comentarios_articulo", lector_lineas.Item("comentarios_articulo").ToString)
 
-                                Command45.ExecuteNonQuery()
+                                cmd_nueva_linea.ExecuteNonQuery()
                                 Form1.dbCon4.Close()
                             End While
 
                             ' Closing the reader frees dbCon. The update below reuses both comando
                             ' and dbCon and cannot run while this reader is still open.
-                            result_Command5.Close()
-                            result_Command5 = Nothing
+                            lector_lineas.Close()
+                            lector_lineas = Nothing
                             Form1.dbCon.Close()
 
 
@@ -648,8 +648,8 @@ Public Class Pedidos_De_clientes
                         End While
 
                         'esto es para cerrar el reader
-                        result_Command4.Close()
-                        result_Command4 = Nothing
+                        lector_cabecera.Close()
+                        lector_cabecera = Nothing
                         Form1.dbCon2.Close()
                     End If
                 End If
@@ -784,9 +784,9 @@ Public Class Pedidos_De_clientes
 
                         'ahora vamos a coger la cabecera del pedido en cuestion y volcarla
 
-                        Dim Command234 As New MySqlCommand
-                        Command234.Connection = Form1.dbCon2
-                        With Command234
+                        Dim cmd_cabecera As New MySqlCommand
+                        cmd_cabecera.Connection = Form1.dbCon2
+                        With cmd_cabecera
                             .CommandText = "SELECT * FROM `pedidos_de_clientes` WHERE (`numero_pedido`=@numero_pedido) and (serie_pedido = @serie_pedido);"
                             .CommandType = CommandType.Text
                             .Parameters.AddWithValue("@numero_pedido", num_pedido)
@@ -797,15 +797,15 @@ Public Class Pedidos_De_clientes
                         ' reader open, so the invoice header goes through dbCon3, the lines reader
                         ' and the Factura update through dbCon, and each line insert through
                         ' dbCon4.
-                        Dim result_Command4 As MySqlDataReader = Command234.ExecuteReader
+                        Dim lector_cabecera As MySqlDataReader = cmd_cabecera.ExecuteReader
                         ' As with delivery notes, no matching header row means no invoice and no
                         ' flag, and each duplicate header row produces its own invoice.
-                        While result_Command4.Read
+                        While lector_cabecera.Read
 
-                            Dim segunfecha As String
+                            Dim fecha_pedido As String
 
 
-                            Dim command22 As New MySqlCommand
+                            Dim cmd_nueva_cabecera As New MySqlCommand
 
 
                             If Form1.dbCon3 Is Nothing Then
@@ -817,15 +817,15 @@ Public Class Pedidos_De_clientes
 
                             Form1.dbCon3.Open()
 
-                            Dim NumfAC As String
+                            Dim num_documento As String
                             Dim al_albaran As String = serie_fra
                             'la var al_albaran es para que no se coja de la var general de serie
                             'necesitamos que valga 0, para poder cogerla de otra y el formulario de facturas de clientes solo se nutra 
                             'con la de la var general de serie, el tratamiento de las facturas se hace asi
-                            NumfAC = Form1.ult_factura_cliente
-                            segunfecha = Format(result_Command4.Item("fecha"), "yyyy-MM-dd")
-                            Dim fecha As String = Format(result_Command4.Item("fecha_envio"), "yyyy-MM-dd")
-                            With command22
+                            num_documento = Form1.ult_factura_cliente
+                            fecha_pedido = Format(lector_cabecera.Item("fecha"), "yyyy-MM-dd")
+                            Dim fecha As String = Format(lector_cabecera.Item("fecha_envio"), "yyyy-MM-dd")
+                            With cmd_nueva_cabecera
                                 ' The invoice header gets an empty albaran and takes its number
                                 ' from ult_factura_cliente. Unlike the delivery note, nothing from
                                 ' albara_valorado is carried over.
@@ -833,26 +833,26 @@ Public Class Pedidos_De_clientes
                                 .CommandType = CommandType.Text
                                 .Connection = Form1.dbCon3
                                 .Parameters.AddWithValue("@pedido", num_pedido)
-                                .Parameters.AddWithValue("@numero_factura", NumfAC)
-                                .Parameters.AddWithValue("@serie_factura", result_Command4.Item("serie_pedido").ToString)
-                                .Parameters.AddWithValue("@codigo_cliente", result_Command4.Item("codigo_cliente").ToString)
-                                .Parameters.AddWithValue("@cliente", result_Command4.Item("cliente").ToString)
-                                .Parameters.AddWithValue("@codigo_divisa", result_Command4.Item("codigo_divisa").ToString)
-                                .Parameters.AddWithValue("@codigo_forma_de_pago", result_Command4.Item("codigo_forma_de_pago").ToString)
-                                .Parameters.AddWithValue("@codigo_local", result_Command4.Item("codigo_local").ToString)
-                                .Parameters.AddWithValue("@referencia_pedido", result_Command4.Item("referencia_pedido").ToString)
-                                .Parameters.AddWithValue("@expedicion", result_Command4.Item("expedicion").ToString)
-                                .Parameters.AddWithValue("@observaciones", result_Command4.Item("observaciones").ToString)
-                                .Parameters.AddWithValue("@ccondiciones", result_Command4.Item("ccondiciones").ToString)
-                                .Parameters.AddWithValue("@detalles_envio", result_Command4.Item("detalles_envio").ToString)
-                                .Parameters.AddWithValue("@portes", result_Command4.Item("portes").ToString)
-                                .Parameters.AddWithValue("@fecha", segunfecha)
+                                .Parameters.AddWithValue("@numero_factura", num_documento)
+                                .Parameters.AddWithValue("@serie_factura", lector_cabecera.Item("serie_pedido").ToString)
+                                .Parameters.AddWithValue("@codigo_cliente", lector_cabecera.Item("codigo_cliente").ToString)
+                                .Parameters.AddWithValue("@cliente", lector_cabecera.Item("cliente").ToString)
+                                .Parameters.AddWithValue("@codigo_divisa", lector_cabecera.Item("codigo_divisa").ToString)
+                                .Parameters.AddWithValue("@codigo_forma_de_pago", lector_cabecera.Item("codigo_forma_de_pago").ToString)
+                                .Parameters.AddWithValue("@codigo_local", lector_cabecera.Item("codigo_local").ToString)
+                                .Parameters.AddWithValue("@referencia_pedido", lector_cabecera.Item("referencia_pedido").ToString)
+                                .Parameters.AddWithValue("@expedicion", lector_cabecera.Item("expedicion").ToString)
+                                .Parameters.AddWithValue("@observaciones", lector_cabecera.Item("observaciones").ToString)
+                                .Parameters.AddWithValue("@ccondiciones", lector_cabecera.Item("ccondiciones").ToString)
+                                .Parameters.AddWithValue("@detalles_envio", lector_cabecera.Item("detalles_envio").ToString)
+                                .Parameters.AddWithValue("@portes", lector_cabecera.Item("portes").ToString)
+                                .Parameters.AddWithValue("@fecha", fecha_pedido)
                                 .Parameters.AddWithValue("@fecha_envio", fecha)
-                                .Parameters.AddWithValue("@enviado", result_Command4.Item("enviado").ToString)
-                                .Parameters.AddWithValue("@importe", result_Command4.Item("importe").ToString)
+                                .Parameters.AddWithValue("@enviado", lector_cabecera.Item("enviado").ToString)
+                                .Parameters.AddWithValue("@importe", lector_cabecera.Item("importe").ToString)
                             End With
 
-                            command22.ExecuteNonQuery()
+                            cmd_nueva_cabecera.ExecuteNonQuery()
                             Form1.dbCon3.Close()
 
                             'aqui tenemos ya cargada la cabecera de la factura de clientes
@@ -876,8 +876,8 @@ Public Class Pedidos_De_clientes
 
                             End With
 
-                            Dim result_Command5 As MySqlDataReader = comando.ExecuteReader
-                            While result_Command5.Read
+                            Dim lector_lineas As MySqlDataReader = comando.ExecuteReader
+                            While lector_lineas.Read
 
 
                                 If Form1.dbCon4 Is Nothing Then
@@ -887,34 +887,34 @@ Public Class Pedidos_De_clientes
                                     Form1.dbCon4.Close()
                                 End If
                                 Form1.dbCon4.Open()
-                                Dim Command45 As New MySqlCommand
+                                Dim cmd_nueva_linea As New MySqlCommand
                                 ' Invoice lines always get albaran '0'. Their series goes into a
                                 ' column named serie, not serie_albaran as on delivery note lines.
-                                Command45.CommandText = "INSERT INTO lineas_facturas_de_clientes (pedido,serie,albaran,codigo_factura,codigo_Articulo, referencia,descripcion_articulo,tipo_iva,cantidad,precio_compra_unidad,descuento_linea,total_linea,Articulo_Enviado,comentarios_Articulo) values(@pedido,@serie,'0',@codigo_factura,@codigo_articulo,@referencia,@descripcion_articulo,@tipo_iva,@cantidad,@precio_compra_unidad,@descuento_linea,@total_linea,@articulo_enviado,@comentarios_articulo)"
-                                Command45.CommandType = CommandType.Text
-                                Command45.Connection = Form1.dbCon4
-                                Command45.Parameters.AddWithValue("@pedido", num_pedido)
-                                Command45.Parameters.AddWithValue("@serie", serie_fra)
-                                Command45.Parameters.AddWithValue("@codigo_factura", NumfAC)
-                                Command45.Parameters.AddWithValue("@codigo_articulo", result_Command5.Item("codigo_articulo").ToString)
-                                Command45.Parameters.AddWithValue("@referencia", result_Command5.Item("referencia").ToString)
-                                Command45.Parameters.AddWithValue("@descripcion_articulo", result_Command5.Item("descripcion_articulo").ToString)
-                                Command45.Parameters.AddWithValue("@tipo_iva", result_Command5.Item("tipo_iva").ToString)
-                                Command45.Parameters.AddWithValue("@cantidad", result_Command5.Item("cantidad").ToString)
-                                Command45.Parameters.AddWithValue("@precio_compra_unidad", result_Command5.Item("precio_compra_unidad").ToString)
-                                Command45.Parameters.AddWithValue("@descuento_linea", result_Command5.Item("descuento_linea").ToString)
-                                Command45.Parameters.AddWithValue("@total_linea", result_Command5.Item("total_linea").ToString)
-                                Command45.Parameters.AddWithValue("@articulo_enviado", result_Command5.Item("articulo_enviado").ToString)
-                                Command45.Parameters.AddWithValue("@comentarios_articulo", result_Command5.Item("comentarios_articulo").ToString)
+                                cmd_nueva_linea.CommandText = "INSERT INTO lineas_facturas_de_clientes (pedido,serie,albaran,codigo_factura,codigo_Articulo, referencia,descripcion_articulo,tipo_iva,cantidad,precio_compra_unidad,descuento_linea,total_linea,Articulo_Enviado,comentarios_Articulo) values(@pedido,@serie,'0',@codigo_factura,@codigo_articulo,@referencia,@descripcion_articulo,@tipo_iva,@cantidad,@precio_compra_unidad,@descuento_linea,@total_linea,@articulo_enviado,@comentarios_articulo)"
+                                cmd_nueva_linea.CommandType = CommandType.Text
+                                cmd_nueva_linea.Connection = Form1.dbCon4
+                                cmd_nueva_linea.Parameters.AddWithValue("@pedido", num_pedido)
+                                cmd_nueva_linea.Parameters.AddWithValue("@serie", serie_fra)
+                                cmd_nueva_linea.Parameters.AddWithValue("@codigo_factura", num_documento)
+                                cmd_nueva_linea.Parameters.AddWithValue("@codigo_articulo", lector_lineas.Item("codigo_articulo").ToString)
+                                cmd_nueva_linea.Parameters.AddWithValue("@referencia", lector_lineas.Item("referencia").ToString)
+                                cmd_nueva_linea.Parameters.AddWithValue("@descripcion_articulo", lector_lineas.Item("descripcion_articulo").ToString)
+                                cmd_nueva_linea.Parameters.AddWithValue("@tipo_iva", lector_lineas.Item("tipo_iva").ToString)
+                                cmd_nueva_linea.Parameters.AddWithValue("@cantidad", lector_lineas.Item("cantidad").ToString)
+                                cmd_nueva_linea.Parameters.AddWithValue("@precio_compra_unidad", lector_lineas.Item("precio_compra_unidad").ToString)
+                                cmd_nueva_linea.Parameters.AddWithValue("@descuento_linea", lector_lineas.Item("descuento_linea").ToString)
+                                cmd_nueva_linea.Parameters.AddWithValue("@total_linea", lector_lineas.Item("total_linea").ToString)
+                                cmd_nueva_linea.Parameters.AddWithValue("@articulo_enviado", lector_lineas.Item("articulo_enviado").ToString)
+                                cmd_nueva_linea.Parameters.AddWithValue("@comentarios_articulo", lector_lineas.Item("comentarios_articulo").ToString)
 
-                                Command45.ExecuteNonQuery()
+                                cmd_nueva_linea.ExecuteNonQuery()
                                 Form1.dbCon4.Close()
                             End While
 
                             ' Frees dbCon from the lines reader before comando is reused on it for
                             ' the Factura update.
-                            result_Command5.Close()
-                            result_Command5 = Nothing
+                            lector_lineas.Close()
+                            lector_lineas = Nothing
                             Form1.dbCon.Close()
 
 
@@ -942,8 +942,8 @@ Public Class Pedidos_De_clientes
                         End While
 
                         'esto es para cerrar el reader
-                        result_Command4.Close()
-                        result_Command4 = Nothing
+                        lector_cabecera.Close()
+                        lector_cabecera = Nothing
                         Form1.dbCon2.Close()
                     End If
                 End If
@@ -994,9 +994,9 @@ Public Class Pedidos_De_clientes
 
                         'ahora vamos a coger la cabecera del pedido en cuestion y volcarla
 
-                        Dim Command234 As New MySqlCommand
-                        Command234.Connection = Form1.dbCon2
-                        With Command234
+                        Dim cmd_cabecera As New MySqlCommand
+                        cmd_cabecera.Connection = Form1.dbCon2
+                        With cmd_cabecera
                             .CommandText = "SELECT * FROM `pedidos_de_clientes` WHERE (`numero_pedido`=@numero_pedido) and (serie_pedido = @serie_pedido);"
                             .CommandType = CommandType.Text
                             .Parameters.AddWithValue("@numero_pedido", num_pedido)
@@ -1004,15 +1004,15 @@ Public Class Pedidos_De_clientes
                         End With
 
                         ' Same connection layout as in Button11_Click. The header reader keeps
-                        ' dbCon2 busy until result_Command4.Close, so nothing else may run on
+                        ' dbCon2 busy until lector_cabecera.Close, so nothing else may run on
                         ' dbCon2 inside the loop.
-                        Dim result_Command4 As MySqlDataReader = Command234.ExecuteReader
-                        While result_Command4.Read
+                        Dim lector_cabecera As MySqlDataReader = cmd_cabecera.ExecuteReader
+                        While lector_cabecera.Read
 
-                            Dim segunfecha As String
+                            Dim fecha_pedido As String
 
 
-                            Dim command22 As New MySqlCommand
+                            Dim cmd_nueva_cabecera As New MySqlCommand
 
 
                             If Form1.dbCon3 Is Nothing Then
@@ -1024,39 +1024,39 @@ Public Class Pedidos_De_clientes
 
                             Form1.dbCon3.Open()
 
-                            Dim NumfAC As String
+                            Dim num_documento As String
                             Dim al_albaran As String = serie_fra
                             'la var al_albaran es para que no se coja de la var general de serie
                             'necesitamos que valga 0, para poder cogerla de otra y el formulario de facturas de clientes solo se nutra 
                             'con la de la var general de serie, el tratamiento de las facturas se hace asi
-                            NumfAC = Form1.ult_factura_cliente
-                            segunfecha = Format(result_Command4.Item("fecha"), "yyyy-MM-dd")
-                            Dim fecha As String = Format(result_Command4.Item("fecha_envio"), "yyyy-MM-dd")
-                            With command22
+                            num_documento = Form1.ult_factura_cliente
+                            fecha_pedido = Format(lector_cabecera.Item("fecha"), "yyyy-MM-dd")
+                            Dim fecha As String = Format(lector_cabecera.Item("fecha_envio"), "yyyy-MM-dd")
+                            With cmd_nueva_cabecera
                                 .CommandText = "INSERT INTO facturas_de_clientes (pedido,albaran,numero_factura,serie_factura,codigo_cliente,cliente,codigo_divisa,codigo_forma_de_pago,codigo_local,referencia_pedido,expedicion,observaciones,Ccondiciones,detalles_envio,portes,Fecha,fecha_Envio,Enviado,Importe) values(@pedido,'',@numero_factura,@serie_factura,@codigo_cliente,@cliente,@codigo_divisa,@codigo_forma_de_pago,@codigo_local,@referencia_pedido,@expedicion,@observaciones,@ccondiciones,@detalles_envio,@portes,@fecha,@fecha_envio,@enviado,@importe)"
                                 .CommandType = CommandType.Text
                                 .Connection = Form1.dbCon3
                                 .Parameters.AddWithValue("@pedido", num_pedido)
-                                .Parameters.AddWithValue("@numero_factura", NumfAC)
-                                .Parameters.AddWithValue("@serie_factura", result_Command4.Item("serie_pedido").ToString)
-                                .Parameters.AddWithValue("@codigo_cliente", result_Command4.Item("codigo_cliente").ToString)
-                                .Parameters.AddWithValue("@cliente", result_Command4.Item("cliente").ToString)
-                                .Parameters.AddWithValue("@codigo_divisa", result_Command4.Item("codigo_divisa").ToString)
-                                .Parameters.AddWithValue("@codigo_forma_de_pago", result_Command4.Item("codigo_forma_de_pago").ToString)
-                                .Parameters.AddWithValue("@codigo_local", result_Command4.Item("codigo_local").ToString)
-                                .Parameters.AddWithValue("@referencia_pedido", result_Command4.Item("referencia_pedido").ToString)
-                                .Parameters.AddWithValue("@expedicion", result_Command4.Item("expedicion").ToString)
-                                .Parameters.AddWithValue("@observaciones", result_Command4.Item("observaciones").ToString)
-                                .Parameters.AddWithValue("@ccondiciones", result_Command4.Item("ccondiciones").ToString)
-                                .Parameters.AddWithValue("@detalles_envio", result_Command4.Item("detalles_envio").ToString)
-                                .Parameters.AddWithValue("@portes", result_Command4.Item("portes").ToString)
-                                .Parameters.AddWithValue("@fecha", segunfecha)
+                                .Parameters.AddWithValue("@numero_factura", num_documento)
+                                .Parameters.AddWithValue("@serie_factura", lector_cabecera.Item("serie_pedido").ToString)
+                                .Parameters.AddWithValue("@codigo_cliente", lector_cabecera.Item("codigo_cliente").ToString)
+                                .Parameters.AddWithValue("@cliente", lector_cabecera.Item("cliente").ToString)
+                                .Parameters.AddWithValue("@codigo_divisa", lector_cabecera.Item("codigo_divisa").ToString)
+                                .Parameters.AddWithValue("@codigo_forma_de_pago", lector_cabecera.Item("codigo_forma_de_pago").ToString)
+                                .Parameters.AddWithValue("@codigo_local", lector_cabecera.Item("codigo_local").ToString)
+                                .Parameters.AddWithValue("@referencia_pedido", lector_cabecera.Item("referencia_pedido").ToString)
+                                .Parameters.AddWithValue("@expedicion", lector_cabecera.Item("expedicion").ToString)
+                                .Parameters.AddWithValue("@observaciones", lector_cabecera.Item("observaciones").ToString)
+                                .Parameters.AddWithValue("@ccondiciones", lector_cabecera.Item("ccondiciones").ToString)
+                                .Parameters.AddWithValue("@detalles_envio", lector_cabecera.Item("detalles_envio").ToString)
+                                .Parameters.AddWithValue("@portes", lector_cabecera.Item("portes").ToString)
+                                .Parameters.AddWithValue("@fecha", fecha_pedido)
                                 .Parameters.AddWithValue("@fecha_envio", fecha)
-                                .Parameters.AddWithValue("@enviado", result_Command4.Item("enviado").ToString)
-                                .Parameters.AddWithValue("@importe", result_Command4.Item("importe").ToString)
+                                .Parameters.AddWithValue("@enviado", lector_cabecera.Item("enviado").ToString)
+                                .Parameters.AddWithValue("@importe", lector_cabecera.Item("importe").ToString)
                             End With
 
-                            command22.ExecuteNonQuery()
+                            cmd_nueva_cabecera.ExecuteNonQuery()
                             Form1.dbCon3.Close()
 
                             'aqui tenemos ya cargada la cabecera de la factura de clientes
@@ -1080,8 +1080,8 @@ Public Class Pedidos_De_clientes
 
                             End With
 
-                            Dim result_Command5 As MySqlDataReader = comando.ExecuteReader
-                            While result_Command5.Read
+                            Dim lector_lineas As MySqlDataReader = comando.ExecuteReader
+                            While lector_lineas.Read
 
 
                                 If Form1.dbCon4 Is Nothing Then
@@ -1091,30 +1091,30 @@ Public Class Pedidos_De_clientes
                                     Form1.dbCon4.Close()
                                 End If
                                 Form1.dbCon4.Open()
-                                Dim Command45 As New MySqlCommand
-                                Command45.CommandText = "INSERT INTO lineas_facturas_de_clientes (pedido,serie,albaran,codigo_factura,codigo_Articulo, referencia,descripcion_articulo,tipo_iva,cantidad,precio_compra_unidad,descuento_linea,total_linea,Articulo_Enviado,comentarios_Articulo) values(@pedido,@serie,'0',@codigo_factura,@codigo_articulo,@referencia,@descripcion_articulo,@tipo_iva,@cantidad,@precio_compra_unidad,@descuento_linea,@total_linea,@articulo_enviado,@comentarios_articulo)"
-                                Command45.CommandType = CommandType.Text
-                                Command45.Connection = Form1.dbCon4
-                                Command45.Parameters.AddWithValue("@pedido", num_pedido)
-                                Command45.Parameters.AddWithValue("@serie", serie_fra)
-                                Command45.Parameters.AddWithValue("@codigo_factura", NumfAC)
-                                Command45.Parameters.AddWithValue("@codigo_articulo", result_Command5.Item("codigo_articulo").ToString)
-                                Command45.Parameters.AddWithValue("@referencia", result_Command5.Item("referencia").ToString)
-                                Command45.Parameters.AddWithValue("@descripcion_articulo", result_Command5.Item("descripcion_articulo").ToString)
-                                Command45.Parameters.AddWithValue("@tipo_iva", result_Command5.Item("tipo_iva").ToString)
-                                Command45.Parameters.AddWithValue("@cantidad", result_Command5.Item("cantidad").ToString)
-                                Command45.Parameters.AddWithValue("@precio_compra_unidad", result_Command5.Item("precio_compra_unidad").ToString)
-                                Command45.Parameters.AddWithValue("@descuento_linea", result_Command5.Item("descuento_linea").ToString)
-                                Command45.Parameters.AddWithValue("@total_linea", result_Command5.Item("total_linea").ToString)
-                                Command45.Parameters.AddWithValue("@articulo_enviado", result_Command5.Item("articulo_enviado").ToString)
-                                Command45.Parameters.AddWithValue("@comentarios_articulo", result_Command5.Item("comentarios_articulo").ToString)
+                                Dim cmd_nueva_linea As New MySqlCommand
+                                cmd_nueva_linea.CommandText = "INSERT INTO lineas_facturas_de_clientes (pedido,serie,albaran,codigo_factura,codigo_Articulo, referencia,descripcion_articulo,tipo_iva,cantidad,precio_compra_unidad,descuento_linea,total_linea,Articulo_Enviado,comentarios_Articulo) values(@pedido,@serie,'0',@codigo_factura,@codigo_articulo,@referencia,@descripcion_articulo,@tipo_iva,@cantidad,@precio_compra_unidad,@descuento_linea,@total_linea,@articulo_enviado,@comentarios_articulo)"
+                                cmd_nueva_linea.CommandType = CommandType.Text
+                                cmd_nueva_linea.Connection = Form1.dbCon4
+                                cmd_nueva_linea.Parameters.AddWithValue("@pedido", num_pedido)
+                                cmd_nueva_linea.Parameters.AddWithValue("@serie", serie_fra)
+                                cmd_nueva_linea.Parameters.AddWithValue("@codigo_factura", num_documento)
+                                cmd_nueva_linea.Parameters.AddWithValue("@codigo_articulo", lector_lineas.Item("codigo_articulo").ToString)
+                                cmd_nueva_linea.Parameters.AddWithValue("@referencia", lector_lineas.Item("referencia").ToString)
+                                cmd_nueva_linea.Parameters.AddWithValue("@descripcion_articulo", lector_lineas.Item("descripcion_articulo").ToString)
+                                cmd_nueva_linea.Parameters.AddWithValue("@tipo_iva", lector_lineas.Item("tipo_iva").ToString)
+                                cmd_nueva_linea.Parameters.AddWithValue("@cantidad", lector_lineas.Item("cantidad").ToString)
+                                cmd_nueva_linea.Parameters.AddWithValue("@precio_compra_unidad", lector_lineas.Item("precio_compra_unidad").ToString)
+                                cmd_nueva_linea.Parameters.AddWithValue("@descuento_linea", lector_lineas.Item("descuento_linea").ToString)
+                                cmd_nueva_linea.Parameters.AddWithValue("@total_linea", lector_lineas.Item("total_linea").ToString)
+                                cmd_nueva_linea.Parameters.AddWithValue("@articulo_enviado", lector_lineas.Item("articulo_enviado").ToString)
+                                cmd_nueva_linea.Parameters.AddWithValue("@comentarios_articulo", lector_lineas.Item("comentarios_articulo").ToString)
 
-                                Command45.ExecuteNonQuery()
+                                cmd_nueva_linea.ExecuteNonQuery()
                                 Form1.dbCon4.Close()
                             End While
 
-                            result_Command5.Close()
-                            result_Command5 = Nothing
+                            lector_lineas.Close()
+                            lector_lineas = Nothing
                             Form1.dbCon.Close()
 
 
@@ -1140,8 +1140,8 @@ Public Class Pedidos_De_clientes
                         End While
 
                         'esto es para cerrar el reader
-                        result_Command4.Close()
-                        result_Command4 = Nothing
+                        lector_cabecera.Close()
+                        lector_cabecera = Nothing
                         Form1.dbCon2.Close()
                     End If
                 End If
@@ -1194,9 +1194,9 @@ Public Class Pedidos_De_clientes
 
                         'ahora vamos a coger la cabecera del pedido en cuestion y volcarla
 
-                        Dim Command234 As New MySqlCommand
-                        Command234.Connection = Form1.dbCon2
-                        With Command234
+                        Dim cmd_cabecera As New MySqlCommand
+                        cmd_cabecera.Connection = Form1.dbCon2
+                        With cmd_cabecera
                             .CommandText = "SELECT * FROM `pedidos_de_clientes` WHERE (`numero_pedido`=@numero_pedido) and (serie_pedido = @serie_pedido);"
                             .CommandType = CommandType.Text
                             .Parameters.AddWithValue("@numero_pedido", num_pedido)
@@ -1204,15 +1204,15 @@ Public Class Pedidos_De_clientes
                         End With
 
                         ' Same connection layout as in Button10_Click. The header reader keeps
-                        ' dbCon2 busy until result_Command4.Close, so nothing else may run on
+                        ' dbCon2 busy until lector_cabecera.Close, so nothing else may run on
                         ' dbCon2 inside the loop.
-                        Dim result_Command4 As MySqlDataReader = Command234.ExecuteReader
-                        While result_Command4.Read
+                        Dim lector_cabecera As MySqlDataReader = cmd_cabecera.ExecuteReader
+                        While lector_cabecera.Read
 
-                            Dim segunfecha As String
+                            Dim fecha_pedido As String
 
 
-                            Dim command22 As New MySqlCommand
+                            Dim cmd_nueva_cabecera As New MySqlCommand
 
 
                             If Form1.dbCon3 Is Nothing Then
@@ -1224,37 +1224,37 @@ Public Class Pedidos_De_clientes
 
                             Form1.dbCon3.Open()
 
-                            Dim NumfAC As String
+                            Dim num_documento As String
                             Dim al_albaran As String = serie_fra
-                            NumfAC = Form1.ult_albaran_cliente
-                            segunfecha = Format(result_Command4.Item("fecha"), "yyyy-MM-dd")
-                            Dim fecha As String = Format(result_Command4.Item("fecha_envio"), "yyyy-MM-dd")
-                            With command22
+                            num_documento = Form1.ult_albaran_cliente
+                            fecha_pedido = Format(lector_cabecera.Item("fecha"), "yyyy-MM-dd")
+                            Dim fecha As String = Format(lector_cabecera.Item("fecha_envio"), "yyyy-MM-dd")
+                            With cmd_nueva_cabecera
                                 .CommandText = "INSERT INTO albaranes_de_clientes (pedido,numero_albaran,serie_albaran,codigo_cliente,cliente,codigo_divisa,codigo_forma_de_pago,codigo_local,referencia_pedido,expedicion,observaciones,Ccondiciones,detalles_envio,portes,albaran_valorado,Fecha,fecha_Envio,Enviado,Factura,Importe) values(@pedido,@numero_albaran,@serie_albaran,@codigo_cliente,@cliente,@codigo_divisa,@codigo_forma_de_pago,@codigo_local,@referencia_pedido,@expedicion,@observaciones,@ccondiciones,@detalles_envio,@portes,@albaran_valorado,@fecha,@fecha_envio,@enviado,'No',@importe)"
                                 .CommandType = CommandType.Text
                                 .Connection = Form1.dbCon3
                                 .Parameters.AddWithValue("@pedido", num_pedido)
-                                .Parameters.AddWithValue("@numero_albaran", NumfAC)
-                                .Parameters.AddWithValue("@serie_albaran", result_Command4.Item("serie_pedido").ToString)
-                                .Parameters.AddWithValue("@codigo_cliente", result_Command4.Item("codigo_cliente").ToString)
-                                .Parameters.AddWithValue("@cliente", result_Command4.Item("cliente").ToString)
-                                .Parameters.AddWithValue("@codigo_divisa", result_Command4.Item("codigo_divisa").ToString)
-                                .Parameters.AddWithValue("@codigo_forma_de_pago", result_Command4.Item("codigo_forma_de_pago").ToString)
-                                .Parameters.AddWithValue("@codigo_local", result_Command4.Item("codigo_local").ToString)
-                                .Parameters.AddWithValue("@referencia_pedido", result_Command4.Item("referencia_pedido").ToString)
-                                .Parameters.AddWithValue("@expedicion", result_Command4.Item("expedicion").ToString)
-                                .Parameters.AddWithValue("@observaciones", result_Command4.Item("observaciones").ToString)
-                                .Parameters.AddWithValue("@ccondiciones", result_Command4.Item("ccondiciones").ToString)
-                                .Parameters.AddWithValue("@detalles_envio", result_Command4.Item("detalles_envio").ToString)
-                                .Parameters.AddWithValue("@portes", result_Command4.Item("portes").ToString)
-                                .Parameters.AddWithValue("@albaran_valorado", result_Command4.Item("albara_valorado").ToString)
-                                .Parameters.AddWithValue("@fecha", segunfecha)
+                                .Parameters.AddWithValue("@numero_albaran", num_documento)
+                                .Parameters.AddWithValue("@serie_albaran", lector_cabecera.Item("serie_pedido").ToString)
+                                .Parameters.AddWithValue("@codigo_cliente", lector_cabecera.Item("codigo_cliente").ToString)
+                                .Parameters.AddWithValue("@cliente", lector_cabecera.Item("cliente").ToString)
+                                .Parameters.AddWithValue("@codigo_divisa", lector_cabecera.Item("codigo_divisa").ToString)
+                                .Parameters.AddWithValue("@codigo_forma_de_pago", lector_cabecera.Item("codigo_forma_de_pago").ToString)
+                                .Parameters.AddWithValue("@codigo_local", lector_cabecera.Item("codigo_local").ToString)
+                                .Parameters.AddWithValue("@referencia_pedido", lector_cabecera.Item("referencia_pedido").ToString)
+                                .Parameters.AddWithValue("@expedicion", lector_cabecera.Item("expedicion").ToString)
+                                .Parameters.AddWithValue("@observaciones", lector_cabecera.Item("observaciones").ToString)
+                                .Parameters.AddWithValue("@ccondiciones", lector_cabecera.Item("ccondiciones").ToString)
+                                .Parameters.AddWithValue("@detalles_envio", lector_cabecera.Item("detalles_envio").ToString)
+                                .Parameters.AddWithValue("@portes", lector_cabecera.Item("portes").ToString)
+                                .Parameters.AddWithValue("@albaran_valorado", lector_cabecera.Item("albara_valorado").ToString)
+                                .Parameters.AddWithValue("@fecha", fecha_pedido)
                                 .Parameters.AddWithValue("@fecha_envio", fecha)
-                                .Parameters.AddWithValue("@enviado", result_Command4.Item("enviado").ToString)
-                                .Parameters.AddWithValue("@importe", result_Command4.Item("importe").ToString)
+                                .Parameters.AddWithValue("@enviado", lector_cabecera.Item("enviado").ToString)
+                                .Parameters.AddWithValue("@importe", lector_cabecera.Item("importe").ToString)
                             End With
 
-                            command22.ExecuteNonQuery()
+                            cmd_nueva_cabecera.ExecuteNonQuery()
                             Form1.dbCon3.Close()
 
                             'aqui tenemos ya cargada la cabecera del albaran de clientes
@@ -1278,8 +1278,8 @@ Public Class Pedidos_De_clientes
 
                             End With
 
-                            Dim result_Command5 As MySqlDataReader = comando.ExecuteReader
-                            While result_Command5.Read
+                            Dim lector_lineas As MySqlDataReader = comando.ExecuteReader
+                            While lector_lineas.Read
 
 
                                 If Form1.dbCon4 Is Nothing Then
@@ -1289,30 +1289,30 @@ Public Class Pedidos_De_clientes
                                     Form1.dbCon4.Close()
                                 End If
                                 Form1.dbCon4.Open()
-                                Dim Command45 As New MySqlCommand
-                                Command45.CommandText = "INSERT INTO lineas_albaranes_de_clientes (pedido,serie_albaran,codigo_Albaran,codigo_Articulo, referencia,descripcion_articulo,tipo_iva,cantidad,precio_compra_unidad,descuento_linea,total_linea,Articulo_Enviado,comentarios_Articulo) values(@pedido,@serie_albaran,@codigo_albaran,@codigo_articulo,@referencia,@descripcion_articulo,@tipo_iva,@cantidad,@precio_compra_unidad,@descuento_linea,@total_linea,@articulo_enviado,@comentarios_articulo)"
-                                Command45.CommandType = CommandType.Text
-                                Command45.Connection = Form1.dbCon4
-                                Command45.Parameters.AddWithValue("@pedido", num_pedido)
-                                Command45.Parameters.AddWithValue("@serie_albaran", serie_fra)
-                                Command45.Parameters.AddWithValue("@codigo_albaran", NumfAC)
-                                Command45.Parameters.AddWithValue("@codigo_articulo", result_Command5.Item("codigo_articulo").ToString)
-                                Command45.Parameters.AddWithValue("@referencia", result_Command5.Item("referencia").ToString)
-                                Command45.Parameters.AddWithValue("@descripcion_articulo", result_Command5.Item("descripcion_articulo").ToString)
-                                Command45.Parameters.AddWithValue("@tipo_iva", result_Command5.Item("tipo_iva").ToString)
-                                Command45.Parameters.AddWithValue("@cantidad", result_Command5.Item("cantidad").ToString)
-                                Command45.Parameters.AddWithValue("@precio_compra_unidad", result_Command5.Item("precio_compra_unidad").ToString)
-                                Command45.Parameters.AddWithValue("@descuento_linea", result_Command5.Item("descuento_linea").ToString)
-                                Command45.Parameters.AddWithValue("@total_linea", result_Command5.Item("total_linea").ToString)
-                                Command45.Parameters.AddWithValue("@articulo_enviado", result_Command5.Item("articulo_enviado").ToString)
-                                Command45.Parameters.AddWithValue("@comentarios_articulo", result_Command5.Item("comentarios_articulo").ToString)
+                                Dim cmd_nueva_linea As New MySqlCommand
+                                cmd_nueva_linea.CommandText = "INSERT INTO lineas_albaranes_de_clientes (pedido,serie_albaran,codigo_Albaran,codigo_Articulo, referencia,descripcion_articulo,tipo_iva,cantidad,precio_compra_unidad,descuento_linea,total_linea,Articulo_Enviado,comentarios_Articulo) values(@pedido,@serie_albaran,@codigo_albaran,@codigo_articulo,@referencia,@descripcion_articulo,@tipo_iva,@cantidad,@precio_compra_unidad,@descuento_linea,@total_linea,@articulo_enviado,@comentarios_articulo)"
+                                cmd_nueva_linea.CommandType = CommandType.Text
+                                cmd_nueva_linea.Connection = Form1.dbCon4
+                                cmd_nueva_linea.Parameters.AddWithValue("@pedido", num_pedido)
+                                cmd_nueva_linea.Parameters.AddWithValue("@serie_albaran", serie_fra)
+                                cmd_nueva_linea.Parameters.AddWithValue("@codigo_albaran", num_documento)
+                                cmd_nueva_linea.Parameters.AddWithValue("@codigo_articulo", lector_lineas.Item("codigo_articulo").ToString)
+                                cmd_nueva_linea.Parameters.AddWithValue("@referencia", lector_lineas.Item("referencia").ToString)
+                                cmd_nueva_linea.Parameters.AddWithValue("@descripcion_articulo", lector_lineas.Item("descripcion_articulo").ToString)
+                                cmd_nueva_linea.Parameters.AddWithValue("@tipo_iva", lector_lineas.Item("tipo_iva").ToString)
+                                cmd_nueva_linea.Parameters.AddWithValue("@cantidad", lector_lineas.Item("cantidad").ToString)
+                                cmd_nueva_linea.Parameters.AddWithValue("@precio_compra_unidad", lector_lineas.Item("precio_compra_unidad").ToString)
+                                cmd_nueva_linea.Parameters.AddWithValue("@descuento_linea", lector_lineas.Item("descuento_linea").ToString)
+                                cmd_nueva_linea.Parameters.AddWithValue("@total_linea", lector_lineas.Item("total_linea").ToString)
+                                cmd_nueva_linea.Parameters.AddWithValue("@articulo_enviado", lector_lineas.Item("articulo_enviado").ToString)
+                                cmd_nueva_linea.Parameters.AddWithValue("@comentarios_articulo", lector_lineas.Item("comentarios_articulo").ToString)
 
-                                Command45.ExecuteNonQuery()
+                                cmd_nueva_linea.ExecuteNonQuery()
                                 Form1.dbCon4.Close()
                             End While
 
-                            result_Command5.Close()
-                            result_Command5 = Nothing
+                            lector_lineas.Close()
+                            lector_lineas = Nothing
                             Form1.dbCon.Close()
 
 
@@ -1338,8 +1338,8 @@ Public Class Pedidos_De_clientes
                         End While
 
                         'esto es para cerrar el reader
-                        result_Command4.Close()
-                        result_Command4 = Nothing
+                        lector_cabecera.Close()
+                        lector_cabecera = Nothing
                         Form1.dbCon2.Close()
                     End If
                 End If
