@@ -22,15 +22,15 @@ Public Class listtickapar
         End If
         Dim xtick As String
         Dim Lg As Integer
-        Dim pepito = DataGrid4.Rows(e.RowIndex).Cells(0).Value
+        Dim celda_id = DataGrid4.Rows(e.RowIndex).Cells(0).Value
         ' A DBNull first cell gives "" here, so that row is ignored.
-        If pepito.ToString = "" Then Exit Sub
-        Dim pp = DataGrid4.Rows(e.RowIndex).Cells(0).Value
+        If celda_id.ToString = "" Then Exit Sub
+        Dim id_ticket = DataGrid4.Rows(e.RowIndex).Cells(0).Value
 
 
         ' Str puts a leading space before non-negative numbers. For example, Str(42) gives " 42",
         ' and the check below cuts it to "42", the form sent as @ticket.
-        id_t.Text = Str(pp)
+        id_t.Text = Str(id_ticket)
         Lg = Len(id_t.Text)
         xtick = Mid$(id_t.Text, 1, 1)
 
@@ -103,12 +103,12 @@ Public Class listtickapar
         End If
         Dim xtick As String
         Dim Lg As Integer
-        Dim pepito = DataGrid4.Rows(e.RowIndex).Cells(0).Value
-        If pepito.ToString = "" Then Exit Sub
-        Dim pp = DataGrid4.Rows(e.RowIndex).Cells(0).Value
+        Dim celda_id = DataGrid4.Rows(e.RowIndex).Cells(0).Value
+        If celda_id.ToString = "" Then Exit Sub
+        Dim id_ticket = DataGrid4.Rows(e.RowIndex).Cells(0).Value
 
 
-        id_t.Text = Str(pp)
+        id_t.Text = Str(id_ticket)
         Lg = Len(id_t.Text)
         xtick = Mid$(id_t.Text, 1, 1)
 
@@ -190,12 +190,12 @@ Public Class listtickapar
         End If
         Dim xtick As String
         Dim Lg As Integer
-        Dim pepito = DataGrid4.Rows(e.RowIndex).Cells(0).Value
-        If pepito.ToString = "" Then Exit Sub
-        Dim pp = DataGrid4.Rows(e.RowIndex).Cells(0).Value
+        Dim celda_id = DataGrid4.Rows(e.RowIndex).Cells(0).Value
+        If celda_id.ToString = "" Then Exit Sub
+        Dim id_ticket = DataGrid4.Rows(e.RowIndex).Cells(0).Value
 
 
-        id_t.Text = Str(pp)
+        id_t.Text = Str(id_ticket)
         Lg = Len(id_t.Text)
         xtick = Mid$(id_t.Text, 1, 1)
 
@@ -275,12 +275,12 @@ Public Class listtickapar
         End If
         Dim xtick As String
         Dim Lg As Integer
-        Dim pepito = DataGrid4.Rows(e.RowIndex).Cells(0).Value
-        If pepito.ToString = "" Then Exit Sub
-        Dim pp = DataGrid4.Rows(e.RowIndex).Cells(0).Value
+        Dim celda_id = DataGrid4.Rows(e.RowIndex).Cells(0).Value
+        If celda_id.ToString = "" Then Exit Sub
+        Dim id_ticket = DataGrid4.Rows(e.RowIndex).Cells(0).Value
 
 
-        id_t.Text = Str(pp)
+        id_t.Text = Str(id_ticket)
         Lg = Len(id_t.Text)
         xtick = Mid$(id_t.Text, 1, 1)
 
