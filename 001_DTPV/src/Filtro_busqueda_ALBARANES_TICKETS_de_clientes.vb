@@ -137,7 +137,7 @@ Public Class Filtro_busqueda_ALBARANES_TICKETS_de_clientes
         Dim largo As Integer
         Dim i As Integer
         Dim cadena2 As String
-        Dim clienets As String
+        Dim codigo_cliente As String
         ' Index 0 sends "0". Any other item sends the text before its first space, so "305 Bar
         ' Sol" sends "305".
         If Me.cliente.SelectedIndex > 0 Then
@@ -146,17 +146,17 @@ Public Class Filtro_busqueda_ALBARANES_TICKETS_de_clientes
                 cadena2 = Mid(Me.cliente.SelectedItem.ToString, i, 1)
                 If cadena2 = " " Then
                     Dim largo2 As Integer = i - 1
-                    clienets = Mid(Me.cliente.SelectedItem.ToString, 1, largo2)
+                    codigo_cliente = Mid(Me.cliente.SelectedItem.ToString, 1, largo2)
                     Exit For
                 End If
             Next
         Else
-            clienets = "0"
+            codigo_cliente = "0"
         End If
 
         ' The shop and terminal are passed as their ids (the "all" entries give 0), the vendor
         ' list by position. CBool of CheckState gives True for both Checked and Indeterminate.
-        Form1.showgrid4(Val(ComboBox1.Text), Val(usuarioslistados.Text), vendedor.SelectedIndex, clienets, CBool(CheckBox1.CheckState))
+        Form1.showgrid4(Val(ComboBox1.Text), Val(usuarioslistados.Text), vendedor.SelectedIndex, codigo_cliente, CBool(CheckBox1.CheckState))
         ' Totals are recomputed only after the list has been refilled by the previous call.
         Tickets_ventas_de_clientes.sacar_totales()
 
