@@ -3,9 +3,9 @@ Imports System
 
 
 Module NSDK
-    Private fimuser2 As String
+    Private fir_convertido As String
     'Inicializar SDK
-    Private bio As Boolean
+    Private hay_fir_convertido As Boolean
     Dim objNBioBSP As NBioBSPCOMLib.NBioBSP
     Dim objNSearch As NBioBSPCOMLib.INSearch
     Dim objDevice As NBioBSPCOMLib.IDevice
@@ -67,8 +67,8 @@ Module NSDK
         Dim err As Byte = 0, userd As String, lngUserID As Long
 
         lngUserID = iUserID
-        ' The duplicate check identifies at security level 5 and returns 2 on any match. When bio
-        ' is True, it checks the last converted print instead of sUserFIR.
+        ' The duplicate check identifies at security level 5 and returns 2 on any match. When
+        ' hay_fir_convertido is True, it checks the last converted print instead of sUserFIR.
         userd = NDSK_IdentifyUser(sUserFIR, 5)
         If userd = "" Then
             'agregar finger a base de datos
@@ -114,11 +114,11 @@ Module NSDK
     'Identificar usuario por huella
     Public Function NDSK_IdentifyUser(ByVal sUserFIR As String, ByVal iSecurity As String) As String
         Dim UsedID As String = ""
-        ' bio is only set by a successful conversion and is cleared here, so only the next
-        ' identify uses fimuser2.
-        If bio = True Then
-            sUserFIR = fimuser2
-            bio = False
+        ' hay_fir_convertido is only set by a successful conversion and is cleared here, so only
+        ' the next identify uses fir_convertido.
+        If hay_fir_convertido = True Then
+            sUserFIR = fir_convertido
+            hay_fir_convertido = False
         End If
 
 
@@ -168,10 +168,10 @@ Module NSDK
                 err = 2
             Else
                 ' sUserFIR is ByVal, so the caller never sees this value; the result is kept only
-                ' in fimuser2.
+                ' in fir_convertido.
                 sUserFIR = objFPData.TextEncodeFIR
-                fimuser2 = sUserFIR
-                bio = True
+                fir_convertido = sUserFIR
+                hay_fir_convertido = True
             End If
         End If
         Return err
