@@ -287,13 +287,13 @@ Public Class list_fact
             com.CommandType = CommandType.Text
 
 
-            Dim cust As IDataReader
-            cust = com.ExecuteReader()
-            Do While cust.Read()
+            Dim lector_factura As IDataReader
+            lector_factura = com.ExecuteReader()
+            Do While lector_factura.Read()
 
-                base = base + cust("base_imponible")
-                iva = iva + cust("importe_iva")
-                total = total + cust("importe")
+                base = base + lector_factura("base_imponible")
+                iva = iva + lector_factura("importe_iva")
+                total = total + lector_factura("importe")
                 contador = contador + 1
 
             Loop
