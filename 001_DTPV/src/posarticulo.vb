@@ -343,12 +343,12 @@ Public Class posarticulo
         If Not bln_DBConn Then Exit Sub
         Dim sqlComm = New MySql.Data.MySqlClient.MySqlCommand
         sqlComm.Connection = Form1.dbCon
-        Dim trozo As String = alta_articulo.nfam.Text
+        Dim familia As String = alta_articulo.nfam.Text
         sqlComm.CommandText = "SELECT * FROM `articulos` WHERE pagina = @pagina and familia = @familia;"
         ' The page is sent as the text of pag. With the family text as the second parameter, these
         ' two values are the only filters on the rows shown.
         sqlComm.Parameters.AddWithValue("@pagina", pag.Text)
-        sqlComm.Parameters.AddWithValue("@familia", trozo)
+        sqlComm.Parameters.AddWithValue("@familia", familia)
         sqlComm.CommandType = CommandType.Text
         ' The reader keeps the connection busy until it is closed. It must be closed before dbCon
         ' is closed or reused below.
