@@ -412,12 +412,12 @@ Public Class Incremento_de_precio
 
     Private Sub a_incrementar_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles a_incrementar.KeyPress
 
-        Dim et As Short
+        Dim KeyAscii As Short
         ' SoloNumeros returning 0 means the key is rejected.
-        et = Asc(e.KeyChar)
-        et = SoloNumeros(et)
+        KeyAscii = Asc(e.KeyChar)
+        KeyAscii = SoloNumeros(KeyAscii)
 
-        If et = 0 Then
+        If KeyAscii = 0 Then
             e.Handled = True
         End If
     End Sub
