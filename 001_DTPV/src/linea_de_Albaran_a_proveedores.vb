@@ -96,15 +96,13 @@ Public Class linea_de_Albaran_a_proveedores
 
     End Sub
     Private Sub calculo_precio()
-        Dim temp_calculado As String
-        Dim temp As Double
+        Dim precio_con_descuento As String
         ' The discount is a percentage applied to the unit price before multiplying by quantity.
         ' For example, price 10,00 with discount 15 gives 8,50, and quantity 3 gives 25,50. Both
         ' steps round to 2 decimals.
         If Not IsNumeric(precio_unidad.Text) Or Not IsNumeric(descuento_linea.Text) Or Not IsNumeric(cantidad.Text) Then Exit Sub
-        temp_calculado = Math.Round(CDbl(precio_unidad.Text) - (CDbl(precio_unidad.Text) * CDbl(descuento_linea.Text) / 100), 2)
-        temp = Math.Round(CDbl(cantidad.Text) * CDbl(temp_calculado), 2)
-        importe_linea.Text = temp
+        precio_con_descuento = Math.Round(CDbl(precio_unidad.Text) - (CDbl(precio_unidad.Text) * CDbl(descuento_linea.Text) / 100), 2)
+        importe_linea.Text = Math.Round(CDbl(cantidad.Text) * CDbl(precio_con_descuento), 2)
         ' The inputs are formatted only after the total is computed, so the calculation reads the
         ' raw values the user typed.
         importe_linea.Text = Form1.poner_ceros_importes(importe_linea.Text)
