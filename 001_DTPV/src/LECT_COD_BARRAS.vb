@@ -67,7 +67,7 @@ Public Class LECT_COD_BARRAS
         Try
             Form1.dbCon.Open()
         Catch MyerrorSQL As MySqlException
-            MsgBox(MyerrorSQL.Message.ToString)
+            MsgBox(MyerrorSQL.Message)
             v = False
         End Try
         If Not v Then Return rr
@@ -102,7 +102,7 @@ Public Class LECT_COD_BARRAS
         Try
             Form1.dbCon.Open()
         Catch MyerrorSQL As MySqlException
-            MsgBox(MyerrorSQL.Message.ToString)
+            MsgBox(MyerrorSQL.Message)
             v = False
         End Try
         If Not v Then Return rr
@@ -143,7 +143,7 @@ Public Class LECT_COD_BARRAS
         Try
             Form1.dbCon.Open()
         Catch MyerrorSQL As MySqlException
-            MsgBox(MyerrorSQL.Message.ToString)
+            MsgBox(MyerrorSQL.Message)
             v = False
         End Try
         If Not v Then Return rr
