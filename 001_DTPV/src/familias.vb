@@ -238,7 +238,7 @@ Public Class familias
                         Try
                             Form1.dbCon.Open()
                         Catch myerror As MySqlException
-                            MsgBox(myerror.Message.ToString) ' se caso não consiga abrir, exibe a mensagem de erro
+                            MsgBox(myerror.Message) ' se caso não consiga abrir, exibe a mensagem de erro
                             Exit Sub
                         End Try
                         Dim sql_borrar As String
@@ -268,7 +268,7 @@ Public Class familias
                         Try
                             Form1.dbCon.Open()
                         Catch myerror As MySqlException
-                            MsgBox(myerror.Message.ToString) ' se caso não consiga abrir, exibe a mensagem de erro
+                            MsgBox(myerror.Message) ' se caso não consiga abrir, exibe a mensagem de erro
                             Exit Sub
                         End Try
                         Dim sql_borrar As String
@@ -294,7 +294,7 @@ Public Class familias
                         Try
                             Form1.dbCon.Open()
                         Catch myerror As MySqlException
-                            MsgBox(myerror.Message.ToString) ' se caso não consiga abrir, exibe a mensagem de erro
+                            MsgBox(myerror.Message) ' se caso não consiga abrir, exibe a mensagem de erro
                             Exit Sub
                         End Try
                         Dim sql_borrar As String
@@ -319,7 +319,7 @@ Public Class familias
                         Try
                             Form1.dbCon.Open()
                         Catch myerror As MySqlException
-                            MsgBox(myerror.Message.ToString) ' se caso não consiga abrir, exibe a mensagem de erro
+                            MsgBox(myerror.Message) ' se caso não consiga abrir, exibe a mensagem de erro
                             Exit Sub
                         End Try
                         Dim sql_borrar As String
@@ -483,7 +483,7 @@ Public Class familias
                         Try
                             Form1.dbCon.Open()
                         Catch myerror As MySqlException
-                            MsgBox(myerror.Message.ToString) ' se caso não consiga abrir, exibe a mensagem de erro
+                            MsgBox(myerror.Message) ' se caso não consiga abrir, exibe a mensagem de erro
                             Exit Sub
                         End Try
                         Dim sql_borrar As String
@@ -509,7 +509,7 @@ Public Class familias
                         Try
                             Form1.dbCon.Open()
                         Catch myerror As MySqlException
-                            MsgBox(myerror.Message.ToString) ' se caso não consiga abrir, exibe a mensagem de erro
+                            MsgBox(myerror.Message) ' se caso não consiga abrir, exibe a mensagem de erro
                             Exit Sub
                         End Try
                         Dim sql_borrar As String
@@ -535,7 +535,7 @@ Public Class familias
                         Try
                             Form1.dbCon.Open()
                         Catch myerror As MySqlException
-                            MsgBox(myerror.Message.ToString) ' se caso não consiga abrir, exibe a mensagem de erro
+                            MsgBox(myerror.Message) ' se caso não consiga abrir, exibe a mensagem de erro
                             Exit Sub
                         End Try
                         Dim sql_borrar As String
@@ -560,7 +560,7 @@ Public Class familias
                         Try
                             Form1.dbCon.Open()
                         Catch myerror As MySqlException
-                            MsgBox(myerror.Message.ToString) ' se caso não consiga abrir, exibe a mensagem de erro
+                            MsgBox(myerror.Message) ' se caso não consiga abrir, exibe a mensagem de erro
                             Exit Sub
                         End Try
                         Dim sql_borrar As String
