@@ -50,7 +50,7 @@ Public Class grupos
         Try
             Form1.dbCon.Open()
         Catch myerror As MySql.Data.MySqlClient.MySqlException
-            MsgBox(myerror.Message.ToString)
+            MsgBox(myerror.Message)
             proceso = False
         End Try
         If Not proceso Then Exit Sub
@@ -125,7 +125,7 @@ Public Class grupos
         Try
             Form1.dbCon.Open()
         Catch myerror As MySql.Data.MySqlClient.MySqlException
-            MsgBox(myerror.Message.ToString)
+            MsgBox(myerror.Message)
             proceso = False
         End Try
         If Not proceso Then Exit Sub
@@ -193,7 +193,7 @@ Public Class grupos
         Try
             Form1.dbCon.Open()
         Catch myerror As MySql.Data.MySqlClient.MySqlException
-            MsgBox(myerror.Message.ToString)
+            MsgBox(myerror.Message)
             proceso = False
         End Try
         If Not proceso Then Exit Sub
@@ -261,7 +261,7 @@ Public Class grupos
         Try
             Form1.dbCon.Open()
         Catch myerror As MySql.Data.MySqlClient.MySqlException
-            MsgBox(myerror.Message.ToString)
+            MsgBox(myerror.Message)
             proceso = False
         End Try
         If Not proceso Then Exit Sub
