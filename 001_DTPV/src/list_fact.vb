@@ -273,7 +273,7 @@ Public Class list_fact
                 Form1.dbCon.Open()
             Catch ex As MySqlException
                 ' Si se produce un error, mostrar mensaje
-                MsgBox(ex.Message.ToString())
+                MsgBox(ex.Message)
 
                 valido = False
                 Exit Sub
