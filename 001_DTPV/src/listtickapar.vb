@@ -370,7 +370,7 @@ Public Class listtickapar
         Try
             Form1.dbCon4.Open()
         Catch myerror As MySql.Data.MySqlClient.MySqlException
-            MsgBox(myerror.Message.ToString)
+            MsgBox(myerror.Message)
             recupero = False
         End Try
         If Not recupero Then Exit Sub
