@@ -116,7 +116,7 @@ Public Class Pedidos_De_clientes
                 Try
                     Form1.dbCon.Open()
                 Catch ex As MySqlException
-                    MsgBox(ex.Message.ToString, 0 + 0)
+                    MsgBox(ex.Message, 0 + 0)
                     Exit Sub
 
                 End Try
@@ -381,7 +381,7 @@ Public Class Pedidos_De_clientes
                 Try
                     Form1.dbCon.Open()
                 Catch ex As MySqlException
-                    MsgBox(ex.Message.ToString, 0 + 0)
+                    MsgBox(ex.Message, 0 + 0)
                     Exit Sub
 
                 End Try
