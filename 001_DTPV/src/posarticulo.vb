@@ -336,7 +336,7 @@ Public Class posarticulo
             If Form1.dbCon IsNot Nothing Then Form1.dbCon.Close()
             Form1.dbCon.Open()
         Catch sqlExcept As Exception
-            MsgBox(sqlExcept.Message.ToString)
+            MsgBox(sqlExcept.Message)
             'Si tenemos algún error en la conexión
             bln_DBConn = False
         End Try
