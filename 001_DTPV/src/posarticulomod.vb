@@ -328,7 +328,7 @@ Public Class posarticulomod
             If Not Form1.dbCon Is Nothing Then Form1.dbCon.Close()
             Form1.dbCon.Open()
         Catch myerror As Exception
-            MsgBox(myerror.Message.ToString)
+            MsgBox(myerror.Message)
             conectado = False
         End Try
         If Not conectado Then Exit Sub
