@@ -131,7 +131,7 @@ Public Class vale_X_ticket
         Try
             Form1.dbCon.Open()
         Catch myerror As MySqlException
-            MsgBox(myerror.Message.ToString)
+            MsgBox(myerror.Message)
             ok = False
             Exit Sub
         End Try
@@ -203,8 +203,8 @@ Public Class vale_X_ticket
             Form1.dbCon3.Open()
             Form1.dbCon2.Open()
         Catch myerror As MySqlException
-            MsgBox(myerror.Message.ToString)
-            Form1.gestion_de_error(myerror.Message.ToString)
+            MsgBox(myerror.Message)
+            Form1.gestion_de_error(myerror.Message)
             Exit Sub
         End Try
         cmd6.Connection = Form1.dbCon3
