@@ -52,17 +52,17 @@ Public Class Pedidos_De_clientes
         'modificacion del pedido
         If num_ped_a_modificar = "" Then
             ' Style 0 shows a plain box with only an OK button.
-            MsgBox("Seleccione Pedido a Modificar", 0 + 0)
+            MsgBox("Seleccione Pedido a Modificar", MsgBoxStyle.OkOnly)
         Else
             ' The checks run from invoice to delivery note to shipped, so an order in several
             ' states is reported by the furthest one. Only an order with none of the three set to
             ' "Si" reaches the editor.
             If factura_pedido = "Si" Then
-                MsgBox("El Pedido Nª " & num_ped_a_modificar & " serie " & serie_a_modificar & " tiene una Factura creada, no se puede modificar.", 0 + 0)
+                MsgBox("El Pedido Nª " & num_ped_a_modificar & " serie " & serie_a_modificar & " tiene una Factura creada, no se puede modificar.", MsgBoxStyle.OkOnly)
             ElseIf albaran_pedido = "Si" Then
-                MsgBox("El Pedido Nª " & num_ped_a_modificar & " serie " & serie_a_modificar & " tiene un Albaran creado, no se puede modificar.", 0 + 0)
+                MsgBox("El Pedido Nª " & num_ped_a_modificar & " serie " & serie_a_modificar & " tiene un Albaran creado, no se puede modificar.", MsgBoxStyle.OkOnly)
             ElseIf enviado_pedido = "Si" Then
-                MsgBox("El Pedido Nª " & num_ped_a_modificar & " serie " & serie_a_modificar & " fue enviado, no se puede modificar.", 0 + 0)
+                MsgBox("El Pedido Nª " & num_ped_a_modificar & " serie " & serie_a_modificar & " fue enviado, no se puede modificar.", MsgBoxStyle.OkOnly)
             Else
 
 
@@ -102,7 +102,7 @@ Public Class Pedidos_De_clientes
         ' In Visual Basic, Nothing compares equal to "". This check also catches the state before
         ' any row has been clicked.
         If num_ped_a_modificar = "" Then
-            MsgBox("Seleccione Pedido a Eliminar", 0 + 0)
+            MsgBox("Seleccione Pedido a Eliminar", MsgBoxStyle.OkOnly)
         Else
             cod = num_ped_a_modificar
             If MessageBox.Show("¿Esta seguro de que desea eliminar el pedido Nº " & num_ped_a_modificar & " de la serie " & serie_a_modificar & " ?", "D-TPV - Eliminacion de Datos", MessageBoxButtons.YesNo, MessageBoxIcon.Warning) = System.Windows.Forms.DialogResult.Yes Then
@@ -116,7 +116,7 @@ Public Class Pedidos_De_clientes
                 Try
                     Form1.dbCon.Open()
                 Catch ex As MySqlException
-                    MsgBox(ex.Message, 0 + 0)
+                    MsgBox(ex.Message, MsgBoxStyle.OkOnly)
                     Exit Sub
 
                 End Try
@@ -331,13 +331,13 @@ Public Class Pedidos_De_clientes
     Private Sub ToolStripMenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem2.Click
         'modificacion del pedido
         If num_ped_a_modificar = "" Then
-            MsgBox("Seleccione Pedido a Modificar", 0 + 0)
+            MsgBox("Seleccione Pedido a Modificar", MsgBoxStyle.OkOnly)
         ElseIf factura_pedido = "Si" Then
-            MsgBox("El Pedido Nª " & num_ped_a_modificar & " serie " & serie_a_modificar & " tiene una Factura creada, no se puede modificar.", 0 + 0)
+            MsgBox("El Pedido Nª " & num_ped_a_modificar & " serie " & serie_a_modificar & " tiene una Factura creada, no se puede modificar.", MsgBoxStyle.OkOnly)
         ElseIf albaran_pedido = "Si" Then
-            MsgBox("El Pedido Nª " & num_ped_a_modificar & " serie " & serie_a_modificar & " tiene un Albaran creado, no se puede modificar.", 0 + 0)
+            MsgBox("El Pedido Nª " & num_ped_a_modificar & " serie " & serie_a_modificar & " tiene un Albaran creado, no se puede modificar.", MsgBoxStyle.OkOnly)
         ElseIf enviado_pedido = "Si" Then
-            MsgBox("El Pedido Nª " & num_ped_a_modificar & " serie " & serie_a_modificar & " fue enviado, no se puede modificar.", 0 + 0)
+            MsgBox("El Pedido Nª " & num_ped_a_modificar & " serie " & serie_a_modificar & " fue enviado, no se puede modificar.", MsgBoxStyle.OkOnly)
         Else
 
 
@@ -371,7 +371,7 @@ Public Class Pedidos_De_clientes
         Dim sql_borrar As String
         Dim cmdBorrar As MySqlCommand
         If num_ped_a_modificar = "" Then
-            MsgBox("Seleccione Pedido a Eliminar", 0 + 0)
+            MsgBox("Seleccione Pedido a Eliminar", MsgBoxStyle.OkOnly)
         Else
             If MessageBox.Show("¿Esta seguro de que desea eliminar el pedido Nº " & num_ped_a_modificar & " de la serie " & serie_a_modificar & " ?", "D-TPV - Eliminacion de Datos", MessageBoxButtons.YesNo, MessageBoxIcon.Warning) = System.Windows.Forms.DialogResult.Yes Then
 
@@ -381,7 +381,7 @@ Public Class Pedidos_De_clientes
                 Try
                     Form1.dbCon.Open()
                 Catch ex As MySqlException
-                    MsgBox(ex.Message, 0 + 0)
+                    MsgBox(ex.Message, MsgBoxStyle.OkOnly)
                     Exit Sub
 
                 End Try
@@ -450,7 +450,7 @@ Public Class Pedidos_De_clientes
                         ' This is reached when column 6 reads exactly "Si". The value comes from
                         ' the grid, not the database, and the grid is refreshed only after the
                         ' whole loop.
-                        MsgBox("El Pedido Nª " & num_pedido & " serie " & serie_fra & " ya tiene un albaran creado.", 0 + 0)
+                        MsgBox("El Pedido Nª " & num_pedido & " serie " & serie_fra & " ya tiene un albaran creado.", MsgBoxStyle.OkOnly)
                     Else
 
 
@@ -698,7 +698,7 @@ Public Class Pedidos_De_clientes
                     serie_fra = DataGrid4.Item(0, VK).Value
                     'comprobamos si el pedido figura ya como enviado
                     If DataGrid4.Item(5, VK).Value = "Si" Then
-                        MsgBox("El Pedido Nª " & num_pedido & " serie " & serie_fra & " ya figuraba como enviado.", 0 + 0)
+                        MsgBox("El Pedido Nª " & num_pedido & " serie " & serie_fra & " ya figuraba como enviado.", MsgBoxStyle.OkOnly)
                         Form1.dbCon.Close()
                     Else
 
@@ -770,7 +770,7 @@ Public Class Pedidos_De_clientes
                     If DataGrid4.Item(7, VK).Value = "Si" Then
                         ' Only the invoice flag in column 7 is checked. An order that already has
                         ' a delivery note can still be invoiced here.
-                        MsgBox("El Pedido Nª " & num_pedido & " serie " & serie_fra & " ya tiene un Factura creada.", 0 + 0)
+                        MsgBox("El Pedido Nª " & num_pedido & " serie " & serie_fra & " ya tiene un Factura creada.", MsgBoxStyle.OkOnly)
                     Else
 
 
@@ -980,7 +980,7 @@ Public Class Pedidos_De_clientes
                     If DataGrid4.Item(7, VK).Value = "Si" Then
                         ' As in Button11_Click, only column 7 is checked, so an order with a
                         ' delivery note can still be invoiced.
-                        MsgBox("El Pedido Nª " & num_pedido & " serie " & serie_fra & " ya tiene un Factura creada.", 0 + 0)
+                        MsgBox("El Pedido Nª " & num_pedido & " serie " & serie_fra & " ya tiene un Factura creada.", MsgBoxStyle.OkOnly)
                     Else
 
 
@@ -1180,7 +1180,7 @@ Public Class Pedidos_De_clientes
                     If DataGrid4.Item(6, VK).Value = "Si" Then
                         ' As in Button10_Click, only column 6 is checked, so an already invoiced
                         ' order can still be turned into a delivery note.
-                        MsgBox("El Pedido Nª " & num_pedido & " serie " & serie_fra & " ya tiene un albaran creado.", 0 + 0)
+                        MsgBox("El Pedido Nª " & num_pedido & " serie " & serie_fra & " ya tiene un albaran creado.", MsgBoxStyle.OkOnly)
                     Else
 
 
