@@ -519,11 +519,11 @@ Public Class vale_X_ticket
         Dim codigo As String
         Dim fecha_texto As String
 
-        Dim Y1 As String
-        Dim X1 As String
-        Dim y2 As String
-        Dim x2 As String
-        Dim y3 As String
+        Dim cod_local As String
+        Dim importe_digitos As String
+        Dim cod_tpv As String
+        Dim num_vale As String
+        Dim cod_sesion As String
 
         Dim codigobarras As String
         Dim posicion As Single
@@ -791,40 +791,40 @@ Public Class vale_X_ticket
                 e.Graphics.DrawString(".", fon_peque, Brushes.Black, 100, conta)
             Case aceptar
 
-                Y1 = tpv.Nlocal.Text 'datos del local
-                y2 = tpv.Ntpv.Text 'datos del tpv
-                y3 = tpv.Nsesion.Text 'datos de session
+                cod_local = tpv.Nlocal.Text 'datos del local
+                cod_tpv = tpv.Ntpv.Text 'datos del tpv
+                cod_sesion = tpv.Nsesion.Text 'datos de session
                 ' The barcode payload is local (at least 2 digits), tpv (2), session (4), voucher
                 ' number (4, leading zeros dropped by Int first) and the total with separators
                 ' removed (5). For example, local 1, tpv 2, session 15, voucher 7 and a total of
                 ' 25 give 01020015000700025. Longer values are not cut, so the payload just grows.
                 ' Int raises if n_vale is empty or not numeric.
-                x2 = Int(n_vale.Text) 'numero de vale sin ceros a la izquierda
-                X1 = Replace(importetot, ".", "") 'quita el punto al precio total
-                X1 = Replace(X1, ",", "") 'quita la coma en el precio total
+                num_vale = Int(n_vale.Text) 'numero de vale sin ceros a la izquierda
+                importe_digitos = Replace(importetot, ".", "") 'quita el punto al precio total
+                importe_digitos = Replace(importe_digitos, ",", "") 'quita la coma en el precio total
 
-                While Len(Y1) < 2 'si el local está por debajo de dos digitos
-                    Y1 = "0" & Y1
+                While Len(cod_local) < 2 'si el local está por debajo de dos digitos
+                    cod_local = "0" & cod_local
                 End While
 
-                While Len(y2) < 2 'si el tpv está por debajo de dos digitos
-                    y2 = "0" & y2
+                While Len(cod_tpv) < 2 'si el tpv está por debajo de dos digitos
+                    cod_tpv = "0" & cod_tpv
                 End While
 
-                While Len(y3) < 4 'si el session está por debajo de 4 digitos
-                    y3 = "0" & y3
+                While Len(cod_sesion) < 4 'si el session está por debajo de 4 digitos
+                    cod_sesion = "0" & cod_sesion
                 End While
 
-                While Len(x2) < 4 'si el vale esta por debajo de 4 digitos
-                    x2 = "0" & x2
+                While Len(num_vale) < 4 'si el vale esta por debajo de 4 digitos
+                    num_vale = "0" & num_vale
                 End While
 
-                While Len(X1) < 5 'si el precio total esta por debajo de 5 digitos
-                    X1 = "0" & X1
+                While Len(importe_digitos) < 5 'si el precio total esta por debajo de 5 digitos
+                    importe_digitos = "0" & importe_digitos
                 End While
                 Dim BC As New BarCode128 'declara el método para generar el código de barras
                 ' tipo_codigo is never assigned, so the enum's default value is passed.
-                BC.GenerarBarrasImpresora(Y1 & y2 & y3 & x2 & X1, tipo_codigo, -1, 2, 10, 250, False, "System", 4)
+                BC.GenerarBarrasImpresora(cod_local & cod_tpv & cod_sesion & num_vale & importe_digitos, tipo_codigo, -1, 2, 10, 250, False, "System", 4)
 
                 numero = 25
                 indice = 1
@@ -850,7 +850,7 @@ Public Class vale_X_ticket
                 Next
                 ' The payload text is printed 40 below, under the bars.
                 conta += 40
-                e.Graphics.DrawString(Y1 & y2 & y3 & x2 & X1, fon_mini, Brushes.Black, 50, conta)
+                e.Graphics.DrawString(cod_local & cod_tpv & cod_sesion & num_vale & importe_digitos, fon_mini, Brushes.Black, 50, conta)
 
         End Select
         conta += 10
