@@ -936,12 +936,12 @@ Public Class posarticulomod
     ''' </summary>
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
 
-        Dim cargarart As String
-        cargarart = listart.n_familia
+        Dim n_familia As String
+        n_familia = listart.n_familia
 
         ' n_familia selects which pair of fields on listart receives the choice. Any value other
         ' than "1" to "10" writes nothing, yet the form still hides as if accepted.
-        Select Case cargarart
+        Select Case n_familia
 
             Case "1"
 
