@@ -56,7 +56,7 @@ Public Class LECT_COD_BARRAS
         Return canti
     End Function
     Public Function BUSCAR_CODIGO_BARRAS(ByVal CODIGO As String)
-        Dim rr As String
+        Dim id_articulo As String
         Dim v As Boolean = True
         If Form1.dbCon IsNot Nothing Then
             ' The connection is closed first because opening a MySqlConnection that is already
@@ -70,7 +70,7 @@ Public Class LECT_COD_BARRAS
             MsgBox(MyerrorSQL.Message)
             v = False
         End Try
-        If Not v Then Return rr
+        If Not v Then Return id_articulo
 
         Dim dbCommand As MySqlCommand
         dbCommand = New MySqlCommand
@@ -85,15 +85,15 @@ Public Class LECT_COD_BARRAS
             ' With several matching rows, the last row's id wins. With none, the function returns
             ' Nothing.
             While dbReader.Read
-                rr = dbReader("id")
+                id_articulo = dbReader("id")
             End While
 
 
         End With
-        Return rr
+        Return id_articulo
     End Function
     Public Function BUSCAR_CODIGO_BARRAS_Especial(ByVal CODIGO As String)
-        Dim rr As String
+        Dim id_familia As String
         Dim v As Boolean = True
         If Form1.dbCon IsNot Nothing Then
             Form1.dbCon.Close()
@@ -105,7 +105,7 @@ Public Class LECT_COD_BARRAS
             MsgBox(MyerrorSQL.Message)
             v = False
         End Try
-        If Not v Then Return rr
+        If Not v Then Return id_familia
 
 
         descripcion_fam = ""
@@ -122,7 +122,7 @@ Public Class LECT_COD_BARRAS
 
             Dim dbReader As IDataReader = dbCommand.ExecuteReader
             While dbReader.Read
-                rr = dbReader("id")
+                id_familia = dbReader("id")
                 descripcion_fam = dbReader("descripcion")
                 grupo_fam = dbReader("grupo")
                 iva_fam = dbReader("iva")
@@ -131,10 +131,10 @@ Public Class LECT_COD_BARRAS
             Form1.dbCon.Close()
 
         End With
-        Return rr
+        Return id_familia
     End Function
     Public Function BUSCAR_CODIGO_BARRAS_Especial_Articulo(ByVal CODIGO As String)
-        Dim rr As String
+        Dim id_articulo As String
         Dim v As Boolean = True
         If Form1.dbCon IsNot Nothing Then
             Form1.dbCon.Close()
@@ -146,7 +146,7 @@ Public Class LECT_COD_BARRAS
             MsgBox(MyerrorSQL.Message)
             v = False
         End Try
-        If Not v Then Return rr
+        If Not v Then Return id_articulo
 
 
         descripcion_fam = ""
@@ -163,14 +163,14 @@ Public Class LECT_COD_BARRAS
 
             Dim dbReader As IDataReader = dbCommand.ExecuteReader
             While dbReader.Read
-                rr = dbReader("id")
+                id_articulo = dbReader("id")
                 descripcion_fam = dbReader("descripcion")
                 iva_fam = dbReader("iva")
             End While
 
 
         End With
-        Return rr
+        Return id_articulo
     End Function
     Private Sub LECT_COD_BARRAS_Activated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Activated, MyBase.VisibleChanged
         ' Each time the form is shown or activated, focus returns to the scan box so scanner input
