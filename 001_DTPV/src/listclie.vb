@@ -74,8 +74,8 @@ Public Class listclie
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
         Dim firma As String = NSDK.NSDK_GetUserFIR()
         If firma <> "" Then
-            Dim de As String = NSDK.NDSK_IdentifyUser(firma, 5)
-            If de = "" Or de = CStr(Val(ncod.Text)) Then NSDK.NSDK_DelUser(Val(ncod.Text))
+            Dim id_coincidente As String = NSDK.NDSK_IdentifyUser(firma, 5)
+            If id_coincidente = "" Or id_coincidente = CStr(Val(ncod.Text)) Then NSDK.NSDK_DelUser(Val(ncod.Text))
             If NSDK.NSDK_AddFIR(firma, Val(ncod.Text)) = 0 Then
                 Huella_FIR = firma
             End If
