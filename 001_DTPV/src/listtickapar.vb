@@ -20,7 +20,7 @@ Public Class listtickapar
         If e.RowIndex < 0 Then
             Return
         End If
-        Dim xtick As String
+        Dim primer_car As String
         Dim Lg As Integer
         Dim celda_id = DataGrid4.Rows(e.RowIndex).Cells(0).Value
         ' A DBNull first cell gives "" here, so that row is ignored.
@@ -32,11 +32,11 @@ Public Class listtickapar
         ' and the check below cuts it to "42", the form sent as @ticket.
         id_t.Text = Str(id_ticket)
         Lg = Len(id_t.Text)
-        xtick = Mid$(id_t.Text, 1, 1)
+        primer_car = Mid$(id_t.Text, 1, 1)
 
 
 
-        If xtick = " " Then
+        If primer_car = " " Then
             id_t.Text = Mid$(id_t.Text, 2, Lg)
 
         End If
@@ -101,7 +101,7 @@ Public Class listtickapar
         If e.RowIndex < 0 Then
             Return
         End If
-        Dim xtick As String
+        Dim primer_car As String
         Dim Lg As Integer
         Dim celda_id = DataGrid4.Rows(e.RowIndex).Cells(0).Value
         If celda_id.ToString = "" Then Exit Sub
@@ -110,9 +110,9 @@ Public Class listtickapar
 
         id_t.Text = Str(id_ticket)
         Lg = Len(id_t.Text)
-        xtick = Mid$(id_t.Text, 1, 1)
+        primer_car = Mid$(id_t.Text, 1, 1)
 
-        If xtick = " " Then
+        If primer_car = " " Then
             id_t.Text = Mid$(id_t.Text, 2, Lg)
 
         End If
@@ -188,7 +188,7 @@ Public Class listtickapar
         If e.RowIndex < 0 Then
             Return
         End If
-        Dim xtick As String
+        Dim primer_car As String
         Dim Lg As Integer
         Dim celda_id = DataGrid4.Rows(e.RowIndex).Cells(0).Value
         If celda_id.ToString = "" Then Exit Sub
@@ -197,9 +197,9 @@ Public Class listtickapar
 
         id_t.Text = Str(id_ticket)
         Lg = Len(id_t.Text)
-        xtick = Mid$(id_t.Text, 1, 1)
+        primer_car = Mid$(id_t.Text, 1, 1)
 
-        If xtick = " " Then
+        If primer_car = " " Then
             id_t.Text = Mid$(id_t.Text, 2, Lg)
 
         End If
@@ -273,7 +273,7 @@ Public Class listtickapar
         If e.RowIndex < 0 Then
             Return
         End If
-        Dim xtick As String
+        Dim primer_car As String
         Dim Lg As Integer
         Dim celda_id = DataGrid4.Rows(e.RowIndex).Cells(0).Value
         If celda_id.ToString = "" Then Exit Sub
@@ -282,9 +282,9 @@ Public Class listtickapar
 
         id_t.Text = Str(id_ticket)
         Lg = Len(id_t.Text)
-        xtick = Mid$(id_t.Text, 1, 1)
+        primer_car = Mid$(id_t.Text, 1, 1)
 
-        If xtick = " " Then
+        If primer_car = " " Then
             id_t.Text = Mid$(id_t.Text, 2, Lg)
 
         End If
