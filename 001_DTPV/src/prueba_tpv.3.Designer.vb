@@ -1,4 +1,0 @@
-Partial Class prueba_tpv
-    Inherits System.Windows.Forms.Form
-
-End Class
