@@ -53,8 +53,8 @@ Partial Public Class Carta_Virtual
             Form1.dbCon.Open()
             correcto = True
         Catch myerror As MySqlException
-            MsgBox(myerror.Message.ToString)
-            Form1.gestion_de_error(myerror.Message.ToString)
+            MsgBox(myerror.Message)
+            Form1.gestion_de_error(myerror.Message)
             correcto = False
         End Try
         If Not correcto Then Return False
@@ -81,8 +81,8 @@ Partial Public Class Carta_Virtual
             Form1.dbCon2.Open()
             Form1.dbCon3.Open()
         Catch myerror As MySqlException
-            MsgBox(myerror.Message.ToString)
-            Form1.gestion_de_error(myerror.Message.ToString)
+            MsgBox(myerror.Message)
+            Form1.gestion_de_error(myerror.Message)
             Form1.dbCon.Close()
             Form1.dbCon2.Close()
             Return False

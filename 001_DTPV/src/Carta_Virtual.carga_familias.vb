@@ -175,8 +175,8 @@ Partial Public Class Carta_Virtual
         Try
 
         Catch ex As MySqlException
-            MsgBox(ex.Message.ToString)
-            Form1.gestion_de_error(ex.Message.ToString)
+            MsgBox(ex.Message)
+            Form1.gestion_de_error(ex.Message)
             corr = False
         End Try
         Dim comm As New MySqlCommand

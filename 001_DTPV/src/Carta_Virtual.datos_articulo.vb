@@ -27,8 +27,8 @@ Partial Public Class Carta_Virtual
             Try
                 Form1.dbCon.Open()
             Catch ex As MySqlException
-                MsgBox(ex.Message.ToString)
-                Form1.gestion_de_error(ex.Message.ToString)
+                MsgBox(ex.Message)
+                Form1.gestion_de_error(ex.Message)
                 resultado = False
             End Try
             If Not resultado Then Exit Sub
@@ -246,8 +246,8 @@ Partial Public Class Carta_Virtual
             Try
                 Form1.dbCon.Open()
             Catch ex As MySqlException
-                MsgBox(ex.Message.ToString)
-                Form1.gestion_de_error(ex.Message.ToString)
+                MsgBox(ex.Message)
+                Form1.gestion_de_error(ex.Message)
             End Try
             If Form1.dbCon.State = ConnectionState.Open Then
             Dim dbcm As MySqlCommand = New MySqlCommand()

@@ -56,7 +56,7 @@ Public Class configmesas
         Try
             Form1.dbCon.Open()
         Catch ex As MySql.Data.MySqlClient.MySqlException
-            MsgBox(ex.Message.ToString())
+            MsgBox(ex.Message)
             bandera = False
             Exit Sub
         End Try
@@ -113,7 +113,7 @@ Public Class configmesas
         Try
             Form1.dbCon.Open()
         Catch ex As MySql.Data.MySqlClient.MySqlException
-            MsgBox(ex.Message.ToString())
+            MsgBox(ex.Message)
             bandera = False
             Exit Sub
         End Try
@@ -183,7 +183,7 @@ Public Class configmesas
         Try
             Form1.dbCon.Open()
         Catch ex As MySql.Data.MySqlClient.MySqlException
-            MsgBox(ex.Message.ToString())
+            MsgBox(ex.Message)
             bandera = False
             Exit Sub
         End Try
@@ -234,7 +234,7 @@ Public Class configmesas
         Try
             Form1.dbCon.Open()
         Catch ex As MySql.Data.MySqlClient.MySqlException
-            MsgBox(ex.Message.ToString())
+            MsgBox(ex.Message)
             bandera = False
             Exit Sub
         End Try

@@ -128,7 +128,7 @@ Public Class posventcomb
         Try
             Form1.dbCon.Open()
         Catch myerror As MySqlException
-            MsgBox(myerror.Message.ToString)
+            MsgBox(myerror.Message)
             conectado = False
         End Try
         If Not conectado Then Exit Sub

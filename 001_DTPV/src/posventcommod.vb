@@ -154,7 +154,7 @@ Public Class posventcommod
         Try
             Form1.dbCon.Open()
         Catch myerror As MySqlException
-            MsgBox(myerror.Message.ToString)
+            MsgBox(myerror.Message)
             err = False
         End Try
         If Not err Then Exit Sub

@@ -28,8 +28,8 @@ Partial Public Class tpv_mesas_2
             Try
                 Form1.dbCon.Open()
             Catch ex As MySqlException
-                MsgBox(ex.Message.ToString)
-                Form1.gestion_de_error(ex.Message.ToString)
+                MsgBox(ex.Message)
+                Form1.gestion_de_error(ex.Message)
                 ok = False
                 Exit Sub
             End Try

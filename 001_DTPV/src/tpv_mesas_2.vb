@@ -33,8 +33,8 @@ Partial Public Class tpv_mesas_2
         Try
             Form1.dbCon.Open()
         Catch myerror As MySqlException
-            MsgBox(myerror.Message.ToString())
-            Form1.gestion_de_error(myerror.Message.ToString)
+            MsgBox(myerror.Message)
+            Form1.gestion_de_error(myerror.Message)
             todo_correcto = False
             Exit Sub
         End Try
@@ -121,7 +121,7 @@ Partial Public Class tpv_mesas_2
         Try
             Form1.dbCon.Open()
         Catch myerror As MySqlException
-            MsgBox(myerror.Message.ToString())
+            MsgBox(myerror.Message)
             todo_correcto = False
             Exit Sub
         End Try

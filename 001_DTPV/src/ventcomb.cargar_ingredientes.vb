@@ -232,7 +232,7 @@ Partial Public Class ventcomb
             Try
                 Form1.dbCon.Open()
             Catch myerror As MySqlException
-                MsgBox(myerror.Message.ToString)
+                MsgBox(myerror.Message)
                 conexionOK = False
                 Exit Sub
 
