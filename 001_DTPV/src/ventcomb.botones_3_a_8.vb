@@ -81,18 +81,18 @@ Partial Public Class ventcomb
 
         ' The same flag goes on both lines, so the component follows the main product's discount
         ' setting.
-        Dim si_desc As String
+        Dim impri_coci As String
         If datosarttemp.CheckBox16.Checked = True Then
-            si_desc = "1"
+            impri_coci = "1"
         Else
-            si_desc = "0"
+            impri_coci = "0"
         End If
 
         ' Main product line, priced at the full total, with its tax taken from the selected index
         ' of iva.
-        tpv.añadir_linea(datosarttemp.cod.Text, datosarttemp.desc.Text, tpv.cantidad.Text, total, tpv.grupo.Text, datosarttemp.iva.SelectedIndex, si_desc, "0", total, "0", "0", "0", "0")
+        tpv.añadir_linea(datosarttemp.cod.Text, datosarttemp.desc.Text, tpv.cantidad.Text, total, tpv.grupo.Text, datosarttemp.iva.SelectedIndex, impri_coci, "0", total, "0", "0", "0", "0")
         ' Component line at zero unit price, with its tax taken from tpv.iva_ing.
-        tpv.añadir_linea("I-" & idart3.Text, art3.Text, tpv.cantidad.Text, "0", tpv.grupo.Text, tpv.iva_ing.Text, si_desc, "0", "0", "0", "0", "0", "0")
+        tpv.añadir_linea("I-" & idart3.Text, art3.Text, tpv.cantidad.Text, "0", tpv.grupo.Text, tpv.iva_ing.Text, impri_coci, "0", "0", "0", "0", "0", "0")
     End Sub
     ''' <summary>
     ''' These are the same steps as art3_Click_1, using c4 and idart4.
@@ -151,15 +151,15 @@ Partial Public Class ventcomb
             total = total & ",00"
         End If
 
-        Dim si_desc As String
+        Dim impri_coci As String
         If datosarttemp.CheckBox16.Checked = True Then
-            si_desc = "1"
+            impri_coci = "1"
         Else
-            si_desc = "0"
+            impri_coci = "0"
         End If
 
-        tpv.añadir_linea(datosarttemp.cod.Text, datosarttemp.desc.Text, tpv.cantidad.Text, total, tpv.grupo.Text, datosarttemp.iva.SelectedIndex, si_desc, "0", total, "0", "0", "0", "0")
-        tpv.añadir_linea("I-" & idart4.Text, art4.Text, tpv.cantidad.Text, "0", tpv.grupo.Text, tpv.iva_ing.Text, si_desc, "0", "0", "0", "0", "0", "0")
+        tpv.añadir_linea(datosarttemp.cod.Text, datosarttemp.desc.Text, tpv.cantidad.Text, total, tpv.grupo.Text, datosarttemp.iva.SelectedIndex, impri_coci, "0", total, "0", "0", "0", "0")
+        tpv.añadir_linea("I-" & idart4.Text, art4.Text, tpv.cantidad.Text, "0", tpv.grupo.Text, tpv.iva_ing.Text, impri_coci, "0", "0", "0", "0", "0", "0")
     End Sub
     ''' <summary>
     ''' These are the same steps as art3_Click_1, using c5 and idart5.
@@ -218,15 +218,15 @@ Partial Public Class ventcomb
             total = total & ",00"
         End If
 
-        Dim si_desc As String
+        Dim impri_coci As String
         If datosarttemp.CheckBox16.Checked = True Then
-            si_desc = "1"
+            impri_coci = "1"
         Else
-            si_desc = "0"
+            impri_coci = "0"
         End If
 
-        tpv.añadir_linea(datosarttemp.cod.Text, datosarttemp.desc.Text, tpv.cantidad.Text, total, tpv.grupo.Text, datosarttemp.iva.SelectedIndex, si_desc, "0", total, "0", "0", "0", "0")
-        tpv.añadir_linea("I-" & idart5.Text, art5.Text, tpv.cantidad.Text, "0", tpv.grupo.Text, tpv.iva_ing.Text, si_desc, "0", "0", "0", "0", "0", "0")
+        tpv.añadir_linea(datosarttemp.cod.Text, datosarttemp.desc.Text, tpv.cantidad.Text, total, tpv.grupo.Text, datosarttemp.iva.SelectedIndex, impri_coci, "0", total, "0", "0", "0", "0")
+        tpv.añadir_linea("I-" & idart5.Text, art5.Text, tpv.cantidad.Text, "0", tpv.grupo.Text, tpv.iva_ing.Text, impri_coci, "0", "0", "0", "0", "0", "0")
     End Sub
 
     Private Sub idart3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles idart3.Click
@@ -289,15 +289,15 @@ Partial Public Class ventcomb
             total = total & ",00"
         End If
 
-        Dim si_desc As String
+        Dim impri_coci As String
         If datosarttemp.CheckBox16.Checked = True Then
-            si_desc = "1"
+            impri_coci = "1"
         Else
-            si_desc = "0"
+            impri_coci = "0"
         End If
 
-        tpv.añadir_linea(datosarttemp.cod.Text, datosarttemp.desc.Text, tpv.cantidad.Text, total, tpv.grupo.Text, datosarttemp.iva.SelectedIndex, si_desc, "0", total, "0", "0", "0", "0")
-        tpv.añadir_linea("I-" & idart6.Text, art6.Text, tpv.cantidad.Text, "0", tpv.grupo.Text, tpv.iva_ing.Text, si_desc, "0", "0", "0", "0", "0", "0")
+        tpv.añadir_linea(datosarttemp.cod.Text, datosarttemp.desc.Text, tpv.cantidad.Text, total, tpv.grupo.Text, datosarttemp.iva.SelectedIndex, impri_coci, "0", total, "0", "0", "0", "0")
+        tpv.añadir_linea("I-" & idart6.Text, art6.Text, tpv.cantidad.Text, "0", tpv.grupo.Text, tpv.iva_ing.Text, impri_coci, "0", "0", "0", "0", "0", "0")
     End Sub
 
     ''' <summary>
@@ -356,15 +356,15 @@ Partial Public Class ventcomb
             total = total & ",00"
         End If
 
-        Dim si_desc As String
+        Dim impri_coci As String
         If datosarttemp.CheckBox16.Checked = True Then
-            si_desc = "1"
+            impri_coci = "1"
         Else
-            si_desc = "0"
+            impri_coci = "0"
         End If
 
-        tpv.añadir_linea(datosarttemp.cod.Text, datosarttemp.desc.Text, tpv.cantidad.Text, total, tpv.grupo.Text, datosarttemp.iva.SelectedIndex, si_desc, "0", total, "0", "0", "0", "0")
-        tpv.añadir_linea("I-" & idart7.Text, art7.Text, tpv.cantidad.Text, "0", tpv.grupo.Text, tpv.iva_ing.Text, si_desc, "0", "0", "0", "0", "0", "0")
+        tpv.añadir_linea(datosarttemp.cod.Text, datosarttemp.desc.Text, tpv.cantidad.Text, total, tpv.grupo.Text, datosarttemp.iva.SelectedIndex, impri_coci, "0", total, "0", "0", "0", "0")
+        tpv.añadir_linea("I-" & idart7.Text, art7.Text, tpv.cantidad.Text, "0", tpv.grupo.Text, tpv.iva_ing.Text, impri_coci, "0", "0", "0", "0", "0", "0")
     End Sub
 
     ''' <summary>
@@ -423,14 +423,14 @@ Partial Public Class ventcomb
             total = total & ",00"
         End If
 
-        Dim si_desc As String
+        Dim impri_coci As String
         If datosarttemp.CheckBox16.Checked = True Then
-            si_desc = "1"
+            impri_coci = "1"
         Else
-            si_desc = "0"
+            impri_coci = "0"
         End If
 
-        tpv.añadir_linea(datosarttemp.cod.Text, datosarttemp.desc.Text, tpv.cantidad.Text, total, tpv.grupo.Text, datosarttemp.iva.SelectedIndex, si_desc, "0", total, "0", "0", "0", "0")
-        tpv.añadir_linea("I-" & idart8.Text, art8.Text, tpv.cantidad.Text, "0", tpv.grupo.Text, tpv.iva_ing.Text, si_desc, "0", "0", "0", "0", "0", "0")
+        tpv.añadir_linea(datosarttemp.cod.Text, datosarttemp.desc.Text, tpv.cantidad.Text, total, tpv.grupo.Text, datosarttemp.iva.SelectedIndex, impri_coci, "0", total, "0", "0", "0", "0")
+        tpv.añadir_linea("I-" & idart8.Text, art8.Text, tpv.cantidad.Text, "0", tpv.grupo.Text, tpv.iva_ing.Text, impri_coci, "0", "0", "0", "0", "0", "0")
     End Sub
 End Class

@@ -65,19 +65,19 @@ Partial Public Class ventcomb
             res = res + ",00"
 
         End If
-        Dim ingre As String
+        Dim impri_coci As String
         ' The same flag goes on both ticket lines.
         If datosarttemp.CheckBox16.Checked = True Then
-            ingre = "1"
+            impri_coci = "1"
         Else
-            ingre = "0"
+            impri_coci = "0"
         End If
         ' res goes in as both the fourth and the ninth argument. The combo's tax comes from the
         ' iva list index.
-        tpv.añadir_linea(datosarttemp.cod.Text, datosarttemp.desc.Text, tpv.cantidad.Text, res, tpv.grupo.Text, datosarttemp.iva.SelectedIndex, ingre, "0", res, "0", "0", "0", "0")
+        tpv.añadir_linea(datosarttemp.cod.Text, datosarttemp.desc.Text, tpv.cantidad.Text, res, tpv.grupo.Text, datosarttemp.iva.SelectedIndex, impri_coci, "0", res, "0", "0", "0", "0")
         ' Added after the combo line with price "0", so the ticket total carries only res. Its
         ' code is "I-" plus the item id, and its tax comes from iva_ing.
-        tpv.añadir_linea("I-" & idart9.Text, art9.Text, tpv.cantidad.Text, "0", tpv.grupo.Text, tpv.iva_ing.Text, ingre, "0", "0", "0", "0", "0", "0")
+        tpv.añadir_linea("I-" & idart9.Text, art9.Text, tpv.cantidad.Text, "0", tpv.grupo.Text, tpv.iva_ing.Text, impri_coci, "0", "0", "0", "0", "0", "0")
 
     End Sub
     ''' <summary>
@@ -126,14 +126,14 @@ Partial Public Class ventcomb
             res = res + ",00"
 
         End If
-        Dim ingre As String
+        Dim impri_coci As String
         If datosarttemp.CheckBox16.Checked = True Then
-            ingre = "1"
+            impri_coci = "1"
         Else
-            ingre = "0"
+            impri_coci = "0"
         End If
-        tpv.añadir_linea(datosarttemp.cod.Text, datosarttemp.desc.Text, tpv.cantidad.Text, res, tpv.grupo.Text, datosarttemp.iva.SelectedIndex, ingre, "0", res, "0", "0", "0", "0")
-        tpv.añadir_linea("I-" & idart10.Text, art10.Text, tpv.cantidad.Text, "0", tpv.grupo.Text, tpv.iva_ing.Text, ingre, "0", "0", "0", "0", "0", "0")
+        tpv.añadir_linea(datosarttemp.cod.Text, datosarttemp.desc.Text, tpv.cantidad.Text, res, tpv.grupo.Text, datosarttemp.iva.SelectedIndex, impri_coci, "0", res, "0", "0", "0", "0")
+        tpv.añadir_linea("I-" & idart10.Text, art10.Text, tpv.cantidad.Text, "0", tpv.grupo.Text, tpv.iva_ing.Text, impri_coci, "0", "0", "0", "0", "0", "0")
     End Sub
 
     ''' <summary>
@@ -182,14 +182,14 @@ Partial Public Class ventcomb
             res = res + ",00"
 
         End If
-        Dim ingre As String
+        Dim impri_coci As String
         If datosarttemp.CheckBox16.Checked = True Then
-            ingre = "1"
+            impri_coci = "1"
         Else
-            ingre = "0"
+            impri_coci = "0"
         End If
-        tpv.añadir_linea(datosarttemp.cod.Text, datosarttemp.desc.Text, tpv.cantidad.Text, res, tpv.grupo.Text, datosarttemp.iva.SelectedIndex, ingre, "0", res, "0", "0", "0", "0")
-        tpv.añadir_linea("I-" & idart11.Text, art11.Text, tpv.cantidad.Text, "0", tpv.grupo.Text, tpv.iva_ing.Text, ingre, "0", "0", "0", "0", "0", "0")
+        tpv.añadir_linea(datosarttemp.cod.Text, datosarttemp.desc.Text, tpv.cantidad.Text, res, tpv.grupo.Text, datosarttemp.iva.SelectedIndex, impri_coci, "0", res, "0", "0", "0", "0")
+        tpv.añadir_linea("I-" & idart11.Text, art11.Text, tpv.cantidad.Text, "0", tpv.grupo.Text, tpv.iva_ing.Text, impri_coci, "0", "0", "0", "0", "0", "0")
     End Sub
 
     ''' <summary>
@@ -238,14 +238,14 @@ Partial Public Class ventcomb
             res = res + ",00"
 
         End If
-        Dim ingre As String
+        Dim impri_coci As String
         If datosarttemp.CheckBox16.Checked = True Then
-            ingre = "1"
+            impri_coci = "1"
         Else
-            ingre = "0"
+            impri_coci = "0"
         End If
-        tpv.añadir_linea(datosarttemp.cod.Text, datosarttemp.desc.Text, tpv.cantidad.Text, res, tpv.grupo.Text, datosarttemp.iva.SelectedIndex, ingre, "0", res, "0", "0", "0", "0")
-        tpv.añadir_linea("I-" & idart12.Text, art12.Text, tpv.cantidad.Text, "0", tpv.grupo.Text, tpv.iva_ing.Text, ingre, "0", "0", "0", "0", "0", "0")
+        tpv.añadir_linea(datosarttemp.cod.Text, datosarttemp.desc.Text, tpv.cantidad.Text, res, tpv.grupo.Text, datosarttemp.iva.SelectedIndex, impri_coci, "0", res, "0", "0", "0", "0")
+        tpv.añadir_linea("I-" & idart12.Text, art12.Text, tpv.cantidad.Text, "0", tpv.grupo.Text, tpv.iva_ing.Text, impri_coci, "0", "0", "0", "0", "0", "0")
     End Sub
 
     ''' <summary>
@@ -294,14 +294,14 @@ Partial Public Class ventcomb
             res = res + ",00"
 
         End If
-        Dim ingre As String
+        Dim impri_coci As String
         If datosarttemp.CheckBox16.Checked = True Then
-            ingre = "1"
+            impri_coci = "1"
         Else
-            ingre = "0"
+            impri_coci = "0"
         End If
-        tpv.añadir_linea(datosarttemp.cod.Text, datosarttemp.desc.Text, tpv.cantidad.Text, res, tpv.grupo.Text, datosarttemp.iva.SelectedIndex, ingre, "0", res, "0", "0", "0", "0")
-        tpv.añadir_linea("I-" & idart13.Text, art13.Text, tpv.cantidad.Text, "0", tpv.grupo.Text, tpv.iva_ing.Text, ingre, "0", "0", "0", "0", "0", "0")
+        tpv.añadir_linea(datosarttemp.cod.Text, datosarttemp.desc.Text, tpv.cantidad.Text, res, tpv.grupo.Text, datosarttemp.iva.SelectedIndex, impri_coci, "0", res, "0", "0", "0", "0")
+        tpv.añadir_linea("I-" & idart13.Text, art13.Text, tpv.cantidad.Text, "0", tpv.grupo.Text, tpv.iva_ing.Text, impri_coci, "0", "0", "0", "0", "0", "0")
     End Sub
 
     ''' <summary>
@@ -350,13 +350,13 @@ Partial Public Class ventcomb
             res = res + ",00"
 
         End If
-        Dim ingre As String
+        Dim impri_coci As String
         If datosarttemp.CheckBox16.Checked = True Then
-            ingre = "1"
+            impri_coci = "1"
         Else
-            ingre = "0"
+            impri_coci = "0"
         End If
-        tpv.añadir_linea(datosarttemp.cod.Text, datosarttemp.desc.Text, tpv.cantidad.Text, res, tpv.grupo.Text, datosarttemp.iva.SelectedIndex, ingre, "0", res, "0", "0", "0", "0")
-        tpv.añadir_linea("I-" & idart14.Text, art14.Text, tpv.cantidad.Text, "0", tpv.grupo.Text, tpv.iva_ing.Text, ingre, "0", "0", "0", "0", "0", "0")
+        tpv.añadir_linea(datosarttemp.cod.Text, datosarttemp.desc.Text, tpv.cantidad.Text, res, tpv.grupo.Text, datosarttemp.iva.SelectedIndex, impri_coci, "0", res, "0", "0", "0", "0")
+        tpv.añadir_linea("I-" & idart14.Text, art14.Text, tpv.cantidad.Text, "0", tpv.grupo.Text, tpv.iva_ing.Text, impri_coci, "0", "0", "0", "0", "0", "0")
     End Sub
 End Class

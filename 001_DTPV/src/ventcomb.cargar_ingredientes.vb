@@ -71,18 +71,18 @@ Partial Public Class ventcomb
             total = total & ",00"
         End If
 
-        Dim es_modi As String
+        Dim impri_coci As String
         If datosarttemp.CheckBox16.Checked = True Then
-            es_modi = "1"
+            impri_coci = "1"
         Else
-            es_modi = "0"
+            impri_coci = "0"
         End If
 
         ' The main line carries the whole total, which already holds the ingredient price, so the
         ' ingredient line below goes in at price "0".
-        D_TPV.tpv.añadir_linea(datosarttemp.cod.Text, datosarttemp.desc.Text, D_TPV.tpv.cantidad.Text, total, D_TPV.tpv.grupo.Text, datosarttemp.iva.SelectedIndex, es_modi, "0", total, "0", "0", "0", "0")
+        D_TPV.tpv.añadir_linea(datosarttemp.cod.Text, datosarttemp.desc.Text, D_TPV.tpv.cantidad.Text, total, D_TPV.tpv.grupo.Text, datosarttemp.iva.SelectedIndex, impri_coci, "0", total, "0", "0", "0", "0")
         ' Its VAT comes from iva_ing, set by cargar_ingredientes.
-        D_TPV.tpv.añadir_linea("I-" + idart17.Text, art17.Text, D_TPV.tpv.cantidad.Text, "0", D_TPV.tpv.grupo.Text, D_TPV.tpv.iva_ing.Text, es_modi, "0", "0", "0", "0", "0", "0")
+        D_TPV.tpv.añadir_linea("I-" + idart17.Text, art17.Text, D_TPV.tpv.cantidad.Text, "0", D_TPV.tpv.grupo.Text, D_TPV.tpv.iva_ing.Text, impri_coci, "0", "0", "0", "0", "0", "0")
 
     End Sub
     ''' <summary>
@@ -199,16 +199,16 @@ Partial Public Class ventcomb
             total = total & ",00"
         End If
 
-        Dim es_modi As String
+        Dim impri_coci As String
         If datosarttemp.CheckBox16.Checked = True Then
-            es_modi = "1"
+            impri_coci = "1"
         Else
-            es_modi = "0"
+            impri_coci = "0"
         End If
 
-        D_TPV.tpv.añadir_linea(datosarttemp.cod.Text, datosarttemp.desc.Text, D_TPV.tpv.cantidad.Text, total, D_TPV.tpv.grupo.Text, datosarttemp.iva.SelectedIndex, es_modi, "0", total, "0", "0", "0", "0")
-        ' The ingredient line takes es_modi from the checkbox, as the main line does.
-        D_TPV.tpv.añadir_linea("I-" + idart1.Text, art1.Text, D_TPV.tpv.cantidad.Text, "0", D_TPV.tpv.grupo.Text, D_TPV.tpv.iva_ing.Text, es_modi, "0", "0", "0", "0", "0", "0")
+        D_TPV.tpv.añadir_linea(datosarttemp.cod.Text, datosarttemp.desc.Text, D_TPV.tpv.cantidad.Text, total, D_TPV.tpv.grupo.Text, datosarttemp.iva.SelectedIndex, impri_coci, "0", total, "0", "0", "0", "0")
+        ' The ingredient line takes impri_coci from the checkbox, as the main line does.
+        D_TPV.tpv.añadir_linea("I-" + idart1.Text, art1.Text, D_TPV.tpv.cantidad.Text, "0", D_TPV.tpv.grupo.Text, D_TPV.tpv.iva_ing.Text, impri_coci, "0", "0", "0", "0", "0", "0")
 
 
     End Sub
@@ -396,15 +396,15 @@ Partial Public Class ventcomb
             total = total & ",00"
         End If
 
-        Dim es_modi As String
+        Dim impri_coci As String
         If datosarttemp.CheckBox16.Checked = True Then
-            es_modi = "1"
+            impri_coci = "1"
         Else
-            es_modi = "0"
+            impri_coci = "0"
         End If
 
-        D_TPV.tpv.añadir_linea(datosarttemp.cod.Text, datosarttemp.desc.Text, D_TPV.tpv.cantidad.Text, total, D_TPV.tpv.grupo.Text, datosarttemp.iva.SelectedIndex, es_modi, "0", total, "0", "0", "0", "0")
-        D_TPV.tpv.añadir_linea("I-" + idart2.Text, art2.Text, D_TPV.tpv.cantidad.Text, "0", D_TPV.tpv.grupo.Text, D_TPV.tpv.iva_ing.Text, es_modi, "0", "0", "0", "0", "0", "0")
+        D_TPV.tpv.añadir_linea(datosarttemp.cod.Text, datosarttemp.desc.Text, D_TPV.tpv.cantidad.Text, total, D_TPV.tpv.grupo.Text, datosarttemp.iva.SelectedIndex, impri_coci, "0", total, "0", "0", "0", "0")
+        D_TPV.tpv.añadir_linea("I-" + idart2.Text, art2.Text, D_TPV.tpv.cantidad.Text, "0", D_TPV.tpv.grupo.Text, D_TPV.tpv.iva_ing.Text, impri_coci, "0", "0", "0", "0", "0", "0")
 
     End Sub
 End Class

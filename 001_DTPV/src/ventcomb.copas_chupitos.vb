@@ -61,16 +61,16 @@ Partial Public Class ventcomb
         End If
 
 
-        Dim rectifica As String
+        Dim impri_coci As String
         If datosarttemp.CheckBox16.Checked = True Then
-            rectifica = "1"
+            impri_coci = "1"
         Else
-            rectifica = "0"
+            impri_coci = "0"
         End If
         ' The full price goes on the base line. The "I-" mixer line carries 0 so the mixer is not
         ' charged twice, and it takes its VAT from iva_ing.
-        tpv.añadir_linea(datosarttemp.cod.Text, datosarttemp.desc.Text, tpv.cantidad.Text, precio2, tpv.grupo.Text, datosarttemp.iva.SelectedIndex, rectifica, "0", precio2, "0", "0", "0", "0")
-        tpv.añadir_linea("I-" & idart15.Text, art15.Text, tpv.cantidad.Text, "0", tpv.grupo.Text, tpv.iva_ing.Text, rectifica, "0", "0", "0", "0", "0", "0")
+        tpv.añadir_linea(datosarttemp.cod.Text, datosarttemp.desc.Text, tpv.cantidad.Text, precio2, tpv.grupo.Text, datosarttemp.iva.SelectedIndex, impri_coci, "0", precio2, "0", "0", "0", "0")
+        tpv.añadir_linea("I-" & idart15.Text, art15.Text, tpv.cantidad.Text, "0", tpv.grupo.Text, tpv.iva_ing.Text, impri_coci, "0", "0", "0", "0", "0", "0")
 
     End Sub
 
@@ -112,13 +112,13 @@ Partial Public Class ventcomb
             precio2 = precio2 & ",00"
         End If
 
-        Dim rectifica As String
+        Dim impri_coci As String
         If datosarttemp.CheckBox16.Checked = True Then
-            rectifica = "1"
+            impri_coci = "1"
         Else
-            rectifica = "0"
+            impri_coci = "0"
         End If
-        tpv.añadir_linea("Ch-" & datosarttemp.cod.Text, "Chupito " & datosarttemp.desc.Text, tpv.cantidad.Text, precio2, tpv.grupo.Text, datosarttemp.iva.SelectedIndex, rectifica, "0", precio2, "0", "0", "0", "0")
+        tpv.añadir_linea("Ch-" & datosarttemp.cod.Text, "Chupito " & datosarttemp.desc.Text, tpv.cantidad.Text, precio2, tpv.grupo.Text, datosarttemp.iva.SelectedIndex, impri_coci, "0", precio2, "0", "0", "0", "0")
         Me.Hide()
     End Sub
 
@@ -171,15 +171,15 @@ Partial Public Class ventcomb
             precio2 = precio2 & ",00"
         End If
 
-        Dim rectifica As String
+        Dim impri_coci As String
         If datosarttemp.CheckBox16.Checked = True Then
-            rectifica = "1"
+            impri_coci = "1"
         Else
-            rectifica = "0"
+            impri_coci = "0"
         End If
 
-        tpv.añadir_linea(datosarttemp.cod.Text, datosarttemp.desc.Text, tpv.cantidad.Text, precio2, tpv.grupo.Text, datosarttemp.iva.SelectedIndex, rectifica, "0", precio2, "0", "0", "0", "0")
-        tpv.añadir_linea("I-" & idart16.Text, art16.Text, tpv.cantidad.Text, "0", tpv.grupo.Text, tpv.iva_ing.Text, rectifica, "0", "0", "0", "0", "0", "0")
+        tpv.añadir_linea(datosarttemp.cod.Text, datosarttemp.desc.Text, tpv.cantidad.Text, precio2, tpv.grupo.Text, datosarttemp.iva.SelectedIndex, impri_coci, "0", precio2, "0", "0", "0", "0")
+        tpv.añadir_linea("I-" & idart16.Text, art16.Text, tpv.cantidad.Text, "0", tpv.grupo.Text, tpv.iva_ing.Text, impri_coci, "0", "0", "0", "0", "0", "0")
     End Sub
 
     ''' <summary>
@@ -219,13 +219,13 @@ Partial Public Class ventcomb
             precio2 = precio2 & ",00"
         End If
 
-        Dim rectifica As String
+        Dim impri_coci As String
         If datosarttemp.CheckBox16.Checked = True Then
-            rectifica = "1"
+            impri_coci = "1"
         Else
-            rectifica = "0"
+            impri_coci = "0"
         End If
-        tpv.añadir_linea("Co-" & datosarttemp.cod.Text, "Copa " & datosarttemp.desc.Text, tpv.cantidad.Text, precio2, tpv.grupo.Text, datosarttemp.iva.SelectedIndex, rectifica, "0", precio2, "0", "0", "0", "0")
+        tpv.añadir_linea("Co-" & datosarttemp.cod.Text, "Copa " & datosarttemp.desc.Text, tpv.cantidad.Text, precio2, tpv.grupo.Text, datosarttemp.iva.SelectedIndex, impri_coci, "0", precio2, "0", "0", "0", "0")
         Me.Hide()
     End Sub
 
