@@ -115,7 +115,7 @@ Public Class posventcommod
     ''' lookups.
     ''' </summary>
     Sub actualizar_ventcomb()
-        Dim err As Boolean
+        Dim conectado As Boolean
         Dim bytes_bin As Byte()
 
         ' SelectedIndex is an Integer, so each box gets its string form. With nothing selected
@@ -137,7 +137,7 @@ Public Class posventcommod
         ingpos15.Text = listart.combi15.SelectedIndex
         ingpos16.Text = listart.combi16.SelectedIndex
         ingpos17.Text = listart.combi17.SelectedIndex
-        err = True
+        conectado = True
 
         Dim n As Integer = 0
         For Each boton As Button In New Button() {art1, art2, art3, art4, art5, art6, art7, art8, art9, art10, art11, art12, art13, art14, art15, art16, art17}
@@ -155,38 +155,38 @@ Public Class posventcommod
             Form1.dbCon.Open()
         Catch myerror As MySqlException
             MsgBox(myerror.Message)
-            err = False
+            conectado = False
         End Try
-        If Not err Then Exit Sub
+        If Not conectado Then Exit Sub
 
-        Dim fg As MySqlCommand
-        fg = New MySqlCommand()
-        fg.Connection = Form1.dbCon
-        Dim red As IDataReader
+        Dim instruccion_sql As MySqlCommand
+        instruccion_sql = New MySqlCommand()
+        instruccion_sql.Connection = Form1.dbCon
+        Dim datos As IDataReader
         ' The index taken from listart is what is sent as @id. When no row matches, the loop body
         ' never runs, so art1 keeps the "Posicion 1" text and no picture set above.
         If ingpos1.Text <> "" Then
-            fg.CommandText = "SELECT * FROM `ingredientes` WHERE id = @id;"
+            instruccion_sql.CommandText = "SELECT * FROM `ingredientes` WHERE id = @id;"
             ' The command is reused for all 17 lookups. Without clearing, a second @id would be
             ' added to the same command.
-            fg.Parameters.Clear()
-            fg.Parameters.AddWithValue("@id", ingpos1.Text)
-            fg.CommandType = CommandType.Text
-            red = fg.ExecuteReader()
+            instruccion_sql.Parameters.Clear()
+            instruccion_sql.Parameters.AddWithValue("@id", ingpos1.Text)
+            instruccion_sql.CommandType = CommandType.Text
+            datos = instruccion_sql.ExecuteReader()
             ' The id is expected to match one row. If several did, the last one read sets the
             ' button.
-            While red.Read()
+            While datos.Read()
                 ' This assignment is outside the Try, so a NULL descripcion is not caught here.
-                art1.Text = red("descripcion")
+                art1.Text = datos("descripcion")
                 Try
                     ' A NULL imagen fails this cast and the empty Catch drops the error. The
                     ' button then shows the description without a picture, but is still made
                     ' visible.
-                    bytes_bin = red("imagen")
+                    bytes_bin = datos("imagen")
                     ' PictureBox1 is hidden and serves only as the place Bytes_imagen writes to.
                     ' Its Image is put on the button straight away, before the next lookup writes
                     ' there again.
-                    Form1.Bytes_imagen(bytes_bin, red("filename"), Me.PictureBox1)
+                    Form1.Bytes_imagen(bytes_bin, datos("filename"), Me.PictureBox1)
                     Me.art1.Image = Me.PictureBox1.Image
                 Catch
                 End Try
@@ -194,333 +194,333 @@ Public Class posventcommod
             End While
             ' MySQL allows only one open reader per connection, so each reader must be closed
             ' before the next ExecuteReader on dbCon.
-            red.Close()
-            red = Nothing
+            datos.Close()
+            datos = Nothing
         Else
         End If
         If ingpos2.Text <> "" Then
-            fg.CommandText = "SELECT * FROM `ingredientes` WHERE id = @id;"
-            fg.Parameters.Clear()
-            fg.Parameters.AddWithValue("@id", ingpos2.Text)
-            fg.CommandType = CommandType.Text
-            red = fg.ExecuteReader
-            While red.Read()
-                art2.Text = red("descripcion")
+            instruccion_sql.CommandText = "SELECT * FROM `ingredientes` WHERE id = @id;"
+            instruccion_sql.Parameters.Clear()
+            instruccion_sql.Parameters.AddWithValue("@id", ingpos2.Text)
+            instruccion_sql.CommandType = CommandType.Text
+            datos = instruccion_sql.ExecuteReader
+            While datos.Read()
+                art2.Text = datos("descripcion")
                 Try
-                    bytes_bin = red("imagen")
-                    Form1.Bytes_imagen(bytes_bin, red("filename"), Me.PictureBox1)
+                    bytes_bin = datos("imagen")
+                    Form1.Bytes_imagen(bytes_bin, datos("filename"), Me.PictureBox1)
                     Me.art2.Image = Me.PictureBox1.Image
                 Catch
                 End Try
                 art2.Visible = True
             End While
-            red.Close()
-            red = Nothing
+            datos.Close()
+            datos = Nothing
         Else
         End If
         If ingpos3.Text <> "" Then
 
-            fg.CommandText = "SELECT * FROM `ingredientes` WHERE id = @id;"
-            fg.Parameters.Clear()
-            fg.Parameters.AddWithValue("@id", ingpos3.Text)
-            fg.CommandType = CommandType.Text
-            red = fg.ExecuteReader()
-            While red.Read()
-                art3.Text = red("descripcion")
+            instruccion_sql.CommandText = "SELECT * FROM `ingredientes` WHERE id = @id;"
+            instruccion_sql.Parameters.Clear()
+            instruccion_sql.Parameters.AddWithValue("@id", ingpos3.Text)
+            instruccion_sql.CommandType = CommandType.Text
+            datos = instruccion_sql.ExecuteReader()
+            While datos.Read()
+                art3.Text = datos("descripcion")
                 Try
-                    bytes_bin = red("imagen")
-                    Form1.Bytes_imagen(bytes_bin, red("filename"), Me.PictureBox1)
+                    bytes_bin = datos("imagen")
+                    Form1.Bytes_imagen(bytes_bin, datos("filename"), Me.PictureBox1)
                     Me.art3.Image = Me.PictureBox1.Image
                 Catch
                 End Try
                 art3.Visible = True
             End While
-            red.Close()
-            red = Nothing
+            datos.Close()
+            datos = Nothing
         Else
         End If
 
         If ingpos4.Text <> "" Then
 
-            fg.CommandText = "SELECT * FROM `ingredientes` WHERE id = @id;"
-            fg.Parameters.Clear()
-            fg.Parameters.AddWithValue("@id", ingpos4.Text)
-            fg.CommandType = CommandType.Text
-            red = fg.ExecuteReader()
-            While red.Read()
-                art4.Text = red("descripcion")
+            instruccion_sql.CommandText = "SELECT * FROM `ingredientes` WHERE id = @id;"
+            instruccion_sql.Parameters.Clear()
+            instruccion_sql.Parameters.AddWithValue("@id", ingpos4.Text)
+            instruccion_sql.CommandType = CommandType.Text
+            datos = instruccion_sql.ExecuteReader()
+            While datos.Read()
+                art4.Text = datos("descripcion")
                 Try
-                    bytes_bin = red("imagen")
-                    Form1.Bytes_imagen(bytes_bin, red("filename"), Me.PictureBox1)
+                    bytes_bin = datos("imagen")
+                    Form1.Bytes_imagen(bytes_bin, datos("filename"), Me.PictureBox1)
                     Me.art4.Image = Me.PictureBox1.Image
                 Catch
                 End Try
                 art4.Visible = True
             End While
-            red.Close()
-            red = Nothing
+            datos.Close()
+            datos = Nothing
         Else
         End If
 
         If ingpos5.Text <> "" Then
 
-            fg.CommandText = "SELECT * FROM `ingredientes` WHERE id = @id;"
-            fg.Parameters.Clear()
-            fg.Parameters.AddWithValue("@id", ingpos5.Text)
-            fg.CommandType = CommandType.Text
-            red = fg.ExecuteReader
-            While red.Read()
-                art5.Text = red("descripcion")
+            instruccion_sql.CommandText = "SELECT * FROM `ingredientes` WHERE id = @id;"
+            instruccion_sql.Parameters.Clear()
+            instruccion_sql.Parameters.AddWithValue("@id", ingpos5.Text)
+            instruccion_sql.CommandType = CommandType.Text
+            datos = instruccion_sql.ExecuteReader
+            While datos.Read()
+                art5.Text = datos("descripcion")
                 Try
-                    bytes_bin = red("imagen")
-                    Form1.Bytes_imagen(bytes_bin, red("filename"), Me.PictureBox1)
+                    bytes_bin = datos("imagen")
+                    Form1.Bytes_imagen(bytes_bin, datos("filename"), Me.PictureBox1)
                     Me.art5.Image = Me.PictureBox1.Image
                 Catch
                 End Try
                 art5.Visible = True
             End While
-            red.Close()
-            red = Nothing
+            datos.Close()
+            datos = Nothing
         Else
         End If
         If ingpos6.Text <> "" Then
-            fg.CommandText = "SELECT * FROM `ingredientes` WHERE id = @id;"
-            fg.Parameters.Clear()
-            fg.Parameters.AddWithValue("@id", ingpos6.Text)
-            fg.CommandType = CommandType.Text
-            red = fg.ExecuteReader
-            While red.Read()
-                art6.Text = red("descripcion")
+            instruccion_sql.CommandText = "SELECT * FROM `ingredientes` WHERE id = @id;"
+            instruccion_sql.Parameters.Clear()
+            instruccion_sql.Parameters.AddWithValue("@id", ingpos6.Text)
+            instruccion_sql.CommandType = CommandType.Text
+            datos = instruccion_sql.ExecuteReader
+            While datos.Read()
+                art6.Text = datos("descripcion")
                 Try
-                    bytes_bin = red("imagen")
-                    Form1.Bytes_imagen(bytes_bin, red("filename"), Me.PictureBox1)
+                    bytes_bin = datos("imagen")
+                    Form1.Bytes_imagen(bytes_bin, datos("filename"), Me.PictureBox1)
                     Me.art6.Image = Me.PictureBox1.Image
                 Catch
                 End Try
                 art6.Visible = True
             End While
-            red.Close()
-            red = Nothing
+            datos.Close()
+            datos = Nothing
         Else
         End If
         If ingpos7.Text <> "" Then
-            fg.CommandText = "SELECT * FROM `ingredientes` WHERE id = @id;"
-            fg.Parameters.Clear()
-            fg.Parameters.AddWithValue("@id", ingpos7.Text)
-            fg.CommandType = CommandType.Text
-            red = fg.ExecuteReader
-            While red.Read()
-                art7.Text = red("descripcion")
+            instruccion_sql.CommandText = "SELECT * FROM `ingredientes` WHERE id = @id;"
+            instruccion_sql.Parameters.Clear()
+            instruccion_sql.Parameters.AddWithValue("@id", ingpos7.Text)
+            instruccion_sql.CommandType = CommandType.Text
+            datos = instruccion_sql.ExecuteReader
+            While datos.Read()
+                art7.Text = datos("descripcion")
                 Try
-                    bytes_bin = red("imagen")
-                    Form1.Bytes_imagen(bytes_bin, red("filename"), Me.PictureBox1)
+                    bytes_bin = datos("imagen")
+                    Form1.Bytes_imagen(bytes_bin, datos("filename"), Me.PictureBox1)
                     Me.art7.Image = Me.PictureBox1.Image
                 Catch
                 End Try
                 art7.Visible = True
             End While
-            red.Close()
-            red = Nothing
+            datos.Close()
+            datos = Nothing
         Else
         End If
         If ingpos8.Text <> "" Then
-            fg.CommandText = "SELECT * FROM `ingredientes` WHERE id = @id;"
-            fg.Parameters.Clear()
-            fg.Parameters.AddWithValue("@id", ingpos8.Text)
-            fg.CommandType = CommandType.Text
-            red = fg.ExecuteReader
-            While red.Read()
-                art8.Text = red("descripcion")
+            instruccion_sql.CommandText = "SELECT * FROM `ingredientes` WHERE id = @id;"
+            instruccion_sql.Parameters.Clear()
+            instruccion_sql.Parameters.AddWithValue("@id", ingpos8.Text)
+            instruccion_sql.CommandType = CommandType.Text
+            datos = instruccion_sql.ExecuteReader
+            While datos.Read()
+                art8.Text = datos("descripcion")
                 Try
-                    bytes_bin = red("imagen")
-                    Form1.Bytes_imagen(bytes_bin, red("filename"), Me.PictureBox1)
+                    bytes_bin = datos("imagen")
+                    Form1.Bytes_imagen(bytes_bin, datos("filename"), Me.PictureBox1)
                     Me.art8.Image = Me.PictureBox1.Image
                 Catch
                 End Try
                 art8.Visible = True
             End While
-            red.Close()
-            red = Nothing
+            datos.Close()
+            datos = Nothing
         Else
         End If
         If ingpos9.Text <> "" Then
-            fg.CommandText = "SELECT * FROM `ingredientes` WHERE id = @id;"
-            fg.Parameters.Clear()
-            fg.Parameters.AddWithValue("@id", ingpos9.Text)
-            fg.CommandType = CommandType.Text
-            red = fg.ExecuteReader
-            While red.Read()
-                art9.Text = red("descripcion")
+            instruccion_sql.CommandText = "SELECT * FROM `ingredientes` WHERE id = @id;"
+            instruccion_sql.Parameters.Clear()
+            instruccion_sql.Parameters.AddWithValue("@id", ingpos9.Text)
+            instruccion_sql.CommandType = CommandType.Text
+            datos = instruccion_sql.ExecuteReader
+            While datos.Read()
+                art9.Text = datos("descripcion")
                 Try
-                    bytes_bin = red("imagen")
-                    Form1.Bytes_imagen(bytes_bin, red("filename"), Me.PictureBox1)
+                    bytes_bin = datos("imagen")
+                    Form1.Bytes_imagen(bytes_bin, datos("filename"), Me.PictureBox1)
                     Me.art9.Image = Me.PictureBox1.Image
                 Catch
                 End Try
                 art9.Visible = True
             End While
-            red.Close()
-            red = Nothing
+            datos.Close()
+            datos = Nothing
         Else
         End If
         If ingpos10.Text <> "" Then
-            fg.CommandText = "SELECT * FROM `ingredientes` WHERE id = @id;"
-            fg.Parameters.Clear()
-            fg.Parameters.AddWithValue("@id", ingpos10.Text)
-            fg.CommandType = CommandType.Text
-            red = fg.ExecuteReader
-            While red.Read()
-                art10.Text = red("descripcion")
+            instruccion_sql.CommandText = "SELECT * FROM `ingredientes` WHERE id = @id;"
+            instruccion_sql.Parameters.Clear()
+            instruccion_sql.Parameters.AddWithValue("@id", ingpos10.Text)
+            instruccion_sql.CommandType = CommandType.Text
+            datos = instruccion_sql.ExecuteReader
+            While datos.Read()
+                art10.Text = datos("descripcion")
                 Try
-                    bytes_bin = red("imagen")
-                    Form1.Bytes_imagen(bytes_bin, red("filename"), Me.PictureBox1)
+                    bytes_bin = datos("imagen")
+                    Form1.Bytes_imagen(bytes_bin, datos("filename"), Me.PictureBox1)
                     Me.art10.Image = Me.PictureBox1.Image
                 Catch
                 End Try
                 art10.Visible = True
             End While
-            red.Close()
-            red = Nothing
+            datos.Close()
+            datos = Nothing
         Else
         End If
         If ingpos11.Text <> "" Then
-            fg.CommandText = "SELECT * FROM `ingredientes` WHERE id = @id;"
-            fg.Parameters.Clear()
-            fg.Parameters.AddWithValue("@id", ingpos11.Text)
-            fg.CommandType = CommandType.Text
-            red = fg.ExecuteReader
-            While red.Read()
-                art11.Text = red("descripcion")
+            instruccion_sql.CommandText = "SELECT * FROM `ingredientes` WHERE id = @id;"
+            instruccion_sql.Parameters.Clear()
+            instruccion_sql.Parameters.AddWithValue("@id", ingpos11.Text)
+            instruccion_sql.CommandType = CommandType.Text
+            datos = instruccion_sql.ExecuteReader
+            While datos.Read()
+                art11.Text = datos("descripcion")
                 Try
-                    bytes_bin = red("imagen")
-                    Form1.Bytes_imagen(bytes_bin, red("filename"), Me.PictureBox1)
+                    bytes_bin = datos("imagen")
+                    Form1.Bytes_imagen(bytes_bin, datos("filename"), Me.PictureBox1)
                     Me.art11.Image = Me.PictureBox1.Image
                 Catch
                 End Try
                 art11.Visible = True
             End While
-            red.Close()
-            red = Nothing
+            datos.Close()
+            datos = Nothing
         Else
         End If
         If ingpos12.Text <> "" Then
-            fg.CommandText = "SELECT * FROM `ingredientes` WHERE id = @id;"
-            fg.Parameters.Clear()
-            fg.Parameters.AddWithValue("@id", ingpos12.Text)
-            fg.CommandType = CommandType.Text
-            red = fg.ExecuteReader
-            While red.Read()
-                art12.Text = red("descripcion")
+            instruccion_sql.CommandText = "SELECT * FROM `ingredientes` WHERE id = @id;"
+            instruccion_sql.Parameters.Clear()
+            instruccion_sql.Parameters.AddWithValue("@id", ingpos12.Text)
+            instruccion_sql.CommandType = CommandType.Text
+            datos = instruccion_sql.ExecuteReader
+            While datos.Read()
+                art12.Text = datos("descripcion")
                 Try
-                    bytes_bin = red("imagen")
-                    Form1.Bytes_imagen(bytes_bin, red("filename"), Me.PictureBox1)
+                    bytes_bin = datos("imagen")
+                    Form1.Bytes_imagen(bytes_bin, datos("filename"), Me.PictureBox1)
                     Me.art12.Image = Me.PictureBox1.Image
                 Catch
                 End Try
                 art12.Visible = True
             End While
-            red.Close()
-            red = Nothing
+            datos.Close()
+            datos = Nothing
         Else
         End If
         If ingpos13.Text <> "" Then
-            fg.CommandText = "SELECT * FROM `ingredientes` WHERE id = @id;"
-            fg.Parameters.Clear()
-            fg.Parameters.AddWithValue("@id", ingpos13.Text)
-            fg.CommandType = CommandType.Text
-            red = fg.ExecuteReader
-            While red.Read()
-                art13.Text = red("descripcion")
+            instruccion_sql.CommandText = "SELECT * FROM `ingredientes` WHERE id = @id;"
+            instruccion_sql.Parameters.Clear()
+            instruccion_sql.Parameters.AddWithValue("@id", ingpos13.Text)
+            instruccion_sql.CommandType = CommandType.Text
+            datos = instruccion_sql.ExecuteReader
+            While datos.Read()
+                art13.Text = datos("descripcion")
                 Try
-                    bytes_bin = red("imagen")
-                    Form1.Bytes_imagen(bytes_bin, red("filename"), Me.PictureBox1)
+                    bytes_bin = datos("imagen")
+                    Form1.Bytes_imagen(bytes_bin, datos("filename"), Me.PictureBox1)
                     Me.art13.Image = Me.PictureBox1.Image
                 Catch
                 End Try
                 art13.Visible = True
             End While
-            red.Close()
-            red = Nothing
+            datos.Close()
+            datos = Nothing
         Else
         End If
         If ingpos14.Text <> "" Then
-            fg.CommandText = "SELECT * FROM `ingredientes` WHERE id = @id;"
-            fg.Parameters.Clear()
-            fg.Parameters.AddWithValue("@id", ingpos14.Text)
-            fg.CommandType = CommandType.Text
-            red = fg.ExecuteReader
-            While red.Read()
-                art14.Text = red("descripcion")
+            instruccion_sql.CommandText = "SELECT * FROM `ingredientes` WHERE id = @id;"
+            instruccion_sql.Parameters.Clear()
+            instruccion_sql.Parameters.AddWithValue("@id", ingpos14.Text)
+            instruccion_sql.CommandType = CommandType.Text
+            datos = instruccion_sql.ExecuteReader
+            While datos.Read()
+                art14.Text = datos("descripcion")
                 Try
-                    bytes_bin = red("imagen")
-                    Form1.Bytes_imagen(bytes_bin, red("filename"), Me.PictureBox1)
+                    bytes_bin = datos("imagen")
+                    Form1.Bytes_imagen(bytes_bin, datos("filename"), Me.PictureBox1)
                     Me.art14.Image = Me.PictureBox1.Image
                 Catch
                 End Try
                 art14.Visible = True
             End While
-            red.Close()
-            red = Nothing
+            datos.Close()
+            datos = Nothing
         Else
         End If
         If ingpos15.Text <> "" Then
-            fg.CommandText = "SELECT * FROM `ingredientes` WHERE id = @id;"
-            fg.Parameters.Clear()
-            fg.Parameters.AddWithValue("@id", ingpos15.Text)
-            fg.CommandType = CommandType.Text
-            red = fg.ExecuteReader
-            While red.Read()
-                art15.Text = red("descripcion")
+            instruccion_sql.CommandText = "SELECT * FROM `ingredientes` WHERE id = @id;"
+            instruccion_sql.Parameters.Clear()
+            instruccion_sql.Parameters.AddWithValue("@id", ingpos15.Text)
+            instruccion_sql.CommandType = CommandType.Text
+            datos = instruccion_sql.ExecuteReader
+            While datos.Read()
+                art15.Text = datos("descripcion")
                 Try
-                    bytes_bin = red("imagen")
-                    Form1.Bytes_imagen(bytes_bin, red("filename"), Me.PictureBox1)
+                    bytes_bin = datos("imagen")
+                    Form1.Bytes_imagen(bytes_bin, datos("filename"), Me.PictureBox1)
                     Me.art15.Image = Me.PictureBox1.Image
                 Catch
                 End Try
                 art15.Visible = True
             End While
-            red.Close()
-            red = Nothing
+            datos.Close()
+            datos = Nothing
         Else
         End If
         If ingpos16.Text <> "" Then
-            fg.CommandText = "SELECT * FROM `ingredientes` WHERE id = @id;"
-            fg.Parameters.Clear()
-            fg.Parameters.AddWithValue("@id", ingpos16.Text)
-            fg.CommandType = CommandType.Text
-            red = fg.ExecuteReader
-            While red.Read()
-                art16.Text = red("descripcion")
+            instruccion_sql.CommandText = "SELECT * FROM `ingredientes` WHERE id = @id;"
+            instruccion_sql.Parameters.Clear()
+            instruccion_sql.Parameters.AddWithValue("@id", ingpos16.Text)
+            instruccion_sql.CommandType = CommandType.Text
+            datos = instruccion_sql.ExecuteReader
+            While datos.Read()
+                art16.Text = datos("descripcion")
                 Try
-                    bytes_bin = red("imagen")
-                    Form1.Bytes_imagen(bytes_bin, red("filename"), Me.PictureBox1)
+                    bytes_bin = datos("imagen")
+                    Form1.Bytes_imagen(bytes_bin, datos("filename"), Me.PictureBox1)
                     Me.art16.Image = Me.PictureBox1.Image
                 Catch
                 End Try
                 art16.Visible = True
             End While
-            red.Close()
-            red = Nothing
+            datos.Close()
+            datos = Nothing
         Else
         End If
         If ingpos17.Text <> "" Then
-            fg.CommandText = "SELECT * FROM `ingredientes` WHERE id = @id;"
-            fg.Parameters.Clear()
-            fg.Parameters.AddWithValue("@id", ingpos17.Text)
-            fg.CommandType = CommandType.Text
-            red = fg.ExecuteReader()
-            While red.Read()
-                art17.Text = red("descripcion")
+            instruccion_sql.CommandText = "SELECT * FROM `ingredientes` WHERE id = @id;"
+            instruccion_sql.Parameters.Clear()
+            instruccion_sql.Parameters.AddWithValue("@id", ingpos17.Text)
+            instruccion_sql.CommandType = CommandType.Text
+            datos = instruccion_sql.ExecuteReader()
+            While datos.Read()
+                art17.Text = datos("descripcion")
                 Try
-                    bytes_bin = red("imagen")
-                    Form1.Bytes_imagen(bytes_bin, red("filename"), Me.PictureBox1)
+                    bytes_bin = datos("imagen")
+                    Form1.Bytes_imagen(bytes_bin, datos("filename"), Me.PictureBox1)
                     Me.art17.Image = Me.PictureBox1.Image
                 Catch
                 End Try
                 art17.Visible = True
             End While
-            red.Close()
-            red = Nothing
+            datos.Close()
+            datos = Nothing
         Else
         End If
         ' Reached only if no lookup threw. An exception earlier leaves the connection open.
