@@ -6,7 +6,7 @@ Partial Public Class Carta_Virtual
     Function pasar_lineas_temporales_A_aparcado() As Boolean
 
 
-        Dim tabla_cabeceras As String
+        Dim tabla_lineas_apar As String
         Dim correcto As Boolean
 
         ' With no client chosen, the ticket is parked under code 0 and the name Contado.
@@ -21,10 +21,10 @@ Partial Public Class Carta_Virtual
         ' Only "1" and "2" set a table name. The two differ only in letter case.
         Select Case Form1.conn.Text
             Case "1"
-                tabla_cabeceras = "l_tickets_Apar"
+                tabla_lineas_apar = "l_tickets_Apar"
 
             Case "2"
-                tabla_cabeceras = "l_tickets_apar"
+                tabla_lineas_apar = "l_tickets_apar"
 
         End Select
 
@@ -62,14 +62,14 @@ Partial Public Class Carta_Virtual
 
         ' The temporary table name joins terminal, session and ticket, so terminal 3, session 12,
         ' ticket 45 reads temp_linea_3_12_45.
-        Dim t_l_id = "temp_linea_" + Ntpv.Text + "_" + Nsesion.Text + "_" + Nticket.Text
+        Dim nom_tab_lineas = "temp_linea_" + Ntpv.Text + "_" + Nsesion.Text + "_" + Nticket.Text
 
         Dim mysqlcom As New MySqlCommand
         Dim mysqlcom3 As New MySqlCommand
 
         mysqlcom.Connection = Form1.dbCon
 
-        mysqlcom.CommandText = "SELECT * FROM " & t_l_id
+        mysqlcom.CommandText = "SELECT * FROM " & nom_tab_lineas
 
         mysqlcom.CommandType = CommandType.Text
 
@@ -94,7 +94,7 @@ Partial Public Class Carta_Virtual
 
             ' Any lines already parked for this ticket are removed first, so parking the same
             ' ticket again replaces its lines instead of adding duplicates.
-            Dim comando_cadena As String = "DELETE FROM " + tabla_cabeceras + " WHERE n_ticket = @n_ticket;"
+            Dim comando_cadena As String = "DELETE FROM " + tabla_lineas_apar + " WHERE n_ticket = @n_ticket;"
 
             Dim mysqlcom2 As New MySqlCommand
 
@@ -127,7 +127,7 @@ Partial Public Class Carta_Virtual
 
             ' precio_SIVA, dto and TOTAL_IMPORTE_SDTO are stored as '0'. Both precio_CIVA and
             ' TOTAL_IMPORTE take the line's importe.
-            Dim comando_cadena As String = "INSERT INTO " + tabla_cabeceras + "(comedor,mesa,N_ticket,cod_art,desc_Art,num_Art,Cod_cliente,Nombre_cliente,fecha,hora,Cod_Camarero,Nombre_camarero,tarifa,precio_SIVA,precio_CIVA,dto,TOTAL_IMPORTE_SDTO,TOTAL_IMPORTE,grupo) " _
+            Dim comando_cadena As String = "INSERT INTO " + tabla_lineas_apar + "(comedor,mesa,N_ticket,cod_art,desc_Art,num_Art,Cod_cliente,Nombre_cliente,fecha,hora,Cod_Camarero,Nombre_camarero,tarifa,precio_SIVA,precio_CIVA,dto,TOTAL_IMPORTE_SDTO,TOTAL_IMPORTE,grupo) " _
               + "values( @comedor,@mesa,@n_ticket,@cod_art,@desc_art,@num_art," _
               + "@cod_cliente,@nombre_cliente,@fecha,@hora,@cod_camarero,@nombre_camarero,@tarifa,'0'," _
               + "@precio_civa,'0','0',@total_importe,@grupo )"
@@ -165,7 +165,7 @@ Partial Public Class Carta_Virtual
         Dim comando_cadena2 As String
         ' The drop runs only after every line has been copied. If an insert throws, the method
         ' exits before this point and the temporary table is kept.
-        comando_cadena2 = "drop table " + t_l_id + ";"
+        comando_cadena2 = "drop table " + nom_tab_lineas + ";"
         mysqlcom3 = New MySqlCommand
         mysqlcom3.CommandText = comando_cadena2
         mysqlcom3.CommandType = CommandType.Text
