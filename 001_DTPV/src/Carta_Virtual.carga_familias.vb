@@ -14,15 +14,14 @@ Partial Public Class Carta_Virtual
     ''' </summary>
     Public Sub reintento()
         ' Any one of the three labels holding either dash marker is enough to skip table creation.
-        Dim vnt As Boolean = Nticket.Text = "---" Or Nsesion.Text = "---" Or Ntpv.Text = "---" Or Nticket.Text = "----" Or Nsesion.Text = "----" Or Ntpv.Text = "----"
-        If vnt = True Then
+        Dim sin_ticket As Boolean = Nticket.Text = "---" Or Nsesion.Text = "---" Or Ntpv.Text = "---" Or Nticket.Text = "----" Or Nsesion.Text = "----" Or Ntpv.Text = "----"
+        If sin_ticket = True Then
 
         Else
             ' Each ticket gets its own line table. For example, Ntpv "2", Nsesion "15" and Nticket
             ' "340" give temp_linea_2_15_340.
             Dim temp_linea As String = "temp_linea_" & Ntpv.Text & "_" & Nsesion.Text & "_" & Nticket.Text
-            vnt = Form1.dbCon IsNot Nothing
-            If vnt = True Then
+            If Form1.dbCon IsNot Nothing Then
                 ' Open throws on a connection that is already open, so it is closed first so that
                 ' Open can succeed whatever state it was left in.
                 Form1.dbCon.Close()
@@ -76,8 +75,7 @@ Partial Public Class Carta_Virtual
             ' The scan table follows the same naming rule, e.g. temp_scan_2_15_340, and the same
             ' create-then-add-columns order.
             Dim temp_scan As String = "temp_scan_" & Ntpv.Text & "_" & Nsesion.Text & "_" & Nticket.Text
-            vnt = Form1.dbCon IsNot Nothing
-            If vnt = True Then
+            If Form1.dbCon IsNot Nothing Then
                 Form1.dbCon.Close()
             End If
             Form1.dbCon.Open()
@@ -165,8 +163,7 @@ Partial Public Class Carta_Virtual
     Private Sub actualizar_familias()
         reset_familias()
         Dim corr As Boolean = True
-        Dim vnt As Boolean = Form1.dbCon IsNot Nothing
-        If vnt = True Then
+        If Form1.dbCon IsNot Nothing Then
             ' Closed before opening for the same reason as in reintento.
             Form1.dbCon.Close()
         End If
