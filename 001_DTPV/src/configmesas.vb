@@ -43,10 +43,10 @@ Public Class configmesas
         End If
 
         Dim id As Object
-        Dim bandera As Boolean
+        Dim conectado As Boolean
 
         id = DataGrid2.Rows(e.RowIndex).Cells(0).Value
-        bandera = True
+        conectado = True
         ' The connection is shared with Form1 and may still be open from another handler, so it is
         ' closed before opening again.
         If Form1.dbCon IsNot Nothing Then
@@ -57,17 +57,17 @@ Public Class configmesas
             Form1.dbCon.Open()
         Catch ex As MySql.Data.MySqlClient.MySqlException
             MsgBox(ex.Message)
-            bandera = False
+            conectado = False
             Exit Sub
         End Try
-        Dim readerInsert As MySql.Data.MySqlClient.MySqlCommand
-        readerInsert = New MySql.Data.MySqlClient.MySqlCommand
-        readerInsert.Connection = Form1.dbCon
-        readerInsert.CommandText = "SELECT * FROM `comedores` WHERE `ID`=@id;"
+        Dim comando As MySql.Data.MySqlClient.MySqlCommand
+        comando = New MySql.Data.MySqlClient.MySqlCommand
+        comando.Connection = Form1.dbCon
+        comando.CommandText = "SELECT * FROM `comedores` WHERE `ID`=@id;"
         ' Str puts a leading space before non-negative numbers, so ID 7 is sent as the text " 7".
-        readerInsert.Parameters.AddWithValue("@id", Str(id))
-        readerInsert.CommandType = CommandType.Text
-        Dim reader As System.Data.IDataReader = readerInsert.ExecuteReader()
+        comando.Parameters.AddWithValue("@id", Str(id))
+        comando.CommandType = CommandType.Text
+        Dim reader As System.Data.IDataReader = comando.ExecuteReader()
         ' If no row matches, the edit fields keep their previous contents.
         While (reader.Read())
             Try
@@ -102,10 +102,10 @@ Public Class configmesas
         End If
 
         Dim id As Object
-        Dim bandera As Boolean
+        Dim conectado As Boolean
 
         id = DataGrid2.Rows(e.RowIndex).Cells(0).Value
-        bandera = True
+        conectado = True
         If Form1.dbCon IsNot Nothing Then
             Form1.dbCon.Close()
         End If
@@ -114,16 +114,16 @@ Public Class configmesas
             Form1.dbCon.Open()
         Catch ex As MySql.Data.MySqlClient.MySqlException
             MsgBox(ex.Message)
-            bandera = False
+            conectado = False
             Exit Sub
         End Try
-        Dim readerInsert As MySql.Data.MySqlClient.MySqlCommand
-        readerInsert = New MySql.Data.MySqlClient.MySqlCommand
-        readerInsert.Connection = Form1.dbCon
-        readerInsert.CommandText = "SELECT * FROM `comedores` WHERE `ID`=@id;"
-        readerInsert.Parameters.AddWithValue("@id", Str(id))
-        readerInsert.CommandType = CommandType.Text
-        Dim reader As System.Data.IDataReader = readerInsert.ExecuteReader()
+        Dim comando As MySql.Data.MySqlClient.MySqlCommand
+        comando = New MySql.Data.MySqlClient.MySqlCommand
+        comando.Connection = Form1.dbCon
+        comando.CommandText = "SELECT * FROM `comedores` WHERE `ID`=@id;"
+        comando.Parameters.AddWithValue("@id", Str(id))
+        comando.CommandType = CommandType.Text
+        Dim reader As System.Data.IDataReader = comando.ExecuteReader()
         While (reader.Read())
             Try
                 coddepartamenton.Text = reader("ID")
@@ -172,10 +172,10 @@ Public Class configmesas
         End If
 
         Dim id As Object
-        Dim bandera As Boolean
+        Dim conectado As Boolean
 
         id = DataGrid2.Rows(e.RowIndex).Cells(0).Value
-        bandera = True
+        conectado = True
         If Form1.dbCon IsNot Nothing Then
             Form1.dbCon.Close()
         End If
@@ -184,16 +184,16 @@ Public Class configmesas
             Form1.dbCon.Open()
         Catch ex As MySql.Data.MySqlClient.MySqlException
             MsgBox(ex.Message)
-            bandera = False
+            conectado = False
             Exit Sub
         End Try
-        Dim readerInsert As MySql.Data.MySqlClient.MySqlCommand
-        readerInsert = New MySql.Data.MySqlClient.MySqlCommand
-        readerInsert.Connection = Form1.dbCon
-        readerInsert.CommandText = "SELECT * FROM `comedores` WHERE `ID`=@id;"
-        readerInsert.Parameters.AddWithValue("@id", Str(id))
-        readerInsert.CommandType = CommandType.Text
-        Dim reader As System.Data.IDataReader = readerInsert.ExecuteReader()
+        Dim comando As MySql.Data.MySqlClient.MySqlCommand
+        comando = New MySql.Data.MySqlClient.MySqlCommand
+        comando.Connection = Form1.dbCon
+        comando.CommandText = "SELECT * FROM `comedores` WHERE `ID`=@id;"
+        comando.Parameters.AddWithValue("@id", Str(id))
+        comando.CommandType = CommandType.Text
+        Dim reader As System.Data.IDataReader = comando.ExecuteReader()
         While (reader.Read())
             Try
                 coddepartamenton.Text = reader("ID")
@@ -223,10 +223,10 @@ Public Class configmesas
         End If
 
         Dim id As Object
-        Dim bandera As Boolean
+        Dim conectado As Boolean
 
         id = DataGrid2.Rows(e.RowIndex).Cells(0).Value
-        bandera = True
+        conectado = True
         If Form1.dbCon IsNot Nothing Then
             Form1.dbCon.Close()
         End If
@@ -235,16 +235,16 @@ Public Class configmesas
             Form1.dbCon.Open()
         Catch ex As MySql.Data.MySqlClient.MySqlException
             MsgBox(ex.Message)
-            bandera = False
+            conectado = False
             Exit Sub
         End Try
-        Dim readerInsert As MySql.Data.MySqlClient.MySqlCommand
-        readerInsert = New MySql.Data.MySqlClient.MySqlCommand
-        readerInsert.Connection = Form1.dbCon
-        readerInsert.CommandText = "SELECT * FROM `comedores` WHERE `ID`=@id;"
-        readerInsert.Parameters.AddWithValue("@id", Str(id))
-        readerInsert.CommandType = CommandType.Text
-        Dim reader As System.Data.IDataReader = readerInsert.ExecuteReader()
+        Dim comando As MySql.Data.MySqlClient.MySqlCommand
+        comando = New MySql.Data.MySqlClient.MySqlCommand
+        comando.Connection = Form1.dbCon
+        comando.CommandText = "SELECT * FROM `comedores` WHERE `ID`=@id;"
+        comando.Parameters.AddWithValue("@id", Str(id))
+        comando.CommandType = CommandType.Text
+        Dim reader As System.Data.IDataReader = comando.ExecuteReader()
         While (reader.Read())
             Try
                 coddepartamenton.Text = reader("ID")
