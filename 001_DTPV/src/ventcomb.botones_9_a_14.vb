@@ -30,20 +30,20 @@ Partial Public Class ventcomb
         Dim res As String = tpv.cantidad.Text * (CDbl(tpv.pc.Text) + CDbl(tpv.pic.Text))
         ' Math.Round defaults to round-half-to-even, so 0,125 becomes 0,12.
         res = Math.Round(CDbl(res), 2)
-        Dim vacio As String
+        Dim caracter As String
         Dim nume_dec As Integer
-        Dim vacio_bol As Boolean
+        Dim punteada As Boolean
         Dim decimales As String
         ' Counts the comma plus every following non-space character, so nume_dec is one more than
         ' the number of decimals. This needs the value to be written with a comma as decimal
         ' separator.
         For i = 1 To Len(res)
-            vacio = Mid(res, i, 1)
-            If vacio = "," Or vacio_bol = True Then
-                If vacio <> "" And vacio <> " " Then
+            caracter = Mid(res, i, 1)
+            If caracter = "," Or punteada = True Then
+                If caracter <> "" And caracter <> " " Then
                     nume_dec = nume_dec + 1
-                    vacio_bol = True
-                    decimales = decimales + vacio
+                    punteada = True
+                    decimales = decimales + caracter
                 Else
 
                 End If
@@ -96,17 +96,17 @@ Partial Public Class ventcomb
         End If
         Dim res As String = tpv.cantidad.Text * (CDbl(tpv.pc.Text) + CDbl(tpv.pic.Text))
         res = Math.Round(CDbl(res), 2)
-        Dim vacio As String
+        Dim caracter As String
         Dim nume_dec As Integer
-        Dim vacio_bol As Boolean
+        Dim punteada As Boolean
         Dim decimales As String
         For i = 1 To Len(res)
-            vacio = Mid(res, i, 1)
-            If vacio = "," Or vacio_bol = True Then
-                If vacio <> "" And vacio <> " " Then
+            caracter = Mid(res, i, 1)
+            If caracter = "," Or punteada = True Then
+                If caracter <> "" And caracter <> " " Then
                     nume_dec = nume_dec + 1
-                    vacio_bol = True
-                    decimales = decimales + vacio
+                    punteada = True
+                    decimales = decimales + caracter
                 Else
 
                 End If
@@ -152,17 +152,17 @@ Partial Public Class ventcomb
         End If
         Dim res As String = tpv.cantidad.Text * (CDbl(tpv.pc.Text) + CDbl(tpv.pic.Text))
         res = Math.Round(CDbl(res), 2)
-        Dim vacio As String
+        Dim caracter As String
         Dim nume_dec As Integer
-        Dim vacio_bol As Boolean
+        Dim punteada As Boolean
         Dim decimales As String
         For i = 1 To Len(res)
-            vacio = Mid(res, i, 1)
-            If vacio = "," Or vacio_bol = True Then
-                If vacio <> "" And vacio <> " " Then
+            caracter = Mid(res, i, 1)
+            If caracter = "," Or punteada = True Then
+                If caracter <> "" And caracter <> " " Then
                     nume_dec = nume_dec + 1
-                    vacio_bol = True
-                    decimales = decimales + vacio
+                    punteada = True
+                    decimales = decimales + caracter
                 Else
 
                 End If
@@ -208,17 +208,17 @@ Partial Public Class ventcomb
         End If
         Dim res As String = tpv.cantidad.Text * (CDbl(tpv.pc.Text) + CDbl(tpv.pic.Text))
         res = Math.Round(CDbl(res), 2)
-        Dim vacio As String
+        Dim caracter As String
         Dim nume_dec As Integer
-        Dim vacio_bol As Boolean
+        Dim punteada As Boolean
         Dim decimales As String
         For i = 1 To Len(res)
-            vacio = Mid(res, i, 1)
-            If vacio = "," Or vacio_bol = True Then
-                If vacio <> "" And vacio <> " " Then
+            caracter = Mid(res, i, 1)
+            If caracter = "," Or punteada = True Then
+                If caracter <> "" And caracter <> " " Then
                     nume_dec = nume_dec + 1
-                    vacio_bol = True
-                    decimales = decimales + vacio
+                    punteada = True
+                    decimales = decimales + caracter
                 Else
 
                 End If
@@ -264,17 +264,17 @@ Partial Public Class ventcomb
         End If
         Dim res As String = tpv.cantidad.Text * (CDbl(tpv.pc.Text) + CDbl(tpv.pic.Text))
         res = Math.Round(CDbl(res), 2)
-        Dim vacio As String
+        Dim caracter As String
         Dim nume_dec As Integer
-        Dim vacio_bol As Boolean
+        Dim punteada As Boolean
         Dim decimales As String
         For i = 1 To Len(res)
-            vacio = Mid(res, i, 1)
-            If vacio = "," Or vacio_bol = True Then
-                If vacio <> "" And vacio <> " " Then
+            caracter = Mid(res, i, 1)
+            If caracter = "," Or punteada = True Then
+                If caracter <> "" And caracter <> " " Then
                     nume_dec = nume_dec + 1
-                    vacio_bol = True
-                    decimales = decimales + vacio
+                    punteada = True
+                    decimales = decimales + caracter
                 Else
 
                 End If
@@ -320,17 +320,17 @@ Partial Public Class ventcomb
         End If
         Dim res As String = tpv.cantidad.Text * (CDbl(tpv.pc.Text) + CDbl(tpv.pic.Text))
         res = Math.Round(CDbl(res), 2)
-        Dim vacio As String
+        Dim caracter As String
         Dim nume_dec As Integer
-        Dim vacio_bol As Boolean
+        Dim punteada As Boolean
         Dim decimales As String
         For i = 1 To Len(res)
-            vacio = Mid(res, i, 1)
-            If vacio = "," Or vacio_bol = True Then
-                If vacio <> "" And vacio <> " " Then
+            caracter = Mid(res, i, 1)
+            If caracter = "," Or punteada = True Then
+                If caracter <> "" And caracter <> " " Then
                     nume_dec = nume_dec + 1
-                    vacio_bol = True
-                    decimales = decimales + vacio
+                    punteada = True
+                    decimales = decimales + caracter
                 Else
 
                 End If
