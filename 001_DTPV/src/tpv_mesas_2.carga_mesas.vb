@@ -8,10 +8,10 @@ Partial Public Class tpv_mesas_2
     ''' id to idartn, for n from 1 to 39. An empty room id returns at once and leaves every button
     ''' as it was.
     ''' </summary>
-    Private Sub actualizar_mesas(ByVal fam As String)
+    Private Sub actualizar_mesas(ByVal id_comedor As String)
         ' An empty id runs no query and skips reset_mesas, so buttons from the previously chosen
         ' room stay on screen.
-        If fam = ("") Then
+        If id_comedor = ("") Then
         Else
             ' Runs before any row is read. Buttons that no row reaches keep whatever state
             ' reset_mesas leaves them in.
@@ -42,7 +42,7 @@ Partial Public Class tpv_mesas_2
                 ' The room id is bound as a parameter rather than joined into the SQL text, so
                 ' whatever the idfam label holds is sent only as a value.
                 sqlCommand.CommandText = "SELECT * FROM `mesas` where N_comedor = @fam;"
-                sqlCommand.Parameters.AddWithValue("@fam", fam)
+                sqlCommand.Parameters.AddWithValue("@fam", id_comedor)
                 sqlCommand.CommandType = CommandType.Text
                 ' The query has no ORDER BY, so which table lands on which button follows the
                 ' order the server returns the rows in.
