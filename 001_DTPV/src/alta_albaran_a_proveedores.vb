@@ -34,26 +34,26 @@ Public Class alta_albaran_a_proveedores
     End Sub
 
     Private Sub cod_prove_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cod_prove.TextChanged
-        Dim aa As String
+        Dim codigo As String
         ' The lookup runs only once all six digits are typed and the code is not the "000000"
         ' placeholder. Any other text resets the combo and disables Panel1, so lines can only be
         ' added, edited or removed while a provider code is set.
         If Len(cod_prove.Text) = 6 And cod_prove.Text <> "000000" Then
-            aa = cod_prove.Text
+            codigo = cod_prove.Text
             ' Leading zeros are stripped one at a time before the lookup, e.g. "000123" becomes
             ' "123" and "000001" becomes "1".
-            If Mid(aa, 1, 1) = "0" Then
-                aa = Mid(aa, 2, 5)
-                If Mid(aa, 1, 1) = "0" Then
-                    aa = Mid(aa, 2, 4)
-                    If Mid(aa, 1, 1) = "0" Then
-                        aa = Mid(aa, 2, 3)
-                        If Mid(aa, 1, 1) = "0" Then
-                            If Mid(aa, 1, 1) = "0" Then
-                                aa = Mid(aa, 2, 2)
-                                If Mid(aa, 1, 1) = "0" Then
-                                    aa = Mid(aa, 2, 1)
-                                    If Mid(aa, 1, 1) = "0" Then
+            If Mid(codigo, 1, 1) = "0" Then
+                codigo = Mid(codigo, 2, 5)
+                If Mid(codigo, 1, 1) = "0" Then
+                    codigo = Mid(codigo, 2, 4)
+                    If Mid(codigo, 1, 1) = "0" Then
+                        codigo = Mid(codigo, 2, 3)
+                        If Mid(codigo, 1, 1) = "0" Then
+                            If Mid(codigo, 1, 1) = "0" Then
+                                codigo = Mid(codigo, 2, 2)
+                                If Mid(codigo, 1, 1) = "0" Then
+                                    codigo = Mid(codigo, 2, 1)
+                                    If Mid(codigo, 1, 1) = "0" Then
                                         MsgBox("Introduzca un codigo de Proveedor valido")
                                         Panel1.Enabled = False
                                         Exit Sub
@@ -69,7 +69,7 @@ Public Class alta_albaran_a_proveedores
             End If
             ' Panel1 holds the add, modify and delete line buttons.
             Panel1.Enabled = True
-            Form1.busqu_provee_alta_albaran_prove(aa)
+            Form1.busqu_provee_alta_albaran_prove(codigo)
         Else
             prove.Text = "Seleccione Proveedor"
             Panel1.Enabled = False
@@ -129,17 +129,17 @@ Public Class alta_albaran_a_proveedores
     End Sub
 
     Private Sub COD_DIV_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles COD_DIV.TextChanged
-        Dim aa As String
+        Dim codigo As String
         ' Same rule as the provider code, but with four digits, e.g. "0042" is looked up as "42".
         If Len(COD_DIV.Text) = 4 And COD_DIV.Text <> "0000" Then
-            aa = COD_DIV.Text
-            If Mid(aa, 1, 1) = "0" Then
-                aa = Mid(aa, 2, 3)
-                If Mid(aa, 1, 1) = "0" Then
-                    aa = Mid(aa, 2, 2)
-                    If Mid(aa, 1, 1) = "0" Then
-                        aa = Mid(aa, 2, 1)
-                        If Mid(aa, 1, 1) = "0" Then
+            codigo = COD_DIV.Text
+            If Mid(codigo, 1, 1) = "0" Then
+                codigo = Mid(codigo, 2, 3)
+                If Mid(codigo, 1, 1) = "0" Then
+                    codigo = Mid(codigo, 2, 2)
+                    If Mid(codigo, 1, 1) = "0" Then
+                        codigo = Mid(codigo, 2, 1)
+                        If Mid(codigo, 1, 1) = "0" Then
                             MsgBox("Introduzca un codigo de divisa valido")
                             Exit Sub
                         End If
@@ -147,7 +147,7 @@ Public Class alta_albaran_a_proveedores
                 End If
             Else
             End If
-            Form1.busqu_div_albaran_prove(aa)
+            Form1.busqu_div_albaran_prove(codigo)
         End If
     End Sub
 
@@ -175,17 +175,17 @@ Public Class alta_albaran_a_proveedores
         COD_DIV.Text = divisas.respuesta
     End Sub
     Private Sub COD_F_PAGO_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles COD_F_PAGO.TextChanged
-        Dim aa As String
+        Dim codigo As String
         ' Four-digit code with leading zeros stripped before the lookup, e.g. "0007" becomes "7".
         If Len(COD_F_PAGO.Text) = 4 And COD_F_PAGO.Text <> "0000" Then
-            aa = COD_F_PAGO.Text
-            If Mid(aa, 1, 1) = "0" Then
-                aa = Mid(aa, 2, 3)
-                If Mid(aa, 1, 1) = "0" Then
-                    aa = Mid(aa, 2, 2)
-                    If Mid(aa, 1, 1) = "0" Then
-                        aa = Mid(aa, 2, 1)
-                        If Mid(aa, 1, 1) = "0" Then
+            codigo = COD_F_PAGO.Text
+            If Mid(codigo, 1, 1) = "0" Then
+                codigo = Mid(codigo, 2, 3)
+                If Mid(codigo, 1, 1) = "0" Then
+                    codigo = Mid(codigo, 2, 2)
+                    If Mid(codigo, 1, 1) = "0" Then
+                        codigo = Mid(codigo, 2, 1)
+                        If Mid(codigo, 1, 1) = "0" Then
                             MsgBox("Introduzca un codigo de Forma de Pago Valido.")
                             Exit Sub
                         End If
@@ -193,7 +193,7 @@ Public Class alta_albaran_a_proveedores
                 End If
             Else
             End If
-            Form1.busqu_f_p_albaran_provee(aa)
+            Form1.busqu_f_p_albaran_provee(codigo)
         End If
     End Sub
 
@@ -249,18 +249,18 @@ Public Class alta_albaran_a_proveedores
     End Sub
 
     Private Sub cod_loc_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cod_loc.TextChanged
-        Dim aa As String
+        Dim codigo As String
         ' Four-digit store code with leading zeros stripped before the lookup, e.g. "0010" becomes
         ' "10".
         If Len(cod_loc.Text) = 4 And cod_loc.Text <> "0000" Then
-            aa = cod_loc.Text
-            If Mid(aa, 1, 1) = "0" Then
-                aa = Mid(aa, 2, 3)
-                If Mid(aa, 1, 1) = "0" Then
-                    aa = Mid(aa, 2, 2)
-                    If Mid(aa, 1, 1) = "0" Then
-                        aa = Mid(aa, 2, 1)
-                        If Mid(aa, 1, 1) = "0" Then
+            codigo = cod_loc.Text
+            If Mid(codigo, 1, 1) = "0" Then
+                codigo = Mid(codigo, 2, 3)
+                If Mid(codigo, 1, 1) = "0" Then
+                    codigo = Mid(codigo, 2, 2)
+                    If Mid(codigo, 1, 1) = "0" Then
+                        codigo = Mid(codigo, 2, 1)
+                        If Mid(codigo, 1, 1) = "0" Then
                             MsgBox("Introduzca un codigo de Local valido")
                             Exit Sub
                         End If
@@ -268,7 +268,7 @@ Public Class alta_albaran_a_proveedores
                 End If
             Else
             End If
-            Form1.busqu_local_albaran_prove(aa)
+            Form1.busqu_local_albaran_prove(codigo)
         End If
     End Sub
 
@@ -298,8 +298,8 @@ Public Class alta_albaran_a_proveedores
         ' A row index below zero is the header row, and clicks on it are ignored.
         If e.RowIndex < 0 Then
         Else
-            Dim algo As Object = DataGrid4.Rows(e.RowIndex).Cells(0).Value
-            If algo.ToString = "" Then
+            Dim id_linea As Object = DataGrid4.Rows(e.RowIndex).Cells(0).Value
+            If id_linea.ToString = "" Then
             Else
                 Dim a As Object = DataGrid4.Rows(e.RowIndex).Cells(0).Value
                 ' Str puts a leading space before positive numbers, hence the Trim.
@@ -315,8 +315,8 @@ Public Class alta_albaran_a_proveedores
     Private Sub DataGrid4_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGrid4.CellContentClick
         If e.RowIndex < 0 Then
         Else
-            Dim algo As Object = DataGrid4.Rows(e.RowIndex).Cells(0).Value
-            If algo.ToString = "" Then
+            Dim id_linea As Object = DataGrid4.Rows(e.RowIndex).Cells(0).Value
+            If id_linea.ToString = "" Then
             Else
                 Dim a As Object = DataGrid4.Rows(e.RowIndex).Cells(0).Value
                 a_modificar = Str(a)
@@ -345,9 +345,9 @@ Public Class alta_albaran_a_proveedores
             MsgBox("Seleccione el Linea a Eliminar")
         Else
             Dim sSQL As String
-            Dim aa As String = a_modificar
-            Do Until Len(aa) >= 4
-                aa = "0" & aa
+            Dim id_con_ceros As String = a_modificar
+            Do Until Len(id_con_ceros) >= 4
+                id_con_ceros = "0" & id_con_ceros
             Loop
             If MessageBox.Show("¿Esta seguro de que desea eliminar la linea?", "D-TPV - Eliminacion de Datos", MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation) = Windows.Forms.DialogResult.Yes Then
                 If Not Form1.dbCon Is Nothing Then
@@ -396,26 +396,26 @@ Public Class alta_albaran_a_proveedores
                 MsgBox("Por favor seleccione Proveedor.")
                 Exit Sub
             End If
-            Dim aa As String = cod_prove.Text
+            Dim cod_proveedor As String = cod_prove.Text
             ' Codes are saved without leading zeros, e.g. "000120" is saved as "120" and "0042" as
             ' "42". A code that is all zeros after stripping is saved as "0".
-            If Mid(aa, 1, 1) = "0" Then
-                aa = Mid(aa, 2, 5)
-                If Mid(aa, 1, 1) = "0" Then
-                    aa = Mid(aa, 2, 4)
-                    If Mid(aa, 1, 1) = "0" Then
-                        aa = Mid(aa, 2, 3)
-                        If Mid(aa, 1, 1) = "0" Then
-                            aa = Mid(aa, 2, 2)
+            If Mid(cod_proveedor, 1, 1) = "0" Then
+                cod_proveedor = Mid(cod_proveedor, 2, 5)
+                If Mid(cod_proveedor, 1, 1) = "0" Then
+                    cod_proveedor = Mid(cod_proveedor, 2, 4)
+                    If Mid(cod_proveedor, 1, 1) = "0" Then
+                        cod_proveedor = Mid(cod_proveedor, 2, 3)
+                        If Mid(cod_proveedor, 1, 1) = "0" Then
+                            cod_proveedor = Mid(cod_proveedor, 2, 2)
                             Try
-                                If Mid(aa, 1, 1) = 0 Then
-                                    aa = Mid(aa, 2, 1)
-                                    If Mid(aa, 1, 1) = 0 Then
-                                        aa = "0"
+                                If Mid(cod_proveedor, 1, 1) = 0 Then
+                                    cod_proveedor = Mid(cod_proveedor, 2, 1)
+                                    If Mid(cod_proveedor, 1, 1) = 0 Then
+                                        cod_proveedor = "0"
                                     End If
                                 End If
                             Catch
-                                aa = "0"
+                                cod_proveedor = "0"
                             End Try
                         End If
                     Else
@@ -426,45 +426,45 @@ Public Class alta_albaran_a_proveedores
             End If
 
 
-            Dim bb As String = COD_DIV.Text
-            If Mid(bb, 1, 1) = "0" Then
-                bb = Mid(bb, 2, 3)
-                If Mid(bb, 1, 1) = "0" Then
-                    bb = Mid(bb, 2, 2)
-                    If Mid(bb, 1, 1) = "0" Then
-                        bb = Mid(bb, 2, 1)
-                        If Mid(bb, 1, 1) = "0" Then
-                            bb = "0"
+            Dim cod_divisa As String = COD_DIV.Text
+            If Mid(cod_divisa, 1, 1) = "0" Then
+                cod_divisa = Mid(cod_divisa, 2, 3)
+                If Mid(cod_divisa, 1, 1) = "0" Then
+                    cod_divisa = Mid(cod_divisa, 2, 2)
+                    If Mid(cod_divisa, 1, 1) = "0" Then
+                        cod_divisa = Mid(cod_divisa, 2, 1)
+                        If Mid(cod_divisa, 1, 1) = "0" Then
+                            cod_divisa = "0"
                         End If
                     End If
                 End If
             Else
             End If
 
-            Dim cc As String = COD_F_PAGO.Text
-            If Mid(cc, 1, 1) = "0" Then
-                cc = Mid(cc, 2, 3)
-                If Mid(cc, 1, 1) = "0" Then
-                    cc = Mid(cc, 2, 2)
-                    If Mid(cc, 1, 1) = "0" Then
-                        cc = Mid(cc, 2, 1)
-                        If Mid(cc, 1, 1) = "0" Then
-                            cc = "0"
+            Dim cod_forma_pago As String = COD_F_PAGO.Text
+            If Mid(cod_forma_pago, 1, 1) = "0" Then
+                cod_forma_pago = Mid(cod_forma_pago, 2, 3)
+                If Mid(cod_forma_pago, 1, 1) = "0" Then
+                    cod_forma_pago = Mid(cod_forma_pago, 2, 2)
+                    If Mid(cod_forma_pago, 1, 1) = "0" Then
+                        cod_forma_pago = Mid(cod_forma_pago, 2, 1)
+                        If Mid(cod_forma_pago, 1, 1) = "0" Then
+                            cod_forma_pago = "0"
                         End If
                     End If
                 End If
             Else
             End If
 
-            Dim dd As String = cod_loc.Text
-            If Mid(dd, 1, 1) = "0" Then
-                dd = Mid(dd, 2, 3)
-                If Mid(dd, 1, 1) = "0" Then
-                    dd = Mid(dd, 2, 2)
-                    If Mid(dd, 1, 1) = "0" Then
-                        dd = Mid(dd, 2, 1)
-                        If Mid(dd, 1, 1) = "0" Then
-                            dd = "0"
+            Dim cod_local As String = cod_loc.Text
+            If Mid(cod_local, 1, 1) = "0" Then
+                cod_local = Mid(cod_local, 2, 3)
+                If Mid(cod_local, 1, 1) = "0" Then
+                    cod_local = Mid(cod_local, 2, 2)
+                    If Mid(cod_local, 1, 1) = "0" Then
+                        cod_local = Mid(cod_local, 2, 1)
+                        If Mid(cod_local, 1, 1) = "0" Then
+                            cod_local = "0"
                         End If
                     End If
                 End If
@@ -482,11 +482,11 @@ Public Class alta_albaran_a_proveedores
             ' The note id is the number shown in cod_albaran, the same value the lines were stored
             ' under.
             dbCmd.Parameters.AddWithValue("@id", cod_albaran.Text)
-            dbCmd.Parameters.AddWithValue("@codigo_proveedor", aa)
+            dbCmd.Parameters.AddWithValue("@codigo_proveedor", cod_proveedor)
             dbCmd.Parameters.AddWithValue("@proveedor", prove.Text)
-            dbCmd.Parameters.AddWithValue("@codigo_divisa", bb)
-            dbCmd.Parameters.AddWithValue("@codigo_forma_de_pago", cc)
-            dbCmd.Parameters.AddWithValue("@codigo_local", dd)
+            dbCmd.Parameters.AddWithValue("@codigo_divisa", cod_divisa)
+            dbCmd.Parameters.AddWithValue("@codigo_forma_de_pago", cod_forma_pago)
+            dbCmd.Parameters.AddWithValue("@codigo_local", cod_local)
             dbCmd.Parameters.AddWithValue("@referencia_pedido", referencia_del_pedido.Text)
             dbCmd.Parameters.AddWithValue("@expedicion", expedicion.Text)
             dbCmd.Parameters.AddWithValue("@observaciones", observaciones.Text)
