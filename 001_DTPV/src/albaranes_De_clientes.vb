@@ -163,8 +163,8 @@ Public Class albaranes_De_clientes
         If e.RowIndex < 0 Then Exit Sub
 
         ' A row with a blank second cell leaves the previous selection as it was.
-        Dim jmg As Object = DataGrid4.Rows(e.RowIndex).Cells(1).Value
-        If jmg.ToString = "" Then
+        Dim num_pedido As Object = DataGrid4.Rows(e.RowIndex).Cells(1).Value
+        If num_pedido.ToString = "" Then
             Exit Sub
         End If
 
@@ -186,8 +186,8 @@ Public Class albaranes_De_clientes
 
         If e.RowIndex < 0 Then Exit Sub
 
-        Dim jmg As Object = DataGrid4.Rows(e.RowIndex).Cells(1).Value
-        If jmg.ToString = "" Then
+        Dim num_pedido As Object = DataGrid4.Rows(e.RowIndex).Cells(1).Value
+        If num_pedido.ToString = "" Then
             Exit Sub
         End If
         Dim valueString As Object = DataGrid4.Rows(e.RowIndex).Cells(0).Value
@@ -206,8 +206,8 @@ Public Class albaranes_De_clientes
 
         If e.RowIndex < 0 Then Exit Sub
 
-        Dim jmg As Object = DataGrid4.Rows(e.RowIndex).Cells(1).Value
-        If jmg.ToString = "" Then
+        Dim num_pedido As Object = DataGrid4.Rows(e.RowIndex).Cells(1).Value
+        If num_pedido.ToString = "" Then
             Exit Sub
         End If
 
@@ -226,8 +226,8 @@ Public Class albaranes_De_clientes
     Private Sub DataGrid4_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGrid4.CellDoubleClick
         If e.RowIndex < 0 Then Exit Sub
 
-        Dim jmg As Object = DataGrid4.Rows(e.RowIndex).Cells(1).Value
-        If jmg.ToString = "" Then
+        Dim num_pedido As Object = DataGrid4.Rows(e.RowIndex).Cells(1).Value
+        If num_pedido.ToString = "" Then
             Exit Sub
         End If
 
