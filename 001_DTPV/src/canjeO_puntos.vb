@@ -242,7 +242,6 @@ Public Class canjeO_puntos
         End If
         ' Column 0 of the grid is taken as the ID used to look up the item.
         Dim cell As Object = DataGrid3.Rows(e.RowIndex).Cells(0).Value
-        Dim bvar As Boolean = True
 
         ' Opening an already open connection throws, so it is closed first. This also recovers
         ' from an earlier lookup that exited without closing.
@@ -303,7 +302,6 @@ Public Class canjeO_puntos
             Exit Sub
         End If
         Dim cell As Object = DataGrid3.Rows(e.RowIndex).Cells(0).Value
-        Dim bvar As Boolean = True
 
         If Not Form1.dbCon Is Nothing Then
             Form1.dbCon.Close()
@@ -350,7 +348,6 @@ Public Class canjeO_puntos
             Exit Sub
         End If
         Dim cell As Object = DataGrid3.Rows(e.RowIndex).Cells(0).Value
-        Dim bvar As Boolean = True
 
         If Not Form1.dbCon Is Nothing Then
             Form1.dbCon.Close()
@@ -396,7 +393,6 @@ Public Class canjeO_puntos
             Exit Sub
         End If
         Dim cell As Object = DataGrid3.Rows(e.RowIndex).Cells(0).Value
-        Dim bvar As Boolean = True
 
         If Not Form1.dbCon Is Nothing Then
             Form1.dbCon.Close()
