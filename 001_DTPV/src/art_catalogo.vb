@@ -61,54 +61,52 @@ Public Class art_catalogo
 
     Private Sub DataGrid3_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGrid3.CellClick
         If e.RowIndex < 0 Then Return
-        Dim F6 As Object = DataGrid3.Rows(e.RowIndex).Cells(0).Value
+        Dim id_articulo As Object = DataGrid3.Rows(e.RowIndex).Cells(0).Value
 
 
 
         'ABRIR CONEXIONES
-        Dim primero2 As Boolean
-        primero2 = True
         ' Closing first lets Open succeed even if an earlier handler left the shared connection
         ' open.
         If Form1.dbCon IsNot Nothing Then Form1.dbCon.Close()
         Form1.dbCon.Open()
 
         'LEER SECCIONES
-        Dim seccioleer As New MySqlCommand
-        seccioleer.Connection = Form1.dbCon
-        seccioleer.CommandText = "SELECT * FROM `ARTICULOS_PUNTOS` WHERE `ID`=@id;"
+        Dim leer_articulo As New MySqlCommand
+        leer_articulo.Connection = Form1.dbCon
+        leer_articulo.CommandText = "SELECT * FROM `ARTICULOS_PUNTOS` WHERE `ID`=@id;"
         ' Cell 0 of the clicked row must hold the record ID.
-        seccioleer.Parameters.AddWithValue("@id", F6)
-        seccioleer.CommandType = CommandType.Text
+        leer_articulo.Parameters.AddWithValue("@id", id_articulo)
+        leer_articulo.CommandType = CommandType.Text
         Try
-            Dim SECLEE As IDataReader = seccioleer.ExecuteReader()
+            Dim lector_articulo As IDataReader = leer_articulo.ExecuteReader()
             Dim imagbin As Byte()
-            While SECLEE.Read()
+            While lector_articulo.Read()
                 Try
-                    codseccionn.Text = SECLEE.Item("ID")
-                    nestablecimienton.Text = SECLEE.Item("DESCRIPCION")
-                    REF_aRTN.Text = SECLEE.Item("REFERENCIA")
-                    euro_punton.Text = SECLEE.Item("COSTE_PUNTOS")
+                    codseccionn.Text = lector_articulo.Item("ID")
+                    nestablecimienton.Text = lector_articulo.Item("DESCRIPCION")
+                    REF_aRTN.Text = lector_articulo.Item("REFERENCIA")
+                    euro_punton.Text = lector_articulo.Item("COSTE_PUNTOS")
                     ' The stored category number is used directly as the combo index. The combo's
                     ' item order must match the category numbers. A non-numeric value gives Val 0,
                     ' the placeholder entry. An index outside the list throws into the outer
                     ' catch.
-                    nempresan.SelectedIndex = CInt(Val(SECLEE.Item("CATEGORIA")))
+                    nempresan.SelectedIndex = CInt(Val(lector_articulo.Item("CATEGORIA")))
                     guarsec.Enabled = True
                     ' A missing or NULL extended description cannot be assigned to Text, so it
                     ' shows as empty.
                     Try
-                        desc_Extn.Text = SECLEE.Item("DESCRIPCION_EXTENDIDA")
+                        desc_Extn.Text = lector_articulo.Item("DESCRIPCION_EXTENDIDA")
                     Catch
                         desc_Extn.Text = ""
                     End Try
                     ' An error here is not caught locally. It reaches the catch below, which shows
                     ' the message and leaves the handler.
-                    Label12.Text = SECLEE.Item("filename")
+                    Label12.Text = lector_articulo.Item("filename")
                     ' A row without a usable picture clears the preview instead of keeping the
                     ' previous item's image.
                     Try
-                        imagbin = SECLEE.Item("imagen")
+                        imagbin = lector_articulo.Item("imagen")
                         Form1.Bytes_imagen(imagbin, Label12.Text, Me.PictureBox2)
                     Catch
                         Me.PictureBox2.Image = Nothing
@@ -129,41 +127,39 @@ Public Class art_catalogo
     ''' </summary>
     Private Sub DataGrid3_CellContentClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGrid3.CellContentClick
         If e.RowIndex < 0 Then Return
-        Dim F6 As Object = DataGrid3.Rows(e.RowIndex).Cells(0).Value
+        Dim id_articulo As Object = DataGrid3.Rows(e.RowIndex).Cells(0).Value
 
 
 
         'ABRIR CONEXIONES
-        Dim primero2 As Boolean
-        primero2 = True
         If Form1.dbCon IsNot Nothing Then Form1.dbCon.Close()
         Form1.dbCon.Open()
 
         'LEER SECCIONES
-        Dim seccioleer As New MySqlCommand
-        seccioleer.Connection = Form1.dbCon
-        seccioleer.CommandText = "SELECT * FROM `ARTICULOS_PUNTOS` WHERE `ID`=@id;"
-        seccioleer.Parameters.AddWithValue("@id", F6)
-        seccioleer.CommandType = CommandType.Text
+        Dim leer_articulo As New MySqlCommand
+        leer_articulo.Connection = Form1.dbCon
+        leer_articulo.CommandText = "SELECT * FROM `ARTICULOS_PUNTOS` WHERE `ID`=@id;"
+        leer_articulo.Parameters.AddWithValue("@id", id_articulo)
+        leer_articulo.CommandType = CommandType.Text
         Try
-            Dim SECLEE As IDataReader = seccioleer.ExecuteReader()
+            Dim lector_articulo As IDataReader = leer_articulo.ExecuteReader()
             Dim imagbin As Byte()
-            While SECLEE.Read()
+            While lector_articulo.Read()
                 Try
-                    codseccionn.Text = SECLEE.Item("ID")
-                    nestablecimienton.Text = SECLEE.Item("DESCRIPCION")
-                    REF_aRTN.Text = SECLEE.Item("REFERENCIA")
-                    euro_punton.Text = SECLEE.Item("COSTE_PUNTOS")
-                    nempresan.SelectedIndex = CInt(Val(SECLEE.Item("CATEGORIA")))
+                    codseccionn.Text = lector_articulo.Item("ID")
+                    nestablecimienton.Text = lector_articulo.Item("DESCRIPCION")
+                    REF_aRTN.Text = lector_articulo.Item("REFERENCIA")
+                    euro_punton.Text = lector_articulo.Item("COSTE_PUNTOS")
+                    nempresan.SelectedIndex = CInt(Val(lector_articulo.Item("CATEGORIA")))
                     guarsec.Enabled = True
                     Try
-                        desc_Extn.Text = SECLEE.Item("DESCRIPCION_EXTENDIDA")
+                        desc_Extn.Text = lector_articulo.Item("DESCRIPCION_EXTENDIDA")
                     Catch
                         desc_Extn.Text = ""
                     End Try
-                    Label12.Text = SECLEE.Item("filename")
+                    Label12.Text = lector_articulo.Item("filename")
                     Try
-                        imagbin = SECLEE.Item("imagen")
+                        imagbin = lector_articulo.Item("imagen")
                         Form1.Bytes_imagen(imagbin, Label12.Text, Me.PictureBox2)
                     Catch
                         Me.PictureBox2.Image = Nothing
@@ -180,41 +176,39 @@ Public Class art_catalogo
 
     Private Sub DataGrid3_CellContentDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGrid3.CellContentDoubleClick
         If e.RowIndex < 0 Then Return
-        Dim F6 As Object = DataGrid3.Rows(e.RowIndex).Cells(0).Value
+        Dim id_articulo As Object = DataGrid3.Rows(e.RowIndex).Cells(0).Value
 
 
 
         'ABRIR CONEXIONES
-        Dim primero2 As Boolean
-        primero2 = True
         If Form1.dbCon IsNot Nothing Then Form1.dbCon.Close()
         Form1.dbCon.Open()
 
         'LEER SECCIONES
-        Dim seccioleer As New MySqlCommand
-        seccioleer.Connection = Form1.dbCon
-        seccioleer.CommandText = "SELECT * FROM `ARTICULOS_PUNTOS` WHERE `ID`=@id;"
-        seccioleer.Parameters.AddWithValue("@id", F6)
-        seccioleer.CommandType = CommandType.Text
+        Dim leer_articulo As New MySqlCommand
+        leer_articulo.Connection = Form1.dbCon
+        leer_articulo.CommandText = "SELECT * FROM `ARTICULOS_PUNTOS` WHERE `ID`=@id;"
+        leer_articulo.Parameters.AddWithValue("@id", id_articulo)
+        leer_articulo.CommandType = CommandType.Text
         Try
-            Dim SECLEE As IDataReader = seccioleer.ExecuteReader()
+            Dim lector_articulo As IDataReader = leer_articulo.ExecuteReader()
             Dim imagbin As Byte()
-            While SECLEE.Read()
+            While lector_articulo.Read()
                 Try
-                    codseccionn.Text = SECLEE.Item("ID")
-                    nestablecimienton.Text = SECLEE.Item("DESCRIPCION")
-                    REF_aRTN.Text = SECLEE.Item("REFERENCIA")
-                    euro_punton.Text = SECLEE.Item("COSTE_PUNTOS")
-                    nempresan.SelectedIndex = CInt(Val(SECLEE.Item("CATEGORIA")))
+                    codseccionn.Text = lector_articulo.Item("ID")
+                    nestablecimienton.Text = lector_articulo.Item("DESCRIPCION")
+                    REF_aRTN.Text = lector_articulo.Item("REFERENCIA")
+                    euro_punton.Text = lector_articulo.Item("COSTE_PUNTOS")
+                    nempresan.SelectedIndex = CInt(Val(lector_articulo.Item("CATEGORIA")))
                     guarsec.Enabled = True
                     Try
-                        desc_Extn.Text = SECLEE.Item("DESCRIPCION_EXTENDIDA")
+                        desc_Extn.Text = lector_articulo.Item("DESCRIPCION_EXTENDIDA")
                     Catch
                         desc_Extn.Text = ""
                     End Try
-                    Label12.Text = SECLEE.Item("filename")
+                    Label12.Text = lector_articulo.Item("filename")
                     Try
-                        imagbin = SECLEE.Item("imagen")
+                        imagbin = lector_articulo.Item("imagen")
                         Form1.Bytes_imagen(imagbin, Label12.Text, Me.PictureBox2)
                     Catch
                         Me.PictureBox2.Image = Nothing
@@ -231,41 +225,39 @@ Public Class art_catalogo
 
     Private Sub DataGrid3_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGrid3.CellDoubleClick
         If e.RowIndex < 0 Then Return
-        Dim F6 As Object = DataGrid3.Rows(e.RowIndex).Cells(0).Value
+        Dim id_articulo As Object = DataGrid3.Rows(e.RowIndex).Cells(0).Value
 
 
 
         'ABRIR CONEXIONES
-        Dim primero2 As Boolean
-        primero2 = True
         If Form1.dbCon IsNot Nothing Then Form1.dbCon.Close()
         Form1.dbCon.Open()
 
         'LEER SECCIONES
-        Dim seccioleer As New MySqlCommand
-        seccioleer.Connection = Form1.dbCon
-        seccioleer.CommandText = "SELECT * FROM `ARTICULOS_PUNTOS` WHERE `ID`=@id;"
-        seccioleer.Parameters.AddWithValue("@id", F6)
-        seccioleer.CommandType = CommandType.Text
+        Dim leer_articulo As New MySqlCommand
+        leer_articulo.Connection = Form1.dbCon
+        leer_articulo.CommandText = "SELECT * FROM `ARTICULOS_PUNTOS` WHERE `ID`=@id;"
+        leer_articulo.Parameters.AddWithValue("@id", id_articulo)
+        leer_articulo.CommandType = CommandType.Text
         Try
-            Dim SECLEE As IDataReader = seccioleer.ExecuteReader()
+            Dim lector_articulo As IDataReader = leer_articulo.ExecuteReader()
             Dim imagbin As Byte()
-            While SECLEE.Read()
+            While lector_articulo.Read()
                 Try
-                    codseccionn.Text = SECLEE.Item("ID")
-                    nestablecimienton.Text = SECLEE.Item("DESCRIPCION")
-                    REF_aRTN.Text = SECLEE.Item("REFERENCIA")
-                    euro_punton.Text = SECLEE.Item("COSTE_PUNTOS")
-                    nempresan.SelectedIndex = CInt(Val(SECLEE.Item("CATEGORIA")))
+                    codseccionn.Text = lector_articulo.Item("ID")
+                    nestablecimienton.Text = lector_articulo.Item("DESCRIPCION")
+                    REF_aRTN.Text = lector_articulo.Item("REFERENCIA")
+                    euro_punton.Text = lector_articulo.Item("COSTE_PUNTOS")
+                    nempresan.SelectedIndex = CInt(Val(lector_articulo.Item("CATEGORIA")))
                     guarsec.Enabled = True
                     Try
-                        desc_Extn.Text = SECLEE.Item("DESCRIPCION_EXTENDIDA")
+                        desc_Extn.Text = lector_articulo.Item("DESCRIPCION_EXTENDIDA")
                     Catch
                         desc_Extn.Text = ""
                     End Try
-                    Label12.Text = SECLEE.Item("filename")
+                    Label12.Text = lector_articulo.Item("filename")
                     Try
-                        imagbin = SECLEE.Item("imagen")
+                        imagbin = lector_articulo.Item("imagen")
                         Form1.Bytes_imagen(imagbin, Label12.Text, Me.PictureBox2)
                     Catch
                         Me.PictureBox2.Image = Nothing
