@@ -428,7 +428,7 @@ e1:
                 End If
                 imagenByte = imagen_Bytes(archivo)
 
-                Dim uimg_ As String = UpdateBD("UPDATE FAMILIAS SET imagen = ?archivo WHERE id='" & rdr2.Item("ID") & "'", imagenByte)
+                UpdateBD("UPDATE FAMILIAS SET imagen = ?archivo WHERE id='" & rdr2.Item("ID") & "'", imagenByte)
                 If IO.File.Exists(archivo) Then IO.File.Delete(archivo)
             Catch
 
@@ -529,7 +529,7 @@ e4:
                     GoTo e5
                 End If
                 imagenByte = imagen_Bytes(archivo)
-                Dim uimg_ As String = UpdateBD("UPDATE ingredientes SET imagen = ?archivo WHERE id='" & rdr4.Item("ID") & "'", imagenByte)
+                UpdateBD("UPDATE ingredientes SET imagen = ?archivo WHERE id='" & rdr4.Item("ID") & "'", imagenByte)
                 If IO.File.Exists(archivo) Then IO.File.Delete(archivo)
             Catch ex As Exception
 
@@ -779,7 +779,7 @@ e5:
                         GoTo e6
                     End If
                     imagenByte = imagen_Bytes(archivo)
-                    Dim uimg_ As String = UpdateBD("UPDATE articulos SET imagen = ?archivo WHERE id='" & rdr5.Item("ID") & "'", imagenByte)
+                    UpdateBD("UPDATE articulos SET imagen = ?archivo WHERE id='" & rdr5.Item("ID") & "'", imagenByte)
 
                 Catch ex As Exception
                     Form1.insertar_notificacion("Error importando articulo id " & rdr5.Item("id") & " Desc. error: " & ex.ToString)
@@ -849,11 +849,11 @@ e6:
             Exit Sub
         End Try
         Do While rdr7.Read
-            Dim uimg_ As String = "INSERT INTO " & _
+            Dim sql_ins As String = "INSERT INTO " & _
                 "locales (id,descripcion) " & _
                 "values(?id,?descripcion)"
             cmdins = New MySqlCommand
-            cmdins.CommandText = uimg_
+            cmdins.CommandText = sql_ins
             cmdins.CommandType = CommandType.Text
             cmdins.Connection = dbCon2
             For Each campo As String In New String() {"id", "descripcion"}
@@ -885,10 +885,10 @@ e6:
             Exit Sub
         End Try
         Do While rdr10.Read
-            Dim tbntpv As String
-            tbntpv = rdr10.Item("id")
+            Dim id_tpv As String
+            id_tpv = rdr10.Item("id")
             Try
-                sql = "CREATE TABLE `t_tarifas_" & tbntpv _
+                sql = "CREATE TABLE `t_tarifas_" & id_tpv _
                 & "` (  `id` int(11) NULL AUTO_INCREMENT,  PRIMARY KEY (`id`)) ENGINE=InnoDB;"
 
                 Dim cmdtgr As MySqlCommand
@@ -899,7 +899,7 @@ e6:
 
                 cmdtgr.ExecuteNonQuery()
 
-                sql = "ALTER TABLE `t_tarifas_" & tbntpv _
+                sql = "ALTER TABLE `t_tarifas_" & id_tpv _
                 & "` ADD COLUMN `Dia_Semana` varchar(20) NULL DEFAULT 0;"
                 cmdtgr = New MySqlCommand
                 cmdtgr.CommandText = sql
@@ -909,7 +909,7 @@ e6:
                 cmdtgr.ExecuteNonQuery()
 
 
-                sql = "ALTER TABLE `t_tarifas_" & tbntpv _
+                sql = "ALTER TABLE `t_tarifas_" & id_tpv _
                 & "` ADD COLUMN `Tramo_horario` varchar(20) NULL DEFAULT 0;"
                 cmdtgr = New MySqlCommand
                 cmdtgr.CommandText = sql
@@ -918,7 +918,7 @@ e6:
 
                 cmdtgr.ExecuteNonQuery()
 
-                sql = "ALTER TABLE `t_tarifas_" & tbntpv _
+                sql = "ALTER TABLE `t_tarifas_" & id_tpv _
                 & "` ADD COLUMN `tarifa` varchar(10) NULL DEFAULT 0;"
                 cmdtgr = New MySqlCommand
                 cmdtgr.CommandText = sql
@@ -927,7 +927,7 @@ e6:
 
                 cmdtgr.ExecuteNonQuery()
 
-                sql = "ALTER TABLE `t_tarifas_" & tbntpv _
+                sql = "ALTER TABLE `t_tarifas_" & id_tpv _
                 & "` ADD COLUMN `familia` varchar(10) NULL DEFAULT 0;"
                 cmdtgr = New MySqlCommand
                 cmdtgr.CommandText = sql
@@ -936,7 +936,7 @@ e6:
 
                 cmdtgr.ExecuteNonQuery()
 
-                sql = "ALTER TABLE `t_tarifas_" & tbntpv _
+                sql = "ALTER TABLE `t_tarifas_" & id_tpv _
                 & "` ADD COLUMN `dto` varchar(10) NULL DEFAULT 0;"
                 cmdtgr = New MySqlCommand
                 cmdtgr.CommandText = sql
@@ -953,7 +953,7 @@ e6:
             If Not dbCon4 Is Nothing Then dbCon4.Close()
             dbCon4.Open()
             cmd.Connection = dbCon4
-            cmd.CommandText = "SELECT * FROM t_Tarifas_" & tbntpv
+            cmd.CommandText = "SELECT * FROM t_Tarifas_" & id_tpv
             cmd.CommandType = CommandType.Text
             Try
                 rdr11 = cmd.ExecuteReader
@@ -967,7 +967,7 @@ e6:
             End Try
             Do While rdr11.Read
                 sql = "INSERT INTO " & _
-                "t_Tarifas_" & tbntpv & "(id,Dia_Semana,Tramo_Horario,Tarifa,familia,dto) " & _
+                "t_Tarifas_" & id_tpv & "(id,Dia_Semana,Tramo_Horario,Tarifa,familia,dto) " & _
                 "values( '" & rdr11.Item("id") & "','" & rdr11.Item("dia_Semana") & "','" & _
                 rdr11.Item("tramo_horario") & "','" & rdr11.Item("tarifa") & "','" & rdr11.Item("familia") & "','" & rdr11.Item("dto") & "' )"
 
@@ -1009,11 +1009,11 @@ e6:
             Exit Sub
         End Try
         Do While rdr8.Read
-            Dim uimg_ As String = "INSERT INTO " & _
+            Dim sql_ins As String = "INSERT INTO " & _
                                 "comedores (id,descripcion) " & _
                                 "values(?id,?descripcion)"
             cmdins = New MySqlCommand
-            cmdins.CommandText = uimg_
+            cmdins.CommandText = sql_ins
             cmdins.CommandType = CommandType.Text
             cmdins.Connection = dbCon2
             For Each campo As String In New String() {"id", "descripcion"}
@@ -1044,11 +1044,11 @@ e6:
             Exit Sub
         End Try
         Do While rdr2.Read
-            Dim ins_ As String = "INSERT INTO " & _
+            Dim sql_ins As String = "INSERT INTO " & _
                                 "mesas (id,n_comedor, n_mesa,descripcion,n_comensales) " & _
                                 "values(?id,?n_comedor,?n_mesa,?descripcion,?n_comensales)"
             cmdins = New MySqlCommand
-            cmdins.CommandText = ins_
+            cmdins.CommandText = sql_ins
             cmdins.CommandType = CommandType.Text
             cmdins.Connection = dbCon2
             For Each campo As String In New String() {"id", "n_comedor", "n_mesa", "descripcion", "n_comensales"}
