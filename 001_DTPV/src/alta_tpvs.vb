@@ -93,19 +93,18 @@ Public Class alta_tpvs
             End If
             Label10.Visible = True
             ' Keeps the family item's text before its first space, e.g. "12 Bebidas" gives "12".
-            ' With no space, c is never assigned and is passed as Nothing.
+            ' With no space, cod_familia is never assigned and is passed as Nothing.
             Dim le As Integer = Len(ComboBox2.SelectedItem.ToString)
-            Dim c As String
-            Dim B As String
+            Dim cod_familia As String
+            Dim caracter As String
             Dim n As Integer
 
             For n = 1 To le
 
-                B = Mid(ComboBox2.SelectedItem.ToString, n, 1)
+                caracter = Mid(ComboBox2.SelectedItem.ToString, n, 1)
 
-                If B = " " Then
-                    Dim u As Integer = n - 1
-                    c = Mid(ComboBox2.SelectedItem.ToString, 1, u)
+                If caracter = " " Then
+                    cod_familia = Mid(ComboBox2.SelectedItem.ToString, 1, n - 1)
                     Exit For
                 End If
             Next
@@ -113,7 +112,7 @@ Public Class alta_tpvs
             Form1.nuevatpv()
             ' codseccion must still hold the new code here, because it is cleared on the next
             ' line.
-            Form1.crear_tabla_tarifas("T_Tarifas_" & codseccion.Text, ComboBox1.SelectedIndex, c, TextBox1.Text)
+            Form1.crear_tabla_tarifas("T_Tarifas_" & codseccion.Text, ComboBox1.SelectedIndex, cod_familia, TextBox1.Text)
             codseccion.Text = ""
             descseccion.Text = ""
             Select Case My.Settings.idioma
