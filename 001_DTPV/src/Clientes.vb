@@ -134,11 +134,10 @@ Public Class Clientes
             If x.ToString = "" Then
                 Exit Sub
             Else
-                Dim y = DataGrid4.Rows(e.RowIndex).Cells(0).Value
                 ' Str adds a leading space for non-negative numbers, and the next line trims it.
                 ' The delete handlers rely on a_modificar having no spaces when they pad it and
                 ' pass it as @id.
-                a_modificar = Str(y)
+                a_modificar = Str(DataGrid4.Rows(e.RowIndex).Cells(0).Value)
                 a_modificar = a_modificar.Trim
                 desc_a_modificar = DataGrid4.Rows(e.RowIndex).Cells(1).Value
                 desc_a_modificar = desc_a_modificar.Trim
@@ -159,8 +158,7 @@ Public Class Clientes
             If x.ToString = "" Then
                 Exit Sub
             Else
-                Dim y = DataGrid4.Rows(e.RowIndex).Cells(0).Value
-                a_modificar = Str(y)
+                a_modificar = Str(DataGrid4.Rows(e.RowIndex).Cells(0).Value)
                 a_modificar = a_modificar.Trim
                 desc_a_modificar = DataGrid4.Rows(e.RowIndex).Cells(1).Value
                 desc_a_modificar = desc_a_modificar.Trim
@@ -333,8 +331,7 @@ Public Class Clientes
 
 
         If a_modificar = "" Then
-            Dim IDIOMAactual = My.Settings.idioma
-            Select Case IDIOMAactual
+            Select Case My.Settings.idioma
                 Case "1"
                     MsgBox("Seleccione Cliente a Modificar")
                 Case "2"
@@ -347,8 +344,7 @@ Public Class Clientes
 
             Exit Sub
         End If
-        Dim IDIOMAac As String = My.Settings.idioma
-        Select Case IDIOMAac
+        Select Case My.Settings.idioma
             Case "1"
                 If My.Settings.impresora <> "" Or My.Settings.impresora <> "Ninguna" Then
                     listclie.Button6.Enabled = True
@@ -403,8 +399,7 @@ Public Class Clientes
     Private Sub Button3_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button3.Click
         Dim strNum As String
         If a_modificar = "" Then
-            Dim IDIOMAactual = My.Settings.idioma
-            Select Case IDIOMAactual
+            Select Case My.Settings.idioma
                 Case "1"
                     MsgBox("Seleccione Cliente a Eliminar")
                 Case "2"
@@ -426,8 +421,7 @@ Public Class Clientes
         While Len(strNum) < 4
             strNum = "0" & strNum
         End While
-        Dim IDIOMAac As String = My.Settings.idioma
-        Select Case IDIOMAac
+        Select Case My.Settings.idioma
 
             Case "1"
                 If MessageBox.Show("¿Esta seguro de que desea eliminar " & desc_a_modificar & " con ID " & strNum & " ?", "D-TPV - Eliminacion de Datos", MessageBoxButtons.YesNo, MessageBoxIcon.Warning) = Windows.Forms.DialogResult.Yes Then
@@ -664,8 +658,7 @@ Public Class Clientes
     ''' </summary>
     Private Sub ToolStripMenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem2.Click
         If a_modificar = "" Then
-            Dim IDIOMAactual = My.Settings.idioma
-            Select Case IDIOMAactual
+            Select Case My.Settings.idioma
                 Case "1"
                     MsgBox("Seleccione Cliente a Modificar")
                 Case "2"
@@ -677,8 +670,7 @@ Public Class Clientes
             End Select
             Exit Sub
         End If
-        Dim IDIOMAac As String = My.Settings.idioma
-        Select Case IDIOMAac
+        Select Case My.Settings.idioma
             Case "1"
                 If My.Settings.impresora <> "" Or My.Settings.impresora <> "Ninguna" Then
                     listclie.Button6.Enabled = True
@@ -725,8 +717,7 @@ Public Class Clientes
     Private Sub EliminarToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EliminarToolStripMenuItem.Click
         Dim strNum As String
         If a_modificar = "" Then
-            Dim IDIOMAactual = My.Settings.idioma
-            Select Case IDIOMAactual
+            Select Case My.Settings.idioma
                 Case "1"
                     MsgBox("Seleccione Cliente a Eliminar")
                 Case "2"
@@ -745,8 +736,7 @@ Public Class Clientes
         While Len(strNum) < 4
             strNum = "0" & strNum
         End While
-        Dim IDIOMAac As String = My.Settings.idioma
-        Select Case IDIOMAac
+        Select Case My.Settings.idioma
 
             Case "1"
                 If MessageBox.Show("¿Esta seguro de que desea eliminar " & desc_a_modificar & " con ID " & strNum & " ?", "D-TPV - Eliminacion de Datos", MessageBoxButtons.YesNo, MessageBoxIcon.Warning) = Windows.Forms.DialogResult.Yes Then
@@ -904,8 +894,7 @@ Public Class Clientes
     ''' </summary>
     Private Sub Modificar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Modificar.Click
         If a_modificar = "" Then
-            Dim IDIOMAactual = My.Settings.idioma
-            Select Case IDIOMAactual
+            Select Case My.Settings.idioma
                 Case "1"
                     MsgBox("Seleccione Cliente a Modificar")
                 Case "2"
@@ -917,8 +906,7 @@ Public Class Clientes
             End Select
             Exit Sub
         End If
-        Dim IDIOMAac As String = My.Settings.idioma
-        Select Case IDIOMAac
+        Select Case My.Settings.idioma
             Case "1"
                 If My.Settings.impresora <> "" Or My.Settings.impresora <> "Ninguna" Then
                     listclie.Button6.Enabled = True
@@ -959,8 +947,7 @@ Public Class Clientes
     Private Sub Eliminar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Eliminar.Click
         Dim strNum As String
         If a_modificar = "" Then
-            Dim IDIOMAactual = My.Settings.idioma
-            Select Case IDIOMAactual
+            Select Case My.Settings.idioma
                 Case "1"
                     MsgBox("Seleccione Cliente a Eliminar")
                 Case "2"
@@ -979,8 +966,7 @@ Public Class Clientes
         While Len(strNum) < 4
             strNum = "0" & strNum
         End While
-        Dim IDIOMAac As String = My.Settings.idioma
-        Select Case IDIOMAac
+        Select Case My.Settings.idioma
 
             Case "1"
                 If MessageBox.Show("¿Esta seguro de que desea eliminar " & desc_a_modificar & " con ID " & strNum & " ?", "D-TPV - Eliminacion de Datos", MessageBoxButtons.YesNo, MessageBoxIcon.Warning) = Windows.Forms.DialogResult.Yes Then
