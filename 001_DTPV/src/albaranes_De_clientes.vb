@@ -100,7 +100,6 @@ Public Class albaranes_De_clientes
         If num_ped_a_modificar = "" Then
             MsgBox("Seleccione Albarab a Eliminar")
         Else
-            Dim p = num_ped_a_modificar
             If MessageBox.Show("¿Esta seguro de que desea eliminar el albaran Nº " & num_ped_a_modificar & " de la serie " & serie_a_modificar & " ?", "D-TPV - Eliminacion de Datos", MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation) = DialogResult.Yes Then
 
                 ' The connection is closed first because Open on a connection that is already open
@@ -168,10 +167,9 @@ Public Class albaranes_De_clientes
             Exit Sub
         End If
 
-        Dim valueString As Object = DataGrid4.Rows(e.RowIndex).Cells(0).Value
         ' Str puts a leading space before a positive number, so the result has to be trimmed. For
         ' example, a serie of 3 gives " 3", and Trim turns it into "3".
-        serie_a_modificar = Str(valueString)
+        serie_a_modificar = Str(DataGrid4.Rows(e.RowIndex).Cells(0).Value)
         serie_a_modificar = serie_a_modificar.Trim
 
         num_ped_a_modificar = DataGrid4.Rows(e.RowIndex).Cells(1).Value
@@ -190,8 +188,7 @@ Public Class albaranes_De_clientes
         If num_pedido.ToString = "" Then
             Exit Sub
         End If
-        Dim valueString As Object = DataGrid4.Rows(e.RowIndex).Cells(0).Value
-        serie_a_modificar = Str(valueString)
+        serie_a_modificar = Str(DataGrid4.Rows(e.RowIndex).Cells(0).Value)
         serie_a_modificar = serie_a_modificar.Trim
 
         num_ped_a_modificar = DataGrid4.Rows(e.RowIndex).Cells(1).Value
@@ -211,8 +208,7 @@ Public Class albaranes_De_clientes
             Exit Sub
         End If
 
-        Dim valueString As Object = DataGrid4.Rows(e.RowIndex).Cells(0).Value
-        serie_a_modificar = Str(valueString)
+        serie_a_modificar = Str(DataGrid4.Rows(e.RowIndex).Cells(0).Value)
         serie_a_modificar = serie_a_modificar.Trim
 
         num_ped_a_modificar = DataGrid4.Rows(e.RowIndex).Cells(1).Value
@@ -231,8 +227,7 @@ Public Class albaranes_De_clientes
             Exit Sub
         End If
 
-        Dim valueString As Object = DataGrid4.Rows(e.RowIndex).Cells(0).Value
-        serie_a_modificar = Str(valueString)
+        serie_a_modificar = Str(DataGrid4.Rows(e.RowIndex).Cells(0).Value)
         serie_a_modificar = serie_a_modificar.Trim
 
         num_ped_a_modificar = DataGrid4.Rows(e.RowIndex).Cells(1).Value
@@ -302,7 +297,6 @@ Public Class albaranes_De_clientes
         If num_ped_a_modificar = "" Then
             MsgBox("Seleccione Albarab a Eliminar")
         Else
-            Dim p = num_ped_a_modificar
             If MessageBox.Show("¿Esta seguro de que desea eliminar el albaran Nº " & num_ped_a_modificar & " de la serie " & serie_a_modificar & " ?", "D-TPV - Eliminacion de Datos", MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation) = DialogResult.Yes Then
 
                 If Form1.dbCon Is Nothing = False Then
@@ -408,9 +402,6 @@ Public Class albaranes_De_clientes
                             Form1.dbCon3.Open()
 
 
-                            Dim serie_de_pedido As String
-
-                            serie_de_pedido = codigo_serie
                             ' contador para numero factura
                             Dim Nfactura As String
 
@@ -682,9 +673,6 @@ Public Class albaranes_De_clientes
                             Form1.dbCon3.Open()
 
 
-                            Dim serie_de_pedido As String
-
-                            serie_de_pedido = codigo_serie
                             ' contador para numero factura
                             Dim Nfactura As String
 
