@@ -50,10 +50,9 @@ Public Class Albaranes_a_proveedores
         If (cod Is Nothing OrElse cod.ToString = "") Then
             Exit Sub
         End If
-        Dim a_modificar1 As Object = DataGrid4.Rows(e.RowIndex).Cells(0).Value
         ' Str puts a leading space before non-negative numbers, so 42 becomes " 42" and the Trim
         ' below turns it into "42".
-        a_modificar = Str(a_modificar1)
+        a_modificar = Str(DataGrid4.Rows(e.RowIndex).Cells(0).Value)
         a_modificar = a_modificar.Trim
         desc_a_modificar = DataGrid4.Rows(e.RowIndex).Cells(1).Value
         desc_a_modificar = desc_a_modificar.Trim
@@ -72,8 +71,7 @@ Public Class Albaranes_a_proveedores
         If (cod Is Nothing OrElse cod.ToString = "") Then
             Exit Sub
         End If
-        Dim a_modificar1 As Object = DataGrid4.Rows(e.RowIndex).Cells(0).Value
-        a_modificar = Str(a_modificar1)
+        a_modificar = Str(DataGrid4.Rows(e.RowIndex).Cells(0).Value)
         a_modificar = a_modificar.Trim
         desc_a_modificar = DataGrid4.Rows(e.RowIndex).Cells(1).Value
         desc_a_modificar = desc_a_modificar.Trim
@@ -107,7 +105,6 @@ Public Class Albaranes_a_proveedores
             Exit Sub
         End If
 
-        Dim aborrar As String = a_modificar
         If (MessageBox.Show("¿Esta seguro de que desea eliminar el albaran Nº " & a_modificar & " ?", "D-TPV - Eliminacion de Datos", MessageBoxButtons.YesNo, MessageBoxIcon.Warning) = Windows.Forms.DialogResult.Yes) Then
             ' An ADO.NET connection cannot be opened while it is already open, so it is closed
             ' first.
