@@ -301,9 +301,8 @@ Public Class alta_albaran_a_proveedores
             Dim id_linea As Object = DataGrid4.Rows(e.RowIndex).Cells(0).Value
             If id_linea.ToString = "" Then
             Else
-                Dim a As Object = DataGrid4.Rows(e.RowIndex).Cells(0).Value
                 ' Str puts a leading space before positive numbers, hence the Trim.
-                a_modificar = Str(a)
+                a_modificar = Str(DataGrid4.Rows(e.RowIndex).Cells(0).Value)
                 a_modificar = a_modificar.Trim
                 ' Column 0 holds the line id and column 1 its description.
                 desc_a_modificar = DataGrid4.Rows(e.RowIndex).Cells(1).Value
@@ -318,8 +317,7 @@ Public Class alta_albaran_a_proveedores
             Dim id_linea As Object = DataGrid4.Rows(e.RowIndex).Cells(0).Value
             If id_linea.ToString = "" Then
             Else
-                Dim a As Object = DataGrid4.Rows(e.RowIndex).Cells(0).Value
-                a_modificar = Str(a)
+                a_modificar = Str(DataGrid4.Rows(e.RowIndex).Cells(0).Value)
                 a_modificar = a_modificar.Trim
                 desc_a_modificar = DataGrid4.Rows(e.RowIndex).Cells(1).Value
                 desc_a_modificar = desc_a_modificar.Trim
