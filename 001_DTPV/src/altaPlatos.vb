@@ -78,10 +78,6 @@ Public Class altaPlatos
         End If
 
         id = Me.DataGrid4.Rows(e.RowIndex).Cells(0).Value
-        Dim DataRow As Boolean
-
-
-        DataRow = 1
 
         ' Str puts a space before a non-negative number, so id 12 shows as " 12". That text is
         ' also the value bound to @id below.
@@ -104,10 +100,6 @@ Public Class altaPlatos
         End If
 
         id = Me.DataGrid4.Rows(e.RowIndex).Cells(0).Value
-        Dim DataRow As Boolean
-
-
-        DataRow = 1
 
         seleccionado.Text = Str(id)
 
@@ -128,10 +120,6 @@ Public Class altaPlatos
         End If
 
         id = Me.DataGrid4.Rows(e.RowIndex).Cells(0).Value
-        Dim DataRow As Boolean
-
-
-        DataRow = 1
 
         seleccionado.Text = Str(id)
 
@@ -152,10 +140,6 @@ Public Class altaPlatos
         End If
 
         id = Me.DataGrid4.Rows(e.RowIndex).Cells(0).Value
-        Dim DataRow As Boolean
-
-
-        DataRow = 1
 
         seleccionado.Text = Str(id)
     End Sub
