@@ -33,7 +33,7 @@ Public Class busqu_cli
         If selection Is Nothing OrElse selection.ToString = "" Then
             Exit Sub
         End If
-        Dim determinar = Me.DataGrid1.Rows(e.RowIndex).Cells(0).Value
+        Dim id_cliente = Me.DataGrid1.Rows(e.RowIndex).Cells(0).Value
 
         Dim selectCommand As MySql.Data.MySqlClient.MySqlCommand, results As MySql.Data.MySqlClient.MySqlDataReader
 
@@ -60,7 +60,7 @@ Public Class busqu_cli
         selectCommand.Connection = Form1.dbCon
         selectCommand.CommandText = "SELECT * FROM `clientes` WHERE `ID`=@id;"
         ' The ID is sent as a parameter, so the cell value is never spliced into the SQL text.
-        selectCommand.Parameters.AddWithValue("@id", determinar)
+        selectCommand.Parameters.AddWithValue("@id", id_cliente)
         selectCommand.CommandType = CommandType.Text
         results = selectCommand.ExecuteReader
 
