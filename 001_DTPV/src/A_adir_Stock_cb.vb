@@ -64,8 +64,8 @@ Public Class Añadir_Stock_cb
         Dim comando2 As MySqlCommand
         Try
         Catch myerror As MySql.Data.MySqlClient.MySqlException
-            MsgBox(myerror.Message.ToString)
-            Form1.gestion_de_error(myerror.Message.ToString)
+            MsgBox(myerror.Message)
+            Form1.gestion_de_error(myerror.Message)
 
         End Try
         comando = New MySqlCommand
@@ -261,8 +261,8 @@ Public Class Añadir_Stock_cb
             Try
                 Form1.dbCon.Open()
             Catch myerror As MySql.Data.MySqlClient.MySqlException
-                MsgBox(myerror.Message.ToString)
-                Form1.gestion_de_error(myerror.Message.ToString)
+                MsgBox(myerror.Message)
+                Form1.gestion_de_error(myerror.Message)
                 pasar = False
                 Exit Sub
             End Try
@@ -320,7 +320,7 @@ Public Class Añadir_Stock_cb
         Try
             Form1.dbCon.Open()
         Catch myerror As MySql.Data.MySqlClient.MySqlException
-            MsgBox(myerror.Message.ToString)
+            MsgBox(myerror.Message)
             pasar = False
             Return id
         End Try
@@ -354,7 +354,7 @@ Public Class Añadir_Stock_cb
         Try
             Form1.dbCon.Open()
         Catch myerror As MySql.Data.MySqlClient.MySqlException
-            MsgBox(myerror.Message.ToString)
+            MsgBox(myerror.Message)
             pasar = False
             Return id
         End Try
@@ -394,7 +394,7 @@ Public Class Añadir_Stock_cb
         Try
             Form1.dbCon.Open()
         Catch myerror As MySql.Data.MySqlClient.MySqlException
-            MsgBox(myerror.Message.ToString)
+            MsgBox(myerror.Message)
             pasar = False
             Return id
         End Try

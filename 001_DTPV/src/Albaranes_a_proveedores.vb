@@ -150,7 +150,7 @@ Public Class Albaranes_a_proveedores
             a_modificar = ""
             Catch myerror As MySqlException
                 If trans IsNot Nothing AndAlso Form1.dbCon.State = ConnectionState.Open Then trans.Rollback()
-                MsgBox(myerror.Message.ToString)
+                MsgBox(myerror.Message)
             Finally
                 Form1.dbCon.Close()
             End Try

@@ -111,7 +111,7 @@ Public Class albaranes_De_clientes
                 Try
                     Form1.dbCon.Open()
                 Catch ex As MySqlException
-                    MsgBox(ex.Message.ToString())
+                    MsgBox(ex.Message)
                     Exit Sub
                 End Try
 
@@ -306,7 +306,7 @@ Public Class albaranes_De_clientes
                 Try
                     Form1.dbCon.Open()
                 Catch ex As MySqlException
-                    MsgBox(ex.Message.ToString())
+                    MsgBox(ex.Message)
                     Exit Sub
                 End Try
 

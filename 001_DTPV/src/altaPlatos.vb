@@ -163,8 +163,8 @@ Public Class altaPlatos
             Try
                 Form1.dbCon.Open()
             Catch myerror As MySql.Data.MySqlClient.MySqlException
-                MsgBox(myerror.Message.ToString)
-                Form1.gestion_de_error(myerror.Message.ToString)
+                MsgBox(myerror.Message)
+                Form1.gestion_de_error(myerror.Message)
                 Exit Sub
             End Try
 

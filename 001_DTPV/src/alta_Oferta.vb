@@ -183,8 +183,8 @@ Public Class alta_Oferta
         Try
             Form1.dbCon.Open()
         Catch ex As MySql.Data.MySqlClient.MySqlException
-            MsgBox(ex.Message.ToString)
-            Form1.gestion_de_error(ex.Message.ToString)
+            MsgBox(ex.Message)
+            Form1.gestion_de_error(ex.Message)
             exito = False
             Exit Sub
         End Try
@@ -309,8 +309,8 @@ Public Class alta_Oferta
         Try
             Form1.dbCon.Open()
         Catch ex As MySql.Data.MySqlClient.MySqlException
-            MsgBox(ex.Message.ToString)
-            Form1.gestion_de_error(ex.Message.ToString)
+            MsgBox(ex.Message)
+            Form1.gestion_de_error(ex.Message)
             exito = False
             Exit Sub
         End Try
@@ -421,8 +421,8 @@ Public Class alta_Oferta
         Try
             Form1.dbCon.Open()
         Catch ex As MySql.Data.MySqlClient.MySqlException
-            MsgBox(ex.Message.ToString)
-            Form1.gestion_de_error(ex.Message.ToString)
+            MsgBox(ex.Message)
+            Form1.gestion_de_error(ex.Message)
             exito = False
             Exit Sub
         End Try
@@ -531,8 +531,8 @@ Public Class alta_Oferta
         Try
             Form1.dbCon.Open()
         Catch ex As MySql.Data.MySqlClient.MySqlException
-            MsgBox(ex.Message.ToString)
-            Form1.gestion_de_error(ex.Message.ToString)
+            MsgBox(ex.Message)
+            Form1.gestion_de_error(ex.Message)
             exito = False
             Exit Sub
         End Try

@@ -49,7 +49,7 @@ Public Class busqu_cli
         Try
             Form1.dbCon.Open()
         Catch myerror As MySql.Data.MySqlClient.MySqlException
-            MsgBox(myerror.Message.ToString)
+            MsgBox(myerror.Message)
             isConOpen = False
         End Try
         If Not isConOpen Then

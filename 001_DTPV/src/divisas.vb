@@ -271,7 +271,7 @@ Public Class divisas
                     Try
                         Form1.dbCon.Open()
                     Catch ex As MySql.Data.MySqlClient.MySqlException
-                        MsgBox(ex.Message.ToString)
+                        MsgBox(ex.Message)
                         Exit Sub
                     End Try
 
@@ -296,7 +296,7 @@ Public Class divisas
                     Try
                         Form1.dbCon.Open()
                     Catch ex As MySql.Data.MySqlClient.MySqlException
-                        MsgBox(ex.Message.ToString)
+                        MsgBox(ex.Message)
                         Exit Sub
                     End Try
 
@@ -321,7 +321,7 @@ Public Class divisas
                     Try
                         Form1.dbCon.Open()
                     Catch ex As MySql.Data.MySqlClient.MySqlException
-                        MsgBox(ex.Message.ToString)
+                        MsgBox(ex.Message)
                         Exit Sub
                     End Try
 
@@ -347,7 +347,7 @@ Public Class divisas
                     Try
                         Form1.dbCon.Open()
                     Catch ex As MySql.Data.MySqlClient.MySqlException
-                        MsgBox(ex.Message.ToString)
+                        MsgBox(ex.Message)
                         Exit Sub
                     End Try
 
