@@ -174,7 +174,7 @@ Public Class alta_Oferta
         If e.RowIndex < 0 Then Exit Sub
         If DataGrid4.Rows(e.RowIndex).Cells(0).Value.ToString = "" Then Exit Sub
         ' Column 0 of the grid holds the offer ID used as the key in `ofertas`.
-        Dim idcl As Object = DataGrid4.Rows(e.RowIndex).Cells(0).Value
+        Dim id_oferta As Object = DataGrid4.Rows(e.RowIndex).Cells(0).Value
         Dim exito As Boolean = True
 
         ' The shared connection is closed and reopened, so a reader left open elsewhere on it does
@@ -207,7 +207,7 @@ Public Class alta_Oferta
 
         Cmd23.Connection = Form1.dbCon
         Cmd23.CommandText = "SELECT * FROM `ofertas` WHERE `ID`=@id;"
-        Cmd23.Parameters.AddWithValue("@id", idcl)
+        Cmd23.Parameters.AddWithValue("@id", id_oferta)
 
         Cmd23.CommandType = CommandType.Text
 
@@ -302,7 +302,7 @@ Public Class alta_Oferta
     Private Sub DataGrid4_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles DataGrid4.CellContentClick
         If e.RowIndex < 0 Then Exit Sub
         If DataGrid4.Rows(e.RowIndex).Cells(0).Value.ToString = "" Then Exit Sub
-        Dim idcl As Object = DataGrid4.Rows(e.RowIndex).Cells(0).Value
+        Dim id_oferta As Object = DataGrid4.Rows(e.RowIndex).Cells(0).Value
         Dim exito As Boolean = True
 
         If Not (Form1.dbCon Is Nothing) Then Form1.dbCon.Close()
@@ -331,7 +331,7 @@ Public Class alta_Oferta
 
         Cmd23.Connection = Form1.dbCon
         Cmd23.CommandText = "SELECT * FROM `ofertas` WHERE `ID`=@id;"
-        Cmd23.Parameters.AddWithValue("@id", idcl)
+        Cmd23.Parameters.AddWithValue("@id", id_oferta)
 
         Cmd23.CommandType = CommandType.Text
 
@@ -414,7 +414,7 @@ Public Class alta_Oferta
     Private Sub DataGrid4_CellContentDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles DataGrid4.CellContentDoubleClick
         If e.RowIndex < 0 Then Exit Sub
         If DataGrid4.Rows(e.RowIndex).Cells(0).Value.ToString = "" Then Exit Sub
-        Dim idcl As Object = DataGrid4.Rows(e.RowIndex).Cells(0).Value
+        Dim id_oferta As Object = DataGrid4.Rows(e.RowIndex).Cells(0).Value
         Dim exito As Boolean = True
 
         If Not (Form1.dbCon Is Nothing) Then Form1.dbCon.Close()
@@ -443,7 +443,7 @@ Public Class alta_Oferta
 
         Cmd23.Connection = Form1.dbCon
         Cmd23.CommandText = "SELECT * FROM `ofertas` WHERE `ID`=@id;"
-        Cmd23.Parameters.AddWithValue("@id", idcl)
+        Cmd23.Parameters.AddWithValue("@id", id_oferta)
 
         Cmd23.CommandType = CommandType.Text
 
@@ -524,7 +524,7 @@ Public Class alta_Oferta
     Private Sub DataGrid4_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGrid4.CellDoubleClick
         If e.RowIndex < 0 Then Exit Sub
         If DataGrid4.Rows(e.RowIndex).Cells(0).Value.ToString = "" Then Exit Sub
-        Dim idcl As Object = DataGrid4.Rows(e.RowIndex).Cells(0).Value
+        Dim id_oferta As Object = DataGrid4.Rows(e.RowIndex).Cells(0).Value
         Dim exito As Boolean = True
 
         If Not (Form1.dbCon Is Nothing) Then Form1.dbCon.Close()
@@ -553,7 +553,7 @@ Public Class alta_Oferta
 
         Cmd23.Connection = Form1.dbCon
         Cmd23.CommandText = "SELECT * FROM `ofertas` WHERE `ID`=@id;"
-        Cmd23.Parameters.AddWithValue("@id", idcl)
+        Cmd23.Parameters.AddWithValue("@id", id_oferta)
 
         Cmd23.CommandType = CommandType.Text
 
