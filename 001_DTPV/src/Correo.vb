@@ -282,7 +282,7 @@ Public Class correo
     Private Sub Button9_Click(sender As Object, e As EventArgs) Handles Button9.Click
         Dim i As Integer
         Dim filas As Integer
-        Dim valo As Object
+        Dim email As Object
         filas = DataGrid1.RowCount
         If filas = 0 Then
 
@@ -290,9 +290,9 @@ Public Class correo
         End If
 
         For i = 0 To filas - 1
-            valo = DataGrid1.Rows(i).Cells(1).Value
-            If valo.ToString <> "" Then
-                txtEmail.Text = txtEmail.Text & ";" & valo
+            email = DataGrid1.Rows(i).Cells(1).Value
+            If email.ToString <> "" Then
+                txtEmail.Text = txtEmail.Text & ";" & email
             End If
         Next
     End Sub
