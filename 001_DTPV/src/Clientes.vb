@@ -128,10 +128,10 @@ Public Class Clientes
         If e.RowIndex < 0 Then
             Exit Sub
         Else
-            Dim x = DataGrid4.Rows(e.RowIndex).Cells(0).Value
+            Dim id_cliente = DataGrid4.Rows(e.RowIndex).Cells(0).Value
             ' DBNull.ToString returns an empty string, so a row whose ID cell is empty leaves the
             ' current selection unchanged.
-            If x.ToString = "" Then
+            If id_cliente.ToString = "" Then
                 Exit Sub
             Else
                 ' Str adds a leading space for non-negative numbers, and the next line trims it.
@@ -154,8 +154,8 @@ Public Class Clientes
         If e.RowIndex < 0 Then
             Exit Sub
         Else
-            Dim x = DataGrid4.Rows(e.RowIndex).Cells(0).Value
-            If x.ToString = "" Then
+            Dim id_cliente = DataGrid4.Rows(e.RowIndex).Cells(0).Value
+            If id_cliente.ToString = "" Then
                 Exit Sub
             Else
                 a_modificar = Str(DataGrid4.Rows(e.RowIndex).Cells(0).Value)
@@ -1104,11 +1104,11 @@ Public Class Clientes
         If e.RowIndex < 0 Then
             Exit Sub
         Else
-            Dim x = DataGrid4.Rows(e.RowIndex).Cells(0).Value
-            If x.ToString = "" Then
+            Dim id_cliente = DataGrid4.Rows(e.RowIndex).Cells(0).Value
+            If id_cliente.ToString = "" Then
                 Exit Sub
             Else
-                Dim y = DataGrid4.Rows(e.RowIndex).Cells(0).Value
+                Dim id_respuesta = DataGrid4.Rows(e.RowIndex).Cells(0).Value
                 ' reclamado_por equal to Me means no caller is waiting for a pick. A double-click
                 ' then does nothing, and single-click selection is unaffected.
                 If reclamado_por Is Me Then
@@ -1116,7 +1116,7 @@ Public Class Clientes
                 End If
                 ' Str puts a leading space before a non-negative number, so Trim is needed. For
                 ' example, Str(42) gives " 42" and the stored ID becomes "42".
-                respuesta = Str(y)
+                respuesta = Str(id_respuesta)
                 respuesta = respuesta.Trim
                 reclamado_por = Me
                 ' If the form was opened with ShowDialog, hiding it ends the dialog. The caller
@@ -1130,15 +1130,15 @@ Public Class Clientes
         If e.RowIndex < 0 Then
             Exit Sub
         Else
-            Dim x = DataGrid4.Rows(e.RowIndex).Cells(0).Value
-            If x.ToString = "" Then
+            Dim id_cliente = DataGrid4.Rows(e.RowIndex).Cells(0).Value
+            If id_cliente.ToString = "" Then
                 Exit Sub
             Else
-                Dim y = DataGrid4.Rows(e.RowIndex).Cells(0).Value
+                Dim id_respuesta = DataGrid4.Rows(e.RowIndex).Cells(0).Value
                 If reclamado_por Is Me Then
                     Exit Sub
                 End If
-                respuesta = Str(y)
+                respuesta = Str(id_respuesta)
                 respuesta = respuesta.Trim
                 reclamado_por = Me
                 Me.Hide()
