@@ -43,8 +43,6 @@ Partial Public Class Tickets_ventas_de_clientes
         my_font = New Font("Arial", 8, FontStyle.Regular)
         my_font1 = New Font("Arial", 7, FontStyle.Regular)
 
-        Dim dicern As String
-        dicern = My.Settings.idioma
 
 
         ' Datos cabeceras listado detallado
@@ -53,7 +51,7 @@ Partial Public Class Tickets_ventas_de_clientes
 
         ' idioma "1" is Spanish, "2" French and "3" English. Any other value falls back to Spanish
         ' here and in every Select below.
-        Select Case dicern
+        Select Case My.Settings.idioma
             Case "1"
                 titulo = "Listado de Ventas con IVAS desglosados"
             Case "2"
@@ -78,10 +76,8 @@ Partial Public Class Tickets_ventas_de_clientes
         y = y + 15
 
 
-        Dim dicern1 As String
-        dicern1 = My.Settings.idioma
 
-        Select Case dicern1
+        Select Case My.Settings.idioma
             Case "1"
                 e.Graphics.DrawString("Informe: " + titulo, my_font, Brushes.Black, 10, y)
             Case "2"
@@ -403,10 +399,8 @@ Partial Public Class Tickets_ventas_de_clientes
 
             y = y + 20
 
-            Dim dicern2 As String
-            dicern2 = My.Settings.idioma
 
-            Select Case dicern2
+            Select Case My.Settings.idioma
                 Case "1"
                     e.Graphics.DrawString("TOTAL Ventas Contado:", formato3, Brushes.Black, 10, y)
                 Case "2"
@@ -425,10 +419,8 @@ Partial Public Class Tickets_ventas_de_clientes
 
             y = y + 20
             'VENTAS CON TARJETA DE CREDITO
-            Dim dicern3 As String
-            dicern3 = My.Settings.idioma
 
-            Select Case dicern3
+            Select Case My.Settings.idioma
                 Case "1"
                     e.Graphics.DrawString("TOTAL Ventas TC:", formato3, Brushes.Black, 10, y)
                 Case "2"
@@ -444,11 +436,9 @@ Partial Public Class Tickets_ventas_de_clientes
 
             y = y + 20
             ' Total vendido
-            Dim dicern4 As String
-            dicern4 = My.Settings.idioma
 
 
-            Select Case dicern4
+            Select Case My.Settings.idioma
                 Case "1"
                     e.Graphics.DrawString("TOTAL Ventas: ", formato3, Brushes.Black, 10, y)
                 Case "2"
@@ -464,10 +454,8 @@ Partial Public Class Tickets_ventas_de_clientes
 
             y = y + 20
             'TOTAL TICKETS
-            Dim dicern5 As String
-            dicern5 = My.Settings.idioma
 
-            Select Case dicern5
+            Select Case My.Settings.idioma
                 Case "1"
                     e.Graphics.DrawString("TOTAL Tickets:", formato3, Brushes.Black, 10, y)
                 Case "2"
@@ -510,11 +498,9 @@ Partial Public Class Tickets_ventas_de_clientes
                 ' 0.13.
                 cadena_final1 = Form1.poner_ceros_importes(Math.Round(v_base_im / Double.Parse(cadena_iva.Replace(",", "."), System.Globalization.CultureInfo.InvariantCulture), 2))
 
-                Dim dicern6 As String
-                dicern6 = My.Settings.idioma
 
 
-                Select Case dicern6
+                Select Case My.Settings.idioma
                     Case "1"
                         e.Graphics.DrawString("Base Imponible IVA " + tipo_iv + " % = " + cadena_final1 + " " + Form1.simbolo_moneda.Text, my_font, Brushes.Black, 10, y)
                     Case "2"
@@ -527,10 +513,8 @@ Partial Public Class Tickets_ventas_de_clientes
 
                 y = y + 15
 
-                Dim dicern7 As String
-                dicern7 = My.Settings.idioma
 
-                Select Case dicern7
+                Select Case My.Settings.idioma
                     Case "1"
                         ' The tax is the summed amount minus the printed base, with the base text
                         ' converted back to a number by the same culture rule. From the example
@@ -566,10 +550,8 @@ Partial Public Class Tickets_ventas_de_clientes
                 cadena_final1 = Form1.poner_ceros_importes(Math.Round(v_iva / Double.Parse(cadena_iva.Replace(",", "."), System.Globalization.CultureInfo.InvariantCulture), 2))
 
 
-                Dim dicern8 As String
-                dicern8 = My.Settings.idioma
 
-                Select Case dicern8
+                Select Case My.Settings.idioma
                     Case "1"
                         e.Graphics.DrawString("Base Imponible IVA " + tipo_iv + " % = " + cadena_final1 + " " + Form1.simbolo_moneda.Text, my_font, Brushes.Black, 10, y)
                     Case "2"
@@ -582,10 +564,8 @@ Partial Public Class Tickets_ventas_de_clientes
 
                 y = y + 15
 
-                Dim dicern9 As String
-                dicern9 = My.Settings.idioma
 
-                Select Case dicern9
+                Select Case My.Settings.idioma
                     Case "1"
                         e.Graphics.DrawString("IVA " + tipo_iv + " % = " & Form1.poner_ceros_importes(Math.Round(v_iva - cadena_final1, 2)) & " " & Form1.simbolo_moneda.Text, my_font, Brushes.Black, 10, y)
                     Case "2"
@@ -618,10 +598,8 @@ Partial Public Class Tickets_ventas_de_clientes
                 cadena_final1 = Form1.poner_ceros_importes(Math.Round(v_iva3 / Double.Parse(cadena_iva.Replace(",", "."), System.Globalization.CultureInfo.InvariantCulture), 2))
 
 
-                Dim dicern10 As String
-                dicern10 = My.Settings.idioma
 
-                Select Case dicern10
+                Select Case My.Settings.idioma
                     Case "1"
                         e.Graphics.DrawString("Base Imponible IVA " + tipo_iv + " % = " + cadena_final1 + " " + Form1.simbolo_moneda.Text, my_font, Brushes.Black, 10, y)
                     Case "2"
@@ -634,11 +612,9 @@ Partial Public Class Tickets_ventas_de_clientes
 
                 y = y + 15
 
-                Dim dicern11 As String
-                dicern11 = My.Settings.idioma
 
 
-                Select Case dicern11
+                Select Case My.Settings.idioma
                     Case "1"
                         e.Graphics.DrawString("IVA " + tipo_iv + " % = " & Form1.poner_ceros_importes(Math.Round(v_iva3 - cadena_final1, 2)) & " " & Form1.simbolo_moneda.Text, my_font, Brushes.Black, 10, y)
                     Case "2"
@@ -669,10 +645,8 @@ Partial Public Class Tickets_ventas_de_clientes
                 Dim cadena_final1 As String
                 cadena_final1 = Form1.poner_ceros_importes(Math.Round(v_iva5 / Double.Parse(cadena_iva.Replace(",", "."), System.Globalization.CultureInfo.InvariantCulture), 2))
 
-                Dim dicern12 As String
-                dicern12 = My.Settings.idioma
 
-                Select Case dicern12
+                Select Case My.Settings.idioma
                     Case "1"
                         e.Graphics.DrawString("Base Imponible IVA " + tipo_iv + " % = " + cadena_final1 + " " + Form1.simbolo_moneda.Text, my_font, Brushes.Black, 10, y)
                     Case "2"
@@ -685,10 +659,8 @@ Partial Public Class Tickets_ventas_de_clientes
 
                 y = y + 15
 
-                Dim dicern13 As String
-                dicern13 = My.Settings.idioma
 
-                Select Case dicern13
+                Select Case My.Settings.idioma
                     Case "1"
                         e.Graphics.DrawString("IVA " + tipo_iv + " % = " & Form1.poner_ceros_importes(Math.Round(v_iva5 - cadena_final1, 2)) & " " & Form1.simbolo_moneda.Text, my_font, Brushes.Black, 10, y)
                     Case "2"
@@ -720,11 +692,9 @@ Partial Public Class Tickets_ventas_de_clientes
                 Dim cadena_final1 As String
                 cadena_final1 = Form1.poner_ceros_importes(Math.Round(v_iva6 / Double.Parse(cadena_iva.Replace(",", "."), System.Globalization.CultureInfo.InvariantCulture), 2))
 
-                Dim dicern14 As String
-                dicern14 = My.Settings.idioma
 
 
-                Select Case dicern14
+                Select Case My.Settings.idioma
                     Case "1"
                         e.Graphics.DrawString("Base Imponible IVA " + tipo_iv + " % = " + cadena_final1 + " " + Form1.simbolo_moneda.Text, my_font, Brushes.Black, 10, y)
                     Case "2"
@@ -737,11 +707,9 @@ Partial Public Class Tickets_ventas_de_clientes
 
                 y = y + 15
 
-                Dim dicern15 As String
-                dicern15 = My.Settings.idioma
 
 
-                Select Case dicern15
+                Select Case My.Settings.idioma
                     Case "1"
                         e.Graphics.DrawString("IVA " + tipo_iv + " % = " & Form1.poner_ceros_importes(Math.Round(v_iva6 - cadena_final1, 2)) & " " & Form1.simbolo_moneda.Text, my_font, Brushes.Black, 10, y)
                     Case "2"
@@ -770,10 +738,8 @@ Partial Public Class Tickets_ventas_de_clientes
                 ' rounded sum itself.
                 cadena_final1 = Form1.poner_ceros_importes(Math.Round(v_re, 2))
 
-                Dim dicern16 As String
-                dicern16 = My.Settings.idioma
 
-                Select Case dicern16
+                Select Case My.Settings.idioma
                     Case "1"
                         e.Graphics.DrawString("Base Imponible IVA " + tipo_iv + " % = " + cadena_final1 + " " + Form1.simbolo_moneda.Text, my_font, Brushes.Black, 10, y)
                     Case "2"
@@ -785,10 +751,8 @@ Partial Public Class Tickets_ventas_de_clientes
                 End Select
 
                 y = y + 15
-                Dim dicern17 As String
-                dicern17 = My.Settings.idioma
 
-                Select Case dicern17
+                Select Case My.Settings.idioma
                     Case "1"
                         e.Graphics.DrawString("IVA " + tipo_iv + " % = " & Form1.poner_ceros_importes(Math.Round(v_re - cadena_final1, 2)) & " " & Form1.simbolo_moneda.Text, my_font, Brushes.Black, 10, y)
                     Case "2"
@@ -817,10 +781,8 @@ Partial Public Class Tickets_ventas_de_clientes
                 cadena_final1 = Form1.poner_ceros_importes(Math.Round(v_re3, 2))
 
 
-                Dim dicern18 As String
-                dicern18 = My.Settings.idioma
 
-                Select Case dicern18
+                Select Case My.Settings.idioma
                     Case "1"
                         e.Graphics.DrawString("Base Imponible IGIC " + tipo_iv + " % = " + cadena_final1 + " " + Form1.simbolo_moneda.Text, my_font, Brushes.Black, 10, y)
                     Case "2"
@@ -832,11 +794,9 @@ Partial Public Class Tickets_ventas_de_clientes
                 End Select
 
                 y = y + 15
-                Dim dicern19 As String
-                dicern19 = My.Settings.idioma
 
 
-                Select Case dicern19
+                Select Case My.Settings.idioma
                     Case "1"
                         e.Graphics.DrawString("IGIC " + tipo_iv + " % = " & Form1.poner_ceros_importes(Math.Round(v_re3 - cadena_final1, 2)) & " " & Form1.simbolo_moneda.Text, my_font, Brushes.Black, 10, y)
                     Case "2"
