@@ -9,7 +9,7 @@ Partial Public Class altacliente
     Private Sub cod_prov_TextChanged(sender As System.Object, e As System.EventArgs) Handles cod_prov.TextChanged
 
         Dim cadena As String
-        Dim respuesta As String
+        Dim idioma As String
 
         ' Leading zeros are stripped, up to three of them, before the lookup. For example, "0042"
         ' becomes "42", "0105" becomes "105", "0100" becomes "100" and "1234" stays as it is. The
@@ -33,12 +33,12 @@ Partial Public Class altacliente
                         ' and leaves without calling the lookup.
                         If Mid(cadena, 1, 1) = "0" Then
 
-                            respuesta = My.Settings.idioma
-                            If respuesta = "1" Then
+                            idioma = My.Settings.idioma
+                            If idioma = "1" Then
                                 MsgBox("Introduzca un codigo de provincia valido")
-                            ElseIf respuesta = "2" Then
+                            ElseIf idioma = "2" Then
                                 MsgBox("Entrez un code de province valide")
-                            ElseIf respuesta = "3" Then
+                            ElseIf idioma = "3" Then
                                 MsgBox("Enter a valid province code")
                             Else
                                 MsgBox("Introduzca un codigo de provincia valido")
@@ -75,9 +75,9 @@ Partial Public Class altacliente
 
         Try
 
-            Dim respuesta As String
-            respuesta = My.Settings.idioma
-            If respuesta = "1" Then
+            Dim idioma As String
+            idioma = My.Settings.idioma
+            If idioma = "1" Then
 
                 If prov.Text <> "Seleccione Provincia" Then
                     Form1.busqu_prov_clie_nombre(prov.Text)
@@ -85,7 +85,7 @@ Partial Public Class altacliente
                     cod_prov.Text = "0000"
                 End If
 
-            ElseIf respuesta = "2" Then
+            ElseIf idioma = "2" Then
 
 
                 If prov.Text <> "Sélectionnez Région" Then
@@ -94,7 +94,7 @@ Partial Public Class altacliente
                     cod_prov.Text = "0000"
                 End If
 
-            ElseIf respuesta = "3" Then
+            ElseIf idioma = "3" Then
 
 
                 If prov.Text <> "Select Province" Then
@@ -229,9 +229,9 @@ Partial Public Class altacliente
 
         Try
 
-            Dim respuesta As String
-            respuesta = My.Settings.idioma
-            If respuesta = "1" Then
+            Dim idioma As String
+            idioma = My.Settings.idioma
+            If idioma = "1" Then
 
                 If f_pago.Text <> "Seleccione Forma de Pago" Then
                     Form1.busqu_forma_pago_clie_nombre(f_pago.Text)
@@ -239,7 +239,7 @@ Partial Public Class altacliente
                     cod_fp.Text = "0000"
                 End If
 
-            ElseIf respuesta = "2" Then
+            ElseIf idioma = "2" Then
 
 
                 If f_pago.Text <> "Sélectionnez Paiement" Then
@@ -248,7 +248,7 @@ Partial Public Class altacliente
                     cod_fp.Text = "0000"
                 End If
 
-            ElseIf respuesta = "3" Then
+            ElseIf idioma = "3" Then
 
 
                 If f_pago.Text <> "Select Payment" Then
