@@ -131,9 +131,8 @@ Partial Public Class Tickets_ventas_de_clientes
             Modtick.llenar_cliente()
             Modtick.llenar_vendedores()
             Form1.llenartpv_mod()
-            Dim jh = DataGrid4.Rows(e.RowIndex).Cells(0).Value
             ' A ticket cell with empty text stops here, before any database work.
-            If jh.ToString = "" Then
+            If DataGrid4.Rows(e.RowIndex).Cells(0).Value.ToString = "" Then
                 Exit Sub
             Else
 
@@ -221,8 +220,7 @@ Partial Public Class Tickets_ventas_de_clientes
             Modtick.llenar_cliente()
             Modtick.llenar_vendedores()
             Form1.llenartpv_mod()
-            Dim jh = DataGrid4.Rows(e.RowIndex).Cells(0).Value
-            If jh.ToString = "" Then
+            If DataGrid4.Rows(e.RowIndex).Cells(0).Value.ToString = "" Then
                 Exit Sub
             Else
 
