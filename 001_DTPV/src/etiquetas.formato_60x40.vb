@@ -110,17 +110,17 @@ Partial Public Class etiquetas
                     Me.ean13.Scale = 1
                     ean13.DrawEan13Barcode(e.Graphics, New Point(izquierda + 45, superior + 20))
                 End If
-                Dim tomate_precio As String
+                Dim texto_precio As String
                 ' A price in valor_P_o at the same index overrides pc1. If that entry is missing,
                 ' out of range or not numeric, pc1 is used instead.
                 Try
                     If valor_P_o(id_valor) <> Nothing Then
-                        tomate_precio = Math.Round(CDbl(valor_P_o(id_valor)), 2)
+                        texto_precio = Math.Round(CDbl(valor_P_o(id_valor)), 2)
                     Else
-                        tomate_precio = Math.Round(CDbl(reader.Item("pc1")), 2)
+                        texto_precio = Math.Round(CDbl(reader.Item("pc1")), 2)
                     End If
                 Catch
-                    tomate_precio = Math.Round(CDbl(reader.Item("pc1")), 2)
+                    texto_precio = Math.Round(CDbl(reader.Item("pc1")), 2)
                 End Try
                 Dim posicion As Integer = 0
                 Dim caracter As String = ""
@@ -131,9 +131,9 @@ Partial Public Class etiquetas
 
                 ' contador counts the comma plus the digits after it. "3,5" gives 2 and becomes
                 ' "3,50". "3" gives 0 and becomes "3,00".
-                longitud = Len(tomate_precio)
+                longitud = Len(texto_precio)
                 For posicion = 1 To longitud
-                    caracter = Mid(tomate_precio, posicion, 1)
+                    caracter = Mid(texto_precio, posicion, 1)
 
                     If caracter = "," Or coma = True Then
                         If caracter <> "" And caracter <> " " Then
@@ -147,20 +147,20 @@ Partial Public Class etiquetas
                 Next
 
                 If contador = 2 Then
-                    tomate_precio = tomate_precio & "0"
+                    texto_precio = texto_precio & "0"
                 End If
 
                 If contador = 1 Then
-                    tomate_precio = tomate_precio & "00"
+                    texto_precio = texto_precio & "00"
                 End If
 
                 If contador = 0 Then
-                    tomate_precio = tomate_precio & ",00"
+                    texto_precio = texto_precio & ",00"
                 End If
 
                 ' Longer prices start 2 units further left. x does not include the left margin,
                 ' and any other length keeps the previous x, which is 0 on the first label.
-                Select Case Len(tomate_precio)
+                Select Case Len(texto_precio)
                     Case 4
                         x = 78
                     Case 5
@@ -173,7 +173,7 @@ Partial Public Class etiquetas
                         x = 70
                 End Select
 
-                e.Graphics.DrawString(tomate_precio & " " & form1.simbolo_moneda.Text, fuente_precio, Brushes.Black, x, superior + 90)
+                e.Graphics.DrawString(texto_precio & " " & form1.simbolo_moneda.Text, fuente_precio, Brushes.Black, x, superior + 90)
                 superior = superior + Int(Me.seo_entr_eti.Text)
                 superior = superior + 15
             End While
