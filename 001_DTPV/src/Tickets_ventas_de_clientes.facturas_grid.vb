@@ -149,7 +149,7 @@ Partial Public Class Tickets_ventas_de_clientes
                 Try
                     Form1.dbCon.Open()
                 Catch myerror As MySql.Data.MySqlClient.MySqlException
-                    MsgBox(myerror.Message.ToString)
+                    MsgBox(myerror.Message)
                     dataOK = False
 
                 End Try
@@ -235,7 +235,7 @@ Partial Public Class Tickets_ventas_de_clientes
                 Try
                     Form1.dbCon.Open()
                 Catch myerror As MySql.Data.MySqlClient.MySqlException
-                    MsgBox(myerror.Message.ToString)
+                    MsgBox(myerror.Message)
                     dataOK = False
 
                 End Try

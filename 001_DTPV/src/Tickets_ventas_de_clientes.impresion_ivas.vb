@@ -110,9 +110,9 @@ Partial Public Class Tickets_ventas_de_clientes
         Try
             Form1.dbCon.Open()
         Catch myerror As MySql.Data.MySqlClient.MySqlException
-            MsgBox(myerror.Message.ToString)
-            Form1.insertar_notificacion(" Error " & myerror.Message.ToString)
-            Form1.gestion_de_error(myerror.Message.ToString)
+            MsgBox(myerror.Message)
+            Form1.insertar_notificacion(" Error " & myerror.Message)
+            Form1.gestion_de_error(myerror.Message)
             ok2 = False   'si hemos encontrado el valor
             my_font.Dispose()
             my_font1.Dispose()
@@ -276,9 +276,9 @@ Partial Public Class Tickets_ventas_de_clientes
             Try
                 miDR = miComando.ExecuteReader()
             Catch myerror As MySql.Data.MySqlClient.MySqlException
-                MsgBox(myerror.Message.ToString)
-                Form1.insertar_notificacion(" Error " & myerror.Message.ToString)
-                Form1.gestion_de_error(myerror.Message.ToString)
+                MsgBox(myerror.Message)
+                Form1.insertar_notificacion(" Error " & myerror.Message)
+                Form1.gestion_de_error(myerror.Message)
                 my_font.Dispose()
                 my_font1.Dispose()
                 formato3.Dispose()

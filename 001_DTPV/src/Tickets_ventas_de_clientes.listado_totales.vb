@@ -290,7 +290,7 @@ Partial Public Class Tickets_ventas_de_clientes
             Try
                 Form1.dbCon.Open()
             Catch ex As MySqlException
-                MsgBox(ex.Message.ToString)
+                MsgBox(ex.Message)
                 conectar = False
             End Try
             If Not conectar Then

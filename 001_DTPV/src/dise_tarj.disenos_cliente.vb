@@ -23,10 +23,10 @@ Partial Public Class dise_tarj
             Form1.dbCon.Open()
 
         Catch myerror As MySqlException
-            MsgBox(myerror.Message.ToString)
+            MsgBox(myerror.Message)
             conex = False
         Catch ex As Exception
-            MsgBox(ex.Message.ToString)
+            MsgBox(ex.Message)
             conex = False
         End Try
 

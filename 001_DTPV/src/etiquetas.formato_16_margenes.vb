@@ -83,8 +83,8 @@ Partial Public Class etiquetas
                 Form1.dbCon.Open()
                 conexion_ok = True
             Catch ex As MySqlException
-                MsgBox(ex.Message.ToString)
-                Form1.gestion_de_error(ex.Message.ToString)
+                MsgBox(ex.Message)
+                Form1.gestion_de_error(ex.Message)
                 conexion_ok = False
             End Try
 
@@ -101,8 +101,8 @@ Partial Public Class etiquetas
             Try 'lo pongo as+ tb pa reescribirlo y enterarme de na
                 If conexion_ok Then miTablaArt = sQuery.ExecuteReader()
             Catch ex As MySqlException
-                MsgBox(ex.Message.ToString)
-                Form1.gestion_de_error(ex.Message.ToString)
+                MsgBox(ex.Message)
+                Form1.gestion_de_error(ex.Message)
             End Try
 
 

@@ -82,8 +82,8 @@ Partial Public Class etiquetas
             Try
                 Form1.dbCon.Open()
             Catch myerror As MySqlException
-                MsgBox(myerror.Message.ToString)
-                Form1.gestion_de_error(myerror.Message.ToString)
+                MsgBox(myerror.Message)
+                Form1.gestion_de_error(myerror.Message)
                 resultado = False
                 e.Cancel = True
                 Exit For
@@ -106,8 +106,8 @@ Partial Public Class etiquetas
             Try
                 reader = comando.ExecuteReader
             Catch myerror As MySqlException
-                MsgBox(myerror.Message.ToString)
-                Form1.gestion_de_error(myerror.Message.ToString)
+                MsgBox(myerror.Message)
+                Form1.gestion_de_error(myerror.Message)
                 Form1.dbCon.Close()
                 e.Cancel = True
                 Exit For

@@ -45,8 +45,8 @@ Partial Public Class etiquetas
             Try
                 form1.dbCon.Open()
             Catch myerror As MySqlException
-                MsgBox(myerror.Message.ToString)
-                form1.gestion_de_error(myerror.Message.ToString)
+                MsgBox(myerror.Message)
+                form1.gestion_de_error(myerror.Message)
                 e.Cancel = True
                 Exit Sub
             End Try
@@ -64,8 +64,8 @@ Partial Public Class etiquetas
                 command.CommandType = CommandType.Text
                 reader = command.ExecuteReader
             Catch myerror As MySqlException
-                MsgBox(myerror.Message.ToString)
-                form1.gestion_de_error(myerror.Message.ToString)
+                MsgBox(myerror.Message)
+                form1.gestion_de_error(myerror.Message)
                 form1.dbCon.Close()
                 e.Cancel = True
                 Exit Sub

@@ -54,8 +54,8 @@ Partial Public Class etiquetas
                 Form1.dbCon.Open()
             Catch myerror As MySql.Data.MySqlClient.MySqlException
 
-                MsgBox(myerror.Message.ToString)
-                Form1.gestion_de_error(myerror.Message.ToString)
+                MsgBox(myerror.Message)
+                Form1.gestion_de_error(myerror.Message)
                 result = False
                 Exit Sub
             End Try
@@ -72,8 +72,8 @@ Partial Public Class etiquetas
             Try
                 datareader = myAdapter.ExecuteReader
             Catch myerror As MySql.Data.MySqlClient.MySqlException
-                MsgBox(myerror.Message.ToString)
-                Form1.gestion_de_error(myerror.Message.ToString)
+                MsgBox(myerror.Message)
+                Form1.gestion_de_error(myerror.Message)
                 Form1.dbCon.Close()
                 Exit Sub
             End Try
@@ -289,8 +289,8 @@ Partial Public Class etiquetas
             Form1.dbCon.Open()
         Catch myerror As MySql.Data.MySqlClient.MySqlException
 
-            MsgBox(myerror.Message.ToString)
-            Form1.gestion_de_error(myerror.Message.ToString)
+            MsgBox(myerror.Message)
+            Form1.gestion_de_error(myerror.Message)
             result = False
             Exit Sub
         End Try
@@ -307,8 +307,8 @@ Partial Public Class etiquetas
             datareader = myAdapter.ExecuteReader
         Catch myerror As MySql.Data.MySqlClient.MySqlException
 
-            MsgBox(myerror.Message.ToString)
-            Form1.gestion_de_error(myerror.Message.ToString)
+            MsgBox(myerror.Message)
+            Form1.gestion_de_error(myerror.Message)
             Form1.dbCon.Close()
             Exit Sub
 

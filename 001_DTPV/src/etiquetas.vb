@@ -61,8 +61,8 @@ Partial Public Class etiquetas
                 Form1.dbCon.Open()
             Catch myerror As MySql.Data.MySqlClient.MySqlException
 
-                MsgBox(myerror.Message.ToString)
-                Form1.gestion_de_error(myerror.Message.ToString)
+                MsgBox(myerror.Message)
+                Form1.gestion_de_error(myerror.Message)
                 resultado = False
                 e.Cancel = True
                 Exit For
@@ -81,8 +81,8 @@ Partial Public Class etiquetas
             Try
                 da = micon.ExecuteReader()
             Catch myerror As MySql.Data.MySqlClient.MySqlException
-                MsgBox(myerror.Message.ToString)
-                Form1.gestion_de_error(myerror.Message.ToString)
+                MsgBox(myerror.Message)
+                Form1.gestion_de_error(myerror.Message)
                 Form1.dbCon.Close()
                 e.Cancel = True
                 Exit For
