@@ -161,7 +161,7 @@ Partial Public Class etiquetas
                 '============================
                 Dim v As Integer = 0
                 Dim x As String = ""
-                Dim blok As Integer = 0
+                Dim longitud As Integer = 0
                 Dim decimal_final As Integer = 0
                 Dim paso As Boolean = False
                 Dim s_decimal As String = ""
@@ -169,8 +169,8 @@ Partial Public Class etiquetas
                 ' decimal_final counts the comma and every character after it, so the string must
                 ' use "," as the decimal separator. "12,5" gives 2 and becomes "12,50", "12,35"
                 ' gives 3 and stays as it is, and "12" gives 0 and becomes "12,00".
-                blok = Len(precio_venta_peso)
-                For v = 1 To blok
+                longitud = Len(precio_venta_peso)
+                For v = 1 To longitud
                     x = Mid(precio_venta_peso, v, 1)
                     If x = "," Or paso = True Then
 
@@ -391,13 +391,13 @@ Partial Public Class etiquetas
 
             Dim v As Integer = 0
             Dim x As String = ""
-            Dim blok As Integer = 0
+            Dim longitud As Integer = 0
             Dim decimal_final As Integer = 0
             Dim paso As Boolean = False
             Dim s_decimal As String = ""
 
-            blok = Len(precio_venta_peso)
-            For v = 1 To blok
+            longitud = Len(precio_venta_peso)
+            For v = 1 To longitud
                 x = Mid(precio_venta_peso, v, 1)
 
                 If x = "," Or paso = True Then
