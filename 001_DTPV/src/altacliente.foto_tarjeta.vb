@@ -390,23 +390,23 @@ Partial Public Class altacliente
 
 
     Private Sub cod_pais_TextChanged(sender As Object, e As EventArgs) Handles cod_pais.TextChanged
-        Dim ss As String
+        Dim codigo As String
 
         ' Only a full four-character code other than "0000" is looked up, after removing up to
         ' three leading zeros. Example: "0034" is looked up as "34" and "0001" as "1".
         If Len(cod_pais.Text) = 4 And cod_pais.Text <> "0000" Then
-            ss = cod_pais.Text
+            codigo = cod_pais.Text
 
-            If Mid(ss, 1, 1) = "0" Then
-                ss = Mid(ss, 2, 3)
+            If Mid(codigo, 1, 1) = "0" Then
+                codigo = Mid(codigo, 2, 3)
 
-                If Mid(ss, 1, 1) = "0" Then
-                    ss = Mid(ss, 2, 2)
+                If Mid(codigo, 1, 1) = "0" Then
+                    codigo = Mid(codigo, 2, 2)
 
-                    If Mid(ss, 1, 1) = "0" Then
-                        ss = Mid(ss, 2, 1)
+                    If Mid(codigo, 1, 1) = "0" Then
+                        codigo = Mid(codigo, 2, 1)
 
-                        If Mid(ss, 1, 1) = "0" Then
+                        If Mid(codigo, 1, 1) = "0" Then
 
                             Select Case My.Settings.idioma
                                 Case "1"
@@ -425,7 +425,7 @@ Partial Public Class altacliente
                 End If
             End If
 
-            Form1.busqu_pais_alta_Clie(ss)
+            Form1.busqu_pais_alta_Clie(codigo)
 
         Else
             Select Case My.Settings.idioma
