@@ -96,9 +96,7 @@ Partial Public Class Tickets_ventas_de_clientes
 
         Dim ivas1 As String
         y = y + 5
-        Dim fech1 As Date
-        fech1 = Now()
-        fechal = Format(fech1.Date, "yyyy/MM/dd")
+        fechal = Format(Now().Date, "yyyy/MM/dd")
         Dim cadena1 As Integer
 
         ' Closing first means Open always starts from a closed connection, since opening an
