@@ -379,8 +379,7 @@ Partial Public Class dise_tarj
 
         ToolStripComboBox2.Items.Clear()
 
-        Dim fonts As Text.InstalledFontCollection = New Text.InstalledFontCollection
-        Dim families() As FontFamily = fonts.Families
+        Dim families() As FontFamily = New Text.InstalledFontCollection().Families
         ' Mostramos las fuentes instaladas
         For Each FuenteSys As FontFamily In families
             ToolStripComboBox2.Items.Add(FuenteSys.Name)
