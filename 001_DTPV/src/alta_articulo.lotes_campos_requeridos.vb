@@ -76,7 +76,7 @@ Partial Public Class alta_articulo
                 Try
                     Form1.dbCon.Open()
                 Catch ex As MySqlException
-                    MsgBox(ex.Message.ToString)
+                    MsgBox(ex.Message)
                     Exit Sub
                 End Try
                 Dim SqlQuery As String = "update lotes set cant_articulo_lote=@cant where id = @id;"

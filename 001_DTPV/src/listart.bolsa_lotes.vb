@@ -220,7 +220,7 @@ Partial Public Class listart
                 Try
                     Form1.dbCon.Open()
                 Catch ex As MySqlException
-                    MsgBox(ex.Message.ToString())
+                    MsgBox(ex.Message)
                     Exit Sub
                 End Try
                 Dim del As String = "DELETE FROM lotes WHERE id = @id;"
@@ -277,7 +277,7 @@ Partial Public Class listart
                 Try
                     Form1.dbCon.Open()
                 Catch ex As MySqlException
-                    MsgBox(ex.Message.ToString())
+                    MsgBox(ex.Message)
                     Exit Sub
                 End Try
                 Dim sql_articulos As String = "update lotes set cant_articulo_lote=@cant where id = @id;"

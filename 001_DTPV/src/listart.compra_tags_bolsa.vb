@@ -203,7 +203,7 @@ Partial Public Class listart
             Form1.dbCon.Open()
         Catch ex As MySqlException
 
-            MsgBox(ex.Message.ToString)
+            MsgBox(ex.Message)
             open_db = False
             Exit Sub
         End Try
@@ -269,7 +269,7 @@ Partial Public Class listart
             Form1.dbCon.Open()
         Catch ex As MySqlException
 
-            MsgBox(ex.Message.ToString)
+            MsgBox(ex.Message)
             open_db = False
             Exit Sub
         End Try
@@ -332,7 +332,7 @@ Partial Public Class listart
             Form1.dbCon.Open()
         Catch ex As MySqlException
 
-            MsgBox(ex.Message.ToString)
+            MsgBox(ex.Message)
             open_db = False
             Exit Sub
         End Try
@@ -394,7 +394,7 @@ Partial Public Class listart
             Form1.dbCon.Open()
         Catch ex As MySqlException
 
-            MsgBox(ex.Message.ToString)
+            MsgBox(ex.Message)
             open_db = False
             Exit Sub
         End Try
@@ -501,8 +501,8 @@ Partial Public Class listart
                 Form1.dbCon.Open()
             Catch ex As MySqlException
 
-                MsgBox(ex.Message.ToString)
-                Form1.gestion_de_error(ex.Message.ToString)
+                MsgBox(ex.Message)
+                Form1.gestion_de_error(ex.Message)
                 Exit Sub
             End Try
             sql_m = "DELETE FROM TAGS_Numeros WHERE id = @id;"

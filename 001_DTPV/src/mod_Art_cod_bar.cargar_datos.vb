@@ -20,8 +20,8 @@ Partial Public Class mod_Art_cod_bar
         Try
             Form1.dbCon.Open()
         Catch err As System.Exception
-            MsgBox(err.Message.ToString)
-            Form1.gestion_de_error(err.Message.ToString)
+            MsgBox(err.Message)
+            Form1.gestion_de_error(err.Message)
             tabla = False
         End Try
         If Not tabla Then Exit Sub
