@@ -653,14 +653,14 @@ Partial Public Class alta_articulo
 
             cod.Text = Form1.ultart
             Form1.llenararticulos_nuevo()
-            Dim bus As String
+            Dim filtro_vendido As String
             ' The value "0" is passed when RadioButton3 is checked, and "1" otherwise.
             If RadioButton3.Checked = True Then
-                bus = "0"
+                filtro_vendido = "0"
             Else
-                bus = "1"
+                filtro_vendido = "1"
             End If
-            Form1.showgridbus_alta_tag(bus)
+            Form1.showgridbus_alta_tag(filtro_vendido)
 
         End If
 

@@ -12,11 +12,11 @@ Partial Public Class alta_articulo
             '-1 se pulsa en el nombre de la columna en vez de una celda
             Exit Sub
         Else
-            Dim tempvale As Object = _
+            Dim id_lote_fila As Object = _
                 DataGrid4.Rows(e.RowIndex).Cells(0).Value
             ' A row with an empty first cell has no batch id, so the current selection is left as
             ' it is.
-            If tempvale Is Nothing OrElse tempvale.ToString = "" Then
+            If id_lote_fila Is Nothing OrElse id_lote_fila.ToString = "" Then
                 Exit Sub
             End If
             id_lote.Text = DataGrid4.Rows(e.RowIndex).Cells(0).Value
@@ -35,9 +35,9 @@ Partial Public Class alta_articulo
             '-1 se pulsa en el nombre de la columna en vez de una celda
             Exit Sub
         Else
-            Dim tempvale As Object = _
+            Dim id_lote_fila As Object = _
                 DataGrid4.Rows(e.RowIndex).Cells(0).Value
-            If tempvale Is Nothing OrElse tempvale.ToString = "" Then
+            If id_lote_fila Is Nothing OrElse id_lote_fila.ToString = "" Then
                 Exit Sub
             End If
             id_lote.Text = DataGrid4.Rows(e.RowIndex).Cells(0).Value

@@ -126,11 +126,11 @@ Partial Public Class listart
         If e.RowIndex < 0 Then
             Exit Sub
         End If
-        Dim value2 As Object
-        value2 = DataGrid4.Rows(e.RowIndex).Cells(0).Value
+        Dim id_lote_fila As Object
+        id_lote_fila = DataGrid4.Rows(e.RowIndex).Cells(0).Value
         ' An empty batch id cell, as in the grid's blank new-row line, leaves the current
         ' selection unchanged.
-        If value2 Is Nothing OrElse value2.ToString = "" Then
+        If id_lote_fila Is Nothing OrElse id_lote_fila.ToString = "" Then
             Exit Sub
         End If
         ' This relies on the grid column order: 0 batch id, 1 article id, 2 description, 3
@@ -148,9 +148,9 @@ Partial Public Class listart
         If e.RowIndex < 0 Then
             Exit Sub
         End If
-        Dim value2 As Object
-        value2 = DataGrid4.Rows(e.RowIndex).Cells(0).Value
-        If value2 Is Nothing OrElse value2.ToString = "" Then
+        Dim id_lote_fila As Object
+        id_lote_fila = DataGrid4.Rows(e.RowIndex).Cells(0).Value
+        If id_lote_fila Is Nothing OrElse id_lote_fila.ToString = "" Then
             Exit Sub
         End If
         id_lote.Text = CType(DataGrid4.Rows(e.RowIndex).Cells(0).Value, String)
@@ -162,9 +162,9 @@ Partial Public Class listart
         If e.RowIndex < 0 Then
             Exit Sub
         End If
-        Dim value2 As Object
-        value2 = DataGrid4.Rows(e.RowIndex).Cells(0).Value
-        If value2 Is Nothing OrElse value2.ToString = "" Then
+        Dim id_lote_fila As Object
+        id_lote_fila = DataGrid4.Rows(e.RowIndex).Cells(0).Value
+        If id_lote_fila Is Nothing OrElse id_lote_fila.ToString = "" Then
             Exit Sub
         End If
         id_lote.Text = CType(DataGrid4.Rows(e.RowIndex).Cells(0).Value, String)
@@ -176,9 +176,9 @@ Partial Public Class listart
         If e.RowIndex < 0 Then
             Exit Sub
         End If
-        Dim value2 As Object
-        value2 = DataGrid4.Rows(e.RowIndex).Cells(0).Value
-        If value2 Is Nothing OrElse value2.ToString = "" Then
+        Dim id_lote_fila As Object
+        id_lote_fila = DataGrid4.Rows(e.RowIndex).Cells(0).Value
+        If id_lote_fila Is Nothing OrElse id_lote_fila.ToString = "" Then
             Exit Sub
         End If
         id_lote.Text = CType(DataGrid4.Rows(e.RowIndex).Cells(0).Value, String)

@@ -154,14 +154,14 @@ Partial Public Class listart
                 ' The list is refreshed only while CheckBox17 is checked, using the same filter as
                 ' Button28.
                 If CheckBox17.Checked Then
-                    Dim valuerb_local As String
+                    Dim filtro_vendido As String
                     If RadioButton12.Checked Then
-                        valuerb_local = "0"
+                        filtro_vendido = "0"
                     Else
-                        valuerb_local = "1"
+                        filtro_vendido = "1"
                     End If
 
-                    Form1.showgridbus_list_tag(valuerb_local)
+                    Form1.showgridbus_list_tag(filtro_vendido)
                 Else
 
                 End If
@@ -443,14 +443,14 @@ Partial Public Class listart
     ''' uses this mapping.
     ''' </summary>
     Private Sub Button28_Click(sender As System.Object, e As System.EventArgs) Handles Button28.Click
-        Dim valuerb As String
+        Dim filtro_vendido As String
         If RadioButton12.Checked Then
-            valuerb = "0"
+            filtro_vendido = "0"
         Else
-            valuerb = "1"
+            filtro_vendido = "1"
         End If
 
-        Form1.showgridbus_list_tag(valuerb)
+        Form1.showgridbus_list_tag(filtro_vendido)
     End Sub
 
     Private Sub Button29_Click(sender As System.Object, e As System.EventArgs) Handles Button29.Click
@@ -476,14 +476,14 @@ Partial Public Class listart
         ' The row updated is the one whose ID was last loaded into id_tag_m by a grid click.
         Form1.guardartag_numero(id_tag_m.Text, tag_n_m.Text, vendido)
 
-        Dim valuerb As String
+        Dim filtro_vendido As String
         If RadioButton12.Checked Then
-            valuerb = "0"
+            filtro_vendido = "0"
         Else
-            valuerb = "1"
+            filtro_vendido = "1"
         End If
 
-        Form1.showgridbus_list_tag(valuerb)
+        Form1.showgridbus_list_tag(filtro_vendido)
 
     End Sub
 
@@ -517,14 +517,14 @@ Partial Public Class listart
 
             Form1.dbCon.Close()
 
-            Dim valuerb As String
+            Dim filtro_vendido As String
             If RadioButton12.Checked Then
-                valuerb = "0"
+                filtro_vendido = "0"
             Else
-                valuerb = "1"
+                filtro_vendido = "1"
             End If
 
-            Form1.showgridbus_list_tag(valuerb)
+            Form1.showgridbus_list_tag(filtro_vendido)
             ' The fields are reset after the delete so the removed row's ID is not shown or
             ' reused.
             id_tag_m.Text = "---"
