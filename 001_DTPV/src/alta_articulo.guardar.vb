@@ -686,7 +686,6 @@ Partial Public Class alta_articulo
     End Sub
 
     Private Sub Label43_Click(sender As Object, e As EventArgs) Handles Label43.Click
-        Dim totalings As Integer
     End Sub
 
     Private Sub c6_TextChanged(sender As Object, e As EventArgs) Handles c6.TextChanged

@@ -237,7 +237,6 @@ Partial Public Class listart
     End Sub
 
     Private Sub Label43_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label43.Click
-        Dim ua As Integer
     End Sub
 
     Private Sub c6_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c6.TextChanged
