@@ -5,7 +5,7 @@ Partial Public Class mod_Art_cod_bar
     ''' Runs once, before the form is first shown. The two detached pages therefore never appear,
     ''' and nothing else on this screen should rely on them being in the tab strip.
     ''' </summary>
-    Private Sub listart_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub mod_Art_cod_bar_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
 
         ' Setting Parent to Nothing takes the page out of its TabControl, and that is how a tab is
         ' hidden here. A TabPage has no Visible switch that works for this. The page object stays
