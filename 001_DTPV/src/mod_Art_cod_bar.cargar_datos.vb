@@ -347,14 +347,14 @@ Partial Public Class mod_Art_cod_bar
             End Try
 
             'medida
-            Dim dt = reader.Item("unidad_medida")
+            Dim unidad_medida = reader.Item("unidad_medida")
             ' Only these three exact strings select a radio button. Any other value leaves the
             ' current selection unchanged.
-            If dt = "Unidad/es" Then
+            If unidad_medida = "Unidad/es" Then
                 Unidades.Checked = True
-            ElseIf dt = "Kg/s" Then
+            ElseIf unidad_medida = "Kg/s" Then
                 Kg.Checked = True
-            ElseIf dt = "Ltr/s" Then
+            ElseIf unidad_medida = "Ltr/s" Then
                 ltr.Checked = True
             End If
 
