@@ -351,8 +351,7 @@ Partial Public Class alta_articulo
                 altaingredientes.desc.Text = desc.Text
                 ' The path last held by OpenFileDialog1 is passed along as is. It is not checked
                 ' here.
-                Dim dir_temp = OpenFileDialog1.FileName
-                Form1.Guardar_ingrediente(altaingredientes.cod.Text, dir_temp)
+                Form1.Guardar_ingrediente(altaingredientes.cod.Text, OpenFileDialog1.FileName)
 
                 ingre_1.Items.Add(altaingredientes.cod.Text + " - " + desc.Text)
                 ' The new ingredient is selected by using the numeric value of its code as the
@@ -365,9 +364,7 @@ Partial Public Class alta_articulo
 
             End If
 
-            Dim dir = OpenFileDialog1.FileName
-
-            Form1.Guardar_articulo(cod.Text, dir)
+            Form1.Guardar_articulo(cod.Text, OpenFileDialog1.FileName)
 
             ' The dynamic-pricing settings are stored only after Guardar_articulo has created the
             ' article. They are then reset and the box is unchecked, so the next article starts
