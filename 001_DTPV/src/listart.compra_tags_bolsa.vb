@@ -66,10 +66,10 @@ Partial Public Class listart
         If pcp.Text = "" Then
             pcp.Text = "0,00"
         End If
-        valor = 1 + CDbl(iva.Text) / 100
+        divisor_iva = 1 + CDbl(iva.Text) / 100
         ' Undoes the tax on the cost price by dividing by 1 plus the rate over 100. For example,
         ' iva 21 gives 1.21 and pcp 121,00 gives psp 100,00.
-        psp.Text = Math.Round(CDbl(pcp.Text) / CDbl(valor), 2)
+        psp.Text = Math.Round(CDbl(pcp.Text) / CDbl(divisor_iva), 2)
         psp.Text = Form1.poner_ceros_importes(psp.Text)
 
         If psp.Text = "" Then

@@ -14,12 +14,12 @@ Partial Public Class listart
         If pc4.Text = "" Then
             pc4.Text = "0"
         End If
-        ' valor is the divisor, 1 plus the rate over 100: iva 21 gives 1.21 and iva 4 gives 1.04,
+        ' divisor_iva is 1 plus the rate over 100: iva 21 gives 1.21 and iva 4 gives 1.04,
         ' under any culture and for a rate with decimals.
-        valor = 1 + CDbl(iva.Text) / 100
+        divisor_iva = 1 + CDbl(iva.Text) / 100
         ' Example: pc4 121 with iva 21 gives 121 / 1.21 = 100. Math.Round with no mode rounds
         ' exact halves to the even digit.
-        ps4.Text = Math.Round(CDbl(pc4.Text) / valor, 2)
+        ps4.Text = Math.Round(CDbl(pc4.Text) / divisor_iva, 2)
 
     End Sub
 
@@ -30,8 +30,8 @@ Partial Public Class listart
         If pc5.Text = "" Then
             pc5.Text = "0"
         End If
-        valor = 1 + CDbl(iva.Text) / 100
-        ps5.Text = Math.Round(CDbl(pc5.Text) / valor, 2)
+        divisor_iva = 1 + CDbl(iva.Text) / 100
+        ps5.Text = Math.Round(CDbl(pc5.Text) / divisor_iva, 2)
     End Sub
 
     ''' <summary>
@@ -41,8 +41,8 @@ Partial Public Class listart
         If pc6.Text = "" Then
             pc6.Text = "0"
         End If
-        valor = 1 + CDbl(iva.Text) / 100
-        ps6.Text = Math.Round(CDbl(pc6.Text) / valor, 2)
+        divisor_iva = 1 + CDbl(iva.Text) / 100
+        ps6.Text = Math.Round(CDbl(pc6.Text) / divisor_iva, 2)
 
     End Sub
 
@@ -53,8 +53,8 @@ Partial Public Class listart
         If pc7.Text = "" Then
             pc7.Text = "0"
         End If
-        valor = 1 + CDbl(iva.Text) / 100
-        ps7.Text = Math.Round(CDbl(pc7.Text) / valor, 2)
+        divisor_iva = 1 + CDbl(iva.Text) / 100
+        ps7.Text = Math.Round(CDbl(pc7.Text) / divisor_iva, 2)
 
     End Sub
 
@@ -65,8 +65,8 @@ Partial Public Class listart
         If pc8.Text = "" Then
             pc8.Text = "0"
         End If
-        valor = 1 + CDbl(iva.Text) / 100
-        ps8.Text = Math.Round(CDbl(pc8.Text) / valor, 2)
+        divisor_iva = 1 + CDbl(iva.Text) / 100
+        ps8.Text = Math.Round(CDbl(pc8.Text) / divisor_iva, 2)
     End Sub
 
     ''' <summary>
@@ -76,8 +76,8 @@ Partial Public Class listart
         If pc9.Text = "" Then
             pc9.Text = "0"
         End If
-        valor = 1 + CDbl(iva.Text) / 100
-        ps9.Text = Math.Round(CDbl(pc9.Text) / valor, 2)
+        divisor_iva = 1 + CDbl(iva.Text) / 100
+        ps9.Text = Math.Round(CDbl(pc9.Text) / divisor_iva, 2)
     End Sub
 
     ''' <summary>
@@ -866,23 +866,23 @@ Partial Public Class listart
     ''' Tax-inclusive tpc1 back to net tps1, with the same divisor as pc4.
     ''' </summary>
     Private Sub tpc1_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles tpc1.Validated
-        valor = 1 + CDbl(iva.Text) / 100
+        divisor_iva = 1 + CDbl(iva.Text) / 100
         ' A blank tpc1 is written back as 0, so CDbl has a number to convert.
         If tpc1.Text = "" Then
             tpc1.Text = "0"
         End If
-        tps1.Text = Math.Round(CDbl(tpc1.Text) / valor, 2)
+        tps1.Text = Math.Round(CDbl(tpc1.Text) / divisor_iva, 2)
     End Sub
 
     ''' <summary>
     ''' Same as tpc1, from tpc2 into tps2.
     ''' </summary>
     Private Sub tpc2_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles tpc2.Validated
-        valor = 1 + CDbl(iva.Text) / 100
+        divisor_iva = 1 + CDbl(iva.Text) / 100
         If tpc2.Text = "" Then
             tpc2.Text = "0"
         End If
-        tps2.Text = Math.Round(CDbl(tpc2.Text) / valor, 2)
+        tps2.Text = Math.Round(CDbl(tpc2.Text) / divisor_iva, 2)
     End Sub
 
 End Class

@@ -10,86 +10,86 @@ Partial Public Class listart
         If Not IsNumeric(tpc3.Text) OrElse Not IsNumeric(iva.Text) Then Exit Sub
         ' The divisor is 1 plus the rate over 100, taken from the rate as a number, so rate 4
         ' gives 1.04 and rate 21 gives 1.21.
-        valor = 1 + CDbl(iva.Text) / 100
+        divisor_iva = 1 + CDbl(iva.Text) / 100
         ' Gross divided by one plus the rate gives the net price. For example, 12,10 at rate 21
         ' gives 12,10 / 1,21 = 10,00. If the box holds text that is not a number, nothing is
         ' computed and the net box keeps its old value.
-        tps3.Text = Math.Round(tpc3.Text / valor, 2)
+        tps3.Text = Math.Round(tpc3.Text / divisor_iva, 2)
     End Sub
     Private Sub tpc4_Validated(sender As Object, e As System.EventArgs) Handles tpc4.Validated
         If Not IsNumeric(tpc4.Text) OrElse Not IsNumeric(iva.Text) Then Exit Sub
-        valor = 1 + CDbl(iva.Text) / 100
-        tps4.Text = Math.Round(tpc4.Text / valor, 2)
+        divisor_iva = 1 + CDbl(iva.Text) / 100
+        tps4.Text = Math.Round(tpc4.Text / divisor_iva, 2)
     End Sub
     Private Sub tpc5_Validated(sender As Object, e As System.EventArgs) Handles tpc5.Validated
         If Not IsNumeric(tpc5.Text) OrElse Not IsNumeric(iva.Text) Then Exit Sub
-        valor = 1 + CDbl(iva.Text) / 100
-        tps5.Text = Math.Round(tpc5.Text / valor, 2)
+        divisor_iva = 1 + CDbl(iva.Text) / 100
+        tps5.Text = Math.Round(tpc5.Text / divisor_iva, 2)
     End Sub
     Private Sub tpc6_Validated(sender As Object, e As System.EventArgs) Handles tpc6.Validated
         If Not IsNumeric(tpc6.Text) OrElse Not IsNumeric(iva.Text) Then Exit Sub
-        valor = 1 + CDbl(iva.Text) / 100
-        tps6.Text = Math.Round(tpc6.Text / valor, 2)
+        divisor_iva = 1 + CDbl(iva.Text) / 100
+        tps6.Text = Math.Round(tpc6.Text / divisor_iva, 2)
     End Sub
     Private Sub tpc7_Validated(sender As Object, e As System.EventArgs) Handles tpc7.Validated
         If Not IsNumeric(tpc7.Text) OrElse Not IsNumeric(iva.Text) Then Exit Sub
-        valor = 1 + CDbl(iva.Text) / 100
-        tps7.Text = Math.Round(tpc7.Text / valor, 2)
+        divisor_iva = 1 + CDbl(iva.Text) / 100
+        tps7.Text = Math.Round(tpc7.Text / divisor_iva, 2)
     End Sub
     Private Sub tpc8_Validated(sender As Object, e As System.EventArgs) Handles tpc8.Validated
         If Not IsNumeric(tpc8.Text) OrElse Not IsNumeric(iva.Text) Then Exit Sub
-        valor = 1 + CDbl(iva.Text) / 100
-        tps8.Text = Math.Round(tpc8.Text / valor, 2)
+        divisor_iva = 1 + CDbl(iva.Text) / 100
+        tps8.Text = Math.Round(tpc8.Text / divisor_iva, 2)
     End Sub
     Private Sub tpc9_Validated(sender As Object, e As System.EventArgs) Handles tpc9.Validated
         If Not IsNumeric(tpc9.Text) OrElse Not IsNumeric(iva.Text) Then Exit Sub
-        valor = 1 + CDbl(iva.Text) / 100
-        tps9.Text = Math.Round(tpc9.Text / valor, 2)
+        divisor_iva = 1 + CDbl(iva.Text) / 100
+        tps9.Text = Math.Round(tpc9.Text / divisor_iva, 2)
     End Sub
     Private Sub cpc1_Validated(sender As Object, e As System.EventArgs) Handles cpc1.Validated
         If Not IsNumeric(cpc1.Text) OrElse Not IsNumeric(iva.Text) Then Exit Sub
-        valor = 1 + CDbl(iva.Text) / 100
-        cps1.Text = Math.Round(cpc1.Text / valor, 2)
+        divisor_iva = 1 + CDbl(iva.Text) / 100
+        cps1.Text = Math.Round(cpc1.Text / divisor_iva, 2)
     End Sub
     Private Sub cpc2_Validated(sender As Object, e As System.EventArgs) Handles cpc2.Validated
         If Not IsNumeric(cpc2.Text) OrElse Not IsNumeric(iva.Text) Then Exit Sub
-        valor = 1 + CDbl(iva.Text) / 100
-        cps2.Text = Math.Round(cpc2.Text / valor, 2)
+        divisor_iva = 1 + CDbl(iva.Text) / 100
+        cps2.Text = Math.Round(cpc2.Text / divisor_iva, 2)
     End Sub
     Private Sub cpc3_Validated(sender As Object, e As System.EventArgs) Handles cpc3.Validated
         If Not IsNumeric(cpc3.Text) OrElse Not IsNumeric(iva.Text) Then Exit Sub
-        valor = 1 + CDbl(iva.Text) / 100
-        cps3.Text = Math.Round(cpc3.Text / valor, 2)
+        divisor_iva = 1 + CDbl(iva.Text) / 100
+        cps3.Text = Math.Round(cpc3.Text / divisor_iva, 2)
     End Sub
     Private Sub cpc4_Validated(sender As Object, e As System.EventArgs) Handles cpc4.Validated
         If Not IsNumeric(cpc4.Text) OrElse Not IsNumeric(iva.Text) Then Exit Sub
-        valor = 1 + CDbl(iva.Text) / 100
-        cps4.Text = Math.Round(cpc4.Text / valor, 2)
+        divisor_iva = 1 + CDbl(iva.Text) / 100
+        cps4.Text = Math.Round(cpc4.Text / divisor_iva, 2)
     End Sub
     Private Sub cpc5_Validated(sender As Object, e As System.EventArgs) Handles cpc5.Validated
         If Not IsNumeric(cpc5.Text) OrElse Not IsNumeric(iva.Text) Then Exit Sub
-        valor = 1 + CDbl(iva.Text) / 100
-        cps5.Text = Math.Round(cpc5.Text / valor, 2)
+        divisor_iva = 1 + CDbl(iva.Text) / 100
+        cps5.Text = Math.Round(cpc5.Text / divisor_iva, 2)
     End Sub
     Private Sub cpc6_Validated(sender As Object, e As System.EventArgs) Handles cpc6.Validated
         If Not IsNumeric(cpc6.Text) OrElse Not IsNumeric(iva.Text) Then Exit Sub
-        valor = 1 + CDbl(iva.Text) / 100
-        cps6.Text = Math.Round(cpc6.Text / valor, 2)
+        divisor_iva = 1 + CDbl(iva.Text) / 100
+        cps6.Text = Math.Round(cpc6.Text / divisor_iva, 2)
     End Sub
     Private Sub cpc7_Validated(sender As Object, e As System.EventArgs) Handles cpc7.Validated
         If Not IsNumeric(cpc7.Text) OrElse Not IsNumeric(iva.Text) Then Exit Sub
-        valor = 1 + CDbl(iva.Text) / 100
-        cps7.Text = Math.Round(cpc7.Text / valor, 2)
+        divisor_iva = 1 + CDbl(iva.Text) / 100
+        cps7.Text = Math.Round(cpc7.Text / divisor_iva, 2)
     End Sub
     Private Sub cpc8_Validated(sender As Object, e As System.EventArgs) Handles cpc8.Validated
         If Not IsNumeric(cpc8.Text) OrElse Not IsNumeric(iva.Text) Then Exit Sub
-        valor = 1 + CDbl(iva.Text) / 100
-        cps8.Text = Math.Round(cpc8.Text / valor, 2)
+        divisor_iva = 1 + CDbl(iva.Text) / 100
+        cps8.Text = Math.Round(cpc8.Text / divisor_iva, 2)
     End Sub
     Private Sub cpc9_Validated(sender As Object, e As System.EventArgs) Handles cpc9.Validated
         If Not IsNumeric(cpc9.Text) OrElse Not IsNumeric(iva.Text) Then Exit Sub
-        valor = 1 + CDbl(iva.Text) / 100
-        cps9.Text = Math.Round(cpc9.Text / valor, 2)
+        divisor_iva = 1 + CDbl(iva.Text) / 100
+        cps9.Text = Math.Round(cpc9.Text / divisor_iva, 2)
     End Sub
     ''' <summary>
     ''' Hides rather than closes, so the form instance and the prices typed into it remain for the

@@ -291,10 +291,10 @@ Partial Public Class listart
         End If
         ' The multiplier is 1 plus the VAT rate over 100, taken from the rate as a number, so VAT
         ' 21 gives 1.21 and VAT 4 gives 1.04.
-        valor = 1 + CDbl(iva.Text) / 100
+        divisor_iva = 1 + CDbl(iva.Text) / 100
         ' Gross to net, for example 121 / 1,21 = 100. Math.Round rounds halves to even by default,
         ' so 0.125 becomes 0.12, not 0.13.
-        ps1.Text = Math.Round(pc1.Text / valor, 2)
+        ps1.Text = Math.Round(pc1.Text / divisor_iva, 2)
 
 
 
@@ -318,8 +318,8 @@ Partial Public Class listart
         If pc2.Text = "" Then
             pc2.Text = "0"
         End If
-        valor = 1 + CDbl(iva.Text) / 100
-        ps2.Text = Math.Round(pc2.Text / valor, 2)
+        divisor_iva = 1 + CDbl(iva.Text) / 100
+        ps2.Text = Math.Round(pc2.Text / divisor_iva, 2)
 
 
     End Sub
@@ -331,7 +331,7 @@ Partial Public Class listart
         If pc3.Text = "" Then
             pc3.Text = "0"
         End If
-        valor = 1 + CDbl(iva.Text) / 100
-        ps3.Text = Math.Round(pc3.Text / valor, 2)
+        divisor_iva = 1 + CDbl(iva.Text) / 100
+        ps3.Text = Math.Round(pc3.Text / divisor_iva, 2)
     End Sub
 End Class

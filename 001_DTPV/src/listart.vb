@@ -356,10 +356,10 @@ Partial Public Class listart
 
     ''' <summary>
     ''' Dim at class level declares Private fields. Both start as Nothing rather than an empty
-    ''' string. The comparison valor = "" is True for Nothing in Visual Basic, but valor.Length
-    ''' throws NullReferenceException.
+    ''' string. The comparison divisor_iva = "" is True for Nothing in Visual Basic, but
+    ''' divisor_iva.Length throws NullReferenceException.
     ''' </summary>
-    Dim valor As String
+    Dim divisor_iva As String
     ''' <summary>
     ''' n_familia is Public on a Public form, so any code holding a reference to this form can set
     ''' it. It is not Shared, so each form instance keeps its own copy, and it starts as Nothing.
