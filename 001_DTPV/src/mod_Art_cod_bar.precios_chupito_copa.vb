@@ -56,11 +56,11 @@ Partial Public Class mod_Art_cod_bar
 
         ' The divisor is 1 plus the rate over 100, taken from the rate as a number as
         ' ps1_Validated does, so a rate of 21 gives 1.21.
-        valor = 1 + CDbl(ComboBox1.Text) / 100
+        divisor_iva = 1 + CDbl(ComboBox1.Text) / 100
         ' Mid keeps at most the first 20 characters of the quotient's text. This cuts the text
         ' rather than rounding it; for example, 10 / 1.21 = 8.2644628099173... is shown cut to 20
         ' characters.
-        ps1.Text = Mid(CDbl(pc1.Text) / CDbl(valor), 1, 20)
+        ps1.Text = Mid(CDbl(pc1.Text) / CDbl(divisor_iva), 1, 20)
 
 
     End Sub
@@ -91,8 +91,8 @@ Partial Public Class mod_Art_cod_bar
         End If
 
 
-        valor = 1 + CDbl(ComboBox1.Text) / 100
-        ps2.Text = Mid(CDbl(pc2.Text) / CDbl(valor), 1, 20)
+        divisor_iva = 1 + CDbl(ComboBox1.Text) / 100
+        ps2.Text = Mid(CDbl(pc2.Text) / CDbl(divisor_iva), 1, 20)
 
     End Sub
 
@@ -105,8 +105,8 @@ Partial Public Class mod_Art_cod_bar
         End If
 
 
-        valor = 1 + CDbl(ComboBox1.Text) / 100
-        ps3.Text = Mid(CDbl(pc3.Text) / CDbl(valor), 1, 20)
+        divisor_iva = 1 + CDbl(ComboBox1.Text) / 100
+        ps3.Text = Mid(CDbl(pc3.Text) / CDbl(divisor_iva), 1, 20)
 
     End Sub
 
@@ -119,8 +119,8 @@ Partial Public Class mod_Art_cod_bar
         End If
 
 
-        valor = 1 + CDbl(ComboBox1.Text) / 100
-        ps4.Text = Mid(CDbl(pc4.Text) / CDbl(valor), 1, 20)
+        divisor_iva = 1 + CDbl(ComboBox1.Text) / 100
+        ps4.Text = Mid(CDbl(pc4.Text) / CDbl(divisor_iva), 1, 20)
 
     End Sub
 
@@ -133,8 +133,8 @@ Partial Public Class mod_Art_cod_bar
         End If
 
 
-        valor = 1 + CDbl(ComboBox1.Text) / 100
-        ps5.Text = Mid(CDbl(pc5.Text) / CDbl(valor), 1, 20)
+        divisor_iva = 1 + CDbl(ComboBox1.Text) / 100
+        ps5.Text = Mid(CDbl(pc5.Text) / CDbl(divisor_iva), 1, 20)
 
 
     End Sub
@@ -148,8 +148,8 @@ Partial Public Class mod_Art_cod_bar
         End If
 
 
-        valor = 1 + CDbl(ComboBox1.Text) / 100
-        ps6.Text = Mid(CDbl(pc6.Text) / CDbl(valor), 1, 20)
+        divisor_iva = 1 + CDbl(ComboBox1.Text) / 100
+        ps6.Text = Mid(CDbl(pc6.Text) / CDbl(divisor_iva), 1, 20)
 
     End Sub
 
@@ -161,8 +161,8 @@ Partial Public Class mod_Art_cod_bar
             pc7.Text = "0"
         End If
 
-        valor = 1 + CDbl(ComboBox1.Text) / 100
-        ps7.Text = Mid(CDbl(pc7.Text) / CDbl(valor), 1, 20)
+        divisor_iva = 1 + CDbl(ComboBox1.Text) / 100
+        ps7.Text = Mid(CDbl(pc7.Text) / CDbl(divisor_iva), 1, 20)
 
     End Sub
 
@@ -175,8 +175,8 @@ Partial Public Class mod_Art_cod_bar
         End If
 
 
-        valor = 1 + CDbl(ComboBox1.Text) / 100
-        ps8.Text = Mid(CDbl(pc8.Text) / CDbl(valor), 1, 20)
+        divisor_iva = 1 + CDbl(ComboBox1.Text) / 100
+        ps8.Text = Mid(CDbl(pc8.Text) / CDbl(divisor_iva), 1, 20)
 
     End Sub
 
@@ -188,8 +188,8 @@ Partial Public Class mod_Art_cod_bar
             pc9.Text = "0"
         End If
 
-        valor = 1 + CDbl(ComboBox1.Text) / 100
-        ps9.Text = Mid(CDbl(pc9.Text) / CDbl(valor), 1, 20)
+        divisor_iva = 1 + CDbl(ComboBox1.Text) / 100
+        ps9.Text = Mid(CDbl(pc9.Text) / CDbl(divisor_iva), 1, 20)
 
     End Sub
 

@@ -49,58 +49,58 @@ Partial Public Class mod_Art_cod_bar
         ' The divisor is 1 plus the rate over 100, taken from the rate as a number just as the
         ' forward formulas do, so the two directions agree. At rate 7, 107 / 1.07 gives back
         ' 100, the net value the forward step turned into 107.
-        valor = 1 + CDbl(Me.ComboBox1.Text) / 100
+        divisor_iva = 1 + CDbl(Me.ComboBox1.Text) / 100
         ' Mid keeps at most the first 20 characters of the quotient's text, cutting it and never
         ' rounding.
-        tps1.Text = Mid(tpc1.Text / valor, 1, 20)
+        tps1.Text = Mid(tpc1.Text / divisor_iva, 1, 20)
     End Sub
 
     Private Sub tpc2_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles tpc2.Validated
         If Not IsNumeric(tpc2.Text) OrElse Not IsNumeric(Me.ComboBox1.Text) Then Exit Sub
-        valor = 1 + CDbl(Me.ComboBox1.Text) / 100
-        tps2.Text = Mid(tpc2.Text / valor, 1, 20)
+        divisor_iva = 1 + CDbl(Me.ComboBox1.Text) / 100
+        tps2.Text = Mid(tpc2.Text / divisor_iva, 1, 20)
     End Sub
 
     Private Sub tpc3_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles tpc3.Validated
         If Not IsNumeric(tpc3.Text) OrElse Not IsNumeric(Me.ComboBox1.Text) Then Exit Sub
-        valor = 1 + CDbl(Me.ComboBox1.Text) / 100
-        tps3.Text = Mid(tpc3.Text / valor, 1, 20)
+        divisor_iva = 1 + CDbl(Me.ComboBox1.Text) / 100
+        tps3.Text = Mid(tpc3.Text / divisor_iva, 1, 20)
     End Sub
 
     Private Sub tpc4_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles tpc4.Validated
         If Not IsNumeric(tpc4.Text) OrElse Not IsNumeric(Me.ComboBox1.Text) Then Exit Sub
-        valor = 1 + CDbl(Me.ComboBox1.Text) / 100
-        tps4.Text = Mid(tpc4.Text / valor, 1, 20)
+        divisor_iva = 1 + CDbl(Me.ComboBox1.Text) / 100
+        tps4.Text = Mid(tpc4.Text / divisor_iva, 1, 20)
     End Sub
 
     Private Sub tpc5_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles tpc5.Validated
         If Not IsNumeric(tpc5.Text) OrElse Not IsNumeric(Me.ComboBox1.Text) Then Exit Sub
-        valor = 1 + CDbl(Me.ComboBox1.Text) / 100
-        tps5.Text = Mid(tpc5.Text / valor, 1, 20)
+        divisor_iva = 1 + CDbl(Me.ComboBox1.Text) / 100
+        tps5.Text = Mid(tpc5.Text / divisor_iva, 1, 20)
     End Sub
 
     Private Sub tpc6_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles tpc6.Validated
         If Not IsNumeric(tpc6.Text) OrElse Not IsNumeric(Me.ComboBox1.Text) Then Exit Sub
-        valor = 1 + CDbl(Me.ComboBox1.Text) / 100
-        tps6.Text = Mid(tpc6.Text / valor, 1, 20)
+        divisor_iva = 1 + CDbl(Me.ComboBox1.Text) / 100
+        tps6.Text = Mid(tpc6.Text / divisor_iva, 1, 20)
     End Sub
 
     Private Sub tpc7_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles tpc7.Validated
         If Not IsNumeric(tpc7.Text) OrElse Not IsNumeric(Me.ComboBox1.Text) Then Exit Sub
-        valor = 1 + CDbl(Me.ComboBox1.Text) / 100
-        tps7.Text = Mid(tpc7.Text / valor, 1, 20)
+        divisor_iva = 1 + CDbl(Me.ComboBox1.Text) / 100
+        tps7.Text = Mid(tpc7.Text / divisor_iva, 1, 20)
     End Sub
 
     Private Sub tpc8_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles tpc8.Validated
         If Not IsNumeric(tpc8.Text) OrElse Not IsNumeric(Me.ComboBox1.Text) Then Exit Sub
-        valor = 1 + CDbl(Me.ComboBox1.Text) / 100
-        tps8.Text = Mid(tpc8.Text / valor, 1, 20)
+        divisor_iva = 1 + CDbl(Me.ComboBox1.Text) / 100
+        tps8.Text = Mid(tpc8.Text / divisor_iva, 1, 20)
     End Sub
 
     Private Sub tpc9_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles tpc9.Validated
         If Not IsNumeric(tpc9.Text) OrElse Not IsNumeric(Me.ComboBox1.Text) Then Exit Sub
-        valor = 1 + CDbl(Me.ComboBox1.Text) / 100
-        tps9.Text = Mid(tpc9.Text / valor, 1, 20)
+        divisor_iva = 1 + CDbl(Me.ComboBox1.Text) / 100
+        tps9.Text = Mid(tpc9.Text / divisor_iva, 1, 20)
     End Sub
 
     ''' <summary>
@@ -109,56 +109,56 @@ Partial Public Class mod_Art_cod_bar
     ''' </summary>
     Private Sub cpc1_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles cpc1.Validated
         If Not IsNumeric(cpc1.Text) OrElse Not IsNumeric(Me.ComboBox1.Text) Then Exit Sub
-        valor = 1 + CDbl(Me.ComboBox1.Text) / 100
-        cps1.Text = Mid(cpc1.Text / valor, 1, 20)
+        divisor_iva = 1 + CDbl(Me.ComboBox1.Text) / 100
+        cps1.Text = Mid(cpc1.Text / divisor_iva, 1, 20)
     End Sub
 
     Private Sub cpc2_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles cpc2.Validated
         If Not IsNumeric(cpc2.Text) OrElse Not IsNumeric(Me.ComboBox1.Text) Then Exit Sub
-        valor = 1 + CDbl(Me.ComboBox1.Text) / 100
-        cps2.Text = Mid(cpc2.Text / valor, 1, 20)
+        divisor_iva = 1 + CDbl(Me.ComboBox1.Text) / 100
+        cps2.Text = Mid(cpc2.Text / divisor_iva, 1, 20)
     End Sub
 
     Private Sub cpc3_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles cpc3.Validated
         If Not IsNumeric(cpc3.Text) OrElse Not IsNumeric(Me.ComboBox1.Text) Then Exit Sub
-        valor = 1 + CDbl(Me.ComboBox1.Text) / 100
-        cps3.Text = Mid(cpc3.Text / valor, 1, 20)
+        divisor_iva = 1 + CDbl(Me.ComboBox1.Text) / 100
+        cps3.Text = Mid(cpc3.Text / divisor_iva, 1, 20)
     End Sub
 
     Private Sub cpc4_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles cpc4.Validated
         If Not IsNumeric(cpc4.Text) OrElse Not IsNumeric(Me.ComboBox1.Text) Then Exit Sub
-        valor = 1 + CDbl(Me.ComboBox1.Text) / 100
-        cps4.Text = Mid(cpc4.Text / valor, 1, 20)
+        divisor_iva = 1 + CDbl(Me.ComboBox1.Text) / 100
+        cps4.Text = Mid(cpc4.Text / divisor_iva, 1, 20)
     End Sub
 
     Private Sub cpc5_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles cpc5.Validated
         If Not IsNumeric(cpc5.Text) OrElse Not IsNumeric(Me.ComboBox1.Text) Then Exit Sub
-        valor = 1 + CDbl(Me.ComboBox1.Text) / 100
-        cps5.Text = Mid(cpc5.Text / valor, 1, 20)
+        divisor_iva = 1 + CDbl(Me.ComboBox1.Text) / 100
+        cps5.Text = Mid(cpc5.Text / divisor_iva, 1, 20)
     End Sub
 
     Private Sub cpc6_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles cpc6.Validated
         If Not IsNumeric(cpc6.Text) OrElse Not IsNumeric(Me.ComboBox1.Text) Then Exit Sub
-        valor = 1 + CDbl(Me.ComboBox1.Text) / 100
-        cps6.Text = Mid(cpc6.Text / valor, 1, 20)
+        divisor_iva = 1 + CDbl(Me.ComboBox1.Text) / 100
+        cps6.Text = Mid(cpc6.Text / divisor_iva, 1, 20)
     End Sub
 
     Private Sub cpc7_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles cpc7.Validated
         If Not IsNumeric(cpc7.Text) OrElse Not IsNumeric(Me.ComboBox1.Text) Then Exit Sub
-        valor = 1 + CDbl(Me.ComboBox1.Text) / 100
-        cps7.Text = Mid(cpc7.Text / valor, 1, 20)
+        divisor_iva = 1 + CDbl(Me.ComboBox1.Text) / 100
+        cps7.Text = Mid(cpc7.Text / divisor_iva, 1, 20)
     End Sub
 
     Private Sub cpc8_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles cpc8.Validated
         If Not IsNumeric(cpc8.Text) OrElse Not IsNumeric(Me.ComboBox1.Text) Then Exit Sub
-        valor = 1 + CDbl(Me.ComboBox1.Text) / 100
-        cps8.Text = Mid(cpc8.Text / valor, 1, 20)
+        divisor_iva = 1 + CDbl(Me.ComboBox1.Text) / 100
+        cps8.Text = Mid(cpc8.Text / divisor_iva, 1, 20)
     End Sub
 
     Private Sub cpc9_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles cpc9.Validated
         If Not IsNumeric(cpc9.Text) OrElse Not IsNumeric(Me.ComboBox1.Text) Then Exit Sub
-        valor = 1 + CDbl(Me.ComboBox1.Text) / 100
-        cps9.Text = Mid(cpc9.Text / valor, 1, 20)
+        divisor_iva = 1 + CDbl(Me.ComboBox1.Text) / 100
+        cps9.Text = Mid(cpc9.Text / divisor_iva, 1, 20)
     End Sub
 
 #End Region

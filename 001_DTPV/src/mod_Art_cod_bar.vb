@@ -74,7 +74,7 @@ Partial Public Class mod_Art_cod_bar
     ''' visible to all its methods. As Strings they start as Nothing, not as an empty string, so
     ''' member calls such as .Length or .Trim throw until something assigns them.
     ''' </summary>
-    Dim valor, fami1 As String
+    Dim divisor_iva, fami1 As String
     ''' <summary>
     ''' Public, so code outside this form can set it before or after the form is shown. It stays
     ''' Nothing until something assigns it.
