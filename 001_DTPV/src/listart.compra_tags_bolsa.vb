@@ -218,15 +218,15 @@ Partial Public Class listart
 
         Try
 
-            Dim dbReader_importado As IDataReader = cmd.ExecuteReader()
+            Dim dbReader_tag As IDataReader = cmd.ExecuteReader()
 
-            While dbReader_importado.Read()
+            While dbReader_tag.Read()
                 Try
 
-                    id_tag_m.Text = dbReader_importado("ID")
-                    tag_n_m.Text = dbReader_importado("N_TAG_Serie")
+                    id_tag_m.Text = dbReader_tag("ID")
+                    tag_n_m.Text = dbReader_tag("N_TAG_Serie")
 
-                    vendido_local = dbReader_importado("Vendido")
+                    vendido_local = dbReader_tag("Vendido")
                     ' Vendido "1" selects RadioButton11; any other value selects RadioButton10.
                     ' Button29 writes these same two codes back.
                     If vendido_local = "1" Then
@@ -284,15 +284,15 @@ Partial Public Class listart
 
         Try
 
-            Dim dbReader_importado As IDataReader = cmd.ExecuteReader()
+            Dim dbReader_tag As IDataReader = cmd.ExecuteReader()
 
-            While dbReader_importado.Read()
+            While dbReader_tag.Read()
                 Try
 
-                    id_tag_m.Text = dbReader_importado("ID")
-                    tag_n_m.Text = dbReader_importado("N_TAG_Serie")
+                    id_tag_m.Text = dbReader_tag("ID")
+                    tag_n_m.Text = dbReader_tag("N_TAG_Serie")
 
-                    vendido_local = dbReader_importado("Vendido")
+                    vendido_local = dbReader_tag("Vendido")
                     If vendido_local = "1" Then
                         RadioButton11.Checked = True
 
@@ -347,15 +347,15 @@ Partial Public Class listart
 
         Try
 
-            Dim dbReader_importado As IDataReader = cmd.ExecuteReader()
+            Dim dbReader_tag As IDataReader = cmd.ExecuteReader()
 
-            While dbReader_importado.Read()
+            While dbReader_tag.Read()
                 Try
 
-                    id_tag_m.Text = dbReader_importado("ID")
-                    tag_n_m.Text = dbReader_importado("N_TAG_Serie")
+                    id_tag_m.Text = dbReader_tag("ID")
+                    tag_n_m.Text = dbReader_tag("N_TAG_Serie")
 
-                    vendido_local = dbReader_importado("Vendido")
+                    vendido_local = dbReader_tag("Vendido")
                     If vendido_local = "1" Then
                         RadioButton11.Checked = True
 
@@ -409,15 +409,15 @@ Partial Public Class listart
 
         Try
 
-            Dim dbReader_importado As IDataReader = cmd.ExecuteReader()
+            Dim dbReader_tag As IDataReader = cmd.ExecuteReader()
 
-            While dbReader_importado.Read()
+            While dbReader_tag.Read()
                 Try
 
-                    id_tag_m.Text = dbReader_importado("ID")
-                    tag_n_m.Text = dbReader_importado("N_TAG_Serie")
+                    id_tag_m.Text = dbReader_tag("ID")
+                    tag_n_m.Text = dbReader_tag("N_TAG_Serie")
 
-                    vendido_local = dbReader_importado("Vendido")
+                    vendido_local = dbReader_tag("Vendido")
                     If vendido_local = "1" Then
                         RadioButton11.Checked = True
 
