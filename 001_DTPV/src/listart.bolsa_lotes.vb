@@ -280,21 +280,21 @@ Partial Public Class listart
                     MsgBox(ex.Message)
                     Exit Sub
                 End Try
-                Dim sql_articulos As String = "update lotes set cant_articulo_lote=@cant where id = @id;"
+                Dim sql_lote As String = "update lotes set cant_articulo_lote=@cant where id = @id;"
 
-                Dim cmd_art As New MySqlCommand
-                cmd_art.CommandText = sql_articulos
-                cmd_art.CommandType = CommandType.Text
-                cmd_art.Connection = Form1.dbCon
+                Dim cmd_lote As New MySqlCommand
+                cmd_lote.CommandText = sql_lote
+                cmd_lote.CommandType = CommandType.Text
+                cmd_lote.Connection = Form1.dbCon
                 ' The quantity is sent as the text typed in cant_Art, and the row is chosen by the
                 ' batch id taken from the selected grid line.
-                cmd_art.Parameters.AddWithValue("@cant", cant_Art.Text)
-                cmd_art.Parameters.AddWithValue("@id", id)
+                cmd_lote.Parameters.AddWithValue("@cant", cant_Art.Text)
+                cmd_lote.Parameters.AddWithValue("@id", id)
                 Try
-                    cmd_art.ExecuteNonQuery()
+                    cmd_lote.ExecuteNonQuery()
                 Finally
                     Form1.dbCon.Close()
-                    cmd_art.Dispose()
+                    cmd_lote.Dispose()
                 End Try
 
                 ' The grid is reloaded before the selection is cleared, so it shows the quantity
