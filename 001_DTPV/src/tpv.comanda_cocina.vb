@@ -205,9 +205,9 @@ Partial Public Class tpv
         Try
 
         Catch myerror As MySqlException
-            MsgBox(myerror.Message.ToString)
-            Form1.insertar_notificacion(" Error " & myerror.Message.ToString)
-            Form1.gestion_de_error(myerror.Message.ToString)
+            MsgBox(myerror.Message)
+            Form1.insertar_notificacion(" Error " & myerror.Message)
+            Form1.gestion_de_error(myerror.Message)
             resultado = False
         End Try
         'Creamos las variables para las tablas temporales de las distintas pestañas de mesas
@@ -227,9 +227,9 @@ Partial Public Class tpv
         Try
             cargadatagrid = da.ExecuteReader
         Catch myerror As Exception
-            MsgBox(myerror.Message.ToString)
-            Form1.insertar_notificacion(" Error " & myerror.Message.ToString)
-            Form1.gestion_de_error(myerror.Message.ToString)
+            MsgBox(myerror.Message)
+            Form1.insertar_notificacion(" Error " & myerror.Message)
+            Form1.gestion_de_error(myerror.Message)
         End Try
         If cargadatagrid IsNot Nothing Then
         Try

@@ -65,7 +65,7 @@ Partial Public Class tpv
             ' language: "Ninguno", "Aucun" or "None". The fallback case checks the Spanish word.
             Select Case My.Settings.idioma
                 Case "1"
-                    If CStr(ncli.Text) = "Ninguno" Then
+                    If ncli.Text = "Ninguno" Then
                     Else
                         If My.Settings.visi_nom_cli = True Then
                             e.Graphics.DrawString(.N_CLI.Text + " " + .APE_CLI.Text, fuente_cabecera, System.Drawing.Brushes.Black, (Int(My.Settings.nombre_cli_x) * 1.4), My.Settings.Nombre_cli_y)
@@ -89,7 +89,7 @@ Partial Public Class tpv
                         End If
                     End If
                 Case "2"
-                    If CStr(ncli.Text) = "Aucun" Then
+                    If ncli.Text = "Aucun" Then
                     Else
                         If My.Settings.visi_nom_cli = True Then
                             e.Graphics.DrawString(.N_CLI.Text + " " + .APE_CLI.Text, fuente_cabecera, System.Drawing.Brushes.Black, (Int(My.Settings.nombre_cli_x) * 1.4), My.Settings.Nombre_cli_y)
@@ -113,7 +113,7 @@ Partial Public Class tpv
                         End If
                     End If
                 Case "3"
-                    If CStr(ncli.Text) = "None" Then
+                    If ncli.Text = "None" Then
                     Else
                         If My.Settings.visi_nom_cli = True Then
                             e.Graphics.DrawString(.N_CLI.Text + " " + .APE_CLI.Text, fuente_cabecera, System.Drawing.Brushes.Black, (Int(My.Settings.nombre_cli_x) * 1.4), My.Settings.Nombre_cli_y)
@@ -137,7 +137,7 @@ Partial Public Class tpv
                         End If
                     End If
                 Case Else
-                    If CStr(ncli.Text) = "Ninguno" Then
+                    If ncli.Text = "Ninguno" Then
                     Else
                         If My.Settings.visi_nom_cli = True Then
                             e.Graphics.DrawString(.N_CLI.Text + " " + .APE_CLI.Text, fuente_cabecera, System.Drawing.Brushes.Black, (Int(My.Settings.nombre_cli_x) * 1.4), My.Settings.Nombre_cli_y)
@@ -282,9 +282,9 @@ Partial Public Class tpv
 
             Catch myerror As MySql.Data.MySqlClient.MySqlException
 
-                MsgBox(myerror.Message().ToString())
-                Call Form1.insertar_notificacion(" Error " + myerror.Message().ToString())
-                Form1.gestion_de_error(myerror.Message().ToString)
+                MsgBox(myerror.Message)
+                Call Form1.insertar_notificacion(" Error " + myerror.Message)
+                Form1.gestion_de_error(myerror.Message)
                 imprimir = False
             End Try
 

@@ -406,9 +406,9 @@ Partial Class tpv
         Try
 
         Catch ex As MySql.Data.MySqlClient.MySqlException
-            MsgBox(ex.Message.ToString)
-            Form1.insertar_notificacion(" Error " + ex.Message.ToString)
-            Form1.gestion_de_error(ex.Message.ToString)
+            MsgBox(ex.Message)
+            Form1.insertar_notificacion(" Error " + ex.Message)
+            Form1.gestion_de_error(ex.Message)
             correcto = False
         End Try
 

@@ -165,9 +165,9 @@ Partial Public Class tpv
 
 
             Catch Ex As MySqlException
-                MsgBox(Ex.Message.ToString)
-                Form1.insertar_notificacion(" Error " & Ex.Message.ToString)
-                Form1.gestion_de_error(Ex.Message.ToString)
+                MsgBox(Ex.Message)
+                Form1.insertar_notificacion(" Error " & Ex.Message)
+                Form1.gestion_de_error(Ex.Message)
                 abierto = False
             End Try
 
@@ -416,7 +416,7 @@ Partial Public Class tpv
                                 ' pivote_u is declared outside the loops, so any other length
                                 ' keeps the x of the last matched row, or 0 if none matched
                                 ' yet.
-                                Select Case Len(CStr(mul))
+                                Select Case Len(mul)
 
                                     Case 4
                                         pivote_u = 393
@@ -435,7 +435,7 @@ Partial Public Class tpv
 
                             ' pivote_i is reset to 445 on every row, so a length outside 4 to
                             ' 8 falls back to the same x as 8 characters.
-                            Select Case Len(CStr(imp))
+                            Select Case Len(imp)
                                 Case 4
                                     pivote_i = 468
                                 Case 5
@@ -448,7 +448,7 @@ Partial Public Class tpv
                                     pivote_i = 445
                             End Select
 
-                            e.Graphics.DrawString(CStr(imp), pFont, Brushes.Black, pivote_i, ypos2)
+                            e.Graphics.DrawString(imp, pFont, Brushes.Black, pivote_i, ypos2)
                             ' Each item row takes 15 units of height.
                             ypos2 = ypos2 + 15
                         Case "R"
@@ -533,7 +533,7 @@ Partial Public Class tpv
                                 End If
 
 
-                                Select Case Len(CStr(mul))
+                                Select Case Len(mul)
 
                                     Case 4
                                         pivote_u = 393
@@ -579,7 +579,7 @@ Partial Public Class tpv
                                 imp = imp & ",00"
                             End If
 
-                            Select Case Len(CStr(imp))
+                            Select Case Len(imp)
                                 Case 4
                                     pivote_i = 468
                                 Case 5
@@ -592,7 +592,7 @@ Partial Public Class tpv
                                     pivote_i = 445
                             End Select
 
-                            e.Graphics.DrawString(CStr(imp), pFont, Brushes.Black, pivote_i, ypos2)
+                            e.Graphics.DrawString(imp, pFont, Brushes.Black, pivote_i, ypos2)
 
                             ypos2 = ypos2 + 15
                     End Select

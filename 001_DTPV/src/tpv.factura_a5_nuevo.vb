@@ -194,9 +194,9 @@ Partial Public Class tpv
 
             Catch myerror As MySqlException
 
-                MsgBox(myerror.Message.ToString)
-                Form1.insertar_notificacion(" Error " + myerror.Message.ToString)
-                Form1.gestion_de_error(myerror.Message.ToString)
+                MsgBox(myerror.Message)
+                Form1.insertar_notificacion(" Error " + myerror.Message)
+                Form1.gestion_de_error(myerror.Message)
                 ok = False
             End Try
 

@@ -378,9 +378,9 @@ Partial Public Class tpv
             End Try
             Try
             Catch ex As MySqlException
-                MsgBox(ex.Message.ToString)
-                Form1.insertar_notificacion(" Error " + ex.Message.ToString)
-                Form1.gestion_de_error(ex.Message.ToString)
+                MsgBox(ex.Message)
+                Form1.insertar_notificacion(" Error " + ex.Message)
+                Form1.gestion_de_error(ex.Message)
                 guardado = False
 
             End Try

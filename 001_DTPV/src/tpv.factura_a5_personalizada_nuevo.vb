@@ -672,7 +672,7 @@ Partial Public Class tpv
                                 posXpre = 445
 
                         End Select
-                        e.Graphics.DrawString(CStr(prec_t), FuenteEstandart, System.Drawing.Brushes.Black, posXpre, posy_art)
+                        e.Graphics.DrawString(prec_t, FuenteEstandart, System.Drawing.Brushes.Black, posXpre, posy_art)
 
                         posy_art = posy_art + 15
 
@@ -825,7 +825,7 @@ Partial Public Class tpv
                                 posXpre2 = 445
 
                         End Select
-                        e.Graphics.DrawString(CStr(prec_t2), FuenteEstandart, System.Drawing.Brushes.Black, posXpre2, posy_art)
+                        e.Graphics.DrawString(prec_t2, FuenteEstandart, System.Drawing.Brushes.Black, posXpre2, posy_art)
                         posy_art = posy_art + 15
                 End Select
 
@@ -992,14 +992,14 @@ Partial Public Class tpv
             Case "1"
                 ' The total uses the bold 9-point font so it stands out from the 8-point body
                 ' text.
-                e.Graphics.DrawString(CStr("TOTAL IMPORTE: " & prec_total & " " & Form1.simbolo_moneda.Text), FuenteDesarg, System.Drawing.Brushes.Black, 10, posy_art)
+                e.Graphics.DrawString("TOTAL IMPORTE: " & prec_total & " " & Form1.simbolo_moneda.Text, FuenteDesarg, System.Drawing.Brushes.Black, 10, posy_art)
             Case "2"
-                e.Graphics.DrawString(CStr("MONTANT TOTAL: " & prec_total & " " & Form1.simbolo_moneda.Text), FuenteDesarg, System.Drawing.Brushes.Black, 10, posy_art)
+                e.Graphics.DrawString("MONTANT TOTAL: " & prec_total & " " & Form1.simbolo_moneda.Text, FuenteDesarg, System.Drawing.Brushes.Black, 10, posy_art)
             Case "3"
-                e.Graphics.DrawString(CStr("TOTAL AMOUNT: " & prec_total & " " & Form1.simbolo_moneda.Text), FuenteDesarg, System.Drawing.Brushes.Black, 10, posy_art)
+                e.Graphics.DrawString("TOTAL AMOUNT: " & prec_total & " " & Form1.simbolo_moneda.Text, FuenteDesarg, System.Drawing.Brushes.Black, 10, posy_art)
 
             Case Else
-                e.Graphics.DrawString(CStr("TOTAL IMPORTE: " & prec_total & " " & Form1.simbolo_moneda.Text), FuenteDesarg, System.Drawing.Brushes.Black, 10, posy_art)
+                e.Graphics.DrawString("TOTAL IMPORTE: " & prec_total & " " & Form1.simbolo_moneda.Text, FuenteDesarg, System.Drawing.Brushes.Black, 10, posy_art)
         End Select
 
 
@@ -1017,7 +1017,7 @@ Partial Public Class tpv
         End If
 
         ' The version footer uses the 5-point font and advances only 10.
-        e.Graphics.DrawString(("D-TPV " & CStr(Form1.ver.Text)), FuenteEstandart_pie, System.Drawing.Brushes.Black, 10, posy_art)
+        e.Graphics.DrawString(("D-TPV " & Form1.ver.Text), FuenteEstandart_pie, System.Drawing.Brushes.Black, 10, posy_art)
         posy_art = posy_art + 10
 
         'AQUI SE LE DA AL PAPEL EL MARGEN CORTE.

@@ -230,9 +230,9 @@ Partial Public Class tpv
         Try
 
         Catch myerror As MySqlException
-            MsgBox(myerror.Message.ToString)
-            Form1.insertar_notificacion(" Error " & myerror.Message.ToString)
-            Form1.gestion_de_error(myerror.Message.ToString)
+            MsgBox(myerror.Message)
+            Form1.insertar_notificacion(" Error " & myerror.Message)
+            Form1.gestion_de_error(myerror.Message)
             va_fallo = False
         End Try
         ' True means the next pass reads the ticket's temporary table. False means it reads
@@ -274,9 +274,9 @@ LEER_LINEA:
         Try
             rdr_ticket = cmd_datos_tr.ExecuteReader
         Catch myerror As Exception
-            MsgBox(myerror.Message.ToString)
-            Form1.insertar_notificacion(" Error " & myerror.Message.ToString)
-            Form1.gestion_de_error(myerror.Message.ToString)
+            MsgBox(myerror.Message)
+            Form1.insertar_notificacion(" Error " & myerror.Message)
+            Form1.gestion_de_error(myerror.Message)
         End Try
 
         While rdr_ticket IsNot Nothing AndAlso rdr_ticket.Read

@@ -221,9 +221,9 @@ Partial Public Class tpv
         End Try
         Try
         Catch myException As MySqlException
-            MsgBox(myException.Message.ToString)
-            Call Form1.insertar_notificacion(" Error " & myException.Message.ToString)
-            Call Form1.gestion_de_error(myException.Message.ToString)
+            MsgBox(myException.Message)
+            Call Form1.insertar_notificacion(" Error " & myException.Message)
+            Call Form1.gestion_de_error(myException.Message)
             resultado = False
         End Try
 
@@ -243,9 +243,9 @@ Partial Public Class tpv
             ''leemos todas las filas obtenidas
             reader = comando.ExecuteReader()
         Catch myException As Exception
-            MsgBox(myException.Message.ToString)
-            Call Form1.insertar_notificacion(" Error " & myException.Message.ToString)
-            Call Form1.gestion_de_error(myException.Message.ToString)
+            MsgBox(myException.Message)
+            Call Form1.insertar_notificacion(" Error " & myException.Message)
+            Call Form1.gestion_de_error(myException.Message)
         End Try
         Dim fecha6 As DateTime, hora6 As Integer = 0
         ' 24 amount buckets and 24 count buckets, one pair per hour of the day. Slot n collects
@@ -620,9 +620,9 @@ Partial Public Class tpv
             End Try
             Try
             Catch myException As MySqlException
-                MsgBox(myException.Message.ToString)
-                Call Form1.insertar_notificacion(" Error " & myException.Message.ToString)
-                Call Form1.gestion_de_error(myException.Message.ToString)
+                MsgBox(myException.Message)
+                Call Form1.insertar_notificacion(" Error " & myException.Message)
+                Call Form1.gestion_de_error(myException.Message)
                 resultado = False
             End Try
 
@@ -637,9 +637,9 @@ Partial Public Class tpv
             Try
                 reader3 = comando3.ExecuteReader()
             Catch myException As Exception
-                MsgBox(myException.Message.ToString)
-                Call Form1.insertar_notificacion(" Error " & myException.Message.ToString)
-                Call Form1.gestion_de_error(myException.Message.ToString)
+                MsgBox(myException.Message)
+                Call Form1.insertar_notificacion(" Error " & myException.Message)
+                Call Form1.gestion_de_error(myException.Message)
             End Try
             Do While reader3 IsNot Nothing AndAlso reader3.Read()
                 e.Graphics.DrawString(reader3("descripcion"), bodyFont, System.Drawing.Brushes.Black, 10, yPos2)
@@ -999,9 +999,9 @@ Partial Public Class tpv
             End Try
             Try
             Catch myException As MySqlException
-                MsgBox(myException.Message.ToString)
-                Call Form1.insertar_notificacion(" Error " & myException.Message.ToString)
-                Call Form1.gestion_de_error(myException.Message.ToString)
+                MsgBox(myException.Message)
+                Call Form1.insertar_notificacion(" Error " & myException.Message)
+                Call Form1.gestion_de_error(myException.Message)
                 resultado = False
             End Try
 
@@ -1020,9 +1020,9 @@ Partial Public Class tpv
             Try
                 reader4 = comando4.ExecuteReader()
             Catch myException As Exception
-                MsgBox(myException.Message.ToString)
-                Call Form1.insertar_notificacion(" Error " & myException.Message.ToString)
-                Call Form1.gestion_de_error(myException.Message.ToString)
+                MsgBox(myException.Message)
+                Call Form1.insertar_notificacion(" Error " & myException.Message)
+                Call Form1.gestion_de_error(myException.Message)
             End Try
             Do While reader4 IsNot Nothing AndAlso reader4.Read()
                 e.Graphics.DrawString(reader4("id"), idf8, System.Drawing.Brushes.Black, 10, yPos2)

@@ -187,9 +187,9 @@ Partial Public Class tpv
 
         Catch EX1 As MySqlException
 
-            MsgBox(EX1.Message.ToString)
-            Form1.insertar_notificacion(" Error " + EX1.Message.ToString)
-            Form1.gestion_de_error(EX1.Message.ToString)
+            MsgBox(EX1.Message)
+            Form1.insertar_notificacion(" Error " + EX1.Message)
+            Form1.gestion_de_error(EX1.Message)
 
         End Try
 
@@ -209,9 +209,9 @@ Partial Public Class tpv
             DR1 = mihoja.ExecuteReader()
         Catch EX1 As Exception
 
-            MsgBox(EX1.Message.ToString)
-            Form1.insertar_notificacion(" Error " + EX1.Message.ToString)
-            Form1.gestion_de_error(EX1.Message.ToString)
+            MsgBox(EX1.Message)
+            Form1.insertar_notificacion(" Error " + EX1.Message)
+            Form1.gestion_de_error(EX1.Message)
 
         End Try
         ' The reader stays open on Form1.dbCon while the rows are drawn. Nothing else may use that

@@ -373,9 +373,9 @@ Partial Public Class tpv
         Try
 
         Catch myerror As MySql.Data.MySqlClient.MySqlException
-            MsgBox(myerror.Message.ToString)
-            Form1.insertar_notificacion(" Error " & myerror.Message.ToString)
-            Form1.gestion_de_error(myerror.Message.ToString())
+            MsgBox(myerror.Message)
+            Form1.insertar_notificacion(" Error " & myerror.Message)
+            Form1.gestion_de_error(myerror.Message)
             terminal = False
         End Try
         Dim tablas As String = "tickets"
@@ -395,9 +395,9 @@ Partial Public Class tpv
             lector_sesion = cmd.ExecuteReader
 
         Catch myerror As Exception
-            MsgBox(myerror.Message.ToString)
-            Form1.insertar_notificacion(" Error " & myerror.Message.ToString)
-            Form1.gestion_de_error(myerror.Message.ToString())
+            MsgBox(myerror.Message)
+            Form1.insertar_notificacion(" Error " & myerror.Message)
+            Form1.gestion_de_error(myerror.Message)
         End Try
         ' The reader holds Form1.dbCon until it is closed below. No other command can run on that
         ' connection while it is open.

@@ -376,9 +376,9 @@ Partial Public Class tpv
         Dim dbReader3 As IDataReader
         Try
         Catch MySqlException As MySql.Data.MySqlClient.MySqlException
-            MsgBox(MySqlException.Message.ToString)
-            Form1.insertar_notificacion(" Error " & MySqlException.Message.ToString)
-            Form1.gestion_de_error(MySqlException.Message.ToString)
+            MsgBox(MySqlException.Message)
+            Form1.insertar_notificacion(" Error " & MySqlException.Message)
+            Form1.gestion_de_error(MySqlException.Message)
             valida_carga = False
         End Try
 
@@ -392,9 +392,9 @@ Partial Public Class tpv
         Try
             dbReader3 = cmd77.ExecuteReader
         Catch MySqlException As Exception
-            MsgBox(MySqlException.Message.ToString)
-            Form1.insertar_notificacion(" Error " & MySqlException.Message.ToString)
-            Form1.gestion_de_error(MySqlException.Message.ToString)
+            MsgBox(MySqlException.Message)
+            Form1.insertar_notificacion(" Error " & MySqlException.Message)
+            Form1.gestion_de_error(MySqlException.Message)
 
 
         End Try

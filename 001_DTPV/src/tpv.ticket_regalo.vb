@@ -257,10 +257,10 @@ Partial Public Class tpv
         Dim conexion_ok As Boolean
         Try
         Catch myerror As MySqlException
-            MsgBox(myerror.Message.ToString)
+            MsgBox(myerror.Message)
 
-            Form1.insertar_notificacion(" Error " & myerror.Message.ToString)
-            Form1.gestion_de_error(myerror.Message.ToString)
+            Form1.insertar_notificacion(" Error " & myerror.Message)
+            Form1.gestion_de_error(myerror.Message)
             conexion_ok = False
         End Try
 
@@ -279,10 +279,10 @@ Partial Public Class tpv
         Try
             RD = CommandSQL.ExecuteReader
         Catch myerror As Exception
-            MsgBox(myerror.Message.ToString)
+            MsgBox(myerror.Message)
 
-            Form1.insertar_notificacion(" Error " & myerror.Message.ToString)
-            Form1.gestion_de_error(myerror.Message.ToString)
+            Form1.insertar_notificacion(" Error " & myerror.Message)
+            Form1.gestion_de_error(myerror.Message)
         End Try
 
 
@@ -643,7 +643,7 @@ Partial Public Class tpv
                 Dim Ln2 As Single = 20
                 Dim Ln3 As Single                               ' me dibuja las barras lineas del codigo de barra
                 Dim RRR, ZZZ As Short
-                Ln3 = CSng(Ln2)                                        'converto en single Ln3
+                Ln3 = Ln2
                 Dim penBlanco As New Pen(Color.White, 2)
                 Dim penNegro As New Pen(Color.Black, 2)
                 ' The bars are drawn from the digits of etiquetas.tomate, which is expected to be

@@ -50,9 +50,9 @@ Partial Public Class tpv
         Try
 
         Catch ex As MySqlException
-            MsgBox(ex.Message.ToString)
-            Form1.insertar_notificacion(" Error " & ex.Message.ToString)
-            Form1.gestion_de_error(ex.Message.ToString())
+            MsgBox(ex.Message)
+            Form1.insertar_notificacion(" Error " & ex.Message)
+            Form1.gestion_de_error(ex.Message)
             pagina = False
         End Try
 
@@ -266,9 +266,9 @@ Partial Public Class tpv
         Try
 
         Catch ex As MySqlException
-            MsgBox(ex.Message.ToString)
-            Form1.insertar_notificacion(" Error " & ex.Message.ToString)
-            Form1.gestion_de_error(ex.Message.ToString())
+            MsgBox(ex.Message)
+            Form1.insertar_notificacion(" Error " & ex.Message)
+            Form1.gestion_de_error(ex.Message)
             pagina = False
         End Try
 
@@ -284,9 +284,9 @@ Partial Public Class tpv
 
         Try
         Catch ex As MySqlException
-            MsgBox(ex.Message.ToString)
-            Form1.insertar_notificacion(" Error " & ex.Message.ToString)
-            Form1.gestion_de_error(ex.Message.ToString())
+            MsgBox(ex.Message)
+            Form1.insertar_notificacion(" Error " & ex.Message)
+            Form1.gestion_de_error(ex.Message)
         End Try
         dr5 = dr.ExecuteReader
         While dr5.Read

@@ -353,17 +353,17 @@ Partial Public Class tpv
 
                 ' Every failure to open ends up here. The outer handler sees only a
                 ' MySqlException raised from inside Conexion.
-                MsgBox(EXc.Message.ToString)
-                Form1.insertar_notificacion(" Error " + EXc.Message.ToString)
-                Form1.gestion_de_error(EXc.Message.ToString)
+                MsgBox(EXc.Message)
+                Form1.insertar_notificacion(" Error " + EXc.Message)
+                Form1.gestion_de_error(EXc.Message)
                 Form1.Conexion()
 
             End Try
 
         Catch EX As MySqlException
-            MsgBox(EX.Message.ToString)
-            Form1.insertar_notificacion(" Error " + EX.Message.ToString)
-            Form1.gestion_de_error(EX.Message.ToString)
+            MsgBox(EX.Message)
+            Form1.insertar_notificacion(" Error " + EX.Message)
+            Form1.gestion_de_error(EX.Message)
 
         End Try
 
@@ -384,9 +384,9 @@ Partial Public Class tpv
         Try
             dato = cmd.ExecuteReader()
         Catch EX As MySqlException
-            MsgBox(EX.Message.ToString)
-            Form1.insertar_notificacion(" Error " + EX.Message.ToString)
-            Form1.gestion_de_error(EX.Message.ToString)
+            MsgBox(EX.Message)
+            Form1.insertar_notificacion(" Error " + EX.Message)
+            Form1.gestion_de_error(EX.Message)
             cmd.Connection.Close()
             liberar_recursos_ticket(fuente8, fuente6, fuente4, fuCab)
             e.Cancel = True
