@@ -2,8 +2,8 @@ Imports MySql.Data.MySqlClient
 Imports System.Net.Sockets
 Imports System.Drawing.Printing
 
-' What the sales screen calls that was missing: closing and charging, Cash Cube, drawer, parked
-' tickets, retrying the temporary tables, session totals and its buttons' handlers.
+' Closing and charging, Cash Cube, drawer, parked tickets, the temporary tables, session totals
+' and the handlers of the sales screen's buttons.
 Partial Public Class tpv
 
 #Region "cierre y cobro"
