@@ -209,9 +209,9 @@ Partial Public Class tpv
     ''' text and are stored as given.
     ''' </summary>
     Sub añadir_saldo_a_caja(ByVal importe As String, ByVal descripcion As String, ByVal total As String)
-        Dim prod As String = "anotaciones_de_caja"
+        Dim tabla As String = "anotaciones_de_caja"
         Dim fecha As String
-        Dim data As String
+        Dim hora_completa As String
         Dim hora As String
         Dim minuto As String
         Dim segundo As String
@@ -227,7 +227,7 @@ Partial Public Class tpv
         If Len(hora) = 1 Then hora = "0" + hora
         If Len(minuto) = 1 Then minuto = "0" + minuto
         If Len(segundo) = 1 Then segundo = "0" + segundo
-        data = hora & ":" & minuto & ":" & segundo
+        hora_completa = hora & ":" & minuto & ":" & segundo
 
         If Form1.dbCon Is Nothing = False Then Form1.dbCon.Close()
         Try
@@ -240,17 +240,17 @@ Partial Public Class tpv
         Try
             ' Schema and table are concatenated because identifiers cannot be parameters.
             ' 'Entrada' is fixed in the SQL, so this method only ever writes additions.
-            Dim var As String = "INSERT INTO " + Form1.nbd.Text + "." + prod + " (tipo_movimiento,descripcion,importe,fecha,hora,local,tpv,sesion,saldo_caja) values " + "( 'Entrada'" + ",@descripcion,@importe,@fecha,@hora,@local,@tpv,@sesion,@saldo_caja)"
+            Dim orden_sql As String = "INSERT INTO " + Form1.nbd.Text + "." + tabla + " (tipo_movimiento,descripcion,importe,fecha,hora,local,tpv,sesion,saldo_caja) values " + "( 'Entrada'" + ",@descripcion,@importe,@fecha,@hora,@local,@tpv,@sesion,@saldo_caja)"
 
             comando = New MySqlCommand
 
-            comando.CommandText = var
+            comando.CommandText = orden_sql
             comando.CommandType = CommandType.Text
             comando.Connection = Form1.dbCon
             comando.Parameters.AddWithValue("@descripcion", descripcion)
             comando.Parameters.AddWithValue("@importe", importe)
             comando.Parameters.AddWithValue("@fecha", fecha)
-            comando.Parameters.AddWithValue("@hora", data)
+            comando.Parameters.AddWithValue("@hora", hora_completa)
             comando.Parameters.AddWithValue("@local", Nlocal.Text)
             comando.Parameters.AddWithValue("@tpv", Ntpv.Text)
             comando.Parameters.AddWithValue("@sesion", Nsesion.Text)
