@@ -1299,11 +1299,11 @@ Partial Public Class tpv
                 b.GenerarBarrasImpresora(local2 & ticpv2 & ticsesion2 & ticnumero2, r, -1, 2, 10, 250, False, "System", 4)
 
                 Dim altura_cart As Integer = 25
-                Dim anchoPunto As Object = 1.2
+                Dim paso_trazo As Object = 1.2
                 Dim ypos_cart As Integer = at + 5
-                Dim ancho As Single = 20.0F
-                Dim lapiz As New Pen(Color.White, 2)
-                Dim lapiz2 As New Pen(Color.Black, 2)
+                Dim x_trazo As Single = 20.0F
+                Dim lapiz_blanco As New Pen(Color.White, 2)
+                Dim lapiz_negro As New Pen(Color.Black, 2)
                 ' The bars are drawn from etiquetas.tomate, not from b. Each digit is a run of
                 ' 1,2-unit bars, black at odd positions and white at even ones. "312" draws 3,6
                 ' black, 1,2 white, then 2,4 black, starting at x 20.
@@ -1312,11 +1312,11 @@ Partial Public Class tpv
                     ' still switches the black/white parity.
                     For inMenor As Short = 1 To Val(Mid(etiquetas.tomate, inMayor, 1))
                         If inMayor Mod 2 = 0 Then
-                            e.Graphics.DrawLine(lapiz, ancho, ypos_cart, ancho, ypos_cart + altura_cart)
+                            e.Graphics.DrawLine(lapiz_blanco, x_trazo, ypos_cart, x_trazo, ypos_cart + altura_cart)
                         Else
-                            e.Graphics.DrawLine(lapiz2, ancho, ypos_cart, ancho, ypos_cart + altura_cart)
+                            e.Graphics.DrawLine(lapiz_negro, x_trazo, ypos_cart, x_trazo, ypos_cart + altura_cart)
                         End If
-                        ancho = ancho + anchoPunto
+                        x_trazo = x_trazo + paso_trazo
 
 
                     Next
@@ -1324,8 +1324,8 @@ Partial Public Class tpv
 
                 Next
 
-                lapiz.Dispose()
-                lapiz2.Dispose()
+                lapiz_blanco.Dispose()
+                lapiz_negro.Dispose()
                 ' The human-readable code is printed 40 below the bar top, clear of the 25-high
                 ' bars drawn from at + 5.
                 at = at + 40

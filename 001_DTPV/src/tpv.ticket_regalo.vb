@@ -638,12 +638,12 @@ Partial Public Class tpv
                 barCode.GenerarBarrasImpresora(cod_local + cod_tpv + cod_tirada + cod_ticket, tipo_codigo, -1, 2, 10, 250, False, "System", 4)
                 ' Dibuja en la impresora las barras del codigo de barras
                 Dim altura_punto As Integer = 25  'me define la altura de las barras en el ticket
-                Dim Ln4 As Object = 1.2   ' me controla el ancho de las barras lineas
-                Dim Ln1 As Integer = (posicion_y + 5)
-                Dim Ln2 As Single = 20
-                Dim Ln3 As Single                               ' me dibuja las barras lineas del codigo de barra
-                Dim RRR, ZZZ As Short
-                Ln3 = Ln2
+                Dim paso_trazo As Object = 1.2   ' me controla el ancho de las barras lineas
+                Dim y_barras As Integer = (posicion_y + 5)
+                Dim x_inicio As Single = 20
+                Dim x_trazo As Single                               ' me dibuja las barras lineas del codigo de barra
+                Dim digito, trazo As Short
+                x_trazo = x_inicio
                 Dim penBlanco As New Pen(Color.White, 2)
                 Dim penNegro As New Pen(Color.Black, 2)
                 ' The bars are drawn from the digits of etiquetas.tomate, which is expected to be
@@ -651,22 +651,22 @@ Partial Public Class tpv
                 ' in even positions draw white ones, with the digit giving the stroke count. For
                 ' example, "2113" draws 2 black, 1 white, 1 black and 3 white. A non-digit reads
                 ' as 0 and draws nothing.
-                Dim l_tomate As Short = Len(etiquetas.tomate)
+                Dim longitud_barras As Short = Len(etiquetas.tomate)
 
-                For RRR = 1 To l_tomate
-                    Dim PI_Tomate As Short = CShort(Val(Mid(etiquetas.tomate, RRR, 1)))
-                    For ZZZ = 1 To PI_Tomate
-                        If RRR Mod 2 = 0 Then
-                            e.Graphics.DrawLine(penBlanco, Ln3, Ln1, Ln3, Ln1 + altura_punto)
+                For digito = 1 To longitud_barras
+                    Dim trazos As Short = CShort(Val(Mid(etiquetas.tomate, digito, 1)))
+                    For trazo = 1 To trazos
+                        If digito Mod 2 = 0 Then
+                            e.Graphics.DrawLine(penBlanco, x_trazo, y_barras, x_trazo, y_barras + altura_punto)
                         Else
-                            e.Graphics.DrawLine(penNegro, Ln3, Ln1, Ln3, Ln1 + altura_punto)
+                            e.Graphics.DrawLine(penNegro, x_trazo, y_barras, x_trazo, y_barras + altura_punto)
                         End If
                         ' Strokes step 1.2 units apart but the pens are 2 wide, so neighbouring
                         ' strokes overlap. Each bar is 25 high, starting at x 20 and 5 units below
                         ' the current line.
-                        Ln3 = CSng(Ln3 + Ln4)
-                    Next ZZZ
-                Next RRR
+                        x_trazo = CSng(x_trazo + paso_trazo)
+                    Next trazo
+                Next digito
                 penBlanco.Dispose()
                 penNegro.Dispose()
 

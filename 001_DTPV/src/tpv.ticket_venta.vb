@@ -1243,41 +1243,40 @@ Partial Public Class tpv
                 'cuadrados
 
 
-                Dim xCuadrados As Integer = 25
+                Dim alto_barras As Integer = 25
                 ' Each unit of a digit moves the x cursor 1.2 to the right. The pens are 2
                 ' wide, so neighbouring strokes overlap and close the gaps between them.
-                Dim tamCuadrados As Object = 1.2 'tamaño de cada cuadrado
-                Dim yCuadrados As Integer = bandera + 5
-                Dim tamLine As Single = 20
-                tamLine = tamLine
+                Dim paso_trazo As Object = 1.2 'tamaño de cada cuadrado
+                Dim y_barras As Integer = bandera + 5
+                Dim x_trazo As Single = 20
 
-                Dim Cuad1 As New Pen(Color.White, 2)
-                Dim Cuad2 As New Pen(Color.Black, 2)
-                Dim ecx1 As Short
-                Dim a2 As Short
+                Dim penBlanco As New Pen(Color.White, 2)
+                Dim penNegro As New Pen(Color.Black, 2)
+                Dim digito As Short
+                Dim trazo As Short
 
                 ' Each character of etiquetas.tomate is read as a count of strokes. Characters
                 ' at odd positions draw black strokes and even positions draw white ones. For
                 ' example, "21" draws black at x 20 and 21.2, then white at 22.4. Val gives 0
                 ' for a non-digit, so such a character draws nothing.
-                For ecx1 = 1 To Len(etiquetas.tomate)
+                For digito = 1 To Len(etiquetas.tomate)
 
-                    For a2 = 1 To Val(Mid(etiquetas.tomate, ecx1, 1))
+                    For trazo = 1 To Val(Mid(etiquetas.tomate, digito, 1))
 
-                        If ecx1 Mod 2 = 0 Then
-                            ' Every stroke is 25 units tall (xCuadrados), starting 5 below the
+                        If digito Mod 2 = 0 Then
+                            ' Every stroke is 25 units tall (alto_barras), starting 5 below the
                             ' cursor.
-                            e.Graphics.DrawLine(Cuad1, tamLine, yCuadrados, tamLine, yCuadrados + xCuadrados)
+                            e.Graphics.DrawLine(penBlanco, x_trazo, y_barras, x_trazo, y_barras + alto_barras)
                         Else
-                            e.Graphics.DrawLine(Cuad2, tamLine, yCuadrados, tamLine, yCuadrados + xCuadrados)
+                            e.Graphics.DrawLine(penNegro, x_trazo, y_barras, x_trazo, y_barras + alto_barras)
                         End If
 
-                        tamLine += tamCuadrados
+                        x_trazo += paso_trazo
 
                     Next
 
                 Next
-                liberar_recursos_ticket(Cuad1, Cuad2)
+                liberar_recursos_ticket(penBlanco, penNegro)
                 'fin cuadrados
 
                 bandera += 40
