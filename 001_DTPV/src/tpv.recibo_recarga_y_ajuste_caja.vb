@@ -509,8 +509,7 @@ Partial Public Class tpv
 
         yPos = yPos + 10
 
-        Dim impr_ticket_enri As Boolean = My.Settings.impr_ticket_enri
-        If impr_ticket_enri = False Then
+        If My.Settings.impr_ticket_enri = False Then
             e.Graphics.DrawString(".", smallfont, System.Drawing.Brushes.Black, 100, yPos)
 
             yPos = yPos + 40

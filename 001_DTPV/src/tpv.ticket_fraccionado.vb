@@ -35,9 +35,8 @@ Partial Public Class tpv
 
 
         Dim font2 As Font = printFont2
-        Dim fontHeight As Single = font2.GetHeight(e.Graphics)
 
-        yPos += fontHeight
+        yPos += font2.GetHeight(e.Graphics)
 
         'seleccionar idioma
 

@@ -334,8 +334,7 @@ Partial Public Class tpv
         End If
 
         at = at + 15
-        Dim desp_fecha As Date = Date.Now.Date
-        Dim fecha As String = Format(desp_fecha, "yyyy/MM/dd")
+        Dim fecha As String = Format(Date.Now.Date, "yyyy/MM/dd")
         Dim tic As String
         Dim concx As String
         concx = Form1.conn.Text

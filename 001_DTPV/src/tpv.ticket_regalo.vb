@@ -651,11 +651,9 @@ Partial Public Class tpv
                 ' in even positions draw white ones, with the digit giving the stroke count. For
                 ' example, "2113" draws 2 black, 1 white, 1 black and 3 white. A non-digit reads
                 ' as 0 and draws nothing.
-                Dim longitud_barras As Short = Len(etiquetas.tomate)
 
-                For digito = 1 To longitud_barras
-                    Dim trazos As Short = CShort(Val(Mid(etiquetas.tomate, digito, 1)))
-                    For trazo = 1 To trazos
+                For digito = 1 To Len(etiquetas.tomate)
+                    For trazo = 1 To CShort(Val(Mid(etiquetas.tomate, digito, 1)))
                         If digito Mod 2 = 0 Then
                             e.Graphics.DrawLine(penBlanco, x_trazo, y_barras, x_trazo, y_barras + altura_punto)
                         Else

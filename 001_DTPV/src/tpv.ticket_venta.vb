@@ -305,9 +305,8 @@ Partial Public Class tpv
 
         bandera += 15
         Dim fecha_mysql As String = Format(Now.Date, "yyyy/MM/dd")
-        Dim base_de As String = Form1.conn.Text
 
-        Select Case base_de
+        Select Case Form1.conn.Text
             Case Is = "1"
                 nom_tabl = "l_tickets_Apar"
 
