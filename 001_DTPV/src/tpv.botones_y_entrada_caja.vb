@@ -25,7 +25,6 @@ Partial Public Class tpv
             If control_borrar_VOC = "VOC-" Then
                 MsgBox("No se puede modificar el importe de una Oferta MelroTro")
             Else
-                Dim sql As String
                 Dim dataread6 As IDataReader
                 Dim actubd As New MySqlCommand
                 ' The lines of the open ticket live in a temp table named from till, session and

@@ -35,7 +35,6 @@ Partial Public Class tpv
         bfont = New Font("Arial", 5, FontStyle.Regular)
         fuente = textFont0
 
-        Dim linespersheetp As Int32
 
         Dim cadena As String
         ' Members with a leading dot come from the invoice form. Unqualified controls such as

@@ -32,11 +32,9 @@ Partial Public Class tpv
         Dim FuenteEstandart_mini As font
         Dim FuenteEstandart_pie As font
 
-        Dim t_fuent2 As String
         FuenteEstandart_mini = New Font("Arial", 8, FontStyle.Regular)
         FuenteEstandart_pie = New Font("Arial", 5, FontStyle.Regular)
         FuenteEstandart = FuenteEstandart_mini
-        Dim Alineación_fuente As Drawing.Font
 
         Dim FuenteEmpresa As Font
         Dim FuenteCif_empre As font
@@ -54,7 +52,6 @@ Partial Public Class tpv
 
 
         Dim T_topes As String
-        Dim txt_num1 As String
 
         ' Names with a leading dot come from the invoice form alta_facturas_A_clientes_tpv. Names
         ' without one, such as ncli, dto, ndto, Ntpv and Nticket, are controls of this form.
@@ -483,8 +480,6 @@ Partial Public Class tpv
 
             Dim cmdb3 As New MySqlCommand
             Dim cmdb4 As New MySqlCommand
-            Dim dbCon3 As MySqlConnection
-            Dim dbCon4 As MySqlConnection
 
             ' Lines are read on dbCon2 because dbCon still has the group reader open. MySql.Data
             ' allows only one open reader per connection, so the nested query needs a second
@@ -656,7 +651,6 @@ Partial Public Class tpv
 
                         Else
                         End If
-                        Dim posXtot As Integer
                         '%%%%%%%%%%%%
 
                         Select Case Len(prec_t) - 4

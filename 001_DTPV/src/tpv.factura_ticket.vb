@@ -20,20 +20,14 @@ Partial Public Class tpv
         Dim IT As Single = e.MarginBounds.Top
         Dim F7 As New Font("Arial", 8, FontStyle.Regular)
         Dim Lh As Single
-        Dim fuente_linea As Font
         Lh = F7.GetHeight(e.Graphics)
         Dim Lh1_co As Font = New Font("Arial", 9, FontStyle.Bold)
         Dim Lh2_co As Font = New Font("Arial", 5, FontStyle.Regular)
 
-        Dim nArt As String
-        Dim fecha_l As String
-        Dim mensaje_importe As String
 
-        Dim nombre_cliente As String
 
         Dim tabla As String
 
-        Dim va_articulo As Integer
         Dim va_importe_articulo As Integer
 
         Dim va_importe_articulo1 As Integer

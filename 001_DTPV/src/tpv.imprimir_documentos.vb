@@ -107,7 +107,7 @@ Partial Public Class tpv
 
         'arranca la impresion
 
-        Dim i, size As Object
+        Dim i As Object
 
         ' Each pass prints one full copy. A count of zero or less prints nothing, but the voucher
         ' check below still runs.

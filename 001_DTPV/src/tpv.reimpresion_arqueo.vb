@@ -21,7 +21,6 @@ Partial Public Class tpv
 
         Dim actualY As Single = e.MarginBounds.Top
         Dim actualX As Single = e.MarginBounds.Left
-        Dim Eltickets As String
         Dim font2 As New Font("Arial", 8, FontStyle.Regular)
         Dim lineHeigth As Single
 
@@ -50,21 +49,15 @@ Partial Public Class tpv
         Dim TotalVentas_23 As Double
         Dim TotalVentas_24 As Double
 
-        Dim facturado As String
         Dim terminal As Boolean
         Dim cmd As MySqlCommand
         Dim cmda As MySqlCommand
-        Dim codbar As String
-        Dim liquidos As String
-        Dim cns_suma As String
 
         Dim values As DateTime
-        Dim total_productos_calculado As Integer
 
         Dim font_letragrande As Font
         Dim font_cabeceratitulada As Font
         Dim font_letraespecial As Font
-        Dim theight As Integer
 
         Dim lector_sesion As IDataReader
 

@@ -40,20 +40,14 @@ Partial Public Class tpv
         Dim imp_pro_iva6 As Double
         Dim IVA As String
         Dim desp_iva As String
-        Dim factura As Integer
         Dim mate_total_sin_iva As String
         Dim suma_decimales As String
         Dim inicio As Boolean = False
         Dim coma As Boolean = False
         Dim valida_carga As Boolean
         Dim dto_total_txt As String
-        Dim imp_pro_con_iva As Double
-        Dim logo_bool As Boolean
-        Dim al As Integer
         Dim at As Integer
 
-        Dim s2 As String
-        Dim cant_d As Integer
         ' When impri_image is "1", PictureBox3 must hold an image, since its size is read here.
         If Me.impri_image.Text = "1" Then
             Dim al200 As Integer = Me.PictureBox3.Image.Width
@@ -349,7 +343,6 @@ Partial Public Class tpv
         End If
         Dim cmd77 As MySqlCommand = New MySqlCommand
         Dim cmd2 As MySqlCommand = New MySqlCommand
-        Dim j As Integer
         Try
             ' dbCon6 is used only when the server is not localhost in any of these three
             ' spellings, op_line is "1" and server2 is set. Otherwise dbCon is used. The

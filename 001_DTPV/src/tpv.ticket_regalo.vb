@@ -269,7 +269,6 @@ Partial Public Class tpv
         Dim nombretabla As String = "temp_linea_" & Me.Ntpv.Text & "_" & Me.Nsesion.Text & "_" & Me.Nticket.Text
         Dim CommandSQL As New MySqlCommand
         Dim CommandSQL_aux As New MySqlCommand
-        Dim SQL As String
         Dim RD As IDataReader
         CommandSQL.Connection = Form1.dbCon
         ' Doubling backticks keeps the name inside one quoted identifier even if a control's text
@@ -287,12 +286,9 @@ Partial Public Class tpv
 
 
         ' If the ticket's table or the connection is unavailable, no item lines are printed.
-        Dim cant As Integer
         Dim desc As Integer
-        Dim cod_articulo As String
         Dim imp_producto As Double
         Dim imp_producto_trasl As Double
-        Dim Nombre_producto As String
         Dim tot_dto As Double
         Dim Posx_imp As Integer = If(My.Settings.impr_ticket_enri, 215, 330)
 
@@ -613,7 +609,6 @@ Partial Public Class tpv
             Case True
 
 
-                Dim cod_barras As String
                 Dim cod_local As String = Me.Nlocal.Text
                 Dim cod_tpv As String = Me.Ntpv.Text
                 Dim cod_tirada As String = Me.Nsesion.Text

@@ -21,7 +21,6 @@ Partial Public Class tpv
         Dim comand As MySqlCommand
         Dim hor_act As Double
         Dim Xpro As Integer
-        Dim linea As Integer
         Dim yline As Single = e.MarginBounds.Top
         Dim xline As Single = e.MarginBounds.Left
         Dim Font As New Font("Arial", 8, FontStyle.Regular)

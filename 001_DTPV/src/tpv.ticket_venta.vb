@@ -17,10 +17,6 @@ Partial Public Class tpv
     Private Sub prt_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs)
         Dim dato As System.Data.IDataReader
         Dim cmd As MySqlCommand
-        Dim Salir As Boolean
-        Dim Index As Integer
-        Dim Count As Integer
-        Dim ch1 As String
         Dim bandera As Integer
         Dim inicio_pag As Single
 
@@ -28,16 +24,9 @@ Partial Public Class tpv
         Dim fuente8 As System.Drawing.Font
         Dim fuente6 As System.Drawing.Font
         Dim nombre_tabla As String
-        Dim tablita As String
-        Dim con_nro_i2 As Integer
-        Dim contar As Integer
 
-        Dim consulta As String
-        Dim s1 As String
 
         Dim nom_tabl As String
-        Dim pos2 As Integer
-        Dim determinador As Boolean
         Dim retorno As Single
 
         retorno = e.MarginBounds.Top
@@ -315,8 +304,6 @@ Partial Public Class tpv
 
         End Select
 
-        Dim Bong As Integer
-        Dim linea As Integer
 
         cmd = New MySqlCommand()
 
@@ -392,7 +379,6 @@ Partial Public Class tpv
             Exit Sub
         End Try
 
-        Dim largo As Integer
         Dim descuento As Double
 
         Dim j As Integer
