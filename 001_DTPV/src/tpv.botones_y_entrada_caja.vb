@@ -25,11 +25,11 @@ Partial Public Class tpv
             If control_borrar_VOC = "VOC-" Then
                 MsgBox("No se puede modificar el importe de una Oferta MelroTro")
             Else
-                Dim dataread6 As IDataReader
-                Dim actubd As New MySqlCommand
+                Dim lector_linea As IDataReader
+                Dim buscar_linea As New MySqlCommand
                 ' The lines of the open ticket live in a temp table named from till, session and
                 ' ticket, e.g. till 2, session 15, ticket 300 gives temp_linea_2_15_300.
-                Dim mTabla9 As String = "temp_linea_" + Ntpv.Text + "_" + Nsesion.Text + "_" + Nticket.Text
+                Dim tabla_lineas As String = "temp_linea_" + Ntpv.Text + "_" + Nsesion.Text + "_" + Nticket.Text
                 Try
                     ' The remote connection dbCon6 is used only when server is not localhost in
                     ' any of these three spellings, op_line is "1" and server2 is not empty.
@@ -40,12 +40,12 @@ Partial Public Class tpv
                         ' an ADO.NET connection cannot be opened twice.
                         If Form1.dbCon6 Is Nothing = False Then Form1.dbCon6.Close()
                         Form1.dbCon6.Open()
-                        actubd.Connection = Form1.dbCon6
+                        buscar_linea.Connection = Form1.dbCon6
                         TextBox4.BackColor = Color.LightCyan
                     Else
                         If Form1.dbCon Is Nothing = False Then Form1.dbCon.Close()
                         Form1.dbCon.Open()
-                        actubd.Connection = Form1.dbCon
+                        buscar_linea.Connection = Form1.dbCon
                         TextBox4.BackColor = Color.White
                     End If
 
@@ -57,11 +57,11 @@ Partial Public Class tpv
 
                 ' The table name is concatenated because SQL identifiers cannot be parameters.
                 ' Only the line id is bound.
-                actubd.CommandText = "SELECT * FROM " & mTabla9 & " where id = @id;"
-                actubd.Parameters.AddWithValue("@id", seleccion)
+                buscar_linea.CommandText = "SELECT * FROM " & tabla_lineas & " where id = @id;"
+                buscar_linea.Parameters.AddWithValue("@id", seleccion)
 
                 Try
-                    dataread6 = actubd.ExecuteReader()
+                    lector_linea = buscar_linea.ExecuteReader()
                 Catch ex As Exception
                     MsgBox("Error " & ex.ToString)
                     Form1.gestion_de_error(ex.ToString)
@@ -69,16 +69,16 @@ Partial Public Class tpv
                 End Try
                 ' If no row matches, mod_lin keeps whatever values it already held. If several
                 ' rows share the id, the last one read wins.
-                While dataread6.Read
+                While lector_linea.Read
 
 
-                    mod_lin.Desc.Text = dataread6.Item("articulo")
-                    mod_lin.cant.Text = dataread6.Item("cant")
-                    mod_lin.importe.Text = dataread6.Item("importe")
+                    mod_lin.Desc.Text = lector_linea.Item("articulo")
+                    mod_lin.cant.Text = lector_linea.Item("cant")
+                    mod_lin.importe.Text = lector_linea.Item("importe")
 
                 End While
-                dataread6.Close()
-                dataread6 = Nothing
+                lector_linea.Close()
+                lector_linea = Nothing
 
                 If Form1.server.Text <> "Localhost" And Form1.server.Text <> "localhost" And Form1.server.Text <> "LOCALHOST" And My.Settings.op_line = "1" And Form1.server2.Text <> "" Then
                     Form1.dbCon6.Close()
