@@ -24,7 +24,7 @@ Partial Public Class tpv
         Dim numero_arqueo As String = sesion_arqueo.Text
 
         ' 5-point font for the customer table and the footer.
-        Dim idf8 As New System.Drawing.Font("Arial", 5, FontStyle.Regular)
+        Dim smallFont As New System.Drawing.Font("Arial", 5, FontStyle.Regular)
 
         ' idioma "1" is Spanish, "2" French and "3" English. Any other value falls into the final
         ' Else, which repeats the Spanish block. Header rows use fixed y positions from 20 to 290
@@ -227,14 +227,14 @@ Partial Public Class tpv
             resultado = False
         End Try
 
-        Dim tabla7 As String = "tickets"
+        Dim tabla_tickets As String = "tickets"
         Dim comando = New MySqlCommand
         Dim comando2 = New MySqlCommand
         comando.Connection = Form1.dbCon
         ' Voided tickets (anulado = '1') are left out. A row whose anulado is NULL is also left
         ' out, because NULL <> '1' is not true in SQL. The session is bound as @sesion; only the
         ' table name is concatenated, from a local constant.
-        comando.CommandText = "SELECT * FROM " & tabla7 & " where (sesion = @sesion) and ( anulado <> '1');"
+        comando.CommandText = "SELECT * FROM " & tabla_tickets & " where (sesion = @sesion) and ( anulado <> '1');"
         comando.Parameters.AddWithValue("@sesion", sesion_arqueo.Text)
         comando.CommandType = CommandType.Text
         ''abrimos el objeto data reader
@@ -953,9 +953,9 @@ Partial Public Class tpv
 
                 ' The customer table uses the 5-point font, with columns at x 10, 30 and 200. Its
                 ' rows move down 10 units instead of 15.
-                e.Graphics.DrawString("ID", idf8, System.Drawing.Brushes.Black, 10, yPos2)
-                e.Graphics.DrawString(Mid("Nombre y Apellidos", 1, 30), idf8, System.Drawing.Brushes.Black, 30, yPos2)
-                e.Graphics.DrawString("Saldo", idf8, System.Drawing.Brushes.Black, 200, yPos2)
+                e.Graphics.DrawString("ID", smallFont, System.Drawing.Brushes.Black, 10, yPos2)
+                e.Graphics.DrawString(Mid("Nombre y Apellidos", 1, 30), smallFont, System.Drawing.Brushes.Black, 30, yPos2)
+                e.Graphics.DrawString("Saldo", smallFont, System.Drawing.Brushes.Black, 200, yPos2)
                 yPos2 = yPos2 + 15
             ElseIf My.Settings.idioma = "2" Then
 
@@ -963,9 +963,9 @@ Partial Public Class tpv
                 e.Graphics.DrawString("Solde de fermeture à la clientèle Quotidien:", bodyFont, System.Drawing.Brushes.Black, 10, yPos2)
                 yPos2 = yPos2 + 15
 
-                e.Graphics.DrawString("ID", idf8, System.Drawing.Brushes.Black, 10, yPos2)
-                e.Graphics.DrawString(Mid("Nom et Prénom", 1, 30), idf8, System.Drawing.Brushes.Black, 30, yPos2)
-                e.Graphics.DrawString("Solde", idf8, System.Drawing.Brushes.Black, 200, yPos2)
+                e.Graphics.DrawString("ID", smallFont, System.Drawing.Brushes.Black, 10, yPos2)
+                e.Graphics.DrawString(Mid("Nom et Prénom", 1, 30), smallFont, System.Drawing.Brushes.Black, 30, yPos2)
+                e.Graphics.DrawString("Solde", smallFont, System.Drawing.Brushes.Black, 200, yPos2)
                 yPos2 = yPos2 + 15
             ElseIf My.Settings.idioma = "3" Then
 
@@ -973,9 +973,9 @@ Partial Public Class tpv
                 e.Graphics.DrawString("CCustomer Balance cash daily closing", bodyFont, System.Drawing.Brushes.Black, 10, yPos2)
                 yPos2 = yPos2 + 15
 
-                e.Graphics.DrawString("ID", idf8, System.Drawing.Brushes.Black, 10, yPos2)
-                e.Graphics.DrawString(Mid("Full Name", 1, 30), idf8, System.Drawing.Brushes.Black, 30, yPos2)
-                e.Graphics.DrawString("Balance", idf8, System.Drawing.Brushes.Black, 200, yPos2)
+                e.Graphics.DrawString("ID", smallFont, System.Drawing.Brushes.Black, 10, yPos2)
+                e.Graphics.DrawString(Mid("Full Name", 1, 30), smallFont, System.Drawing.Brushes.Black, 30, yPos2)
+                e.Graphics.DrawString("Balance", smallFont, System.Drawing.Brushes.Black, 200, yPos2)
                 yPos2 = yPos2 + 15
             Else
 
@@ -983,9 +983,9 @@ Partial Public Class tpv
                 e.Graphics.DrawString("Saldo de Clientes al Arquear", bodyFont, System.Drawing.Brushes.Black, 10, yPos2)
                 yPos2 = yPos2 + 15
 
-                e.Graphics.DrawString("ID", idf8, System.Drawing.Brushes.Black, 10, yPos2)
-                e.Graphics.DrawString(Mid("Nombre y Apellidos", 1, 30), idf8, System.Drawing.Brushes.Black, 30, yPos2)
-                e.Graphics.DrawString("Saldo", idf8, System.Drawing.Brushes.Black, 200, yPos2)
+                e.Graphics.DrawString("ID", smallFont, System.Drawing.Brushes.Black, 10, yPos2)
+                e.Graphics.DrawString(Mid("Nombre y Apellidos", 1, 30), smallFont, System.Drawing.Brushes.Black, 30, yPos2)
+                e.Graphics.DrawString("Saldo", smallFont, System.Drawing.Brushes.Black, 200, yPos2)
                 yPos2 = yPos2 + 15
             End If
 
@@ -1025,10 +1025,10 @@ Partial Public Class tpv
                 Call Form1.gestion_de_error(myException.Message)
             End Try
             Do While reader4 IsNot Nothing AndAlso reader4.Read()
-                e.Graphics.DrawString(reader4("id"), idf8, System.Drawing.Brushes.Black, 10, yPos2)
+                e.Graphics.DrawString(reader4("id"), smallFont, System.Drawing.Brushes.Black, 10, yPos2)
                 ' Name and surname are joined with a space and cut to 50 characters.
-                e.Graphics.DrawString(Mid(reader4("nombre") & " " & reader4("apellidos"), 1, 50), idf8, System.Drawing.Brushes.Black, 30, yPos2)
-                e.Graphics.DrawString(reader4("saldo"), idf8, System.Drawing.Brushes.Black, 200, yPos2)
+                e.Graphics.DrawString(Mid(reader4("nombre") & " " & reader4("apellidos"), 1, 50), smallFont, System.Drawing.Brushes.Black, 30, yPos2)
+                e.Graphics.DrawString(reader4("saldo"), smallFont, System.Drawing.Brushes.Black, 200, yPos2)
                 yPos2 = yPos2 + 10
             Loop
             If reader4 IsNot Nothing Then reader4.Close()
@@ -1090,19 +1090,19 @@ Partial Public Class tpv
 
         yPos2 = yPos2 + 10
         ' Footer in the 5-point font, showing the value of Form1.ver.
-        e.Graphics.DrawString("D-TPV v." & Form1.ver.Text, idf8, System.Drawing.Brushes.Black, 10, yPos2)
+        e.Graphics.DrawString("D-TPV v." & Form1.ver.Text, smallFont, System.Drawing.Brushes.Black, 10, yPos2)
         yPos2 = yPos2 + 10
-        e.Graphics.DrawString("Velnenix Biometry - www.velnenix.com", idf8, System.Drawing.Brushes.Black, 8, yPos2)
+        e.Graphics.DrawString("Velnenix Biometry - www.velnenix.com", smallFont, System.Drawing.Brushes.Black, 8, yPos2)
         ' Leaves 150 units of blank space after the footer, then draws a dot there. A blank area
         ' alone draws nothing, so the dot makes the printed output reach that far.
         yPos2 = yPos2 + 150
-        e.Graphics.DrawString(".", idf8, System.Drawing.Brushes.Black, 10, yPos2)
+        e.Graphics.DrawString(".", smallFont, System.Drawing.Brushes.Black, 10, yPos2)
         yPos2 = yPos2 + 10
         'espacio en blanco.
         e.HasMorePages = False
         titleFont.Dispose()
         bodyFont.Dispose()
-        idf8.Dispose()
+        smallFont.Dispose()
 
     End Sub
 
