@@ -9,7 +9,7 @@ Partial Public Class tpv
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Draws the whole receipt on one page. bandera is the vertical cursor and moves down about
+    ''' Draws the whole receipt on one page. posicion_y is the vertical cursor and moves down about
     ''' 15 units per text row. Item lines come from the per-ticket table
     ''' temp_linea_&lt;tpv&gt;_&lt;session&gt;_&lt;ticket&gt;. Text is picked by
     ''' My.Settings.idioma: "1" Spanish, "2" French, "3" English, anything else Spanish.
@@ -17,7 +17,7 @@ Partial Public Class tpv
     Private Sub prt_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs)
         Dim dato As System.Data.IDataReader
         Dim cmd As MySqlCommand
-        Dim bandera As Integer
+        Dim posicion_y As Integer
         Dim inicio_pag As Single
 
         Dim fuente As Font
@@ -64,9 +64,9 @@ Partial Public Class tpv
             End If
 
             ' Text starts 20 below the drawn height of 100, which puts the first row at 120.
-            bandera = 100 + 20
+            posicion_y = 100 + 20
         Else
-            bandera = 10
+            posicion_y = 10
         End If
 
         fuente = fuente8
@@ -75,152 +75,152 @@ Partial Public Class tpv
         Dim fuente4 As Font = New System.Drawing.Font("Arial", 9, FontStyle.Bold) '' negrita
         Dim fuCab As Font = New System.Drawing.Font("Arial", 5, FontStyle.Regular) '' requete pequeña'''''
 
-        e.Graphics.DrawString(nempresa.Text, fuente4, Brushes.Black, 10, bandera) ''nombre de la empresa
+        e.Graphics.DrawString(nempresa.Text, fuente4, Brushes.Black, 10, posicion_y) ''nombre de la empresa
 
         'titulo empresa'''''''''''''''
         retorno += fuente4.GetHeight(e.Graphics)
-        bandera += 15
+        posicion_y += 15
         retorno += prt_altura
 
         Select Case My.Settings.idioma
 
             Case Is = "1"
 
-                e.Graphics.DrawString(Form1.Local.Text & " - Tpv Nº " & Ntpv.Text, fuente, Brushes.Black, 10, bandera) ''nombre del corner y del proveedor
-                bandera += 15
+                e.Graphics.DrawString(Form1.Local.Text & " - Tpv Nº " & Ntpv.Text, fuente, Brushes.Black, 10, posicion_y) ''nombre del corner y del proveedor
+                posicion_y += 15
                 retorno += prt_altura
 
-                e.Graphics.DrawString(Now.ToString, fuente, Brushes.Black, 10, bandera)
-                bandera += 15
-                e.Graphics.DrawString(opciones.txt_ticket.Text + " " & codcc, fuente, Brushes.Black, 10, bandera) ''numero de tique
-                bandera += 15
+                e.Graphics.DrawString(Now.ToString, fuente, Brushes.Black, 10, posicion_y)
+                posicion_y += 15
+                e.Graphics.DrawString(opciones.txt_ticket.Text + " " & codcc, fuente, Brushes.Black, 10, posicion_y) ''numero de tique
+                posicion_y += 15
                 retorno += prt_altura
-                e.Graphics.DrawString("NIF: " + nif.Text, fuente, Brushes.Black, 10, bandera) 'prl nif
-                bandera += 15
+                e.Graphics.DrawString("NIF: " + nif.Text, fuente, Brushes.Black, 10, posicion_y) 'prl nif
+                posicion_y += 15
                 retorno += prt_altura
-                e.Graphics.DrawString(direccion.Text, fuente, Brushes.Black, 10, bandera) 'prm direcion
-                bandera += 15
+                e.Graphics.DrawString(direccion.Text, fuente, Brushes.Black, 10, posicion_y) 'prm direcion
+                posicion_y += 15
                 retorno += prt_altura
-                e.Graphics.DrawString(ciudad.Text, fuente, Brushes.Black, 10, bandera) 'prn ciudad
-                bandera += 15
+                e.Graphics.DrawString(ciudad.Text, fuente, Brushes.Black, 10, posicion_y) 'prn ciudad
+                posicion_y += 15
                 retorno += prt_altura
-                e.Graphics.DrawString("TFNO: " + telefono.Text, fuente, Brushes.Black, 10, bandera) 'prn Telefono
-                bandera += 15
+                e.Graphics.DrawString("TFNO: " + telefono.Text, fuente, Brushes.Black, 10, posicion_y) 'prn Telefono
+                posicion_y += 15
                 retorno += prt_altura
-                e.Graphics.DrawString("Le atendio: " + Nvend.Text, fuente, Brushes.Black, 10, bandera)
-                bandera += 15
+                e.Graphics.DrawString("Le atendio: " + Nvend.Text, fuente, Brushes.Black, 10, posicion_y)
+                posicion_y += 15
 
                 ' The placeholder customer name prints as a cash sale.
                 If ncli.Text = "Ninguno" Then
-                    e.Graphics.DrawString("Cliente: Contado", fuente, Brushes.Black, 10, bandera)
+                    e.Graphics.DrawString("Cliente: Contado", fuente, Brushes.Black, 10, posicion_y)
                 Else
-                    e.Graphics.DrawString("Cliente: " + ncli.Text + " " + APEL_CLI.Text, fuente, Brushes.Black, 10, bandera)
+                    e.Graphics.DrawString("Cliente: " + ncli.Text + " " + APEL_CLI.Text, fuente, Brushes.Black, 10, posicion_y)
                 End If
 
             Case Is = "2"
 
-                e.Graphics.DrawString(Form1.Local.Text & " - POS: " & Ntpv.Text, fuente, Brushes.Black, 10, bandera) ''nombre del corner y del proveedor
-                bandera += 15
+                e.Graphics.DrawString(Form1.Local.Text & " - POS: " & Ntpv.Text, fuente, Brushes.Black, 10, posicion_y) ''nombre del corner y del proveedor
+                posicion_y += 15
                 retorno += prt_altura
 
-                e.Graphics.DrawString(Now.ToString, fuente, Brushes.Black, 10, bandera)
-                bandera += 15
-                e.Graphics.DrawString("Numéro de billet: " + codcc, fuente, Brushes.Black, 10, bandera)
-                bandera += 15
+                e.Graphics.DrawString(Now.ToString, fuente, Brushes.Black, 10, posicion_y)
+                posicion_y += 15
+                e.Graphics.DrawString("Numéro de billet: " + codcc, fuente, Brushes.Black, 10, posicion_y)
+                posicion_y += 15
                 retorno += prt_altura
-                e.Graphics.DrawString("Document d'identité: " + nif.Text, fuente, Brushes.Black, 10, bandera) 'prl nif
-                bandera += 15
+                e.Graphics.DrawString("Document d'identité: " + nif.Text, fuente, Brushes.Black, 10, posicion_y) 'prl nif
+                posicion_y += 15
                 retorno += prt_altura
-                e.Graphics.DrawString(direccion.Text, fuente, Brushes.Black, 10, bandera) 'prm direcion
-                bandera += 15
+                e.Graphics.DrawString(direccion.Text, fuente, Brushes.Black, 10, posicion_y) 'prm direcion
+                posicion_y += 15
                 retorno += prt_altura
-                e.Graphics.DrawString(ciudad.Text, fuente, Brushes.Black, 10, bandera) 'prn ciudad
-                bandera += 15
+                e.Graphics.DrawString(ciudad.Text, fuente, Brushes.Black, 10, posicion_y) 'prn ciudad
+                posicion_y += 15
                 retorno += prt_altura
-                e.Graphics.DrawString("Téléphone: " + telefono.Text, fuente, Brushes.Black, 10, bandera) 'prn Telefono
-                bandera += 15
+                e.Graphics.DrawString("Téléphone: " + telefono.Text, fuente, Brushes.Black, 10, posicion_y) 'prn Telefono
+                posicion_y += 15
                 retorno += prt_altura
-                e.Graphics.DrawString("Vendeur: " + Nvend.Text, fuente, Brushes.Black, 10, bandera)
-                bandera += 15
+                e.Graphics.DrawString("Vendeur: " + Nvend.Text, fuente, Brushes.Black, 10, posicion_y)
+                posicion_y += 15
 
                 If ncli.Text = "Aucun" Then
-                    e.Graphics.DrawString("Client: Cash", fuente, Brushes.Black, 10, bandera)
+                    e.Graphics.DrawString("Client: Cash", fuente, Brushes.Black, 10, posicion_y)
                 Else
-                    e.Graphics.DrawString("Client: " + ncli.Text + " " + APEL_CLI.Text, fuente, Brushes.Black, 10, bandera)
+                    e.Graphics.DrawString("Client: " + ncli.Text + " " + APEL_CLI.Text, fuente, Brushes.Black, 10, posicion_y)
                 End If
 
             Case Is = "3"
 
-                e.Graphics.DrawString(Form1.Local.Text & "- POS No." & Ntpv.Text, fuente, Brushes.Black, 10, bandera) ''nombre del corner y del proveedor
-                bandera += 15
+                e.Graphics.DrawString(Form1.Local.Text & "- POS No." & Ntpv.Text, fuente, Brushes.Black, 10, posicion_y) ''nombre del corner y del proveedor
+                posicion_y += 15
                 retorno += prt_altura
 
-                e.Graphics.DrawString(Now.ToString, fuente, Brushes.Black, 10, bandera)
-                bandera += 15
-                e.Graphics.DrawString("Ticket Number:" + codcc, fuente, Brushes.Black, 10, bandera)
-                bandera += 15
+                e.Graphics.DrawString(Now.ToString, fuente, Brushes.Black, 10, posicion_y)
+                posicion_y += 15
+                e.Graphics.DrawString("Ticket Number:" + codcc, fuente, Brushes.Black, 10, posicion_y)
+                posicion_y += 15
                 retorno += prt_altura
 
-                e.Graphics.DrawString("Identify Card" + nif.Text, fuente, Brushes.Black, 10, bandera) 'prl niF
-                bandera += 15
+                e.Graphics.DrawString("Identify Card" + nif.Text, fuente, Brushes.Black, 10, posicion_y) 'prl niF
+                posicion_y += 15
                 retorno += prt_altura
-                e.Graphics.DrawString(direccion.Text, fuente, Brushes.Black, 10, bandera) 'prm direcion
-                bandera += 15
+                e.Graphics.DrawString(direccion.Text, fuente, Brushes.Black, 10, posicion_y) 'prm direcion
+                posicion_y += 15
                 retorno += prt_altura
-                e.Graphics.DrawString(ciudad.Text, fuente, Brushes.Black, 10, bandera) 'prn ciudad
-                bandera += 15
+                e.Graphics.DrawString(ciudad.Text, fuente, Brushes.Black, 10, posicion_y) 'prn ciudad
+                posicion_y += 15
                 retorno += prt_altura
-                e.Graphics.DrawString("Phone:" + telefono.Text, fuente, Brushes.Black, 10, bandera) 'prn Telefono
-                bandera += 15
+                e.Graphics.DrawString("Phone:" + telefono.Text, fuente, Brushes.Black, 10, posicion_y) 'prn Telefono
+                posicion_y += 15
                 retorno += prt_altura
-                e.Graphics.DrawString("Vendor:" + Nvend.Text, fuente, Brushes.Black, 10, bandera)
-                bandera += 15
+                e.Graphics.DrawString("Vendor:" + Nvend.Text, fuente, Brushes.Black, 10, posicion_y)
+                posicion_y += 15
 
                 If ncli.Text = "None" Then
-                    e.Graphics.DrawString("Client: Cash", fuente, Brushes.Black, 10, bandera)
+                    e.Graphics.DrawString("Client: Cash", fuente, Brushes.Black, 10, posicion_y)
 
                 Else
-                    e.Graphics.DrawString("Client:" + ncli.Text + " " + APEL_CLI.Text, fuente, Brushes.Black, 10, bandera)
+                    e.Graphics.DrawString("Client:" + ncli.Text + " " + APEL_CLI.Text, fuente, Brushes.Black, 10, posicion_y)
 
                 End If
 
 
             Case Else
 
-                e.Graphics.DrawString(Form1.Local.Text & " - Tpv Nº " & Ntpv.Text, fuente, Brushes.Black, 10, bandera) ''nombre del corner y del proveedor
-                bandera += 15
+                e.Graphics.DrawString(Form1.Local.Text & " - Tpv Nº " & Ntpv.Text, fuente, Brushes.Black, 10, posicion_y) ''nombre del corner y del proveedor
+                posicion_y += 15
                 retorno += prt_altura
 
-                e.Graphics.DrawString(Now.ToString, fuente, Brushes.Black, 10, bandera)
-                bandera += 15
-                e.Graphics.DrawString(opciones.txt_ticket.Text + " " & codcc, fuente, Brushes.Black, 10, bandera) ''numero de tique
-                bandera += 15
+                e.Graphics.DrawString(Now.ToString, fuente, Brushes.Black, 10, posicion_y)
+                posicion_y += 15
+                e.Graphics.DrawString(opciones.txt_ticket.Text + " " & codcc, fuente, Brushes.Black, 10, posicion_y) ''numero de tique
+                posicion_y += 15
                 retorno += prt_altura
-                e.Graphics.DrawString("NIF: " + nif.Text, fuente, Brushes.Black, 10, bandera) 'prl nif
-                bandera += 15
+                e.Graphics.DrawString("NIF: " + nif.Text, fuente, Brushes.Black, 10, posicion_y) 'prl nif
+                posicion_y += 15
                 retorno += prt_altura
-                e.Graphics.DrawString(direccion.Text, fuente, Brushes.Black, 10, bandera) 'prm direcion
-                bandera += 15
+                e.Graphics.DrawString(direccion.Text, fuente, Brushes.Black, 10, posicion_y) 'prm direcion
+                posicion_y += 15
                 retorno += prt_altura
-                e.Graphics.DrawString(ciudad.Text, fuente, Brushes.Black, 10, bandera) 'prn ciudad
-                bandera += 15
+                e.Graphics.DrawString(ciudad.Text, fuente, Brushes.Black, 10, posicion_y) 'prn ciudad
+                posicion_y += 15
                 retorno += prt_altura
-                e.Graphics.DrawString("TFNO: " + telefono.Text, fuente, Brushes.Black, 10, bandera) 'prn Telefono
-                bandera += 15
+                e.Graphics.DrawString("TFNO: " + telefono.Text, fuente, Brushes.Black, 10, posicion_y) 'prn Telefono
+                posicion_y += 15
                 retorno += prt_altura
-                e.Graphics.DrawString("Le atendio: " + Nvend.Text, fuente, Brushes.Black, 10, bandera)
-                bandera += 15
+                e.Graphics.DrawString("Le atendio: " + Nvend.Text, fuente, Brushes.Black, 10, posicion_y)
+                posicion_y += 15
 
                 If ncli.Text = "Ninguno" Then
-                    e.Graphics.DrawString("Cliente: Contado", fuente, Brushes.Black, 10, bandera)
+                    e.Graphics.DrawString("Cliente: Contado", fuente, Brushes.Black, 10, posicion_y)
                 Else
-                    e.Graphics.DrawString("Cliente: " + ncli.Text + " " + APEL_CLI.Text, fuente, Brushes.Black, 10, bandera)
+                    e.Graphics.DrawString("Cliente: " + ncli.Text + " " + APEL_CLI.Text, fuente, Brushes.Black, 10, posicion_y)
                 End If
 
         End Select
 
         ' Leaves a larger gap between the header block and the item headers.
-        bandera += 35
+        posicion_y += 35
         retorno += prt_altura
 
         '' PASO AL CUERPO DE LA FACTURA O TICKET ''''
@@ -228,71 +228,71 @@ Partial Public Class tpv
         Select Case My.Settings.idioma
 
             Case Is = "1"
-                e.Graphics.DrawString("Articulo", fuente, Brushes.Black, 10, bandera)
+                e.Graphics.DrawString("Articulo", fuente, Brushes.Black, 10, posicion_y)
                 ' impr_ticket_enri False uses the wide layout, with quantity and amount
                 ' headers at 250 and 330. True uses the narrow 270-wide layout, with headers
                 ' at 175 and 210 and a rule under them.
                 Select Case My.Settings.impr_ticket_enri
                     Case Is = False
-                        e.Graphics.DrawString("Cant", fuente, Brushes.Black, 250, bandera)
-                        e.Graphics.DrawString("Importe", fuente, Brushes.Black, 330, bandera)
-                        e.Graphics.DrawLine(Pens.Black, 5, bandera, 160, bandera)
+                        e.Graphics.DrawString("Cant", fuente, Brushes.Black, 250, posicion_y)
+                        e.Graphics.DrawString("Importe", fuente, Brushes.Black, 330, posicion_y)
+                        e.Graphics.DrawLine(Pens.Black, 5, posicion_y, 160, posicion_y)
 
                     Case Is = True
-                        e.Graphics.DrawString("Cant", fuente, Brushes.Black, 175, bandera)
-                        e.Graphics.DrawString("Importe", fuente, Brushes.Black, 210, bandera)
-                        bandera += 15
-                        e.Graphics.DrawLine(Pens.Black, 5, bandera, 270, bandera)
+                        e.Graphics.DrawString("Cant", fuente, Brushes.Black, 175, posicion_y)
+                        e.Graphics.DrawString("Importe", fuente, Brushes.Black, 210, posicion_y)
+                        posicion_y += 15
+                        e.Graphics.DrawLine(Pens.Black, 5, posicion_y, 270, posicion_y)
                 End Select
 
             Case Is = "2"
-                e.Graphics.DrawString("Produit", fuente, Brushes.Black, 10, bandera)
+                e.Graphics.DrawString("Produit", fuente, Brushes.Black, 10, posicion_y)
                 Select Case My.Settings.impr_ticket_enri
                     Case Is = False
-                        e.Graphics.DrawString("Quantité", fuente, Brushes.Black, 250, bandera)
-                        e.Graphics.DrawString("Montant", fuente, Brushes.Black, 330, bandera)
-                        e.Graphics.DrawLine(Pens.Black, 5, bandera, 160, bandera)
+                        e.Graphics.DrawString("Quantité", fuente, Brushes.Black, 250, posicion_y)
+                        e.Graphics.DrawString("Montant", fuente, Brushes.Black, 330, posicion_y)
+                        e.Graphics.DrawLine(Pens.Black, 5, posicion_y, 160, posicion_y)
 
                     Case Is = True
-                        e.Graphics.DrawString("Quantité", fuente, Brushes.Black, 175, bandera)
-                        e.Graphics.DrawString("Montant", fuente, Brushes.Black, 210, bandera)
-                        bandera += 15
-                        e.Graphics.DrawLine(Pens.Black, 5, bandera, 270, bandera)
+                        e.Graphics.DrawString("Quantité", fuente, Brushes.Black, 175, posicion_y)
+                        e.Graphics.DrawString("Montant", fuente, Brushes.Black, 210, posicion_y)
+                        posicion_y += 15
+                        e.Graphics.DrawLine(Pens.Black, 5, posicion_y, 270, posicion_y)
                 End Select
 
             Case Is = "3"
-                e.Graphics.DrawString("Item", fuente, Brushes.Black, 10, bandera)
+                e.Graphics.DrawString("Item", fuente, Brushes.Black, 10, posicion_y)
                 Select Case My.Settings.impr_ticket_enri
                     Case Is = False
-                        e.Graphics.DrawString("Qty", fuente, Brushes.Black, 250, bandera)
-                        e.Graphics.DrawString("Amount", fuente, Brushes.Black, 330, bandera)
-                        e.Graphics.DrawLine(Pens.Black, 5, bandera, 160, bandera)
+                        e.Graphics.DrawString("Qty", fuente, Brushes.Black, 250, posicion_y)
+                        e.Graphics.DrawString("Amount", fuente, Brushes.Black, 330, posicion_y)
+                        e.Graphics.DrawLine(Pens.Black, 5, posicion_y, 160, posicion_y)
 
                     Case Is = True
-                        e.Graphics.DrawString("Qty", fuente, Brushes.Black, 175, bandera)
-                        e.Graphics.DrawString("Amount", fuente, Brushes.Black, 210, bandera)
-                        bandera += 15
-                        e.Graphics.DrawLine(Pens.Black, 5, bandera, 270, bandera)
+                        e.Graphics.DrawString("Qty", fuente, Brushes.Black, 175, posicion_y)
+                        e.Graphics.DrawString("Amount", fuente, Brushes.Black, 210, posicion_y)
+                        posicion_y += 15
+                        e.Graphics.DrawLine(Pens.Black, 5, posicion_y, 270, posicion_y)
                 End Select
 
             Case Else
-                e.Graphics.DrawString("Articulo", fuente, Brushes.Black, 10, bandera)
+                e.Graphics.DrawString("Articulo", fuente, Brushes.Black, 10, posicion_y)
                 Select Case My.Settings.impr_ticket_enri
                     Case Is = False
-                        e.Graphics.DrawString("Cant", fuente, Brushes.Black, 250, bandera)
-                        e.Graphics.DrawString("Importe", fuente, Brushes.Black, 330, bandera)
-                        e.Graphics.DrawLine(Pens.Black, 5, bandera, 160, bandera)
+                        e.Graphics.DrawString("Cant", fuente, Brushes.Black, 250, posicion_y)
+                        e.Graphics.DrawString("Importe", fuente, Brushes.Black, 330, posicion_y)
+                        e.Graphics.DrawLine(Pens.Black, 5, posicion_y, 160, posicion_y)
 
                     Case Is = True
-                        e.Graphics.DrawString("Cant", fuente, Brushes.Black, 175, bandera)
-                        e.Graphics.DrawString("Importe", fuente, Brushes.Black, 210, bandera)
-                        bandera += 15
-                        e.Graphics.DrawLine(Pens.Black, 5, bandera, 270, bandera)
+                        e.Graphics.DrawString("Cant", fuente, Brushes.Black, 175, posicion_y)
+                        e.Graphics.DrawString("Importe", fuente, Brushes.Black, 210, posicion_y)
+                        posicion_y += 15
+                        e.Graphics.DrawLine(Pens.Black, 5, posicion_y, 270, posicion_y)
                 End Select
 
         End Select
 
-        bandera += 15
+        posicion_y += 15
         Dim fecha_mysql As String = Format(Now.Date, "yyyy/MM/dd")
 
         Select Case Form1.conn.Text
@@ -417,17 +417,17 @@ Partial Public Class tpv
             ' A line with an empty quantity is printed as a sub-line. The "-> " prefix plus 26
             ' characters keeps it to the same 29-character width as a normal line.
             If dato("CANT") = "" Then
-                e.Graphics.DrawString(Mid("-> " & dato("articulo"), 1, 26), fuente, Brushes.Black, 10, bandera) '''''nombre del articulo o servicio
+                e.Graphics.DrawString(Mid("-> " & dato("articulo"), 1, 26), fuente, Brushes.Black, 10, posicion_y) '''''nombre del articulo o servicio
             Else
-                e.Graphics.DrawString(Mid(dato("articulo"), 1, 29), fuente, Brushes.Black, 10, bandera) '''''nombre del articulo o servicio
+                e.Graphics.DrawString(Mid(dato("articulo"), 1, 29), fuente, Brushes.Black, 10, posicion_y) '''''nombre del articulo o servicio
             End If
 
             Select Case My.Settings.impr_ticket_enri
                 Case Is = False
                     ' The quantity goes in the column under its header for the chosen layout.
-                    e.Graphics.DrawString(dato("cant"), fuente, Brushes.Black, 270, bandera) '''''''cantidad o servicios (columna cant)
+                    e.Graphics.DrawString(dato("cant"), fuente, Brushes.Black, 270, posicion_y) '''''''cantidad o servicios (columna cant)
                 Case Is = True
-                    e.Graphics.DrawString(dato("cant"), fuente, Brushes.Black, 195, bandera) '''''''cantidad o servicios (columna cant)
+                    e.Graphics.DrawString(dato("cant"), fuente, Brushes.Black, 195, posicion_y) '''''''cantidad o servicios (columna cant)
             End Select
 
 
@@ -471,7 +471,7 @@ Partial Public Class tpv
             End Select
 
 
-            e.Graphics.DrawString(dato("Importe"), fuente, Brushes.Black, cada_pun, bandera) '''''''''importe de la linea
+            e.Graphics.DrawString(dato("Importe"), fuente, Brushes.Black, cada_pun, posicion_y) '''''''''importe de la linea
 
             ' Only lines whose dto_linea text is not exactly "0" count as discounted.
             ' descuento keeps the largest discount seen, so a line at 0,5 % counts as 0,5.
@@ -498,13 +498,13 @@ Partial Public Class tpv
 
             End If
 
-            bandera += 15
+            posicion_y += 15
 
             ' A non-zero serial tag takes its own extra row under the item.
             If dato("tag_Serie") <> 0 Then
 
-                e.Graphics.DrawString("[" & dato("tag_serie") & "]", fuente, Brushes.Black, 10, bandera)
-                bandera += 15
+                e.Graphics.DrawString("[" & dato("tag_serie") & "]", fuente, Brushes.Black, 10, posicion_y)
+                posicion_y += 15
             End If
 
         End While
@@ -525,7 +525,7 @@ Partial Public Class tpv
         Catch
         End Try
 
-        bandera += 15
+        posicion_y += 15
 
         ' This writes to the form itself: ndto takes the larger of dto and ndto. The block is
         ' skipped entirely while ndto is "0".
@@ -538,27 +538,27 @@ Partial Public Class tpv
             Select Case My.Settings.idioma
 
                 Case Is = "1"
-                    e.Graphics.DrawString("Importe sin Descuento: " + imp_sdto.Text + " " + Form1.simbolo_moneda.Text, fuente, Brushes.Black, 10, bandera)
-                    bandera += 15
-                    e.Graphics.DrawString("Dto: " + ndto.Text + " %", fuente, Brushes.Black, 10, bandera) ''descuento porcentual
-                    bandera += 15
+                    e.Graphics.DrawString("Importe sin Descuento: " + imp_sdto.Text + " " + Form1.simbolo_moneda.Text, fuente, Brushes.Black, 10, posicion_y)
+                    posicion_y += 15
+                    e.Graphics.DrawString("Dto: " + ndto.Text + " %", fuente, Brushes.Black, 10, posicion_y) ''descuento porcentual
+                    posicion_y += 15
 
                 Case Is = "2"
-                    e.Graphics.DrawString("Montant sans appliquer Rabais: " + imp_sdto.Text + " " + Form1.simbolo_moneda.Text, fuente, Brushes.Black, 10, bandera)
-                    bandera += 15
-                    e.Graphics.DrawString("Rabais: " + ndto.Text + " %", fuente, Brushes.Black, 10, bandera) ''descuento porcentual
-                    bandera += 15
+                    e.Graphics.DrawString("Montant sans appliquer Rabais: " + imp_sdto.Text + " " + Form1.simbolo_moneda.Text, fuente, Brushes.Black, 10, posicion_y)
+                    posicion_y += 15
+                    e.Graphics.DrawString("Rabais: " + ndto.Text + " %", fuente, Brushes.Black, 10, posicion_y) ''descuento porcentual
+                    posicion_y += 15
 
                 Case Is = "3"
-                    e.Graphics.DrawString("Without Discount Amount: " + imp_sdto.Text + "" + Form1.simbolo_moneda.Text, fuente, Brushes.Black, 10, bandera)
-                    bandera += 15
-                    e.Graphics.DrawString("Discount: " + ndto.Text + " %", fuente, Brushes.Black, 10, bandera) ''descuento porcentual
-                    bandera += 15
+                    e.Graphics.DrawString("Without Discount Amount: " + imp_sdto.Text + "" + Form1.simbolo_moneda.Text, fuente, Brushes.Black, 10, posicion_y)
+                    posicion_y += 15
+                    e.Graphics.DrawString("Discount: " + ndto.Text + " %", fuente, Brushes.Black, 10, posicion_y) ''descuento porcentual
+                    posicion_y += 15
                 Case Else
-                    e.Graphics.DrawString("Importe sin Descuento: " + imp_sdto.Text + " " + Form1.simbolo_moneda.Text, fuente, Brushes.Black, 10, bandera)
-                    bandera += 15
-                    e.Graphics.DrawString("Dto: " + ndto.Text + " %", fuente, Brushes.Black, 10, bandera) ''descuento porcentual
-                    bandera += 15
+                    e.Graphics.DrawString("Importe sin Descuento: " + imp_sdto.Text + " " + Form1.simbolo_moneda.Text, fuente, Brushes.Black, 10, posicion_y)
+                    posicion_y += 15
+                    e.Graphics.DrawString("Dto: " + ndto.Text + " %", fuente, Brushes.Black, 10, posicion_y) ''descuento porcentual
+                    posicion_y += 15
             End Select
 
             ' The strings are converted to numbers using the current culture. The result is
@@ -609,23 +609,23 @@ Partial Public Class tpv
                 Case Is = "1"
                     ' Converting back to Double drops the padded zeros when printed. For
                     ' example, 2,50 prints as 2,5 and 3,00 as 3.
-                    e.Graphics.DrawString("Importe Ahorrado: " & Math.Round(CDbl(nuevo3), 2) & " " + Form1.simbolo_moneda.Text, fuente, Brushes.Black, 10, bandera)
+                    e.Graphics.DrawString("Importe Ahorrado: " & Math.Round(CDbl(nuevo3), 2) & " " + Form1.simbolo_moneda.Text, fuente, Brushes.Black, 10, posicion_y)
 
                 Case Is = "2"
-                    e.Graphics.DrawString("Montant épargné: " & Math.Round(CDbl(nuevo3), 2) & " " + Form1.simbolo_moneda.Text, fuente, Brushes.Black, 10, bandera)
+                    e.Graphics.DrawString("Montant épargné: " & Math.Round(CDbl(nuevo3), 2) & " " + Form1.simbolo_moneda.Text, fuente, Brushes.Black, 10, posicion_y)
 
 
                 Case Is = "3"
-                    e.Graphics.DrawString("Amount Saved: " & Math.Round(CDbl(nuevo3), 2) & " " + Form1.simbolo_moneda.Text, fuente, Brushes.Black, 10, bandera)
+                    e.Graphics.DrawString("Amount Saved: " & Math.Round(CDbl(nuevo3), 2) & " " + Form1.simbolo_moneda.Text, fuente, Brushes.Black, 10, posicion_y)
 
 
                 Case Else
-                    e.Graphics.DrawString("Importe Ahorrado: " & Math.Round(CDbl(nuevo3), 2) & " " + Form1.simbolo_moneda.Text, fuente, Brushes.Black, 10, bandera)
+                    e.Graphics.DrawString("Importe Ahorrado: " & Math.Round(CDbl(nuevo3), 2) & " " + Form1.simbolo_moneda.Text, fuente, Brushes.Black, 10, posicion_y)
 
 
             End Select
 
-            bandera += 25
+            posicion_y += 25
 
         Else
 
@@ -639,28 +639,28 @@ Partial Public Class tpv
 
                 Case Is = "1"
 
-                    e.Graphics.DrawString("   ----- >   Descuentos de Lineas   < -----", fuente, Brushes.Black, 10, bandera)
-                    bandera += 15
-                    e.Graphics.DrawString("Dto Maximo: " & descuento & " %", fuente, Brushes.Black, 10, bandera)
-                    bandera += 15
+                    e.Graphics.DrawString("   ----- >   Descuentos de Lineas   < -----", fuente, Brushes.Black, 10, posicion_y)
+                    posicion_y += 15
+                    e.Graphics.DrawString("Dto Maximo: " & descuento & " %", fuente, Brushes.Black, 10, posicion_y)
+                    posicion_y += 15
 
                 Case Is = "2"
-                    e.Graphics.DrawString("   ----- > Rabais sur les lignes   < -----", fuente, Brushes.Black, 10, bandera)
-                    bandera += 15
-                    e.Graphics.DrawString("Rabais maximum: " & descuento & " %", fuente, Brushes.Black, 10, bandera)
-                    bandera += 15
+                    e.Graphics.DrawString("   ----- > Rabais sur les lignes   < -----", fuente, Brushes.Black, 10, posicion_y)
+                    posicion_y += 15
+                    e.Graphics.DrawString("Rabais maximum: " & descuento & " %", fuente, Brushes.Black, 10, posicion_y)
+                    posicion_y += 15
 
                 Case Is = "3"
-                    e.Graphics.DrawString("-----> Discounts Lines <-----", fuente, Brushes.Black, 10, bandera)
-                    bandera += 15
-                    e.Graphics.DrawString("Maximum Discount: " & descuento & " %", fuente, Brushes.Black, 10, bandera)
-                    bandera += 15
+                    e.Graphics.DrawString("-----> Discounts Lines <-----", fuente, Brushes.Black, 10, posicion_y)
+                    posicion_y += 15
+                    e.Graphics.DrawString("Maximum Discount: " & descuento & " %", fuente, Brushes.Black, 10, posicion_y)
+                    posicion_y += 15
 
                 Case Else
-                    e.Graphics.DrawString("   ----- >   Descuentos de Lineas   < -----", fuente, Brushes.Black, 10, bandera)
-                    bandera += 15
-                    e.Graphics.DrawString("Dto Maximo: " & descuento & " %", fuente, Brushes.Black, 10, bandera)
-                    bandera += 15
+                    e.Graphics.DrawString("   ----- >   Descuentos de Lineas   < -----", fuente, Brushes.Black, 10, posicion_y)
+                    posicion_y += 15
+                    e.Graphics.DrawString("Dto Maximo: " & descuento & " %", fuente, Brushes.Black, 10, posicion_y)
+                    posicion_y += 15
             End Select
 
 
@@ -708,33 +708,33 @@ Partial Public Class tpv
 
             Select Case My.Settings.idioma
                 Case Is = "1"
-                    e.Graphics.DrawString("Importe Ahorrado en Dto. de Lineas: " & Math.Round(CDbl(nuevo4), 2) & " " + Form1.simbolo_moneda.Text, fuente, Brushes.Black, 10, bandera)
-                    bandera += 15
-                    e.Graphics.DrawString("Importe sin Dto. de Lineas: " & Math.Round(Importe_sin_dto, 2) & " " + Form1.simbolo_moneda.Text, fuente, Brushes.Black, 10, bandera)
+                    e.Graphics.DrawString("Importe Ahorrado en Dto. de Lineas: " & Math.Round(CDbl(nuevo4), 2) & " " + Form1.simbolo_moneda.Text, fuente, Brushes.Black, 10, posicion_y)
+                    posicion_y += 15
+                    e.Graphics.DrawString("Importe sin Dto. de Lineas: " & Math.Round(Importe_sin_dto, 2) & " " + Form1.simbolo_moneda.Text, fuente, Brushes.Black, 10, posicion_y)
 
 
                 Case Is = "2"
-                    e.Graphics.DrawString("Montant épargné en ligne discount: " & Math.Round(CDbl(nuevo4), 2) & " " + Form1.simbolo_moneda.Text, fuente, Brushes.Black, 10, bandera)
-                    bandera += 15
-                    e.Graphics.DrawString("Montant sans appliquer de rabais: " & Math.Round(Importe_sin_dto, 2) & " " + Form1.simbolo_moneda.Text, fuente, Brushes.Black, 10, bandera)
+                    e.Graphics.DrawString("Montant épargné en ligne discount: " & Math.Round(CDbl(nuevo4), 2) & " " + Form1.simbolo_moneda.Text, fuente, Brushes.Black, 10, posicion_y)
+                    posicion_y += 15
+                    e.Graphics.DrawString("Montant sans appliquer de rabais: " & Math.Round(Importe_sin_dto, 2) & " " + Form1.simbolo_moneda.Text, fuente, Brushes.Black, 10, posicion_y)
 
 
                 Case Is = "3"
-                    e.Graphics.DrawString("Amount Saved on line discount:" & Math.Round(CDbl(nuevo4), 2) & " " + Form1.simbolo_moneda.Text, fuente, Brushes.Black, 10, bandera)
-                    bandera += 15
-                    e.Graphics.DrawString("No-line discount Amount:" & Math.Round(Importe_sin_dto, 2) & " " + Form1.simbolo_moneda.Text, fuente, Brushes.Black, 10, bandera)
+                    e.Graphics.DrawString("Amount Saved on line discount:" & Math.Round(CDbl(nuevo4), 2) & " " + Form1.simbolo_moneda.Text, fuente, Brushes.Black, 10, posicion_y)
+                    posicion_y += 15
+                    e.Graphics.DrawString("No-line discount Amount:" & Math.Round(Importe_sin_dto, 2) & " " + Form1.simbolo_moneda.Text, fuente, Brushes.Black, 10, posicion_y)
 
 
                 ' The fallback here prints the French texts, unlike the other sections, which
                 ' fall back to Spanish.
                 Case Else
-                    e.Graphics.DrawString("Montant épargné en ligne discount: " & Math.Round(CDbl(nuevo4), 2) & " " + Form1.simbolo_moneda.Text, fuente, Brushes.Black, 10, bandera)
-                    bandera += 15
-                    e.Graphics.DrawString("Montant Sans rabais de lignes: " & Math.Round(Importe_sin_dto, 2) & " " + Form1.simbolo_moneda.Text, fuente, Brushes.Black, 10, bandera)
+                    e.Graphics.DrawString("Montant épargné en ligne discount: " & Math.Round(CDbl(nuevo4), 2) & " " + Form1.simbolo_moneda.Text, fuente, Brushes.Black, 10, posicion_y)
+                    posicion_y += 15
+                    e.Graphics.DrawString("Montant Sans rabais de lignes: " & Math.Round(Importe_sin_dto, 2) & " " + Form1.simbolo_moneda.Text, fuente, Brushes.Black, 10, posicion_y)
 
             End Select
 
-            bandera += 25
+            posicion_y += 25
 
         Else
 
@@ -744,18 +744,18 @@ Partial Public Class tpv
         ' every idioma.
         If L_ID_USU_VIPIS.Text <> "" Then
 
-            e.Graphics.DrawString("Usuario MelroTro Nº: " + L_ID_USU_VIPIS.Text, fuente, Brushes.Black, 10, bandera)
-            bandera += 15
-            e.Graphics.DrawString(l_Nombre_Apellidos_VIPIS.Text, fuente, Brushes.Black, 10, bandera)
-            bandera += 15
-            e.Graphics.DrawString("Sus Vipis antes de esta compra: " + l_ant_vipis.Text, fuente, Brushes.Black, 10, bandera)
-            bandera += 15
-            e.Graphics.DrawString("Sus Cardis antes de esta compra: " + l_ant_cardis.Text, fuente, Brushes.Black, 10, bandera)
-            bandera += 15
-            e.Graphics.DrawString("Vipis obtenidos en esta compra: " + L_vipis.Text, fuente, Brushes.Black, 10, bandera)
-            bandera += 15
-            e.Graphics.DrawString("Cardis obtenidos en esta compra: " + l_cardis.Text, fuente, Brushes.Black, 10, bandera)
-            bandera += 25
+            e.Graphics.DrawString("Usuario MelroTro Nº: " + L_ID_USU_VIPIS.Text, fuente, Brushes.Black, 10, posicion_y)
+            posicion_y += 15
+            e.Graphics.DrawString(l_Nombre_Apellidos_VIPIS.Text, fuente, Brushes.Black, 10, posicion_y)
+            posicion_y += 15
+            e.Graphics.DrawString("Sus Vipis antes de esta compra: " + l_ant_vipis.Text, fuente, Brushes.Black, 10, posicion_y)
+            posicion_y += 15
+            e.Graphics.DrawString("Sus Cardis antes de esta compra: " + l_ant_cardis.Text, fuente, Brushes.Black, 10, posicion_y)
+            posicion_y += 15
+            e.Graphics.DrawString("Vipis obtenidos en esta compra: " + L_vipis.Text, fuente, Brushes.Black, 10, posicion_y)
+            posicion_y += 15
+            e.Graphics.DrawString("Cardis obtenidos en esta compra: " + l_cardis.Text, fuente, Brushes.Black, 10, posicion_y)
+            posicion_y += 25
         End If
 
 
@@ -769,57 +769,57 @@ Partial Public Class tpv
 
             Case Is = "1"
                 If Not imp_sald = "0,00" Then
-                    e.Graphics.DrawString("Saldo: " + imp_sald + " " + Form1.simbolo_moneda.Text, fuente, Brushes.Black, 10, bandera)
-                    bandera += 20
+                    e.Graphics.DrawString("Saldo: " + imp_sald + " " + Form1.simbolo_moneda.Text, fuente, Brushes.Black, 10, posicion_y)
+                    posicion_y += 20
                 End If
                 ' Points are shown only for a named customer. The cash placeholder names
                 ' differ by language, so ncli must hold the name used by the active idioma.
                 If My.Settings.usa_puntos = "1" And Not ncli.Text = "Ninguno" And Not ncli.Text = "Contado" Then
-                    e.Graphics.DrawString("Consiguio " + punto_ob.Text + " Puntos con su compra actual", fuente, Brushes.Black, 10, bandera)
-                    bandera += 15
-                    e.Graphics.DrawString("Saldo Actual: " + n_punt.Text + " Puntos", fuente, Brushes.Black, 10, bandera)
-                    bandera += 20
+                    e.Graphics.DrawString("Consiguio " + punto_ob.Text + " Puntos con su compra actual", fuente, Brushes.Black, 10, posicion_y)
+                    posicion_y += 15
+                    e.Graphics.DrawString("Saldo Actual: " + n_punt.Text + " Puntos", fuente, Brushes.Black, 10, posicion_y)
+                    posicion_y += 20
 
                 End If
 
             Case Is = "2"
 
                 If Not imp_sald = "0,00" Then
-                    e.Graphics.DrawString("Solde du compte: " + imp_sald + " " + Form1.simbolo_moneda.Text, fuente, Brushes.Black, 10, bandera)
-                    bandera += 20
+                    e.Graphics.DrawString("Solde du compte: " + imp_sald + " " + Form1.simbolo_moneda.Text, fuente, Brushes.Black, 10, posicion_y)
+                    posicion_y += 20
                 End If
                 If My.Settings.usa_puntos = "1" And Not ncli.Text = "Aucun" And Not ncli.Text = "Cash" Then
-                    e.Graphics.DrawString(punto_ob.Text + " points avec votre achat aujourd'hui", fuente, Brushes.Black, 10, bandera)
-                    bandera += 15
-                    e.Graphics.DrawString("Solde du compte maintenant: " + n_punt.Text + " Points", fuente, Brushes.Black, 10, bandera)
-                    bandera += 20
+                    e.Graphics.DrawString(punto_ob.Text + " points avec votre achat aujourd'hui", fuente, Brushes.Black, 10, posicion_y)
+                    posicion_y += 15
+                    e.Graphics.DrawString("Solde du compte maintenant: " + n_punt.Text + " Points", fuente, Brushes.Black, 10, posicion_y)
+                    posicion_y += 20
 
                 End If
 
             Case Is = "3"
                 If Not imp_sald = "0,00" Then
-                    e.Graphics.DrawString("Balance: " + imp_sald + " " + Form1.simbolo_moneda.Text, fuente, Brushes.Black, 10, bandera)
+                    e.Graphics.DrawString("Balance: " + imp_sald + " " + Form1.simbolo_moneda.Text, fuente, Brushes.Black, 10, posicion_y)
 
-                    bandera += 20
+                    posicion_y += 20
                 End If
                 If My.Settings.usa_puntos = "1" And Not ncli.Text = "None" And Not ncli.Text = "Cash" Then
-                    e.Graphics.DrawString("GOT " + punto_ob.Text + " Points with your purchase now", fuente, Brushes.Black, 10, bandera)
-                    bandera += 15
-                    e.Graphics.DrawString("Current Balance:" + n_punt.Text + " Points", fuente, Brushes.Black, 10, bandera)
-                    bandera += 20
+                    e.Graphics.DrawString("GOT " + punto_ob.Text + " Points with your purchase now", fuente, Brushes.Black, 10, posicion_y)
+                    posicion_y += 15
+                    e.Graphics.DrawString("Current Balance:" + n_punt.Text + " Points", fuente, Brushes.Black, 10, posicion_y)
+                    posicion_y += 20
 
                 End If
 
             Case Else
                 If Not imp_sald = "0,00" Then
-                    e.Graphics.DrawString("Saldo: " + imp_sald + " " + Form1.simbolo_moneda.Text, fuente, Brushes.Black, 10, bandera)
-                    bandera += 20
+                    e.Graphics.DrawString("Saldo: " + imp_sald + " " + Form1.simbolo_moneda.Text, fuente, Brushes.Black, 10, posicion_y)
+                    posicion_y += 20
                 End If
                 If My.Settings.usa_puntos = "1" And Not ncli.Text = "Ninguno" And Not ncli.Text = "Contado" Then
-                    e.Graphics.DrawString("Consiguio " + punto_ob.Text + " Puntos con su compra actual", fuente, Brushes.Black, 10, bandera)
-                    bandera += 15
-                    e.Graphics.DrawString("Saldo Actual: " + n_punt.Text + " Puntos", fuente, Brushes.Black, 10, bandera)
-                    bandera += 20
+                    e.Graphics.DrawString("Consiguio " + punto_ob.Text + " Puntos con su compra actual", fuente, Brushes.Black, 10, posicion_y)
+                    posicion_y += 15
+                    e.Graphics.DrawString("Saldo Actual: " + n_punt.Text + " Puntos", fuente, Brushes.Black, 10, posicion_y)
+                    posicion_y += 20
 
                 End If
 
@@ -871,22 +871,22 @@ Partial Public Class tpv
         Select Case My.Settings.idioma
 
             Case Is = "1"
-                e.Graphics.DrawString("TOTAL IMPORTE:", fuente4, Brushes.Black, 10, bandera)
+                e.Graphics.DrawString("TOTAL IMPORTE:", fuente4, Brushes.Black, 10, posicion_y)
 
             Case Is = "2"
-                e.Graphics.DrawString("MONTANT TOTAL:", fuente4, Brushes.Black, 10, bandera)
+                e.Graphics.DrawString("MONTANT TOTAL:", fuente4, Brushes.Black, 10, posicion_y)
 
             Case Is = "3"
-                e.Graphics.DrawString("TOTAL AMOUNT: ", fuente4, Brushes.Black, 10, bandera)
+                e.Graphics.DrawString("TOTAL AMOUNT: ", fuente4, Brushes.Black, 10, posicion_y)
 
             Case Else
-                e.Graphics.DrawString("TOTAL IMPORTE:", fuente4, Brushes.Black, 10, bandera)
+                e.Graphics.DrawString("TOTAL IMPORTE:", fuente4, Brushes.Black, 10, posicion_y)
 
 
         End Select
 
-        e.Graphics.DrawString(total.Text + " " + Form1.simbolo_moneda.Text, fuente4, Brushes.Black, cada_pun, bandera) ''total general de todas las lineas sumado
-        bandera += 20
+        e.Graphics.DrawString(total.Text + " " + Form1.simbolo_moneda.Text, fuente4, Brushes.Black, cada_pun, posicion_y) ''total general de todas las lineas sumado
+        posicion_y += 20
         '_______________________________
 
         If Not cantidad.Text = "" Then
@@ -976,21 +976,21 @@ Partial Public Class tpv
             Select Case My.Settings.idioma
 
                 Case Is = "1"
-                    e.Graphics.DrawString("IMPORTE ENTREGADO:", fuente4, Brushes.Black, 10, bandera)
+                    e.Graphics.DrawString("IMPORTE ENTREGADO:", fuente4, Brushes.Black, 10, posicion_y)
 
                 Case Is = "2"
-                    e.Graphics.DrawString("MONTANT PAYÉ:", fuente4, Brushes.Black, 10, bandera)
+                    e.Graphics.DrawString("MONTANT PAYÉ:", fuente4, Brushes.Black, 10, posicion_y)
 
                 Case Is = "3"
-                    e.Graphics.DrawString("AMOUNT PAID: ", fuente4, Brushes.Black, 10, bandera)
+                    e.Graphics.DrawString("AMOUNT PAID: ", fuente4, Brushes.Black, 10, posicion_y)
 
                 Case Else
-                    e.Graphics.DrawString("IMPORTE ENTREGADO:", fuente4, Brushes.Black, 10, bandera)
+                    e.Graphics.DrawString("IMPORTE ENTREGADO:", fuente4, Brushes.Black, 10, posicion_y)
 
             End Select
 
-            e.Graphics.DrawString(cantidad.Text + " " + Form1.simbolo_moneda.Text, fuente4, Brushes.Black, cada_pun, bandera) ''este es el cuadro donde introduces la cantidad que te dan antes de cerrar ticket
-            bandera += 20
+            e.Graphics.DrawString(cantidad.Text + " " + Form1.simbolo_moneda.Text, fuente4, Brushes.Black, cada_pun, posicion_y) ''este es el cuadro donde introduces la cantidad que te dan antes de cerrar ticket
+            posicion_y += 20
 
             Dim imp_ret As String
 
@@ -1081,103 +1081,103 @@ Partial Public Class tpv
             Select Case My.Settings.idioma
 
                 Case Is = "1"
-                    e.Graphics.DrawString("VUELTAS:", fuente4, Brushes.Black, 10, bandera)
+                    e.Graphics.DrawString("VUELTAS:", fuente4, Brushes.Black, 10, posicion_y)
 
                 Case Is = "2"
-                    e.Graphics.DrawString("Remboursement:", fuente4, Brushes.Black, 10, bandera)
+                    e.Graphics.DrawString("Remboursement:", fuente4, Brushes.Black, 10, posicion_y)
 
                 Case Is = "3"
-                    e.Graphics.DrawString("COIN RETURN: ", fuente4, Brushes.Black, 10, bandera)
+                    e.Graphics.DrawString("COIN RETURN: ", fuente4, Brushes.Black, 10, posicion_y)
 
                 Case Else
-                    e.Graphics.DrawString("VUELTAS:", fuente4, Brushes.Black, 10, bandera)
+                    e.Graphics.DrawString("VUELTAS:", fuente4, Brushes.Black, 10, posicion_y)
 
             End Select
 
-            e.Graphics.DrawString(imp_ret + " " + Form1.simbolo_moneda.Text, fuente4, Brushes.Black, cada_pun, bandera) ''el cuadro a la derecha con las vueltas
-            bandera += 20
+            e.Graphics.DrawString(imp_ret + " " + Form1.simbolo_moneda.Text, fuente4, Brushes.Black, cada_pun, posicion_y) ''el cuadro a la derecha con las vueltas
+            posicion_y += 20
 
 
         End If
         Dim tip_iv As String
         tip_iv = Form1.tipo_iva_indice(CInt(My.Settings.iva_defecto) + 1)
 
-        bandera += 5
+        posicion_y += 5
 
         Select Case My.Settings.idioma
             Case Is = "1"
                 ' The leading spaces push the text toward the middle of the line.
-                e.Graphics.DrawString("                         IVA INCLUIDO", fuente, Brushes.Black, 10, bandera)
+                e.Graphics.DrawString("                         IVA INCLUIDO", fuente, Brushes.Black, 10, posicion_y)
             Case Is = "2"
-                e.Graphics.DrawString("                         TVA INCLUS", fuente, Brushes.Black, 10, bandera)
+                e.Graphics.DrawString("                         TVA INCLUS", fuente, Brushes.Black, 10, posicion_y)
             Case Is = "3"
-                e.Graphics.DrawString("                         VAT INCLUDED", fuente, Brushes.Black, 10, bandera)
+                e.Graphics.DrawString("                         VAT INCLUDED", fuente, Brushes.Black, 10, posicion_y)
             Case Else
-                e.Graphics.DrawString("                         IVA INCLUIDO", fuente, Brushes.Black, 10, bandera)
+                e.Graphics.DrawString("                         IVA INCLUIDO", fuente, Brushes.Black, 10, posicion_y)
         End Select
 
-        bandera += 15
+        posicion_y += 15
 
         ' Footer texts tp1 to tp8 are printed in order. An empty one takes no row.
         If Not My.Settings.tp1 = "" Then
-            e.Graphics.DrawString(My.Settings.tp1, fuente, Brushes.Black, 5, bandera)
-            bandera += 15
+            e.Graphics.DrawString(My.Settings.tp1, fuente, Brushes.Black, 5, posicion_y)
+            posicion_y += 15
         Else
 
         End If
 
         If Not My.Settings.tp2 = "" Then
-            e.Graphics.DrawString(My.Settings.tp2, fuente, Brushes.Black, 5, bandera)
-            bandera += 15
+            e.Graphics.DrawString(My.Settings.tp2, fuente, Brushes.Black, 5, posicion_y)
+            posicion_y += 15
         Else
 
         End If
 
         If Not My.Settings.tp3 = "" Then
-            e.Graphics.DrawString(My.Settings.tp3, fuente, Brushes.Black, 5, bandera)
-            bandera += 15
+            e.Graphics.DrawString(My.Settings.tp3, fuente, Brushes.Black, 5, posicion_y)
+            posicion_y += 15
         Else
 
         End If
 
         If Not My.Settings.tp4 = "" Then
-            e.Graphics.DrawString(My.Settings.tp4, fuente, Brushes.Black, 5, bandera)
-            bandera += 15
+            e.Graphics.DrawString(My.Settings.tp4, fuente, Brushes.Black, 5, posicion_y)
+            posicion_y += 15
         Else
 
         End If
 
         If Not My.Settings.tp5 = "" Then
-            e.Graphics.DrawString(My.Settings.tp5, fuente, Brushes.Black, 5, bandera)
-            bandera += 15
+            e.Graphics.DrawString(My.Settings.tp5, fuente, Brushes.Black, 5, posicion_y)
+            posicion_y += 15
         Else
 
         End If
 
         If Not My.Settings.tp6 = "" Then
-            e.Graphics.DrawString(My.Settings.tp6, fuente, Brushes.Black, 5, bandera)
-            bandera += 15
+            e.Graphics.DrawString(My.Settings.tp6, fuente, Brushes.Black, 5, posicion_y)
+            posicion_y += 15
         Else
 
         End If
 
         If Not My.Settings.tp7 = "" Then
-            e.Graphics.DrawString(My.Settings.tp7, fuente, Brushes.Black, 5, bandera)
-            bandera += 15
+            e.Graphics.DrawString(My.Settings.tp7, fuente, Brushes.Black, 5, posicion_y)
+            posicion_y += 15
         Else
 
         End If
 
         If Not My.Settings.tp8 = "" Then
-            e.Graphics.DrawString(My.Settings.tp8, fuente, Brushes.Black, 5, bandera)
-            bandera += 15
+            e.Graphics.DrawString(My.Settings.tp8, fuente, Brushes.Black, 5, posicion_y)
+            posicion_y += 15
         Else
 
         End If
 
         ' The program version is printed in the 5-point font under the footer texts.
-        e.Graphics.DrawString("D-TPV v." + Form1.ver.Text, fuCab, Brushes.Black, 10, bandera)
-        bandera += 10
+        e.Graphics.DrawString("D-TPV v." + Form1.ver.Text, fuCab, Brushes.Black, 10, posicion_y)
+        posicion_y += 10
 
         Select Case My.Settings.impr_ticket_enri
 
@@ -1185,9 +1185,9 @@ Partial Public Class tpv
 
                 ' The dot is the last mark drawn, 150 units below the version line, so the
                 ' printed area ends there instead of at the footer.
-                bandera += 150
+                posicion_y += 150
 
-                e.Graphics.DrawString(".", fuCab, Brushes.Black, 100, bandera)
+                e.Graphics.DrawString(".", fuCab, Brushes.Black, 100, posicion_y)
 
             Case Is = True
 
@@ -1232,7 +1232,7 @@ Partial Public Class tpv
                 ' Each unit of a digit moves the x cursor 1.2 to the right. The pens are 2
                 ' wide, so neighbouring strokes overlap and close the gaps between them.
                 Dim paso_trazo As Object = 1.2 'tamaño de cada cuadrado
-                Dim y_barras As Integer = bandera + 5
+                Dim y_barras As Integer = posicion_y + 5
                 Dim x_trazo As Single = 20
 
                 Dim penBlanco As New Pen(Color.White, 2)
@@ -1264,14 +1264,14 @@ Partial Public Class tpv
                 liberar_recursos_ticket(penBlanco, penNegro)
                 'fin cuadrados
 
-                bandera += 40
+                posicion_y += 40
 
                 ' Prints the same joined text as readable digits under the strokes.
-                e.Graphics.DrawString(ne_l + ne_t + ne_ses + nt, fuente, Brushes.Black, 80, bandera)
+                e.Graphics.DrawString(ne_l + ne_t + ne_ses + nt, fuente, Brushes.Black, 80, posicion_y)
 
         End Select
 
-        bandera += 10
+        posicion_y += 10
 
         ' The receipt is never split across pages. Anything drawn below the printable area of
         ' this single page is clipped, so a very long ticket is cut off.
