@@ -23,11 +23,11 @@ Partial Public Class tpv
         Dim z As Integer
         Dim dts As IDataReader
         Dim dbcommand As MySqlCommand
-        Dim numliena As String
+        Dim tabla_grupos As String
         Dim dbcom2 As MySqlCommand
         Dim data As IDataReader
         Dim dbcommand2 As MySqlCommand
-        Dim numregs As String
+        Dim tabla_lineas As String
         Dim pos As Integer
         Dim r As Integer
         Dim ver As Integer
@@ -203,13 +203,13 @@ Partial Public Class tpv
 
             ' Each row of the grupo table yields one section: a header with column titles, its
             ' item lines, then a subtotal.
-            numliena = "grupo"
+            tabla_grupos = "grupo"
 
             dbcom = New MySqlCommand
             dbcommand = New MySqlCommand
 
             dbcom.Connection = Form1.dbCon
-            dbcom.CommandText = "SELECT * FROM " + numliena & ";"
+            dbcom.CommandText = "SELECT * FROM " + tabla_grupos & ";"
             dbcom.CommandType = CommandType.Text
             ' This reader stays open on dbCon for the whole loop. The item lines are therefore
             ' read through dbCon2, because a MySQL connection allows only one open reader at a
@@ -261,7 +261,7 @@ Partial Public Class tpv
                 ' The lines of the current ticket live in a per-ticket table named from
                 ' terminal, session and ticket, e.g. temp_linea_2_15_340. A table name cannot
                 ' be a parameter, so it is concatenated, while the group id stays a parameter.
-                numregs = "temp_linea_" & Ntpv.Text & "_" & Nsesion.Text & "_" & Nticket.Text
+                tabla_lineas = "temp_linea_" & Ntpv.Text & "_" & Nsesion.Text & "_" & Nticket.Text
                 dbcommand2 = New MySqlCommand
                 dbcom2 = New MySqlCommand
 
@@ -274,7 +274,7 @@ Partial Public Class tpv
                 ' by the current group.
                 Select Case alta_facturas_A_clientes_tpv.tipo.Text
                     Case "N"
-                        dbcommand2.CommandText = "SELECT * FROM " + numregs + " where grupo = @grupo;"
+                        dbcommand2.CommandText = "SELECT * FROM " + tabla_lineas + " where grupo = @grupo;"
                         dbcommand2.Parameters.AddWithValue("@grupo", dts.Item("id").ToString)
                     Case "R"
                         dbcommand2.CommandText = "SELECT ID,Desc_art,num_art,total_importe FROM L_tickets where " + "(n_ticket = @n_ticket) and ( grupo = @grupo);"
