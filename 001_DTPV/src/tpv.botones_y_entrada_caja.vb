@@ -324,7 +324,6 @@ Partial Public Class tpv
     End Sub
     Private Sub prt_Printcosa(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs)
         Dim line As Single = e.MarginBounds.Top
-        Dim left As Single = e.MarginBounds.Left
         Dim font As Font = New Font("Arial", 8, FontStyle.Regular)
 
         Dim imgWidth As Integer

@@ -24,12 +24,10 @@ Partial Public Class tpv
     Private Sub prt_Print_art_coci(ByVal sender As Object, ByVal e As PrintPageEventArgs)
 
         Dim lineasiguientes As Integer
-        Dim existen As Boolean = True
         Dim resultado As Boolean
         Dim ticket As String
 
         Dim verticalOffset As Single = e.MarginBounds.Top
-        Dim horizontalOffset As Single = e.MarginBounds.Left
         Dim Font = New Font("Arial", 8, FontStyle.Regular)
         Dim Font2 = New Font("Arial", 6, FontStyle.Regular)
 
@@ -217,7 +215,6 @@ Partial Public Class tpv
         ' "15" and ticket "301" give temp_linea_2_15_301.
         temporal_linea_impresion = ("temp_linea_" & Ntpv.Text() & "_" & Nsesion.Text() & "_" & Nticket.Text())
         Dim da As New MySqlCommand
-        Dim cmd As New MySqlCommand
         da.Connection = Form1.dbCon
         ' Backticks are doubled so the name stays a single quoted identifier. Only rows flagged
         ' impr_coci = '1' reach the slip.

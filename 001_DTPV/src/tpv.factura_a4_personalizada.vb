@@ -21,7 +21,6 @@ Partial Public Class tpv
             Dim subtot As Double
             Dim posx_precio As Integer
 
-            Dim LeftMargin As Single = e.MarginBounds.Left
             Dim printFont As System.Drawing.Font = New System.Drawing.Font("Arial", 8, FontStyle.Regular)
             Dim printFont6 As System.Drawing.Font = New System.Drawing.Font("Arial", 5, FontStyle.Regular)
             Dim FontLetra As System.Drawing.Font = printFont
@@ -290,7 +289,6 @@ Partial Public Class tpv
 
             Dim SQL As String = "grupo"
             Dim SQLCmd As MySqlCommand = New MySqlCommand()
-            Dim SQLCmd2 As MySqlCommand = New MySqlCommand()
             SQLCmd.Connection = Form1.dbCon
             SQLCmd.CommandText = "SELECT * FROM " + SQL + ";"
             SQLCmd.CommandType = CommandType.Text
@@ -341,7 +339,6 @@ Partial Public Class tpv
 
                 linea = linea_sub_tot + 5
 
-                Dim fecha_ticket As String = Format(Now.Date, "yyyy/MM/dd")
                 Dim nom_tabla_lineas As String
 
                 Select Case Form1.conn.Text
@@ -355,7 +352,6 @@ Partial Public Class tpv
                 ' Till 1, session 4 and ticket 17 give temp_linea_1_4_17.
                 Dim mi_Tabla As String = "temp_linea_" + Ntpv.Text + "_" + Nsesion.Text + "_" + Nticket.Text
                 Dim SQLCmd3 As MySqlCommand = New MySqlCommand()
-                Dim SQLCmd4 As MySqlCommand = New MySqlCommand()
 
                 If Not Form1.dbCon2 Is Nothing Then
                     Form1.dbCon2.Close()

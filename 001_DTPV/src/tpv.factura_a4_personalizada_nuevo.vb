@@ -499,7 +499,6 @@ Partial Class tpv
 
 
             Dim DbCommand1 As New MySql.Data.MySqlClient.MySqlCommand
-            Dim DbCommand2 As New MySql.Data.MySqlClient.MySqlCommand
 
             ' The group reader still holds dbCon open, and a MySQL connection allows only one open
             ' reader at a time. So each group's lines are read over the second connection dbCon2,

@@ -11,7 +11,6 @@ Partial Public Class tpv
     Private Sub prt_PrintFactura_A5(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs)
 
         Dim ypos As Single = e.MarginBounds.Top
-        Dim leftMargin As Single = e.MarginBounds.Left
         Dim pFont As New Font("Arial", 8, FontStyle.Regular)
         Dim pFont_s As Font
         pFont_s = New Font("Arial", 5, FontStyle.Regular)
@@ -177,7 +176,6 @@ Partial Public Class tpv
             ' Each row of the grupo table is one product group. Its id filters the item rows
             ' and its name heads the block.
             Dim Buscar As New MySqlCommand
-            Dim Buscar_grupo As New MySqlCommand
 
             Buscar.Connection = Form1.dbCon
             Buscar.CommandText = "SELECT * FROM " & grupo & ";"
@@ -262,7 +260,6 @@ Partial Public Class tpv
                 Dim tabla_linea As String = "temp_linea_" & Ntpv.Text & "_" & Nsesion.Text & "_" & Nticket.Text
 
                 Dim buscar_linea As New MySqlCommand
-                Dim buscar_ticket As New MySqlCommand
                 ' Item rows are read over dbCon2 because dbCon still has the group reader
                 ' open, and one MySQL connection allows only one open reader at a time. dbCon2
                 ' must already be open here, and it is closed only at the end of the page.

@@ -11,7 +11,6 @@ Partial Public Class tpv
     Private Sub prt_PrintFactura_A5_nuevo(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs)
         Dim y As Integer
         Dim bb As Integer
-        Dim x As Single = e.MarginBounds.Left
         Dim y1 As Single = e.MarginBounds.Top
         Dim fuenteNegrita As System.Drawing.Font
         Dim ffcab As New Font("Arial", 8, FontStyle.Regular)

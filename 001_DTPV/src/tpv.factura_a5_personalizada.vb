@@ -25,7 +25,6 @@ Partial Public Class tpv
 
         Dim lines As Single = 0
         Dim yPos As Single = e.MarginBounds.Top
-        Dim leftMargin As Single = e.MarginBounds.Left
 
         Dim fuente As Font
         Dim textFont0 As Font
@@ -390,7 +389,6 @@ Partial Public Class tpv
 
             Dim cmd As New MySqlCommand
             Dim reader As IDataReader
-            Dim cmdb As New MySqlCommand
 
             cmd.Connection = Form1.dbCon
             ' Every group in the table gets a header and a subtotal, including groups with no
@@ -469,7 +467,6 @@ Partial Public Class tpv
                 Dim tabla_linea_tickets As String = "temp_linea_" + Ntpv.Text + "_" + Nsesion.Text + "_" + Nticket.Text
 
                 Dim cmdd As New MySqlCommand
-                Dim cmd_lineas As New MySqlCommand
                 Dim reader2 As IDataReader
                 ' Line rows are read on dbCon2 because the group reader is still open on
                 ' dbCon. A MySQL connection allows only one open data reader at a time.

@@ -25,7 +25,6 @@ Partial Public Class tpv
     ''' </summary>
     Private Sub prt_PrintFactura_A5_per_nuevo(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs)
         Dim posY As Single = e.MarginBounds.Top
-        Dim posX As Single = e.MarginBounds.Left
         Dim alto As Single
         Dim total_t_impot As Double
         Dim FuenteEstandart As font
@@ -391,7 +390,6 @@ Partial Public Class tpv
         tabla_table = class_tablename
 
         Dim cmd As New MySqlCommand
-        Dim cmd2 As New MySqlCommand
 
         cmd.Connection = Form1.dbCon
 
@@ -479,7 +477,6 @@ Partial Public Class tpv
             tabla_table_temp = "temp_linea_" & Ntpv.Text & "_" & Nsesion.Text & "_" & Nticket.Text
 
             Dim cmdb3 As New MySqlCommand
-            Dim cmdb4 As New MySqlCommand
 
             ' Lines are read on dbCon2 because dbCon still has the group reader open. MySql.Data
             ' allows only one open reader per connection, so the nested query needs a second

@@ -16,7 +16,6 @@ Partial Public Class tpv
     ''' controls.
     ''' </summary>
     Private Sub prt_PrintFactura_ticket(ByVal sender As Object, ByVal e As PrintPageEventArgs)
-        Dim IL As Single = e.MarginBounds.Left
         Dim IT As Single = e.MarginBounds.Top
         Dim F7 As New Font("Arial", 8, FontStyle.Regular)
         Dim Lh As Single
@@ -200,7 +199,6 @@ Partial Public Class tpv
         Dim va_fallo As Boolean
         Dim tipo_consulta As String = "1" ' 1 temporal , 2 es la tabla l_tickets
 
-        Dim fecha_hoy As String = Format(Now.Date, "yyyy/MM/dd")
         Dim conx As String = Form1.conn.Text
 
 

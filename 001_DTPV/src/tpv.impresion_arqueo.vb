@@ -13,7 +13,6 @@ Partial Public Class tpv
     Private Sub prt_PrintArqueo(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs)
 
         Dim yPos As Single = e.MarginBounds.Top
-        Dim xPos As Single = e.MarginBounds.Left
 
         Dim titleFont As New System.Drawing.Font("Arial", 9, FontStyle.Bold)
         Dim bodyFont As New System.Drawing.Font("Arial", 8, FontStyle.Regular)

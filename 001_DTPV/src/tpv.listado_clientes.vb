@@ -10,7 +10,6 @@ Partial Public Class tpv
     Private Sub prt_listado_clientes(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs)
 
         Dim posicion As Single = e.MarginBounds.Top
-        Dim y As Single = e.MarginBounds.Left
         Dim x As Integer
 
         Dim subfuente As New Font("Arial", 8, FontStyle.Regular)
@@ -197,7 +196,6 @@ Partial Public Class tpv
         tabla = "clientes"
 
         Dim mihoja As New MySqlCommand
-        Dim mysigC As New MySqlCommand
         mihoja.Connection = Form1.dbCon
         ' The table name is a fixed string here, so the query always reads every row of clientes
         ' with no filter.

@@ -20,7 +20,6 @@ Partial Public Class tpv
     Private Sub prt_PrintArqueo_re(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs)
 
         Dim actualY As Single = e.MarginBounds.Top
-        Dim actualX As Single = e.MarginBounds.Left
         Dim font2 As New Font("Arial", 8, FontStyle.Regular)
         Dim lineHeigth As Single
 
@@ -344,7 +343,6 @@ Partial Public Class tpv
         ' every row advances alturatotal instead of using a hard-coded y.
         alturatotal = 290
 
-        Dim fecha_arqueo As String = Format(Now().Date, "yyyy/MM/dd")
 
         ' Closing first means Open below is never called on a connection that is already open,
         ' which MySqlConnection rejects with an exception. The Is Nothing check guards only Close,

@@ -19,10 +19,8 @@ Partial Public Class tpv
     ''' </summary>
     Private Sub prt_PrintPage_ivas(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs)
 
-        Dim impr_enr As Boolean = True
         'con_productos n datos del cliente
         Dim Ypos As Double = e.MarginBounds.Top
-        Dim Xpos As Double = e.MarginBounds.Left
         Dim fuente_1 As Font = New Font("Arial", 8, FontStyle.Regular)
         Dim fuente_2 As Font = New Font("Arial", 7, FontStyle.Regular)
         Dim num_tick As String = Nticket.Text
@@ -328,7 +326,6 @@ Partial Public Class tpv
         End If
 
         at = at + 15
-        Dim fecha As String = Format(Date.Now.Date, "yyyy/MM/dd")
         Dim tic As String
         Dim concx As String
         concx = Form1.conn.Text
@@ -342,7 +339,6 @@ Partial Public Class tpv
             End If
         End If
         Dim cmd77 As MySqlCommand = New MySqlCommand
-        Dim cmd2 As MySqlCommand = New MySqlCommand
         Try
             ' dbCon6 is used only when the server is not localhost in any of these three
             ' spellings, op_line is "1" and server2 is set. Otherwise dbCon is used. The
@@ -593,7 +589,6 @@ Partial Public Class tpv
             'B nueva parada
 
             dto_total_txt = imp_dto_total
-            Dim contador2 As Integer = 0
             Dim contador_coma2 As Integer
             ' The scan covers only the first Len(Int(value)) characters and counts characters from
             ' a decimal comma onward. A count of 0 appends ",00", so 3 becomes "3,00". The same
@@ -780,7 +775,6 @@ Partial Public Class tpv
 
         ' An empty amount paid skips both the paid and the change lines.
         If cantidad.Text <> "" Then
-            Dim con2 As Integer = 0
             Dim con_coma As Integer
             Dim lon As Integer = Len(Int(cantidad.Text))
             Dim venta As String
@@ -862,7 +856,6 @@ Partial Public Class tpv
             ' gives 2,5. The subtraction converts both text boxes to Double under the current
             ' culture, and the result is negative when less than the total was paid.
             Dim cantidad_dev As String = -Math.Round(total.Text - cantidad.Text, 2)
-            Dim con_coma2 As Integer = 0
             Dim con_coma_dev As Integer
             ' coma is still True from the paid-amount scan and must be reset here. Otherwise every
             ' character of the change would be counted as a decimal.

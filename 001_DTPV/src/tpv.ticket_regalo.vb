@@ -9,9 +9,7 @@ Partial Public Class tpv
     ''' </summary>
     Private Sub prt_PrintPage_regalo(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs)
 
-        Dim impr_en_negativo As Boolean = True
         Dim posicion_altura_y As Single = e.MarginBounds.Top
-        Dim margen_izquierdo As Single = e.MarginBounds.Left
         Dim Font9 As New Font("Arial", 8, FontStyle.Regular)
         Dim FontPeq As New Font("Arial", 6, FontStyle.Regular)
         Dim num_ticket As String = Nticket.Text
@@ -234,7 +232,6 @@ Partial Public Class tpv
         End Select
 
         posicion_y = posicion_y + 15
-        Dim F0 As String = Format(Now.Date, "yyyy/MM/dd")
         Dim a_Tabla As String
         Select Case Form1.conn.Text
             Case "1"
@@ -268,7 +265,6 @@ Partial Public Class tpv
         ' example, Ntpv 3, Nsesion 12 and Nticket 450 read temp_linea_3_12_450.
         Dim nombretabla As String = "temp_linea_" & Me.Ntpv.Text & "_" & Me.Nsesion.Text & "_" & Me.Nticket.Text
         Dim CommandSQL As New MySqlCommand
-        Dim CommandSQL_aux As New MySqlCommand
         Dim RD As IDataReader
         CommandSQL.Connection = Form1.dbCon
         ' Doubling backticks keeps the name inside one quoted identifier even if a control's text

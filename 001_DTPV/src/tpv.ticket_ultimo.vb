@@ -22,7 +22,6 @@ Partial Public Class tpv
         Dim hor_act As Double
         Dim Xpro As Integer
         Dim yline As Single = e.MarginBounds.Top
-        Dim xline As Single = e.MarginBounds.Left
         Dim Font As New Font("Arial", 8, FontStyle.Regular)
         Dim printFont As Font = Font
         Dim lineHeight As Single = printFont.GetHeight(e.Graphics)

@@ -293,7 +293,6 @@ Partial Public Class tpv
         End Select
 
         posicion_y += 15
-        Dim fecha_mysql As String = Format(Now.Date, "yyyy/MM/dd")
 
         Select Case Form1.conn.Text
             Case Is = "1"
