@@ -19,7 +19,7 @@ Partial Public Class pantalla_bolsa
 
         Dim dia2 As Date = Now.Date
         dia2 = dia2.AddDays(-1)
-        ' Dates as the till writes them in l_tickets (tpv.5.vb).
+        ' Dates as the till writes them in l_tickets (tpv.pasar_lineas_finales.vb).
         Dim texto1 As String = Format(dia2, "yyyy/MM/dd")
         Dim texto2 As String = Format(Now.Date, "yyyy/MM/dd")
         ' Yesterday and today are both fetched, so a sales window that crosses midnight still sees

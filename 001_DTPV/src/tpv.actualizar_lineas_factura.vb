@@ -40,7 +40,7 @@ Partial Public Class tpv
                 Continue Do
             End Try
             alta_facturas_A_clientes_tpv.DataGridView1.DataSource = ds4.Tables(0).DefaultView
-            ' A width of 1 keeps the ID column bound but practically invisible.
+            ' A width of 5 keeps the ID column bound but practically invisible.
             alta_facturas_A_clientes_tpv.DataGridView1.Columns(0).Width = 5
             alta_facturas_A_clientes_tpv.DataGridView1.Columns(1).Width = 355
             alta_facturas_A_clientes_tpv.DataGridView1.Columns(2).Width = 132
