@@ -116,7 +116,7 @@ Partial Public Class Asistencias
             Dim BarCode128 As BarCode128
             BarCode128 = New BarCode128
             ' The barcode text is the current date and time. The bars drawn below come from
-            ' etiquetas.tomate after this call.
+            ' etiquetas.patron_barras after this call.
             BarCode128.GenerarBarrasImpresora(Now.ToString, tipo_codigo, -1, 2, 10, 250, False, "System", 4)
 
             num_menos_espacio = 25
@@ -126,13 +126,13 @@ Partial Public Class Asistencias
             num = 10
             Dim pen_blanco As New System.Drawing.Pen(System.Drawing.Color.White, 2)
             Dim pen_negro As New System.Drawing.Pen(System.Drawing.Color.Black, 2)
-            ' Each character of tomate is a width in columns. Odd positions are black and even
+            ' Each character of patron_barras is a width in columns. Odd positions are black and even
             ' positions are white. Every column is a 2-wide line, 1 unit right of the previous
             ' one, starting at x = 10. For example, "213" gives black at 10 and 11, white at 12,
             ' and black at 13 to 15. Val turns a non-digit into 0, which draws nothing.
-            For byIntCount = 1 To Len(etiquetas.tomate)
+            For byIntCount = 1 To Len(etiquetas.patron_barras)
 
-                For Columna = 1 To Val(Mid(etiquetas.tomate, byIntCount, 1))
+                For Columna = 1 To Val(Mid(etiquetas.patron_barras, byIntCount, 1))
 
                     If byIntCount Mod 2 = 0 Then
                         e.Graphics.DrawLine(pen_blanco, num, y_codigo, num, y_codigo + num_menos_espacio)

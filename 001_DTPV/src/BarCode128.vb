@@ -85,7 +85,7 @@ Class BarCode128
     End Function
 
     ''' <summary>
-    ''' Only builds the pattern and hands it to etiquetas.tomate. Drawing is left to the label form,
+    ''' Only builds the pattern and hands it to etiquetas.patron_barras. Drawing is left to the label form,
     ''' and the position, size and font arguments do not change the result.
     ''' </summary>
     Public Function GenerarBarrasImpresora(ByRef Texto As String, Optional ByRef Codificación As eTipoDeCódigo128 = eTipoDeCódigo128.cC128_B, Optional ByRef X As Single = -1, Optional ByRef Y As Single = -1, Optional ByRef Densidad As Single = 10, Optional ByRef Alto As Single = 250, Optional ByRef ImprimirTexto As Boolean = False, Optional ByRef Fuente As String = "System", Optional ByRef Tamaño As Short = 4) As Boolean
@@ -93,7 +93,7 @@ Class BarCode128
         Dim Barra As String
 
         Barra = (Barras(Texto, Codificación))
-        etiquetas.tomate = Barra
+        etiquetas.patron_barras = Barra
     End Function
 
     ''' <summary>

@@ -341,11 +341,11 @@ Partial Public Class altacliente
 
 
 
-            ' Each digit of etiquetas.tomate is a run of 1-unit-wide lines: odd positions draw
+            ' Each digit of etiquetas.patron_barras is a run of 1-unit-wide lines: odd positions draw
             ' black and even positions draw white, and x moves one unit per line. Example: "211"
             ' gives two black lines, one white, then one black, four units in all.
-            For lenX = 1 To Len(etiquetas.tomate)
-                For ccc = 1 To Val(Mid(etiquetas.tomate, lenX, 1))
+            For lenX = 1 To Len(etiquetas.patron_barras)
+                For ccc = 1 To Val(Mid(etiquetas.patron_barras, lenX, 1))
 
                     If lenX Mod 2 = 0 Then
 

@@ -45,7 +45,7 @@ Partial Public Class dise_tarj2
 
     Dim DX, DY As Integer
 
-    Public tomate As String
+    Public patron_barras As String
 
     ''' <summary>
     ''' The "A" entry points are the ANSI variants. Window handles and style values are passed as

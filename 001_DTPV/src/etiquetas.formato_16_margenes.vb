@@ -175,11 +175,11 @@ Partial Public Class etiquetas
                     Dim J As Short
                     Dim K As Short
 
-                    ' Each character of tomate is a run width in 1-unit steps. Odd positions draw
+                    ' Each character of patron_barras is a run width in 1-unit steps. Odd positions draw
                     ' black and even positions white, so "2112" draws 2 black, 1 white, 1 black, 2
                     ' white. A non-digit gives Val 0 and draws nothing.
-                    For J = 1 To Len(tomate)
-                        For K = 1 To Val(Mid(tomate, J, 1))
+                    For J = 1 To Len(patron_barras)
+                        For K = 1 To Val(Mid(patron_barras, J, 1))
                             If J Mod 2 = 0 Then e.Graphics.DrawLine(m1pen, px, y_barras, px, y_barras + alto_barra) Else e.Graphics.DrawLine(Pen_Negro, px, y_barras, px, y_barras + alto_barra)
                             px = px + ancho_barra
                         Next K
@@ -304,8 +304,8 @@ Partial Public Class etiquetas
                     Dim J As Short
                     Dim K As Short
 
-                    For J = 1 To Len(tomate)
-                        For K = 1 To Val(Mid(tomate, J, 1))
+                    For J = 1 To Len(patron_barras)
+                        For K = 1 To Val(Mid(patron_barras, J, 1))
                             If J Mod 2 = 0 Then e.Graphics.DrawLine(m1pen, px, y_barras, px, y_barras + alto_barra) Else e.Graphics.DrawLine(Pen_Negro, px, y_barras, px, y_barras + alto_barra)
                             px = px + ancho_barra
                         Next K

@@ -20,7 +20,7 @@ Partial Public Class etiquetas
     ''' Read as one run width per digit, alternating black and white and starting with black. For
     ''' example, "2131" gives 2 black, 1 white, 3 black and 1 white line, 7 units wide.
     ''' </summary>
-    Public tomate As String ' para el codigo de barras
+    Public patron_barras As String ' para el codigo de barras
     Private ean13 As ean13
 
     ''' <summary>
@@ -157,14 +157,14 @@ Partial Public Class etiquetas
                                 Dim myPen_ = New System.Drawing.Pen(System.Drawing.Color.Black, 1)         'valor 1
                                 Dim px As Short
 
-                                ' Bars are drawn from tomate, not from CB128. Each line is 32
+                                ' Bars are drawn from patron_barras, not from CB128. Each line is 32
                                 ' units tall and each step moves one unit right. A non-digit
                                 ' character gives Val 0 and draws nothing.
-                                For px = 1 To Len(tomate)
+                                For px = 1 To Len(patron_barras)
 
                                     Dim py As Short
 
-                                    For py = 1 To Val(Mid(tomate, px, 1))
+                                    For py = 1 To Val(Mid(patron_barras, px, 1))
                                         If (px Mod 2 = 0) Then
                                             e.Graphics.DrawLine(myPen, ax, pos_y_2, ax, pos_y_2 + alto_barra)
                                         Else
@@ -222,9 +222,9 @@ Partial Public Class etiquetas
                                 Dim myPen_ = New System.Drawing.Pen(System.Drawing.Color.Black, 1)         'valor 1
                                 Dim px As Short
 
-                                For px = 1 To Len(tomate)
+                                For px = 1 To Len(patron_barras)
                                     Dim py As Short
-                                    For py = 1 To Val(Mid(tomate, px, 1))
+                                    For py = 1 To Val(Mid(patron_barras, px, 1))
                                         If (px Mod 2 = 0) Then
                                             e.Graphics.DrawLine(myPen, ax, pos_y_2, ax, pos_y_2 + alto_barra)
                                         Else
@@ -279,10 +279,10 @@ Partial Public Class etiquetas
                                 Dim myPen_ = New System.Drawing.Pen(System.Drawing.Color.Black, 1)         'valor 1
                                 Dim px As Short
 
-                                For px = 1 To Len(tomate)
+                                For px = 1 To Len(patron_barras)
 
                                     Dim py As Short
-                                    For py = 1 To Val(Mid(tomate, px, 1))
+                                    For py = 1 To Val(Mid(patron_barras, px, 1))
                                         If (px Mod 2 = 0) Then
                                             e.Graphics.DrawLine(myPen, ax, pos_y_2, ax, pos_y_2 + alto_barra)
                                         Else
@@ -338,10 +338,10 @@ Partial Public Class etiquetas
                                 Dim myPen_ = New System.Drawing.Pen(System.Drawing.Color.Black, 1)
                                 Dim px As Short
 
-                                For px = 1 To Len(tomate)
+                                For px = 1 To Len(patron_barras)
 
                                     Dim py As Short
-                                    For py = 1 To Val(Mid(tomate, px, 1))
+                                    For py = 1 To Val(Mid(patron_barras, px, 1))
                                         If (px Mod 2 = 0) Then
                                             e.Graphics.DrawLine(myPen, ax, pos_y_2, ax, pos_y_2 + alto_barra)
                                         Else

@@ -87,8 +87,8 @@ Partial Public Class etiquetas
                     Dim pluma_blanca As New Pen(Color.White, 1)
                     Dim pluma_negra As New Pen(Color.Black, 1)
                     'dibujamos el código de barras debajo del nombre del producto
-                    For bucle As Int16 = 1 To Len(tomate)
-                        For barra As Int16 = 1 To Val(Mid(tomate, bucle, 1))
+                    For bucle As Int16 = 1 To Len(patron_barras)
+                        For barra As Int16 = 1 To Val(Mid(patron_barras, bucle, 1))
                             'impar -> si
                             If bucle Mod 2 = 0 Then
                                 e.Graphics.DrawLine(pluma_blanca, posicion_x, inicio_y, posicion_x, inicio_y + altura_barcode)

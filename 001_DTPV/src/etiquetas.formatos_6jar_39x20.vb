@@ -107,13 +107,13 @@ Partial Public Class etiquetas
                         Dim lapizB As New Pen(White, 2) 'lapiz blanco
                         Dim lapizN As New Pen(Black, 2) 'lapiz negro
 
-                        ' tomate is read as a run of digit widths. Odd positions draw black, even
+                        ' patron_barras is read as a run of digit widths. Odd positions draw black, even
                         ' positions white, and each unit moves distanciaBarras pixels to the
                         ' right. A non-digit counts as width 0. For example, "211" draws two black
                         ' units, one white and one black.
-                        For j As Int16 = 1 To Len(tomate)
+                        For j As Int16 = 1 To Len(patron_barras)
 
-                            For k As Int16 = 1 To Val(Mid(tomate, j, 1))
+                            For k As Int16 = 1 To Val(Mid(patron_barras, j, 1))
 
                                 If j Mod 2 = 0 Then
                                     e.Graphics.DrawLine(lapizB, posX, posY, posX, posY + alturaBarrasCod) 'Pintamos la linea blanca
@@ -341,9 +341,9 @@ Partial Public Class etiquetas
                     Dim lapizB As New Pen(White, 1) 'lapiz blanco
                     Dim lapizN As New Pen(Black, 1) 'lapiz negro
 
-                    For j As Int16 = 1 To Len(tomate)
+                    For j As Int16 = 1 To Len(patron_barras)
 
-                        For k As Int16 = 1 To Val(Mid(tomate, j, 1))
+                        For k As Int16 = 1 To Val(Mid(patron_barras, j, 1))
 
                             If j Mod 2 = 0 Then
                                 e.Graphics.DrawLine(lapizB, posX, posY, posX, posY + alturaBarrasCod) 'Pintamos la linea blanca

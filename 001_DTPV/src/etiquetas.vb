@@ -122,7 +122,7 @@ Partial Public Class etiquetas
                                     ' new 06/02/2015
                                     Dim codigo128 As BarCode128 = New BarCode128
                                     codigo128.GenerarBarrasImpresora(da.Item("codigo_de_barras"), 0, -1, 2, 10, 250, False, "System", 4)
-                                    ' The bars are drawn from the digit string in tomate. Each
+                                    ' The bars are drawn from the digit string in patron_barras. Each
                                     ' digit is a run of that many 1-unit lines, 32 high, black at
                                     ' odd positions and white at even ones. For example, "213"
                                     ' gives 2 black, 1 white and 3 black lines, 6 units wide in
@@ -136,9 +136,9 @@ Partial Public Class etiquetas
                                     Dim j1 As Short
                                     Dim k1 As Short
                                     ' recorre cada digito de la cadena
-                                    For j1 = 1 To Len(tomate) Step 1
+                                    For j1 = 1 To Len(patron_barras) Step 1
                                         ' separa cada digito y lo pasa a valor numerico para dibujar las varrasnegras
-                                        For k1 = 1 To Val(Mid(tomate, j1, 1)) Step 1
+                                        For k1 = 1 To Val(Mid(patron_barras, j1, 1)) Step 1
                                             'si el numero de grafico esvpar , le hago una rallla en blanco
                                             If j1 Mod 2 = 0 Then
                                                 e.Graphics.DrawLine(blanco1, x_linea2, y_linea2, x_linea2, y_linea2 + altura1)
@@ -205,9 +205,9 @@ Partial Public Class etiquetas
                                     Dim j1 As Short
                                     Dim k1 As Short
                                     ' recorre cada digito de la cadena
-                                    For j1 = 1 To Len(tomate) Step 1
+                                    For j1 = 1 To Len(patron_barras) Step 1
                                         ' separa cada digito y lo pasa a valor numerico para dibujar las varrasnegras
-                                        For k1 = 1 To Val(Mid(tomate, j1, 1)) Step 1
+                                        For k1 = 1 To Val(Mid(patron_barras, j1, 1)) Step 1
                                             'si el numero de grafico esvpar , le hago una rallla en blanco
                                             If j1 Mod 2 = 0 Then
                                                 e.Graphics.DrawLine(blanco1, x_linea2, y_linea2, x_linea2, y_linea2 + altura1)
@@ -263,9 +263,9 @@ Partial Public Class etiquetas
                                     Dim j1 As Short
                                     Dim k1 As Short
                                     ' recorre cada digito de la cadena
-                                    For j1 = 1 To Len(tomate) Step 1
+                                    For j1 = 1 To Len(patron_barras) Step 1
                                         ' separa cada digito y lo pasa a valor numerico para dibujar las varrasnegras
-                                        For k1 = 1 To Val(Mid(tomate, j1, 1)) Step 1
+                                        For k1 = 1 To Val(Mid(patron_barras, j1, 1)) Step 1
                                             'si el numero de grafico esvpar , le hago una rallla en blanco
                                             If j1 Mod 2 = 0 Then
                                                 e.Graphics.DrawLine(blanco1, x_linea2, y_linea2, x_linea2, y_linea2 + altura1)
@@ -321,9 +321,9 @@ Partial Public Class etiquetas
                                     Dim j1 As Short
                                     Dim k1 As Short
                                     ' recorre cada digito de la cadena
-                                    For j1 = 1 To Len(tomate) Step 1
+                                    For j1 = 1 To Len(patron_barras) Step 1
                                         ' separa cada digito y lo pasa a valor numerico para dibujar las varrasnegras
-                                        For k1 = 1 To Val(Mid(tomate, j1, 1)) Step 1
+                                        For k1 = 1 To Val(Mid(patron_barras, j1, 1)) Step 1
                                             'si el numero de grafico esvpar , le hago una rallla en blanco
                                             If j1 Mod 2 = 0 Then
                                                 e.Graphics.DrawLine(blanco1, x_linea2, y_linea2, x_linea2, y_linea2 + altura1)
@@ -380,9 +380,9 @@ Partial Public Class etiquetas
                                     Dim j1 As Short
                                     Dim k1 As Short
                                     ' recorre cada digito de la cadena
-                                    For j1 = 1 To Len(tomate) Step 1
+                                    For j1 = 1 To Len(patron_barras) Step 1
                                         ' separa cada digito y lo pasa a valor numerico para dibujar las varrasnegras
-                                        For k1 = 1 To Val(Mid(tomate, j1, 1)) Step 1
+                                        For k1 = 1 To Val(Mid(patron_barras, j1, 1)) Step 1
                                             'si el numero de grafico esvpar , le hago una rallla en blanco
                                             If j1 Mod 2 = 0 Then
                                                 e.Graphics.DrawLine(blanco1, x_linea2, y_linea2, x_linea2, y_linea2 + altura1)

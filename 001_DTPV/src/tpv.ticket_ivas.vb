@@ -1289,13 +1289,13 @@ Partial Public Class tpv
                 Dim x_trazo As Single = 20.0F
                 Dim lapiz_blanco As New Pen(Color.White, 2)
                 Dim lapiz_negro As New Pen(Color.Black, 2)
-                ' The bars are drawn from etiquetas.tomate, not from b. Each digit is a run of
+                ' The bars are drawn from etiquetas.patron_barras, not from b. Each digit is a run of
                 ' 1,2-unit bars, black at odd positions and white at even ones. "312" draws 3,6
                 ' black, 1,2 white, then 2,4 black, starting at x 20.
-                For inMayor As Short = 1 To Len(etiquetas.tomate)
+                For inMayor As Short = 1 To Len(etiquetas.patron_barras)
                     ' Val of a non-digit character is 0, so such a character draws nothing but
                     ' still switches the black/white parity.
-                    For inMenor As Short = 1 To Val(Mid(etiquetas.tomate, inMayor, 1))
+                    For inMenor As Short = 1 To Val(Mid(etiquetas.patron_barras, inMayor, 1))
                         If inMayor Mod 2 = 0 Then
                             e.Graphics.DrawLine(lapiz_blanco, x_trazo, ypos_cart, x_trazo, ypos_cart + altura_cart)
                         Else

@@ -637,14 +637,14 @@ Partial Public Class tpv
                 x_trazo = x_inicio
                 Dim penBlanco As New Pen(Color.White, 2)
                 Dim penNegro As New Pen(Color.Black, 2)
-                ' The bars are drawn from the digits of etiquetas.tomate, which is expected to be
+                ' The bars are drawn from the digits of etiquetas.patron_barras, which is expected to be
                 ' filled by the call above. Digits in odd positions draw black strokes and digits
                 ' in even positions draw white ones, with the digit giving the stroke count. For
                 ' example, "2113" draws 2 black, 1 white, 1 black and 3 white. A non-digit reads
                 ' as 0 and draws nothing.
 
-                For digito = 1 To Len(etiquetas.tomate)
-                    For trazo = 1 To CShort(Val(Mid(etiquetas.tomate, digito, 1)))
+                For digito = 1 To Len(etiquetas.patron_barras)
+                    For trazo = 1 To CShort(Val(Mid(etiquetas.patron_barras, digito, 1)))
                         If digito Mod 2 = 0 Then
                             e.Graphics.DrawLine(penBlanco, x_trazo, y_barras, x_trazo, y_barras + altura_punto)
                         Else

@@ -1239,13 +1239,13 @@ Partial Public Class tpv
                 Dim digito As Short
                 Dim trazo As Short
 
-                ' Each character of etiquetas.tomate is read as a count of strokes. Characters
+                ' Each character of etiquetas.patron_barras is read as a count of strokes. Characters
                 ' at odd positions draw black strokes and even positions draw white ones. For
                 ' example, "21" draws black at x 20 and 21.2, then white at 22.4. Val gives 0
                 ' for a non-digit, so such a character draws nothing.
-                For digito = 1 To Len(etiquetas.tomate)
+                For digito = 1 To Len(etiquetas.patron_barras)
 
-                    For trazo = 1 To Val(Mid(etiquetas.tomate, digito, 1))
+                    For trazo = 1 To Val(Mid(etiquetas.patron_barras, digito, 1))
 
                         If digito Mod 2 = 0 Then
                             ' Every stroke is 25 units tall (alto_barras), starting 5 below the

@@ -838,8 +838,8 @@ Public Class vale_X_ticket
                 ' even positions draw white ones, and each digit is the bar width in steps of 1.
                 ' For example, "211" gives black strokes at x 10 and 11, white at 12, and black at
                 ' 13. Each stroke is 25 units tall and starts 5 below conta.
-                For letranum = 1 To Len(etiquetas.tomate)
-                    For caracter = 1 To Val(Mid(etiquetas.tomate, letranum, 1)) 'el dígito indica el ancho de la barra
+                For letranum = 1 To Len(etiquetas.patron_barras)
+                    For caracter = 1 To Val(Mid(etiquetas.patron_barras, letranum, 1)) 'el dígito indica el ancho de la barra
                         If letranum Mod 2 = 0 Then 'posición par: espacio en blanco
                             e.Graphics.DrawLine(sinLineas, posicion, posicionY1, posicion, posicionY1 + numero)
                         Else 'posición impar: barra negra

@@ -286,7 +286,7 @@ Public Class FamiliasTests
         ' Code set A: start 211412, "A" 111323, check (103 + 33) mod 103 = 33 -> "A" again, stop 2331112
         Assert.Equal("211412" & "111323" & "111323" & "2331112", b.Barras("A", BarCode128.eTipoDeCódigo128.Auto))
         b.GenerarBarrasImpresora("AB")
-        Assert.Equal(6 * 4 + 7, Forms.etiquetas.tomate.Length)
+        Assert.Equal(6 * 4 + 7, Forms.etiquetas.patron_barras.Length)
     End Sub
 
     <Fact>
