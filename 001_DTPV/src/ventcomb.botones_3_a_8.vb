@@ -79,8 +79,8 @@ Partial Public Class ventcomb
             total = total & ",00"
         End If
 
-        ' The same flag goes on both lines, so the component follows the main product's discount
-        ' setting.
+        ' The same flag goes on both lines, so the component follows the main product's kitchen
+        ' printer setting.
         Dim impri_coci As String
         If datosarttemp.CheckBox16.Checked = True Then
             impri_coci = "1"
