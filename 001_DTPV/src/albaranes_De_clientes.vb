@@ -545,8 +545,8 @@ Public Class albaranes_De_clientes
     End Sub
 
     ''' <summary>
-    ''' Marks the selected rows as shipped with today's date. It updates pedidos_de_Clientes and its
-    ''' lines in lineas_pedidos_de_clientes, and skips rows whose grid column 5 reads "Si".
+    ''' Marks the selected rows as shipped with today's date. It updates albaranes_de_clientes and its
+    ''' lines in lineas_albaranes_de_clientes, and skips rows whose grid column 6 reads "Si".
     ''' </summary>
     Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
         Dim cmd As New MySqlCommand
@@ -575,12 +575,12 @@ Public Class albaranes_De_clientes
                     Dim codigo_serie As String
                     codigo_serie = DataGrid4.Item(0, f).Value
 
-                    If DataGrid4.Item(5, f).Value = "Si" Then
+                    If DataGrid4.Item(6, f).Value = "Si" Then
                         MsgBox("El Pedido Nª " & numped & " serie " & codigo_serie & " ya figuraba como enviado.")
                         Form1.dbCon.Close()
                     Else
 
-                        cmd.CommandText = "update pedidos_de_Clientes set fecha_envio=@fecha, enviado ='Si' where (serie_pedido = @serie) and (numero_pedido = @numero)"
+                        cmd.CommandText = "update albaranes_de_Clientes set fecha_envio=@fecha, enviado ='Si' where (serie_albaran = @serie) and (numero_albaran = @numero)"
                         cmd.Parameters.Clear()
                         cmd.Parameters.AddWithValue("@fecha", fecha_envio)
                         cmd.Parameters.AddWithValue("@serie", codigo_serie)
@@ -597,7 +597,7 @@ Public Class albaranes_De_clientes
                             Form1.dbCon.Close()
                         End If
                         Form1.dbCon.Open()
-                        cmd.CommandText = "update lineas_pedidos_de_clientes set Articulo_Enviado ='Si' Where (codigo_pedido = @numero) and (serie_pedido =@serie)"
+                        cmd.CommandText = "update lineas_albaranes_de_clientes set Articulo_Enviado ='Si' Where (codigo_albaran = @numero) and (serie_albaran =@serie)"
                         cmd.Parameters.Clear()
                         cmd.Parameters.AddWithValue("@numero", numped)
                         cmd.Parameters.AddWithValue("@serie", codigo_serie)
@@ -609,8 +609,8 @@ Public Class albaranes_De_clientes
                     End If
                 End If
             Next
-            ' Reloads the orders list, which is the list these updates touch.
-            Form1.llenar_pedidos_de_clientes()
+            ' Reloads the delivery notes list, which is the list these updates touch.
+            Form1.llenar_albaranes_de_clientes()
             MsgBox("Pedidos Actualizados.")
         Else
             Exit Sub

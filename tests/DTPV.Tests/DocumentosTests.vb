@@ -552,6 +552,16 @@ Public Class DocumentosTests
         Assert.Equal(1L, CLng(Valor(bd, "SELECT COUNT(*) FROM facturas_de_clientes")))
         Clic_fila(l.DataGrid4, 0)
         Assert.Contains(Modal(Sub() Pulsar(l.Button2)), Function(x) x.Contains("tiene una Factura creada"))
+
+        ' Marking it shipped marks the delivery note and its lines, not the order of the same
+        ' number; the second time the list shows it shipped and it is refused.
+        Elegir_fila(l.DataGrid4, 0)
+        Modal(Sub() Pulsar(l.Button5), si:=True)
+        Assert.Equal("Si", CStr(Valor(bd, "SELECT Enviado FROM albaranes_de_clientes")))
+        Assert.Equal(2L, CLng(Valor(bd, "SELECT COUNT(*) FROM lineas_albaranes_de_clientes WHERE Articulo_Enviado='Si'")))
+        Assert.Equal("No", CStr(Valor(bd, "SELECT Enviado FROM pedidos_de_clientes")))
+        Elegir_fila(l.DataGrid4, 0)
+        Assert.Contains(Modal(Sub() Pulsar(l.Button5), si:=True), Function(x) x.Contains("ya figuraba como enviado"))
     End Sub
 
     <Fact>
