@@ -265,11 +265,15 @@ Public Class albaranes_De_clientes
 
     ''' <summary>
     ''' Opens the edit dialog for the selected row with the combos and lines reloaded and both dates
-    ''' reset to today.
+    ''' reset to today. As in Button2_Click, notes already invoiced or shipped are refused.
     ''' </summary>
     Private Sub ToolStripMenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem2.Click
         If num_ped_a_modificar = "" Then
             MsgBox("Seleccione Pedido a Modificar")
+        ElseIf factura_pedido = "Si" Then
+            MsgBox("El Albaran Nª " & num_ped_a_modificar & " serie " & serie_a_modificar & " tiene una Factura creada, no se puede modificar.")
+        ElseIf enviado_pedido = "Si" Then
+            MsgBox("El Albaran Nª " & num_ped_a_modificar & " serie " & serie_a_modificar & " fue enviado, no se puede modificar.")
         Else
             modificar_albaran_de_clientes.cod_pedido.Text = num_ped_a_modificar
             modificar_albaran_de_clientes.serie.SelectedIndex = Int(serie_a_modificar)

@@ -552,6 +552,12 @@ Public Class DocumentosTests
         Assert.Equal(1L, CLng(Valor(bd, "SELECT COUNT(*) FROM facturas_de_clientes")))
         Clic_fila(l.DataGrid4, 0)
         Assert.Contains(Modal(Sub() Pulsar(l.Button2)), Function(x) x.Contains("tiene una Factura creada"))
+        Dim abierto = False
+        Assert.Contains(Modal(Sub() l.ToolStripMenuItem2.PerformClick(), Sub(f)
+                                                                             abierto = True
+                                                                             f.Hide()
+                                                                         End Sub), Function(x) x.Contains("tiene una Factura creada"))
+        Assert.False(abierto)
 
         ' Marking it shipped marks the delivery note and its lines, not the order of the same
         ' number; the second time the list shows it shipped and it is refused.
