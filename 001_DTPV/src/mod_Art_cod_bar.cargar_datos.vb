@@ -27,9 +27,34 @@ Partial Public Class mod_Art_cod_bar
         If Not tabla Then Exit Sub
 
 
-        ' These fields are reset before the query, so a barcode with no row leaves blank positions
-        ' and zero prices. The checkboxes and the tps, tpc, cps and cpc boxes are not reset and
-        ' keep the previous article's values.
+        ' These fields are reset before the query, so a barcode with no row leaves no code,
+        ' description, flags or ingredient quantities, blank positions and zero prices. The tps,
+        ' tpc, cps and cpc boxes are not reset and keep the previous article's values.
+        cod.Text = ""
+        Ncod.Text = ""
+        desc.Text = ""
+        CheckBox1.Checked = False
+        CheckBox2.Checked = False
+        CheckBox3.Checked = False
+        CheckBox4.Checked = False
+        cant_ingre.Text = ""
+        c1.Text = ""
+        c2.Text = ""
+        c3.Text = ""
+        c4.Text = ""
+        c5.Text = ""
+        c6.Text = ""
+        c7.Text = ""
+        c8.Text = ""
+        c9.Text = ""
+        c10.Text = ""
+        c11.Text = ""
+        c12.Text = ""
+        c13.Text = ""
+        c14.Text = ""
+        c15.Text = ""
+        c16.Text = ""
+        c17.Text = ""
         POS.Text = ""
         PAG.Text = ""
         pos2.Text = ""

@@ -137,6 +137,11 @@ Public Class ArticulosTests
         Forms.Form1.abrir_mod_Art_cod_bar("8400000000024")
         ConMensajes(Sub() m.Button3.PerformClick())
         Assert.Equal(2L, CLng(Valor(bd, "SELECT COUNT(*) FROM articulos")))
+        ' A barcode no article has then shows no article, not the one shown before.
+        Consulta(bd, "UPDATE articulos SET copa = '1', cant_ingrediente = 2 WHERE id = 2")
+        Forms.Form1.abrir_mod_Art_cod_bar("8400000000024")
+        Forms.Form1.abrir_mod_Art_cod_bar("8400000000099")
+        Assert.Equal({"", "", "", "False", ""}, {m.cod.Text, m.Ncod.Text, m.desc.Text, CStr(m.CheckBox4.Checked), m.cant_ingre.Text})
         m.Hide()
     End Sub
 
