@@ -107,9 +107,10 @@ Public Class correo
             Using smtp As New System.Net.Mail.SmtpClient()
             smtp.Host = My.Settings.smpt_serv
             smtp.Port = My.Settings.smpt_port
-            ' Credentials are attached only when the setting asks for them. Otherwise the client
-            ' uses its defaults.
+            ' Credentials are attached only when the setting asks for them, and then only over an
+            ' encrypted connection (STARTTLS). Otherwise the client uses its defaults.
             If My.Settings.necesita_credencial = True Then
+                smtp.EnableSsl = True
                 smtp.Credentials = New Net.NetworkCredential(My.Settings.smpt_usu, My.Settings.smpt_pass)
             End If
             smtp.Send(mensaje)

@@ -630,6 +630,31 @@ Public Class ClientesTests
         End Try
     End Sub
 
+    ''' <summary>With the credential setting on, the user name and password never go to a server that can't encrypt: nothing is sent.</summary>
+    <Fact>
+    Public Sub Correo_con_credenciales_no_sale_sin_cifrar()
+        NuevaBD("correocred")
+        Dim c = Forms.correo
+        With D_TPV.My.Settings
+            .smpt_serv = "127.0.0.1" : .smpt_port = "2525" : .necesita_credencial = True : .smpt_usu = "tienda" : .smpt_pass = "secreta"
+        End With
+        c.Show()
+        c.correo_desde.Text = "tienda@example.com"
+        Dim asunto = "Clave " & Guid.NewGuid().ToString("N")
+        c.txtSubject.Text = asunto : c.txtBody.Text = "Cerrado el lunes"
+        c.txtEmail.Text = "ana@example.com"
+        Try
+            c.btnEnviar.PerformClick()
+            Assert.StartsWith("ERROR", c.Label8.Text)
+            Threading.Thread.Sleep(2000)
+            Assert.DoesNotContain(IO.Directory.GetFiles("/tmp/dtpv-correo", "*", IO.SearchOption.AllDirectories), Function(x) IO.File.ReadAllText(x).Contains(asunto))
+        Finally
+            D_TPV.My.Settings.necesita_credencial = False
+            c.txtEmail.Text = ""
+            c.Hide()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub Servicio_de_fidelizacion_busca_la_tarjeta_lista_sus_ofertas_y_registra_la_compra()
         Dim bd = NuevaBD("vip")
