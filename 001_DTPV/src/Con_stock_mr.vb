@@ -180,37 +180,38 @@ Public Class Con_stock_mr
             For c = 0 To Columnas - 1
                 Try
                     e.Graphics.DrawString(datgr.Item(c, f).Value, Font, System.Drawing.Brushes.Black, medx, yPos)
-                    If c = 0 Then
-                        medx += 20
-                    ElseIf c = 1 Then
-                        medx += 50
-                    ElseIf c = 2 Then
-                        medx += 50
-                    ElseIf c = 3 Then
-                        medx += 140
-                    ElseIf c = 4 Then
-                        medx += 60
-                    ElseIf c = 5 Then
-                        medx += 80
-                    ElseIf c = 6 Then
-                        medx += 120
-                    ElseIf c = 7 Then
-                        medx += 100
-                    ElseIf c = 8 Then
-                        medx += 100
-                    ElseIf c = 9 Then
-                        medx += 55
-                    ElseIf c = 10 Then
-                        medx += 135
-                    ElseIf c = 11 Then
-                        medx += 135
-                    ElseIf c = 12 Then
-                        medx += 90
-                    Else
-                        medx += 60
-                    End If
                 Catch
                 End Try
+                ' A cell that can't be drawn is left blank; the column still advances.
+                If c = 0 Then
+                    medx += 20
+                ElseIf c = 1 Then
+                    medx += 50
+                ElseIf c = 2 Then
+                    medx += 50
+                ElseIf c = 3 Then
+                    medx += 140
+                ElseIf c = 4 Then
+                    medx += 60
+                ElseIf c = 5 Then
+                    medx += 80
+                ElseIf c = 6 Then
+                    medx += 120
+                ElseIf c = 7 Then
+                    medx += 100
+                ElseIf c = 8 Then
+                    medx += 100
+                ElseIf c = 9 Then
+                    medx += 55
+                ElseIf c = 10 Then
+                    medx += 135
+                ElseIf c = 11 Then
+                    medx += 135
+                ElseIf c = 12 Then
+                    medx += 90
+                Else
+                    medx += 60
+                End If
             Next c
             yPos += Font.GetHeight(e.Graphics)
             contador += 1
