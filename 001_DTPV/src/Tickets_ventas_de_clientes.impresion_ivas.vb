@@ -728,13 +728,17 @@ Partial Public Class Tickets_ventas_de_clientes
 
                 Dim tipo_iv As String
                 tipo_iv = Form1.tipo_iva_indice(6)
-                cadena_iva = x
+
+                If Len(tipo_iv) = 1 Then
+                    x = "0" & tipo_iv   ' a teimos q rellenar con un cero 0%
+                Else
+                    x = tipo_iv
+                End If
+                cadena_iva = "1" & "," & x
 
 
                 Dim cadena_final1 As String
-                ' This bucket is printed without dividing by a rate, so the base shown is the
-                ' rounded sum itself.
-                cadena_final1 = Form1.poner_ceros_importes(Math.Round(v_re, 2))
+                cadena_final1 = Form1.poner_ceros_importes(Math.Round(v_re / Double.Parse(cadena_iva.Replace(",", "."), System.Globalization.CultureInfo.InvariantCulture), 2))
 
 
                 Select Case My.Settings.idioma
@@ -770,13 +774,18 @@ Partial Public Class Tickets_ventas_de_clientes
 
                 Dim tipo_iv As String
                 tipo_iv = Form1.tipo_iva_indice(7)
-                cadena_iva = x
+
+                If Len(tipo_iv) = 1 Then
+                    x = "0" & tipo_iv   ' a teimos q rellenar con un cero 0%
+                Else
+                    x = tipo_iv
+                End If
+                cadena_iva = "1" & "," & x
 
 
                 Dim cadena_final1 As String
-                ' As in the bucket above, there is no division by a rate, and the lines are
-                ' labelled IGIC instead of IVA.
-                cadena_final1 = Form1.poner_ceros_importes(Math.Round(v_re3, 2))
+                ' The lines are labelled IGIC instead of IVA.
+                cadena_final1 = Form1.poner_ceros_importes(Math.Round(v_re3 / Double.Parse(cadena_iva.Replace(",", "."), System.Globalization.CultureInfo.InvariantCulture), 2))
 
 
 

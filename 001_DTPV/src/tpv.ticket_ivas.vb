@@ -1147,12 +1147,10 @@ Partial Public Class tpv
             at = at + 20
         End If
 
-        ' Buckets 5 and 6 do not divide by a rate. The whole amount is printed as the base, and
-        ' the tax line comes out as 0.
         If imp_pro_iva5 > 0 Then
             Dim iva_indice As String = Form1.tipo_iva_indice(6)
-            IVA = desp_iva
-            mate_total_sin_iva = Form1.poner_ceros_importes(Math.Round(imp_pro_iva5, 2))
+            IVA = 1 + CDbl(iva_indice) / 100
+            mate_total_sin_iva = Form1.poner_ceros_importes(Math.Round(imp_pro_iva5 / IVA, 2))
             Dim idi73 As String = My.Settings.idioma
             If idi73 = "1" Then
                 e.Graphics.DrawString("Base Imponible IVA " & iva_indice & " % = " & mate_total_sin_iva & " " & Form1.simbolo_moneda.Text, fntx, Brushes.Black, 10, at)
@@ -1185,8 +1183,8 @@ Partial Public Class tpv
 
         If imp_pro_iva6 > 0 Then
             Dim iva_indice As String = Form1.tipo_iva_indice(7)
-            IVA = desp_iva
-            mate_total_sin_iva = Form1.poner_ceros_importes(Math.Round(imp_pro_iva6, 2))
+            IVA = 1 + CDbl(iva_indice) / 100
+            mate_total_sin_iva = Form1.poner_ceros_importes(Math.Round(imp_pro_iva6 / IVA, 2))
             ' This bucket is labelled IGIC in every language, unlike the other buckets, which
             ' follow idioma.
             e.Graphics.DrawString("Base Imponible IGIC " & iva_indice & " % = " & mate_total_sin_iva & " " & Form1.simbolo_moneda.Text, fntx, Brushes.Black, 10, at)

@@ -271,6 +271,9 @@ Public Class DocumentosTests
                      "('Ana Ruiz','201','1','0','7','1','1','Contado','2024/03/01','10:00:00','13,31','13,31','Venta'), ('Luis Gil','202','1','0','7','2','2','Contado','2024/03/01','11:00:00','26,62','26,62','Venta')")
         ' VAT code 1 is the second rate (10 %).
         Ejecutar(bd, "INSERT INTO l_tickets (n_ticket, cod_art, desc_art, num_art, Precio_CIVA, total_importe, iva_art) VALUES ('201','5','Pan','1','13,31','13,31','1'), ('202','5','Pan','2','26,62','26,62','1')")
+        ' VAT code 5 is the sixth rate (7 %), added by the user.
+        Ejecutar(bd, "INSERT INTO tipos_de_iva (ID, tipo) VALUES (5, '5'), (6, '7')")
+        Ejecutar(bd, "INSERT INTO l_tickets (n_ticket, cod_art, desc_art, num_art, Precio_CIVA, total_importe, iva_art) VALUES ('201','6','Vino','1','10,70','10,70','5')")
         Dim t = Forms.Tickets_ventas_de_clientes
         t.Show()
         Dim imprimir As Action = Sub() t.GetType().GetMethod("ImprimirPorTiposDeIVAImprTicketsToolStripMenuItem_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(t, {Nothing, EventArgs.Empty})
@@ -290,6 +293,7 @@ Public Class DocumentosTests
         Dim texto = Impreso(imprimir, "13,31")
         Assert.Contains("10 % = 12,10", texto)
         Assert.DoesNotContain("36,30", texto)
+        Assert.Contains("Base Imponible IVA 7 % = 10,00", texto) : Assert.Contains("IVA 7 % = 0,70", texto)
         t.Hide()
     End Sub
 

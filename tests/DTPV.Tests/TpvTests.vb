@@ -689,6 +689,9 @@ Public Class TpvTests
     Public Sub Ticket_por_ivas_en_ingles_con_ciudad_cliente_y_descuento_de_linea()
         Dim bd = Caja("tpvivas")
         D_TPV.My.Settings.idioma = "3" : D_TPV.My.Settings.impr_ticket_auto = "1" : D_TPV.My.Settings.ticket_ivas = True
+        ' The second article has VAT code 5, the sixth rate (7 %), added by the user.
+        Consulta(bd, "INSERT INTO tipos_de_iva (ID, tipo) VALUES (5, '5'), (6, '7')")
+        Consulta(bd, "UPDATE articulos SET iva = 5 WHERE id = 2")
         Try
             Dim t = Forms.tpv
             t.imprimir_Ticket_Aut.Text = "1"
@@ -702,6 +705,7 @@ Public Class TpvTests
             Assert.Contains("Client:Ana Ruiz", texto)
             Assert.Contains("Maximum Discount: 0,5 %", texto)
             Assert.Contains("Amount saved in Discount of lines:0,1", texto)
+            Assert.Contains("VAT base 7 % = 18,60", texto) : Assert.Contains("VAT 7 % = 1,30", texto)
         Finally
             D_TPV.My.Settings.idioma = "1" : D_TPV.My.Settings.ticket_ivas = False
         End Try
