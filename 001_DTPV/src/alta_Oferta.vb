@@ -297,9 +297,10 @@ Public Class alta_Oferta
     End Sub
 
     ''' <summary>
-    ''' Same loading steps as DataGrid4_CellClick.
+    ''' Same loading steps as DataGrid4_CellClick. Not wired to the grid: every click raises
+    ''' CellClick, which already opens the offer, and a second handler would open it again.
     ''' </summary>
-    Private Sub DataGrid4_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles DataGrid4.CellContentClick
+    Private Sub DataGrid4_CellContentClick(sender As Object, e As DataGridViewCellEventArgs)
         If e.RowIndex < 0 Then Exit Sub
         If DataGrid4.Rows(e.RowIndex).Cells(0).Value.ToString = "" Then Exit Sub
         Dim id_oferta As Object = DataGrid4.Rows(e.RowIndex).Cells(0).Value
@@ -409,9 +410,10 @@ Public Class alta_Oferta
     End Sub
 
     ''' <summary>
-    ''' Same loading steps as DataGrid4_CellClick.
+    ''' Same loading steps as DataGrid4_CellClick. Not wired to the grid: every click raises
+    ''' CellClick, which already opens the offer, and a second handler would open it again.
     ''' </summary>
-    Private Sub DataGrid4_CellContentDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles DataGrid4.CellContentDoubleClick
+    Private Sub DataGrid4_CellContentDoubleClick(sender As Object, e As DataGridViewCellEventArgs)
         If e.RowIndex < 0 Then Exit Sub
         If DataGrid4.Rows(e.RowIndex).Cells(0).Value.ToString = "" Then Exit Sub
         Dim id_oferta As Object = DataGrid4.Rows(e.RowIndex).Cells(0).Value
@@ -519,9 +521,10 @@ Public Class alta_Oferta
     End Sub
 
     ''' <summary>
-    ''' Same loading steps as DataGrid4_CellClick.
+    ''' Same loading steps as DataGrid4_CellClick. Not wired to the grid: every click raises
+    ''' CellClick, which already opens the offer, and a second handler would open it again.
     ''' </summary>
-    Private Sub DataGrid4_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGrid4.CellDoubleClick
+    Private Sub DataGrid4_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
         If e.RowIndex < 0 Then Exit Sub
         If DataGrid4.Rows(e.RowIndex).Cells(0).Value.ToString = "" Then Exit Sub
         Dim id_oferta As Object = DataGrid4.Rows(e.RowIndex).Cells(0).Value

@@ -205,6 +205,18 @@ Public Class FamiliasTests
                        End Sub)
         o.GetType().GetMethod("DataGrid4_CellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(o, {o.DataGrid4, New DataGridViewCellEventArgs(0, 0)})
         Assert.Equal("2030-03-31|0,50", Valor(bd, "SELECT CONCAT(fecha_hasta,'|',precio_oferta_C) FROM ofertas WHERE ID = 2"))
+        ' A click on the offer's text raises CellClick and CellContentClick: the offer opens once
+        Dim abiertas = 0
+        Dim t As New Timer With {.Interval = 50}
+        AddHandler t.Tick, Sub()
+                               If m.Visible Then abiertas += 1 : m.Button2.PerformClick()
+                           End Sub
+        t.Start()
+        For Each evento In {"OnCellClick", "OnCellContentClick"}
+            GetType(DataGridView).GetMethod(evento, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(o.DataGrid4, {New DataGridViewCellEventArgs(0, 0)})
+        Next
+        t.Stop()
+        Assert.Equal(1, abiertas)
         Soltar(l, m)
         o.Hide()
     End Sub
