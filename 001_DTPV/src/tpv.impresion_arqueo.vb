@@ -4,11 +4,12 @@ Partial Public Class tpv
     Inherits System.Windows.Forms.Form
 
 
+    Private fila_clientes_arqueo As Integer = 0 ' customer row (from 1) that the next page starts with
     ''' <summary>
-    ''' PrintPage handler for the cash closing report. It draws the whole report on one page and
-    ''' sets HasMorePages to False, so each print produces exactly one page. Data comes from form
-    ''' controls, from Form1 and from up to three queries on the shared Form1.dbCon (tickets, cash
-    ''' movements, customers). Each query opens and closes that connection in turn.
+    ''' PrintPage handler for the cash closing report. It draws the whole report on one page; only
+    ''' a customer balance table that reaches y 730 goes on, alone, on further pages. Data
+    ''' comes from form controls, from Form1 and from up to three queries on the shared Form1.dbCon
+    ''' (tickets, cash movements, customers). Each query opens and closes that connection in turn.
     ''' </summary>
     Private Sub prt_PrintArqueo(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs)
 
@@ -24,6 +25,8 @@ Partial Public Class tpv
 
         ' 5-point font for the customer table and the footer.
         Dim smallFont As New System.Drawing.Font("Arial", 5, FontStyle.Regular)
+        ' A next page holds the rest of the customer table only, from the top (yPos2 is still 0).
+        If fila_clientes_arqueo > 0 Then GoTo saldo_clientes
 
         ' idioma "1" is Spanish, "2" French and "3" English. Any other value falls into the final
         ' Else, which repeats the Spanish block. Header rows use fixed y positions from 20 to 290
@@ -943,7 +946,7 @@ Partial Public Class tpv
         If My.Settings.imprimir_saldo_clientes_al_arquear = "1" Then
 
             yPos2 = yPos2 + 15
-
+saldo_clientes:
 
             If My.Settings.idioma = "1" Then
 
@@ -1010,9 +1013,8 @@ Partial Public Class tpv
             Dim comando4 = New MySqlCommand
             Dim comando2_clientes = New MySqlCommand
             comando4.Connection = Form1.dbCon
-            ' Every customer row is printed, with no filter on balance or session. The whole
-            ' report is drawn on this single page (HasMorePages is False at the end). Rows past
-            ' the bottom of the printable area are not carried over to another page.
+            ' Every customer row is printed, with no filter on balance or session. As in the stock
+            ' reports, a page ends at y 730; the next page skips the rows printed before.
             comando4.CommandText = "SELECT id,nombre,apellidos,saldo FROM " & tabla_clientes & ";"
             comando4.CommandType = CommandType.Text
             Dim reader4 As IDataReader = Nothing
@@ -1023,7 +1025,15 @@ Partial Public Class tpv
                 Call Form1.insertar_notificacion(" Error " & myException.Message)
                 Call Form1.gestion_de_error(myException.Message)
             End Try
+            Dim fila_cliente As Integer = 0
             Do While reader4 IsNot Nothing AndAlso reader4.Read()
+                fila_cliente = fila_cliente + 1
+                If fila_cliente < fila_clientes_arqueo Then Continue Do
+                If yPos2 >= 730 Then
+                    fila_clientes_arqueo = fila_cliente
+                    e.HasMorePages = True
+                    Exit Do
+                End If
                 e.Graphics.DrawString(reader4("id"), smallFont, System.Drawing.Brushes.Black, 10, yPos2)
                 ' Name and surname are joined with a space and cut to 50 characters.
                 e.Graphics.DrawString(Mid(reader4("nombre") & " " & reader4("apellidos"), 1, 50), smallFont, System.Drawing.Brushes.Black, 30, yPos2)
@@ -1032,6 +1042,8 @@ Partial Public Class tpv
             Loop
             If reader4 IsNot Nothing Then reader4.Close()
             Form1.dbCon.Close()
+            If e.HasMorePages Then GoTo fin_pagina
+            fila_clientes_arqueo = 0
             yPos2 = yPos2 + 10
 
 
@@ -1099,6 +1111,7 @@ Partial Public Class tpv
         yPos2 = yPos2 + 10
         'espacio en blanco.
         e.HasMorePages = False
+fin_pagina:
         titleFont.Dispose()
         bodyFont.Dispose()
         smallFont.Dispose()

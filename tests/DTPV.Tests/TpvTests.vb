@@ -720,6 +720,24 @@ Public Class TpvTests
         Assert.Matches("Media Tickets .*Tickets\) = 0,00", Impreso(Sub() t.Button66.PerformClick(), bd))
     End Sub
 
+    ' The customers' balances at the cash count go on to further pages when they pass the page bottom.
+    <Fact>
+    Public Sub Arqueo_con_saldo_de_clientes_sigue_en_otra_pagina()
+        Dim bd = Caja("tpvarqcli")
+        D_TPV.My.Settings.imprimir_saldo_clientes_al_arquear = "1"
+        Try
+            Consulta(bd, "INSERT INTO clientes (nombre, apellidos, saldo) VALUES " & String.Join(",", Enumerable.Range(1, 150).Select(Function(i) "('Cliente" & i & "', 'Final', 1)")))
+            Dim t = Forms.tpv
+            t.TabControl1.SelectedTab = t.TabPage2
+            Dim texto = Impreso(Sub() t.Button66.PerformClick(), bd)
+            Assert.Equal(150, Text.RegularExpressions.Regex.Matches(texto, "Cliente\d+ Final").Count)
+            Assert.Contains("D-TPV v.", texto)
+            Assert.Equal(1, Text.RegularExpressions.Regex.Matches(texto, "Total Ventas Contado").Count)
+        Finally
+            D_TPV.My.Settings.imprimir_saldo_clientes_al_arquear = "0"
+        End Try
+    End Sub
+
     ' The French customer list prints its operator row and its column headings once, under it.
     <Fact>
     Public Sub Listado_de_clientes_en_frances_con_su_vendedor()
