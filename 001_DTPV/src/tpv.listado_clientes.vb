@@ -3,9 +3,10 @@ Imports MySql.Data.MySqlClient
 Partial Public Class tpv
     Inherits System.Windows.Forms.Form
 
+    Private fila_listado_clientes As Integer = 0 ' customer row (from 1) that the next page starts with
     ''' <summary>
-    ''' PrintPage handler for the customer list. Everything is drawn on this one page with fixed
-    ''' coordinates, so rows past the bottom of the paper are not carried onto a new page.
+    ''' PrintPage handler for the customer list. Each page is drawn with fixed coordinates; the
+    ''' rows end at y 730 and the customers left go on, under the same header, on the next page.
     ''' </summary>
     Private Sub prt_listado_clientes(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs)
 
@@ -217,7 +218,15 @@ Partial Public Class tpv
         Try
 
         ' Each customer takes 10 points, so 20 customers move x from 170 to 370.
+        Dim fila_cliente As Integer = 0
         While DR1 IsNot Nothing AndAlso DR1.Read()
+            fila_cliente = fila_cliente + 1
+            If fila_cliente < fila_listado_clientes Then Continue While
+            If x >= 730 Then
+                fila_listado_clientes = fila_cliente
+                e.HasMorePages = True
+                Exit While
+            End If
             e.Graphics.DrawString(DR1.Item("id"), lineitems, Brushes.Black, 10, x)
             ' Mid is 1-based, so this keeps at most the first 50 characters of "nombre apellidos".
             ' A longer name is cut, not wrapped. The column starts at 30 and the balance column
@@ -235,6 +244,8 @@ Partial Public Class tpv
 
         Form1.dbCon.Close()
         End Try
+        If e.HasMorePages Then GoTo fin_pagina
+        fila_listado_clientes = 0
 
         ' uso un final de listado para dar salto en el software de impresion  termial...
 
@@ -251,12 +262,13 @@ Partial Public Class tpv
         e.Graphics.DrawString(".", lineitems, Brushes.Black, 10, x)
         x = x + 10
 
+fin_pagina:
         subfuente.Dispose()
         negrita.Dispose()
         lineitems.Dispose()
 
-        ' No second page is ever requested.
-        e.HasMorePages = False
+        ' A next page is requested while customers are left.
+        e.HasMorePages = fila_listado_clientes > 0
 
 
     End Sub

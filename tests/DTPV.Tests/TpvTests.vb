@@ -751,6 +751,17 @@ Public Class TpvTests
         Assert.Equal(1, Text.RegularExpressions.Regex.Matches(texto, "S\. Reg\.").Count)
     End Sub
 
+    ' A customer list longer than a page goes on to the next page, with no customer lost.
+    <Fact>
+    Public Sub Listado_de_clientes_largo_sigue_en_otra_pagina()
+        Dim bd = Caja("tpvlcl")
+        Consulta(bd, "INSERT INTO clientes (nombre, apellidos) VALUES " & String.Join(",", Enumerable.Range(1, 150).Select(Function(i) "('Cliente" & i & "', 'Final')")))
+        Dim t = Forms.tpv
+        t.TabControl1.SelectedTab = t.TabPage3
+        Dim texto = Impreso(Sub() t.Button32.PerformClick(), bd)
+        Assert.Equal(150, Text.RegularExpressions.Regex.Matches(texto, "Cliente\d+ Final").Count)
+    End Sub
+
     ' Guards cargar_Datos_art: an article after a pyrotechnic one gets no stale M.R./D.R., and a deleted article adds no line.
     <Fact>
     Public Sub Articulo_tras_uno_pirotecnico_y_articulo_borrado()
