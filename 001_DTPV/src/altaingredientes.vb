@@ -3,13 +3,6 @@
 ''' pcN with VAT. Their Validated handlers keep each pair in step using the rate in iva.
 ''' </summary>
 Public Class altaingredientes
-    ''' <summary>
-    ''' Shared scratch values for the pcN Validated handlers: valor2 holds the two-digit rate and
-    ''' valor the divisor text.
-    ''' </summary>
-    Dim valor2 As String
-    Dim valor As String
-
     Private Sub altaingredientes_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
     End Sub
@@ -261,15 +254,15 @@ Public Class altaingredientes
     End Sub
 
     Private Sub ComboBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        pc1.Text = CDbl(ps1.Text) + ((CDbl(ps1.Text) / 100) * Val(iva.Text))
-        pc2.Text = CDbl(ps2.Text) + ((CDbl(ps2.Text) / 100) * Val(iva.Text))
-        pc3.Text = CDbl(ps3.Text) + ((CDbl(ps3.Text) / 100) * Val(iva.Text))
-        pc4.Text = CDbl(ps4.Text) + ((CDbl(ps4.Text) / 100) * Val(iva.Text))
-        pc5.Text = CDbl(ps5.Text) + ((CDbl(ps5.Text) / 100) * Val(iva.Text))
-        pc6.Text = CDbl(ps6.Text) + ((CDbl(ps6.Text) / 100) * Val(iva.Text))
-        pc7.Text = CDbl(ps7.Text) + ((CDbl(ps7.Text) / 100) * Val(iva.Text))
-        pc8.Text = CDbl(ps8.Text) + ((CDbl(ps8.Text) / 100) * Val(iva.Text))
-        pc9.Text = CDbl(ps9.Text) + ((CDbl(ps9.Text) / 100) * Val(iva.Text))
+        pc1.Text = CDbl(ps1.Text) + ((CDbl(ps1.Text) / 100) * CDbl(iva.Text))
+        pc2.Text = CDbl(ps2.Text) + ((CDbl(ps2.Text) / 100) * CDbl(iva.Text))
+        pc3.Text = CDbl(ps3.Text) + ((CDbl(ps3.Text) / 100) * CDbl(iva.Text))
+        pc4.Text = CDbl(ps4.Text) + ((CDbl(ps4.Text) / 100) * CDbl(iva.Text))
+        pc5.Text = CDbl(ps5.Text) + ((CDbl(ps5.Text) / 100) * CDbl(iva.Text))
+        pc6.Text = CDbl(ps6.Text) + ((CDbl(ps6.Text) / 100) * CDbl(iva.Text))
+        pc7.Text = CDbl(ps7.Text) + ((CDbl(ps7.Text) / 100) * CDbl(iva.Text))
+        pc8.Text = CDbl(ps8.Text) + ((CDbl(ps8.Text) / 100) * CDbl(iva.Text))
+        pc9.Text = CDbl(ps9.Text) + ((CDbl(ps9.Text) / 100) * CDbl(iva.Text))
 
 
     End Sub
@@ -283,21 +276,13 @@ Public Class altaingredientes
         If pc1.Text = "" Then
             pc1.Text = "0"
         End If
-        ' iva is an editable combo, so its text is whatever was typed or picked. Val turns
-        ' non-numeric text into 0.
-        If Len(iva.Text) = 1 Then
-            valor2 = "0" & iva.Text
-        Else : valor2 = iva.Text
-        End If
-        ' Builds the divisor as text: "1." plus the two-digit rate. So "21" gives 1.21, "4"
-        ' becomes "04" and gives 1.04, and "0" gives 1.00. This equals 1 + rate/100 only for rates
-        ' of one or two digits, which covers every entry in the iva list.
-        valor = "1." & valor2
-
+        ' iva is an editable combo, so its text is whatever was typed or picked. CDbl reads the
+        ' rate in the current culture, as the article screens do: "5,5" gives the divisor 1,055,
+        ' and text that is not a number throws.
         ' Gross to net: 12.10 with VAT at 21 gives 12.10 / 1.21 = 10.00. Round trip: 10.00 gross
         ' gives 8.26 net, and 8.26 net gives 9.99 gross, so retyping a derived value can move the
         ' other one by a cent.
-        ps1.Text = Math.Round(CDbl(pc1.Text) / Val(valor), 2)
+        ps1.Text = Math.Round(CDbl(pc1.Text) / (1 + CDbl(iva.Text) / 100), 2)
 
     End Sub
 
@@ -311,7 +296,7 @@ Public Class altaingredientes
         ' Net to gross: 10 with VAT at 21 gives 10 + (10 / 100) * 21 = 12.10. Math.Round rounds
         ' half to even by default, so 0.125 becomes 0.12. The resulting Double is turned into text
         ' in the current culture.
-        pc1.Text = Math.Round(CDbl(ps1.Text) + ((CDbl(ps1.Text) / 100) * Val(iva.Text)), 2)
+        pc1.Text = Math.Round(CDbl(ps1.Text) + ((CDbl(ps1.Text) / 100) * CDbl(iva.Text)), 2)
 
 
     End Sub
@@ -323,13 +308,7 @@ Public Class altaingredientes
         If pc2.Text = "" Then
             pc2.Text = "0"
         End If
-        If Len(iva.Text) = 1 Then
-            valor2 = "0" & iva.Text
-        Else : valor2 = iva.Text
-        End If
-        valor = "1." & valor2
-
-        ps2.Text = Math.Round(CDbl(pc2.Text) / Val(valor), 2)
+        ps2.Text = Math.Round(CDbl(pc2.Text) / (1 + CDbl(iva.Text) / 100), 2)
 
     End Sub
 
@@ -340,13 +319,7 @@ Public Class altaingredientes
         If pc3.Text = "" Then
             pc3.Text = "0"
         End If
-        If Len(iva.Text) = 1 Then
-            valor2 = "0" & iva.Text
-        Else : valor2 = iva.Text
-        End If
-        valor = "1." & valor2
-
-        ps3.Text = Math.Round(CDbl(pc3.Text) / Val(valor), 2)
+        ps3.Text = Math.Round(CDbl(pc3.Text) / (1 + CDbl(iva.Text) / 100), 2)
     End Sub
 
     ''' <summary>
@@ -356,13 +329,7 @@ Public Class altaingredientes
         If pc4.Text = "" Then
             pc4.Text = "0"
         End If
-        If Len(iva.Text) = 1 Then
-            valor2 = "0" & iva.Text
-        Else : valor2 = iva.Text
-        End If
-        valor = "1." & valor2
-
-        ps4.Text = Math.Round(CDbl(pc4.Text) / Val(valor), 2)
+        ps4.Text = Math.Round(CDbl(pc4.Text) / (1 + CDbl(iva.Text) / 100), 2)
     End Sub
 
     ''' <summary>
@@ -372,13 +339,7 @@ Public Class altaingredientes
         If pc5.Text = "" Then
             pc5.Text = "0"
         End If
-        If Len(iva.Text) = 1 Then
-            valor2 = "0" & iva.Text
-        Else : valor2 = iva.Text
-        End If
-        valor = "1." & valor2
-
-        ps5.Text = Math.Round(CDbl(pc5.Text) / Val(valor), 2)
+        ps5.Text = Math.Round(CDbl(pc5.Text) / (1 + CDbl(iva.Text) / 100), 2)
     End Sub
 
     ''' <summary>
@@ -388,13 +349,7 @@ Public Class altaingredientes
         If pc6.Text = "" Then
             pc6.Text = "0"
         End If
-        If Len(iva.Text) = 1 Then
-            valor2 = "0" & iva.Text
-        Else : valor2 = iva.Text
-        End If
-        valor = "1." & valor2
-
-        ps6.Text = Math.Round(CDbl(pc6.Text) / Val(valor), 2)
+        ps6.Text = Math.Round(CDbl(pc6.Text) / (1 + CDbl(iva.Text) / 100), 2)
     End Sub
 
     ''' <summary>
@@ -404,13 +359,7 @@ Public Class altaingredientes
         If pc7.Text = "" Then
             pc7.Text = "0"
         End If
-        If Len(iva.Text) = 1 Then
-            valor2 = "0" & iva.Text
-        Else : valor2 = iva.Text
-        End If
-        valor = "1." & valor2
-
-        ps7.Text = Math.Round(CDbl(pc7.Text) / Val(valor), 2)
+        ps7.Text = Math.Round(CDbl(pc7.Text) / (1 + CDbl(iva.Text) / 100), 2)
     End Sub
 
     ''' <summary>
@@ -420,13 +369,7 @@ Public Class altaingredientes
         If pc8.Text = "" Then
             pc8.Text = "0"
         End If
-        If Len(iva.Text) = 1 Then
-            valor2 = "0" & iva.Text
-        Else : valor2 = iva.Text
-        End If
-        valor = "1." & valor2
-
-        ps8.Text = Math.Round(CDbl(pc8.Text) / Val(valor), 2)
+        ps8.Text = Math.Round(CDbl(pc8.Text) / (1 + CDbl(iva.Text) / 100), 2)
     End Sub
 
     ''' <summary>
@@ -436,13 +379,7 @@ Public Class altaingredientes
         If pc9.Text = "" Then
             pc9.Text = "0"
         End If
-        If Len(iva.Text) = 1 Then
-            valor2 = "0" & iva.Text
-        Else : valor2 = iva.Text
-        End If
-        valor = "1." & valor2
-
-        ps9.Text = Math.Round(CDbl(pc9.Text) / Val(valor), 2)
+        ps9.Text = Math.Round(CDbl(pc9.Text) / (1 + CDbl(iva.Text) / 100), 2)
     End Sub
 
     ''' <summary>
@@ -452,7 +389,7 @@ Public Class altaingredientes
         If ps2.Text = "" Then
             ps2.Text = "0"
         End If
-        pc2.Text = Math.Round(CDbl(ps2.Text) + ((CDbl(ps2.Text) / 100) * Val(iva.Text)), 2)
+        pc2.Text = Math.Round(CDbl(ps2.Text) + ((CDbl(ps2.Text) / 100) * CDbl(iva.Text)), 2)
 
     End Sub
 
@@ -463,7 +400,7 @@ Public Class altaingredientes
         If ps3.Text = "" Then
             ps3.Text = "0"
         End If
-        pc3.Text = Math.Round(CDbl(ps3.Text) + ((CDbl(ps3.Text) / 100) * Val(iva.Text)), 2)
+        pc3.Text = Math.Round(CDbl(ps3.Text) + ((CDbl(ps3.Text) / 100) * CDbl(iva.Text)), 2)
 
     End Sub
 
@@ -474,7 +411,7 @@ Public Class altaingredientes
         If ps4.Text = "" Then
             ps4.Text = "0"
         End If
-        pc4.Text = Math.Round(CDbl(ps4.Text) + ((CDbl(ps4.Text) / 100) * Val(iva.Text)), 2)
+        pc4.Text = Math.Round(CDbl(ps4.Text) + ((CDbl(ps4.Text) / 100) * CDbl(iva.Text)), 2)
     End Sub
 
     ''' <summary>
@@ -484,7 +421,7 @@ Public Class altaingredientes
         If ps7.Text = "" Then
             ps7.Text = "0"
         End If
-        pc7.Text = Math.Round(CDbl(ps7.Text) + ((CDbl(ps7.Text) / 100) * Val(iva.Text)), 2)
+        pc7.Text = Math.Round(CDbl(ps7.Text) + ((CDbl(ps7.Text) / 100) * CDbl(iva.Text)), 2)
     End Sub
 
     ''' <summary>
@@ -494,7 +431,7 @@ Public Class altaingredientes
         If ps8.Text = "" Then
             ps8.Text = "0"
         End If
-        pc8.Text = Math.Round(CDbl(ps8.Text) + ((CDbl(ps8.Text) / 100) * Val(iva.Text)), 2)
+        pc8.Text = Math.Round(CDbl(ps8.Text) + ((CDbl(ps8.Text) / 100) * CDbl(iva.Text)), 2)
     End Sub
 
     ''' <summary>
@@ -504,7 +441,7 @@ Public Class altaingredientes
         If ps9.Text = "" Then
             ps9.Text = "0"
         End If
-        pc9.Text = Math.Round(CDbl(ps9.Text) + ((CDbl(ps9.Text) / 100) * Val(iva.Text)), 2)
+        pc9.Text = Math.Round(CDbl(ps9.Text) + ((CDbl(ps9.Text) / 100) * CDbl(iva.Text)), 2)
     End Sub
 
     ''' <summary>
@@ -514,7 +451,7 @@ Public Class altaingredientes
         If ps5.Text = "" Then
             ps5.Text = "0"
         End If
-        pc5.Text = Math.Round(CDbl(ps5.Text) + ((CDbl(ps5.Text) / 100) * Val(iva.Text)), 2)
+        pc5.Text = Math.Round(CDbl(ps5.Text) + ((CDbl(ps5.Text) / 100) * CDbl(iva.Text)), 2)
     End Sub
 
     ''' <summary>
@@ -524,7 +461,7 @@ Public Class altaingredientes
         If ps6.Text = "" Then
             ps6.Text = "0"
         End If
-        pc6.Text = Math.Round(CDbl(ps6.Text) + ((CDbl(ps6.Text) / 100) * Val(iva.Text)), 2)
+        pc6.Text = Math.Round(CDbl(ps6.Text) + ((CDbl(ps6.Text) / 100) * CDbl(iva.Text)), 2)
     End Sub
 
 

@@ -366,6 +366,10 @@ Public Class PlatosTests
         ' Stock typed with the decimal comma keeps its fraction.
         Assert.Equal("Pan|2.5|1.5,Queso|0|0", Valor(bd, "SELECT GROUP_CONCAT(CONCAT(descripcion,'|',stock,'|',stock_minimo) ORDER BY id) FROM ingredientes"))
         Assert.Equal("0|0", Valor(bd, "SELECT CONCAT(stock2,'|',stock_minimo3) FROM ingredientes WHERE id = 2")) ' an empty box or a letter is 0
+        ' A tax type written with the decimal comma: 10,55 with VAT at 5,5 % is 10 without, and back.
+        Consulta(bd, "INSERT INTO tipos_de_iva (ID, tipo) VALUES (5, '5,5')") : f1.llenar_ivas_ventanas()
+        a.iva.SelectedIndex = 4 : a.pc1.Text = "10,55" : validar("pc1") : a.ps2.Text = "10" : validar("ps2")
+        Assert.Equal({"10", "10,55"}, {a.ps1.Text, a.pc2.Text})
         a.Hide()
         f1.FamiliasMenu.DropDownItems.Cast(Of ToolStripItem).First(Function(i) i.Text = "Platos").PerformClick()
         Dim p = Forms.altaPlatos
