@@ -17,6 +17,15 @@ Partial Public Class ventcomb
         ' non-numeric box throws InvalidCastException before either stock deduction or ticket line
         ' below. For example, c3 "2" and tpv.cantidad "3" give "6".
         cantidad = tpv.cant.Text * tpv.cantidad.Text
+        Dim total As String
+        ' Unit price is pc plus pic, times the ticket quantity. For example, cantidad 2, pc 3,5
+        ' and pic 1,25 give 9,5. Assigning the Double to a String formats it with the current
+        ' culture.
+        total = tpv.cantidad.Text * (CDbl(tpv.pc.Text) + CDbl(tpv.pic.Text))
+
+        ' Math.Round with no mode rounds a half to the even digit. The result goes back into a
+        ' String, so trailing zeros are lost, and 9,50 is stored as "9,5".
+        total = Math.Round(CDbl(total), 2)
 
         ' The setting is compared as the text "1", and any other value skips both deductions.
         If My.Settings.controlar_stock = "1" Then
@@ -30,17 +39,8 @@ Partial Public Class ventcomb
             tpv.añadir_scan(datosarttemp.ingre_1.SelectedIndex, cantidad)
         End If
 
-        Dim total As String
         Dim valor As String
         Dim comas As Integer
-        ' Unit price is pc plus pic, times the ticket quantity. For example, cantidad 2, pc 3,5
-        ' and pic 1,25 give 9,5. Assigning the Double to a String formats it with the current
-        ' culture.
-        total = tpv.cantidad.Text * (CDbl(tpv.pc.Text) + CDbl(tpv.pic.Text))
-
-        ' Math.Round with no mode rounds a half to the even digit. The result goes back into a
-        ' String, so trailing zeros are lost, and 9,50 is stored as "9,5".
-        total = Math.Round(CDbl(total), 2)
 
         Dim i As Integer ' iterador numérico
         Dim letra As String ' almacena los caracteres de la cadena
@@ -104,6 +104,10 @@ Partial Public Class ventcomb
         cargar_ingredientes(idart4.Text)
 
         cantidad = tpv.cant.Text * tpv.cantidad.Text
+        Dim total As String
+        total = tpv.cantidad.Text * (CDbl(tpv.pc.Text) + CDbl(tpv.pic.Text))
+
+        total = Math.Round(CDbl(total), 2)
 
         If My.Settings.controlar_stock = "1" Then
             tpv.añadir_scan(idart4.Text, cantidad)
@@ -113,12 +117,8 @@ Partial Public Class ventcomb
             tpv.añadir_scan(datosarttemp.ingre_1.SelectedIndex, cantidad)
         End If
 
-        Dim total As String
         Dim valor As String
         Dim comas As Integer
-        total = tpv.cantidad.Text * (CDbl(tpv.pc.Text) + CDbl(tpv.pic.Text))
-
-        total = Math.Round(CDbl(total), 2)
 
         Dim i As Integer ' iterador numérico
         Dim letra As String ' almacena los caracteres de la cadena
@@ -171,6 +171,10 @@ Partial Public Class ventcomb
         cargar_ingredientes(idart5.Text)
 
         cantidad = tpv.cant.Text * tpv.cantidad.Text
+        Dim total As String
+        total = tpv.cantidad.Text * (CDbl(tpv.pc.Text) + CDbl(tpv.pic.Text))
+
+        total = Math.Round(CDbl(total), 2)
 
         If My.Settings.controlar_stock = "1" Then
             tpv.añadir_scan(idart5.Text, cantidad)
@@ -180,12 +184,8 @@ Partial Public Class ventcomb
             tpv.añadir_scan(datosarttemp.ingre_1.SelectedIndex, cantidad)
         End If
 
-        Dim total As String
         Dim valor As String
         Dim comas As Integer
-        total = tpv.cantidad.Text * (CDbl(tpv.pc.Text) + CDbl(tpv.pic.Text))
-
-        total = Math.Round(CDbl(total), 2)
 
         Dim i As Integer ' iterador numérico
         Dim letra As String ' almacena los caracteres de la cadena
@@ -242,6 +242,10 @@ Partial Public Class ventcomb
         cargar_ingredientes(idart6.Text)
 
         cantidad = tpv.cant.Text * tpv.cantidad.Text
+        Dim total As String
+        total = tpv.cantidad.Text * (CDbl(tpv.pc.Text) + CDbl(tpv.pic.Text))
+
+        total = Math.Round(CDbl(total), 2)
 
         If My.Settings.controlar_stock = "1" Then
             tpv.añadir_scan(idart6.Text, cantidad)
@@ -251,12 +255,8 @@ Partial Public Class ventcomb
             tpv.añadir_scan(datosarttemp.ingre_1.SelectedIndex, cantidad)
         End If
 
-        Dim total As String
         Dim valor As String
         Dim comas As Integer
-        total = tpv.cantidad.Text * (CDbl(tpv.pc.Text) + CDbl(tpv.pic.Text))
-
-        total = Math.Round(CDbl(total), 2)
 
         Dim i As Integer ' iterador numérico
         Dim letra As String ' almacena los caracteres de la cadena
@@ -309,6 +309,10 @@ Partial Public Class ventcomb
         cargar_ingredientes(idart7.Text)
 
         cantidad = tpv.cant.Text * tpv.cantidad.Text
+        Dim total As String
+        total = tpv.cantidad.Text * (CDbl(tpv.pc.Text) + CDbl(tpv.pic.Text))
+
+        total = Math.Round(CDbl(total), 2)
 
         If My.Settings.controlar_stock = "1" Then
             tpv.añadir_scan(idart7.Text, cantidad)
@@ -318,12 +322,8 @@ Partial Public Class ventcomb
             tpv.añadir_scan(datosarttemp.ingre_1.SelectedIndex, cantidad)
         End If
 
-        Dim total As String
         Dim valor As String
         Dim comas As Integer
-        total = tpv.cantidad.Text * (CDbl(tpv.pc.Text) + CDbl(tpv.pic.Text))
-
-        total = Math.Round(CDbl(total), 2)
 
         Dim i As Integer ' iterador numérico
         Dim letra As String ' almacena los caracteres de la cadena
@@ -376,6 +376,10 @@ Partial Public Class ventcomb
         cargar_ingredientes(idart8.Text)
 
         cantidad = tpv.cant.Text * tpv.cantidad.Text
+        Dim total As String
+        total = tpv.cantidad.Text * (CDbl(tpv.pc.Text) + CDbl(tpv.pic.Text))
+
+        total = Math.Round(CDbl(total), 2)
 
         If My.Settings.controlar_stock = "1" Then
             tpv.añadir_scan(idart8.Text, cantidad)
@@ -385,12 +389,8 @@ Partial Public Class ventcomb
             tpv.añadir_scan(datosarttemp.ingre_1.SelectedIndex, cantidad)
         End If
 
-        Dim total As String
         Dim valor As String
         Dim comas As Integer
-        total = tpv.cantidad.Text * (CDbl(tpv.pc.Text) + CDbl(tpv.pic.Text))
-
-        total = Math.Round(CDbl(total), 2)
 
         Dim i As Integer ' iterador numérico
         Dim letra As String ' almacena los caracteres de la cadena

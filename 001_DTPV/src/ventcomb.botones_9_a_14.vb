@@ -13,6 +13,11 @@ Partial Public Class ventcomb
         ' throws here, before any stock deduction or ticket line. Example: c9 "2" and cantidad "3"
         ' give "6".
         cantidad = tpv.cant.Text * tpv.cantidad.Text
+        ' pc and pic are read before either deduction, so a non-numeric price throws before any
+        ' stock is queued. Example: cantidad 2, pc 4,5 and pic 1,25 give 11,5.
+        Dim res As String = tpv.cantidad.Text * (CDbl(tpv.pc.Text) + CDbl(tpv.pic.Text))
+        ' Math.Round defaults to round-half-to-even, so 0,125 becomes 0,12.
+        res = Math.Round(CDbl(res), 2)
         ' Only the exact text "1" turns stock control on. Any other value skips both deductions.
         If My.Settings.controlar_stock = "1" Then
             tpv.añadir_scan(idart9.Text, cantidad)
@@ -25,11 +30,6 @@ Partial Public Class ventcomb
             ' label.
             tpv.añadir_scan(datosarttemp.ingre_1.SelectedIndex, cantidad)
         End If
-        ' pc and pic are read after both deductions, so a non-numeric price also leaves stock
-        ' changed with no ticket line. Example: cantidad 2, pc 4,5 and pic 1,25 give 11,5.
-        Dim res As String = tpv.cantidad.Text * (CDbl(tpv.pc.Text) + CDbl(tpv.pic.Text))
-        ' Math.Round defaults to round-half-to-even, so 0,125 becomes 0,12.
-        res = Math.Round(CDbl(res), 2)
         Dim caracter As String
         Dim nume_dec As Integer
         Dim punteada As Boolean
@@ -87,6 +87,8 @@ Partial Public Class ventcomb
         tpv.cant.Text = datosarttemp.c10.Text
         cargar_ingredientes(idart10.Text)
         cantidad = tpv.cant.Text * tpv.cantidad.Text
+        Dim res As String = tpv.cantidad.Text * (CDbl(tpv.pc.Text) + CDbl(tpv.pic.Text))
+        res = Math.Round(CDbl(res), 2)
         If My.Settings.controlar_stock = "1" Then
             tpv.añadir_scan(idart10.Text, cantidad)
         End If
@@ -94,8 +96,6 @@ Partial Public Class ventcomb
         If My.Settings.controlar_stock = "1" Then
             tpv.añadir_scan(datosarttemp.ingre_1.SelectedIndex, cantidad)
         End If
-        Dim res As String = tpv.cantidad.Text * (CDbl(tpv.pc.Text) + CDbl(tpv.pic.Text))
-        res = Math.Round(CDbl(res), 2)
         Dim caracter As String
         Dim nume_dec As Integer
         Dim punteada As Boolean
@@ -143,6 +143,8 @@ Partial Public Class ventcomb
         tpv.cant.Text = datosarttemp.c11.Text
         cargar_ingredientes(idart11.Text)
         cantidad = tpv.cant.Text * tpv.cantidad.Text
+        Dim res As String = tpv.cantidad.Text * (CDbl(tpv.pc.Text) + CDbl(tpv.pic.Text))
+        res = Math.Round(CDbl(res), 2)
         If My.Settings.controlar_stock = "1" Then
             tpv.añadir_scan(idart11.Text, cantidad)
         End If
@@ -150,8 +152,6 @@ Partial Public Class ventcomb
         If My.Settings.controlar_stock = "1" Then
             tpv.añadir_scan(datosarttemp.ingre_1.SelectedIndex, cantidad)
         End If
-        Dim res As String = tpv.cantidad.Text * (CDbl(tpv.pc.Text) + CDbl(tpv.pic.Text))
-        res = Math.Round(CDbl(res), 2)
         Dim caracter As String
         Dim nume_dec As Integer
         Dim punteada As Boolean
@@ -199,6 +199,8 @@ Partial Public Class ventcomb
         tpv.cant.Text = datosarttemp.c12.Text
         cargar_ingredientes(idart12.Text)
         cantidad = tpv.cant.Text * tpv.cantidad.Text
+        Dim res As String = tpv.cantidad.Text * (CDbl(tpv.pc.Text) + CDbl(tpv.pic.Text))
+        res = Math.Round(CDbl(res), 2)
         If My.Settings.controlar_stock = "1" Then
             tpv.añadir_scan(idart12.Text, cantidad)
         End If
@@ -206,8 +208,6 @@ Partial Public Class ventcomb
         If My.Settings.controlar_stock = "1" Then
             tpv.añadir_scan(datosarttemp.ingre_1.SelectedIndex, cantidad)
         End If
-        Dim res As String = tpv.cantidad.Text * (CDbl(tpv.pc.Text) + CDbl(tpv.pic.Text))
-        res = Math.Round(CDbl(res), 2)
         Dim caracter As String
         Dim nume_dec As Integer
         Dim punteada As Boolean
@@ -255,6 +255,8 @@ Partial Public Class ventcomb
         tpv.cant.Text = datosarttemp.c13.Text
         cargar_ingredientes(idart13.Text)
         cantidad = tpv.cant.Text * tpv.cantidad.Text
+        Dim res As String = tpv.cantidad.Text * (CDbl(tpv.pc.Text) + CDbl(tpv.pic.Text))
+        res = Math.Round(CDbl(res), 2)
         If My.Settings.controlar_stock = "1" Then
             tpv.añadir_scan(idart13.Text, cantidad)
         End If
@@ -262,8 +264,6 @@ Partial Public Class ventcomb
         If My.Settings.controlar_stock = "1" Then
             tpv.añadir_scan(datosarttemp.ingre_1.SelectedIndex, cantidad)
         End If
-        Dim res As String = tpv.cantidad.Text * (CDbl(tpv.pc.Text) + CDbl(tpv.pic.Text))
-        res = Math.Round(CDbl(res), 2)
         Dim caracter As String
         Dim nume_dec As Integer
         Dim punteada As Boolean
@@ -311,6 +311,8 @@ Partial Public Class ventcomb
         tpv.cant.Text = datosarttemp.c14.Text
         cargar_ingredientes(idart14.Text)
         cantidad = tpv.cant.Text * tpv.cantidad.Text
+        Dim res As String = tpv.cantidad.Text * (CDbl(tpv.pc.Text) + CDbl(tpv.pic.Text))
+        res = Math.Round(CDbl(res), 2)
         If My.Settings.controlar_stock = "1" Then
             tpv.añadir_scan(idart14.Text, cantidad)
         End If
@@ -318,8 +320,6 @@ Partial Public Class ventcomb
         If My.Settings.controlar_stock = "1" Then
             tpv.añadir_scan(datosarttemp.ingre_1.SelectedIndex, cantidad)
         End If
-        Dim res As String = tpv.cantidad.Text * (CDbl(tpv.pc.Text) + CDbl(tpv.pic.Text))
-        res = Math.Round(CDbl(res), 2)
         Dim caracter As String
         Dim nume_dec As Integer
         Dim punteada As Boolean

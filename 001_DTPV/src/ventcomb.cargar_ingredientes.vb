@@ -16,6 +16,12 @@ Partial Public Class ventcomb
         ' Both texts are converted to numbers; e.g. cant 2 and cantidad 3 give 6 units, stored
         ' back as text.
         cantidad = (D_TPV.tpv.cant.Text) * (D_TPV.tpv.cantidad.Text) 'calcula la cantidad para los descontrados del stock 1º principal añadido
+        Dim total As String
+        ' Line total per the ticket quantity, e.g. 2 * (3.50 + 0.75) = 8.5.
+        total = (D_TPV.tpv.cantidad.Text) * (CDbl(D_TPV.tpv.pc.Text) + CDbl(D_TPV.tpv.pic.Text))
+        ' Rounded to two decimals and turned back into text in the current culture, so the comma
+        ' checks below rely on a comma decimal separator.
+        total = Math.Round(CDbl(total), 2)
 
         ' Deductions are only queued when the stock setting is exactly "1".
         If My.Settings.controlar_stock = "1" Then
@@ -29,12 +35,6 @@ Partial Public Class ventcomb
             D_TPV.tpv.añadir_scan(datosarttemp.ingre_1.SelectedIndex, cantidad) 'descontamos stock para los ingredientes del artículo añadido1º principal
         End If
 
-        Dim total As String
-        ' Line total per the ticket quantity, e.g. 2 * (3.50 + 0.75) = 8.5.
-        total = (D_TPV.tpv.cantidad.Text) * (CDbl(D_TPV.tpv.pc.Text) + CDbl(D_TPV.tpv.pic.Text))
-        ' Rounded to two decimals and turned back into text in the current culture, so the comma
-        ' checks below rely on a comma decimal separator.
-        total = Math.Round(CDbl(total), 2)
         Dim rec As String = ""
         Dim dec As Integer = 0
         Dim c2 As Boolean = False
@@ -153,6 +153,9 @@ Partial Public Class ventcomb
         cargar_ingredientes(idart1.Text)
 
         cantidad = (D_TPV.tpv.cant.Text) * (D_TPV.tpv.cantidad.Text) 'calcula la cantidad para los descontrados del stock 1º principal añadido
+        Dim total As String
+        total = (D_TPV.tpv.cantidad.Text) * (CDbl(D_TPV.tpv.pc.Text) + CDbl(D_TPV.tpv.pic.Text))
+        total = Math.Round(CDbl(total), 2)
 
         If My.Settings.controlar_stock = "1" Then
             D_TPV.tpv.añadir_scan(idart1.Text, cantidad)
@@ -163,9 +166,6 @@ Partial Public Class ventcomb
             D_TPV.tpv.añadir_scan(datosarttemp.ingre_1.SelectedIndex, cantidad) 'descontamos stock para los ingredientes del artículo añadido1º principal
         End If
 
-        Dim total As String
-        total = (D_TPV.tpv.cantidad.Text) * (CDbl(D_TPV.tpv.pc.Text) + CDbl(D_TPV.tpv.pic.Text))
-        total = Math.Round(CDbl(total), 2)
         Dim rec As String = ""
         Dim dec As Integer = 0
         Dim c2 As Boolean = False
@@ -350,6 +350,9 @@ Partial Public Class ventcomb
         cargar_ingredientes(idart2.Text)
 
         cantidad = (D_TPV.tpv.cant.Text) * (D_TPV.tpv.cantidad.Text) 'calcula la cantidad para los descontrados del stock 1º principal añadido
+        Dim total As String
+        total = (D_TPV.tpv.cantidad.Text) * (CDbl(D_TPV.tpv.pc.Text) + CDbl(D_TPV.tpv.pic.Text))
+        total = Math.Round(CDbl(total), 2)
 
         If My.Settings.controlar_stock = "1" Then
             D_TPV.tpv.añadir_scan(idart2.Text, cantidad)
@@ -360,9 +363,6 @@ Partial Public Class ventcomb
             D_TPV.tpv.añadir_scan(datosarttemp.ingre_1.SelectedIndex, cantidad) 'descontamos stock para los ingredientes del artículo añadido1º principal
         End If
 
-        Dim total As String
-        total = (D_TPV.tpv.cantidad.Text) * (CDbl(D_TPV.tpv.pc.Text) + CDbl(D_TPV.tpv.pic.Text))
-        total = Math.Round(CDbl(total), 2)
         Dim rec As String = ""
         Dim dec As Integer = 0
         Dim c2 As Boolean = False

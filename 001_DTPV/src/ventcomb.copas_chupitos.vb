@@ -14,6 +14,10 @@ Partial Public Class ventcomb
         ' The Text fields are multiplied through implicit conversion to Double, so a non-numeric
         ' field throws InvalidCastException here.
         cantidad = tpv.cant.Text * tpv.cantidad.Text
+        Dim precio2 As String
+        ' The line price is units × (pc + pic), e.g. 2 × (4 + 1,5) = 11, shown as "11,00".
+        precio2 = (tpv.cantidad.Text * (CDbl(tpv.pc.Text) + CDbl(tpv.pic.Text)))
+        precio2 = Math.Round(CDbl(precio2), 2)
         ' Stock is booked only when the setting is exactly "1". The mixer quantity is cant ×
         ' cantidad, and the base product quantity is cantpri × cantidad, identified by ingre_1's
         ' selected index.
@@ -25,10 +29,6 @@ Partial Public Class ventcomb
             tpv.añadir_scan(datosarttemp.ingre_1.SelectedIndex, cantidad)
         End If
 
-        Dim precio2 As String
-        ' The line price is units × (pc + pic), e.g. 2 × (4 + 1,5) = 11, shown as "11,00".
-        precio2 = (tpv.cantidad.Text * (CDbl(tpv.pc.Text) + CDbl(tpv.pic.Text)))
-        precio2 = Math.Round(CDbl(precio2), 2)
         Dim t As Integer
         Dim caracter As String
         Dim n As Integer
@@ -131,6 +131,9 @@ Partial Public Class ventcomb
 
 
         cantidad = tpv.cant.Text * tpv.cantidad.Text
+        Dim precio2 As String
+        precio2 = (tpv.cantidad.Text * (CDbl(tpv.pc.Text) + CDbl(tpv.pic.Text)))
+        precio2 = Math.Round(CDbl(precio2), 2)
         If My.Settings.controlar_stock = "1" Then
             tpv.añadir_scan(idart16.Text, cantidad)
         End If
@@ -139,9 +142,6 @@ Partial Public Class ventcomb
             tpv.añadir_scan(datosarttemp.ingre_1.SelectedIndex, cantidad)
         End If
 
-        Dim precio2 As String
-        precio2 = (tpv.cantidad.Text * (CDbl(tpv.pc.Text) + CDbl(tpv.pic.Text)))
-        precio2 = Math.Round(CDbl(precio2), 2)
         Dim t As Integer
         Dim caracter As String
         Dim n As Integer

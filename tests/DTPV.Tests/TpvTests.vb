@@ -870,6 +870,35 @@ Public Class TpvTests
         Assert.Equal("2,00|0|2,50|0", CStr(Valor(bd, "SELECT GROUP_CONCAT(TOTAL_IMPORTE_SDTO ORDER BY id SEPARATOR '|') FROM l_tickets")))
     End Sub
 
+    ' A combo whose component has an empty price adds no line, and queues no stock for that sale either.
+    <Fact>
+    Public Sub Combinado_con_precio_vacio_no_toca_el_stock()
+        Dim antes = D_TPV.My.Settings.controlar_stock
+        D_TPV.My.Settings.controlar_stock = "1"
+        Try
+            Forms.tpv.Nticket.Text = "---" ' as at a start, so opening the till makes the ticket's scan table
+            Dim bd = Caja("tpvcombv")
+            Consulta(bd, "INSERT INTO ingredientes (id, descripcion, pc1) VALUES (1, 'Hielo', '')")
+            Consulta(bd, "UPDATE articulos SET combinable = '1', ingpos1 = 1, ingcant1 = 1 WHERE id = 2")
+            Forms.Form1.llenar_listas_art(Forms.datosarttemp)
+            Dim t = Forms.tpv
+            t.fam1.PerformClick()
+            Dim fallo As Exception = Nothing
+            Modal(Sub() t.art2.PerformClick(), Sub(f)
+                                                   If f Is Forms.ventcomb Then
+                                                       Try : Forms.ventcomb.art1.PerformClick() : Catch ex As Exception : fallo = ex : End Try
+                                                       f.Hide()
+                                                   End If
+                                               End Sub)
+            reactivar_ventanas()
+            Assert.IsType(Of InvalidCastException)(fallo) ' the click ran and stopped at the price
+            Assert.Equal(0, Lineas())
+            Assert.Equal(0, CInt(Valor(bd, "SELECT COUNT(*) FROM temp_scan_" & t.Ntpv.Text & "_" & t.Nsesion.Text & "_" & t.Nticket.Text)))
+        Finally
+            D_TPV.My.Settings.controlar_stock = antes
+        End Try
+    End Sub
+
     ' The designed A4 invoice in English: name and surname apart, ten over three as a unit price rounded to 3,33.
     <Fact>
     Public Sub Factura_A4_disenada_en_ingles_con_nombre_y_precio_unitario()
