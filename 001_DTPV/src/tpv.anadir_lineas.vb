@@ -355,11 +355,13 @@ inserto_:
             End Try
 
 
-            ' Any error in this block is swallowed. Execution then continues to the second
-            ' creation attempt.
+            ' The ticket's sale-line table, in the layout of the tills that made it before the
+            ' later columns. Any error in this block is swallowed (the table usually exists).
+            ' Execution then continues to the scan table's creation.
+            Dim Tabla_lineas As String = "temp_linea_" & Ntpv.Text & "_" & Nsesion.Text & "_" & Nticket.Text
             Try
 
-                sQuery = "CREATE TABLE `" & Form1.nbd.Text & "`.`" & Tabla & "` (  `id` int(11) NULL AUTO_INCREMENT,  PRIMARY KEY (`id`)) ENGINE=InnoDB;"
+                sQuery = "CREATE TABLE `" & Form1.nbd.Text & "`.`" & Tabla_lineas & "` (  `id` int(11) NULL AUTO_INCREMENT,  PRIMARY KEY (`id`)) ENGINE=InnoDB;"
 
 
 
@@ -370,7 +372,7 @@ inserto_:
                 dbCom.Connection = Form1.dbCon
                 dbCom.ExecuteNonQuery()
 
-                sQuery = "ALTER TABLE `" & Form1.nbd.Text & "`.`" & Tabla & "` ADD COLUMN `Cod_Articulo`  varchar(10) NULL DEFAULT 0;"
+                sQuery = "ALTER TABLE `" & Form1.nbd.Text & "`.`" & Tabla_lineas & "` ADD COLUMN `Cod_Articulo`  varchar(10) NULL DEFAULT 0;"
 
                 dbCom = New MySqlCommand
 
@@ -379,7 +381,7 @@ inserto_:
                 dbCom.Connection = Form1.dbCon
                 dbCom.ExecuteNonQuery()
 
-                sQuery = "ALTER TABLE `" & Form1.nbd.Text & "`.`" & Tabla & "` ADD COLUMN `Articulo`  varchar(30) NULL DEFAULT 0;"
+                sQuery = "ALTER TABLE `" & Form1.nbd.Text & "`.`" & Tabla_lineas & "` ADD COLUMN `Articulo`  varchar(30) NULL DEFAULT 0;"
 
                 dbCom = New MySqlCommand
 
@@ -388,7 +390,7 @@ inserto_:
                 dbCom.Connection = Form1.dbCon
                 dbCom.ExecuteNonQuery()
 
-                sQuery = "ALTER TABLE `" & Form1.nbd.Text & "`.`" & Tabla & "` ADD COLUMN `Cant` varchar(10) NULL DEFAULT 0;"
+                sQuery = "ALTER TABLE `" & Form1.nbd.Text & "`.`" & Tabla_lineas & "` ADD COLUMN `Cant` varchar(10) NULL DEFAULT 0;"
 
                 dbCom = New MySqlCommand
 
@@ -398,7 +400,7 @@ inserto_:
                 dbCom.ExecuteNonQuery()
 
 
-                sQuery = "ALTER TABLE `" & Form1.nbd.Text & "`.`" & Tabla & "` ADD COLUMN `Importe` varchar(10) NULL DEFAULT 0;"
+                sQuery = "ALTER TABLE `" & Form1.nbd.Text & "`.`" & Tabla_lineas & "` ADD COLUMN `Importe` varchar(10) NULL DEFAULT 0;"
 
                 dbCom = New MySqlCommand
 
@@ -407,7 +409,7 @@ inserto_:
                 dbCom.Connection = Form1.dbCon
                 dbCom.ExecuteNonQuery()
 
-                sQuery = "ALTER TABLE `" & Form1.nbd.Text & "`.`" & Tabla & "` ADD COLUMN `Iva` varchar(10) NULL DEFAULT 0;"
+                sQuery = "ALTER TABLE `" & Form1.nbd.Text & "`.`" & Tabla_lineas & "` ADD COLUMN `Iva` varchar(10) NULL DEFAULT 0;"
 
                 dbCom = New MySqlCommand
 
@@ -421,7 +423,7 @@ inserto_:
                 ' the other.
                 Try
 
-                    sQuery = "ALTER TABLE `" & Form1.nbd.Text & "`.`" & Tabla & "` ADD COLUMN `grupo` varchar(5) NULL DEFAULT 0;"
+                    sQuery = "ALTER TABLE `" & Form1.nbd.Text & "`.`" & Tabla_lineas & "` ADD COLUMN `grupo` varchar(5) NULL DEFAULT 0;"
 
                     dbCom = New MySqlCommand
 
@@ -435,7 +437,7 @@ inserto_:
 
                 Try
 
-                    sQuery = "ALTER TABLE `" & Form1.nbd.Text & "`.`" & Tabla & "` ADD COLUMN `impr_coci` varchar(5) NULL DEFAULT 0;"
+                    sQuery = "ALTER TABLE `" & Form1.nbd.Text & "`.`" & Tabla_lineas & "` ADD COLUMN `impr_coci` varchar(5) NULL DEFAULT 0;"
 
                     dbCom = New MySqlCommand
 

@@ -807,6 +807,31 @@ Public Class TpvTests
         End Try
     End Sub
 
+    ' Stock control turned on with a ticket open: the first sale makes the ticket's scan table and its ingredient is used.
+    <Fact>
+    Public Sub Stock_de_ingredientes_activado_con_el_ticket_abierto()
+        Dim antes = D_TPV.My.Settings.controlar_stock
+        D_TPV.My.Settings.controlar_stock = "0"
+        Try
+            Forms.tpv.Nticket.Text = "---"
+            Dim bd = Caja("tpvscan")
+            Consulta(bd, "INSERT INTO ingredientes (id, descripcion, stock) VALUES (1, 'Cafe en grano', 10)")
+            Consulta(bd, "UPDATE articulos SET ingrediente = 1, cant_ingrediente = 0.5 WHERE id = 1")
+            Consulta(bd, "UPDATE clientes SET saldo = 50 WHERE id = 1")
+            Forms.Form1.llenar_listas_art(Forms.datosarttemp)
+            D_TPV.My.Settings.controlar_stock = "1"
+            Dim t = Forms.tpv
+            Modal(Sub() t.Button22.PerformClick(), Teclear("1001"))
+            t.fam1.PerformClick()
+            t.cantidad.Text = "2"
+            t.art1.PerformClick()
+            Assert.Empty(Modal(Sub() t.cerrar_Ticket.PerformClick(), Sub(f) If f Is Forms.fpago Then Pulsar(Forms.fpago.Button3)))
+            Assert.Equal(9.0, CDbl(Valor(bd, "SELECT stock FROM ingredientes WHERE id = 1")))
+        Finally
+            D_TPV.My.Settings.controlar_stock = antes
+        End Try
+    End Sub
+
     ' Guards actualizar_ticket: a time-billed line keeps its exact price per minute and counts the minutes past midnight.
     <Fact>
     Public Sub Linea_por_minutos_pasada_la_medianoche()
