@@ -95,8 +95,9 @@ inserto_:
         Catch ex As Exception
 
 
-            ' Every fallback uses Form1.dbCon, whichever connection the first attempt used. This
-            ' step drops ID_TAG_serie, Tag_Serie, mr and dr, so those values are not stored.
+            ' Every fallback uses the connection the first attempt used. This step drops
+            ' ID_TAG_serie, Tag_Serie, mr and dr, so those values are not stored.
+            Dim conexion As MySqlConnection = dbCom.Connection
             Try
                 sQuery = "INSERT INTO " & Tabla & " (Cod_Articulo,Articulo,cant,importe,grupo,iva,impr_coci,dto_linea,imp_sin_dto) values(@cod,@articulo,@cantidad,@importe,@grupo,@iva,@impri_coci,@dto_linea,@imp_sin_dto)"
 
@@ -104,7 +105,7 @@ inserto_:
 
                 dbCom.CommandText = sQuery
                 dbCom.CommandType = CommandType.Text
-                dbCom.Connection = Form1.dbCon
+                dbCom.Connection = conexion
                 dbCom.Parameters.AddWithValue("@cod", cod)
                 dbCom.Parameters.AddWithValue("@articulo", articulo)
                 dbCom.Parameters.AddWithValue("@cantidad", cantidad)
@@ -128,7 +129,7 @@ inserto_:
 
                     dbCom.CommandText = sQuery
                     dbCom.CommandType = CommandType.Text
-                    dbCom.Connection = Form1.dbCon
+                    dbCom.Connection = conexion
                     dbCom.Parameters.AddWithValue("@cod", cod)
                     dbCom.Parameters.AddWithValue("@articulo", articulo)
                     dbCom.Parameters.AddWithValue("@cantidad", cantidad)
@@ -149,7 +150,7 @@ inserto_:
 
                         dbCom.CommandText = sQuery
                         dbCom.CommandType = CommandType.Text
-                        dbCom.Connection = Form1.dbCon
+                        dbCom.Connection = conexion
                         dbCom.Parameters.AddWithValue("@cod", cod)
                         dbCom.Parameters.AddWithValue("@articulo", articulo)
                         dbCom.Parameters.AddWithValue("@cantidad", cantidad)
@@ -170,7 +171,7 @@ inserto_:
 
                             dbCom.CommandText = sQuery
                             dbCom.CommandType = CommandType.Text
-                            dbCom.Connection = Form1.dbCon
+                            dbCom.Connection = conexion
                             dbCom.Parameters.AddWithValue("@cod", cod)
                             dbCom.Parameters.AddWithValue("@articulo", articulo)
                             dbCom.Parameters.AddWithValue("@cantidad", cantidad)
@@ -190,7 +191,7 @@ inserto_:
 
                                 dbCom.CommandText = sQuery
                                 dbCom.CommandType = CommandType.Text
-                                dbCom.Connection = Form1.dbCon
+                                dbCom.Connection = conexion
                                 dbCom.Parameters.AddWithValue("@cod", cod)
                                 dbCom.Parameters.AddWithValue("@articulo", articulo)
                                 dbCom.Parameters.AddWithValue("@cantidad", cantidad)

@@ -98,6 +98,24 @@ Public Class TpvTests
         Assert.Contains("Ventas del mes: 7,10", Forms.Form1.estado.Text)
     End Sub
 
+    ' On the online server (a remote server, op_line "1"), a ticket table of an older layout takes the line on that server's connection.
+    <Fact>
+    Public Sub Linea_en_el_servidor_en_linea_con_tabla_de_otra_version()
+        Forms.tpv.Nticket.Text = "---"
+        Dim bd = Caja("tpvlin")
+        Dim f = Forms.Form1, t = Forms.tpv, antes = (f.server.Text, f.server2.Text, D_TPV.My.Settings.op_line)
+        Consulta(bd, "ALTER TABLE temp_linea_" & t.Ntpv.Text & "_" & t.Nsesion.Text & "_" & t.Nticket.Text & " DROP COLUMN ID_TAG_serie, DROP COLUMN Tag_Serie")
+        f.server.Text = "127.0.0.1" : f.server2.Text = Servidor : D_TPV.My.Settings.op_line = "1"
+        Try
+            t.fam1.PerformClick()
+            t.art1.PerformClick()
+            Assert.Equal(1, Lineas())
+            Assert.Equal("1,10", t.total.Text)
+        Finally
+            f.server.Text = antes.Item1 : f.server2.Text = antes.Item2 : D_TPV.My.Settings.op_line = antes.Item3
+        End Try
+    End Sub
+
     ''' <summary>Invokes a private handler of the till the way a click on a grid cell does.</summary>
     Private Shared Sub ClicFila(fila As Integer)
         GetType(tpv).GetMethod("DataGridView1_CellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance) _
