@@ -356,9 +356,12 @@ Partial Public Class tpv
                 Form1.dbCon.Open()
                 cmd77.Connection = Form1.dbCon
             End If
-        Catch
-            ' If opening fails, Form1.Conexion is called instead of aborting, and cmd77 may be
-            ' left without a connection.
+        Catch ex As Exception
+            ' If opening fails, the error is reported and Form1.Conexion is called instead of
+            ' aborting, and cmd77 may be left without a connection.
+            MsgBox(ex.Message)
+            Form1.insertar_notificacion(" Error " & ex.Message)
+            Form1.gestion_de_error(ex.Message)
             Form1.Conexion()
         End Try
         Dim dbReader3 As IDataReader

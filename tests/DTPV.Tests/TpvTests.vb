@@ -729,6 +729,20 @@ Public Class TpvTests
         End Try
     End Sub
 
+    ' The ticket by VAT rates reports why its lines can't be read when the connection won't open.
+    <Fact>
+    Public Sub Ticket_por_ivas_avisa_si_no_conecta()
+        Dim bd = Caja("tpvivc")
+        D_TPV.My.Settings.ticket_ivas = True
+        Try
+            Forms.Form1.dbCon = New MySqlConnection(Forms.Form1.cadena_conexion(Servidor, Usuario, "otra", bd))
+            Dim avisos = Modal(Sub() GetType(tpv).GetMethod("imprimir_ticket", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Forms.tpv, Nothing))
+            Assert.Contains(avisos, Function(a) a.Contains("Access denied"))
+        Finally
+            D_TPV.My.Settings.ticket_ivas = False
+        End Try
+    End Sub
+
     ' A session's cash count with no tickets prints an average ticket of 0,00, not NaN.
     <Fact>
     Public Sub Arqueo_sin_tickets_imprime_media_cero()
