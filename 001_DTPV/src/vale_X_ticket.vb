@@ -52,8 +52,8 @@ Public Class vale_X_ticket
         End If
     End Sub
     ''' <summary>
-    ''' Loads the lines of the ticket, matched on n_ticket alone, while the header query also
-    ''' filters by tpv.
+    ''' Loads the lines of the ticket, matched on n_ticket and tpv as the header query is, as two
+    ''' tills can hand out the same ticket number.
     ''' </summary>
     Sub llenar_ltickect()
         ' The connection is shared through Form1, and Open on a MySqlConnection that is already
@@ -69,7 +69,9 @@ Public Class vale_X_ticket
 
         Dim cmd As New MySqlCommand
         cmd.Connection = Form1.dbCon
-        cmd.CommandText = "SELECT cod_Art,num_art,desc_art,total_importe FROM L_tickets where (n_ticket = '" & Int(n_ticket.Text) & "');"
+        cmd.CommandText = "SELECT cod_Art,num_art,desc_art,total_importe FROM L_tickets where (n_ticket = @ticket) and (tpv = @tpv);"
+        cmd.Parameters.AddWithValue("@ticket", CStr(Int(n_ticket.Text)))
+        cmd.Parameters.AddWithValue("@tpv", CStr(Int(ntpv.Text)))
         cmd.CommandType = CommandType.Text
         cmd.Connection = Form1.dbCon
         Dim da As New MySqlDataAdapter(cmd)
