@@ -18,10 +18,16 @@ Partial Public Class tpv
 #Region "Imprimir ticket_nuevo2"
 
     ''' <summary>
-    ''' PrintPage handler for the A5 invoice. Everything is drawn on one page from the values
-    ''' already on the invoice form and this form. Header fields go at absolute X/Y positions from
-    ''' My.Settings. Item lines start at a fixed height and flow downward, group by group. The
-    ''' totals block always starts at a fixed height.
+    ''' Where a designed invoice that runs past one page goes on: the group, counted from 1, and
+    ''' how many of its lines the pages before printed. Both are 0 on a first page.
+    ''' </summary>
+    Dim grupo_sigue, lineas_sigue As Integer
+
+    ''' <summary>
+    ''' PrintPage handler for the A5 invoice, drawn from the values already on the invoice form
+    ''' and this form. Header fields go at absolute X/Y positions from My.Settings. Item lines
+    ''' start at a fixed height and flow downward, group by group, onto further pages when they
+    ''' pass 720. The totals block starts at a fixed height on the last page.
     ''' </summary>
     Private Sub prt_PrintFactura_A5_per_nuevo(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs)
         Dim posY As Single = e.MarginBounds.Top
@@ -400,7 +406,13 @@ Partial Public Class tpv
         ' ticket has no lines in that group.
         Dim reader As IDataReader = cmd.ExecuteReader
 
+        Dim n_grupo, n_linea As Integer
         While reader.Read()
+            ' A long invoice goes on on the next page: the groups printed on earlier pages are
+            ' passed over, and a group whose caption and first line no longer fit starts the next.
+            n_grupo += 1 : n_linea = 0
+            If n_grupo < grupo_sigue Then Continue While
+            If posy_articulo > 680 Then grupo_sigue = n_grupo : lineas_sigue = 0 : e.HasMorePages = True : Exit While
 
             ' Column captions sit at fixed X positions, 320, 380 and 440, lined up with the
             ' quantity, unit price and amount values printed below them.
@@ -506,6 +518,10 @@ Partial Public Class tpv
 
             Dim reader4 As IDataReader = cmdb3.ExecuteReader
             While reader4.Read()
+                ' The lines of this group printed on the page before count in its subtotal only.
+                n_linea += 1
+                If n_grupo = grupo_sigue And n_linea <= lineas_sigue Then total_t_impot += Math.Round(CDbl(reader4(If(.tipo.Text = "N", "importe", "total_importe"))), 2) : Continue While
+                If posy_art > 705 Then grupo_sigue = n_grupo : lineas_sigue = n_linea - 1 : e.HasMorePages = True : Exit While
 
                 '--------------
                 Select Case alta_facturas_A_clientes_tpv.tipo.Text
@@ -825,6 +841,7 @@ Partial Public Class tpv
             reader4.Close()
             reader4 = Nothing
             Form1.dbCon2.Close()
+            If e.HasMorePages Then Exit While
 
             ' The group subtotal goes through the same padding as the line amounts before it is
             ' printed.
@@ -879,9 +896,10 @@ Partial Public Class tpv
         End While
         reader.Close()
         Form1.dbCon.Close()
+        ' The totals go on the last page only.
+        If e.HasMorePages Then Exit Sub
 
-        ' The discount, tax and total block starts at a fixed 735. It sits at the same spot on
-        ' every invoice, however many lines were printed above.
+        ' The discount, tax and total block starts at a fixed 735, below the last item line.
         posy_art = 720
         posy_art = posy_art + 15
 
@@ -1019,8 +1037,9 @@ Partial Public Class tpv
         e.Graphics.DrawString(("."), FuenteDesarg_tpv, System.Drawing.Brushes.Black, 10, posy_art)
         posy_art = posy_art + 10
 
-        ' Always a single page. Anything drawn below the page's bottom edge is not printed.
+        ' This was the last page; the next invoice starts from its first group.
         e.HasMorePages = False
+        grupo_sigue = 0 : lineas_sigue = 0
 
         Form1.dbCon2.Close()
         End With

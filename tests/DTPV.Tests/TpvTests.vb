@@ -884,7 +884,7 @@ Public Class TpvTests
         Assert.Equal((CInt(r("cant")) * 5 / 60).ToString("0.00"), r("importe"))
     End Sub
 
-    ' Voucher for a ticket: a short code loads nothing (no crash) and the returned goods go back to stock.
+    ' Voucher for a ticket: a short code loads nothing (no crash), another till's ticket of the same number is not listed, and the returned goods go back to stock.
     <Fact>
     Public Sub Vale_por_ticket_con_codigo_corto_y_reposicion_de_stock()
         Dim bd = Caja("tpvvxt")
@@ -895,11 +895,14 @@ Public Class TpvTests
         Dim tk = t.Nticket.Text
         CobrarEnMetalico("6")
         Consulta(bd, "INSERT INTO ingredientes (id, descripcion, stock) VALUES (2, 'Agua', 10)")
+        ' Till 2's ticket with the same number is not listed.
+        Consulta(bd, "INSERT INTO l_tickets (N_ticket, cod_art, desc_Art, num_Art, TOTAL_IMPORTE, tpv) VALUES ('" & tk & "', '2', 'Agua 50cl', '5', '5,00', '2')")
         t.Button30.PerformClick()
         Forms.vales.Button2.PerformClick()
         Dim x = Forms.vale_X_ticket
         x.n_cb_ticket.Text = "1010001"
         x.n_cb_ticket.Text = "101" & t.Nsesion.Text.PadLeft(4, "0"c) & "0" & tk.PadLeft(7, "0"c)
+        Assert.Equal(1, x.DataGrid4.RowCount)
         x.DataGrid4.Rows(0).Cells("Seleccion").Value = True
         x.fechalistados2.Text = Format(Now.AddDays(30), "yyyy-MM-dd")
         x.Button3.PerformClick()
@@ -956,26 +959,19 @@ Public Class TpvTests
         End Try
     End Sub
 
-    ' The designed A4 invoice in English: name and surname apart, ten over three as a unit price rounded to 3,33.
-    <Fact>
-    Public Sub Factura_A4_disenada_en_ingles_con_nombre_y_precio_unitario()
-        Dim bd = Caja("tpvfaca4")
+    ''' <summary>The till's ticket, filled by lineas for the client of card 1001, printed as the designed invoice on printer type tipo ("2" A5, "3" A4) in idioma.</summary>
+    Private Shared Function Factura_disenada(bd As String, tipo As String, idioma As String, lineas As Action) As String
         Consulta(bd, "INSERT INTO d_tar (NOMBRE, empre_Y, nom_cli_X, nom_cli_Y) VALUES ('A4', '20', '60', '160')")
         Dim dt = Forms.dise_tarj
         dt.Show() : Forms.Form1.llenardiseños() : dt.disenos.SelectedIndex = 1 : dt.CargarToolStripMenuItem.PerformClick() : dt.Hide()
         ' Set after the layout is loaded (which saves the settings), so no later run inherits them.
-        D_TPV.My.Settings.dise_per = "1" : D_TPV.My.Settings.idioma = "3"
+        D_TPV.My.Settings.dise_per = "1" : D_TPV.My.Settings.idioma = idioma
         Dim t = Forms.tpv
-        t.impresora_facturas.Text = "PDF" : t.tipo_impresora_facturas.Text = "3"
+        t.impresora_facturas.Text = "PDF" : t.tipo_impresora_facturas.Text = tipo
         Dim f = Forms.alta_facturas_A_clientes_tpv
         Modal(Sub() t.Button22.PerformClick(), Teclear("1001"))
         t.fam1.PerformClick()
-        t.art1.PerformClick()
-        ClicFila(0)
-        Modal(Sub() t.Button24.PerformClick(),
-              Sub(d)
-                  If d Is Forms.mod_lin Then Forms.mod_lin.cant.Text = "3" : Forms.mod_lin.importe.Text = "10" : Pulsar(Forms.mod_lin.Button1)
-              End Sub)
+        lineas()
         Dim texto = Impreso(Sub() Modal(Sub() t.Button6.PerformClick(),
                                         Sub(d)
                                             If d IsNot f Then Exit Sub
@@ -985,10 +981,39 @@ Public Class TpvTests
         ' Back to the settings the other tests take, and to a ticket with no client.
         D_TPV.My.Settings.dise_per = "" : D_TPV.My.Settings.idioma = "1"
         t.Button21.PerformClick()
+        Return texto
+    End Function
+
+    ' The designed A4 invoice in English: name and surname apart, ten over three as a unit price rounded to 3,33.
+    <Fact>
+    Public Sub Factura_A4_disenada_en_ingles_con_nombre_y_precio_unitario()
+        Dim bd = Caja("tpvfaca4")
+        Dim t = Forms.tpv
+        Dim texto = Factura_disenada(bd, "3", "3",
+                                     Sub()
+                                         t.art1.PerformClick()
+                                         ClicFila(0)
+                                         Modal(Sub() t.Button24.PerformClick(),
+                                               Sub(d)
+                                                   If d Is Forms.mod_lin Then Forms.mod_lin.cant.Text = "3" : Forms.mod_lin.importe.Text = "10" : Pulsar(Forms.mod_lin.Button1)
+                                               End Sub)
+                                     End Sub)
         Assert.Contains("Ana Ruiz", texto)
         ' The unit price column falls off the page under Mono (README); an unrounded price would print at x 0.
         Assert.Contains("Cafe solo", texto)
         Assert.DoesNotContain("3,333", texto)
+    End Sub
+
+    ' The designed invoice of a long ticket goes on to a second page: every line printed once, the totals once, below them.
+    <Fact>
+    Public Sub Factura_disenada_larga_sigue_en_otra_pagina()
+        Dim bd = Caja("tpvfacl")
+        Dim texto = Factura_disenada(bd, "2", "1", Sub()
+                                                       For i = 1 To 40 : Forms.tpv.art1.PerformClick() : Next
+                                                   End Sub)
+        Assert.Equal(40, Text.RegularExpressions.Regex.Matches(texto, "Cafe solo").Count)
+        Assert.Equal(1, Text.RegularExpressions.Regex.Matches(texto, "TOTAL IMPORTE").Count)
+        Assert.True(texto.LastIndexOf("Cafe solo") < texto.IndexOf("Base Imponible"))
     End Sub
 
     ' The duplicate ticket prints a short amount ("2", as the line editor stores it) in its column, not over the description.
