@@ -18,8 +18,8 @@ Partial Public Class tpv
 
     ''' <summary>
     ''' PrintPage handler for the A5 customer invoice. It draws the company and customer header,
-    ''' groups and lines, then discount, tax base, VAT and total, all on a single page. It reads
-    ''' from both the invoice form and the database.
+    ''' groups and lines, going on to further pages past y 720, then discount, tax base, VAT and
+    ''' total on the last page. It reads from both the invoice form and the database.
     ''' </summary>
     Private Sub prt_PrintFactura_A5_per(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs)
 
@@ -399,8 +399,15 @@ Partial Public Class tpv
 
             reader = cmd.ExecuteReader
 
+            Dim n_grupo, n_linea As Integer
             Try
             While reader.Read = True
+                ' A long invoice goes on on the next page: the groups printed on earlier pages
+                ' are passed over, and a group whose caption and first line no longer fit
+                ' starts the next.
+                n_grupo += 1 : n_linea = 0
+                If n_grupo < grupo_sigue Then Continue While
+                If LinvertBranco > 680 Then grupo_sigue = n_grupo : lineas_sigue = 0 : e.HasMorePages = True : Exit While
                 Select Case My.Settings.idioma
                     Case "1"
                         yPos = yPos + lines
@@ -492,6 +499,10 @@ Partial Public Class tpv
                 reader2 = cmdd.ExecuteReader
                 Try
                 While reader2.Read = True
+                    ' The lines of this group printed on the page before count in its subtotal only.
+                    n_linea += 1
+                    If n_grupo = grupo_sigue And n_linea <= lineas_sigue Then al_importes += Math.Round(CDbl(reader2.Item(If(.tipo.Text = "N", "importe", "total_importe"))), 2) : Continue While
+                    If numLinea > 705 Then grupo_sigue = n_grupo : lineas_sigue = n_linea - 1 : e.HasMorePages = True : Exit While
 
                     Select Case alta_facturas_A_clientes_tpv.tipo.Text
                         Case "N"
@@ -801,6 +812,7 @@ Partial Public Class tpv
                     reader2.Close()
                 End Try
                 reader2 = Nothing
+                If e.HasMorePages Then Exit While
 
                 Dim Lpos_sub As String
 
@@ -856,8 +868,8 @@ Partial Public Class tpv
             Finally
                 reader.Close()
             End Try
-            ' The totals block always starts at 735, whatever y the item list reached. Nothing
-            ' here moves it down or starts a second page.
+            ' The totals go on the last page only, at 735, below the last item line.
+            If e.HasMorePages Then GoTo fin_pagina
             numLinea = 720
 
             numLinea = numLinea + 15
@@ -984,11 +996,14 @@ Partial Public Class tpv
             e.Graphics.DrawString(".", ffont2, Brushes.Black, 10, numLinea)
 
             numLinea = numLinea + 10
-            ' The invoice is always a single page. This ends the print job after this page.
+            ' This was the last page; the next invoice starts from its first group.
             e.HasMorePages = False
+            grupo_sigue = 0 : lineas_sigue = 0
 
-            ' Only dbCon2, used for the line queries, is closed here. dbCon is left open.
+            ' Only dbCon2, used for the line queries, is closed here, after the last page. dbCon is
+            ' left open.
             Form1.dbCon2.Close()
+fin_pagina:
             liberar_recursos_ticket(textfontNombreEmpre, textfontCifEmpre, textfontTelefonoEmpre, textfontDirec, textfontNombreCli, textfontCifCli, textfontTelefonoCli, textfontDirecCli,
                                    textFontgFechaHora, textFontNfact, textFontLocal, textFontMesa, textFontnComen, textFont0, bfont, font2, ffont2)
         End With
