@@ -2,9 +2,10 @@ Partial Class tpv
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Page handler for the A4 customer invoice. It draws the whole invoice on one page and takes
-    ''' its values from the open alta_facturas_A_clientes_tpv form, from this form's controls, from
-    ''' Form1 and from My.Settings, so all of those must be filled before printing starts.
+    ''' Page handler for the A4 customer invoice. Item rows past y 1020 go on to further pages,
+    ''' and the footer prints on the last. It takes its values from the open
+    ''' alta_facturas_A_clientes_tpv form, from this form's controls, from Form1 and from
+    ''' My.Settings, so all of those must be filled before printing starts.
     ''' Coordinates are in the printer's default unit of hundredths of an inch, so the rule from x
     ''' 10 to 760 spans 7.5 inches.
     ''' </summary>
@@ -426,7 +427,13 @@ Partial Class tpv
         ' subtotal of 0,00.
         Lectura = DbCommand.ExecuteReader()
 
+        Dim n_grupo, n_linea As Integer
         Do While Lectura.Read
+            ' A long invoice goes on on the next page: the groups printed on earlier pages are
+            ' passed over, and a group whose caption and first line no longer fit starts the next.
+            n_grupo += 1 : n_linea = 0
+            If n_grupo < grupo_sigue Then Continue Do
+            If LMargin1 > 980 Then grupo_sigue = n_grupo : lineas_sigue = 0 : e.HasMorePages = True : Exit Do
 
             Select Case My.Settings.idioma
                 Case "1"
@@ -535,6 +542,10 @@ Partial Class tpv
             LecturaLinea1 = DbCommand1.ExecuteReader()
 
             Do While LecturaLinea1.Read
+                ' The lines of this group printed on the page before count in its subtotal only.
+                n_linea += 1
+                If n_grupo = grupo_sigue And n_linea <= lineas_sigue Then total += Math.Round(CDbl(LecturaLinea1(If(alta_facturas_A_clientes_tpv.tipo.Text = "N", "importe", "total_importe"))), 2) : Continue Do
+                If line1 > 1005 Then grupo_sigue = n_grupo : lineas_sigue = n_linea - 1 : e.HasMorePages = True : Exit Do
 
                 Select Case alta_facturas_A_clientes_tpv.tipo.Text
 
@@ -860,6 +871,7 @@ Partial Class tpv
             LecturaLinea1.Close()
             Form1.dbCon2.Close()
             LecturaLinea1 = Nothing
+            If e.HasMorePages Then Exit Do
 
             ' total becomes text in the current culture before padding. The comma search only
             ' finds decimals when that culture writes a comma.
@@ -913,9 +925,9 @@ Partial Class tpv
 
         Lectura.Close()
         Form1.dbCon.Close()
+        ' The footer goes on the last page only, at y 1035, below the last item row.
+        If e.HasMorePages Then GoTo fin_pagina
 
-
-        ' The footer always starts at y 1035, however far down the item rows reached.
         line1 = 1020
 
         line1 += 15
@@ -1085,9 +1097,11 @@ Partial Class tpv
         line1 += 10
 
 
-        ' The invoice is always a single page, and no further pages are requested.
+        ' This was the last page; the next invoice starts from its first group.
         e.HasMorePages = False
+        grupo_sigue = 0 : lineas_sigue = 0
 
+fin_pagina:
         Form1.dbCon2.Close()
         f = Nothing
 

@@ -1014,6 +1014,13 @@ Public Class TpvTests
         Assert.Equal(40, Text.RegularExpressions.Regex.Matches(texto, "Cafe solo").Count)
         Assert.Equal(1, Text.RegularExpressions.Regex.Matches(texto, "TOTAL IMPORTE").Count)
         Assert.True(texto.LastIndexOf("Cafe solo") < texto.IndexOf("Base Imponible"))
+        ' On A4 the group's subtotal, of all 70 lines, follows its last rows on the next page (under
+        ' Mono the lower part of an A4 page falls off the paper, README).
+        bd = Caja("tpvfacl")
+        texto = Factura_disenada(bd, "3", "1", Sub()
+                                                   For i = 1 To 70 : Forms.tpv.art1.PerformClick() : Next
+                                               End Sub)
+        Assert.Contains("Sub Total Bebidas = 77,00", texto)
     End Sub
 
     ' The duplicate ticket prints a short amount ("2", as the line editor stores it) in its column, not over the description.
