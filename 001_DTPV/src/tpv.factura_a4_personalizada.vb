@@ -3,10 +3,10 @@ Partial Public Class tpv
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Draws the single A4 invoice page. The header comes from the form fields and from the
-    ''' per-field position, font and visibility settings. The body lists every row of table grupo,
-    ''' each with its own lines and subtotal. The discount, tax and total block is then drawn at a
-    ''' fixed height. Language comes from My.Settings.idioma: "1" Spanish, "2" French, "3" English,
+    ''' Draws an A4 invoice page. The header comes from the form fields and from the per-field
+    ''' position, font and visibility settings. The body lists every row of table grupo, each with
+    ''' its own lines and subtotal, going on to further pages past y 1020. The discount, tax and
+    ''' total block is then drawn at a fixed height on the last page. Language comes from My.Settings.idioma: "1" Spanish, "2" French, "3" English,
     ''' and any other value falls back to Spanish.
     ''' </summary>
     Private Sub prt_PrintFactura_A4_per(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs)
@@ -296,7 +296,14 @@ Partial Public Class tpv
             ' allows only one open reader per connection, so the line query for each group must
             ' run on dbCon2.
             Dim rs_grupo As MySqlDataReader = SQLCmd.ExecuteReader
+            Dim n_grupo, n_linea As Integer
             While rs_grupo.Read
+                ' A long invoice goes on on the next page: the groups printed on earlier pages
+                ' are passed over, and a group whose caption and first line no longer fit
+                ' starts the next.
+                n_grupo += 1 : n_linea = 0
+                If n_grupo < grupo_sigue Then Continue While
+                If linea_sub_tot > 980 Then grupo_sigue = n_grupo : lineas_sigue = 0 : e.HasMorePages = True : Exit While
                 Select Case My.Settings.idioma
                     Case "1"
                         yPos = yPos + Espacio
@@ -378,6 +385,10 @@ Partial Public Class tpv
                 SQLCmd3.CommandType = CommandType.Text
                 Dim rs_lin As MySqlDataReader = SQLCmd3.ExecuteReader
                 While rs_lin.Read
+                    ' The lines of this group printed on the page before count in its subtotal only.
+                    n_linea += 1
+                    If n_grupo = grupo_sigue And n_linea <= lineas_sigue Then subtot += Math.Round(CDbl(rs_lin(If(.tipo.Text = "N", "importe", "total_importe"))), 2) : Continue While
+                    If linea > 1005 Then grupo_sigue = n_grupo : lineas_sigue = n_linea - 1 : e.HasMorePages = True : Exit While
 
                     Select Case alta_facturas_A_clientes_tpv.tipo.Text
                         Case "N"
@@ -650,6 +661,7 @@ Partial Public Class tpv
                 rs_lin.Close()
                 Form1.dbCon2.Close()
                 rs_lin = Nothing
+                If e.HasMorePages Then Exit While
                 ' The subtotal is converted with the current culture and padded like the line
                 ' amounts. A group with no lines still prints its header and a subtotal of "0,00".
                 Dim subt_groups As String = subtot
@@ -694,10 +706,9 @@ Partial Public Class tpv
             End While
             rs_grupo.Close()
             Form1.dbCon.Close()
+            ' The totals block goes on the last page only, at y 1035, below the last line.
+            If e.HasMorePages Then GoTo fin_pagina
 
-
-            ' The totals block always starts at y 1035. This does not depend on where the line
-            ' list ended.
             linea = 1020
             linea = linea + 15
 
@@ -800,8 +811,10 @@ Partial Public Class tpv
             e.Graphics.DrawString(".", printFont7, System.Drawing.Brushes.Black, 10, linea)
             linea = linea + 10
 
-            ' The invoice is always printed as one page, however many groups and lines there are.
+            ' This was the last page; the next invoice starts from its first group.
             e.HasMorePages = False
+            grupo_sigue = 0 : lineas_sigue = 0
+fin_pagina:
             Form1.dbCon2.Close()
             liberar_recursos_ticket(printFont, printFont6, fuente_cabecera_empre, fuente_cif_empre, fuente_telefono_empre, fuente_direccion_empre, fuente_cabecera, fuente_cif_cabecera, fuente_telefono_cabecera,
                                     fuente_direccion, fuente_fecha, fuente_fact, fuente_loc, fuente_mesa, fuente_comen, sub_fact, printFont7)
