@@ -37,6 +37,8 @@ Partial Public Class tpv
 
         End Select
 
+        ' Each invoice starts from its first group, even after one whose printing failed.
+        grupo_sigue = 0 : lineas_sigue = 0
         Try
             ' Print errors are shown and logged here, not passed on to the caller.
             pd.Print()
