@@ -811,9 +811,8 @@ Partial Public Class tpv
             e.Graphics.DrawString(".", printFont7, System.Drawing.Brushes.Black, 10, linea)
             linea = linea + 10
 
-            ' This was the last page; the next invoice starts from its first group.
+            ' This was the last page.
             e.HasMorePages = False
-            grupo_sigue = 0 : lineas_sigue = 0
 fin_pagina:
             Form1.dbCon2.Close()
             liberar_recursos_ticket(printFont, printFont6, fuente_cabecera_empre, fuente_cif_empre, fuente_telefono_empre, fuente_direccion_empre, fuente_cabecera, fuente_cif_cabecera, fuente_telefono_cabecera,

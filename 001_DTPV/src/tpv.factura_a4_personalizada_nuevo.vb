@@ -1097,9 +1097,8 @@ Partial Class tpv
         line1 += 10
 
 
-        ' This was the last page; the next invoice starts from its first group.
+        ' This was the last page.
         e.HasMorePages = False
-        grupo_sigue = 0 : lineas_sigue = 0
 
 fin_pagina:
         Form1.dbCon2.Close()

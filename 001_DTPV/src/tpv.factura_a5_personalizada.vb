@@ -996,9 +996,8 @@ Partial Public Class tpv
             e.Graphics.DrawString(".", ffont2, Brushes.Black, 10, numLinea)
 
             numLinea = numLinea + 10
-            ' This was the last page; the next invoice starts from its first group.
+            ' This was the last page.
             e.HasMorePages = False
-            grupo_sigue = 0 : lineas_sigue = 0
 
             ' Only dbCon2, used for the line queries, is closed here, after the last page. dbCon is
             ' left open.

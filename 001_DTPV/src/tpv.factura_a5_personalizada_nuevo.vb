@@ -19,7 +19,8 @@ Partial Public Class tpv
 
     ''' <summary>
     ''' Where a designed invoice that runs past one page goes on: the group, counted from 1, and
-    ''' how many of its lines the pages before printed. Both are 0 on a first page.
+    ''' how many of its lines the pages before printed. imprimir_Factura sets both to 0 before
+    ''' each invoice.
     ''' </summary>
     Dim grupo_sigue, lineas_sigue As Integer
 
@@ -1037,9 +1038,8 @@ Partial Public Class tpv
         e.Graphics.DrawString(("."), FuenteDesarg_tpv, System.Drawing.Brushes.Black, 10, posy_art)
         posy_art = posy_art + 10
 
-        ' This was the last page; the next invoice starts from its first group.
+        ' This was the last page.
         e.HasMorePages = False
-        grupo_sigue = 0 : lineas_sigue = 0
 
         Form1.dbCon2.Close()
         End With
